@@ -1,0 +1,51 @@
+Partial Class Checkup
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cmdDelete As System.Windows.Forms.Button
+    Friend WithEvents cmdNew As System.Windows.Forms.Button
+    Friend WithEvents cmdInvestAdd As System.Windows.Forms.Button
+    Friend WithEvents cmbInvest As System.Windows.Forms.ComboBox
+    Friend WithEvents cmdInvestBrowse As System.Windows.Forms.Button
+    Friend WithEvents txtInvestNote As System.Windows.Forms.TextBox
+    Friend WithEvents lblFeesTotBar As System.Windows.Forms.Label
+    Friend WithEvents lblFeesTotal As System.Windows.Forms.Label
+    Friend WithEvents dgDateTime As System.Windows.Forms.DataGridView
+    Friend WithEvents cmbRef As System.Windows.Forms.ComboBox
+    Friend WithEvents chkReviewAPQ As System.Windows.Forms.CheckBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents cmdPrintInvoice As System.Windows.Forms.Button
+    Friend WithEvents OpenFile As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents lblckey As System.Windows.Forms.Label
+    Friend WithEvents cmdReviewAdd As System.Windows.Forms.Button
+    Friend WithEvents cmbReview As System.Windows.Forms.ComboBox
+    Friend WithEvents cmdReviewSave As System.Windows.Forms.Button
+    Friend WithEvents dgReview As System.Windows.Forms.DataGridView
+    Friend WithEvents dgCaseSum As System.Windows.Forms.DataGridView
+    Friend WithEvents DataGridViewTextBoxColumn9 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cmdInstructAdd As System.Windows.Forms.Button
+    Friend WithEvents cmbInstruct As System.Windows.Forms.ComboBox
+    Friend WithEvents dgInstruct As System.Windows.Forms.DataGridView
+    Friend WithEvents chkInstructAPQ As System.Windows.Forms.CheckBox
+    Friend WithEvents dgTeeth As System.Windows.Forms.DataGridView
+    Friend WithEvents TabTeeth As System.Windows.Forms.TabPage
+    Friend WithEvents chkPPreview As System.Windows.Forms.CheckBox
+    Friend WithEvents cmdSaveApp As System.Windows.Forms.Button
+    Friend WithEvents TabComplaint As System.Windows.Forms.TabPage
+    Friend WithEvents dgComplaint As System.Windows.Forms.DataGridView
+    Friend WithEvents cmdComplaintSave As System.Windows.Forms.Button
+    Friend WithEvents cmdComplaintAdd As System.Windows.Forms.Button
+    Friend WithEvents cmbComplaint As System.Windows.Forms.ComboBox
+    Friend WithEvents chkComplaintAPQ As System.Windows.Forms.CheckBox
+    Friend WithEvents grpCam As System.Windows.Forms.GroupBox
+    Friend WithEvents cmdStart As System.Windows.Forms.Button
+    Friend WithEvents cmdCamCapture As System.Windows.Forms.Button
+    Friend WithEvents cmbCams As System.Windows.Forms.ComboBox
+    Friend WithEvents lblCam As System.Windows.Forms.Label
+    Friend WithEvents imgPatPic As System.Windows.Forms.PictureBox
+    Friend WithEvents cmdCancel As System.Windows.Forms.Button
+    Friend WithEvents cmdSavePic As System.Windows.Forms.Button
+    Friend WithEvents TabTrtIn As System.Windows.Forms.TabControl
+    Friend WithEvents TabTrtPlan As System.Windows.Forms.TabPage
+    Friend WithEvents TabTrtDone As System.Windows.Forms.TabPage
+    Friend WithEvents TabTrtData As System.Windows.Forms.TabPage
+End Class

@@ -1,0 +1,57 @@
+Partial Class Main
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents dgdoc As System.Windows.Forms.DataGridView
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents DtDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents cmdAppAdd As System.Windows.Forms.Button
+    Friend WithEvents CmdRefresh As System.Windows.Forms.Button
+    Friend WithEvents lblhead As System.Windows.Forms.Label
+    Friend WithEvents cmbsex As System.Windows.Forms.ComboBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents txtage As System.Windows.Forms.TextBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents txtadd As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents txtph As System.Windows.Forms.TextBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents txtname As System.Windows.Forms.TextBox
+    Friend WithEvents btnsearch As System.Windows.Forms.Button
+    Friend WithEvents picPat As System.Windows.Forms.PictureBox
+    Friend WithEvents tmTime As System.Windows.Forms.DateTimePicker
+    Friend WithEvents txtDur As System.Windows.Forms.TextBox
+    Friend WithEvents cmbTrt As System.Windows.Forms.ComboBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents cmdOver As System.Windows.Forms.Button
+    Friend WithEvents cmdPending As System.Windows.Forms.Button
+    Friend WithEvents cmbPGroup As System.Windows.Forms.ComboBox
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents cmdMail As System.Windows.Forms.Button
+    Friend WithEvents BWMail As System.ComponentModel.BackgroundWorker
+    Friend WithEvents cmdSMS As System.Windows.Forms.Button
+    Friend WithEvents txtPrimaryContactNumber As System.Windows.Forms.TextBox
+    Friend WithEvents cmdNextIn As System.Windows.Forms.Button
+    Friend WithEvents TabApp As System.Windows.Forms.TabControl
+    Friend WithEvents TabList As System.Windows.Forms.TabPage
+    Friend WithEvents TabChart As System.Windows.Forms.TabPage
+    Friend WithEvents DVApp As Global.Calendar.DayView
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents cmdNextPat As System.Windows.Forms.Button
+    Friend WithEvents lblPID As System.Windows.Forms.Label
+    Friend WithEvents cmdNewPatient As System.Windows.Forms.Button
+    Friend WithEvents txtSearch As System.Windows.Forms.TextBox
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents lblSignOut As System.Windows.Forms.Label
+    Friend WithEvents cmdNextDay As System.Windows.Forms.Button
+    Friend WithEvents cmdPrevDay As System.Windows.Forms.Button
+    Friend WithEvents Column15 As System.Windows.Forms.DataGridViewButtonColumn
+    Friend WithEvents Column1 As System.Windows.Forms.DataGridViewButtonColumn
+    Friend WithEvents Column13 As System.Windows.Forms.DataGridViewButtonColumn
+End Class

@@ -1,0 +1,4 @@
+Partial Class TemplateEdit
+    Inherits System.Windows.Forms.Form
+
+End Class

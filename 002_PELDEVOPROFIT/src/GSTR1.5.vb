@@ -1,0 +1,20 @@
+Partial Public Class GSTR1
+    Inherits System.Windows.Forms.Form
+
+    Private Sub dgB2CS_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgB2CS.CellContentClick
+        ' Permission levels 4 and above block viewing.
+        If TransPerm >= 4 Then
+            MsgBox("You don't have the privilege to view transactions.", vbExclamation, "Alert")
+        Else
+            Try
+                If dgB2CS.CurrentCell.ColumnIndex = 0 Then
+                    ' A null cell 9 throws here, and the empty Catch then drops the click
+                    ' silently.
+                    FrAcNum = dgB2CS.CurrentRow.Cells(9).Value.ToString
+                    Dim s As New InvoiceTax : s.Show()
+                End If
+            Catch ex As Exception
+            End Try
+        End If
+    End Sub
+End Class

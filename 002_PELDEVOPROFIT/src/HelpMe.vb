@@ -1,0 +1,92 @@
+Imports MySql.Data.MySqlClient
+Imports System.Net.Mail
+Imports System.Net
+Imports System.IO
+
+Public Class HelpMe
+    Dim CDKey As String
+
+    Private Sub about_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        Me.WindowState = FormWindowState.Normal
+    End Sub
+    Private Sub about_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
+        If (Asc(e.KeyChar) = Keys.Escape) Then
+            Me.Close()
+        End If
+    End Sub
+
+    Private Sub about_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Me.MdiParent = MDIMain
+        Me.MinimizeBox = Minimizer
+        Call VersionLoader()
+    End Sub
+    Private Sub VersionLoader()
+        Dim myconn As New SqlClient.SqlConnection
+        Dim mycomm As New SqlClient.SqlCommand
+        Dim myread As SqlClient.SqlDataReader
+        CDKey = ""
+        myconn.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=PROFITSTORAGE;User Id=<DB_USER>;Password='<DB_PASSWORD>'"
+        myconn.Open()
+        mycomm = myconn.CreateCommand
+        mycomm.CommandText = "SELECT * FROM MASTER"
+        myread = mycomm.ExecuteReader
+        mycomm.Dispose()
+        If myread.Read Then
+            CDKey = CStr(myread.Item("CDKey"))
+        End If
+        myread.Close()
+        myconn.Close()
+    End Sub
+
+    Private Sub cmdHelpMe_Click(sender As System.Object, e As System.EventArgs) Handles cmdHelpMe.Click
+        Control.CheckForIllegalCrossThreadCalls = False
+        BackGroundSender.RunWorkerAsync()
+    End Sub
+    Private Sub BackGroundSender_DoWork(sender As System.Object, e As System.ComponentModel.DoWorkEventArgs) Handles BackGroundSender.DoWork
+        cmdHelpMe.Enabled = False
+        If CDKey = "" Then
+            MsgBox("Only registered users can send HelpMe alert.", MsgBoxStyle.Exclamation, "Alert")
+        Else
+            Dim conn As New MySqlConnection
+            Dim CName As String
+            Dim CNumber As String
+            CName = ""
+            CNumber = ""
+            Try
+                conn.ConnectionString = "SERVER=203.0.113.10; PORT=3306; DATABASE=ckeyin_CKEYSTORAGE; UID=<DB_USER>; PWD=<DB_PASSWORD>;"
+                conn.Open()
+                Dim Comm As MySqlCommand = conn.CreateCommand
+                Comm.CommandText = "SELECT CustomerName, ContactNumber FROM PROFITMASTER WHERE CDKey LIKE @CDKey"
+                Comm.Parameters.AddWithValue("@CDKey", CDKey)
+                Dim oRead As MySqlDataReader = Comm.ExecuteReader
+                Comm.Dispose()
+                If oRead.Read Then
+                    CName = CStr(oRead.Item("CustomerName"))
+                    CNumber = CStr(oRead.Item("ContactNumber"))
+                End If
+                oRead.Close()
+                conn.Close()
+
+                'Send SMS
+                Dim objClient As New Net.WebClient
+                Try
+                    My.Computer.Network.Ping("www.peldevo.example")
+                    Dim sURL As String = "http://bhashsms.com/api/sendmsg.php?user=<SMS_USER>&pass=<SMS_PASSWORD>&sender=MyHelp" & _
+                     "&phone=9000000000" & "&text=Name : " & CName & Chr(13) & Chr(10) & "Product : PeldeVo Profit" & Chr(13) & Chr(10) & "Contact No : " & CNumber & "&priority=ndnd&stype=normal"
+                    Dim objStream As IO.Stream = objClient.OpenRead(sURL)
+                    Dim objStreamReader As New IO.StreamReader(objStream)
+                    Dim sLine As String
+                    sLine = objStreamReader.ReadToEnd
+                    objStream.Close()
+                    objStreamReader.Close()
+                    MsgBox("HelpMe alert sent successfully. One of the PeldeVo Executives will contact you shortly.", MsgBoxStyle.Information, "HelpMe Alert Sent")
+                Catch ex As Exception
+                    MsgBox("Check for a proper internet connection.", MsgBoxStyle.Exclamation, "Internet Connection Failed")
+                End Try
+            Catch ex As Exception
+                MsgBox("Internet connection is needed to send HelpMe alert. Please connect your computer to the internet.", MsgBoxStyle.Exclamation, "Internet Connection Needed")
+            End Try
+        End If
+        cmdHelpMe.Enabled = True
+    End Sub
+End Class

@@ -1,0 +1,52 @@
+Partial Class MDIMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents StockMovementMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SalesOverallViewMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SalesCompleteViewMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SalesReceiptsMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PurchaseOverallViewMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PurchaseCompleteViewMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PurchasePaymentMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DebitNoteReportMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DebitNoteOverallViewMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DebitNoteCompleteViewMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CreditNoteReportMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CreditNoteOverallViewMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CreditNoteCompleteViewMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents VATReport As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents StockAdjustmentMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents StockAdjustmentReportMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents StockQtyInOutMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SMSRegMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MySMSMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MyContactsMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BulkSMSMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CreditorsMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem4 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ProfitStatusMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TransactionChartMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PartialProfitMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EditBarcodeGenerationMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator16 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator17 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents BankMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ShortcutKeysToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HelpMeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BankStatementMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PaymentReportMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ReceiptReportMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator18 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator19 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents SalesVATReportMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PurchaseVATReportMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PRVATMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SRVATReportMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator20 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents VATRegisterMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem5 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ProfitAndLossAccountMenu As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,56 @@
+Partial Class MDIMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents StockClosingMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EstimateReportMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EstOverallViewMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EstCompleteViewMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CompanyMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator21 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents CreateCompanyMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExportCompanyMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ImportCompanyMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FolderCompany As System.Windows.Forms.FolderBrowserDialog
+    Friend WithEvents ToolStripSeparator22 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator23 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents EditTemplatesMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MembershipRegMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CardDetailMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PointsReportMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PointsMovementMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents WishMembersMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem6 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ActSMSPackage As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BarcodeSMSPackage As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ActMembershipPackage As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ReturnCompleteView As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OrderEntryToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SalesOrderMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PurchaseOrderMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator24 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem7 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SalesOrderOverallViewMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SalesOrderCompleteViewMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem8 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PurchaseOrderOverallViewMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PurchaseOrderCompleteViewMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator25 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents SOStockMovementMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents POStockMovementMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DayBookMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator26 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents EditImportStockMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem9 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SalesGSTReportMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PurchaseGSTMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PReturnGSTReportMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SReturnGSTReportMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator27 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents GSTRegisterMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CashMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CashBookMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SalesGSTOverallViewMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SalesGSTCompleteViewMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PurchaseGSTOverallViewMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PurchaseGSTCompleteViewMenu As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,50 @@
+Partial Class PurchaseEntry
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtBulkPurchaseRate As System.Windows.Forms.TextBox
+    Friend WithEvents txtBulkSalesRate As System.Windows.Forms.TextBox
+    Friend WithEvents txtBulkMRP As System.Windows.Forms.TextBox
+    Friend WithEvents txtBulkVAT As System.Windows.Forms.TextBox
+    Friend WithEvents txtBulkUnit As System.Windows.Forms.TextBox
+    Friend WithEvents txtBulkItemCode As System.Windows.Forms.TextBox
+    Friend WithEvents ListBulkSpec As System.Windows.Forms.ListView
+    Friend WithEvents ColumnHeader7 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader8 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader9 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents txtBulkQuantity As System.Windows.Forms.TextBox
+    Friend WithEvents Panel9 As System.Windows.Forms.Panel
+    Friend WithEvents cmbBulkSpec As System.Windows.Forms.ComboBox
+    Friend WithEvents txtBulkDescription As System.Windows.Forms.TextBox
+    Friend WithEvents cmdBulkAdd As System.Windows.Forms.Button
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents btnBulkFree As System.Windows.Forms.RadioButton
+    Friend WithEvents btnBulkPriced As System.Windows.Forms.RadioButton
+    Friend WithEvents txtBulkDiscount As System.Windows.Forms.TextBox
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents chkBulkQty As System.Windows.Forms.CheckBox
+    Friend WithEvents txtBulkSpecTemp As System.Windows.Forms.TextBox
+    Friend WithEvents chkBulkAddCodeSpec As System.Windows.Forms.CheckBox
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents chkBulkMsg As System.Windows.Forms.CheckBox
+    Friend WithEvents PrintDocumentBill As System.Drawing.Printing.PrintDocument
+    Friend WithEvents txtProfitPercent As System.Windows.Forms.TextBox
+    Friend WithEvents chkRoundOff As System.Windows.Forms.CheckBox
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents lblStock As System.Windows.Forms.Label
+    Friend WithEvents dgItem As System.Windows.Forms.DataGridView
+    Friend WithEvents txtDesc As System.Windows.Forms.TextBox
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents cmdBulkSpec As System.Windows.Forms.Button
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents menuSave As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuPSave As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuRe As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuDelete As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuBarCode As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+End Class

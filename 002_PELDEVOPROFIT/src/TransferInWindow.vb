@@ -1,0 +1,272 @@
+Partial Public Class TransferIn
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>
+    ''' This moves a bill line back into the editor. It reloads the line, takes its amounts off the
+    ''' footer, shows its group and stock, records column 13 in dgDeduct, and drops the line.
+    ''' </summary>
+    Private Sub dgbill_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+        Try
+            With dgbill
+                Dim rwIdx As Integer = .CurrentCell.RowIndex
+
+                Dim desc() As String
+
+                Dim Descr, iCode, Batch As String
+                Descr = ""
+                iCode = ""
+                Batch = ""
+                With .CurrentRow
+                    If Not .Cells(1).Value.ToString.Trim = "" Then
+                        desc = Split(.Cells(3).Value.ToString, vbNewLine)
+                        txtDesc.Text = ""
+                        For i = 1 To desc.Length - 1
+                            txtDesc.Text = txtDesc.Text.Trim + vbNewLine + desc(i) + vbNewLine
+                        Next
+                        iCode = .Cells(1).Value.ToString
+                        Batch = .Cells(4).Value.ToString
+                        Descr = desc(0)
+                    End If
+
+
+                    dgItem.Rows.Clear()
+                    ' Column 13 goes back as a per-unit figure by dividing by the quantity in
+                    ' column 6. For example, 250 over 5 gives 50. Commas are stripped first
+                    ' because Val stops at the first comma, so "1,250" would read as 1.
+                    dgItem.Rows.Add(.Cells(0).Value.ToString, .Cells(1).Value.ToString, .Cells(2).Value.ToString, Descr, .Cells(4).Value.ToString, .Cells(5).Value.ToString, .Cells(6).Value.ToString, "", .Cells(8).Value.ToString, .Cells(9).Value.ToString, .Cells(10).Value.ToString, .Cells(11).Value.ToString, .Cells(12).Value.ToString, Val(.Cells(13).Value.ToString.Trim.Replace(",", "")) / Val(.Cells(6).Value.ToString.Trim.Replace(",", "")), .Cells(14).Value.ToString, .Cells(15).Value.ToString, .Cells(16).Value.ToString)
+
+                    Dim dgC As New DataGridViewComboBoxCell
+                    dgC = DirectCast(dgItem.Rows(0).Cells(7), DataGridViewComboBoxCell)
+                    ' The line's own unit is added to the list before it becomes the value, so the
+                    ' combo cell's value is always one of its items. UnitAdder then appends the
+                    ' item's other units.
+                    dgC.Items.Add(.Cells(7).Value.ToString)
+                    dgC.Value = .Cells(7).Value.ToString
+                    UnitAdder(.Cells(1).Value.ToString, 0)
+
+                    'qty
+                    footer(6, 0).Value = FormatNumber(Val(footer(6, 0).Value.Replace(",", "")) - Val(.Cells(6).Value.ToString.Replace(",", "")), QtyDecimal)
+                    'dis
+                    footer(14, 0).Value = FormatNumber(Val(footer(14, 0).Value.Replace(",", "")) - Val(.Cells(14).Value.ToString.Replace(",", "")), QtyDecimal)
+                    'total
+                    footer(15, 0).Value = FormatNumber(Val(footer(15, 0).Value.Replace(",", "")) - Val(.Cells(15).Value.ToString.Replace(",", "")), QtyDecimal)
+
+                    Dim dCon As New SqlClient.SqlConnection
+                    dCon.ConnectionString = "Server=(" + ServerName + ");Data Source=" + ServerName + "\SQLEXPRESS;Database=" + DBName + ";User Id=UserPeldevoProfit;Password='<db-password>'"
+                    dCon.Open()
+
+                    Dim com1 As SqlClient.SqlCommand = dCon.CreateCommand
+                    com1.CommandText = "SELECT ItemGroup, PurchasePrice, Stock, OStock, Unit FROM ITEMS WHERE ItemCode LIKE @ItemCode AND Batch LIKE @Batch"
+                    com1.Parameters.AddWithValue("@ItemCode", iCode)
+                    com1.Parameters.AddWithValue("@Batch", Batch)
+
+                    Dim dReader As SqlClient.SqlDataReader
+                    dReader = com1.ExecuteReader
+
+                    com1.Dispose()
+
+                    lblStock.Text = ""
+                    If dReader.Read = True Then
+                        ' The stock shown is Stock plus OStock.
+                        lblStock.Text = "Group : " + dReader("ItemGroup").ToString + " | Stock : " + FormatNumber(Val(dReader("Stock")) + Val(dReader("OStock")), QtyDecimal) + " " + dReader("Unit").ToString
+
+                        ' The group box only follows the item while chkItemGroup is unchecked.
+                        If chkItemGroup.Checked = False Then
+                            cmbItemGroup.Text = dReader("ItemGroup").ToString
+                        End If
+                    End If
+                    dReader.Close()
+                    dCon.Close()
+
+                    ' A deduction row is only added when column 13 is not blank.
+                    If Not .Cells(13).Value.ToString.Trim = "" Then
+                        dgDeduct.Rows.Add(.Cells(1).Value.ToString, .Cells(4).Value.ToString, .Cells(13).Value.ToString.Trim.Replace(",", ""))
+                    End If
+                End With
+
+                ' The row is removed last because every step above reads cells from this row.
+                .Rows.RemoveAt(rwIdx)
+            End With
+
+        Catch ex As Exception
+
+        End Try
+
+    End Sub
+
+    Private Sub cmbSearch_GotFocus(sender As Object, e As System.EventArgs)
+        If cmbSearch.Text.Trim = "Search..." Then
+            cmbSearch.Text = ""
+        End If
+    End Sub
+    Private Sub cmbSearch_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+        ' On Enter, Fast modes look up a barcode. Type-and-search jumps to the quantity column of
+        ' the first result. Otherwise a full search runs.
+        If e.KeyChar = Chr(13) Then
+            If cmbBillMode.Text = "Fast" Or cmbBillMode.Text = "Fast2" Then
+                If Not cmbSearch.Text.Trim = "Search..." And Not cmbSearch.Text.Trim = "" Then
+                    loaderBarcode(cmbSearch.Text.Trim)
+                End If
+            ElseIf TypeAndSearch = True Then
+                dgItem.Focus()
+                dgItem.CurrentCell = dgItem.Rows(0).Cells(6)
+            Else
+                If Not cmbSearch.Text.Trim = "Search..." And Not cmbSearch.Text.Trim = "" Then
+                    loader(cmbSearch.Text.Trim, False)
+                End If
+            End If
+            e.Handled = True
+        ElseIf cmbBillMode.Text = "Fast" Or cmbBillMode.Text = "Fast2" Then
+            ' In Fast modes only ASCII letters, digits and Backspace are accepted.
+            If (Asc(e.KeyChar) < 65 Or Asc(e.KeyChar) > 90) And (Asc(e.KeyChar) < 48 Or Asc(e.KeyChar) > 57) And (Asc(e.KeyChar) < 97 Or Asc(e.KeyChar) > 122) Then
+                If Not e.KeyChar = ControlChars.Back Then
+                    e.Handled = True
+                    Beep()
+                End If
+            End If
+        Else
+            ' The search text is used in LIKE patterns, where SQL Server treats square brackets as
+            ' wildcard syntax, so these keys are refused.
+            If e.KeyChar = "["c Or e.KeyChar = "]"c Then
+                e.Handled = True
+                Beep()
+            ElseIf e.KeyChar = "'"c Then
+                ' Apostrophes are typed in as backticks.
+                e.KeyChar = "`"c
+            End If
+        End If
+    End Sub
+
+    Private Sub cmbSearch_LostFocus(sender As Object, e As System.EventArgs)
+        If cmbSearch.Text.Trim = "" Then
+            cmbSearch.Text = "Search..."
+        End If
+    End Sub
+    Private Sub loader(ByVal ItemName As String, ByVal Typed As Boolean)
+
+        Dim mainCon As New SqlClient.SqlConnection
+        mainCon.ConnectionString = "Server=(" + ServerName + ");Data Source=" + ServerName + "\SQLEXPRESS;Database=" + DBName + ";User Id=UserPeldevoProfit;Password='<db-password>'"
+        mainCon.Open()
+
+        Dim command As SqlClient.SqlCommand = mainCon.CreateCommand
+        Dim reader As SqlClient.SqlDataReader
+        ' This runs before the clear below because it inspects the row still left in dgItem.
+        SNoLoader()
+
+        dgItem.Rows.Clear()
+
+        Dim ZeroStock As String
+        If chkShowZeroStock.Checked = True Then
+            ZeroStock = ""
+        Else
+            ZeroStock = " AND (Stock+OStock)<>0 "
+        End If
+
+        ' A name plus spec matches anywhere in the text, while code and barcode match the text as
+        ' a LIKE pattern. Names that start with the text sort first.
+        command.CommandText = "SELECT * FROM ITEMS WHERE Name NOT IN (SELECT Name FROM INVDLT) AND ((Name + ' ' + ItemSpec) LIKE '%' + @ItemName + '%' OR ItemCode LIKE @ItemName OR BarCode LIKE @ItemName)" + ZeroStock + " AND Present=1 ORDER BY CASE WHEN (Name+ItemSpec) like @ItemName + '%' THEN 1 ELSE 2 END, (Name+ItemSpec) ASC"
+        command.Parameters.AddWithValue("@ItemName", ItemName)
+        reader = command.ExecuteReader
+        command.Dispose()
+
+        While reader.Read
+            Dim pPrice, SPrice As Double
+            pPrice = CDbl(reader.Item("PurchasePrice"))
+            SPrice = CDbl(reader.Item("SalesPrice"))
+
+            If InputTaxMethod = "Exclusive" Then
+                ' Exclusive prices are grossed up by VAT. For example, 100 at VAT 18 gives 118.
+                ' Columns 8 and 9 keep the raw prices and columns 14 and 15 hold the grossed ones.
+                pPrice = (pPrice * (100 + reader("VAT"))) / 100
+            End If
+            If OutputTaxMethod = "Exclusive" Then
+                SPrice = (SPrice * (100 + reader("VAT"))) / 100
+            End If
+            dgItem.Rows.Add("Add", reader.Item("ItemCode").ToString, reader.Item("Name").ToString, reader.Item("ItemSpec").ToString, reader.Item("Batch").ToString, reader.Item("HSN").ToString, FormatNumber(1, QtyDecimal), "", FormatNumber(reader.Item("PurchasePrice"), 2), FormatNumber(reader.Item("SalesPrice"), 2), FormatNumber(reader.Item("MRP"), 2), FormatNumber(reader.Item("VAT"), 2), FormatNumber(reader.Item("Cess"), 2), 1, FormatNumber(pPrice, 2), FormatNumber(SPrice, 2))
+
+            Dim dgC As New DataGridViewComboBoxCell
+            dgC = DirectCast(dgItem.Rows(dgItem.Rows.Count - 1).Cells(7), DataGridViewComboBoxCell)
+            dgC.Items.Add(reader.Item("Unit"))
+            dgC.Value = reader.Item("Unit")
+        End While
+        reader.Close()
+
+        For i As Integer = 0 To dgItem.Rows.Count - 1
+            UnitAdder(dgItem.Rows(i).Cells(1).Value.ToString, i)
+        Next
+        mainCon.Close()
+
+        If dgItem.RowCount = 0 Then
+            ' When nothing matches, a green placeholder row echoes the search text. This keeps a
+            ' row 0 for the focus step below.
+            dgItem.Rows.Add("Add", "", "-" + ItemName + "-", "", "", "", FormatNumber(1, QtyDecimal), "-", "0.00", "0.00", "0.00", "0.00", "0.00", 0, "0.00", "0.00")
+
+            Dim dgC As New DataGridViewComboBoxCell
+            dgC = DirectCast(dgItem.Rows(dgItem.Rows.Count - 1).Cells(7), DataGridViewComboBoxCell)
+            dgC.Items.Add("-")
+            dgC.Value = "-"
+
+            With dgItem.Rows(dgItem.RowCount - 1)
+                For Ct As Integer = 0 To 15
+                    .Cells(Ct).Style.BackColor = Color.LightGreen
+                Next
+            End With
+        End If
+
+
+        ' A typed search keeps focus in the search box.
+        If Not Typed Then
+            dgItem.Focus()
+            dgItem.CurrentCell = dgItem.Rows(0).Cells(6)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' id is the dgItem row whose unit list receives the units.
+    ''' </summary>
+    Private Sub UnitAdder(ByVal iCode As String, ByVal id As Integer)
+        Dim dCon As New SqlClient.SqlConnection
+        Dim dgC As New DataGridViewComboBoxCell
+        dgC = DirectCast(dgItem.Rows(id).Cells(7), DataGridViewComboBoxCell)
+
+        dCon.ConnectionString = "Server=(" + ServerName + ");Data Source=" + ServerName + "\SQLEXPRESS;Database=" + DBName + ";User Id=UserPeldevoProfit;Password='<db-password>'"
+        dCon.Open()
+
+        Dim com As SqlClient.SqlCommand = dCon.CreateCommand
+
+        Dim Read As SqlClient.SqlDataReader
+
+        com.CommandText = "SELECT Unit FROM UNITS WHERE ItemCode LIKE @ItemCode ORDER BY Unit ASC"
+        com.Parameters.AddWithValue("@ItemCode", iCode)
+        Read = com.ExecuteReader
+        com.Dispose()
+
+        While Read.Read = True
+            dgC.Items.Add(Read.Item("Unit"))
+        End While
+        Read.Close()
+
+        dCon.Close()
+    End Sub
+
+
+    Private Sub SNoLoader()
+        ' This only renumbers when dgItem holds exactly one row that did not come from a search.
+        ' Search rows carry "Add" in column 0.
+        If dgItem.Rows.Count = 1 Then
+            If Not dgItem.Rows(0).Cells(0).Value.ToString = "Add" Then
+                For i = 0 To dgbill.Rows.Count - 1
+                    If IsNothing(dgbill.Rows(i).Cells(0).Value) Then
+                    Else
+                        ' Serial numbers follow the row index, so rows with an empty first cell
+                        ' are skipped but still use up a number. rwCnt ends as the last number
+                        ' given.
+                        dgbill.Rows(i).Cells(0).Value = i + 1
+                        rwCnt = i + 1
+                    End If
+                Next
+            End If
+        End If
+    End Sub
+
+End Class

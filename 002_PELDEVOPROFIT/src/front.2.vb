@@ -1,0 +1,117 @@
+Imports System.Data.SqlClient
+Partial Public Class front
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtpss As System.Windows.Forms.TextBox
+    Friend WithEvents cmbuser As System.Windows.Forms.ComboBox
+    Friend WithEvents cmdclue As System.Windows.Forms.Button
+    Friend WithEvents cmbComp As System.Windows.Forms.ComboBox
+
+    Private Sub cmbuser_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cmbuser.KeyPress
+        If e.KeyChar = Chr(13) Then
+            If cmbuser.Text.Trim <> "" Then
+                txtpss.Focus()
+            End If
+            ' Enter is always swallowed, but focus moves on only when a name is given.
+            e.Handled = True
+        End If
+    End Sub
+    Private Sub cmbuser_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbuser.SelectedIndexChanged
+        If cmbuser.Text <> "" Then
+            cmdclue.Enabled = True
+        Else
+            cmdclue.Enabled = False
+        End If
+    End Sub
+    Private Sub txtpss_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtpss.KeyPress
+        If e.KeyChar = Chr(13) Then
+            cmdin_Click(sender, e)
+            e.Handled = True
+        ElseIf CStr(e.KeyChar) = "[" Or CStr(e.KeyChar) = "]" Then
+            e.Handled = True
+            Beep()
+        ElseIf CStr(e.KeyChar) = "'" Then
+            e.KeyChar = Char.Parse("`")
+        End If
+    End Sub
+    Private Sub cmdclue_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdclue.Click
+        Dim Cn As New SqlConnection
+        Dim cmd As SqlCommand
+        Dim i As SqlDataReader
+        Cn.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='YOUR_DB_PASSWORD'"
+        Cn.Open()
+        cmd = Cn.CreateCommand
+        cmd.CommandText = "SELECT * FROM BILLUSER WHERE UserName LIKE @UserName"
+        cmd.Parameters.AddWithValue("@UserName", cmbuser.Text)
+        i = cmd.ExecuteReader
+        ' Only the first matching row's hint is shown.
+        If i.Read Then
+            MsgBox("Password hint : " & i("Clue").ToString, MsgBoxStyle.Question, "Hint")
+        End If
+        cmd.Dispose()
+        i.Close()
+        Cn.Close()
+    End Sub
+    Private Sub txtpss_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtpss.TextChanged
+    End Sub
+    Private Sub cmbComp_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbComp.SelectedIndexChanged
+        Dim Cn As SqlConnection
+        Dim CmdRec As SqlCommand
+        Dim rec As SqlDataReader
+        ' The Default entry maps to PROFITSTORAGE; other names have spaces turned into
+        ' underscores, so My Shop opens My_Shop.
+        If cmbComp.Text = "Default" Then
+            DBName = "PROFITSTORAGE"
+        Else
+            DBName = cmbComp.Text.Trim.Replace(" ", "_")
+        End If
+        Cn = New SqlConnection
+        CmdRec = New SqlCommand
+        Cn.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='YOUR_DB_PASSWORD'"
+        Cn.Open()
+        CmdRec = Cn.CreateCommand
+        CmdRec.CommandText = "SELECT UserName FROM BILLUSER"
+        rec = CmdRec.ExecuteReader
+        CmdRec.Dispose()
+        ' Cleared first so users of the previously chosen company do not stay listed.
+        cmbuser.Items.Clear()
+        While rec.Read
+            cmbuser.Items.Add(CStr(rec("UserName").ToString))
+        End While
+        rec.Close()
+        Cn.Close()
+    End Sub
+
+    Private Sub DBAttacher()
+        Dim Cn As New SqlConnection
+        Dim CmdRec As SqlCommand
+        ' Connects with the Windows account, since the application login may not exist yet.
+        Cn.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";Integrated Security=TRUE"
+        Cn.Open()
+        CmdRec = Cn.CreateCommand
+        ' Dropping the database user first means the CREATE USER below always rebuilds it bound to
+        ' the UserPeldevoProfit login on this server.
+        CmdRec.CommandText = "IF EXISTS(SELECT [Name] FROM SYS.DATABASE_PRINCIPALS WHERE [Name]='PeldevoProfitUser') DROP USER PeldevoProfitUser"
+        CmdRec.ExecuteScalar()
+        CmdRec.Dispose()
+        ' The login is created only when absent, so an existing login keeps its current password.
+        CmdRec.CommandText = "IF NOT EXISTS(SELECT [Name] FROM SYS.SERVER_PRINCIPALS WHERE [Name]='UserPeldevoProfit') CREATE LOGIN UserPeldevoProfit WITH PASSWORD='YOUR_DB_PASSWORD'"
+        CmdRec.ExecuteNonQuery()
+        CmdRec.Dispose()
+        CmdRec.CommandText = "IF NOT EXISTS(SELECT [Name] FROM SYS.DATABASE_PRINCIPALS WHERE [Name]='PeldevoProfitUser') CREATE USER PeldevoProfitUser FOR LOGIN UserPeldevoProfit"
+        CmdRec.ExecuteNonQuery()
+        CmdRec.Dispose()
+        ' Making the user a db_owner gives the application login full rights in this database.
+        CmdRec.CommandText = "EXEC sp_addrolemember 'db_owner', 'PeldevoProfitUser'"
+        CmdRec.CommandType = CommandType.Text
+        CmdRec.ExecuteNonQuery()
+        CmdRec.Dispose()
+        ' Re-enables the login on every run in case it was disabled.
+        CmdRec.CommandText = "ALTER LOGIN UserPeldevoProfit ENABLE"
+        CmdRec.CommandType = CommandType.Text
+        CmdRec.ExecuteNonQuery()
+        CmdRec.Dispose()
+        Cn.Close()
+    End Sub
+
+End Class

@@ -1,0 +1,1510 @@
+Partial Class OrderPurchase
+    Inherits System.Windows.Forms.Form
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle13 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle2 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle3 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle4 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle5 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle6 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle7 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle44 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle14 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle24 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle34 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle45 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle54 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle64 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle8 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle9 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle10 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle11 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle12 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle15 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle21 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle16 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle17 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle18 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle19 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle20 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle22 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle23 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle25 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Me.dgbill = New System.Windows.Forms.DataGridView()
+        Me.colBillDlt = New System.Windows.Forms.DataGridViewButtonColumn()
+        Me.colBillItemCode = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colBillParticulars = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colBillItemSpec = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column3 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colBillHSN = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colBillQty = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colBillUnit = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colBillRate = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colBillSPrice = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colBillMRP = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column2 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colBillDiscount = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colBillGross = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colBillTax = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colBillTaxAmount = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colBillCess = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colBillCessAmount = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colBillAmount = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colBillValue = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colBillPS = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.lblhead = New System.Windows.Forms.Label()
+        Me.lblckey = New System.Windows.Forms.Label()
+        Me.lblbillno = New System.Windows.Forms.Label()
+        Me.lblBillType = New System.Windows.Forms.Label()
+        Me.lbllblbar = New System.Windows.Forms.Label()
+        Me.txtDiscAll = New System.Windows.Forms.TextBox()
+        Me.lblGrdTotal = New System.Windows.Forms.Label()
+        Me.lblGrdBar = New System.Windows.Forms.Label()
+        Me.txtTIN = New System.Windows.Forms.TextBox()
+        Me.Label10 = New System.Windows.Forms.Label()
+        Me.cmbname = New System.Windows.Forms.ComboBox()
+        Me.lbladd = New System.Windows.Forms.Label()
+        Me.txtadd = New System.Windows.Forms.TextBox()
+        Me.txtcontact = New System.Windows.Forms.TextBox()
+        Me.lblname = New System.Windows.Forms.Label()
+        Me.dtDate = New System.Windows.Forms.DateTimePicker()
+        Me.txtRoundOff = New System.Windows.Forms.TextBox()
+        Me.Panel1 = New System.Windows.Forms.Panel()
+        Me.grpExisting = New System.Windows.Forms.GroupBox()
+        Me.cmdDue = New System.Windows.Forms.Button()
+        Me.cmdLoadContact = New System.Windows.Forms.Button()
+        Me.txtDiscAllPercent = New System.Windows.Forms.TextBox()
+        Me.lblDiscBar = New System.Windows.Forms.Label()
+        Me.lblDiscBar2 = New System.Windows.Forms.Label()
+        Me.lblDgFont = New System.Windows.Forms.Label()
+        Me.lblTotal = New System.Windows.Forms.Label()
+        Me.PrintDocumentBill = New System.Drawing.Printing.PrintDocument()
+        Me.FolderExport = New System.Windows.Forms.FolderBrowserDialog()
+        Me.chkRoundOff = New System.Windows.Forms.CheckBox()
+        Me.GroupBox4 = New System.Windows.Forms.GroupBox()
+        Me.chkShowZeroStock = New System.Windows.Forms.CheckBox()
+        Me.Panel22 = New System.Windows.Forms.Panel()
+        Me.cmbBillMode = New System.Windows.Forms.ComboBox()
+        Me.Label36 = New System.Windows.Forms.Label()
+        Me.Panel5 = New System.Windows.Forms.Panel()
+        Me.cmbVATMethod = New System.Windows.Forms.ComboBox()
+        Me.Label8 = New System.Windows.Forms.Label()
+        Me.Panel4 = New System.Windows.Forms.Panel()
+        Me.cmbSearch = New System.Windows.Forms.ComboBox()
+        Me.lblStock = New System.Windows.Forms.Label()
+        Me.dgItem = New System.Windows.Forms.DataGridView()
+        Me.colItemAdd = New System.Windows.Forms.DataGridViewButtonColumn()
+        Me.colItemItemCode = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colItemParticulars = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colItemItemSpec = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column4 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colItemHSN = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colItemQty = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colItemUnit = New System.Windows.Forms.DataGridViewComboBoxColumn()
+        Me.colItemRate = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colItemMRP = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colItemSPrice = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column1 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colItemDiscount = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colItemGross = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colItemTax = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colItemTaxAmount = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colItemCess = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colItemCessAmount = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColItemAmount = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colItemValue = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colItemPS = New System.Windows.Forms.DataGridViewCheckBoxColumn()
+        Me.colItemDiscPercent = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colItemPRate = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colItemSRate = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.txtDesc = New System.Windows.Forms.TextBox()
+        Me.Label14 = New System.Windows.Forms.Label()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.Label5 = New System.Windows.Forms.Label()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.MenuStrip1 = New System.Windows.Forms.MenuStrip()
+        Me.menuSave = New System.Windows.Forms.ToolStripMenuItem()
+        Me.menuPSave = New System.Windows.Forms.ToolStripMenuItem()
+        Me.menuExport = New System.Windows.Forms.ToolStripMenuItem()
+        Me.menuRe = New System.Windows.Forms.ToolStripMenuItem()
+        Me.menuDelete = New System.Windows.Forms.ToolStripMenuItem()
+        Me.menuBarCode = New System.Windows.Forms.ToolStripMenuItem()
+        Me.Panel6 = New System.Windows.Forms.Panel()
+        Me.cmbArea = New System.Windows.Forms.ComboBox()
+        Me.Label7 = New System.Windows.Forms.Label()
+        Me.cmdDiscountReset = New System.Windows.Forms.Button()
+        Me.lblTIN = New System.Windows.Forms.Label()
+        Me.GroupBox1 = New System.Windows.Forms.GroupBox()
+        Me.chkIntraState = New System.Windows.Forms.RadioButton()
+        Me.chkInterState = New System.Windows.Forms.RadioButton()
+        Me.GroupBox6 = New System.Windows.Forms.GroupBox()
+        Me.chkURD = New System.Windows.Forms.CheckBox()
+        Me.Label24 = New System.Windows.Forms.Label()
+        Me.Panel9 = New System.Windows.Forms.Panel()
+        Me.cmbPOS = New System.Windows.Forms.ComboBox()
+        CType(Me.dgbill, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.Panel1.SuspendLayout()
+        Me.grpExisting.SuspendLayout()
+        Me.GroupBox4.SuspendLayout()
+        Me.Panel22.SuspendLayout()
+        Me.Panel5.SuspendLayout()
+        Me.Panel4.SuspendLayout()
+        CType(Me.dgItem, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.MenuStrip1.SuspendLayout()
+        Me.Panel6.SuspendLayout()
+        Me.GroupBox1.SuspendLayout()
+        Me.GroupBox6.SuspendLayout()
+        Me.Panel9.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'dgbill
+        '
+        Me.dgbill.AllowUserToAddRows = False
+        Me.dgbill.AllowUserToDeleteRows = False
+        Me.dgbill.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom), System.Windows.Forms.AnchorStyles)
+        Me.dgbill.BackgroundColor = System.Drawing.Color.FromArgb(CType(CType(145, Byte), Integer), CType(CType(85, Byte), Integer), CType(CType(45, Byte), Integer))
+        Me.dgbill.CellBorderStyle = System.Windows.Forms.DataGridViewCellBorderStyle.SingleVertical
+        Me.dgbill.ClipboardCopyMode = System.Windows.Forms.DataGridViewClipboardCopyMode.EnableAlwaysIncludeHeaderText
+        Me.dgbill.ColumnHeadersBorderStyle = System.Windows.Forms.DataGridViewHeaderBorderStyle.[Single]
+        Me.dgbill.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.DisableResizing
+        Me.dgbill.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.colBillDlt, Me.colBillItemCode, Me.colBillParticulars, Me.colBillItemSpec, Me.Column3, Me.colBillHSN, Me.colBillQty, Me.colBillUnit, Me.colBillRate, Me.colBillSPrice, Me.colBillMRP, Me.Column2, Me.colBillDiscount, Me.colBillGross, Me.colBillTax, Me.colBillTaxAmount, Me.colBillCess, Me.colBillCessAmount, Me.colBillAmount, Me.colBillValue, Me.colBillPS})
+        DataGridViewCellStyle1.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle1.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        DataGridViewCellStyle1.Font = New System.Drawing.Font("Calibri", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        DataGridViewCellStyle1.ForeColor = System.Drawing.SystemColors.ControlText
+        DataGridViewCellStyle1.SelectionBackColor = System.Drawing.Color.BurlyWood
+        DataGridViewCellStyle1.SelectionForeColor = System.Drawing.SystemColors.ControlText
+        DataGridViewCellStyle1.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.dgbill.DefaultCellStyle = DataGridViewCellStyle1
+        Me.dgbill.EditMode = System.Windows.Forms.DataGridViewEditMode.EditProgrammatically
+        Me.dgbill.EnableHeadersVisualStyles = False
+        Me.dgbill.Location = New System.Drawing.Point(0, 153)
+        Me.dgbill.MultiSelect = False
+        Me.dgbill.Name = "dgbill"
+        Me.dgbill.ReadOnly = True
+        Me.dgbill.RowHeadersVisible = False
+        Me.dgbill.RowHeadersWidthSizeMode = System.Windows.Forms.DataGridViewRowHeadersWidthSizeMode.DisableResizing
+        Me.dgbill.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
+        Me.dgbill.Size = New System.Drawing.Size(1226, 222)
+        Me.dgbill.TabIndex = 1
+        Me.dgbill.TabStop = False
+        '
+        'colBillDlt
+        '
+        Me.colBillDlt.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.colBillDlt.HeaderText = "#"
+        Me.colBillDlt.Name = "colBillDlt"
+        Me.colBillDlt.ReadOnly = True
+        Me.colBillDlt.Width = 30
+        '
+        'colBillItemCode
+        '
+        Me.colBillItemCode.HeaderText = "Item code"
+        Me.colBillItemCode.Name = "colBillItemCode"
+        Me.colBillItemCode.ReadOnly = True
+        Me.colBillItemCode.Width = 75
+        '
+        'colBillParticulars
+        '
+        DataGridViewCellStyle13.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        Me.colBillParticulars.DefaultCellStyle = DataGridViewCellStyle13
+        Me.colBillParticulars.HeaderText = "Particulars"
+        Me.colBillParticulars.Name = "colBillParticulars"
+        Me.colBillParticulars.ReadOnly = True
+        Me.colBillParticulars.Width = 150
+        '
+        'colBillItemSpec
+        '
+        Me.colBillItemSpec.HeaderText = "Specification"
+        Me.colBillItemSpec.Name = "colBillItemSpec"
+        Me.colBillItemSpec.ReadOnly = True
+        Me.colBillItemSpec.Width = 125
+        '
+        'Column3
+        '
+        Me.Column3.HeaderText = "Batch"
+        Me.Column3.Name = "Column3"
+        Me.Column3.ReadOnly = True
+        Me.Column3.Width = 50
+        '
+        'colBillHSN
+        '
+        Me.colBillHSN.HeaderText = "HSN"
+        Me.colBillHSN.Name = "colBillHSN"
+        Me.colBillHSN.ReadOnly = True
+        Me.colBillHSN.Width = 50
+        '
+        'colBillQty
+        '
+        DataGridViewCellStyle2.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        Me.colBillQty.DefaultCellStyle = DataGridViewCellStyle2
+        Me.colBillQty.HeaderText = "Quantity"
+        Me.colBillQty.Name = "colBillQty"
+        Me.colBillQty.ReadOnly = True
+        Me.colBillQty.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.colBillQty.Width = 65
+        '
+        'colBillUnit
+        '
+        DataGridViewCellStyle3.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        Me.colBillUnit.DefaultCellStyle = DataGridViewCellStyle3
+        Me.colBillUnit.HeaderText = "Unit"
+        Me.colBillUnit.Name = "colBillUnit"
+        Me.colBillUnit.ReadOnly = True
+        Me.colBillUnit.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.colBillUnit.Width = 40
+        '
+        'colBillRate
+        '
+        DataGridViewCellStyle4.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        Me.colBillRate.DefaultCellStyle = DataGridViewCellStyle4
+        Me.colBillRate.HeaderText = "Rate(Rs)"
+        Me.colBillRate.Name = "colBillRate"
+        Me.colBillRate.ReadOnly = True
+        Me.colBillRate.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.colBillRate.Width = 75
+        '
+        'colBillSPrice
+        '
+        DataGridViewCellStyle5.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        Me.colBillSPrice.DefaultCellStyle = DataGridViewCellStyle5
+        Me.colBillSPrice.HeaderText = "S.Rate(Rs)"
+        Me.colBillSPrice.Name = "colBillSPrice"
+        Me.colBillSPrice.ReadOnly = True
+        Me.colBillSPrice.Width = 70
+        '
+        'colBillMRP
+        '
+        DataGridViewCellStyle6.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        Me.colBillMRP.DefaultCellStyle = DataGridViewCellStyle6
+        Me.colBillMRP.HeaderText = "MRP"
+        Me.colBillMRP.Name = "colBillMRP"
+        Me.colBillMRP.ReadOnly = True
+        Me.colBillMRP.Width = 70
+        '
+        'Column2
+        '
+        DataGridViewCellStyle7.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        Me.Column2.DefaultCellStyle = DataGridViewCellStyle7
+        Me.Column2.HeaderText = "Disc(%)"
+        Me.Column2.Name = "Column2"
+        Me.Column2.ReadOnly = True
+        Me.Column2.Width = 50
+        '
+        'colBillDiscount
+        '
+        DataGridViewCellStyle44.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        Me.colBillDiscount.DefaultCellStyle = DataGridViewCellStyle44
+        Me.colBillDiscount.HeaderText = "Discount(Rs)"
+        Me.colBillDiscount.Name = "colBillDiscount"
+        Me.colBillDiscount.ReadOnly = True
+        Me.colBillDiscount.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.colBillDiscount.Width = 75
+        '
+        'colBillGross
+        '
+        DataGridViewCellStyle14.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        Me.colBillGross.DefaultCellStyle = DataGridViewCellStyle14
+        Me.colBillGross.HeaderText = "TotRate(Rs)"
+        Me.colBillGross.Name = "colBillGross"
+        Me.colBillGross.ReadOnly = True
+        Me.colBillGross.Width = 75
+        '
+        'colBillTax
+        '
+        DataGridViewCellStyle24.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        Me.colBillTax.DefaultCellStyle = DataGridViewCellStyle24
+        Me.colBillTax.HeaderText = "Tax(%)"
+        Me.colBillTax.Name = "colBillTax"
+        Me.colBillTax.ReadOnly = True
+        Me.colBillTax.Width = 50
+        '
+        'colBillTaxAmount
+        '
+        DataGridViewCellStyle34.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        Me.colBillTaxAmount.DefaultCellStyle = DataGridViewCellStyle34
+        Me.colBillTaxAmount.HeaderText = "VAT(Rs)"
+        Me.colBillTaxAmount.Name = "colBillTaxAmount"
+        Me.colBillTaxAmount.ReadOnly = True
+        Me.colBillTaxAmount.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.colBillTaxAmount.Width = 70
+        '
+        'colBillCess
+        '
+        DataGridViewCellStyle45.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        Me.colBillCess.DefaultCellStyle = DataGridViewCellStyle45
+        Me.colBillCess.HeaderText = "Cess(%)"
+        Me.colBillCess.Name = "colBillCess"
+        Me.colBillCess.ReadOnly = True
+        Me.colBillCess.Width = 50
+        '
+        'colBillCessAmount
+        '
+        DataGridViewCellStyle54.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        Me.colBillCessAmount.DefaultCellStyle = DataGridViewCellStyle54
+        Me.colBillCessAmount.HeaderText = "Cess(Rs)"
+        Me.colBillCessAmount.Name = "colBillCessAmount"
+        Me.colBillCessAmount.ReadOnly = True
+        Me.colBillCessAmount.Width = 70
+        '
+        'colBillAmount
+        '
+        DataGridViewCellStyle64.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        Me.colBillAmount.DefaultCellStyle = DataGridViewCellStyle64
+        Me.colBillAmount.HeaderText = "Amount(Rs)"
+        Me.colBillAmount.Name = "colBillAmount"
+        Me.colBillAmount.ReadOnly = True
+        Me.colBillAmount.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.colBillAmount.Width = 80
+        '
+        'colBillValue
+        '
+        Me.colBillValue.HeaderText = "Value"
+        Me.colBillValue.Name = "colBillValue"
+        Me.colBillValue.ReadOnly = True
+        Me.colBillValue.Visible = False
+        Me.colBillValue.Width = 50
+        '
+        'colBillPS
+        '
+        Me.colBillPS.HeaderText = "P.S"
+        Me.colBillPS.Name = "colBillPS"
+        Me.colBillPS.ReadOnly = True
+        Me.colBillPS.Width = 30
+        '
+        'lblhead
+        '
+        Me.lblhead.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.lblhead.BackColor = System.Drawing.Color.Black
+        Me.lblhead.Font = New System.Drawing.Font("Calibri", 15.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblhead.ForeColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.lblhead.Location = New System.Drawing.Point(1, 0)
+        Me.lblhead.Name = "lblhead"
+        Me.lblhead.Size = New System.Drawing.Size(1225, 38)
+        Me.lblhead.TabIndex = 15
+        Me.lblhead.Text = "PURCHASE ORDER"
+        Me.lblhead.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'lblckey
+        '
+        Me.lblckey.Anchor = System.Windows.Forms.AnchorStyles.Bottom
+        Me.lblckey.AutoSize = True
+        Me.lblckey.BackColor = System.Drawing.Color.Transparent
+        Me.lblckey.Font = New System.Drawing.Font("Calibri", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblckey.ForeColor = System.Drawing.Color.Black
+        Me.lblckey.Location = New System.Drawing.Point(1042, 625)
+        Me.lblckey.Name = "lblckey"
+        Me.lblckey.Size = New System.Drawing.Size(88, 13)
+        Me.lblckey.TabIndex = 14
+        Me.lblckey.Text = "A PELDEVO PRODUCT"
+        '
+        'lblbillno
+        '
+        Me.lblbillno.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.lblbillno.AutoSize = True
+        Me.lblbillno.BackColor = System.Drawing.Color.Black
+        Me.lblbillno.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblbillno.ForeColor = System.Drawing.Color.Yellow
+        Me.lblbillno.Location = New System.Drawing.Point(917, 11)
+        Me.lblbillno.Name = "lblbillno"
+        Me.lblbillno.Size = New System.Drawing.Size(32, 19)
+        Me.lblbillno.TabIndex = 36
+        Me.lblbillno.Text = "O..."
+        Me.lblbillno.Visible = False
+        '
+        'lblBillType
+        '
+        Me.lblBillType.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.lblBillType.AutoSize = True
+        Me.lblBillType.BackColor = System.Drawing.Color.Black
+        Me.lblBillType.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblBillType.ForeColor = System.Drawing.Color.Yellow
+        Me.lblBillType.Location = New System.Drawing.Point(786, 11)
+        Me.lblBillType.Name = "lblBillType"
+        Me.lblBillType.Size = New System.Drawing.Size(97, 19)
+        Me.lblBillType.TabIndex = 37
+        Me.lblBillType.Text = "PO Number :"
+        Me.lblBillType.Visible = False
+        '
+        'lbllblbar
+        '
+        Me.lbllblbar.Anchor = System.Windows.Forms.AnchorStyles.Bottom
+        Me.lbllblbar.BackColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.lbllblbar.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lbllblbar.ForeColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.lbllblbar.Location = New System.Drawing.Point(0, 376)
+        Me.lbllblbar.Name = "lbllblbar"
+        Me.lbllblbar.Size = New System.Drawing.Size(1224, 28)
+        Me.lbllblbar.TabIndex = 98
+        Me.lbllblbar.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'txtDiscAll
+        '
+        Me.txtDiscAll.Anchor = System.Windows.Forms.AnchorStyles.Bottom
+        Me.txtDiscAll.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.txtDiscAll.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.txtDiscAll.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtDiscAll.ForeColor = System.Drawing.Color.Red
+        Me.txtDiscAll.Location = New System.Drawing.Point(437, 376)
+        Me.txtDiscAll.MaxLength = 10
+        Me.txtDiscAll.Name = "txtDiscAll"
+        Me.txtDiscAll.Size = New System.Drawing.Size(76, 27)
+        Me.txtDiscAll.TabIndex = 5
+        Me.txtDiscAll.TabStop = False
+        Me.txtDiscAll.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'lblGrdTotal
+        '
+        Me.lblGrdTotal.Anchor = System.Windows.Forms.AnchorStyles.Bottom
+        Me.lblGrdTotal.BackColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.lblGrdTotal.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblGrdTotal.ForeColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.lblGrdTotal.Location = New System.Drawing.Point(971, 376)
+        Me.lblGrdTotal.Name = "lblGrdTotal"
+        Me.lblGrdTotal.Size = New System.Drawing.Size(184, 28)
+        Me.lblGrdTotal.TabIndex = 100
+        Me.lblGrdTotal.Text = "0.00"
+        Me.lblGrdTotal.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'lblGrdBar
+        '
+        Me.lblGrdBar.Anchor = System.Windows.Forms.AnchorStyles.Bottom
+        Me.lblGrdBar.AutoSize = True
+        Me.lblGrdBar.BackColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.lblGrdBar.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblGrdBar.ForeColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.lblGrdBar.Location = New System.Drawing.Point(811, 380)
+        Me.lblGrdBar.Name = "lblGrdBar"
+        Me.lblGrdBar.Size = New System.Drawing.Size(118, 19)
+        Me.lblGrdBar.TabIndex = 101
+        Me.lblGrdBar.Text = "Grand Total(Rs) :"
+        '
+        'txtTIN
+        '
+        Me.txtTIN.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.txtTIN.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.txtTIN.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.txtTIN.Font = New System.Drawing.Font("Calibri", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtTIN.Location = New System.Drawing.Point(323, 95)
+        Me.txtTIN.MaxLength = 15
+        Me.txtTIN.Name = "txtTIN"
+        Me.txtTIN.Size = New System.Drawing.Size(249, 26)
+        Me.txtTIN.TabIndex = 1
+        Me.txtTIN.TabStop = False
+        '
+        'Label10
+        '
+        Me.Label10.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.Label10.AutoSize = True
+        Me.Label10.BackColor = System.Drawing.Color.Transparent
+        Me.Label10.Font = New System.Drawing.Font("Calibri", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label10.Location = New System.Drawing.Point(197, 69)
+        Me.Label10.Name = "Label10"
+        Me.Label10.Size = New System.Drawing.Size(116, 18)
+        Me.Label10.TabIndex = 123
+        Me.Label10.Text = "Contact Number :"
+        '
+        'cmbname
+        '
+        Me.cmbname.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.cmbname.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.cmbname.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.cmbname.Font = New System.Drawing.Font("Calibri", 11.25!)
+        Me.cmbname.FormattingEnabled = True
+        Me.cmbname.IntegralHeight = False
+        Me.cmbname.Location = New System.Drawing.Point(0, 0)
+        Me.cmbname.MaxLength = 50
+        Me.cmbname.Name = "cmbname"
+        Me.cmbname.Size = New System.Drawing.Size(247, 26)
+        Me.cmbname.Sorted = True
+        Me.cmbname.TabIndex = 0
+        '
+        'lbladd
+        '
+        Me.lbladd.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.lbladd.AutoSize = True
+        Me.lbladd.BackColor = System.Drawing.Color.Transparent
+        Me.lbladd.Font = New System.Drawing.Font("Calibri", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lbladd.ForeColor = System.Drawing.Color.Black
+        Me.lbladd.Location = New System.Drawing.Point(715, 69)
+        Me.lbladd.Name = "lbladd"
+        Me.lbladd.Size = New System.Drawing.Size(65, 18)
+        Me.lbladd.TabIndex = 122
+        Me.lbladd.Text = "Address :"
+        '
+        'txtadd
+        '
+        Me.txtadd.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.txtadd.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.txtadd.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.txtadd.Font = New System.Drawing.Font("Calibri", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtadd.Location = New System.Drawing.Point(789, 67)
+        Me.txtadd.MaxLength = 100
+        Me.txtadd.Multiline = True
+        Me.txtadd.Name = "txtadd"
+        Me.txtadd.Size = New System.Drawing.Size(243, 54)
+        Me.txtadd.TabIndex = 2
+        Me.txtadd.TabStop = False
+        '
+        'txtcontact
+        '
+        Me.txtcontact.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.txtcontact.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.txtcontact.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.txtcontact.Font = New System.Drawing.Font("Calibri", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtcontact.Location = New System.Drawing.Point(323, 67)
+        Me.txtcontact.MaxLength = 13
+        Me.txtcontact.Name = "txtcontact"
+        Me.txtcontact.Size = New System.Drawing.Size(232, 26)
+        Me.txtcontact.TabIndex = 1
+        Me.txtcontact.TabStop = False
+        '
+        'lblname
+        '
+        Me.lblname.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.lblname.AutoSize = True
+        Me.lblname.BackColor = System.Drawing.Color.Transparent
+        Me.lblname.Font = New System.Drawing.Font("Calibri", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblname.Location = New System.Drawing.Point(184, 42)
+        Me.lblname.Name = "lblname"
+        Me.lblname.Size = New System.Drawing.Size(129, 18)
+        Me.lblname.TabIndex = 120
+        Me.lblname.Text = "*Distributor Name :"
+        Me.lblname.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'dtDate
+        '
+        Me.dtDate.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.dtDate.CalendarForeColor = System.Drawing.Color.Black
+        Me.dtDate.CalendarTitleForeColor = System.Drawing.Color.Black
+        Me.dtDate.Checked = False
+        Me.dtDate.CustomFormat = "dd MMMM yyyy"
+        Me.dtDate.Enabled = False
+        Me.dtDate.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.dtDate.Format = System.Windows.Forms.DateTimePickerFormat.Custom
+        Me.dtDate.Location = New System.Drawing.Point(134, 5)
+        Me.dtDate.Name = "dtDate"
+        Me.dtDate.ShowCheckBox = True
+        Me.dtDate.Size = New System.Drawing.Size(219, 27)
+        Me.dtDate.TabIndex = 116
+        Me.dtDate.TabStop = False
+        '
+        'txtRoundOff
+        '
+        Me.txtRoundOff.Anchor = System.Windows.Forms.AnchorStyles.Bottom
+        Me.txtRoundOff.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.txtRoundOff.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.txtRoundOff.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtRoundOff.ForeColor = System.Drawing.Color.Red
+        Me.txtRoundOff.Location = New System.Drawing.Point(677, 376)
+        Me.txtRoundOff.MaxLength = 7
+        Me.txtRoundOff.Name = "txtRoundOff"
+        Me.txtRoundOff.Size = New System.Drawing.Size(82, 27)
+        Me.txtRoundOff.TabIndex = 5
+        Me.txtRoundOff.TabStop = False
+        Me.txtRoundOff.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'Panel1
+        '
+        Me.Panel1.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.Panel1.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.Panel1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Panel1.Controls.Add(Me.cmbname)
+        Me.Panel1.Font = New System.Drawing.Font("Calibri", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Panel1.Location = New System.Drawing.Point(323, 40)
+        Me.Panel1.Name = "Panel1"
+        Me.Panel1.Size = New System.Drawing.Size(249, 25)
+        Me.Panel1.TabIndex = 0
+        Me.Panel1.TabStop = True
+        '
+        'grpExisting
+        '
+        Me.grpExisting.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.grpExisting.Controls.Add(Me.cmdDue)
+        Me.grpExisting.Font = New System.Drawing.Font("Calibri", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.grpExisting.ForeColor = System.Drawing.Color.Maroon
+        Me.grpExisting.Location = New System.Drawing.Point(593, 40)
+        Me.grpExisting.Name = "grpExisting"
+        Me.grpExisting.Size = New System.Drawing.Size(92, 57)
+        Me.grpExisting.TabIndex = 148
+        Me.grpExisting.TabStop = False
+        Me.grpExisting.Text = "Existing A/C"
+        Me.grpExisting.Visible = False
+        '
+        'cmdDue
+        '
+        Me.cmdDue.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.cmdDue.BackColor = System.Drawing.Color.Transparent
+        Me.cmdDue.FlatAppearance.MouseOverBackColor = System.Drawing.Color.DimGray
+        Me.cmdDue.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.cmdDue.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdDue.ForeColor = System.Drawing.Color.Black
+        Me.cmdDue.Location = New System.Drawing.Point(6, 22)
+        Me.cmdDue.Name = "cmdDue"
+        Me.cmdDue.Size = New System.Drawing.Size(79, 27)
+        Me.cmdDue.TabIndex = 145
+        Me.cmdDue.Text = "View"
+        Me.cmdDue.UseVisualStyleBackColor = False
+        '
+        'cmdLoadContact
+        '
+        Me.cmdLoadContact.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.cmdLoadContact.BackColor = System.Drawing.Color.Transparent
+        Me.cmdLoadContact.FlatAppearance.MouseOverBackColor = System.Drawing.Color.DimGray
+        Me.cmdLoadContact.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.cmdLoadContact.Font = New System.Drawing.Font("Calibri", 14.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdLoadContact.Location = New System.Drawing.Point(553, 67)
+        Me.cmdLoadContact.Name = "cmdLoadContact"
+        Me.cmdLoadContact.Size = New System.Drawing.Size(18, 26)
+        Me.cmdLoadContact.TabIndex = 152
+        Me.cmdLoadContact.TabStop = False
+        Me.cmdLoadContact.UseVisualStyleBackColor = False
+        '
+        'txtDiscAllPercent
+        '
+        Me.txtDiscAllPercent.Anchor = System.Windows.Forms.AnchorStyles.Bottom
+        Me.txtDiscAllPercent.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.txtDiscAllPercent.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.txtDiscAllPercent.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtDiscAllPercent.ForeColor = System.Drawing.Color.Red
+        Me.txtDiscAllPercent.Location = New System.Drawing.Point(303, 376)
+        Me.txtDiscAllPercent.MaxLength = 5
+        Me.txtDiscAllPercent.Name = "txtDiscAllPercent"
+        Me.txtDiscAllPercent.Size = New System.Drawing.Size(44, 27)
+        Me.txtDiscAllPercent.TabIndex = 167
+        Me.txtDiscAllPercent.TabStop = False
+        Me.txtDiscAllPercent.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'lblDiscBar
+        '
+        Me.lblDiscBar.Anchor = System.Windows.Forms.AnchorStyles.Bottom
+        Me.lblDiscBar.AutoSize = True
+        Me.lblDiscBar.BackColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.lblDiscBar.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblDiscBar.ForeColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.lblDiscBar.Location = New System.Drawing.Point(359, 381)
+        Me.lblDiscBar.Name = "lblDiscBar"
+        Me.lblDiscBar.Size = New System.Drawing.Size(53, 19)
+        Me.lblDiscBar.TabIndex = 166
+        Me.lblDiscBar.Text = "Or Rs :"
+        '
+        'lblDiscBar2
+        '
+        Me.lblDiscBar2.Anchor = System.Windows.Forms.AnchorStyles.Bottom
+        Me.lblDiscBar2.AutoSize = True
+        Me.lblDiscBar2.BackColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.lblDiscBar2.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblDiscBar2.ForeColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.lblDiscBar2.Location = New System.Drawing.Point(206, 381)
+        Me.lblDiscBar2.Name = "lblDiscBar2"
+        Me.lblDiscBar2.Size = New System.Drawing.Size(97, 19)
+        Me.lblDiscBar2.TabIndex = 165
+        Me.lblDiscBar2.Text = "Discount : % :"
+        '
+        'lblDgFont
+        '
+        Me.lblDgFont.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.lblDgFont.AutoSize = True
+        Me.lblDgFont.BackColor = System.Drawing.Color.Transparent
+        Me.lblDgFont.Font = New System.Drawing.Font("Calibri", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblDgFont.Location = New System.Drawing.Point(597, 104)
+        Me.lblDgFont.Name = "lblDgFont"
+        Me.lblDgFont.Size = New System.Drawing.Size(49, 15)
+        Me.lblDgFont.TabIndex = 178
+        Me.lblDgFont.Text = "Dg Font"
+        Me.lblDgFont.Visible = False
+        '
+        'lblTotal
+        '
+        Me.lblTotal.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.lblTotal.AutoSize = True
+        Me.lblTotal.BackColor = System.Drawing.Color.Transparent
+        Me.lblTotal.Font = New System.Drawing.Font("Calibri", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblTotal.Location = New System.Drawing.Point(653, 104)
+        Me.lblTotal.Name = "lblTotal"
+        Me.lblTotal.Size = New System.Drawing.Size(31, 15)
+        Me.lblTotal.TabIndex = 182
+        Me.lblTotal.Text = "0.00"
+        Me.lblTotal.Visible = False
+        '
+        'chkRoundOff
+        '
+        Me.chkRoundOff.Anchor = System.Windows.Forms.AnchorStyles.Bottom
+        Me.chkRoundOff.AutoSize = True
+        Me.chkRoundOff.BackColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.chkRoundOff.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.chkRoundOff.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.chkRoundOff.ForeColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.chkRoundOff.Location = New System.Drawing.Point(542, 379)
+        Me.chkRoundOff.Name = "chkRoundOff"
+        Me.chkRoundOff.Size = New System.Drawing.Size(124, 23)
+        Me.chkRoundOff.TabIndex = 199
+        Me.chkRoundOff.TabStop = False
+        Me.chkRoundOff.Text = "Round Off(Rs) :"
+        Me.chkRoundOff.UseVisualStyleBackColor = False
+        '
+        'GroupBox4
+        '
+        Me.GroupBox4.Anchor = System.Windows.Forms.AnchorStyles.Bottom
+        Me.GroupBox4.Controls.Add(Me.chkShowZeroStock)
+        Me.GroupBox4.Controls.Add(Me.Panel22)
+        Me.GroupBox4.Controls.Add(Me.Label36)
+        Me.GroupBox4.Controls.Add(Me.Panel5)
+        Me.GroupBox4.Controls.Add(Me.Label8)
+        Me.GroupBox4.Controls.Add(Me.Panel4)
+        Me.GroupBox4.Controls.Add(Me.lblStock)
+        Me.GroupBox4.Controls.Add(Me.dgItem)
+        Me.GroupBox4.Controls.Add(Me.txtDesc)
+        Me.GroupBox4.Controls.Add(Me.Label14)
+        Me.GroupBox4.Controls.Add(Me.Label3)
+        Me.GroupBox4.Controls.Add(Me.Label5)
+        Me.GroupBox4.Controls.Add(Me.Label2)
+        Me.GroupBox4.Location = New System.Drawing.Point(0, 403)
+        Me.GroupBox4.Name = "GroupBox4"
+        Me.GroupBox4.Size = New System.Drawing.Size(1224, 189)
+        Me.GroupBox4.TabIndex = 2
+        Me.GroupBox4.TabStop = False
+        '
+        'chkShowZeroStock
+        '
+        Me.chkShowZeroStock.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.chkShowZeroStock.AutoSize = True
+        Me.chkShowZeroStock.BackColor = System.Drawing.Color.BurlyWood
+        Me.chkShowZeroStock.CheckAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.chkShowZeroStock.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.chkShowZeroStock.Font = New System.Drawing.Font("Calibri", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.chkShowZeroStock.ForeColor = System.Drawing.Color.Black
+        Me.chkShowZeroStock.Location = New System.Drawing.Point(349, 8)
+        Me.chkShowZeroStock.Name = "chkShowZeroStock"
+        Me.chkShowZeroStock.Size = New System.Drawing.Size(83, 17)
+        Me.chkShowZeroStock.TabIndex = 216
+        Me.chkShowZeroStock.TabStop = False
+        Me.chkShowZeroStock.Text = "Show 0 stock"
+        Me.chkShowZeroStock.UseVisualStyleBackColor = False
+        '
+        'Panel22
+        '
+        Me.Panel22.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.Panel22.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Panel22.Controls.Add(Me.cmbBillMode)
+        Me.Panel22.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Panel22.Location = New System.Drawing.Point(235, 30)
+        Me.Panel22.Name = "Panel22"
+        Me.Panel22.Size = New System.Drawing.Size(78, 20)
+        Me.Panel22.TabIndex = 213
+        '
+        'cmbBillMode
+        '
+        Me.cmbBillMode.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.cmbBillMode.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.cmbBillMode.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cmbBillMode.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.cmbBillMode.Font = New System.Drawing.Font("Calibri", 8.0!)
+        Me.cmbBillMode.FormattingEnabled = True
+        Me.cmbBillMode.Items.AddRange(New Object() {"Normal", "Normal2", "Fast", "Fast2", "Agile"})
+        Me.cmbBillMode.Location = New System.Drawing.Point(0, 0)
+        Me.cmbBillMode.MaxLength = 10
+        Me.cmbBillMode.Name = "cmbBillMode"
+        Me.cmbBillMode.Size = New System.Drawing.Size(76, 21)
+        Me.cmbBillMode.TabIndex = 14
+        Me.cmbBillMode.TabStop = False
+        '
+        'Label36
+        '
+        Me.Label36.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.Label36.AutoSize = True
+        Me.Label36.BackColor = System.Drawing.Color.Transparent
+        Me.Label36.Font = New System.Drawing.Font("Calibri", 8.0!)
+        Me.Label36.Location = New System.Drawing.Point(179, 30)
+        Me.Label36.Name = "Label36"
+        Me.Label36.Size = New System.Drawing.Size(56, 13)
+        Me.Label36.TabIndex = 214
+        Me.Label36.Text = "Bill mode :"
+        '
+        'Panel5
+        '
+        Me.Panel5.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.Panel5.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Panel5.Controls.Add(Me.cmbVATMethod)
+        Me.Panel5.Font = New System.Drawing.Font("Calibri", 10.0!)
+        Me.Panel5.Location = New System.Drawing.Point(235, 9)
+        Me.Panel5.Name = "Panel5"
+        Me.Panel5.Size = New System.Drawing.Size(78, 20)
+        Me.Panel5.TabIndex = 208
+        '
+        'cmbVATMethod
+        '
+        Me.cmbVATMethod.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.cmbVATMethod.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.cmbVATMethod.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cmbVATMethod.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.cmbVATMethod.Font = New System.Drawing.Font("Calibri", 8.0!)
+        Me.cmbVATMethod.FormattingEnabled = True
+        Me.cmbVATMethod.Items.AddRange(New Object() {"Inclusive", "Exclusive", "COT"})
+        Me.cmbVATMethod.Location = New System.Drawing.Point(0, 0)
+        Me.cmbVATMethod.MaxLength = 10
+        Me.cmbVATMethod.Name = "cmbVATMethod"
+        Me.cmbVATMethod.Size = New System.Drawing.Size(76, 21)
+        Me.cmbVATMethod.TabIndex = 0
+        Me.cmbVATMethod.TabStop = False
+        '
+        'Label8
+        '
+        Me.Label8.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.Label8.AutoSize = True
+        Me.Label8.BackColor = System.Drawing.Color.Transparent
+        Me.Label8.Font = New System.Drawing.Font("Calibri", 8.0!)
+        Me.Label8.Location = New System.Drawing.Point(169, 10)
+        Me.Label8.Name = "Label8"
+        Me.Label8.Size = New System.Drawing.Size(67, 13)
+        Me.Label8.TabIndex = 209
+        Me.Label8.Text = "TAX Method :"
+        '
+        'Panel4
+        '
+        Me.Panel4.Anchor = System.Windows.Forms.AnchorStyles.Bottom
+        Me.Panel4.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Panel4.Controls.Add(Me.cmbSearch)
+        Me.Panel4.Location = New System.Drawing.Point(437, 9)
+        Me.Panel4.Name = "Panel4"
+        Me.Panel4.Size = New System.Drawing.Size(322, 25)
+        Me.Panel4.TabIndex = 1
+        Me.Panel4.TabStop = True
+        '
+        'cmbSearch
+        '
+        Me.cmbSearch.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.cmbSearch.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.cmbSearch.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.cmbSearch.Font = New System.Drawing.Font("Calibri", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmbSearch.FormattingEnabled = True
+        Me.cmbSearch.IntegralHeight = False
+        Me.cmbSearch.Location = New System.Drawing.Point(0, 0)
+        Me.cmbSearch.MaxLength = 48
+        Me.cmbSearch.Name = "cmbSearch"
+        Me.cmbSearch.Size = New System.Drawing.Size(320, 26)
+        Me.cmbSearch.Sorted = True
+        Me.cmbSearch.TabIndex = 1
+        Me.cmbSearch.Text = "Search..."
+        '
+        'lblStock
+        '
+        Me.lblStock.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.lblStock.BackColor = System.Drawing.Color.NavajoWhite
+        Me.lblStock.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblStock.Font = New System.Drawing.Font("Calibri", 8.0!)
+        Me.lblStock.ForeColor = System.Drawing.Color.Black
+        Me.lblStock.Location = New System.Drawing.Point(437, 33)
+        Me.lblStock.Name = "lblStock"
+        Me.lblStock.Size = New System.Drawing.Size(322, 13)
+        Me.lblStock.TabIndex = 136
+        Me.lblStock.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'dgItem
+        '
+        Me.dgItem.AllowUserToAddRows = False
+        Me.dgItem.AllowUserToDeleteRows = False
+        Me.dgItem.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.dgItem.BackgroundColor = System.Drawing.Color.FromArgb(CType(CType(145, Byte), Integer), CType(CType(85, Byte), Integer), CType(CType(45, Byte), Integer))
+        Me.dgItem.CellBorderStyle = System.Windows.Forms.DataGridViewCellBorderStyle.SingleVertical
+        Me.dgItem.ClipboardCopyMode = System.Windows.Forms.DataGridViewClipboardCopyMode.EnableAlwaysIncludeHeaderText
+        Me.dgItem.ColumnHeadersBorderStyle = System.Windows.Forms.DataGridViewHeaderBorderStyle.[Single]
+        Me.dgItem.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.DisableResizing
+        Me.dgItem.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.colItemAdd, Me.colItemItemCode, Me.colItemParticulars, Me.colItemItemSpec, Me.Column4, Me.colItemHSN, Me.colItemQty, Me.colItemUnit, Me.colItemRate, Me.colItemMRP, Me.colItemSPrice, Me.Column1, Me.colItemDiscount, Me.colItemGross, Me.colItemTax, Me.colItemTaxAmount, Me.colItemCess, Me.colItemCessAmount, Me.ColItemAmount, Me.colItemValue, Me.colItemPS, Me.colItemDiscPercent, Me.colItemPRate, Me.colItemSRate})
+        DataGridViewCellStyle8.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle8.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        DataGridViewCellStyle8.Font = New System.Drawing.Font("Calibri", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        DataGridViewCellStyle8.ForeColor = System.Drawing.SystemColors.ControlText
+        DataGridViewCellStyle8.SelectionBackColor = System.Drawing.Color.BurlyWood
+        DataGridViewCellStyle8.SelectionForeColor = System.Drawing.SystemColors.ControlText
+        DataGridViewCellStyle8.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.dgItem.DefaultCellStyle = DataGridViewCellStyle8
+        Me.dgItem.EditMode = System.Windows.Forms.DataGridViewEditMode.EditOnKeystroke
+        Me.dgItem.EnableHeadersVisualStyles = False
+        Me.dgItem.Location = New System.Drawing.Point(2, 51)
+        Me.dgItem.MultiSelect = False
+        Me.dgItem.Name = "dgItem"
+        Me.dgItem.RowHeadersVisible = False
+        Me.dgItem.RowHeadersWidthSizeMode = System.Windows.Forms.DataGridViewRowHeadersWidthSizeMode.DisableResizing
+        Me.dgItem.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.CellSelect
+        Me.dgItem.Size = New System.Drawing.Size(1223, 136)
+        Me.dgItem.TabIndex = 17
+        Me.dgItem.TabStop = False
+        '
+        'colItemAdd
+        '
+        Me.colItemAdd.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.colItemAdd.HeaderText = "Add"
+        Me.colItemAdd.Name = "colItemAdd"
+        Me.colItemAdd.ReadOnly = True
+        Me.colItemAdd.Width = 30
+        '
+        'colItemItemCode
+        '
+        Me.colItemItemCode.HeaderText = "Item code"
+        Me.colItemItemCode.Name = "colItemItemCode"
+        Me.colItemItemCode.ReadOnly = True
+        Me.colItemItemCode.Width = 75
+        '
+        'colItemParticulars
+        '
+        DataGridViewCellStyle9.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        Me.colItemParticulars.DefaultCellStyle = DataGridViewCellStyle9
+        Me.colItemParticulars.HeaderText = "Particulars"
+        Me.colItemParticulars.Name = "colItemParticulars"
+        Me.colItemParticulars.ReadOnly = True
+        Me.colItemParticulars.Width = 150
+        '
+        'colItemItemSpec
+        '
+        Me.colItemItemSpec.HeaderText = "Specification"
+        Me.colItemItemSpec.Name = "colItemItemSpec"
+        Me.colItemItemSpec.ReadOnly = True
+        Me.colItemItemSpec.Width = 125
+        '
+        'Column4
+        '
+        Me.Column4.HeaderText = "Batch"
+        Me.Column4.Name = "Column4"
+        Me.Column4.ReadOnly = True
+        Me.Column4.Width = 50
+        '
+        'colItemHSN
+        '
+        Me.colItemHSN.HeaderText = "HSN"
+        Me.colItemHSN.MaxInputLength = 8
+        Me.colItemHSN.Name = "colItemHSN"
+        Me.colItemHSN.Width = 50
+        '
+        'colItemQty
+        '
+        DataGridViewCellStyle10.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        Me.colItemQty.DefaultCellStyle = DataGridViewCellStyle10
+        Me.colItemQty.HeaderText = "Quantity"
+        Me.colItemQty.Name = "colItemQty"
+        Me.colItemQty.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.colItemQty.Width = 65
+        '
+        'colItemUnit
+        '
+        DataGridViewCellStyle11.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        Me.colItemUnit.DefaultCellStyle = DataGridViewCellStyle11
+        Me.colItemUnit.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.colItemUnit.HeaderText = "Unit"
+        Me.colItemUnit.Name = "colItemUnit"
+        Me.colItemUnit.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colItemUnit.Width = 40
+        '
+        'colItemRate
+        '
+        DataGridViewCellStyle12.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        Me.colItemRate.DefaultCellStyle = DataGridViewCellStyle12
+        Me.colItemRate.HeaderText = "Rate(Rs)"
+        Me.colItemRate.Name = "colItemRate"
+        Me.colItemRate.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.colItemRate.Width = 75
+        '
+        'colItemMRP
+        '
+        DataGridViewCellStyle15.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle15.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colItemMRP.DefaultCellStyle = DataGridViewCellStyle15
+        Me.colItemMRP.HeaderText = "MRP"
+        Me.colItemMRP.Name = "colItemMRP"
+        Me.colItemMRP.ReadOnly = True
+        Me.colItemMRP.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.colItemMRP.Width = 70
+        '
+        'colItemSPrice
+        '
+        DataGridViewCellStyle21.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        Me.colItemSPrice.DefaultCellStyle = DataGridViewCellStyle21
+        Me.colItemSPrice.HeaderText = "S.Rate(Rs)"
+        Me.colItemSPrice.Name = "colItemSPrice"
+        Me.colItemSPrice.ReadOnly = True
+        Me.colItemSPrice.Width = 70
+        '
+        'Column1
+        '
+        DataGridViewCellStyle16.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        Me.Column1.DefaultCellStyle = DataGridViewCellStyle16
+        Me.Column1.HeaderText = "Disc(%)"
+        Me.Column1.Name = "Column1"
+        Me.Column1.Width = 50
+        '
+        'colItemDiscount
+        '
+        DataGridViewCellStyle17.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        Me.colItemDiscount.DefaultCellStyle = DataGridViewCellStyle17
+        Me.colItemDiscount.HeaderText = "Discount(Rs)"
+        Me.colItemDiscount.Name = "colItemDiscount"
+        Me.colItemDiscount.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.colItemDiscount.Width = 70
+        '
+        'colItemGross
+        '
+        DataGridViewCellStyle18.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        Me.colItemGross.DefaultCellStyle = DataGridViewCellStyle18
+        Me.colItemGross.HeaderText = "TotRate(Rs)"
+        Me.colItemGross.Name = "colItemGross"
+        Me.colItemGross.ReadOnly = True
+        Me.colItemGross.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.colItemGross.Width = 75
+        '
+        'colItemTax
+        '
+        DataGridViewCellStyle19.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle19.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.colItemTax.DefaultCellStyle = DataGridViewCellStyle19
+        Me.colItemTax.HeaderText = "Tax(%)"
+        Me.colItemTax.Name = "colItemTax"
+        Me.colItemTax.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.colItemTax.Width = 50
+        '
+        'colItemTaxAmount
+        '
+        DataGridViewCellStyle20.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle20.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colItemTaxAmount.DefaultCellStyle = DataGridViewCellStyle20
+        Me.colItemTaxAmount.HeaderText = "VAT(Rs)"
+        Me.colItemTaxAmount.Name = "colItemTaxAmount"
+        Me.colItemTaxAmount.ReadOnly = True
+        Me.colItemTaxAmount.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.colItemTaxAmount.Width = 70
+        '
+        'colItemCess
+        '
+        DataGridViewCellStyle22.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        Me.colItemCess.DefaultCellStyle = DataGridViewCellStyle22
+        Me.colItemCess.HeaderText = "Cess(%)"
+        Me.colItemCess.MaxInputLength = 5
+        Me.colItemCess.Name = "colItemCess"
+        Me.colItemCess.Width = 50
+        '
+        'colItemCessAmount
+        '
+        DataGridViewCellStyle23.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        Me.colItemCessAmount.DefaultCellStyle = DataGridViewCellStyle23
+        Me.colItemCessAmount.HeaderText = "Cess(Rs)"
+        Me.colItemCessAmount.Name = "colItemCessAmount"
+        Me.colItemCessAmount.ReadOnly = True
+        Me.colItemCessAmount.Width = 70
+        '
+        'ColItemAmount
+        '
+        DataGridViewCellStyle25.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle25.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.ColItemAmount.DefaultCellStyle = DataGridViewCellStyle25
+        Me.ColItemAmount.HeaderText = "Amount(Rs)"
+        Me.ColItemAmount.Name = "ColItemAmount"
+        Me.ColItemAmount.ReadOnly = True
+        Me.ColItemAmount.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.ColItemAmount.Width = 80
+        '
+        'colItemValue
+        '
+        Me.colItemValue.HeaderText = "Value"
+        Me.colItemValue.Name = "colItemValue"
+        Me.colItemValue.ReadOnly = True
+        Me.colItemValue.Visible = False
+        Me.colItemValue.Width = 50
+        '
+        'colItemPS
+        '
+        Me.colItemPS.HeaderText = "Free"
+        Me.colItemPS.Name = "colItemPS"
+        Me.colItemPS.ReadOnly = True
+        Me.colItemPS.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colItemPS.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.Automatic
+        Me.colItemPS.Width = 30
+        '
+        'colItemDiscPercent
+        '
+        Me.colItemDiscPercent.HeaderText = "DiscPercent"
+        Me.colItemDiscPercent.Name = "colItemDiscPercent"
+        Me.colItemDiscPercent.Visible = False
+        '
+        'colItemPRate
+        '
+        Me.colItemPRate.HeaderText = "PRate"
+        Me.colItemPRate.Name = "colItemPRate"
+        Me.colItemPRate.Visible = False
+        '
+        'colItemSRate
+        '
+        Me.colItemSRate.HeaderText = "SRate"
+        Me.colItemSRate.Name = "colItemSRate"
+        Me.colItemSRate.Visible = False
+        '
+        'txtDesc
+        '
+        Me.txtDesc.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.txtDesc.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.txtDesc.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.txtDesc.Font = New System.Drawing.Font("Calibri", 10.0!)
+        Me.txtDesc.Location = New System.Drawing.Point(917, 9)
+        Me.txtDesc.MaxLength = 75
+        Me.txtDesc.Multiline = True
+        Me.txtDesc.Name = "txtDesc"
+        Me.txtDesc.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+        Me.txtDesc.Size = New System.Drawing.Size(240, 34)
+        Me.txtDesc.TabIndex = 0
+        '
+        'Label14
+        '
+        Me.Label14.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.Label14.AutoSize = True
+        Me.Label14.BackColor = System.Drawing.Color.Transparent
+        Me.Label14.Font = New System.Drawing.Font("Calibri", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label14.Location = New System.Drawing.Point(829, 7)
+        Me.Label14.Name = "Label14"
+        Me.Label14.Size = New System.Drawing.Size(85, 36)
+        Me.Label14.TabIndex = 137
+        Me.Label14.Text = "Item" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "Description :"
+        '
+        'Label3
+        '
+        Me.Label3.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.Label3.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.Label3.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label3.Font = New System.Drawing.Font("Calibri", 8.0!)
+        Me.Label3.ForeColor = System.Drawing.Color.Black
+        Me.Label3.Location = New System.Drawing.Point(15, 9)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(120, 13)
+        Me.Label3.TabIndex = 201
+        Me.Label3.Text = "ITEM PARTICULAR"
+        Me.Label3.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'Label5
+        '
+        Me.Label5.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.Label5.BackColor = System.Drawing.Color.LightSkyBlue
+        Me.Label5.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label5.Font = New System.Drawing.Font("Calibri", 8.0!)
+        Me.Label5.ForeColor = System.Drawing.Color.Black
+        Me.Label5.Location = New System.Drawing.Point(15, 21)
+        Me.Label5.Name = "Label5"
+        Me.Label5.Size = New System.Drawing.Size(120, 13)
+        Me.Label5.TabIndex = 202
+        Me.Label5.Text = "SERVICE PARTICULAR"
+        Me.Label5.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'Label2
+        '
+        Me.Label2.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.Label2.BackColor = System.Drawing.Color.LightGreen
+        Me.Label2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label2.Font = New System.Drawing.Font("Calibri", 8.0!)
+        Me.Label2.ForeColor = System.Drawing.Color.Black
+        Me.Label2.Location = New System.Drawing.Point(15, 33)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(120, 13)
+        Me.Label2.TabIndex = 200
+        Me.Label2.Text = "CUSTOM PARTICULAR"
+        Me.Label2.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'MenuStrip1
+        '
+        Me.MenuStrip1.Anchor = System.Windows.Forms.AnchorStyles.Bottom
+        Me.MenuStrip1.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.MenuStrip1.Dock = System.Windows.Forms.DockStyle.None
+        Me.MenuStrip1.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.menuSave, Me.menuPSave, Me.menuExport, Me.menuRe, Me.menuDelete, Me.menuBarCode})
+        Me.MenuStrip1.Location = New System.Drawing.Point(437, 595)
+        Me.MenuStrip1.Name = "MenuStrip1"
+        Me.MenuStrip1.Size = New System.Drawing.Size(593, 27)
+        Me.MenuStrip1.TabIndex = 201
+        Me.MenuStrip1.Text = "MenuStrip1"
+        '
+        'menuSave
+        '
+        Me.menuSave.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.menuSave.Name = "menuSave"
+        Me.menuSave.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.S), System.Windows.Forms.Keys)
+        Me.menuSave.Size = New System.Drawing.Size(51, 23)
+        Me.menuSave.Text = "Save"
+        '
+        'menuPSave
+        '
+        Me.menuPSave.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.menuPSave.Name = "menuPSave"
+        Me.menuPSave.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.P), System.Windows.Forms.Keys)
+        Me.menuPSave.Size = New System.Drawing.Size(113, 23)
+        Me.menuPSave.Text = "Save and Print"
+        '
+        'menuExport
+        '
+        Me.menuExport.Name = "menuExport"
+        Me.menuExport.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.E), System.Windows.Forms.Keys)
+        Me.menuExport.Size = New System.Drawing.Size(124, 23)
+        Me.menuExport.Text = "Save and Export"
+        '
+        'menuRe
+        '
+        Me.menuRe.Name = "menuRe"
+        Me.menuRe.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.N), System.Windows.Forms.Keys)
+        Me.menuRe.Size = New System.Drawing.Size(87, 23)
+        Me.menuRe.Text = "New Entry"
+        '
+        'menuDelete
+        '
+        Me.menuDelete.Enabled = False
+        Me.menuDelete.Name = "menuDelete"
+        Me.menuDelete.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.D), System.Windows.Forms.Keys)
+        Me.menuDelete.Size = New System.Drawing.Size(102, 23)
+        Me.menuDelete.Text = "Cancel Entry"
+        '
+        'menuBarCode
+        '
+        Me.menuBarCode.Name = "menuBarCode"
+        Me.menuBarCode.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.B), System.Windows.Forms.Keys)
+        Me.menuBarCode.Size = New System.Drawing.Size(108, 23)
+        Me.menuBarCode.Text = "Print Barcode"
+        '
+        'Panel6
+        '
+        Me.Panel6.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.Panel6.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Panel6.Controls.Add(Me.cmbArea)
+        Me.Panel6.Location = New System.Drawing.Point(789, 123)
+        Me.Panel6.Name = "Panel6"
+        Me.Panel6.Size = New System.Drawing.Size(243, 25)
+        Me.Panel6.TabIndex = 1
+        '
+        'cmbArea
+        '
+        Me.cmbArea.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.cmbArea.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.cmbArea.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.cmbArea.Font = New System.Drawing.Font("Calibri", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmbArea.FormattingEnabled = True
+        Me.cmbArea.IntegralHeight = False
+        Me.cmbArea.Location = New System.Drawing.Point(0, 0)
+        Me.cmbArea.MaxLength = 30
+        Me.cmbArea.Name = "cmbArea"
+        Me.cmbArea.Size = New System.Drawing.Size(241, 26)
+        Me.cmbArea.TabIndex = 1
+        Me.cmbArea.TabStop = False
+        '
+        'Label7
+        '
+        Me.Label7.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.Label7.AutoSize = True
+        Me.Label7.BackColor = System.Drawing.Color.Transparent
+        Me.Label7.Font = New System.Drawing.Font("Calibri", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label7.Location = New System.Drawing.Point(736, 123)
+        Me.Label7.Name = "Label7"
+        Me.Label7.Size = New System.Drawing.Size(44, 18)
+        Me.Label7.TabIndex = 210
+        Me.Label7.Text = "Area :"
+        '
+        'cmdDiscountReset
+        '
+        Me.cmdDiscountReset.Anchor = System.Windows.Forms.AnchorStyles.Bottom
+        Me.cmdDiscountReset.BackColor = System.Drawing.Color.Transparent
+        Me.cmdDiscountReset.FlatAppearance.MouseOverBackColor = System.Drawing.Color.DimGray
+        Me.cmdDiscountReset.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.cmdDiscountReset.Font = New System.Drawing.Font("Calibri", 14.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdDiscountReset.Location = New System.Drawing.Point(512, 376)
+        Me.cmdDiscountReset.Name = "cmdDiscountReset"
+        Me.cmdDiscountReset.Size = New System.Drawing.Size(18, 27)
+        Me.cmdDiscountReset.TabIndex = 211
+        Me.cmdDiscountReset.TabStop = False
+        Me.cmdDiscountReset.UseVisualStyleBackColor = False
+        '
+        'lblTIN
+        '
+        Me.lblTIN.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.lblTIN.BackColor = System.Drawing.Color.Transparent
+        Me.lblTIN.Font = New System.Drawing.Font("Calibri", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblTIN.Location = New System.Drawing.Point(226, 95)
+        Me.lblTIN.Name = "lblTIN"
+        Me.lblTIN.Size = New System.Drawing.Size(85, 18)
+        Me.lblTIN.TabIndex = 212
+        Me.lblTIN.Text = "TIN :"
+        Me.lblTIN.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'GroupBox1
+        '
+        Me.GroupBox1.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.GroupBox1.Controls.Add(Me.chkIntraState)
+        Me.GroupBox1.Controls.Add(Me.chkInterState)
+        Me.GroupBox1.Font = New System.Drawing.Font("Calibri", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.GroupBox1.Location = New System.Drawing.Point(45, 38)
+        Me.GroupBox1.Name = "GroupBox1"
+        Me.GroupBox1.Size = New System.Drawing.Size(99, 55)
+        Me.GroupBox1.TabIndex = 213
+        Me.GroupBox1.TabStop = False
+        Me.GroupBox1.Text = "Tax Type"
+        '
+        'chkIntraState
+        '
+        Me.chkIntraState.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.chkIntraState.AutoSize = True
+        Me.chkIntraState.Checked = True
+        Me.chkIntraState.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.chkIntraState.Location = New System.Drawing.Point(8, 15)
+        Me.chkIntraState.Name = "chkIntraState"
+        Me.chkIntraState.Size = New System.Drawing.Size(82, 19)
+        Me.chkIntraState.TabIndex = 5
+        Me.chkIntraState.TabStop = True
+        Me.chkIntraState.Text = "Intra-State"
+        Me.chkIntraState.UseVisualStyleBackColor = True
+        '
+        'chkInterState
+        '
+        Me.chkInterState.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.chkInterState.AutoSize = True
+        Me.chkInterState.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.chkInterState.Location = New System.Drawing.Point(8, 31)
+        Me.chkInterState.Name = "chkInterState"
+        Me.chkInterState.Size = New System.Drawing.Size(81, 19)
+        Me.chkInterState.TabIndex = 5
+        Me.chkInterState.Text = "Inter-State"
+        Me.chkInterState.UseVisualStyleBackColor = True
+        '
+        'GroupBox6
+        '
+        Me.GroupBox6.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.GroupBox6.Controls.Add(Me.chkURD)
+        Me.GroupBox6.Font = New System.Drawing.Font("Calibri", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.GroupBox6.Location = New System.Drawing.Point(45, 87)
+        Me.GroupBox6.Name = "GroupBox6"
+        Me.GroupBox6.Size = New System.Drawing.Size(99, 37)
+        Me.GroupBox6.TabIndex = 214
+        Me.GroupBox6.TabStop = False
+        '
+        'chkURD
+        '
+        Me.chkURD.Anchor = System.Windows.Forms.AnchorStyles.Bottom
+        Me.chkURD.AutoCheck = False
+        Me.chkURD.AutoSize = True
+        Me.chkURD.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.chkURD.Font = New System.Drawing.Font("Calibri", 9.75!)
+        Me.chkURD.Location = New System.Drawing.Point(8, 13)
+        Me.chkURD.Name = "chkURD"
+        Me.chkURD.Size = New System.Drawing.Size(49, 19)
+        Me.chkURD.TabIndex = 155
+        Me.chkURD.TabStop = False
+        Me.chkURD.Text = "URD "
+        Me.chkURD.UseVisualStyleBackColor = True
+        '
+        'Label24
+        '
+        Me.Label24.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.Label24.AutoSize = True
+        Me.Label24.BackColor = System.Drawing.Color.Transparent
+        Me.Label24.Font = New System.Drawing.Font("Calibri", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label24.Location = New System.Drawing.Point(739, 41)
+        Me.Label24.Name = "Label24"
+        Me.Label24.Size = New System.Drawing.Size(40, 18)
+        Me.Label24.TabIndex = 216
+        Me.Label24.Text = "POS :"
+        '
+        'Panel9
+        '
+        Me.Panel9.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.Panel9.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Panel9.Controls.Add(Me.cmbPOS)
+        Me.Panel9.Location = New System.Drawing.Point(789, 40)
+        Me.Panel9.Name = "Panel9"
+        Me.Panel9.Size = New System.Drawing.Size(243, 25)
+        Me.Panel9.TabIndex = 215
+        '
+        'cmbPOS
+        '
+        Me.cmbPOS.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.cmbPOS.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.cmbPOS.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cmbPOS.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.cmbPOS.Font = New System.Drawing.Font("Calibri", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmbPOS.FormattingEnabled = True
+        Me.cmbPOS.IntegralHeight = False
+        Me.cmbPOS.Items.AddRange(New Object() {"01-Jammu & Kashmir", "02-Himachal Pradesh", "03-Punjab", "04-Chandigarh", "05-Uttarakhand", "06-Haryana", "07-Delhi", "08-Rajasthan", "09-Uttar Pradesh", "10-Bihar", "11-Sikkim", "12-Arunachal Pradesh", "13-Nagaland", "14-Manipur", "15-Mizoram", "16-Tripura", "17-Meghalaya", "18-Assam", "19-West Bengal", "20-Jharkhand", "21-Odisha", "22-Chhattisgarh", "23-Madhya Pradesh", "24-Gujarat", "25-Daman & Diu", "26-Dadra & Nagar Haveli", "27-Maharashtra", "29-Karnataka", "30-Goa", "31-Lakshdweep", "32-Kerala", "33-Tamil Nadu", "34-Pondicherry", "35-Andaman & Nicobar Islands", "36-Telangana", "37-Andhra Pradesh", "97-Other Territory"})
+        Me.cmbPOS.Location = New System.Drawing.Point(0, 0)
+        Me.cmbPOS.MaxLength = 30
+        Me.cmbPOS.Name = "cmbPOS"
+        Me.cmbPOS.Size = New System.Drawing.Size(241, 26)
+        Me.cmbPOS.TabIndex = 1
+        Me.cmbPOS.TabStop = False
+        '
+        'OrderPurchase
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.Color.BurlyWood
+        Me.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.ClientSize = New System.Drawing.Size(1223, 647)
+        Me.Controls.Add(Me.Label24)
+        Me.Controls.Add(Me.Panel9)
+        Me.Controls.Add(Me.GroupBox1)
+        Me.Controls.Add(Me.lblTIN)
+        Me.Controls.Add(Me.cmdDiscountReset)
+        Me.Controls.Add(Me.Panel6)
+        Me.Controls.Add(Me.Label7)
+        Me.Controls.Add(Me.MenuStrip1)
+        Me.Controls.Add(Me.chkRoundOff)
+        Me.Controls.Add(Me.dgbill)
+        Me.Controls.Add(Me.lblTotal)
+        Me.Controls.Add(Me.lblDgFont)
+        Me.Controls.Add(Me.lblckey)
+        Me.Controls.Add(Me.txtDiscAllPercent)
+        Me.Controls.Add(Me.lblDiscBar)
+        Me.Controls.Add(Me.txtadd)
+        Me.Controls.Add(Me.txtcontact)
+        Me.Controls.Add(Me.lblDiscBar2)
+        Me.Controls.Add(Me.lbladd)
+        Me.Controls.Add(Me.lblname)
+        Me.Controls.Add(Me.Label10)
+        Me.Controls.Add(Me.cmdLoadContact)
+        Me.Controls.Add(Me.dtDate)
+        Me.Controls.Add(Me.txtTIN)
+        Me.Controls.Add(Me.grpExisting)
+        Me.Controls.Add(Me.lblGrdBar)
+        Me.Controls.Add(Me.lblGrdTotal)
+        Me.Controls.Add(Me.txtRoundOff)
+        Me.Controls.Add(Me.txtDiscAll)
+        Me.Controls.Add(Me.Panel1)
+        Me.Controls.Add(Me.lblbillno)
+        Me.Controls.Add(Me.lblBillType)
+        Me.Controls.Add(Me.lbllblbar)
+        Me.Controls.Add(Me.lblhead)
+        Me.Controls.Add(Me.GroupBox4)
+        Me.Controls.Add(Me.GroupBox6)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
+        Me.Icon = Global.PELDEVO_PROFIT.My.Resources.Resources.iconSmall
+        Me.KeyPreview = True
+        Me.MinimizeBox = False
+        Me.Name = "OrderPurchase"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "PURCHASE ORDER"
+        CType(Me.dgbill, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.Panel1.ResumeLayout(False)
+        Me.grpExisting.ResumeLayout(False)
+        Me.GroupBox4.ResumeLayout(False)
+        Me.GroupBox4.PerformLayout()
+        Me.Panel22.ResumeLayout(False)
+        Me.Panel5.ResumeLayout(False)
+        Me.Panel4.ResumeLayout(False)
+        CType(Me.dgItem, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.MenuStrip1.ResumeLayout(False)
+        Me.MenuStrip1.PerformLayout()
+        Me.Panel6.ResumeLayout(False)
+        Me.GroupBox1.ResumeLayout(False)
+        Me.GroupBox1.PerformLayout()
+        Me.GroupBox6.ResumeLayout(False)
+        Me.GroupBox6.PerformLayout()
+        Me.Panel9.ResumeLayout(False)
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+End Class

@@ -1,0 +1,4 @@
+Partial Class setbill
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,56 @@
+Partial Class ZZZZ
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents dgbill As DataGridView
+    Friend WithEvents lblhead As Label
+    Friend WithEvents lblckey As Label
+    Friend WithEvents cmbcat As ComboBox
+    Friend WithEvents txtrate As TextBox
+    Friend WithEvents lblrt As Label
+    Friend WithEvents Label4 As Label
+    Friend WithEvents lblvt As Label
+    Friend WithEvents txtvat As TextBox
+    Friend WithEvents lblamt As Label
+    Friend WithEvents txtamt As TextBox
+    Friend WithEvents cmdsave As Button
+    Friend WithEvents cmdpsave As Button
+    Friend WithEvents cmdre As Button
+    Friend WithEvents cmdadd As Button
+    Friend WithEvents lblbillno As Label
+    Friend WithEvents lblBillType As Label
+    Friend WithEvents cmbname As ComboBox
+    Friend WithEvents lbladd As Label
+    Friend WithEvents txtadd As TextBox
+    Friend WithEvents lblcn As Label
+    Friend WithEvents txtcontact As TextBox
+    Friend WithEvents lblname As Label
+    Friend WithEvents cmbdc As ComboBox
+    Friend WithEvents Label9 As Label
+    Friend WithEvents txtAmountPaid As TextBox
+    Friend WithEvents cmdDelete As Button
+    Friend WithEvents Label3 As Label
+    Friend WithEvents txtBarCode As TextBox
+    Friend WithEvents lblDiscCur As Label
+    Friend WithEvents txtDiscAmount As TextBox
+    Friend WithEvents txtDiscPercent As TextBox
+    Friend WithEvents GroupBox1 As GroupBox
+    Friend WithEvents Label6 As Label
+    Friend WithEvents dgAdd As DataGridView
+    Friend WithEvents dgDeduct As DataGridView
+    Friend WithEvents lbllblbar As Label
+    Friend WithEvents txtDiscAll As TextBox
+    Friend WithEvents lblGrdTotal As Label
+    Friend WithEvents lblGrdBar As Label
+    Friend WithEvents Label2 As Label
+    Friend WithEvents txtqty As TextBox
+    Friend WithEvents cmbUnit As ComboBox
+    Friend WithEvents txtValue As TextBox
+    Friend WithEvents lblDiscBar2 As Label
+    Friend WithEvents txtOtherValue As TextBox
+    Friend WithEvents cmbOtherUnit As ComboBox
+    Friend WithEvents Label8 As Label
+    Friend WithEvents cmdAddOther As Button
+    Friend WithEvents Label7 As Label
+    Friend WithEvents txtOtherQty As TextBox
+    Friend WithEvents Label5 As Label
+End Class
