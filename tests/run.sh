@@ -1,0 +1,18 @@
+#!/bin/bash
+# Builds both programs and their test projects, runs the tests under Mono inside Xvfb
+# and ends by printing "N passed, N failed" alone on a line.
+cd "$(dirname "$0")/.."
+export MONO_IOMAP=all
+passed=0; failed=0; status=0
+for t in ProfitTests DoctorTests; do
+    dotnet build "tests/$t/$t.vbproj" -v q -nologo || { status=1; continue; }
+    out="tests/$t/bin/Debug"
+    rm -f "$out/$t.xml"
+    (cd "$out" && xvfb-run -a mono xunit.console.exe "$t.dll" -noshadow -noappdomain -xml "$t.xml") || status=1
+    if [ -f "$out/$t.xml" ]; then
+        passed=$((passed + $(grep -o '<assembly [^>]*' "$out/$t.xml" | grep -o ' passed="[0-9]*"' | grep -o '[0-9]*')))
+        failed=$((failed + $(grep -o '<assembly [^>]*' "$out/$t.xml" | grep -o ' failed="[0-9]*"' | grep -o '[0-9]*')))
+    fi
+done
+echo "$passed passed, $failed failed"
+[ "$status" = 0 ] && [ "$failed" = 0 ]
