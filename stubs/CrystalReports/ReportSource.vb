@@ -1,0 +1,17 @@
+' Stand-in for Crystal Reports' CrystalDecisions.ReportSource: the ICachedReport interface that the generated
+' Cached* report wrappers implement, and its default cache time-out.
+Namespace Global.CrystalDecisions.ReportSource
+
+    Public Interface ICachedReport
+        Property IsCacheable As Boolean
+        Property ShareDBLogonInfo As Boolean
+        Property CacheTimeOut As TimeSpan
+        Function CreateReport() As CrystalDecisions.CrystalReports.Engine.ReportDocument
+        Function GetCustomizedCacheKey(ByVal request As CrystalDecisions.Shared.RequestContext) As String
+    End Interface
+
+    Public Class CachedReportConstants
+        Public Shared ReadOnly DEFAULT_TIMEOUT As TimeSpan = TimeSpan.FromMinutes(10)
+    End Class
+
+End Namespace
