@@ -22,7 +22,7 @@ Partial Class PrintBill
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Me.crvbill = New CrystalDecisions.Windows.Forms.CrystalReportViewer()
+        Me.crvbill = New CrystalDecisions.WinForms.CrystalReportViewer()
         Me.SuspendLayout()
         '
         'crvbill
@@ -46,5 +46,5 @@ Partial Class PrintBill
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents crvbill As CrystalDecisions.Windows.Forms.CrystalReportViewer
+    Friend WithEvents crvbill As CrystalDecisions.WinForms.CrystalReportViewer
 End Class

@@ -57,10 +57,10 @@ Namespace Global.CrystalDecisions.CrystalReports.Engine
             Dim chosen = all.Skip(first - 1).Take(Math.Max(last - first + 1, 0)).ToList()
             Dim printed As New List(Of String)
             If collated Then
-                For c = 1 To nCopies : printed.AddRange(chosen) : Next
+                For copy = 1 To nCopies : printed.AddRange(chosen) : Next
             Else
                 For Each p In chosen
-                    For c = 1 To nCopies : printed.Add(p) : Next
+                    For copy = 1 To nCopies : printed.Add(p) : Next
                 Next
             End If
             Dim folder = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Printed")

@@ -1,6 +1,8 @@
-' Stand-in for Crystal Reports' viewer control (CrystalDecisions.Windows.Forms.CrystalReportViewer).
+' Stand-in for Crystal Reports' viewer control (CrystalReportViewer).
 ' It shows the report given as ReportSource as plain text: name, paper, parameter values and the table's rows.
-Namespace Global.CrystalDecisions.Windows.Forms
+' Declared under CrystalDecisions.WinForms: a CrystalDecisions.Windows namespace would capture the
+' "Windows.Forms.DialogResult" of files that import CrystalDecisions (Expense.3.vb).
+Namespace Global.CrystalDecisions.WinForms
 
     Public Class CrystalReportViewer
         Inherits System.Windows.Forms.UserControl
