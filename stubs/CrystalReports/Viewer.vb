@@ -17,6 +17,7 @@ Namespace Global.CrystalDecisions.WinForms
             _page.ScrollBars = System.Windows.Forms.ScrollBars.Both
             _page.Dock = System.Windows.Forms.DockStyle.Fill
             _page.Font = New System.Drawing.Font(System.Drawing.FontFamily.GenericMonospace, 9.0!)
+            AddHandler _page.GotFocus, Sub() _page.Select(0, 0)
             Controls.Add(_page)
         End Sub
 
