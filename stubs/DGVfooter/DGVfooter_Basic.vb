@@ -1,0 +1,101 @@
+' Stand-in for the DGVfooter_Basic grid footer control (DGVfooter_Basic.DGVfooter.DGVfooter_Basic),
+' which is not available here. Written from PROFIT's calls only: a one-row DataGridView that is made
+' with the grid it stands under, keeps itself under that grid and follows the grid's columns.
+' The code writes every total itself; AutoCalc is kept and never sums anything.
+Namespace Global.DGVfooter_Basic.DGVfooter
+
+    Public Class DGVfooter_Basic
+        Inherits DataGridView
+
+        Private ReadOnly grid As DataGridView
+        Private lastHeight As Integer
+
+        ''' <summary>Kept for the callers, which only set it False: the footer never sums by itself.</summary>
+        Public Property AutoCalc As Boolean
+
+        Public Sub New(ByVal grid As DataGridView)
+            Me.grid = grid
+            AllowUserToAddRows = False
+            AllowUserToDeleteRows = False
+            AllowUserToResizeColumns = False
+            AllowUserToResizeRows = False
+            ColumnHeadersVisible = False
+            Me.ReadOnly = True
+            ScrollBars = ScrollBars.None
+            TabStop = False
+            RowHeadersVisible = grid.RowHeadersVisible
+            RowHeadersWidth = grid.RowHeadersWidth
+            For Each c As DataGridViewColumn In grid.Columns
+                AddFooterColumn(c)
+            Next
+            Rows.Add()
+            Height = 25
+            lastHeight = Height
+            AddHandler grid.ColumnAdded, Sub(s, e) AddFooterColumn(e.Column)
+            AddHandler grid.ColumnRemoved, Sub(s, e) If FooterColumn(e.Column) IsNot Nothing Then Columns.Remove(FooterColumn(e.Column))
+            AddHandler grid.ColumnWidthChanged, Sub(s, e) If FooterColumn(e.Column) IsNot Nothing Then FooterColumn(e.Column).Width = e.Column.Width
+            AddHandler grid.ColumnStateChanged, Sub(s, e) If FooterColumn(e.Column) IsNot Nothing Then FooterColumn(e.Column).Visible = e.Column.Visible
+            AddHandler grid.RowHeadersWidthChanged, Sub(s, e) RowHeadersWidth = grid.RowHeadersWidth
+            AddHandler grid.Scroll, Sub(s, e) FollowScroll()
+            AddHandler grid.LocationChanged, Sub(s, e) PlaceUnderGrid()
+            AddHandler grid.SizeChanged, Sub(s, e) PlaceUnderGrid()
+            If grid.Parent IsNot Nothing Then JoinParent() Else AddHandler grid.ParentChanged, Sub(s, e) If Parent Is Nothing AndAlso grid.Parent IsNot Nothing Then JoinParent()
+        End Sub
+
+        Private Sub AddFooterColumn(ByVal c As DataGridViewColumn)
+            Dim f As New DataGridViewTextBoxColumn With {.Name = c.Name, .Tag = c, .MinimumWidth = c.MinimumWidth,
+                .Width = c.Width, .Visible = c.Visible, .SortMode = DataGridViewColumnSortMode.NotSortable}
+            Columns.Insert(Math.Min(c.Index, Columns.Count), f)
+        End Sub
+
+        Private Function FooterColumn(ByVal c As DataGridViewColumn) As DataGridViewColumn
+            For Each f As DataGridViewColumn In Columns
+                If f.Tag Is c Then Return f
+            Next
+            Return Nothing
+        End Function
+
+        ' A docked grid gives up its bottom edge to the footer; any other grid gives up its lower
+        ' part and the footer follows the grid's bottom edge from then on.
+        Private Sub JoinParent()
+            If grid.Dock = DockStyle.None Then
+                Anchor = AnchorStyles.Top Or AnchorStyles.Left
+                grid.Height -= Height
+                grid.Parent.Controls.Add(Me)
+                BringToFront()
+                PlaceUnderGrid()
+            Else
+                Dock = DockStyle.Bottom
+                grid.Parent.Controls.Add(Me)
+                ' Docking goes from the back of the z-order: the footer docks just before its grid.
+                grid.Parent.Controls.SetChildIndex(Me, grid.Parent.Controls.GetChildIndex(grid) + 1)
+            End If
+        End Sub
+
+        Private Sub PlaceUnderGrid()
+            If Parent Is Nothing OrElse Dock <> DockStyle.None Then Return
+            SetBounds(grid.Left, grid.Bottom, grid.Width, Height)
+        End Sub
+
+        Private Sub FollowScroll()
+            If HorizontalScrollingOffset <> grid.HorizontalScrollingOffset Then HorizontalScrollingOffset = grid.HorizontalScrollingOffset
+        End Sub
+
+        Protected Overrides Sub OnSelectionChanged(ByVal e As EventArgs)
+            MyBase.OnSelectionChanged(e)
+            If SelectedCells.Count > 0 Then ClearSelection()
+        End Sub
+
+        Protected Overrides Sub OnSizeChanged(ByVal e As EventArgs)
+            MyBase.OnSizeChanged(e)
+            If grid Is Nothing Then Return
+            If Parent IsNot Nothing AndAlso Dock = DockStyle.None AndAlso Height <> lastHeight Then
+                grid.Height -= Height - lastHeight
+            End If
+            lastHeight = Height
+            If Rows.Count > 0 Then Rows(0).Height = Math.Max(ClientSize.Height, 2)
+        End Sub
+
+    End Class
+
+End Namespace
