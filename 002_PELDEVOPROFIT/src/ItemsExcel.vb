@@ -103,7 +103,7 @@ Public Class ItemsExcel
             Exit Sub
         End If
         Dim clsid As Guid = New Guid("00024500-0000-0000-C000-000000000046")
-        Dim oExcel As Excel.Application = Activator.CreateInstance(Type.GetTypeFromCLSID(clsid))
+        Dim oExcel As Excel.Application = New Excel.Application()
         Dim oBooks As Excel.Workbooks = oExcel.Workbooks
         Dim oBook As Excel.Workbook = oBooks.Open((lblExcelLoc.Text.Trim()))
         Dim oSheet As Excel.Worksheet = oBook.Sheets(1)
