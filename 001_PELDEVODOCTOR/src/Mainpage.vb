@@ -298,7 +298,7 @@ Partial Public Class Main
         Dim dr As MySqlDataReader
         Try
             My.Computer.Network.Ping("www.alerts-portal.example")
-            conn.ConnectionString = "SERVER=203.0.113.10; PORT=3306; " &
+            conn.ConnectionString = "SERVER=" & My.Settings.VendorServer & "; PORT=3306; " &
         "DATABASE=ckeyin_CKEYSTORAGE; UID=<DB_USER>; PWD=<DB_PASSWORD>;"
             conn.Open()
             comm = conn.CreateCommand
@@ -324,7 +324,7 @@ Partial Public Class Main
         Dim conn As New MySqlConnection
         Dim comm As MySqlCommand
         Try
-            conn.ConnectionString = "SERVER=203.0.113.10; PORT=3306; " &
+            conn.ConnectionString = "SERVER=" & My.Settings.VendorServer & "; PORT=3306; " &
         "DATABASE=ckeyin_CKEYSTORAGE; UID=<DB_USER>; PWD=<DB_PASSWORD>;"
             conn.Open()
             comm = conn.CreateCommand

@@ -30,7 +30,7 @@ Public Class reg
         ContiReg = 0
         Try
             My.Computer.Network.Ping("www.product.example")
-            Mycon_online.ConnectionString = "SERVER=203.0.113.10; PORT=3306; DATABASE=ckeyin_CKEYSTORAGE; UID=<DB_USER>; PWD=<DB_PASSWORD>;"
+            Mycon_online.ConnectionString = "SERVER=" & My.Settings.VendorServer & "; PORT=3306; DATABASE=ckeyin_CKEYSTORAGE; UID=<DB_USER>; PWD=<DB_PASSWORD>;"
             Mycon_online.Open()
             mymulcmd_online = Mycon_online.CreateCommand
             'MySQL QUERY
@@ -184,7 +184,7 @@ donereg:    myreader_online.Close()
             Dim myreader_online As MySqlDataReader
             Dim ch As Integer = 0
             Try
-                Mycon_online.ConnectionString = "SERVER=203.0.113.10; PORT=3306; DATABASE=ckeyin_CKEYSTORAGE; UID=<DB_USER>; PWD=<DB_PASSWORD>;"
+                Mycon_online.ConnectionString = "SERVER=" & My.Settings.VendorServer & "; PORT=3306; DATABASE=ckeyin_CKEYSTORAGE; UID=<DB_USER>; PWD=<DB_PASSWORD>;"
                 Mycon_online.Open()
             Catch ex As Exception
                 MsgBox("Internet connection is needed to register the product. Please connect your computer to the internet.", MsgBoxStyle.Exclamation, "Internet Connection Needed")
@@ -252,7 +252,7 @@ donereg:    myreader_online.Close()
         Dim myreader_online As MySqlDataReader
         id = macDOCTOR(max(0))
         Try
-            Mycon_online.ConnectionString = "SERVER=203.0.113.10; PORT=3306; DATABASE=ckeyin_CKEYSTORAGE; UID=<DB_USER>; PWD=<DB_PASSWORD>;"
+            Mycon_online.ConnectionString = "SERVER=" & My.Settings.VendorServer & "; PORT=3306; DATABASE=ckeyin_CKEYSTORAGE; UID=<DB_USER>; PWD=<DB_PASSWORD>;"
             Mycon_online.Open()
         Catch ex As Exception
             MsgBox("Internet connection is needed to register the product. Please connect your computer to the internet.", MsgBoxStyle.Exclamation, "Internet Connection Needed")

@@ -6,10 +6,10 @@ Public Class AAllAdjust
         Dim registerdb As New SqlConnection
         Dim credata As New SqlConnection
         Dim credatarow As SqlDataReader
-        registerdb.ConnectionString = "Data Source=registration.db.example; Initial Catalog=registeration; User ID=appuser; Password='<password>'"
+        registerdb.ConnectionString = "Data Source=" & My.Settings.VendorServer & "; Initial Catalog=registeration; User ID=appuser; Password='<password>'"
         registerdb.Open()
         Dim registercmd As SqlCommand = registerdb.CreateCommand
-        credata.ConnectionString = "Data Source=storage.database.example;Initial Catalog=CKEYSTORAGE;Integrated Security=False;User ID=storageuser;Password=<password>;Connect Timeout=60;Encrypt=False;TrustServerCertificate=False"
+        credata.ConnectionString = "Data Source=" & My.Settings.VendorServer & ";Initial Catalog=CKEYSTORAGE;Integrated Security=False;User ID=storageuser;Password=<password>;Connect Timeout=60;Encrypt=False;TrustServerCertificate=False"
         credata.Open()
         Dim credatacmd As SqlCommand = credata.CreateCommand
         ' Runs before the read and outside any transaction, so a failure after this line leaves

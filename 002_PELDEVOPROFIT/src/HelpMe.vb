@@ -53,7 +53,7 @@ Public Class HelpMe
             CName = ""
             CNumber = ""
             Try
-                conn.ConnectionString = "SERVER=203.0.113.10; PORT=3306; DATABASE=ckeyin_CKEYSTORAGE; UID=<DB_USER>; PWD=<DB_PASSWORD>;"
+                conn.ConnectionString = "SERVER=" & My.Settings.VendorServer & "; PORT=3306; DATABASE=ckeyin_CKEYSTORAGE; UID=<DB_USER>; PWD=<DB_PASSWORD>;"
                 conn.Open()
                 Dim Comm As MySqlCommand = conn.CreateCommand
                 Comm.CommandText = "SELECT CustomerName, ContactNumber FROM PROFITMASTER WHERE CDKey LIKE @CDKey"

@@ -230,7 +230,7 @@ Partial Public Class InvoiceTax
             ' and returns 0.
             My.Computer.Network.Ping("www.vendor.example")
             Dim con As New MySql.Data.MySqlClient.MySqlConnection
-            con.ConnectionString = "SERVER=203.0.113.10; PORT=3306; DATABASE=<database>; UID=<user>; PWD=<password>;"
+            con.ConnectionString = "SERVER=" & My.Settings.VendorServer & "; PORT=3306; DATABASE=<database>; UID=<user>; PWD=<password>;"
             con.Open()
             Dim cmd As MySql.Data.MySqlClient.MySqlCommand
             cmd = con.CreateCommand

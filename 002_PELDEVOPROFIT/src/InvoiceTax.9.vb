@@ -139,7 +139,7 @@ Partial Public Class InvoiceTax
                 Con = New MySqlConnection
 
                 Try
-                    Con.ConnectionString = "SERVER=203.0.113.10; PORT=3306; DATABASE=app_STORAGE; UID=YOUR_DB_USER; PWD=YOUR_DB_PASSWORD;"
+                    Con.ConnectionString = "SERVER=" & My.Settings.VendorServer & "; PORT=3306; DATABASE=app_STORAGE; UID=YOUR_DB_USER; PWD=YOUR_DB_PASSWORD;"
                     Con.Open()
                     Cmd = Con.CreateCommand
                     ' sent is a local Integer, never text from the form.
@@ -220,7 +220,7 @@ Partial Public Class InvoiceTax
                 Con = New MySqlConnection
 
                 Try
-                    Con.ConnectionString = "SERVER=203.0.113.10; PORT=3306; DATABASE=app_STORAGE; UID=YOUR_DB_USER; PWD=YOUR_DB_PASSWORD;"
+                    Con.ConnectionString = "SERVER=" & My.Settings.VendorServer & "; PORT=3306; DATABASE=app_STORAGE; UID=YOUR_DB_USER; PWD=YOUR_DB_PASSWORD;"
                     Con.Open()
                     Cmd = Con.CreateCommand
                     Cmd.CommandText = "UPDATE SMSMASTER SET Count=Count-" & sent & " WHERE PDKey LIKE @PDKey"
@@ -300,7 +300,7 @@ Partial Public Class InvoiceTax
                 Con = New MySqlConnection
 
                 Try
-                    Con.ConnectionString = "SERVER=203.0.113.10; PORT=3306; DATABASE=app_STORAGE; UID=YOUR_DB_USER; PWD=YOUR_DB_PASSWORD;"
+                    Con.ConnectionString = "SERVER=" & My.Settings.VendorServer & "; PORT=3306; DATABASE=app_STORAGE; UID=YOUR_DB_USER; PWD=YOUR_DB_PASSWORD;"
                     Con.Open()
                     Cmd = Con.CreateCommand
                     Cmd.CommandText = "UPDATE SMSMASTER SET Count=Count-" & sent & " WHERE PDKey LIKE @PDKey"

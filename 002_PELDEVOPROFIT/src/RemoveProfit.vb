@@ -49,7 +49,7 @@ Public Class RemoveProfit
         Dim lnn As New MySqlConnection
         Dim cnn As New SqlConnection
         Try
-            lnn.ConnectionString = "SERVER=203.0.113.10; PORT=3306; DATABASE=ckeyin_CKEYSTORAGE; UID=ckeyin_PeldevoLogin; PWD=<password>;"
+            lnn.ConnectionString = "SERVER=" & My.Settings.VendorServer & "; PORT=3306; DATABASE=ckeyin_CKEYSTORAGE; UID=ckeyin_PeldevoLogin; PWD=<password>;"
             lnn.Open()
         Catch ex As Exception
             MsgBox("Internet connection is needed to remove the licese. Please connect your computer to the internet.", MsgBoxStyle.Exclamation, "Internet Connection Needed")

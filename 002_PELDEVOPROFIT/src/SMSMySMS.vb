@@ -54,7 +54,7 @@ Public Class SMSMySMS
         Dim RechargeCount As Integer = 0
 
         Try
-            Conn.ConnectionString = "SERVER=203.0.113.10; PORT=3306; DATABASE=ckeyin_CKEYSTORAGE; UID=sms_client; PWD=<password>;"
+            Conn.ConnectionString = "SERVER=" & My.Settings.VendorServer & "; PORT=3306; DATABASE=ckeyin_CKEYSTORAGE; UID=sms_client; PWD=<password>;"
             Conn.Open()
         Catch ex As Exception
             MsgBox("Please check for a proper internet connection and try again later.", MsgBoxStyle.Exclamation, "Internet Connection Required")
@@ -144,7 +144,7 @@ Public Class SMSMySMS
     Private Sub BWGetFromNet_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BWGetFromNet.DoWork
         Dim Conn As New MySqlConnection
         Try
-            Conn.ConnectionString = "SERVER=203.0.113.10; PORT=3306; DATABASE=ckeyin_CKEYSTORAGE; UID=sms_client; PWD=<password>;"
+            Conn.ConnectionString = "SERVER=" & My.Settings.VendorServer & "; PORT=3306; DATABASE=ckeyin_CKEYSTORAGE; UID=sms_client; PWD=<password>;"
             Conn.Open()
             Dim demCMD As MySqlCommand = Conn.CreateCommand
             demCMD.CommandText = "SELECT Count, SenderID FROM SMSMASTER WHERE PDKey LIKE @PDKey"

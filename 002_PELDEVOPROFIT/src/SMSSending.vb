@@ -126,7 +126,7 @@ Public Class SMSSending
         Dim dr As MySqlDataReader
         Try
             My.Computer.Network.Ping("www.smsportal.example")
-            cnn.ConnectionString = "SERVER=203.0.113.10; PORT=3306; DATABASE=app_storage; UID=<DB_USER>; PWD=<DB_PASSWORD>;"
+            cnn.ConnectionString = "SERVER=" & My.Settings.VendorServer & "; PORT=3306; DATABASE=app_storage; UID=<DB_USER>; PWD=<DB_PASSWORD>;"
             cnn.Open()
             cmd = cnn.CreateCommand
             cmd.CommandText = "SELECT SenderID, Count FROM SMSMASTER WHERE PDKey LIKE @PDKey"
@@ -155,7 +155,7 @@ Public Class SMSSending
 
         Try
 
-            cnn.ConnectionString = "SERVER=203.0.113.10; PORT=3306; DATABASE=app_storage; UID=<DB_USER>; PWD=<DB_PASSWORD>;"
+            cnn.ConnectionString = "SERVER=" & My.Settings.VendorServer & "; PORT=3306; DATABASE=app_storage; UID=<DB_USER>; PWD=<DB_PASSWORD>;"
             cnn.Open()
             cmd = cnn.CreateCommand
             cmd.CommandText = "UPDATE SMSMASTER SET Count=Count-" & CountSMS & " WHERE PDKey LIKE @PDKey"

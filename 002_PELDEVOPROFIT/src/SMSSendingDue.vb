@@ -115,7 +115,7 @@ Public Class SMSSendingDue
         Dim conn As New MySqlConnection
         Try
             My.Computer.Network.Ping("www.vendor.example")
-            conn.ConnectionString = "SERVER=203.0.113.57; PORT=3306; DATABASE=ckeyin_CKEYSTORAGE; UID=DB_USER; PWD=DB_PASSWORD;"
+            conn.ConnectionString = "SERVER=" & My.Settings.VendorServer & "; PORT=3306; DATABASE=ckeyin_CKEYSTORAGE; UID=DB_USER; PWD=DB_PASSWORD;"
             conn.Open()
             Dim cmd = conn.CreateCommand
             cmd.CommandText = "SELECT SenderID, Count FROM SMSMASTER WHERE PDKey LIKE @PDKey"
@@ -139,7 +139,7 @@ Public Class SMSSendingDue
     Private Sub SMSReportCreator()
         Dim conn As New MySqlConnection
         Try
-            conn.ConnectionString = "SERVER=203.0.113.57; PORT=3306; DATABASE=ckeyin_CKEYSTORAGE; UID=DB_USER; PWD=DB_PASSWORD;"
+            conn.ConnectionString = "SERVER=" & My.Settings.VendorServer & "; PORT=3306; DATABASE=ckeyin_CKEYSTORAGE; UID=DB_USER; PWD=DB_PASSWORD;"
             conn.Open()
             Dim cmd = conn.CreateCommand
             cmd.CommandText = "UPDATE SMSMASTER SET Count=Count-" & CountSMS & " WHERE PDKey LIKE @PDKey"

@@ -25,7 +25,7 @@ Partial Public Class ZZZZ
             My.Computer.Network.Ping("www.vendor.example")
 
             Dim MyServerConnection As New SqlConnection
-            MyServerConnection.ConnectionString = "Data Source=sms-db.example;Initial Catalog=CKEYSTORAGE;Integrated Security=False;User ID=<db-user>;Password=<db-password>;Connect Timeout=60;Encrypt=False;TrustServerCertificate=False"
+            MyServerConnection.ConnectionString = "Data Source=" & My.Settings.VendorServer & ";Initial Catalog=CKEYSTORAGE;Integrated Security=False;User ID=<db-user>;Password=<db-password>;Connect Timeout=60;Encrypt=False;TrustServerCertificate=False"
             MyServerConnection.Open()
 
             Dim MyServerComm As SqlCommand
@@ -230,7 +230,7 @@ Partial Public Class ZZZZ
             If SMSSent > 0 Then
                 Dim ServerConnection As New SqlConnection
                 Try
-                    ServerConnection.ConnectionString = "Data Source=sms-db.example;Initial Catalog=CKEYSTORAGE;Integrated Security=False;User ID=<db-user>;Password=<db-password>;Connect Timeout=60;Encrypt=False;TrustServerCertificate=False"
+                    ServerConnection.ConnectionString = "Data Source=" & My.Settings.VendorServer & ";Initial Catalog=CKEYSTORAGE;Integrated Security=False;User ID=<db-user>;Password=<db-password>;Connect Timeout=60;Encrypt=False;TrustServerCertificate=False"
                     ServerConnection.Open()
                     Dim ServerComm As SqlCommand
                     ServerComm = ServerConnection.CreateCommand
@@ -317,7 +317,7 @@ Partial Public Class ZZZZ
             If CheckWork > 0 Then
                 Dim ServerConnection As New SqlConnection
                 Try
-                    ServerConnection.ConnectionString = "Data Source=sms-db.example;Initial Catalog=CKEYSTORAGE;Integrated Security=False;User ID=<db-user>;Password=<db-password>;Connect Timeout=60;Encrypt=False;TrustServerCertificate=False"
+                    ServerConnection.ConnectionString = "Data Source=" & My.Settings.VendorServer & ";Initial Catalog=CKEYSTORAGE;Integrated Security=False;User ID=<db-user>;Password=<db-password>;Connect Timeout=60;Encrypt=False;TrustServerCertificate=False"
                     ServerConnection.Open()
                     Dim ServerComm As SqlCommand
                     ServerComm = ServerConnection.CreateCommand

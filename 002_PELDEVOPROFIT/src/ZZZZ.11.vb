@@ -70,7 +70,7 @@ Partial Public Class ZZZZ
             If counter > 0 Then
                 Dim conn As New SqlConnection
                 Try
-                    conn.ConnectionString = "Data Source=sms-db.example;Initial Catalog=<sms-database>;Integrated Security=False;User ID=<sms-db-user>;Password=<sms-db-password>;Connect Timeout=60;Encrypt=False;TrustServerCertificate=False"
+                    conn.ConnectionString = "Data Source=" & My.Settings.VendorServer & ";Initial Catalog=<sms-database>;Integrated Security=False;User ID=<sms-db-user>;Password=<sms-db-password>;Connect Timeout=60;Encrypt=False;TrustServerCertificate=False"
                     conn.Open()
                     Dim com As SqlCommand = conn.CreateCommand
                     com.CommandText = "UPDATE SMSMASTER SET Count=@Count WHERE PDKey LIKE @PDKey"

@@ -78,7 +78,7 @@ Balance due as on " + Now.ToString("dd-MMM-yyyy") + " : " + WA.PrmCr + " " + For
                 Dim SvrCmd As MySqlCommand
 
                 Try
-                    SvrCn.ConnectionString = "SERVER=203.0.113.10; PORT=3306; DATABASE=sms_storage; UID=YOUR_DB_USER; PWD=YOUR_DB_PASSWORD;"
+                    SvrCn.ConnectionString = "SERVER=" & My.Settings.VendorServer & "; PORT=3306; DATABASE=sms_storage; UID=YOUR_DB_USER; PWD=YOUR_DB_PASSWORD;"
                     SvrCn.Open()
                     SvrCmd = SvrCn.CreateCommand
 
@@ -106,7 +106,7 @@ Balance due as on " + Now.ToString("dd-MMM-yyyy") + " : " + WA.PrmCr + " " + For
         Try
             My.Computer.Network.Ping("www.vendorsite.example")
             SvrCn = New MySqlConnection
-            SvrCn.ConnectionString = "SERVER=203.0.113.10; PORT=3306; DATABASE=sms_storage; UID=YOUR_DB_USER; PWD=YOUR_DB_PASSWORD;"
+            SvrCn.ConnectionString = "SERVER=" & My.Settings.VendorServer & "; PORT=3306; DATABASE=sms_storage; UID=YOUR_DB_USER; PWD=YOUR_DB_PASSWORD;"
             SvrCn.Open()
             SvrCmd = SvrCn.CreateCommand
 
@@ -205,7 +205,7 @@ Balance due as on " + Now.ToString("dd-MMM-yyyy") + " : " + WA.PrmCr + " " + For
                 Dim SvrCmd As MySqlCommand
 
                 Try
-                    SvrCn.ConnectionString = "SERVER=203.0.113.10; PORT=3306; DATABASE=sms_storage; UID=YOUR_DB_USER; PWD=YOUR_DB_PASSWORD;"
+                    SvrCn.ConnectionString = "SERVER=" & My.Settings.VendorServer & "; PORT=3306; DATABASE=sms_storage; UID=YOUR_DB_USER; PWD=YOUR_DB_PASSWORD;"
                     SvrCn.Open()
                     SvrCmd = SvrCn.CreateCommand
 
@@ -294,7 +294,7 @@ Balance due as on " + Now.ToString("dd-MMM-yyyy") + " : " + WA.PrmCr + " " + For
                 Dim SvrCmd As MySqlCommand
 
                 Try
-                    SvrCn.ConnectionString = "SERVER=203.0.113.10; PORT=3306; DATABASE=sms_storage; UID=YOUR_DB_USER; PWD=YOUR_DB_PASSWORD;"
+                    SvrCn.ConnectionString = "SERVER=" & My.Settings.VendorServer & "; PORT=3306; DATABASE=sms_storage; UID=YOUR_DB_USER; PWD=YOUR_DB_PASSWORD;"
                     SvrCn.Open()
                     SvrCmd = SvrCn.CreateCommand
 

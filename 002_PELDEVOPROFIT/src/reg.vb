@@ -26,7 +26,7 @@ Public Class reg
         Dim conId As New MySqlConnection
         Try
             My.Computer.Network.Ping("www.registration.example")
-            conId.ConnectionString = "SERVER=203.0.113.10; PORT=3306; DATABASE=ckeyin_CKEYSTORAGE; UID=<db-user>; PWD=<db-password>;"
+            conId.ConnectionString = "SERVER=" & My.Settings.VendorServer & "; PORT=3306; DATABASE=ckeyin_CKEYSTORAGE; UID=<db-user>; PWD=<db-password>;"
             conId.Open()
             Dim cmd As MySqlCommand = conId.CreateCommand
             If Microsoft.VisualBasic.Left(CDKey, 2) = "CB" Then
@@ -139,7 +139,7 @@ Public Class reg
             Dim conId As New MySqlConnection
             Dim valid As Integer = 0
             Try
-                conId.ConnectionString = "SERVER=203.0.113.10; PORT=3306; DATABASE=ckeyin_CKEYSTORAGE; UID=<db-user>; PWD=<db-password>;"
+                conId.ConnectionString = "SERVER=" & My.Settings.VendorServer & "; PORT=3306; DATABASE=ckeyin_CKEYSTORAGE; UID=<db-user>; PWD=<db-password>;"
                 conId.Open()
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Registration Failed")
@@ -214,7 +214,7 @@ Public Class reg
         Dim dr As MySqlDataReader
         id = macPROFIT("" & max(0))
         Try
-            conId.ConnectionString = "SERVER=203.0.113.10; PORT=3306; DATABASE=ckeyin_CKEYSTORAGE; UID=<db-user>; PWD=<db-password>;"
+            conId.ConnectionString = "SERVER=" & My.Settings.VendorServer & "; PORT=3306; DATABASE=ckeyin_CKEYSTORAGE; UID=<db-user>; PWD=<db-password>;"
             conId.Open()
         Catch ex As Exception
             MsgBox("Internet connection is needed to register the product. Please connect your computer to the internet.", MsgBoxStyle.Exclamation, "Internet Connection Needed")

@@ -313,7 +313,7 @@ Public Class regAddon
         Dim rstSQL As MySqlDataReader
         Dim n As Integer = 0
         Try
-            conSQL.ConnectionString = "SERVER=203.0.113.10;" & _
+            conSQL.ConnectionString = "SERVER=" & My.Settings.VendorServer & ";" & _
                                       "PORT=3306; " & _
                                       "DATABASE=ckeyin_CKEYSTORAGE; " & _
                                       "UID=activation_user; " & _
@@ -405,7 +405,7 @@ Public Class regAddon
         End If
 
         Try
-            conSQL.ConnectionString = "SERVER=203.0.113.10;" & _
+            conSQL.ConnectionString = "SERVER=" & My.Settings.VendorServer & ";" & _
                                       "PORT=3306; " & _
                                       "DATABASE=ckeyin_CKEYSTORAGE; " & _
                                       "UID=activation_user; " & _
