@@ -3,7 +3,10 @@
 -- The shape is the end of splash.vb's Updater chain (VERSION 18.12); columns are the ones the code's
 -- statements name, in the order of its INSERT INTO T VALUES(...) statements; types are SQL Server
 -- type names (the Updater's own where it gives one). Text columns compare without regard to case.
--- Dates are stored as 'yyyy-MM-dd HH:mm:ss'.
+-- Dates are stored as 'yyyy-MM-dd HH:mm:ss'. VARCHAR(MAX) is quoted because SQLite's type syntax
+-- takes numbers only; the column Limit is quoted because LIMIT is an SQLite keyword. The ON DELETE
+-- CASCADE keys act when the connection has PRAGMA foreign_keys=ON (the code deletes a checkup or a
+-- patient and expects everything that belongs to it to go too).
 
 -- ---------------------------------------------------------------- start, licence, users
 CREATE TABLE VERSION(
