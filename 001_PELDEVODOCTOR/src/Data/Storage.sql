@@ -439,6 +439,7 @@ INSERT INTO DEMO(DemoCount) VALUES(0);
 INSERT INTO FORMATSERVER(ServerName, DataLocation, AutoBackupLocation)
     VALUES('LocalHost', 'Data', 'Backup of PELDEVO DOCTOR');
 
+-- Defaults as the Updaters set them (DOCTOR's splash.vb; PROFIT's for the Expense screen's columns).
 INSERT INTO FORMAT(Currency, PrescType, DoctorType, Place,
                    SalesPOS, QtyDecimal, InputVATMethod, URDOption, TypeAndSearch, AutoAmount,
                    PaymentMode, DisplayPRateColumn, AutoRoundOff, VATBifur)
@@ -459,6 +460,7 @@ INSERT INTO FORMATCHECKUP(Obs1, Obs2, Dia1, Dia2, TrtData1, TrtData2, TrtData3, 
 INSERT INTO FORMATSMS(DocName, DocMail, DocPh, CompName, TransSMS, OwnerNumber, SendOwner, Signature)
     VALUES('The Doctor', '-', '-', 'Us', 0, '', 0, 'Have a nice day.');
 
+-- The frequency list the Updater's step 15.20 puts in.
 INSERT INTO EDITFREQUENCY(Frequency) VALUES('0-0-1'),('0-1-0'),('0-1-1'),('1-0-0'),('1-0-1'),('1-1-0'),('1-1-1'),('S.O.S');
 
 -- The one user of a new installation: Admin, password admin, every right.
