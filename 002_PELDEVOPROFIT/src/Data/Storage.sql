@@ -1,0 +1,879 @@
+-- PELDEVO PROFIT: the PROFITSTORAGE database (Data\Storage.mdf) and the new-company template
+-- (CreateCompany.bak), schema and first rows.
+-- Plain SQLite script, run by the build with the sqlite3 tool: sqlite3 Storage.mdf < Storage.sql
+-- The shape is the end of the UpDater chain in SplashScreen.vb (front.vb's Updater is the same chain
+-- from 14.75 on): VERSION 18.31. Tables and columns are the ones the code's statements name; tables
+-- and columns the chain drops are left out. Column order follows the code's INSERT INTO T VALUES(...)
+-- statements that name no columns; types are SQL Server type names, the updaters' own where they give
+-- one. Text columns compare without regard to case. Dates are stored as 'yyyy-MM-dd HH:mm:ss'.
+-- Foreign keys (ON DELETE CASCADE) are the chain's; SQLite applies them with PRAGMA foreign_keys=ON.
+
+-- ---------------------------------------------------------------- start, licence, users
+CREATE TABLE VERSION(
+    VersionCount VARCHAR(10) COLLATE NOCASE);
+-- reg.vb: INSERT INTO MASTER VALUES(@RegDate,@CDKey,@RKey,0). No statement names the fourth column.
+CREATE TABLE MASTER(
+    RegDate DATETIME,
+    CDKey VARCHAR(30) COLLATE NOCASE,
+    RKey VARCHAR(50) COLLATE NOCASE,
+    Status SMALLINT);
+CREATE TABLE DEMO(
+    DemoCount SMALLINT);
+CREATE TABLE COMPANY(
+    CompID INT,
+    CompName VARCHAR(30) COLLATE NOCASE,
+    Present BIT,
+    CONSTRAINT PK_COMPANY PRIMARY KEY(CompID));
+CREATE TABLE BILLUSER(
+    UserName VARCHAR(20) COLLATE NOCASE,
+    Type VARCHAR(15) COLLATE NOCASE,
+    Password VARCHAR(20) COLLATE NOCASE,
+    Clue VARCHAR(50) COLLATE NOCASE,
+    Billing BIT,
+    Editing BIT,
+    Accounts BIT,
+    Msg BIT,
+    OtherTrans BIT,
+    TransReport BIT,
+    Membership BIT,
+    ChangeDate BIT,
+    EstMaking BIT,
+    Purchase BIT,
+    ServiceIntake BIT,
+    CONSTRAINT PK_BILLUSER PRIMARY KEY(UserName));
+-- Local add-on keys (regAddon.vb, MDIMain.3.vb PCDLoader).
+CREATE TABLE SMSMASTER(
+    RegTime DATETIME,
+    PDKey VARCHAR(15) COLLATE NOCASE,
+    PCDKey VARCHAR(20) COLLATE NOCASE);
+CREATE TABLE BARCODEMASTER(
+    RegTime DATETIME,
+    PDKey VARCHAR(15) COLLATE NOCASE,
+    PCDKey VARCHAR(20) COLLATE NOCASE);
+CREATE TABLE MEMBERSHIPMASTER(
+    RegTime DATETIME,
+    PDKey VARCHAR(15) COLLATE NOCASE,
+    PCDKey VARCHAR(20) COLLATE NOCASE);
+
+-- ---------------------------------------------------------------- settings (one row each)
+-- BarCode is read by StockLoss.vb (SELECT * FROM FORMAT); no updater step adds or drops it.
+CREATE TABLE FORMAT(
+    Currency VARCHAR(5) COLLATE NOCASE,
+    BarCode VARCHAR(5) COLLATE NOCASE,
+    TIN VARCHAR(15) COLLATE NOCASE,
+    ACPeriod VARCHAR(5) COLLATE NOCASE,
+    InputVATMethod VARCHAR(10) COLLATE NOCASE,
+    OutputVATMethod VARCHAR(10) COLLATE NOCASE,
+    DefaultCustomer VARCHAR(30) COLLATE NOCASE,
+    AutoItemCode BIT,
+    Minimize VARCHAR(5) COLLATE NOCASE,
+    QtyDecimal SMALLINT,
+    AutoAmount BIT,
+    SpecTemplate VARCHAR(20) COLLATE NOCASE,
+    DisplayPRateColumn VARCHAR(5) COLLATE NOCASE,
+    PricingMode VARCHAR(10) COLLATE NOCASE,
+    PaymentMode VARCHAR(5) COLLATE NOCASE,
+    AutoSaveCustomer BIT,
+    EstHead VARCHAR(10) COLLATE NOCASE,
+    AutoQty BIT,
+    AutoBackup BIT,
+    ShowZeroStock BIT,
+    BillMode VARCHAR(10) COLLATE NOCASE,
+    SOHead VARCHAR(15) COLLATE NOCASE,
+    AutoNewInvoice BIT,
+    AutoRoundOff BIT,
+    PurchaseMode VARCHAR(10) COLLATE NOCASE,
+    StockAlert BIT,
+    VATBifur BIT,
+    QtyOnRate BIT,
+    CessOption BIT,
+    URDOption BIT,
+    DiscPercentOption BIT,
+    PRateDecimal SMALLINT,
+    BillType VARCHAR(15) COLLATE NOCASE,
+    SRateDecimal SMALLINT,
+    PurchasePOS VARCHAR(30) COLLATE NOCASE,
+    SalesPOS VARCHAR(30) COLLATE NOCASE,
+    TypeAndSearch BIT,
+    PrintSavedAmount BIT);
+CREATE TABLE FORMATPRINT(
+    H1 VARCHAR(100) COLLATE NOCASE,
+    H2 VARCHAR(100) COLLATE NOCASE,
+    H3 VARCHAR(100) COLLATE NOCASE,
+    H4 VARCHAR(100) COLLATE NOCASE,
+    H5 VARCHAR(150) COLLATE NOCASE,
+    BillSize VARCHAR(10) COLLATE NOCASE,
+    ReportSize VARCHAR(10) COLLATE NOCASE,
+    Attributes VARCHAR(20) COLLATE NOCASE,
+    PrintPreview VARCHAR(5) COLLATE NOCASE,
+    Footer TEXT COLLATE NOCASE,
+    HeaderInvoice SMALLINT,
+    HeaderReport SMALLINT,
+    ItemDescription VARCHAR(50) COLLATE NOCASE,
+    Note VARCHAR(150) COLLATE NOCASE,
+    Signature VARCHAR(20) COLLATE NOCASE,
+    EstFooter TEXT COLLATE NOCASE,
+    PrintAmountDue BIT,
+    SrvFooter TEXT COLLATE NOCASE);
+CREATE TABLE FORMATPREFIX(
+    InvPrefix VARCHAR(3) COLLATE NOCASE,
+    EstPrefix VARCHAR(3) COLLATE NOCASE,
+    SRPrefix VARCHAR(3) COLLATE NOCASE,
+    POPrefix VARCHAR(3) COLLATE NOCASE,
+    SOPrefix VARCHAR(3) COLLATE NOCASE,
+    ReceiptPrefix VARCHAR(3) COLLATE NOCASE,
+    PaymentPrefix VARCHAR(3) COLLATE NOCASE,
+    TfrOutPrefix VARCHAR(3) COLLATE NOCASE,
+    ServicePrefix VARCHAR(3) COLLATE NOCASE,
+    ProductionPrefix VARCHAR(3) COLLATE NOCASE);
+CREATE TABLE FORMATSERVER(
+    ServerName VARCHAR(20) COLLATE NOCASE,
+    AutoBackupLocation "VARCHAR(MAX)" COLLATE NOCASE);
+CREATE TABLE FORMATSMS(
+    CompName VARCHAR(20) COLLATE NOCASE,
+    TransSMS SMALLINT,
+    OwnerNumber VARCHAR(10) COLLATE NOCASE,
+    SendOwner SMALLINT,
+    Signature VARCHAR(40) COLLATE NOCASE);
+
+-- ---------------------------------------------------------------- parties, items, lists
+-- ZZZZ.6.vb's INSERT INTO CLIENTS VALUES(@Name,@Contact,@Address,@TIN) gives the first columns' order.
+CREATE TABLE CLIENTS(
+    Name VARCHAR(50) COLLATE NOCASE NOT NULL,
+    ContactNumber VARCHAR(13) COLLATE NOCASE,
+    Address VARCHAR(100) COLLATE NOCASE,
+    TIN VARCHAR(15) COLLATE NOCASE,
+    Area VARCHAR(30) COLLATE NOCASE,
+    PriceMode VARCHAR(7) COLLATE NOCASE,
+    CustomerGroup VARCHAR(20) COLLATE NOCASE,
+    Note VARCHAR(100) COLLATE NOCASE,
+    CONSTRAINT PK_CLIENTS PRIMARY KEY(Name));
+CREATE TABLE DISTRIBUTOR(
+    Name VARCHAR(50) COLLATE NOCASE NOT NULL,
+    TIN VARCHAR(15) COLLATE NOCASE,
+    ContactNumber VARCHAR(13) COLLATE NOCASE,
+    Address VARCHAR(100) COLLATE NOCASE,
+    Area VARCHAR(30) COLLATE NOCASE,
+    CONSTRAINT PK_DISTRIBUTOR PRIMARY KEY(Name));
+CREATE TABLE REFERENCE(
+    Name VARCHAR(50) COLLATE NOCASE,
+    Specialist VARCHAR(50) COLLATE NOCASE,
+    ContactNumber VARCHAR(13) COLLATE NOCASE,
+    Address VARCHAR(100) COLLATE NOCASE);
+CREATE TABLE FEES(
+    Name VARCHAR(50) COLLATE NOCASE,
+    Unit VARCHAR(15) COLLATE NOCASE,
+    Rate FLOAT,
+    VAT FLOAT,
+    HSN VARCHAR(8) COLLATE NOCASE);
+CREATE TABLE MEMBERS(
+    Name VARCHAR(30) COLLATE NOCASE,
+    CardNumber VARCHAR(20) COLLATE NOCASE NOT NULL,
+    Mobile VARCHAR(10) COLLATE NOCASE,
+    Gender VARCHAR(10) COLLATE NOCASE,
+    Email VARCHAR(50) COLLATE NOCASE,
+    TIN VARCHAR(15) COLLATE NOCASE,
+    PointRatio FLOAT,
+    DOB DATE,
+    DOA DATE,
+    Address VARCHAR(100) COLLATE NOCASE,
+    CONSTRAINT PK_MEMBERS PRIMARY KEY(CardNumber));
+CREATE TABLE CONTACTLIST(
+    Name VARCHAR(30) COLLATE NOCASE,
+    ContactNumber VARCHAR(13) COLLATE NOCASE,
+    ConGroup VARCHAR(20) COLLATE NOCASE,
+    CONSTRAINT PK_CONTACTLIST PRIMARY KEY(Name,ContactNumber,ConGroup));
+CREATE TABLE TEMPSMS(
+    Name VARCHAR(30) COLLATE NOCASE NOT NULL,
+    Type VARCHAR(5) COLLATE NOCASE,
+    Content VARCHAR(150) COLLATE NOCASE,
+    Pss VARCHAR(20) COLLATE NOCASE,
+    CONSTRAINT PK_TEMPSMS PRIMARY KEY(Name));
+CREATE TABLE ITEMS(
+    ItemCode VARCHAR(20) COLLATE NOCASE NOT NULL,
+    Name VARCHAR(50) COLLATE NOCASE,
+    ItemSpec VARCHAR(50) COLLATE NOCASE,
+    ItemGroup VARCHAR(10) COLLATE NOCASE,
+    HSN VARCHAR(8) COLLATE NOCASE,
+    Unit VARCHAR(15) COLLATE NOCASE,
+    VAT FLOAT,
+    Cess FLOAT,
+    PurchasePrice FLOAT,
+    SalesPrice FLOAT,
+    MRP FLOAT,
+    DiscountPercent FLOAT,
+    Stock FLOAT,
+    OStock FLOAT,
+    ORate FLOAT,
+    MOQ FLOAT,
+    Present BIT,
+    Batch VARCHAR(20) COLLATE NOCASE NOT NULL,
+    BarCode VARCHAR(20) COLLATE NOCASE,
+    WSPrice FLOAT,
+    GoodsType SMALLINT,
+    Note VARCHAR(50) COLLATE NOCASE,
+    CONSTRAINT PK_ITEMS PRIMARY KEY(ItemCode, Batch));
+CREATE TABLE INVDEF(
+    Name VARCHAR(50) COLLATE NOCASE,
+    HSN VARCHAR(8) COLLATE NOCASE,
+    PurchasePrice FLOAT,
+    SalesPrice FLOAT,
+    MRP FLOAT,
+    Unit VARCHAR(15) COLLATE NOCASE,
+    VAT FLOAT,
+    Cess FLOAT,
+    DiscountPercent FLOAT,
+    CONSTRAINT PK_INVDEF PRIMARY KEY(Name));
+CREATE TABLE INVDLT(
+    Name VARCHAR(50) COLLATE NOCASE,
+    CONSTRAINT PK_INVDLT PRIMARY KEY(Name));
+CREATE TABLE INVRENAME(
+    ItemCode VARCHAR(20) COLLATE NOCASE,
+    RenameTime DATETIME,
+    Name VARCHAR(50) COLLATE NOCASE,
+    ItemSpec VARCHAR(50) COLLATE NOCASE,
+    FromName VARCHAR(50) COLLATE NOCASE,
+    FromSpec VARCHAR(50) COLLATE NOCASE);
+CREATE TABLE UNITS(
+    ItemCode VARCHAR(20) COLLATE NOCASE,
+    Unit VARCHAR(15) COLLATE NOCASE,
+    UnitValue FLOAT,
+    PurchasePrice FLOAT,
+    SalesPrice FLOAT,
+    MRP FLOAT,
+    WSPrice FLOAT);
+-- Created at step 17.35 and superseded by ITEMS at step 18.18; the chain never drops it.
+CREATE TABLE INVENTORY(
+    ItemCode VARCHAR(20) COLLATE NOCASE,
+    Name VARCHAR(50) COLLATE NOCASE,
+    ItemSpec VARCHAR(50) COLLATE NOCASE,
+    ItemGroup VARCHAR(10) COLLATE NOCASE,
+    HSN VARCHAR(8) COLLATE NOCASE,
+    Unit VARCHAR(15) COLLATE NOCASE,
+    VAT FLOAT,
+    Cess FLOAT,
+    PurchasePrice FLOAT,
+    SalesPrice FLOAT,
+    MRP FLOAT,
+    DiscountPercent FLOAT,
+    Stock FLOAT,
+    OStock FLOAT,
+    ORate FLOAT,
+    MOQ FLOAT,
+    Present BIT,
+    CONSTRAINT PK_INVENTORY PRIMARY KEY(ItemCode));
+CREATE TABLE EDITTOPIC(
+    Topic VARCHAR(50) COLLATE NOCASE NOT NULL,
+    CONSTRAINT PK_EDITTOPIC PRIMARY KEY(Topic));
+CREATE TABLE EDITEXP(
+    Exp VARCHAR(50) COLLATE NOCASE NOT NULL,
+    CONSTRAINT PK_EDITEXP PRIMARY KEY(Exp));
+CREATE TABLE EDITSRVITEM(
+    Item VARCHAR(30) COLLATE NOCASE NOT NULL,
+    CONSTRAINT PK_EDITSRVITEM PRIMARY KEY(Item));
+CREATE TABLE EDITSRVCOMPLAINT(
+    Complaint VARCHAR(50) COLLATE NOCASE NOT NULL,
+    CONSTRAINT PK_EDITSRVCOMPLAINT PRIMARY KEY(Complaint));
+CREATE TABLE EDITPRODUCTIONSTATUS(
+    Status VARCHAR(50) COLLATE NOCASE NOT NULL,
+    CONSTRAINT PK_EDITPRODUCTIONSTATUS PRIMARY KEY(Status));
+
+-- ---------------------------------------------------------------- sales
+CREATE TABLE TAXINVOICE(
+    BillNumber VARCHAR(10) COLLATE NOCASE NOT NULL,
+    BillTime DATETIME,
+    Name VARCHAR(50) COLLATE NOCASE,
+    ContactNumber VARCHAR(13) COLLATE NOCASE,
+    Address VARCHAR(100) COLLATE NOCASE,
+    Reference VARCHAR(30) COLLATE NOCASE,
+    DiscountTotal FLOAT,
+    VAT FLOAT,
+    Discount FLOAT,
+    Total FLOAT,
+    Present BIT,
+    RoundOff FLOAT,
+    TIN VARCHAR(15) COLLATE NOCASE,
+    AmountPaid FLOAT,
+    BankPaid FLOAT,
+    Note VARCHAR(150) COLLATE NOCASE,
+    RefNumber VARCHAR(10) COLLATE NOCASE,
+    BankNote VARCHAR(50) COLLATE NOCASE,
+    Topic VARCHAR(50) COLLATE NOCASE,
+    CardNumber VARCHAR(20) COLLATE NOCASE,
+    Redeem FLOAT,
+    OpenFlag BIT,
+    Area VARCHAR(30) COLLATE NOCASE,
+    InterState BIT,
+    Prefix VARCHAR(3) COLLATE NOCASE,
+    POS VARCHAR(30) COLLATE NOCASE,
+    OrderNumber VARCHAR(10) COLLATE NOCASE,
+    CONSTRAINT PK_TAXINVOICE PRIMARY KEY(BillNumber));
+CREATE TABLE TAXINVOICEITEMS(
+    BillNumber VARCHAR(10) COLLATE NOCASE,
+    Category VARCHAR(50) COLLATE NOCASE,
+    Rate FLOAT,
+    Qty FLOAT,
+    Unit VARCHAR(15) COLLATE NOCASE,
+    VAT FLOAT,
+    Discount FLOAT,
+    Amount FLOAT,
+    UnitValue FLOAT,
+    VatPercent FLOAT,
+    ItemCode VARCHAR(20) COLLATE NOCASE,
+    ItemSpec VARCHAR(110) COLLATE NOCASE,
+    ProductAmount FLOAT,
+    PStatus VARCHAR(6) COLLATE NOCASE,
+    MRP FLOAT,
+    HSN VARCHAR(8) COLLATE NOCASE,
+    CessPercent FLOAT,
+    Cess FLOAT,
+    DiscountPercent FLOAT,
+    Batch VARCHAR(20) COLLATE NOCASE,
+    CONSTRAINT FK_TAXINVOICEITEMS_TAXINVOICE FOREIGN KEY(BillNumber) REFERENCES TAXINVOICE(BillNumber) ON DELETE CASCADE);
+CREATE TABLE TAXINVOICESHIP(
+    BillNumber VARCHAR(10) COLLATE NOCASE,
+    Name VARCHAR(50) COLLATE NOCASE,
+    Contact VARCHAR(13) COLLATE NOCASE,
+    TIN VARCHAR(15) COLLATE NOCASE,
+    Vehicle VARCHAR(15) COLLATE NOCASE,
+    Route SMALLINT,
+    Address VARCHAR(100) COLLATE NOCASE,
+    Area VARCHAR(30) COLLATE NOCASE,
+    CONSTRAINT FK_TAXINVOICESHIP_TAXINVOICE FOREIGN KEY(BillNumber) REFERENCES TAXINVOICE(BillNumber) ON DELETE CASCADE);
+-- Older item tables the chain alters (step 14.42) and never drops; only the columns the code names.
+CREATE TABLE TAXINVOICEOTHERITEMS(
+    BillNumber VARCHAR(10) COLLATE NOCASE,
+    Category VARCHAR(50) COLLATE NOCASE,
+    Qty FLOAT,
+    Unit VARCHAR(15) COLLATE NOCASE,
+    UnitValue FLOAT,
+    ItemCode VARCHAR(20) COLLATE NOCASE,
+    ItemSpec VARCHAR(30) COLLATE NOCASE);
+CREATE TABLE RETURNSALES(
+    ReturnSalesNumber VARCHAR(10) COLLATE NOCASE NOT NULL,
+    BillTime DATETIME,
+    Name VARCHAR(50) COLLATE NOCASE,
+    ContactNumber VARCHAR(13) COLLATE NOCASE,
+    Address VARCHAR(100) COLLATE NOCASE,
+    DiscountTotal FLOAT,
+    VAT FLOAT,
+    Discount FLOAT,
+    Total FLOAT,
+    Present BIT,
+    RoundOff FLOAT,
+    TIN VARCHAR(15) COLLATE NOCASE,
+    AmountPaid FLOAT,
+    BankPaid FLOAT,
+    BankNote VARCHAR(50) COLLATE NOCASE,
+    Topic VARCHAR(50) COLLATE NOCASE,
+    CardNumber VARCHAR(20) COLLATE NOCASE,
+    Redeem FLOAT,
+    OpenFlag BIT,
+    Area VARCHAR(30) COLLATE NOCASE,
+    RefNumber VARCHAR(20) COLLATE NOCASE,
+    InterState BIT,
+    Prefix VARCHAR(3) COLLATE NOCASE,
+    POS VARCHAR(30) COLLATE NOCASE,
+    InvoiceNumber VARCHAR(10) COLLATE NOCASE,
+    BillNumber VARCHAR(10) COLLATE NOCASE,
+    CONSTRAINT PK_RETURNSALES PRIMARY KEY(ReturnSalesNumber));
+CREATE TABLE RETURNSALESITEMS(
+    ReturnSalesNumber VARCHAR(10) COLLATE NOCASE,
+    Category VARCHAR(50) COLLATE NOCASE,
+    Rate FLOAT,
+    Qty FLOAT,
+    Unit VARCHAR(15) COLLATE NOCASE,
+    VAT FLOAT,
+    Discount FLOAT,
+    Amount FLOAT,
+    UnitValue FLOAT,
+    VatPercent FLOAT,
+    ItemCode VARCHAR(20) COLLATE NOCASE,
+    ItemSpec VARCHAR(110) COLLATE NOCASE,
+    ProductAmount FLOAT,
+    PStatus VARCHAR(6) COLLATE NOCASE,
+    MRP FLOAT,
+    HSN VARCHAR(8) COLLATE NOCASE,
+    CessPercent FLOAT,
+    Cess FLOAT,
+    DiscountPercent FLOAT,
+    Batch VARCHAR(20) COLLATE NOCASE,
+    CONSTRAINT FK_RETURNSALESITEMS_RETURNSALES FOREIGN KEY(ReturnSalesNumber) REFERENCES RETURNSALES(ReturnSalesNumber) ON DELETE CASCADE);
+CREATE TABLE RETURNSALESOTHERITEMS(
+    ItemCode VARCHAR(20) COLLATE NOCASE,
+    ItemSpec VARCHAR(30) COLLATE NOCASE);
+CREATE TABLE ESTIMATE(
+    EstNumber VARCHAR(10) COLLATE NOCASE,
+    BillTime DATETIME,
+    Name VARCHAR(50) COLLATE NOCASE,
+    TIN VARCHAR(15) COLLATE NOCASE,
+    ContactNumber VARCHAR(13) COLLATE NOCASE,
+    Address VARCHAR(100) COLLATE NOCASE,
+    DiscountTotal FLOAT,
+    VAT FLOAT,
+    Discount FLOAT,
+    Total FLOAT,
+    Present BIT,
+    RoundOff FLOAT,
+    Reference VARCHAR(30) COLLATE NOCASE,
+    OpenFlag BIT,
+    Area VARCHAR(30) COLLATE NOCASE,
+    InterState BIT,
+    Prefix VARCHAR(3) COLLATE NOCASE,
+    POS VARCHAR(30) COLLATE NOCASE,
+    CONSTRAINT PK_ESTIMATE PRIMARY KEY(EstNumber));
+CREATE TABLE ESTIMATEITEMS(
+    EstNumber VARCHAR(10) COLLATE NOCASE,
+    Category VARCHAR(50) COLLATE NOCASE,
+    Rate FLOAT,
+    Qty FLOAT,
+    Unit VARCHAR(15) COLLATE NOCASE,
+    VAT FLOAT,
+    Discount FLOAT,
+    Amount FLOAT,
+    UnitValue FLOAT,
+    VATPercent FLOAT,
+    ItemCode VARCHAR(20) COLLATE NOCASE,
+    ItemSpec VARCHAR(110) COLLATE NOCASE,
+    ProductAmount FLOAT,
+    PStatus VARCHAR(6) COLLATE NOCASE,
+    MRP FLOAT,
+    HSN VARCHAR(8) COLLATE NOCASE,
+    CessPercent FLOAT,
+    Cess FLOAT,
+    DiscountPercent FLOAT,
+    Batch VARCHAR(20) COLLATE NOCASE,
+    CONSTRAINT FK_ESTIMATEITEMS_ESTIMATE FOREIGN KEY (EstNumber) REFERENCES ESTIMATE(EstNumber) ON DELETE CASCADE);
+CREATE TABLE SALESORDER(
+    SONumber VARCHAR(10) COLLATE NOCASE,
+    BillTime DATETIME,
+    Name VARCHAR(50) COLLATE NOCASE,
+    TIN VARCHAR(15) COLLATE NOCASE,
+    ContactNumber VARCHAR(13) COLLATE NOCASE,
+    Address VARCHAR(100) COLLATE NOCASE,
+    DiscountTotal FLOAT,
+    VAT FLOAT,
+    Discount FLOAT,
+    Total FLOAT,
+    Present BIT,
+    RoundOff FLOAT,
+    Reference VARCHAR(30) COLLATE NOCASE,
+    OpenFlag BIT,
+    Area VARCHAR(30) COLLATE NOCASE,
+    InterState BIT,
+    Prefix VARCHAR(3) COLLATE NOCASE,
+    POS VARCHAR(30) COLLATE NOCASE,
+    CONSTRAINT PK_SALESORDER PRIMARY KEY(SONumber));
+CREATE TABLE SALESORDERITEMS(
+    SONumber VARCHAR(10) COLLATE NOCASE,
+    Category VARCHAR(50) COLLATE NOCASE,
+    Rate FLOAT,
+    Qty FLOAT,
+    Unit VARCHAR(15) COLLATE NOCASE,
+    VAT FLOAT,
+    Discount FLOAT,
+    Amount FLOAT,
+    UnitValue FLOAT,
+    VATPercent FLOAT,
+    ItemCode VARCHAR(20) COLLATE NOCASE,
+    ItemSpec VARCHAR(110) COLLATE NOCASE,
+    ProductAmount FLOAT,
+    PStatus VARCHAR(6) COLLATE NOCASE,
+    MRP FLOAT,
+    HSN VARCHAR(8) COLLATE NOCASE,
+    CessPercent FLOAT,
+    Cess FLOAT,
+    DiscountPercent FLOAT,
+    Batch VARCHAR(20) COLLATE NOCASE,
+    CONSTRAINT FK_SALESORDERITEMS_SALESORDER FOREIGN KEY (SONumber) REFERENCES SALESORDER(SONumber) ON DELETE CASCADE);
+CREATE TABLE SERVICE(
+    ServiceNumber VARCHAR(10) COLLATE NOCASE,
+    BillTime DATETIME,
+    Name VARCHAR(50) COLLATE NOCASE,
+    TIN VARCHAR(15) COLLATE NOCASE,
+    ContactNumber VARCHAR(13) COLLATE NOCASE,
+    Address VARCHAR(100) COLLATE NOCASE,
+    Area VARCHAR(30) COLLATE NOCASE,
+    ItemName VARCHAR(50) COLLATE NOCASE,
+    Complaint VARCHAR(50) COLLATE NOCASE,
+    Status VARCHAR(20) COLLATE NOCASE,
+    CompDate DATETIME,
+    Present BIT,
+    OpenFlag BIT,
+    Note VARCHAR(100) COLLATE NOCASE,
+    SerialNumber VARCHAR(20) COLLATE NOCASE,
+    Prefix VARCHAR(3) COLLATE NOCASE,
+    CONSTRAINT PK_SERVICE PRIMARY KEY(ServiceNumber));
+CREATE TABLE SERVICEITEMS(
+    ServiceNumber VARCHAR(10) COLLATE NOCASE,
+    ItemName VARCHAR(50) COLLATE NOCASE,
+    CONSTRAINT FK_SERVICE_SERVICEITEMS FOREIGN KEY(ServiceNumber) REFERENCES SERVICE(ServiceNumber) ON DELETE CASCADE);
+
+-- ---------------------------------------------------------------- purchases
+CREATE TABLE PURCHASE(
+    PurchaseNumber VARCHAR(10) COLLATE NOCASE NOT NULL,
+    BillNumber VARCHAR(20) COLLATE NOCASE,
+    BillTime DATETIME,
+    Name VARCHAR(50) COLLATE NOCASE,
+    TIN VARCHAR(15) COLLATE NOCASE,
+    ContactNumber VARCHAR(13) COLLATE NOCASE,
+    Address VARCHAR(100) COLLATE NOCASE,
+    DiscountTotal FLOAT,
+    VAT FLOAT,
+    Discount FLOAT,
+    Total FLOAT,
+    Present BIT,
+    RoundOff FLOAT,
+    AmountPaid FLOAT,
+    BankPaid FLOAT,
+    BankNote VARCHAR(50) COLLATE NOCASE,
+    Topic VARCHAR(50) COLLATE NOCASE,
+    OpenFlag BIT,
+    Area VARCHAR(30) COLLATE NOCASE,
+    InterState BIT,
+    URD BIT,
+    POS VARCHAR(30) COLLATE NOCASE,
+    ResaleValue FLOAT,
+    RefNum VARCHAR(10) COLLATE NOCASE,
+    CONSTRAINT PK_PURCHASE PRIMARY KEY(PurchaseNumber));
+CREATE TABLE PURCHASEITEMS(
+    PurchaseNumber VARCHAR(10) COLLATE NOCASE,
+    Category VARCHAR(50) COLLATE NOCASE,
+    Rate FLOAT,
+    Qty FLOAT,
+    Unit VARCHAR(15) COLLATE NOCASE,
+    VAT FLOAT,
+    Discount FLOAT,
+    Amount FLOAT,
+    UnitValue FLOAT,
+    VatPercent FLOAT,
+    ItemCode VARCHAR(20) COLLATE NOCASE,
+    ItemSpec VARCHAR(110) COLLATE NOCASE,
+    PStatus VARCHAR(6) COLLATE NOCASE,
+    MRP FLOAT,
+    SRate FLOAT,
+    HSN VARCHAR(8) COLLATE NOCASE,
+    CessPercent FLOAT,
+    Cess FLOAT,
+    DiscountPercent FLOAT,
+    Batch VARCHAR(20) COLLATE NOCASE,
+    ItemGroup VARCHAR(10) COLLATE NOCASE,
+    CONSTRAINT FK_PURCHASEITEMS_PURCHASE FOREIGN KEY(PurchaseNumber) REFERENCES PURCHASE(PurchaseNumber) ON DELETE CASCADE);
+CREATE TABLE PURCHASEOTHERITEMS(
+    ItemCode VARCHAR(20) COLLATE NOCASE,
+    ItemSpec VARCHAR(30) COLLATE NOCASE);
+CREATE TABLE RETURNPURCHASE(
+    ReturnPurchaseNumber VARCHAR(10) COLLATE NOCASE NOT NULL,
+    BillTime DATETIME,
+    Name VARCHAR(50) COLLATE NOCASE,
+    TIN VARCHAR(15) COLLATE NOCASE,
+    ContactNumber VARCHAR(13) COLLATE NOCASE,
+    Address VARCHAR(100) COLLATE NOCASE,
+    DiscountTotal FLOAT,
+    VAT FLOAT,
+    Discount FLOAT,
+    Total FLOAT,
+    Present BIT,
+    RoundOff FLOAT,
+    AmountPaid FLOAT,
+    BankPaid FLOAT,
+    BankNote VARCHAR(50) COLLATE NOCASE,
+    Topic VARCHAR(50) COLLATE NOCASE,
+    OpenFlag BIT,
+    Area VARCHAR(30) COLLATE NOCASE,
+    RefNumber VARCHAR(20) COLLATE NOCASE,
+    InterState BIT,
+    URD BIT,
+    POS VARCHAR(30) COLLATE NOCASE,
+    CONSTRAINT PK_RETURNPURCHASE PRIMARY KEY(ReturnPurchaseNumber));
+CREATE TABLE RETURNPURCHASEITEMS(
+    ReturnPurchaseNumber VARCHAR(10) COLLATE NOCASE,
+    Category VARCHAR(50) COLLATE NOCASE,
+    Rate FLOAT,
+    Qty FLOAT,
+    Unit VARCHAR(15) COLLATE NOCASE,
+    VAT FLOAT,
+    Discount FLOAT,
+    Amount FLOAT,
+    UnitValue FLOAT,
+    VatPercent FLOAT,
+    ItemCode VARCHAR(20) COLLATE NOCASE,
+    ItemSpec VARCHAR(110) COLLATE NOCASE,
+    PStatus VARCHAR(6) COLLATE NOCASE,
+    HSN VARCHAR(8) COLLATE NOCASE,
+    CessPercent FLOAT,
+    Cess FLOAT,
+    DiscountPercent FLOAT,
+    Batch VARCHAR(20) COLLATE NOCASE,
+    CONSTRAINT FK_RETURNPURCHASEITEMS_RETURNPURCHASE FOREIGN KEY(ReturnPurchaseNumber) REFERENCES RETURNPURCHASE(ReturnPurchaseNumber) ON DELETE CASCADE);
+CREATE TABLE RETURNPURCHASEOTHERITEMS(
+    ItemCode VARCHAR(20) COLLATE NOCASE,
+    ItemSpec VARCHAR(30) COLLATE NOCASE);
+CREATE TABLE PURCHASEORDER(
+    PONumber VARCHAR(10) COLLATE NOCASE,
+    BillTime DATETIME,
+    Name VARCHAR(50) COLLATE NOCASE,
+    TIN VARCHAR(15) COLLATE NOCASE,
+    ContactNumber VARCHAR(13) COLLATE NOCASE,
+    Address VARCHAR(100) COLLATE NOCASE,
+    DiscountTotal FLOAT,
+    VAT FLOAT,
+    Discount FLOAT,
+    Total FLOAT,
+    Present BIT,
+    RoundOff FLOAT,
+    OpenFlag BIT,
+    Area VARCHAR(30) COLLATE NOCASE,
+    InterState BIT,
+    URD BIT,
+    Prefix VARCHAR(3) COLLATE NOCASE,
+    POS VARCHAR(30) COLLATE NOCASE,
+    CONSTRAINT PK_PURCHASEORDER PRIMARY KEY(PONumber));
+CREATE TABLE PURCHASEORDERITEMS(
+    PONumber VARCHAR(10) COLLATE NOCASE,
+    Category VARCHAR(50) COLLATE NOCASE,
+    Rate FLOAT,
+    Qty FLOAT,
+    Unit VARCHAR(15) COLLATE NOCASE,
+    VAT FLOAT,
+    Discount FLOAT,
+    Amount FLOAT,
+    UnitValue FLOAT,
+    VATPercent FLOAT,
+    ItemCode VARCHAR(20) COLLATE NOCASE,
+    ItemSpec VARCHAR(110) COLLATE NOCASE,
+    PStatus VARCHAR(6) COLLATE NOCASE,
+    MRP FLOAT,
+    SRate FLOAT,
+    HSN VARCHAR(8) COLLATE NOCASE,
+    CessPercent FLOAT,
+    Cess FLOAT,
+    DiscountPercent FLOAT,
+    Batch VARCHAR(20) COLLATE NOCASE,
+    CONSTRAINT FK_PURCHASEORDERITEMS_PURCHASEORDER FOREIGN KEY (PONumber) REFERENCES PURCHASEORDER(PONumber) ON DELETE CASCADE);
+
+-- ---------------------------------------------------------------- stock
+CREATE TABLE STOCKLOSS(
+    LossDate DATE,
+    Category VARCHAR(50) COLLATE NOCASE,
+    Reason VARCHAR(50) COLLATE NOCASE,
+    Quantity FLOAT,
+    Unit VARCHAR(15) COLLATE NOCASE,
+    Amount FLOAT,
+    UnitValue FLOAT,
+    ID INT,
+    ItemCode VARCHAR(20) COLLATE NOCASE,
+    ItemSpec VARCHAR(50) COLLATE NOCASE,
+    Batch VARCHAR(20) COLLATE NOCASE);
+CREATE TABLE STOCKADJUST(
+    AdjustDate DATE,
+    Category VARCHAR(50) COLLATE NOCASE,
+    AddDeduct VARCHAR(10) COLLATE NOCASE,
+    Quantity FLOAT,
+    Unit VARCHAR(15) COLLATE NOCASE,
+    UnitValue FLOAT,
+    ID INT,
+    ItemCode VARCHAR(20) COLLATE NOCASE,
+    ItemSpec VARCHAR(50) COLLATE NOCASE,
+    Note VARCHAR(50) COLLATE NOCASE,
+    Batch VARCHAR(20) COLLATE NOCASE,
+    CONSTRAINT PK_STOCKADJUST PRIMARY KEY(AdjustDate, ID));
+CREATE TABLE TRANSFEROUT(
+    TfrNumber VARCHAR(10) COLLATE NOCASE,
+    BillTime DATETIME,
+    Name VARCHAR(50) COLLATE NOCASE,
+    ContactNumber VARCHAR(13) COLLATE NOCASE,
+    Address VARCHAR(100) COLLATE NOCASE,
+    Area VARCHAR(30) COLLATE NOCASE,
+    PreFix VARCHAR(3) COLLATE NOCASE,
+    Present BIT,
+    OpenFlag BIT,
+    CONSTRAINT PK_TRANSFEROUT PRIMARY KEY(TfrNumber));
+CREATE TABLE TRANSFEROUTITEMS(
+    TfrNumber VARCHAR(10) COLLATE NOCASE,
+    ItemCode VARCHAR(20) COLLATE NOCASE,
+    Category VARCHAR(50) COLLATE NOCASE,
+    ItemSpec VARCHAR(110) COLLATE NOCASE,
+    HSN VARCHAR(8) COLLATE NOCASE,
+    Qty FLOAT,
+    Unit VARCHAR(15) COLLATE NOCASE,
+    Rate FLOAT,
+    MRP FLOAT,
+    VATPercent FLOAT,
+    CessPercent FLOAT,
+    UnitValue FLOAT,
+    SRate FLOAT,
+    Batch VARCHAR(20) COLLATE NOCASE,
+    CONSTRAINT FK_TRANSFEROUTITEMS_TRANSFEROUT FOREIGN KEY(TfrNumber) REFERENCES TRANSFEROUT(TfrNumber) ON DELETE CASCADE);
+CREATE TABLE TRANSFEROUTSHIP(
+    TfrNumber VARCHAR(10) COLLATE NOCASE,
+    Name VARCHAR(50) COLLATE NOCASE,
+    Contact VARCHAR(13) COLLATE NOCASE,
+    TIN VARCHAR(15) COLLATE NOCASE,
+    Vehicle VARCHAR(15) COLLATE NOCASE,
+    Route SMALLINT,
+    Address VARCHAR(100) COLLATE NOCASE,
+    Area VARCHAR(30) COLLATE NOCASE,
+    CONSTRAINT FK_TRANSFEROUTSHIP_TRANSFEROUT FOREIGN KEY(TfrNumber) REFERENCES TRANSFEROUT(TfrNumber) ON DELETE CASCADE);
+CREATE TABLE TRANSFERIN(
+    TfrNumber VARCHAR(10) COLLATE NOCASE,
+    BillTime DATETIME,
+    RefNumber VARCHAR(20) COLLATE NOCASE,
+    Name VARCHAR(50) COLLATE NOCASE,
+    ContactNumber VARCHAR(13) COLLATE NOCASE,
+    Address VARCHAR(100) COLLATE NOCASE,
+    Area VARCHAR(30) COLLATE NOCASE,
+    Present BIT,
+    OpenFlag BIT,
+    CONSTRAINT PK_TRANSFERIN PRIMARY KEY(TfrNumber));
+CREATE TABLE TRANSFERINITEMS(
+    TfrNumber VARCHAR(10) COLLATE NOCASE,
+    ItemCode VARCHAR(20) COLLATE NOCASE,
+    Category VARCHAR(50) COLLATE NOCASE,
+    ItemSpec VARCHAR(110) COLLATE NOCASE,
+    HSN VARCHAR(8) COLLATE NOCASE,
+    Qty FLOAT,
+    Unit VARCHAR(15) COLLATE NOCASE,
+    Rate FLOAT,
+    MRP FLOAT,
+    VATPercent FLOAT,
+    CessPercent FLOAT,
+    UnitValue FLOAT,
+    SRate FLOAT,
+    Batch VARCHAR(20) COLLATE NOCASE,
+    CONSTRAINT FK_TRANSFERINITEMS_TRANSFERIN FOREIGN KEY(TfrNumber) REFERENCES TRANSFERIN(TfrNumber) ON DELETE CASCADE);
+CREATE TABLE PRODUCTION(
+    ProNumber VARCHAR(10) COLLATE NOCASE,
+    BillTime DATETIME,
+    ItemCode VARCHAR(20) COLLATE NOCASE,
+    Name VARCHAR(50) COLLATE NOCASE,
+    ItemSpec VARCHAR(110) COLLATE NOCASE,
+    Batch VARCHAR(20) COLLATE NOCASE,
+    Qty FLOAT,
+    Unit VARCHAR(15) COLLATE NOCASE,
+    UnitValue FLOAT,
+    Prefix VARCHAR(3) COLLATE NOCASE,
+    Present BIT,
+    OpenFlag BIT,
+    ProductionStatus VARCHAR(50) COLLATE NOCASE,
+    Completion BIT,
+    CONSTRAINT PK_PRODUCTION PRIMARY KEY(ProNumber));
+CREATE TABLE PRODUCTIONITEMS(
+    ProNumber VARCHAR(10) COLLATE NOCASE,
+    ItemCode VARCHAR(20) COLLATE NOCASE,
+    Category VARCHAR(50) COLLATE NOCASE,
+    ItemSpec VARCHAR(110) COLLATE NOCASE,
+    HSN VARCHAR(8) COLLATE NOCASE,
+    Qty FLOAT,
+    Unit VARCHAR(15) COLLATE NOCASE,
+    UnitValue FLOAT,
+    Batch VARCHAR(20) COLLATE NOCASE,
+    CONSTRAINT FK_PRODUCTIONITEMS_PRODUCTION FOREIGN KEY(ProNumber) REFERENCES PRODUCTION(ProNumber) ON DELETE CASCADE);
+
+-- ---------------------------------------------------------------- accounts
+CREATE TABLE RECEIPT(
+    ClientName VARCHAR(50) COLLATE NOCASE NOT NULL,
+    ReceiptDate DATE,
+    Amount FLOAT,
+    Mode VARCHAR(5) COLLATE NOCASE,
+    BankNote VARCHAR(50) COLLATE NOCASE,
+    CrDr VARCHAR(10) COLLATE NOCASE,
+    EntryNumber VARCHAR(10) COLLATE NOCASE NOT NULL,
+    Prefix VARCHAR(3) COLLATE NOCASE,
+    BillNumber VARCHAR(10) COLLATE NOCASE,
+    CONSTRAINT PK_RECEIPT PRIMARY KEY(EntryNumber));
+CREATE TABLE PAYMENT(
+    DistributorName VARCHAR(50) COLLATE NOCASE NOT NULL,
+    PaymentDate DATE,
+    Amount FLOAT,
+    Mode VARCHAR(5) COLLATE NOCASE,
+    BankNote VARCHAR(50) COLLATE NOCASE,
+    CrDr VARCHAR(10) COLLATE NOCASE,
+    EntryNumber VARCHAR(10) COLLATE NOCASE NOT NULL,
+    Prefix VARCHAR(3) COLLATE NOCASE,
+    BillNumber VARCHAR(10) COLLATE NOCASE,
+    CONSTRAINT PK_PAYMENT PRIMARY KEY(EntryNumber));
+CREATE TABLE EXPENSE(
+    ExpNumber VARCHAR(10) COLLATE NOCASE NOT NULL,
+    BillTime DATE,
+    Name VARCHAR(50) COLLATE NOCASE,
+    ContactNumber VARCHAR(13) COLLATE NOCASE,
+    TIN VARCHAR(15) COLLATE NOCASE,
+    POS VARCHAR(30) COLLATE NOCASE,
+    Address VARCHAR(100) COLLATE NOCASE,
+    Area VARCHAR(30) COLLATE NOCASE,
+    RefNumber VARCHAR(20) COLLATE NOCASE,
+    DiscountTotal FLOAT,
+    VAT FLOAT,
+    RoundOff FLOAT,
+    Total FLOAT,
+    Present BIT,
+    OpenFlag BIT,
+    InterState BIT,
+    AmountPaid FLOAT,
+    BankPaid FLOAT,
+    BankNote VARCHAR(50) COLLATE NOCASE,
+    URD BIT,
+    CONSTRAINT PK_EXPENSE PRIMARY KEY(ExpNumber));
+CREATE TABLE EXPENSEITEMS(
+    ExpNumber VARCHAR(10) COLLATE NOCASE,
+    Category VARCHAR(50) COLLATE NOCASE,
+    ItemSpec VARCHAR(100) COLLATE NOCASE,
+    HSN VARCHAR(8) COLLATE NOCASE,
+    Qty FLOAT,
+    Unit VARCHAR(15) COLLATE NOCASE,
+    Rate FLOAT,
+    DiscountPercent FLOAT,
+    Discount FLOAT,
+    VATPercent FLOAT,
+    VAT FLOAT,
+    Amount FLOAT,
+    CONSTRAINT FK_EXPENSEITEMS_EXPENSE FOREIGN KEY (ExpNumber) REFERENCES EXPENSE(ExpNumber) ON DELETE CASCADE);
+CREATE TABLE BANK(
+    BankDate DATE,
+    TransType VARCHAR(10) COLLATE NOCASE,
+    Amount FLOAT,
+    ID SMALLINT,
+    BankNote VARCHAR(50) COLLATE NOCASE,
+    CONSTRAINT PK_BANK PRIMARY KEY(BankDate, ID));
+CREATE TABLE CASH(
+    CashDate DATE,
+    TransType VARCHAR(10) COLLATE NOCASE,
+    Amount FLOAT,
+    ID SMALLINT,
+    CashNote VARCHAR(50) COLLATE NOCASE,
+    CONSTRAINT PK_CASH PRIMARY KEY(CashDate, ID));
+
+-- ---------------------------------------------------------------- first rows
+-- Only what the code reads before a user can enter data. MASTER stays empty: the licence is
+-- unregistered, and reg.vb's "Continue Free" (DEMO) is the way in.
+-- VERSION: SplashScreen.vb UpDater and Splash.vb compare the text with "18.31".
+INSERT INTO VERSION VALUES('18.31');
+-- DEMO: reg.vb ContinueFree refuses at 50.
+INSERT INTO DEMO VALUES(0);
+-- BILLUSER: the one user, Admin, with every right (password "admin"; editpassword changes it).
+INSERT INTO BILLUSER(UserName,Type,Password,Clue,Billing,EstMaking,Purchase,OtherTrans,Editing,TransReport,Accounts,Msg,Membership,ChangeDate,ServiceIntake)
+    VALUES('Admin','Admin','admin','admin',1,1,1,1,1,1,1,1,1,1,1);
+-- FORMAT: MDIMain Minimize, Main, setbill and the bill screens read every column of the one row.
+-- Values are the updaters' own defaults, except AutoBackup (0: no backup prompt on exit) and
+-- BarCode (no updater value; "Yes" makes StockLoss start in the barcode box).
+INSERT INTO FORMAT(Currency,BarCode,TIN,ACPeriod,InputVATMethod,OutputVATMethod,DefaultCustomer,AutoItemCode,Minimize,QtyDecimal,
+    AutoAmount,SpecTemplate,DisplayPRateColumn,PricingMode,PaymentMode,AutoSaveCustomer,EstHead,AutoQty,AutoBackup,ShowZeroStock,
+    BillMode,SOHead,AutoNewInvoice,AutoRoundOff,PurchaseMode,StockAlert,VATBifur,QtyOnRate,CessOption,URDOption,DiscPercentOption,
+    PRateDecimal,BillType,SRateDecimal,PurchasePOS,SalesPOS,TypeAndSearch,PrintSavedAmount)
+    VALUES('Rs','No','','Apr','Exclusive','Exclusive','Customer',1,'No',3,
+    1,'','Yes','S. Rate','Cash',0,'QUOTATION',0,0,1,
+    'Normal','SALES ORDER',0,1,'Normal',1,1,0,0,0,0,
+    2,'TAX INVOICE',2,'','',0,1);
+-- FORMATPRINT: bill and report layout (setbill, the bill screens' printers).
+INSERT INTO FORMATPRINT(H1,H2,H3,H4,H5,BillSize,ReportSize,Attributes,PrintPreview,Footer,HeaderInvoice,HeaderReport,
+    ItemDescription,Note,Signature,EstFooter,PrintAmountDue,SrvFooter)
+    VALUES('','','','','','A4','A4','GST Maximum','Yes','',1,1,'','','Authorized Signature','',1,'');
+-- FORMATPREFIX: number prefixes, all empty as the updater leaves them.
+INSERT INTO FORMATPREFIX VALUES('','','','','','','','','','');
+-- FORMATSERVER: server name and the backup folder. The updater writes "<program folder>\Backup of PELDEVO PROFIT";
+-- a script cannot know the program folder, so the name is relative (Back.vb resolves it from the working
+-- folder, the program folder when the program is started there; Settings sets a full path).
+INSERT INTO FORMATSERVER VALUES('LocalHost','Backup of PELDEVO PROFIT');
+-- FORMATSMS: the SMS settings row (InvoiceTax and the SMS screens read it).
+INSERT INTO FORMATSMS VALUES('Us',0,'',0,'Have a nice day.');
