@@ -137,7 +137,7 @@ CREATE TABLE FORMATSMS(
     Signature VARCHAR(40) COLLATE NOCASE);
 
 -- ---------------------------------------------------------------- parties, items, lists
--- ZZZZ.6.vb's INSERT INTO CLIENTS VALUES(@Name,@Contact,@Address,@TIN) gives the first columns' order.
+-- The first three columns keep the order of ZZZZ.6.vb's older INSERT INTO CLIENTS VALUES(@Name,@Contact,@Address,@TIN).
 CREATE TABLE CLIENTS(
     Name VARCHAR(50) COLLATE NOCASE NOT NULL,
     ContactNumber VARCHAR(13) COLLATE NOCASE,
