@@ -16,7 +16,7 @@ Partial Public Class Main
 
     Private DocMail, DocName, DocPh As String
 
-    Dim Apps As List(Of Calendar.Appointment)
+    Dim Apps As New List(Of Calendar.Appointment)
 
     Private Sub BWMail_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BWMail.DoWork
 

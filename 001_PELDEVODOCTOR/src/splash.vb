@@ -150,6 +150,7 @@ Public Class splash
     ''' to mixed authentication when needed.
     ''' </summary>
     Private Sub DBAttacher()
+        DBName = "DOCTORSTORAGE"
         Dim connection As SqlConnection = New SqlConnection()
         ' Server and Data Source name the same setting. The later value, LocalHost\SQLEXPRESS, is
         ' the one used. Windows authentication is used here because the SQL login does not exist

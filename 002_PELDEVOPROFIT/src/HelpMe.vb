@@ -25,7 +25,7 @@ Public Class HelpMe
         Dim mycomm As New SqlClient.SqlCommand
         Dim myread As SqlClient.SqlDataReader
         CDKey = ""
-        myconn.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=PROFITSTORAGE;User Id=<DB_USER>;Password='<DB_PASSWORD>'"
+        myconn.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & If(DBName = "DOCTORSTORAGE", DBName, "PROFITSTORAGE") & ";User Id=<DB_USER>;Password='<DB_PASSWORD>'"
         myconn.Open()
         mycomm = myconn.CreateCommand
         mycomm.CommandText = "SELECT * FROM MASTER"
