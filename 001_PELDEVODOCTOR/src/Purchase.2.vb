@@ -3,9 +3,6 @@ Imports System.Data.SqlClient
 Partial Public Class Purchase
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents txtDiscAllPercent As System.Windows.Forms.TextBox
-    Friend WithEvents txtDiscAll As System.Windows.Forms.TextBox
-
     Private Sub dgItemKeyPress()
         With dgItem
             With .Rows(jItemRow)
@@ -41,20 +38,20 @@ Partial Public Class Purchase
             cmbSearch.Focus()
         End With
     End Sub
-    Private Sub txtDiscAllPercent_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtDiscAllPercent_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDiscAllPercent.TextChanged
         ' Discount is a percentage of the running total; e.g. 4 on a total of 1,250.00 gives
         ' 50.00.
         txtDiscAll.Text = FormatNumber(Val(lblTotal.Text.Trim.Replace(",", "")) * Val(txtDiscAllPercent.Text.Trim.Replace(",", "")) / 100, 2)
     End Sub
-    Private Sub txtDiscAll_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtDiscAll_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDiscAll.TextChanged
         ' Grand total = total - bill discount + round-off, the same formula used by the round-off
         ' and total handlers.
         lblGrdTotal.Text = FormatNumber(Val(lblTotal.Text.Trim.Replace(",", "")) - Val(txtDiscAll.Text.Trim.Replace(",", "")) + Val(txtRoundOff.Text.Trim.Replace(",", "")), 2)
     End Sub
-    Private Sub txtRoundOff_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtRoundOff_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtRoundOff.TextChanged
         lblGrdTotal.Text = FormatNumber(Val(lblTotal.Text.Trim.Replace(",", "")) - Val(txtDiscAll.Text.Trim.Replace(",", "")) + Val(txtRoundOff.Text.Trim.Replace(",", "")), 2)
     End Sub
-    Private Sub chkRoundOff_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkRoundOff_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkRoundOff.CheckedChanged
         ' Clearing first means unchecking leaves no round-off.
         txtRoundOff.Text = ""
         If chkRoundOff.Checked = True Then
@@ -99,7 +96,7 @@ Partial Public Class Purchase
         dgAdd.Rows.Clear()
         dgDeduct.Rows.Clear()
     End Sub
-    Private Sub dgBill_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgBill_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgBill.CellClick
         Dim iRowDel As Integer
         Try
             With dgBill
@@ -128,7 +125,7 @@ Partial Public Class Purchase
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub dgBill_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgBill_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgBill.CellDoubleClick
         Dim iRowDel As Integer
         Dim rate As Double
         Try
@@ -155,15 +152,15 @@ Partial Public Class Purchase
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub lblTotal_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub lblTotal_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblTotal.TextChanged
         lblGrdTotal.Text = FormatNumber(Val(lblTotal.Text.Trim.Replace(",", "")) - Val(txtDiscAll.Text.Trim.Replace(",", "")) + Val(txtRoundOff.Text.Trim.Replace(",", "")), 2)
     End Sub
-    Private Sub cmbVATMethod_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbVATMethod_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbVATMethod.SelectedIndexChanged
         ' Rows in the entry grid were worked out under the old tax method, so they are dropped.
         dgItem.Rows.Clear()
         cmbSearch.Focus()
     End Sub
-    Private Sub cmbname_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cmbname_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cmbname.KeyPress
         ' Enter moves focus through name, contact, TIN, bill number and address. Here it only
         ' moves on when a name has been given.
         If e.KeyChar = Chr(13) Then
@@ -190,7 +187,7 @@ Partial Public Class Purchase
             End If
         End If
     End Sub
-    Private Sub txtTIN_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtTIN_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtTIN.KeyPress
         If e.KeyChar = Chr(13) Then
             txtBillNumber.Focus()
             e.Handled = True
@@ -201,7 +198,7 @@ Partial Public Class Purchase
             End If
         End If
     End Sub
-    Private Sub txtBillNumber_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtBillNumber_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtBillNumber.KeyPress
         If e.KeyChar = Chr(13) Then
             txtadd.Focus()
             e.Handled = True

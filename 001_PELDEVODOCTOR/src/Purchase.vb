@@ -6,31 +6,6 @@ Partial Public Class Purchase
     Dim PurchaseNumber As String
     Dim jItemRow As Integer
 
-    Friend WithEvents cmbSearch As System.Windows.Forms.ComboBox
-    Friend WithEvents lblTax As System.Windows.Forms.Label
-    Friend WithEvents lblGross As System.Windows.Forms.Label
-    Friend WithEvents lblTotal As System.Windows.Forms.Label
-    Friend WithEvents dgBill As System.Windows.Forms.DataGridView
-    Friend WithEvents lblPurchaseNumber As System.Windows.Forms.Label
-    Friend WithEvents dtBillTime As System.Windows.Forms.DateTimePicker
-    Friend WithEvents dgItem As System.Windows.Forms.DataGridView
-    Friend WithEvents lblDisc As System.Windows.Forms.Label
-    Friend WithEvents chkRoundOff As System.Windows.Forms.CheckBox
-    Friend WithEvents lblGrdTotal As System.Windows.Forms.Label
-    Friend WithEvents txtRoundOff As System.Windows.Forms.TextBox
-    Friend WithEvents cmbVATMethod As System.Windows.Forms.ComboBox
-    Friend WithEvents cmbname As System.Windows.Forms.ComboBox
-    Friend WithEvents txtBillNumber As System.Windows.Forms.TextBox
-    Friend WithEvents txtTIN As System.Windows.Forms.TextBox
-    Friend WithEvents txtcontact As System.Windows.Forms.TextBox
-    Friend WithEvents txtadd As System.Windows.Forms.TextBox
-    Friend WithEvents dgAdd As System.Windows.Forms.DataGridView
-    Friend WithEvents DataGridViewTextBoxColumn9 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents DataGridViewTextBoxColumn11 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents dgDeduct As System.Windows.Forms.DataGridView
-    Friend WithEvents DataGridViewTextBoxColumn12 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents DataGridViewTextBoxColumn13 As System.Windows.Forms.DataGridViewTextBoxColumn
-
     Private Sub Items_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then Me.Close()
     End Sub
@@ -48,12 +23,12 @@ Partial Public Class Purchase
             OldLoader()
         End If
     End Sub
-    Private Sub cmbSearch_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmbSearch_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbSearch.GotFocus
         If cmbSearch.Text.Trim = "Search..." Then
             cmbSearch.Text = ""
         End If
     End Sub
-    Private Sub cmbSearch_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cmbSearch_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cmbSearch.KeyPress
         If e.KeyChar = vbCr Then
             If cmbSearch.Text.Trim <> "Search..." And cmbSearch.Text.Trim <> "" Then
                 Loader(cmbSearch.Text.Trim)
@@ -73,7 +48,7 @@ Partial Public Class Purchase
     ''' <summary>
     ''' Restores the placeholder that GotFocus clears.
     ''' </summary>
-    Private Sub cmbSearch_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmbSearch_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbSearch.LostFocus
         If cmbSearch.Text.Trim = "" Then
             cmbSearch.Text = "Search..."
         End If
@@ -133,7 +108,7 @@ Partial Public Class Purchase
         dgItem.CurrentCell = dgItem.Rows.Item(0).Cells(2)
         myCon.Close()
     End Sub
-    Private Sub dgItem_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgItem_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgItem.CellValueChanged
         Dim Y As Integer
         Dim jQty, jRate, DiscAmt, TaxPercent, BaseAmt, TaxAmt, GrossAmt As Double
         Dim c As DataGridViewRow = dgItem.CurrentRow
@@ -168,7 +143,7 @@ Partial Public Class Purchase
         End If
         c = Nothing
     End Sub
-    Private Sub dgItem_EditingControlShowing(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs)
+    Private Sub dgItem_EditingControlShowing(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles dgItem.EditingControlShowing
         ' The editing control is reused between cells. Removing the handlers before adding them
         ' keeps exactly one subscription of each.
         RemoveHandler CType(e.Control, TextBox).KeyDown, AddressOf TextBox_KeyDown
@@ -255,7 +230,7 @@ Partial Public Class Purchase
         lblTotal.Text = FormatNumber(TotalAmount, 2)
         myCon.Close()
     End Sub
-    Private Sub cmdSaveInvoice_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdSaveInvoice_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSaveInvoice.Click
         If cmbname.Text.Trim = "" Then
             MsgBox("Please do not leave the Distributor Name field blank.", MsgBoxStyle.Exclamation, "Empty Field")
             cmbname.Focus()

@@ -1,7 +1,6 @@
 Imports PELDEVO_DOCTOR
 Imports System.Data.SqlClient
 
-Namespace Global.C.DRARIREX
 Partial Public Class Purchase
     Inherits System.Windows.Forms.Form
 
@@ -154,7 +153,7 @@ Partial Public Class Purchase
         Constr.Close()
     End Sub
 
-    Private Sub cmdPrintInvoice_Click(sender As Object, e As EventArgs)
+    Private Sub cmdPrintInvoice_Click(sender As Object, e As EventArgs) Handles cmdPrintInvoice.Click
         If cmbname.Text.Trim = "" Then
             MsgBox("Please do not leave the Distributor Name field blank.", MsgBoxStyle.Exclamation, "Empty Field")
             cmbname.Focus()
@@ -331,7 +330,7 @@ Partial Public Class Purchase
         End If
     End Sub
 
-    Private Sub cmdExportInvoice_Click(sender As Object, e As EventArgs)
+    Private Sub cmdExportInvoice_Click(sender As Object, e As EventArgs) Handles cmdExportInvoice.Click
         If cmbname.Text.Trim = "" Then
             MsgBox("Please do not leave the Distributor Name field blank.", MsgBoxStyle.Exclamation, "Empty Field")
             cmbname.Focus()
@@ -356,7 +355,7 @@ Partial Public Class Purchase
     End Sub
 
 
-    Private Sub dgItem_CellContentClick(sender As Object, e As DataGridViewCellEventArgs)
+    Private Sub dgItem_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgItem.CellContentClick
         Dim x As Double
         Try
             With dgItem
@@ -400,13 +399,13 @@ Partial Public Class Purchase
         End Try
     End Sub
 
-    Private Sub dgItem_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub dgItem_KeyDown(sender As Object, e As KeyEventArgs) Handles dgItem.KeyDown
         If e.KeyCode = Keys.Enter Then
             jItemRow = dgItem.CurrentCell.RowIndex
         End If
     End Sub
 
-    Private Sub dgItem_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub dgItem_KeyPress(sender As Object, e As KeyPressEventArgs) Handles dgItem.KeyPress
         If e.KeyChar = ChrW(13) Then
             dgItemKeyPress()
             ' Marks Enter as handled so the character is not processed further by the grid.
@@ -415,4 +414,3 @@ Partial Public Class Purchase
     End Sub
 
 End Class
-End Namespace

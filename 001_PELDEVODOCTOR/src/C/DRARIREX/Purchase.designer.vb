@@ -1,5 +1,4 @@
 Imports PELDEVO_DOCTOR
-Namespace Global.C.DRARIREX
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class Purchase
     Inherits System.Windows.Forms.Form
@@ -91,4 +90,3 @@ Partial Class Purchase
     Friend WithEvents DataGridViewTextBoxColumn12 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents DataGridViewTextBoxColumn13 As System.Windows.Forms.DataGridViewTextBoxColumn
 End Class
-End Namespace

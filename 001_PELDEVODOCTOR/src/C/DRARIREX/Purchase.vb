@@ -6,10 +6,7 @@ Imports System.Drawing.Printing
 Imports System.Math
 Imports MySql.Data.MySqlClient
 
-Namespace Global.C.DRARIREX
 Partial Public Class Purchase
-    Dim PurchaseNumber As String
-    Dim jItemRow As Integer
     Dim AutoAmountCash As Boolean = False
 
     ''' <summary>
@@ -23,4 +20,3 @@ Partial Public Class Purchase
     End Sub
 
 End Class
-End Namespace
