@@ -561,4 +561,110 @@ Partial Public Class setbill
     Private Sub txtDefaultAllergy_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDefaultAllergy.TextChanged
 
     End Sub
+    Private Sub setbill_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Me.MdiParent = MDIMain
+        Call displayer()
+        Call ServerDisplayer()
+    End Sub
+    Private Sub setbill_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+        If e.KeyCode = Keys.Escape Then
+            Me.Close()
+        End If
+    End Sub
+    Private Sub about_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        Me.WindowState = FormWindowState.Normal
+    End Sub
+
+    ''' <summary>
+    ''' Application settings: currency, prescription and doctor type go to FORMAT; the host, data
+    ''' and backup locations go to FORMATSERVER on the local instance, where ServerDisplayer reads
+    ''' them.
+    ''' </summary>
+    Private Sub CmdSaveAS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdSaveAS.Click
+        If RadLocalHost.Checked = False And txtServerName.Text.Trim = "" Then
+            MsgBox("Please mention the server name before you save.", MsgBoxStyle.Exclamation, "Alert")
+            Exit Sub
+        End If
+        Dim Servname As String = "LocalHost"
+        If RadLocalHost.Checked = False Then Servname = txtServerName.Text.Trim
+        Dim con As New SqlConnection
+        con.ConnectionString = "Server=(" + ServerName + ");Data Source=" + ServerName + "\SQLEXPRESS;Database=DOCTORSTORAGE;User Id=<db-user>;Password='<db-password>'"
+        con.Open()
+        Dim cmd As SqlCommand = con.CreateCommand()
+        cmd.CommandText = "UPDATE FORMAT SET Currency=@Currency, PrescType=@PrescType, DoctorType=@DoctorType"
+        cmd.Parameters.AddWithValue("@Currency", cmbcur.Text)
+        cmd.Parameters.AddWithValue("@PrescType", cmbPrescType.Text)
+        cmd.Parameters.AddWithValue("@DoctorType", cmbDoctor.Text)
+        cmd.ExecuteNonQuery()
+        cmd.Dispose()
+        con.Close()
+
+        con.ConnectionString = "Server=(LocalHost);Data Source=LocalHost\SQLEXPRESS;Database=DOCTORSTORAGE;User Id=<db-user>;Password='<db-password>'"
+        con.Open()
+        cmd = con.CreateCommand()
+        cmd.CommandText = "UPDATE FORMATSERVER SET ServerName=@ServerName, DataLocation=@DataLocation, AutoBackupLocation=@AutoBackupLocation"
+        cmd.Parameters.AddWithValue("@ServerName", Servname)
+        cmd.Parameters.AddWithValue("@DataLocation", lblDataLocation.Text.Trim)
+        cmd.Parameters.AddWithValue("@AutoBackupLocation", lblBackupLoc.Text.Trim)
+        cmd.ExecuteNonQuery()
+        cmd.Dispose()
+        con.Close()
+        ' The session keeps the host it started with; a new host takes effect on the next start.
+        If ServerName <> Servname Then
+            MsgBox("Server host changed successfully. Please reopen PELDEVO DOCTOR and use.", MsgBoxStyle.Information, "Sever Host Changed")
+            End
+        End If
+        MsgBox("Application Settings saved successfully.", MsgBoxStyle.Information, "Saved")
+    End Sub
+
+    ''' <summary>
+    ''' Writes the print settings tab to FORMATPRINT.
+    ''' </summary>
+    Private Sub SavePrint()
+        Dim con As New SqlConnection
+        con.ConnectionString = "Server=(" + ServerName + ");Data Source=" + ServerName + "\SQLEXPRESS;Database=DOCTORSTORAGE;User Id=<db-user>;Password='<db-password>'"
+        con.Open()
+        Dim cmd As SqlCommand = con.CreateCommand()
+        cmd.CommandText = "UPDATE FORMATPRINT SET H1=@H1, H2=@H2, H3=@H3, H4=@H4, H5=@H5, BillSize=@BillSize, Footer=@Footer, Company=@Company, PrintPreview=@PrintPreview, ReportSize=@ReportSize, HeaderInvoice=" & Val(chkInvoice.CheckState) & ", HeaderCheckup=" & Val(chkCheckup.CheckState) & ", HeaderReport=" & Val(chkReport.CheckState) & ", MrgTop=@MrgTop, MrgBtm=@MrgBtm, MrgLeft=@MrgLeft, MrgRight=@MrgRight"
+        cmd.Parameters.AddWithValue("@H1", txtl1.Text)
+        cmd.Parameters.AddWithValue("@H2", txtl2.Text)
+        cmd.Parameters.AddWithValue("@H3", txtl3.Text)
+        cmd.Parameters.AddWithValue("@H4", txtl4.Text)
+        cmd.Parameters.AddWithValue("@H5", txtl5.Text)
+        cmd.Parameters.AddWithValue("@BillSize", cmbsize.Text)
+        cmd.Parameters.AddWithValue("@Footer", txtterm.Text)
+        cmd.Parameters.AddWithValue("@Company", cmbCompany.Text)
+        cmd.Parameters.AddWithValue("@PrintPreview", cmbPreview.Text)
+        cmd.Parameters.AddWithValue("@ReportSize", cmbReportSize.Text)
+        cmd.Parameters.AddWithValue("@MrgTop", cmbMrgTop.Text)
+        cmd.Parameters.AddWithValue("@MrgBtm", cmbMrgBtm.Text)
+        cmd.Parameters.AddWithValue("@MrgLeft", cmbMrgLeft.Text)
+        cmd.Parameters.AddWithValue("@MrgRight", cmbMrgRight.Text)
+        cmd.ExecuteNonQuery()
+        cmd.Dispose()
+        con.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Writes the checkup settings tab to FORMATCHECKUP.
+    ''' </summary>
+    Private Sub SaveChk()
+        Dim con As New SqlConnection
+        con.ConnectionString = "Server=(" + ServerName + ");Data Source=" + ServerName + "\SQLEXPRESS;Database=DOCTORSTORAGE;User Id=<db-user>;Password='<db-password>'"
+        con.Open()
+        Dim cmd As SqlCommand = con.CreateCommand()
+        cmd.CommandText = "UPDATE FORMATCHECKUP SET Obs1=@Obs1, Obs2=@Obs2, Dia1=@Dia1, Dia2=@Dia2, TrtData1=@TrtData1, TrtData2=@TrtData2, TrtData3=@TrtData3, TrtData4=@TrtData4, DefaultAllergy=@DefaultAllergy"
+        cmd.Parameters.AddWithValue("@Obs1", txtObs1.Text.Trim)
+        cmd.Parameters.AddWithValue("@Obs2", txtObs2.Text.Trim)
+        cmd.Parameters.AddWithValue("@Dia1", txtDia1.Text.Trim)
+        cmd.Parameters.AddWithValue("@Dia2", txtDia2.Text.Trim)
+        cmd.Parameters.AddWithValue("@TrtData1", txtTrtData1.Text.Trim)
+        cmd.Parameters.AddWithValue("@TrtData2", txtTrtData2.Text.Trim)
+        cmd.Parameters.AddWithValue("@TrtData3", txtTrtData3.Text.Trim)
+        cmd.Parameters.AddWithValue("@TrtData4", txtTrtData4.Text.Trim)
+        cmd.Parameters.AddWithValue("@DefaultAllergy", txtDefaultAllergy.Text.Trim)
+        cmd.ExecuteNonQuery()
+        cmd.Dispose()
+        con.Close()
+    End Sub
 End Class
