@@ -281,7 +281,7 @@ Partial Public Class Checkup
         End If
     End Sub
 
-    Private Sub txtOther_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtOther_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtOther.KeyPress
         If e.KeyChar = "[" Or e.KeyChar = "]" Then
             e.Handled = True
             Beep()
@@ -290,11 +290,11 @@ Partial Public Class Checkup
         End If
     End Sub
 
-    Private Sub txtOther_LostFocus(sender As Object, e As EventArgs)
+    Private Sub txtOther_LostFocus(sender As Object, e As EventArgs) Handles txtOther.LostFocus
         txtOther.Text.Trim.Replace("'", "`")
     End Sub
 
-    Private Sub txtOther_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtOther_TextChanged(sender As Object, e As EventArgs) Handles txtOther.TextChanged
 
     End Sub
 
@@ -455,7 +455,7 @@ Partial Public Class Checkup
 
     End Sub
 
-    Private Sub cmbObsReg_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cmbObsReg_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbObsReg.SelectedIndexChanged
 
     End Sub
 

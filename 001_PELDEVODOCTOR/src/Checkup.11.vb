@@ -314,11 +314,11 @@ Partial Public Class Checkup
 
     End Sub
 
-    Private Sub cmbDiaReg_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbDiaReg_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbDiaReg.SelectedIndexChanged
 
     End Sub
 
-    Private Sub picPat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub picPat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles picPat.Click
         CamUse = 0
         lblCam.Text = "WEB CAM USE"
         imgChkPic.Visible = False

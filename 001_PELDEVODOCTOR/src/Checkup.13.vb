@@ -45,7 +45,7 @@ Partial Public Class Checkup
         End Try
     End Sub
 
-    Private Sub cmbTrtDone_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbTrtDone_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbTrtDone.SelectedIndexChanged
 
     End Sub
 

@@ -7,7 +7,7 @@ Partial Public Class Checkup
     ''' Escape first hides the camera panel if it is showing; the form closes only when that panel
     ''' is already hidden.
     ''' </summary>
-    Private Sub Checkup_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub Checkup_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             If grpCam.Visible = True Then
                 grpCam.Visible = False
@@ -198,10 +198,10 @@ Partial Public Class Checkup
             End If
         End If
     End Sub
-    Private Sub Checkup_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub Checkup_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Me.WindowState = FormWindowState.Normal
     End Sub
-    Private Sub Checkup_Load(sender As Object, e As EventArgs)
+    Private Sub Checkup_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.MdiParent = MDIMain
         tmCTime.Value = Now
         ' The LMP date defaults to two months and fifteen days before the checkup time.

@@ -504,7 +504,7 @@ Partial Public Class Checkup
 
     End Sub
 
-    Private Sub cmdObsAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdObsAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdObsAdd.Click
         ' A row is added when either box holds real text other than its placeholder, Obs1 or Obs2.
         If (cmbObsReg.Text.Trim <> Obs1 And cmbObsReg.Text.Trim <> "") Or (cmbObsValue.Text.Trim <> Obs2 And cmbObsValue.Text.Trim <> "") Then
             cmbObsReg.Text.Trim.Replace("'", "`")
@@ -522,7 +522,7 @@ Partial Public Class Checkup
         End If
     End Sub
 
-    Private Sub dgObserve_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgObserve_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgObserve.CellContentClick
         Try
 
             With dgObserve
@@ -542,11 +542,11 @@ Partial Public Class Checkup
 
     End Sub
 
-    Private Sub cmbObsReg_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmbObsReg_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbObsReg.GotFocus
         If cmbObsReg.Text.Trim = Obs1 Then cmbObsReg.Text = ""
     End Sub
 
-    Private Sub cmbObsReg_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cmbObsReg_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cmbObsReg.KeyPress
         If EnAlt <> 1 Then
             If e.KeyChar = Chr(13) Then
                 cmbObsValue.Focus()
@@ -564,11 +564,11 @@ Partial Public Class Checkup
         End If
     End Sub
 
-    Private Sub cmbObsReg_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbObsReg_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbObsReg.TextChanged
 
     End Sub
 
-    Private Sub cmdTrtPlanAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdTrtPlanAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTrtPlanAdd.Click
         ' The placeholder "Treatment Plan" and blank text are never added.
         If cmbTrtPlan.Text.Trim <> "Treatment Plan" And cmbTrtPlan.Text.Trim <> "" Then
             cmbTrtPlan.Text.Trim.Replace("'", "`")
@@ -578,7 +578,7 @@ Partial Public Class Checkup
         End If
     End Sub
 
-    Private Sub dgTrtPlan_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgTrtPlan_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgTrtPlan.CellContentClick
         Try
 
             With dgTrtPlan
@@ -598,11 +598,11 @@ Partial Public Class Checkup
 
     End Sub
 
-    Private Sub cmbTrtPlan_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmbTrtPlan_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbTrtPlan.GotFocus
         If cmbTrtPlan.Text.Trim = "Treatment Plan" Then cmbTrtPlan.Text = ""
     End Sub
 
-    Private Sub cmbTrtPlan_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cmbTrtPlan_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cmbTrtPlan.KeyPress
 
         ' In the treatment plan box, Enter adds the entry directly instead of moving focus.
         If e.KeyChar = Chr(13) Then
@@ -618,14 +618,14 @@ Partial Public Class Checkup
 
     End Sub
 
-    Private Sub cmbTrtPlan_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmbTrtPlan_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbTrtPlan.LostFocus
         If cmbTrtPlan.Text.Trim = "" Then cmbTrtPlan.Text = "Treatment Plan"
     End Sub
 
     Private Sub treatcmbplan_SelectedIndexChanged(sender As Object, e As EventArgs)
     End Sub
 
-    Private Sub cmbTrtPlan_TextChanged(sender As Object, e As EventArgs)
+    Private Sub cmbTrtPlan_TextChanged(sender As Object, e As EventArgs) Handles cmbTrtPlan.TextChanged
 
         ' The button is enabled only under the same test the add handler uses, so it stays off for
         ' the placeholder or blank text.

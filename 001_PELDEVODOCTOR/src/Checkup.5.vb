@@ -12,7 +12,7 @@ Partial Public Class Checkup
 #Region "Wider Variables"
 #End Region
 
-    Private Sub cmdTrtDoneAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdTrtDoneAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTrtDoneAdd.Click
         If cmbTrtDone.Text.Trim <> "Treatment Done" And cmbTrtDone.Text.Trim <> "" Then
             cmbTrtDone.Text.Trim.Replace("'", "`")
             dgTrtDone.Rows.Add("Delete", cmbTrtDone.Text.Trim)
@@ -48,7 +48,7 @@ Partial Public Class Checkup
         drFee.Close()
         cnFee.Close()
     End Sub
-    Private Sub dgTrtDone_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgTrtDone_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgTrtDone.CellContentClick
         Try
             With dgTrtDone
                 ' Column 0 holds the "Delete" button text. Any other column is ignored. Errors
@@ -63,12 +63,12 @@ Partial Public Class Checkup
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub cmbTrtDone_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbTrtDone_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbTrtDone.GotFocus
         ' Focus clears the prompt, and losing focus with blank text restores it. The Add handlers
         ' rely on this pairing to tell prompt text from real input.
         If cmbTrtDone.Text.Trim = "Treatment Done" Then cmbTrtDone.Text = ""
     End Sub
-    Private Sub cmbTrtDone_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbTrtDone_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbTrtDone.TextChanged
         ' The Add button stays disabled while the field shows its prompt or is blank, matching the
         ' checks in the Add handler.
         If cmbTrtDone.Text.Trim = "Treatment Done" Or cmbTrtDone.Text.Trim = "" Then
@@ -77,13 +77,13 @@ Partial Public Class Checkup
             cmdTrtDoneAdd.Enabled = True
         End If
     End Sub
-    Private Sub cmbTrtDone_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbTrtDone_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbTrtDone.LostFocus
         If cmbTrtDone.Text.Trim = "" Then cmbTrtDone.Text = "Treatment Done"
     End Sub
-    Private Sub cmbObsValue_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbObsValue_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbObsValue.GotFocus
         If cmbObsValue.Text.Trim = Obs2 Then cmbObsValue.Text = ""
     End Sub
-    Private Sub cmbObsValue_KeyPress(ByVal sender As System.Object, ByVal e As KeyPressEventArgs)
+    Private Sub cmbObsValue_KeyPress(ByVal sender As System.Object, ByVal e As KeyPressEventArgs) Handles cmbObsValue.KeyPress
         ' Enter adds the entry directly, and the key is swallowed so the combo does not also
         ' handle it. Square brackets are blocked, and apostrophes become backticks as they are
         ' typed.
@@ -97,7 +97,7 @@ Partial Public Class Checkup
             e.KeyChar = "`"
         End If
     End Sub
-    Private Sub cmbObsValue_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbObsValue_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbObsValue.LostFocus
         If cmbObsValue.Text.Trim = "" Then cmbObsValue.Text = Obs2
     End Sub
     Private Sub cmbInvest_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbInvest.GotFocus
@@ -132,10 +132,10 @@ Partial Public Class Checkup
             cmdInvestAdd.Enabled = True
         End If
     End Sub
-    Private Sub cmbDiaReg_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbDiaReg_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbDiaReg.GotFocus
         If cmbDiaReg.Text.Trim = Dia1 Then cmbDiaReg.Text = ""
     End Sub
-    Private Sub cmbDiaReg_KeyPress(ByVal sender As System.Object, ByVal e As KeyPressEventArgs)
+    Private Sub cmbDiaReg_KeyPress(ByVal sender As System.Object, ByVal e As KeyPressEventArgs) Handles cmbDiaReg.KeyPress
         If EnAlt <> 1 Then
             If e.KeyChar = Chr(13) Then
                 cmbDiaValue.Focus()
@@ -152,13 +152,13 @@ Partial Public Class Checkup
             e.Handled = True
         End If
     End Sub
-    Private Sub cmbDiaReg_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbDiaReg_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbDiaReg.LostFocus
         If cmbDiaReg.Text.Trim = "" Then cmbDiaReg.Text = Dia1
     End Sub
-    Private Sub cmbDiaValue_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbDiaValue_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbDiaValue.GotFocus
         If cmbDiaValue.Text.Trim = Dia2 Then cmbDiaValue.Text = ""
     End Sub
-    Private Sub cmbDiaValue_KeyPress(ByVal sender As System.Object, ByVal e As KeyPressEventArgs)
+    Private Sub cmbDiaValue_KeyPress(ByVal sender As System.Object, ByVal e As KeyPressEventArgs) Handles cmbDiaValue.KeyPress
         If e.KeyChar = Chr(13) Then
             cmdDiaAdd_Click(sender, e)
             e.Handled = True
@@ -169,12 +169,12 @@ Partial Public Class Checkup
             e.KeyChar = "`"
         End If
     End Sub
-    Private Sub cmbDiaValue_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbDiaValue_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbDiaValue.LostFocus
         If cmbDiaValue.Text.Trim = "" Then cmbDiaValue.Text = Dia2
     End Sub
-    Private Sub cmbDiaValue_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbDiaValue_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbDiaValue.SelectedIndexChanged
     End Sub
-    Private Sub cmdDiaAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdDiaAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDiaAdd.Click
         ' And binds tighter than Or, so a row is added when either field holds real text. Both
         ' fields do not need to be filled.
         If cmbDiaReg.Text.Trim <> Dia1 And cmbDiaReg.Text.Trim <> "" Or cmbDiaValue.Text.Trim <> Dia2 And cmbDiaValue.Text.Trim <> "" Then
@@ -190,7 +190,7 @@ Partial Public Class Checkup
             cmbDiaReg.Focus()
         End If
     End Sub
-    Private Sub cmbTrtDone_KeyPress(ByVal sender As System.Object, ByVal e As KeyPressEventArgs)
+    Private Sub cmbTrtDone_KeyPress(ByVal sender As System.Object, ByVal e As KeyPressEventArgs) Handles cmbTrtDone.KeyPress
         If e.KeyChar = Chr(13) Then
             cmdTrtDoneAdd_Click(sender, e)
             e.Handled = True
@@ -207,10 +207,10 @@ Partial Public Class Checkup
     Private Sub cmbMedPrd_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbMed.LostFocus
         If cmbMedPrd.Text.Trim = "" Then cmbMedPrd.Text = "Period"
     End Sub
-    Private Sub cmbFeesParticulars_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbFeesParticulars_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbFeesParticulars.GotFocus
         If cmbFeesParticulars.Text.Trim = "Particulars" Then cmbFeesParticulars.Text = ""
     End Sub
-    Private Sub cmbFeesParticulars_KeyPress(ByVal sender As System.Object, ByVal e As KeyPressEventArgs)
+    Private Sub cmbFeesParticulars_KeyPress(ByVal sender As System.Object, ByVal e As KeyPressEventArgs) Handles cmbFeesParticulars.KeyPress
         If EnAlt <> 1 Then
             If e.KeyChar = Chr(13) Then
                 txtFeesAmount.Focus()
@@ -227,12 +227,12 @@ Partial Public Class Checkup
             e.Handled = True
         End If
     End Sub
-    Private Sub cmbFeesParticulars_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbFeesParticulars_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbFeesParticulars.LostFocus
         If cmbFeesParticulars.Text.Trim = "" Then cmbFeesParticulars.Text = "Particulars"
     End Sub
-    Private Sub cmbFeesParticulars_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbFeesParticulars_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbFeesParticulars.SelectedIndexChanged
     End Sub
-    Private Sub cmbFeesParticulars_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbFeesParticulars_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbFeesParticulars.TextChanged
         Dim cnFees As SqlConnection
         Dim cmdFees As SqlCommand
         Dim drFees As SqlDataReader
@@ -263,7 +263,7 @@ Partial Public Class Checkup
             cnFees.Close()
         End If
     End Sub
-    Private Sub cmdFeesAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdFeesAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdFeesAdd.Click
         If cmbFeesParticulars.Text.Trim <> "Particulars" And cmbFeesParticulars.Text.Trim <> "" Then
             ' Commas are stripped first because Val stops at the first comma: Val("1,500.00") is
             ' 1, while Val("1500.00") is 1500. The "Amount" prompt, blank text and zero all give 0
@@ -280,10 +280,10 @@ Partial Public Class Checkup
             End If
         End If
     End Sub
-    Private Sub txtFeesAmount_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtFeesAmount_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtFeesAmount.GotFocus
         If txtFeesAmount.Text.Trim = "Amount" Then txtFeesAmount.Text = ""
     End Sub
-    Private Sub txtFeesAmount_KeyPress(ByVal sender As System.Object, ByVal e As KeyPressEventArgs)
+    Private Sub txtFeesAmount_KeyPress(ByVal sender As System.Object, ByVal e As KeyPressEventArgs) Handles txtFeesAmount.KeyPress
         Dim x, y As Int32
         If e.KeyChar = Chr(13) Then
             cmdFeesAdd_Click(sender, e)
@@ -305,10 +305,10 @@ Partial Public Class Checkup
             End If
         End If
     End Sub
-    Private Sub txtFeesAmount_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtFeesAmount_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtFeesAmount.LostFocus
         If txtFeesAmount.Text.Trim = "" Then txtFeesAmount.Text = "Amount"
     End Sub
-    Private Sub cmbObsReg_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbObsReg_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbObsReg.LostFocus
         If cmbObsReg.Text.Trim = "" Then cmbObsReg.Text = Obs1
     End Sub
     Private Sub txtInvestNote_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInvestNote.GotFocus
@@ -369,7 +369,7 @@ Partial Public Class Checkup
             End If
         End If
     End Sub
-    Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
         If cmdSave.Enabled = True Then
             ' updt = 0 means this checkup has not been saved yet. After the first save it becomes
             ' 1, and later clicks update through AdderDeleter instead.

@@ -288,7 +288,7 @@ Partial Public Class Checkup
     ''' Columns of dgInvest act as buttons: 0 deletes the row, 4 opens the linked report file and 5
     ''' links a file. Column 3 holds the file path, or "Blank" when no file is linked.
     ''' </summary>
-    Private Sub dgInvest_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgInvest_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgInvest.CellContentClick
         Try
             With dgInvest
                 ' j is a form-level field and is overwritten on every click.

@@ -218,7 +218,7 @@ Partial Public Class Checkup
         ColourChanger()
 
     End Sub
-    Private Sub dgDiagnosis_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgDiagnosis_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgDiagnosis.CellContentClick
         'DELETE ROW
 
         Try
@@ -243,7 +243,7 @@ Partial Public Class Checkup
         End Try
     End Sub
 
-    Private Sub dgFees_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgFees_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgFees.CellContentClick
         'DELETE ROW
 
         Try

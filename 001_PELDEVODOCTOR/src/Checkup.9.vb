@@ -295,7 +295,7 @@ Partial Public Class Checkup
 
     End Sub
 
-    Private Sub cmdSavePrint_Click(sender As Object, e As EventArgs)
+    Private Sub cmdSavePrint_Click(sender As Object, e As EventArgs) Handles cmdSavePrint.Click
 
         ' Does nothing while the button is disabled.
         If cmdSavePrint.Enabled = True Then
@@ -446,11 +446,11 @@ Partial Public Class Checkup
         End Try
     End Sub
 
-    Private Sub dgFees_RowsAdded(sender As Object, e As DataGridViewRowsAddedEventArgs)
+    Private Sub dgFees_RowsAdded(sender As Object, e As DataGridViewRowsAddedEventArgs) Handles dgFees.RowsAdded
         Amount()
     End Sub
 
-    Private Sub dgFees_RowsRemoved(sender As Object, e As DataGridViewRowsRemovedEventArgs)
+    Private Sub dgFees_RowsRemoved(sender As Object, e As DataGridViewRowsRemovedEventArgs) Handles dgFees.RowsRemoved
         Amount()
     End Sub
 
