@@ -217,7 +217,7 @@ Public Class BlockApp
         display()
     End Sub
 
-    Private Sub TmTill_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub TmTill_ValueChanged(sender As Object, e As EventArgs) Handles TmTill.ValueChanged
 
     End Sub
 

@@ -404,7 +404,7 @@ Public Class PatientDetail
         Call loader("AllPatList...")
     End Sub
 
-    Private Sub cmbsex_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cmbsex_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cmbsex.KeyPress
         If e.KeyChar = Chr(13) Then
             txtPrimaryContactNumber.Focus()
             e.Handled = True
@@ -499,7 +499,7 @@ Public Class PatientDetail
         Try : CamCopyPatient.Close() : Catch ex As Exception : End Try
         CamCopyPatient.ShowDialog()
     End Sub
-    Private Sub cmbPGroup_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cmbPGroup_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cmbPGroup.KeyPress
         If EnAlt = 1 Then
             EnAlt = 0
             e.Handled = True

@@ -50,13 +50,13 @@ Public Class front
         rd.Close()
         conn.Close()
     End Sub
-    Private Sub cmbuser_GotFocus(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub cmbuser_GotFocus(ByVal sender As Object, ByVal e As EventArgs) Handles cmbuser.GotFocus
         If cmbuser.Text.Trim = "UserName" Then
             cmbuser.Text = ""
         End If
 
     End Sub
-    Private Sub cmbuser_LostFocus(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub cmbuser_LostFocus(ByVal sender As Object, ByVal e As EventArgs) Handles cmbuser.LostFocus
         If cmbuser.Text.Trim = "" Then
             cmbuser.Text = "UserName"
         End If
