@@ -267,7 +267,7 @@ Public Class MDIMain
     ''' input position. Positions past the end of m, and any character not listed, map to "Z", so
     ''' the result is always exactly 16 characters long.
     ''' </summary>
-    Private Function macSMS(ByVal m As String) As String
+    Friend Function macSMS(ByVal m As String) As String
         Dim N As String
         Dim A As Integer
         Dim X(16) As String
