@@ -14,7 +14,7 @@ Imports System.ServiceProcess
 Partial Public Class Main
     Inherits System.Windows.Forms.Form
 
-    Private DocMail, DocName, DocPh As String
+    Friend DocMail, DocName, DocPh As String
 
     Dim Apps As New List(Of Calendar.Appointment)
 
@@ -320,7 +320,7 @@ Partial Public Class Main
         End Try
     End Function
 
-    Private Sub SMSReportCreator()
+    Friend Sub SMSReportCreator()
         Dim conn As New MySqlConnection
         Dim comm As MySqlCommand
         Try
@@ -340,7 +340,7 @@ Partial Public Class Main
     End Sub
 
 
-    Private Sub DocLoader()
+    Friend Sub DocLoader()
         Dim conn As New SqlConnection
         Dim comm As SqlCommand
         Dim dr As SqlDataReader
