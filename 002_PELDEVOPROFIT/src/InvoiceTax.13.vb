@@ -7,8 +7,6 @@ Imports DGVfooter_Basic.DGVfooter.DGVfooter_Basic
 Partial Public Class InvoiceTax
     Inherits System.Windows.Forms.Form
 
-    Dim optInputVat As Integer
-    Dim BoolQtyOnRate As Boolean
     Private Sub dgbill_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
         ' Any exception stops the rest of the move without a message, leaving the row in dgbill.
         Try

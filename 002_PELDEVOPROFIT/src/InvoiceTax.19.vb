@@ -3,7 +3,6 @@ Imports DGVfooter_Basic.DGVfooter
 Partial Public Class InvoiceTax
     Inherits System.Windows.Forms.Form
 
-    Dim ShipContactGen As Boolean
 
 
     Private Sub cmdDiscountReset_Click(sender As System.Object, e As System.EventArgs) Handles cmdDiscountReset.Click

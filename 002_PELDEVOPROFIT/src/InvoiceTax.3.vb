@@ -2,7 +2,6 @@ Imports System.Data.SqlClient
 Partial Public Class InvoiceTax
     Inherits System.Windows.Forms.Form
 
-    Dim StockAlert As Boolean
 
     Function DuePendingCalculation() As Integer
         Dim conn4 As New SqlConnection

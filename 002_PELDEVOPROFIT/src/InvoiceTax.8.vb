@@ -3,7 +3,6 @@ Imports CrystalDecisions.CrystalReports.Engine
 Partial Public Class InvoiceTax
     Inherits System.Windows.Forms.Form
 
-    Dim AutoAmountCash As Boolean
 
     Private Sub dgbill_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
         Try

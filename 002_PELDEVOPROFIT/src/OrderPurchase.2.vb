@@ -5,7 +5,6 @@ Imports CrystalDecisions.CrystalReports.Engine
 Partial Public Class OrderPurchase
     Inherits System.Windows.Forms.Form
 
-    Dim AutoAmountCash As Boolean
 
     Private Sub InitializeFooter()
         footer = New DGVfooter_Basic.DGVfooter.DGVfooter_Basic(dgbill)
@@ -49,7 +48,6 @@ Partial Public Class OrderPurchase
             .Height = 25
         End With
     End Sub
-    Dim VATBifur As Boolean
     ''' <summary>
     ''' Loads the prefix, format and print settings from the first row of each table. If a table has
     ''' no row, the related fields keep their previous values.

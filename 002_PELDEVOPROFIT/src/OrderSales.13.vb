@@ -1,7 +1,6 @@
 Partial Public Class OrderSales
     Inherits System.Windows.Forms.Form
 
-    Dim boolItemEdit As Boolean
 
 #Region "dgItem"
     Private Sub dgItem_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)

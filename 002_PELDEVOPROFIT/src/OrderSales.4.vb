@@ -2,7 +2,6 @@ Imports System.Data.SqlClient
 Partial Public Class OrderSales
     Inherits System.Windows.Forms.Form
 
-    Dim ContactGen As Boolean
 
     Private Sub patsaver()
         Dim newcon As New SqlConnection

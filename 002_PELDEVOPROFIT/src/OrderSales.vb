@@ -6,7 +6,7 @@ Partial Class OrderSales
     ''' <summary>
     ''' optInputVat and QtyDecimal have no initialiser, so they start at 0. ContactGen starts False.
     ''' </summary>
-    Dim updt As Integer = 0, BC As Integer = 0, NameGen As Integer = 0, ContactGen As Boolean = False, optInputVat As Integer, QtyDecimal As Integer
+    Dim updt As Integer = 0, BC As Integer = 0, NameGen As Integer = 0, ContactGen As Boolean = False
     Dim jItemRow As Integer
     Dim SRD As Integer
 
@@ -23,7 +23,7 @@ Partial Class OrderSales
     ''' <summary>
     ''' footer stays Nothing until it is created. VATBifur has no initialiser and starts False.
     ''' </summary>
-    Dim footer As DGVfooter_Basic.DGVfooter.DGVfooter_Basic, boolItemEdit As Boolean = False, VATBifur As Boolean
+    Dim footer As DGVfooter_Basic.DGVfooter.DGVfooter_Basic, boolItemEdit As Boolean = False
     Dim TypeAndSearch As Boolean
     ''' <summary>
     ''' BoolQtyOnRate is the only flag in this block that starts True.
