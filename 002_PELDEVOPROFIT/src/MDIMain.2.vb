@@ -8,7 +8,7 @@ Partial Public Class MDIMain
         Me.Close()
     End Sub
 
-    Private Sub MDIMain_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub MDIMain_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' A nonzero SignOut skips the backup prompt and is reset to 0, so the next close asks
         ' again.
         If SignOut = 0 Then
@@ -32,7 +32,7 @@ Partial Public Class MDIMain
         End If
     End Sub
 
-    Private Sub MDIMain_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub MDIMain_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         ' The title names the company only when another database is open. For example,
         ' "ABC_TRADERS" shows as "PELDEVO PROFIT - ABC TRADERS".
         If DBName <> "PROFITSTORAGE" Then
@@ -95,7 +95,7 @@ Partial Public Class MDIMain
         MyContactsMenu.Enabled = AllowSMS
         BulkSMSMenu.Enabled = AllowSMS
 
-        BarCodeGen.Enabled = AllowBarcode
+        EditBarcodeGenerationMenu.Enabled = AllowBarcode
 
         CardDetailMenu.Enabled = AllowCard
         WishMembersMenu.Enabled = AllowCard

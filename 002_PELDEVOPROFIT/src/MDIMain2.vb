@@ -71,7 +71,7 @@ Partial Public Class MDIMain
 
     ''' <summary>
     ''' Opens the member card screen only when the card add-on is enabled. Otherwise it opens the
-    ''' add-on activation form with ForActivation set to 2.
+    ''' add-on activation form with ForActivation set to 3.
     ''' </summary>
     Private Sub CardDetailMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CardDetailMenu.Click
         Try
@@ -84,9 +84,9 @@ Partial Public Class MDIMain
         If AllowCard = True Then
             Members.Show()
         Else
-            ' ForActivation must be set before regAddon.Show. This handler, the wish reminder
-            ' handler and the barcode handler all pass 2.
-            ForActivation = 2
+            ' ForActivation must be set before regAddon.Show. This handler and the wish reminder
+            ' handler pass 3 (membership), as the membership package handler does.
+            ForActivation = 3
             regAddon.Show()
         End If
     End Sub
@@ -100,7 +100,7 @@ Partial Public Class MDIMain
         If AllowCard = True Then
             MembersWishReminder.Show()
         Else
-            ForActivation = 2
+            ForActivation = 3
             regAddon.Show()
         End If
     End Sub

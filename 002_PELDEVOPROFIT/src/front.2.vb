@@ -82,6 +82,60 @@ Partial Public Class front
         Cn.Close()
     End Sub
 
+    Private Sub front_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Dim Cn As New SqlConnection
+        Dim CmdRec As SqlCommand
+        Dim rec As SqlDataReader
+        ' Default stands for PROFITSTORAGE; the companies listed in its COMPANY table follow.
+        cmbComp.Items.Clear()
+        cmbComp.Items.Add("Default")
+        If DisplayComp Then
+            Cn.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=PROFITSTORAGE;User Id=UserPeldevoProfit;Password='YOUR_DB_PASSWORD'"
+            Cn.Open()
+            CmdRec = Cn.CreateCommand
+            CmdRec.CommandText = "SELECT CompName FROM COMPANY"
+            rec = CmdRec.ExecuteReader
+            CmdRec.Dispose()
+            While rec.Read
+                cmbComp.Items.Add(rec("CompName").ToString)
+            End While
+            rec.Close()
+            Cn.Close()
+        End If
+        ' Selecting Default sets DBName and loads its users through cmbComp_SelectedIndexChanged.
+        cmbComp.SelectedIndex = 0
+        txtpss.Text = ""
+    End Sub
+    Private Sub cmdin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdin.Click
+        Dim Cn As New SqlConnection
+        Dim cmd As SqlCommand
+        Dim i As SqlDataReader
+        Cn.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='YOUR_DB_PASSWORD'"
+        Cn.Open()
+        cmd = Cn.CreateCommand
+        cmd.CommandText = "SELECT * FROM BILLUSER WHERE UserName LIKE @UserName"
+        cmd.Parameters.AddWithValue("@UserName", cmbuser.Text.Trim)
+        i = cmd.ExecuteReader
+        If i.Read Then
+            If txtpss.Text = i("Password").ToString Then
+                UserName = cmbuser.Text.Trim
+                UserType = i("Type").ToString
+                MDIMain.Show()
+                Me.Close()
+            Else
+                MsgBox("Incorrect Password.", MsgBoxStyle.Exclamation, "Incorrect")
+                txtpss.Text = ""
+                txtpss.Focus()
+            End If
+        Else
+            MsgBox("Incorrect UserName.", MsgBoxStyle.Exclamation, "Incorrect")
+            cmbuser.Focus()
+        End If
+        cmd.Dispose()
+        i.Close()
+        Cn.Close()
+    End Sub
+
     Private Sub DBAttacher()
         Dim Cn As New SqlConnection
         Dim CmdRec As SqlCommand
