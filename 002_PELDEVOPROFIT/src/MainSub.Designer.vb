@@ -151,12 +151,6 @@ Partial Class MainSub
         Me.DataGridViewTextBoxColumn3.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.DataGridViewTextBoxColumn3.Width = 75
         '
-        '
-        '
-        '
-        '
-        '
-        '
         'MainSub
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
