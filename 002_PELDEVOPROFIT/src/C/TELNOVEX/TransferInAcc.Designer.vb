@@ -1,5 +1,4 @@
 Imports PELDEVO_PROFIT
-Namespace Global.C.TELNOVEX
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class TransferInAcc
     Inherits System.Windows.Forms.Form
@@ -410,4 +409,3 @@ Partial Class TransferInAcc
     Friend WithEvents Column3 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Column7 As System.Windows.Forms.DataGridViewTextBoxColumn
 End Class
-End Namespace

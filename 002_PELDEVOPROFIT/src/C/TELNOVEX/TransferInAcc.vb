@@ -1,6 +1,5 @@
 Imports PELDEVO_PROFIT
 Imports System.Data.SqlClient
-Namespace Global.C.TELNOVEX
 Public Class TransferInAcc
     Dim fromDate, toDate, tempDate As Date
     Dim cr As String
@@ -260,4 +259,3 @@ Public Class TransferInAcc
         End If
     End Sub
 End Class
-End Namespace
