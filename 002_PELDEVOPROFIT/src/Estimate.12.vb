@@ -12,7 +12,7 @@ Partial Public Class Estimate
     Inherits System.Windows.Forms.Form
 
 
-    Private Sub dgItem_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgItem_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgItem.CellClick
 
         Try
 
@@ -144,7 +144,7 @@ Partial Public Class Estimate
 
     End Sub
 
-    Private Sub dgItem_CellValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs)
+    Private Sub dgItem_CellValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles dgItem.CellValidating
 
         If dgItem.CurrentCell.ColumnIndex = 7 Then
             ' Cancelling keeps the user in the unit cell until unitCalc accepts the value.
@@ -155,7 +155,7 @@ Partial Public Class Estimate
 
     End Sub
 
-    Private Sub dgItem_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgItem_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgItem.CellValueChanged
 
         With dgItem.CurrentRow
 

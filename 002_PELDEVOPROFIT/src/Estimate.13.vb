@@ -99,7 +99,7 @@ Partial Public Class Estimate
         End With
     End Function
 
-    Private Sub dgItem_EditingControlShowing(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs)
+    Private Sub dgItem_EditingControlShowing(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles dgItem.EditingControlShowing
         ' Column 7 holds a combo box cell, so its editor is not a TextBox and is left alone.
         If dgItem.CurrentCell.ColumnIndex <> 7 Then
             ' The editing TextBox is reused from cell to cell. Removing before adding keeps
@@ -150,13 +150,13 @@ Partial Public Class Estimate
         End If
 
     End Sub
-    Private Sub dgItem_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub dgItem_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dgItem.KeyDown
         If e.KeyCode = Keys.Enter Then jItemRow = dgItem.CurrentCell.RowIndex
     End Sub
     ''' <summary>
     ''' Handled stops the grid's own Enter handling once dgItemKeyPress has run.
     ''' </summary>
-    Private Sub dgItem_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub dgItem_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles dgItem.KeyPress
         If e.KeyChar = ChrW(Keys.Return) Then
             dgItemKeyPress()
             e.Handled = True
@@ -168,7 +168,7 @@ Partial Public Class Estimate
     ''' Moves a bill line back into the item editor. It takes the line's amounts off the footer
     ''' totals and lblTotal, shows stock, and then removes the line from dgbill.
     ''' </summary>
-    Private Sub dgbill_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgbill_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgbill.CellDoubleClick
         Try
             With dgbill
                 Dim RowNo As Integer = .CurrentCell.RowIndex

@@ -4,7 +4,7 @@ Imports System.Data.SqlClient
 Partial Public Class Estimate
     Inherits System.Windows.Forms.Form
 
-    Private Sub dgItem_SelectionChanged(sender As Object, e As System.EventArgs)
+    Private Sub dgItem_SelectionChanged(sender As Object, e As System.EventArgs) Handles dgItem.SelectionChanged
         If dgItem.CurrentRow IsNot Nothing AndAlso Not IsNothing(dgItem.CurrentRow.Cells(1).Value) Then
 
             Dim Expr1, Expr2 As String
@@ -111,7 +111,7 @@ Partial Public Class Estimate
         End If
     End Sub
 
-    Private Sub dtDate_ValueChanged(sender As Object, e As System.EventArgs)
+    Private Sub dtDate_ValueChanged(sender As Object, e As System.EventArgs) Handles dtDate.ValueChanged
         ' Dates before the literal get VAT labels; that date and later get GST labels.
         If CDate(dtDate.Value) < #7/1/2017# Then Call GstVat("VAT") Else Call GstVat("GST")
     End Sub

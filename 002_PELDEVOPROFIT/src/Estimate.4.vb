@@ -36,7 +36,7 @@ Partial Public Class Estimate
             conn.Close()
         End If
     End Sub
-    Private Sub menuRe_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub menuRe_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuRe.Click
         If MsgBox("The current data on the fields will be cleared. Are you sure want to make a new entry?", MsgBoxStyle.YesNo, "Alert") = MsgBoxResult.Yes Then
             NewEntry()
         End If
@@ -91,7 +91,7 @@ Partial Public Class Estimate
             cmbname.Focus()
         End If
     End Sub
-    Private Sub cmbname_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cmbname_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cmbname.KeyPress
         If e.KeyChar = Chr(13) Then
             If cmbname.Text.Trim <> "" Then
                 txtcontact.Focus()
@@ -106,7 +106,7 @@ Partial Public Class Estimate
             e.KeyChar = Char.Parse("`")
         End If
     End Sub
-    Private Sub cmbname_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmbname_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbname.TextChanged
         Me.Text = cmbname.Text & " - " & cmbHeader.Text
         patnamegen()
     End Sub
@@ -146,7 +146,7 @@ Partial Public Class Estimate
             conn.Close()
         End If
     End Sub
-    Private Sub cmbdc_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cmbdc_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cmbdc.KeyPress
         If e.KeyChar = Chr(13) Then
             txtadd.Focus()
             e.Handled = True
@@ -157,7 +157,7 @@ Partial Public Class Estimate
             e.KeyChar = Char.Parse("`")
         End If
     End Sub
-    Private Sub txtcontact_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtcontact_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtcontact.KeyPress
         If e.KeyChar = Chr(13) Then
             txtTIN.Focus()
             e.Handled = True
@@ -168,7 +168,7 @@ Partial Public Class Estimate
             End If
         End If
     End Sub
-    Private Sub dgbill_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgbill_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgbill.CellClick
         Try
             With dgbill
                 Dim currow As Integer = .CurrentCell.RowIndex
@@ -206,7 +206,7 @@ Partial Public Class Estimate
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub txtadd_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtadd_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtadd.KeyPress
         If e.KeyChar = "[" Or e.KeyChar = "]" Then
             e.Handled = True
             Beep()
@@ -214,7 +214,7 @@ Partial Public Class Estimate
             e.KeyChar = Char.Parse("`")
         End If
     End Sub
-    Private Sub txtDiscAll_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtDiscAll_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDiscAll.KeyPress
         If e.KeyChar = Chr(13) Then
             cmbSearch.Focus()
             e.Handled = True
@@ -235,12 +235,12 @@ Partial Public Class Estimate
             End If
         End If
     End Sub
-    Private Sub txtDiscAll_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtDiscAll_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDiscAll.TextChanged
         ' Same formula as the round-off handler, using footer cell 17 as the total. Any change to
         ' one handler must be made in both.
         lblGrdTotal.Text = FormatNumber(Val(footer.Rows(0).Cells(17).Value.ToString().Trim().Replace(",", "")) - Val(txtDiscAll.Text.Trim.Replace(",", "")) + Val(txtRoundOff.Text.Trim.Replace(",", "")).ToString, SRD)
     End Sub
-    Private Sub txtRoundOff_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtRoundOff_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtRoundOff.KeyPress
         If e.KeyChar = Chr(13) Then
             cmbSearch.Focus()
             e.Handled = True
@@ -279,10 +279,10 @@ Partial Public Class Estimate
             txtRoundOff.Select(txtRoundOff.Text.Length, txtRoundOff.Text.Length)
         End If
     End Sub
-    Private Sub txtRoundOff_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtRoundOff_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtRoundOff.TextChanged
         lblGrdTotal.Text = FormatNumber(Val(footer.Rows(0).Cells(17).Value.ToString().Trim().Replace(",", "")) - Val(txtDiscAll.Text.Trim.Replace(",", "")) + Val(txtRoundOff.Text.Trim.Replace(",", "")).ToString, SRD)
     End Sub
-    Private Sub txtTIN_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtTIN_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtTIN.KeyPress
         If e.KeyChar = Chr(13) Then
             cmbdc.Focus()
             e.Handled = True
@@ -293,7 +293,7 @@ Partial Public Class Estimate
             End If
         End If
     End Sub
-    Private Sub txtDesc_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtDesc_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDesc.KeyPress
         If e.KeyChar = "[" Or e.KeyChar = "]" Then
             e.Handled = True
             Beep()
@@ -311,7 +311,7 @@ Partial Public Class Estimate
         ' gives 949.50.
         lblGrdTotal.Text = FormatNumber(Val(lblTotal.Text.Trim.Replace(",", "")) - Val(txtDiscAll.Text.Trim.Replace(",", "")) + Val(txtRoundOff.Text.Trim.Replace(",", "")).ToString, SRD)
     End Sub
-    Private Sub cmbHeader_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbHeader_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbHeader.SelectedIndexChanged
         Me.Text = cmbname.Text & " - " & cmbHeader.Text
         ' Any header other than "ESTIMATE" is treated as a quotation.
         If cmbHeader.Text = "ESTIMATE" Then

@@ -3,7 +3,7 @@ Partial Public Class Estimate
 
     '///For datagridview footer
 
-    Private Sub cmdDue_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdDue_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDue.Click
         Dim db As New SqlClient.SqlConnection
         Dim balance As Double = 0
         db.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='DB_PASSWORD'"
@@ -31,7 +31,7 @@ Partial Public Class Estimate
         MsgBox("Balance (" & cur & ") : " & FormatNumber(balance, SRD) & " /-", MsgBoxStyle.Information, "Balance [" & cmbname.Text.Trim & "]")
     End Sub
 
-    Private Sub cmdLoadContact_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdLoadContact_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdLoadContact.Click
         If txtcontact.Text.Trim <> "" Then
             ' ContactGen stays True while the lookup fills the customer fields.
             ContactGen = True
@@ -69,7 +69,7 @@ Partial Public Class Estimate
         End If
     End Sub
 
-    Private Sub menuSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub menuSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuSave.Click
         If dgbill.Rows.Count = 0 Then
             If MsgBox("The entry contains no particulars in the list. Are you still want to continue?", MsgBoxStyle.YesNo, "Empty List") = MsgBoxResult.No Then
                 Exit Sub
@@ -178,7 +178,7 @@ Partial Public Class Estimate
         End With
     End Sub
 
-    Private Sub menuPSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub menuPSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuPSave.Click
         If dgbill.Rows.Count = 0 Then
             If MsgBox("The entry contains no particulars in the list. Are you still want to continue?", MsgBoxStyle.YesNo, "Empty List") = MsgBoxResult.No Then
                 Exit Sub
@@ -215,7 +215,7 @@ Partial Public Class Estimate
     End Sub
 
 
-    Private Sub menuExport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub menuExport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuExport.Click
         If dgbill.Rows.Count = 0 Then
             If MsgBox("The entry contains no particulars in the list. Are you still want to continue?", MsgBoxStyle.YesNo, "Empty List") = MsgBoxResult.No Then
                 Exit Sub

@@ -213,7 +213,7 @@ Partial Public Class Estimate
         dr.Close()
         cn.Close()
     End Sub
-    Private Sub menuDelete_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub menuDelete_Click(ByVal sender As Object, ByVal e As EventArgs) Handles menuDelete.Click
         ' This guard stops a cancelled estimate, whose menu was disabled by the loader, from being
         ' cancelled again.
         If menuDelete.Enabled = True Then
@@ -243,7 +243,7 @@ Partial Public Class Estimate
     ''' Only digits, backspace and a single decimal point are accepted from the keyboard. Enter
     ''' moves to cmbSearch and is swallowed so it does not beep.
     ''' </summary>
-    Private Sub txtDiscAllPercent_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtDiscAllPercent_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDiscAllPercent.KeyPress
         If e.KeyChar = Chr(13) Then
             cmbSearch.Focus()
             e.Handled = True
@@ -265,7 +265,7 @@ Partial Public Class Estimate
     ''' <summary>
     ''' The discount amount is recomputed on every change to the percentage text.
     ''' </summary>
-    Private Sub txtDiscAllPercent_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtDiscAllPercent_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDiscAllPercent.TextChanged
         DiscPercentCalc()
     End Sub
     ''' <summary>

@@ -2,7 +2,7 @@ Partial Public Class Estimate
     Inherits System.Windows.Forms.Form
 
 #Region "invoice"
-    Private Sub menuInvoice_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub menuInvoice_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuInvoice.Click
         ' A blank customer name stops both the save and the invoice.
         If cmbname.Text.Trim = "" Then
             MsgBox("*Don't leave necessory Customer detail fields blank.", MsgBoxStyle.Exclamation, "Validation")
@@ -64,7 +64,7 @@ Partial Public Class Estimate
     End Sub
 #End Region
 
-    Private Sub cmdProfit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdProfit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdProfit.Click
         ' Profit is the grand total minus footer column 19, with commas stripped for the same Val
         ' reason; for example, 1,250.00 - 1,000.00 gives 250.00.
         MsgBox("The Estimated profit(" + cur + ") would be earned in this invoice is " + FormatNumber(((Val((lblGrdTotal.Text.Trim.Replace(",", "")))) - (Val(footer.Rows(0).Cells(19).Value.ToString.Trim.Replace(",", "")))), SRD), MsgBoxStyle.Information, "Profit")

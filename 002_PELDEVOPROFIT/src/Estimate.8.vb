@@ -8,7 +8,7 @@ Partial Public Class Estimate
     ''' set, so the print job ends after this page and rows that run past its bottom edge are not
     ''' carried over.
     ''' </summary>
-    Private Sub PrintDocumentBill_PrintPage(sender As Object, e As System.Drawing.Printing.PrintPageEventArgs)
+    Private Sub PrintDocumentBill_PrintPage(sender As Object, e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocumentBill.PrintPage
         Dim incr, Loop1, x1 As Integer
         Dim prodp As String
         Dim yaxis, prwidth, grswidth As Integer

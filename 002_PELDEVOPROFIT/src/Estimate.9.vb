@@ -5,7 +5,7 @@ Partial Public Class Estimate
     ''' <summary>
     ''' Saves the estimate first, then opens a new sales order prefilled from it.
     ''' </summary>
-    Private Sub menuSalesOrder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub menuSalesOrder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuSalesOrder.Click
         If cmbname.Text.Trim = "" Then
             MsgBox("*Don't leave necessory Customer detail fields blank.", MsgBoxStyle.Exclamation, "Validation")
             cmbname.Focus()
@@ -75,7 +75,7 @@ Partial Public Class Estimate
         End With
     End Sub
 
-    Private Sub chkRoundOff_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkRoundOff_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkRoundOff.CheckedChanged
         txtRoundOff.Text = ""
         If chkRoundOff.Checked = True Then
 

@@ -37,20 +37,20 @@ Partial Public Class Expense
             End If
         End If
     End Sub
-    Private Sub dgItem_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs)
+    Private Sub dgItem_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles dgItem.KeyDown
         If e.KeyCode = Keys.Enter Then
             ' The row is recorded on KeyDown, before the grid's Enter handling can move the
             ' current cell.
             jItemRow = dgItem.CurrentCell.RowIndex
         End If
     End Sub
-    Private Sub dgItem_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub dgItem_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs) Handles dgItem.KeyPress
         If e.KeyChar = Chr(13) Then
             Call dgItemKeyPress()
             e.Handled = True
         End If
     End Sub
-    Private Sub dgbill_CellDoubleClick(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgbill_CellDoubleClick(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgbill.CellDoubleClick
         Try
             With dgbill
                 Dim Row1 As Integer = .CurrentCell.RowIndex
@@ -95,7 +95,7 @@ Partial Public Class Expense
     ''' Pending item rows are cleared because their amounts follow the old tax method. In Exclusive
     ''' mode the amount column cannot be edited.
     ''' </summary>
-    Private Sub cmbVATMethod_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbVATMethod_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbVATMethod.SelectedIndexChanged
         If cmbVATMethod.Text = "Exclusive" Then
             ColItemAmount.ReadOnly = True
         Else
@@ -105,7 +105,7 @@ Partial Public Class Expense
         cmbSearch.Focus()
     End Sub
 
-    Private Sub cmbArea_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cmbArea_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cmbArea.KeyPress
         If e.KeyChar = Chr(13) Then
             cmbSearch.Focus()
             e.Handled = True
@@ -122,7 +122,7 @@ Partial Public Class Expense
         dgItem.Rows.Clear()
         cmbSearch.Focus()
     End Sub
-    Private Sub cmdDiscountReset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdDiscountReset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDiscountReset.Click
         ' Nothing changes unless the footer's column 11 total is non-zero.
         If Val(footer.Rows(0).Cells(11).Value.ToString.Trim.Replace(",", "")) <> 0.0 Then
             Dim Discount As Double = 0, TaxAmount As Double = 0, Total As Double = 0
@@ -166,7 +166,7 @@ Partial Public Class Expense
             End If
         End If
     End Sub
-    Private Sub dtDate_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub dtDate_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtDate.ValueChanged
         ' Bills dated before the cutoff in the code show VAT labels; all later bills show GST.
         If dtDate.Value < #7/1/2017# Then
             GstVat("VAT")
@@ -187,7 +187,7 @@ Partial Public Class Expense
         colItemTaxAmount.HeaderText = GV & "(" & cur & ")"
     End Sub
 
-    Private Sub cmbSearch_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbSearch_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbSearch.TextChanged
         ' The placeholder text and blank input do not start a search.
         If cmbSearch.Text.Trim <> "Search..." And cmbSearch.Text.Trim <> "" Then
             loader(cmbSearch.Text.Trim, True)

@@ -299,7 +299,7 @@ Partial Public Class Expense
         End If
     End Sub
 
-    Private Sub menuRe_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub menuRe_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuRe.Click
         ' Choosing No leaves every field unchanged.
         If MsgBox("The current data on the fields will be cleared. Are you sure want to make a new entry?", MsgBoxStyle.YesNo, "Alert") = MsgBoxResult.Yes Then
             NewEntry()
@@ -349,7 +349,7 @@ Partial Public Class Expense
         txtRoundOff.Text = ""
     End Sub
 
-    Private Sub cmbname_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cmbname_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cmbname.KeyPress
         ' Enter moves on only when a name is present. Otherwise the key is not handled here.
         If e.KeyChar = ChrW(Keys.Enter) Then
             If cmbname.Text.Trim <> "" Then
@@ -367,7 +367,7 @@ Partial Public Class Expense
     ''' <summary>
     ''' Every change in the text runs a database lookup through patnamegen.
     ''' </summary>
-    Private Sub cmbname_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmbname_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbname.TextChanged
         Me.Text = cmbname.Text & " - EXPENSE"
         patnamegen()
     End Sub

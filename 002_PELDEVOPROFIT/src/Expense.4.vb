@@ -19,7 +19,7 @@ Partial Public Class Expense
         End If
     End Sub
 
-    Private Sub txtcontact_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtcontact_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtcontact.KeyPress
         If e.KeyChar = Chr(13) Then
             txtTIN.Focus()
             e.Handled = True
@@ -32,7 +32,7 @@ Partial Public Class Expense
         End If
     End Sub
 
-    Private Sub dgbill_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgbill_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgbill.CellClick
         Try
             With dgbill
                 Dim i As Integer
@@ -67,7 +67,7 @@ Partial Public Class Expense
         End Try
     End Sub
 
-    Private Sub txtadd_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtadd_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtadd.KeyPress
         If e.KeyChar = "[" Or e.KeyChar = "]" Then
             e.Handled = True
             Beep()
@@ -78,7 +78,7 @@ Partial Public Class Expense
         End If
     End Sub
 
-    Private Sub txtDiscAll_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtDiscAll_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDiscAll.KeyPress
         If e.KeyChar = Chr(13) Then
             cmbSearch.Focus()
             e.Handled = True
@@ -99,13 +99,13 @@ Partial Public Class Expense
         End If
     End Sub
 
-    Private Sub txtDiscAll_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtDiscAll_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDiscAll.TextChanged
         ' Grand total is footer cell 12 minus discount plus round-off. For example, 1000 - 50 +
         ' (-0.40) = 949.60.
         lblGrdTotal.Text = FormatNumber(Val(footer.Rows(0).Cells(12).Value.ToString.Trim.Replace(",", "")) - Val(txtDiscAll.Text.Trim.Replace(",", "")) + CDbl(Val(txtRoundOff.Text.Trim.Replace(",", "")).ToString), 2)
     End Sub
 
-    Private Sub txtRoundOff_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtRoundOff_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtRoundOff.KeyPress
         If e.KeyChar = Chr(13) Then
             cmbSearch.Focus()
             e.Handled = True
@@ -144,11 +144,11 @@ Partial Public Class Expense
         End If
     End Sub
 
-    Private Sub txtRoundOff_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtRoundOff_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtRoundOff.TextChanged
         lblGrdTotal.Text = FormatNumber(Val(footer.Rows(0).Cells(12).Value.ToString.Trim.Replace(",", "")) - Val(txtDiscAll.Text.Trim.Replace(",", "")) + CDbl(Val(txtRoundOff.Text.Trim.Replace(",", "")).ToString), 2)
     End Sub
 
-    Private Sub txtTIN_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtTIN_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtTIN.KeyPress
         If e.KeyChar = Chr(13) Then
             cmbPOS.Focus()
             e.Handled = True
@@ -160,14 +160,14 @@ Partial Public Class Expense
         End If
     End Sub
 
-    Private Sub lbltotal_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub lbltotal_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblTotal.TextChanged
         ' A percent above zero recalculates the discount from the new total: 1000 * 5 / 100 =
         ' 50.00. At zero, a manually typed discount is kept.
         If Val(txtDiscAllPercent.Text.Trim.Replace(",", "")) > 0 Then txtDiscAll.Text = FormatNumber(Val(footer.Rows(0).Cells(12).Value.ToString.Trim.Replace(",", "")) * Val(txtDiscAllPercent.Text.Trim.Replace(",", "")) / 100, 2)
         lblGrdTotal.Text = FormatNumber(Val(lblTotal.Text.Trim.Replace(",", "")) - Val(txtDiscAll.Text.Trim.Replace(",", "")) + CDbl(Val(txtRoundOff.Text.Trim.Replace(",", "")).ToString), 2)
     End Sub
 
-    Private Sub lblGrdTotal_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub lblGrdTotal_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblGrdTotal.TextChanged
         If chkAutoAmount.Checked = True Then
             ' When AutoAmountCash is True, cash takes whatever bank does not cover. For example,
             ' grand 949.60 with bank 500 gives cash 449.60. If bank exceeds the total, cash
@@ -188,7 +188,7 @@ Partial Public Class Expense
         End If
     End Sub
 
-    Private Sub cmdDue_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdDue_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDue.Click
         Dim cnDue As New SqlConnection
         Dim due As Double = 0
 
@@ -223,7 +223,7 @@ Partial Public Class Expense
         MsgBox("Balance (" & cur & ") : " & FormatNumber(due, 2) & " /-", MsgBoxStyle.Information, "Balance [" & cmbname.Text.Trim & "]")
     End Sub
 
-    Private Sub cmdLoadContact_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdLoadContact_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdLoadContact.Click
         If txtcontact.Text.Trim <> "" Then
             ' ContactGen is True only while this method is filling the party fields.
             ContactGen = True
@@ -264,7 +264,7 @@ Partial Public Class Expense
         End If
     End Sub
 
-    Private Sub menuSave_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub menuSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles menuSave.Click
         ' An entry with no lines can still be saved after confirmation.
         If dgbill.Rows.Count = 0 Then
             If MsgBox("The entry contains no particulars in the list. Are you still want to continue?", MsgBoxStyle.YesNo, "Empty List") = MsgBoxResult.No Then

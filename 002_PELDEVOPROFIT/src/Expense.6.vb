@@ -174,7 +174,7 @@ Partial Public Class Expense
     ''' Cancelling is refused while the menu is disabled. Only entries still marked Present enable
     ''' it.
     ''' </summary>
-    Private Sub menuDelete_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub menuDelete_Click(sender As System.Object, e As System.EventArgs) Handles menuDelete.Click
         If menuDelete.Enabled = False Then Exit Sub
         If MsgBox("Are you sure want to cancel this Entry?", MsgBoxStyle.YesNo, "Cancel Confirmation") = MsgBoxResult.Yes Then
             MoveToRestoreBin()
@@ -204,7 +204,7 @@ Partial Public Class Expense
     ''' Enter moves focus on. Otherwise only digits, backspace and a single decimal point are
     ''' accepted, and a second point beeps and is rejected.
     ''' </summary>
-    Private Sub txtDiscAllPercent_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtDiscAllPercent_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtDiscAllPercent.KeyPress
         Dim j As Integer
         If e.KeyChar = Chr(13) Then
             cmbSearch.Focus()
@@ -232,7 +232,7 @@ Partial Public Class Expense
     ''' <summary>
     ''' The discount amount is recalculated on every edit, so it follows each keystroke.
     ''' </summary>
-    Private Sub txtDiscAllPercent_TextChanged(sender As Object, e As System.EventArgs)
+    Private Sub txtDiscAllPercent_TextChanged(sender As Object, e As System.EventArgs) Handles txtDiscAllPercent.TextChanged
         DiscPercentCalc()
     End Sub
 

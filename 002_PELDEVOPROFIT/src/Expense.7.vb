@@ -17,7 +17,7 @@ Partial Public Class Expense
     ''' unit, hundredths of an inch, so the small roll spans 2.8 in, medium 4 in, large 5.8 in and
     ''' the full page 8 in.
     ''' </summary>
-    Private Sub PrintDocumentBill_PrintPage(sender As System.Object, e As System.Drawing.Printing.PrintPageEventArgs)
+    Private Sub PrintDocumentBill_PrintPage(sender As System.Object, e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocumentBill.PrintPage
         Dim dgBill_Discount As String
         Dim dgBill_P_Descount As Integer
         ' The header text and the cell index are chosen together. "Roll Max" puts strGstVat &

@@ -44,7 +44,7 @@ Partial Public Class Expense
         End With
     End Sub
 
-    Private Sub chkRoundOff_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkRoundOff_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkRoundOff.CheckedChanged
         ' Cleared first so that unchecking leaves no round-off behind.
         txtRoundOff.Text = ""
         ' The round-off is the rounded total minus the total. 1234.50 gives 1235 - 1234.50 = 0.50,
@@ -52,11 +52,11 @@ Partial Public Class Expense
         If chkRoundOff.Checked = True Then txtRoundOff.Text = FormatNumber(Math.Round(Val(lblGrdTotal.Text.Trim.Replace(",", "")), 0, MidpointRounding.AwayFromZero) - Val(lblGrdTotal.Text.Trim.Replace(",", "")), 2)
     End Sub
 
-    Private Sub cmbSearch_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbSearch_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbSearch.GotFocus
         If cmbSearch.Text.Trim = "Search..." Then cmbSearch.Text = ""
     End Sub
 
-    Private Sub cmbSearch_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cmbSearch_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cmbSearch.KeyPress
         If e.KeyChar = ChrW(13) Then
             ' With type-and-search on, Enter only moves to the item grid and does not run a new
             ' search.
@@ -73,7 +73,7 @@ Partial Public Class Expense
         If e.KeyChar = "'" Then e.KeyChar = "`"
     End Sub
 
-    Private Sub cmbSearch_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbSearch_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbSearch.LostFocus
         If cmbSearch.Text.Trim = "" Then cmbSearch.Text = "Search..."
     End Sub
 

@@ -57,7 +57,7 @@ Partial Public Class Expense
     ''' Only a click in column 0 (the Add / serial cell) moves the row, the same way the Enter key
     ''' does.
     ''' </summary>
-    Private Sub dgItem_CellClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs)
+    Private Sub dgItem_CellClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles dgItem.CellClick
         Dim ExPri As Double, row As DataGridViewRow
         Try
             With dgItem
@@ -96,7 +96,7 @@ Partial Public Class Expense
     ''' Works out the discount (8), taxable value (9), VAT (11) and line total (12) again after qty
     ''' (4), column 5, rate (6), discount % (7), discount amount (8) or VAT % (10) changes.
     ''' </summary>
-    Private Sub dgItem_CellValueChanged(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs)
+    Private Sub dgItem_CellValueChanged(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles dgItem.CellValueChanged
         Dim headERate As Double, row As DataGridViewRow
         Dim VatCnt As Double, ADMCnt As Double, ExRate As Double, ADMRate As Double
         row = dgItem.CurrentRow
@@ -175,7 +175,7 @@ Partial Public Class Expense
         row = Nothing
     End Sub
 
-    Private Sub dgItem_EditingControlShowing(ByVal sender As Object, ByVal e As DataGridViewEditingControlShowingEventArgs)
+    Private Sub dgItem_EditingControlShowing(ByVal sender As Object, ByVal e As DataGridViewEditingControlShowingEventArgs) Handles dgItem.EditingControlShowing
         Dim editBox As TextBox = TryCast(e.Control, TextBox)
         If editBox IsNot Nothing Then
             ' The grid reuses its editing TextBox, so the handlers are removed before being added

@@ -5,7 +5,7 @@ Imports PELDEVO_PROFIT.PublicModule
 Partial Public Class InvoiceTax
     Inherits System.Windows.Forms.Form
 
-    Private Sub txtNote_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtNote_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtNote.KeyPress
         'a function to eliminate the invalid charactors from leaving blank.
         If e.KeyChar = "[" Or e.KeyChar = "]" Then
             e.Handled = True
@@ -32,7 +32,7 @@ Partial Public Class InvoiceTax
 
 #Region "Numeric Latest"
 
-    Private Sub txtBankPaid_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtBankPaid_TextChanged(sender As Object, e As EventArgs) Handles txtBankPaid.TextChanged
         ' The reference number fields show only for a positive bank amount. An empty box gives Val
         ' 0, which hides them.
         If Val(txtBankPaid.Text.Trim) > 0 Then 'adding reference no    2018_03_25
@@ -43,7 +43,7 @@ Partial Public Class InvoiceTax
             txtNr.Visible = False
         End If
     End Sub
-    Private Sub txtNr_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtNr_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtNr.KeyPress
         If e.KeyChar = Chr(13) Then
             cmbSearch.Focus()
             e.Handled = True
@@ -165,7 +165,7 @@ Partial Public Class InvoiceTax
 #End Region
 
 #Region "load Contact Details with Invoice Number"
-    Private Sub cmdLoadContact_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdLoadContact_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdLoadContact.Click
         'To load the details form the Contact records if containg any name, TIN, address, Area of existing Customers.
         If Not txtcontact.Text.Trim = "" Then
             ' This stays True while the lookup overwrites the customer fields and is reset once
@@ -206,7 +206,7 @@ Partial Public Class InvoiceTax
 
 #Region "Discount by percent"
 
-    Private Sub txtDiscAllPercent_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtDiscAllPercent_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDiscAllPercent.KeyPress
         If e.KeyChar = Chr(13) Then
             cmbSearch.Focus()
             e.Handled = True
@@ -230,7 +230,7 @@ Partial Public Class InvoiceTax
         End If
     End Sub
 
-    Private Sub txtDiscAllPercent_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtDiscAllPercent_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDiscAllPercent.TextChanged
         'Automatically calculate the discount amount vice versa percent.
         DiscPercentCalc()
     End Sub
@@ -249,7 +249,7 @@ Partial Public Class InvoiceTax
 #End Region
 
 #Region "Individual Profit Calculation"
-    Private Sub cmdProfit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdProfit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdProfit.Click
         Dim ProfitText As String = "The total profit(" + cur + ") earned in this invoice is " 'variable to contain the description of profit.
         'a messagebox to display the total profit.
         MsgBox(ProfitText + FormatNumber(Val(lblGrdTotal.Text.Trim.Replace(",", "")) - Val(footer.Rows(0).Cells(19).Value.Trim.Replace(",", "")), SRD), MsgBoxStyle.Information, "Profit")
@@ -257,7 +257,7 @@ Partial Public Class InvoiceTax
 #End Region
 
 #Region "Automatically provide amount for whoever is paid."
-    Private Sub chkAutoAmount_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub chkAutoAmount_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkAutoAmount.CheckedChanged
         'Auto amount cash and cheque after enabled checkbox.
         GrpAmountPaid.Enabled = chkAutoAmount.Checked
         ' Unchecking resets both paid amounts to zero.

@@ -7,7 +7,7 @@ Imports DGVfooter_Basic.DGVfooter.DGVfooter_Basic
 Partial Public Class InvoiceTax
     Inherits System.Windows.Forms.Form
 
-    Private Sub dgbill_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgbill_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgbill.CellDoubleClick
         ' Any exception stops the rest of the move without a message, leaving the row in dgbill.
         Try
             With dgbill

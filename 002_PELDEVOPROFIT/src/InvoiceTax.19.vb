@@ -71,7 +71,7 @@ Partial Public Class InvoiceTax
         End If
     End Sub
 
-    Private Sub dtDate_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub dtDate_ValueChanged(sender As Object, e As EventArgs) Handles dtDate.ValueChanged
 
         ' Invoices dated before this cutoff get VAT labels; the cutoff day itself and every later
         ' date get GST.
@@ -100,7 +100,7 @@ Partial Public Class InvoiceTax
         colItemTax.HeaderText = GV & "(%)"
         colItemTaxAmount.HeaderText = GV & "(" & cur & ")"
     End Sub
-    Private Sub cmbname_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbname_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbname.SelectedIndexChanged
         Exit Sub
     End Sub
     Private Sub cmbShipName_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cmbShipName.KeyPress
@@ -122,7 +122,7 @@ Partial Public Class InvoiceTax
         Exit Sub
     End Sub
 
-    Private Sub txtcontact_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtcontact_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtcontact.TextChanged
         Exit Sub
     End Sub
 
@@ -142,7 +142,7 @@ Partial Public Class InvoiceTax
         Exit Sub
     End Sub
 
-    Private Sub txtTIN_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtTIN_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTIN.TextChanged
         Exit Sub
     End Sub
 
@@ -162,7 +162,7 @@ Partial Public Class InvoiceTax
         Exit Sub
     End Sub
 
-    Private Sub txtadd_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtadd_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtadd.TextChanged
         Exit Sub
     End Sub
 
@@ -310,7 +310,7 @@ Partial Public Class InvoiceTax
         Exit Sub
     End Sub
 
-    Private Sub dgbill_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgbill_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgbill.CellContentClick
         Exit Sub
     End Sub
 

@@ -245,7 +245,7 @@ Partial Public Class InvoiceTax
 
     End Sub
 
-    Private Sub cmbname_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cmbname_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cmbname.KeyPress
         If e.KeyChar = Chr(Keys.Enter) Then
             ' Enter moves on only when a name has been typed. On an empty name the key is left
             ' unhandled.
@@ -268,7 +268,7 @@ Partial Public Class InvoiceTax
     ''' <summary>
     ''' Each text change runs a database lookup through patnamegen.
     ''' </summary>
-    Private Sub cmbname_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbname_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbname.TextChanged
         Me.Text = cmbname.Text & " - " & lblhead.Text.Trim
         patnamegen()
     End Sub
@@ -314,7 +314,7 @@ Partial Public Class InvoiceTax
         End If
     End Sub
 
-    Private Sub txtAmountPaid_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtAmountPaid_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtAmountPaid.KeyPress
         ' Accepts digits 0–9 (48–57), backspace and a single decimal point (46). A second point is
         ' refused if one is anywhere in the text, so "12.5" blocks another ".".
         If Asc(e.KeyChar) < 48 Or Asc(e.KeyChar) > 57 Then
@@ -333,7 +333,7 @@ Partial Public Class InvoiceTax
         End If
     End Sub
 
-    Private Sub cmbdc_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub cmbdc_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cmbdc.KeyDown
 
     End Sub
 
@@ -341,7 +341,7 @@ Partial Public Class InvoiceTax
     ''' Enter moves to the address field. Square brackets are refused, and an apostrophe becomes a
     ''' backtick.
     ''' </summary>
-    Private Sub cmbdc_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cmbdc_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cmbdc.KeyPress
         If e.KeyChar = Chr(Keys.Enter) Then
             txtadd.Focus()
             e.Handled = True
@@ -355,7 +355,7 @@ Partial Public Class InvoiceTax
         End If
     End Sub
 
-    Private Sub txtcontact_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtcontact_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtcontact.KeyPress
         If e.KeyChar = Chr(Keys.Enter) Then
             txtTIN.Focus()
             e.Handled = True

@@ -4,7 +4,7 @@ Partial Public Class InvoiceTax
     Inherits System.Windows.Forms.Form
 
 
-    Private Sub dgbill_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgbill_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgbill.CellClick
         Try
             With dgbill
                 Dim row As Integer = .CurrentCell.RowIndex
@@ -57,7 +57,7 @@ Partial Public Class InvoiceTax
         End Try
     End Sub
 
-    Private Sub txtadd_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtadd_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtadd.KeyPress
         If e.KeyChar = "[" Or e.KeyChar = "]" Then
             e.Handled = True
             Beep()
@@ -114,7 +114,7 @@ Partial Public Class InvoiceTax
         con.Close()
     End Sub
 
-    Private Sub txtDiscAll_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtDiscAll_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDiscAll.KeyPress
         ' Enter moves on to the search box instead of entering a character.
         If e.KeyChar = Microsoft.VisualBasic.ChrW(Keys.Enter) Then
             cmbSearch.Focus()
@@ -140,13 +140,13 @@ Partial Public Class InvoiceTax
         End If
     End Sub
 
-    Private Sub txtDiscAll_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtDiscAll_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDiscAll.TextChanged
         ' Grand total is total minus discount minus redeem plus round-off. For example, 1000 − 50
         ' − 20 + 0.40 = 930.40.
         lblGrdTotal.Text = FormatNumber(((Val(lblTotal.Text.Trim.Replace(",", "")) - Val(txtDiscAll.Text.Trim.Replace(",", "")) - Val(lblRedeem.Text.Trim.Replace(",", "")) + Val(txtRoundOff.Text.Trim.Replace(",", "")))), SRD)
     End Sub
 
-    Private Sub txtRoundOff_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtRoundOff_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtRoundOff.KeyPress
         If e.KeyChar = Microsoft.VisualBasic.ChrW(Keys.Enter) Then
             cmbSearch.Focus()
             e.Handled = True
@@ -184,12 +184,12 @@ Partial Public Class InvoiceTax
         txtRoundOff.Select(txtRoundOff.Text.Length, txtRoundOff.Text.Length)
     End Sub
 
-    Private Sub txtRoundOff_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtRoundOff_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtRoundOff.TextChanged
         lblGrdTotal.Text = FormatNumber(((Val(lblTotal.Text.Trim.Replace(",", "")) - Val(txtDiscAll.Text.Trim.Replace(",", "")) - Val(lblRedeem.Text.Trim.Replace(",", "")) + Val(txtRoundOff.Text.Trim.Replace(",", "")))), SRD)
 
     End Sub
 
-    Private Sub txtTIN_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtTIN_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtTIN.KeyPress
         If e.KeyChar = Microsoft.VisualBasic.ChrW(Keys.Enter) Then
             cmbdc.Focus()
             e.Handled = True
@@ -205,7 +205,7 @@ Partial Public Class InvoiceTax
         End If
     End Sub
 
-    Private Sub txtDesc_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtDesc_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDesc.KeyPress
         If e.KeyChar = "[" Or e.KeyChar = "]" Then
             e.Handled = True
             Beep()
@@ -218,7 +218,7 @@ Partial Public Class InvoiceTax
         End If
     End Sub
 
-    Private Sub txtDesc_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtDesc_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDesc.TextChanged
 
     End Sub
 
@@ -252,7 +252,7 @@ Partial Public Class InvoiceTax
         Return result
     End Function
 
-    Private Sub lbltotal_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub lbltotal_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblTotal.TextChanged
         If Val(txtDiscAllPercent.Text.Trim.Replace(",", "")) > 0 Then
             ' A percent discount is taken from footer cell 12, not lblTotal. For example, 2,000.00
             ' at 5% gives 100.00. With no percent, a typed discount is kept.
@@ -261,7 +261,7 @@ Partial Public Class InvoiceTax
         lblGrdTotal.Text = FormatNumber(((Val(lblTotal.Text.Trim.Replace(",", "")) - Val(txtDiscAll.Text.Trim.Replace(",", "")) - Val(lblRedeem.Text.Trim.Replace(",", "")) + Val(txtRoundOff.Text.Trim.Replace(",", "")))), SRD)
     End Sub
 
-    Private Sub lblGrdTotal_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub lblGrdTotal_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblGrdTotal.TextChanged
         ' This flag stops the paid amounts from being refilled automatically.
         If BoolDontAmountPaid = True Then Exit Sub
         If chkAutoAmount.Checked = True Then
@@ -285,7 +285,7 @@ Partial Public Class InvoiceTax
         End If
     End Sub
 
-    Private Sub txtBankPaid_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtBankPaid_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtBankPaid.KeyPress
         If (Asc(e.KeyChar) < 48 Or Asc(e.KeyChar) > 57) Then
             If (Not (Asc(e.KeyChar) = 46) And Not (e.KeyChar = Microsoft.VisualBasic.ChrW(8))) Then
                 e.Handled = True

@@ -8,7 +8,7 @@ Partial Public Class InvoiceTax
     ''' example, an invoice of 1000 with 600 paid gives 400, and a 300 Debit receipt brings it to
     ''' 100.
     ''' </summary>
-    Private Sub cmdDue_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdDue_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDue.Click
         Dim Con9 As New SqlConnection
         Dim Bal As Double
         Bal = 0
@@ -44,7 +44,7 @@ Partial Public Class InvoiceTax
         MsgBox("Balance (" + cur + ") : " + FormatNumber(CDbl(Bal), SRD) + " /-", MsgBoxStyle.Information, "Balance [" & cmbname.Text.Trim & "]")
     End Sub
 
-    Private Sub ChkSendSMS_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ChkSendSMS_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChkSendSMS.CheckedChanged
 
     End Sub
 

@@ -195,7 +195,7 @@ Partial Public Class ItemsSub
         ' In edit mode the old row at index j is removed, and the row is rebuilt from the fields
         ' below.
         If cmdadd.Text = "Save Edit" Then
-            dgitem.Rows.RemoveAt(j)
+            dgitem.Rows.RemoveAt(rowindex)
             updater()
         Else
             If saver() = 0 Then

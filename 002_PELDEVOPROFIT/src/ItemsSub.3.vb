@@ -2,7 +2,7 @@ Partial Public Class ItemsSub
     Inherits Form
 
     'Datagrid Button click event for Delete and Print
-    Private Sub dgitem_CellContentClick(sender As Object, e As DataGridViewCellEventArgs)
+    Private Sub dgitem_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgitem.CellContentClick
         ' Any exception ends this handler silently. A cell whose Value is Nothing fails on
         ' ToString, so fields set before that cell keep their new values.
         Try
@@ -140,7 +140,7 @@ Partial Public Class ItemsSub
         End Try
     End Sub
 
-    Private Sub txtItemCode_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtItemCode_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtItemCode.KeyPress
         If e.KeyChar = ChrW(13) Then
             If txtItemCode.Text.Trim <> "" Then
                 If cmbName.Enabled Then
@@ -163,7 +163,7 @@ Partial Public Class ItemsSub
         End If
     End Sub
 
-    Private Sub txtPurchasePrice_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtPurchasePrice_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtPurchasePrice.KeyPress
         If e.KeyChar = ChrW(13) Then
             txtSalesPrice.Focus()
             e.Handled = True
@@ -180,7 +180,7 @@ Partial Public Class ItemsSub
         End If
     End Sub
 
-    Private Sub txtDiscPercent_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtDiscPercent_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtDiscPercent.KeyPress
         If e.KeyChar = ChrW(13) Then
             txtBarCode.Focus()
             e.Handled = True
@@ -197,13 +197,13 @@ Partial Public Class ItemsSub
         End If
     End Sub
 
-    Private Sub txtSearch_GotFocus(sender As Object, e As EventArgs)
+    Private Sub txtSearch_GotFocus(sender As Object, e As EventArgs) Handles txtSearch.GotFocus
         If txtSearch.Text.Trim = "Search..." Then
             txtSearch.Text = ""
         End If
     End Sub
 
-    Private Sub txtSearch_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtSearch_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtSearch.KeyPress
         If e.KeyChar = ChrW(13) Then
 
             ' Both the placeholder and an empty box load the full list through the
@@ -223,19 +223,19 @@ Partial Public Class ItemsSub
         End If
     End Sub
 
-    Private Sub txtSearch_LostFocus(sender As Object, e As EventArgs)
+    Private Sub txtSearch_LostFocus(sender As Object, e As EventArgs) Handles txtSearch.LostFocus
         If txtSearch.Text.Trim = "" Then
             txtSearch.Text = "Search..."
         End If
     End Sub
 
-    Private Sub cmdRefresh_Click(sender As Object, e As EventArgs)
+    Private Sub cmdRefresh_Click(sender As Object, e As EventArgs) Handles cmdRefresh.Click
         ReArrange()
         txtSearch.Text = "Search..."
         loader("AllItemsList...")
     End Sub
 
-    Private Sub cmbSpec_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub cmbSpec_KeyPress(sender As Object, e As KeyPressEventArgs) Handles cmbSpec.KeyPress
         ' When EnAlt is 1, exactly one keypress is swallowed and EnAlt goes back to 0.
         If Not EnAlt = 1 Then
             If e.KeyChar = ChrW(13) Then
@@ -256,7 +256,7 @@ Partial Public Class ItemsSub
 
     End Sub
 
-    Private Sub cmdRemovedList_Click(sender As Object, e As EventArgs)
+    Private Sub cmdRemovedList_Click(sender As Object, e As EventArgs) Handles cmdRemovedList.Click
         Try
             ItemsSubRemoved.Close()
         Catch ex As Exception
@@ -265,7 +265,7 @@ Partial Public Class ItemsSub
         ItemsSubRemoved.Show()
     End Sub
 
-    Private Sub txtMRP_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtMRP_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtMRP.KeyPress
         If e.KeyChar = ChrW(13) Then
             txtWSPrice.Focus()
             e.Handled = True
@@ -282,7 +282,7 @@ Partial Public Class ItemsSub
         End If
     End Sub
 
-    Private Sub chkItemCode_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chkItemCode_CheckedChanged(sender As Object, e As EventArgs) Handles chkItemCode.CheckedChanged
         If chkItemCode.Checked Then
             ' The code is a six-digit day-month-year stamp plus four characters from allowChrs,
             ' ten characters in all. Codes made on the same day differ only in those four
@@ -317,7 +317,7 @@ Partial Public Class ItemsSub
         End If
     End Sub
 
-    Private Sub txtHSN_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtHSN_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtHSN.KeyPress
         If Not EnAlt = 1 Then
             If e.KeyChar = ChrW(13) Then
                 txtVAT.Focus()
@@ -334,7 +334,7 @@ Partial Public Class ItemsSub
         End If
     End Sub
 
-    Private Sub txtCess_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtCess_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtCess.KeyPress
         If e.KeyChar = ChrW(13) Then
             cmbUnit.Focus()
             e.Handled = True
@@ -351,7 +351,7 @@ Partial Public Class ItemsSub
         End If
     End Sub
 
-    Private Sub cmbName_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub cmbName_KeyPress(sender As Object, e As KeyPressEventArgs) Handles cmbName.KeyPress
         If Not EnAlt = 1 Then
             If e.KeyChar = ChrW(13) Then
                 If cmbName.Text.Trim <> "" Then
@@ -370,7 +370,7 @@ Partial Public Class ItemsSub
         End If
     End Sub
 
-    Private Sub txtStock_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtStock_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtStock.KeyPress
         If e.KeyChar = ChrW(13) Then
             ' When the unit is locked, Enter goes straight to opening stock.
             If cmbUnit.Enabled Then
@@ -393,7 +393,7 @@ Partial Public Class ItemsSub
         End If
     End Sub
 
-    Private Sub cmbUnit_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub cmbUnit_KeyPress(sender As Object, e As KeyPressEventArgs) Handles cmbUnit.KeyPress
         If e.KeyChar = ChrW(13) Then
             If cmbUnit.Text.Trim <> "" Then
                 txtOpStock.Focus()
@@ -407,7 +407,7 @@ Partial Public Class ItemsSub
         End If
     End Sub
 
-    Private Sub txtOpStock_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtOpStock_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtOpStock.KeyPress
         If e.KeyChar = ChrW(13) Then
             txtOpRate.Focus()
             e.Handled = True
@@ -424,7 +424,7 @@ Partial Public Class ItemsSub
         End If
     End Sub
 
-    Private Sub txtMOQ_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtMOQ_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtMOQ.KeyPress
         If e.KeyChar = ChrW(13) Then
             txtPurchasePrice.Focus()
             e.Handled = True
@@ -441,7 +441,7 @@ Partial Public Class ItemsSub
         End If
     End Sub
 
-    Private Sub cmbGroup_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub cmbGroup_KeyPress(sender As Object, e As KeyPressEventArgs) Handles cmbGroup.KeyPress
         If Not EnAlt = 1 Then
 
 
@@ -460,7 +460,7 @@ Partial Public Class ItemsSub
         End If
     End Sub
 
-    Private Sub txtOpRate_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtOpRate_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtOpRate.KeyPress
         If e.KeyChar = ChrW(13) Then
             txtMOQ.Focus()
             e.Handled = True
@@ -522,11 +522,11 @@ Partial Public Class ItemsSub
 
     End Function
 
-    Private Sub chkUnit_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chkUnit_CheckedChanged(sender As Object, e As EventArgs) Handles chkUnit.CheckedChanged
         cmbUnit.Enabled = chkUnit.Checked
     End Sub
 
-    Private Sub chkUnit_Click(sender As Object, e As EventArgs)
+    Private Sub chkUnit_Click(sender As Object, e As EventArgs) Handles chkUnit.Click
         ' The box flips only when no transaction uses the item. The CheckedChanged handler then
         ' enables or disables cmbUnit to match.
         If unitCheck() = True Then
@@ -536,7 +536,7 @@ Partial Public Class ItemsSub
         End If
     End Sub
 
-    Private Sub txtBatch_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtBatch_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtBatch.KeyPress
         If e.KeyChar = ChrW(13) Then
             cmbGroup.Focus()
             e.Handled = True
@@ -551,7 +551,7 @@ Partial Public Class ItemsSub
         End If
     End Sub
 
-    Private Sub txtBarCode_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtBarCode_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtBarCode.KeyPress
         If e.KeyChar = ChrW(13) Then
             cmbGoodsType.Focus()
             e.Handled = True
@@ -563,7 +563,7 @@ Partial Public Class ItemsSub
         End If
     End Sub
 
-    Private Sub txtWSPrice_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtWSPrice_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtWSPrice.KeyPress
         If e.KeyChar = ChrW(13) Then
             txtDiscPercent.Focus()
             e.Handled = True
@@ -580,7 +580,7 @@ Partial Public Class ItemsSub
         End If
     End Sub
 
-    Private Sub txtBarCode_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtBarCode_TextChanged(sender As Object, e As EventArgs) Handles txtBarCode.TextChanged
 
     End Sub
 

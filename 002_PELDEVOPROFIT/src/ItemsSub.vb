@@ -50,6 +50,9 @@ Partial Public Class ItemsSub
     Friend WithEvents Column22 As System.Windows.Forms.DataGridViewButtonColumn
 
     Dim EnAlt As Integer
+    Dim QtyDecimal As Integer, rowindex As Integer
+    Dim rdm As New Random()
+    Dim allowChrs As Char() = "0123456789".ToCharArray()
     ''' <summary>
     ''' Ctrl+Enter sets EnAlt to 1 before calling the add handler, so that handler can tell a
     ''' keyboard save from a button click.

@@ -5,7 +5,7 @@ Partial Public Class OrderPurchase
     ''' Column 0 adds the clicked item to the bill; column 20 toggles the item between free and
     ''' priced.
     ''' </summary>
-    Private Sub dgItem_CellClick(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgItem_CellClick(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgItem.CellClick
         Try
             With dgItem
                 jItemRow = .CurrentCell.RowIndex
@@ -94,7 +94,7 @@ Partial Public Class OrderPurchase
     ''' A False result from unitCalc cancels validation, so the unit cell keeps focus until it
     ''' passes.
     ''' </summary>
-    Private Sub dgItem_CellValidating(sender As Object, e As DataGridViewCellValidatingEventArgs)
+    Private Sub dgItem_CellValidating(sender As Object, e As DataGridViewCellValidatingEventArgs) Handles dgItem.CellValidating
         If dgItem.CurrentCell.ColumnIndex = 7 Then
             If unitCalc(e.FormattedValue, Val(dgItem.CurrentRow.Cells(19).Value.ToString.Replace(",", ""))) = False Then
                 e.Cancel = True
@@ -105,7 +105,7 @@ Partial Public Class OrderPurchase
 
     Private Sub dgItem_CellValueChanged( _
             ByVal sender As Object, ByVal e As  _
-            System.Windows.Forms.DataGridViewCellEventArgs)
+            System.Windows.Forms.DataGridViewCellEventArgs) Handles dgItem.CellValueChanged
 
         Dim rowITEM As DataGridViewRow = dgItem.CurrentRow
 

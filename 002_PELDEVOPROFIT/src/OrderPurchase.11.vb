@@ -65,7 +65,7 @@ Partial Public Class OrderPurchase
         unitCalc = boolUnit
     End Function
 
-    Private Sub dgItem_EditingControlShowing(ByVal sender As Object, ByVal e As DataGridViewEditingControlShowingEventArgs)
+    Private Sub dgItem_EditingControlShowing(ByVal sender As Object, ByVal e As DataGridViewEditingControlShowingEventArgs) Handles dgItem.EditingControlShowing
         ' Column 7 is the unit combo box, so its editing control is not cast to TextBox.
         If Not dgItem.CurrentCell.ColumnIndex = 7 Then
             AddHandler CType(e.Control, TextBox).KeyDown, AddressOf TextBox_KeyDown
@@ -115,20 +115,20 @@ Partial Public Class OrderPurchase
         End If
     End Sub
 
-    Private Sub dgItem_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
+    Private Sub dgItem_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles dgItem.KeyDown
         If e.KeyCode = Keys.Enter Then
             jItemRow = dgItem.CurrentCell.RowIndex
         End If
     End Sub
 
-    Private Sub dgItem_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
+    Private Sub dgItem_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles dgItem.KeyPress
         If e.KeyChar = ChrW(Keys.Enter) Then
             dgItemKeyPress()
             e.Handled = True
         End If
     End Sub
 
-    Private Sub dgbill_CellDoubleClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs)
+    Private Sub dgbill_CellDoubleClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles dgbill.CellDoubleClick
         Try
             With dgbill
                 Dim bRow As Integer = .CurrentCell.RowIndex
@@ -226,7 +226,7 @@ Partial Public Class OrderPurchase
 
     End Sub
 
-    Private Sub dgItem_SelectionChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub dgItem_SelectionChanged(ByVal sender As Object, ByVal e As EventArgs) Handles dgItem.SelectionChanged
         ' Group and stock are shown only for a row that has an item code.
         If Not IsNothing(dgItem.CurrentRow.Cells(1).Value) Then
             Dim ctTempVar As New SqlClient.SqlConnection
@@ -251,7 +251,7 @@ Partial Public Class OrderPurchase
         End If
     End Sub
 
-    Private Sub cmbVATMethod_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub cmbVATMethod_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cmbVATMethod.SelectedIndexChanged
         ' Amount can be typed only with Inclusive VAT, or when BoolQtyOnRate is set.
         If cmbVATMethod.Text = "Exclusive" And BoolQtyOnRate = False Then
             ColItemAmount.ReadOnly = True
@@ -266,7 +266,7 @@ Partial Public Class OrderPurchase
         End If
     End Sub
 
-    Private Sub cmbBillMode_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub cmbBillMode_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cmbBillMode.SelectedIndexChanged
         ' The description box is in the tab order only in the Fast2 and Normal2 modes.
         If cmbBillMode.Text = "Fast2" Or cmbBillMode.Text = "Normal2" Then
             txtDesc.TabStop = True
@@ -276,7 +276,7 @@ Partial Public Class OrderPurchase
         cmbSearch.Focus()
     End Sub
 
-    Private Sub cmbArea_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
+    Private Sub cmbArea_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles cmbArea.KeyPress
         ' Enter moves on to the item search instead of being typed.
         If e.KeyChar = ChrW(Keys.Enter) Then
             cmbSearch.Focus()
@@ -289,7 +289,7 @@ Partial Public Class OrderPurchase
         End If
     End Sub
 
-    Private Sub chkShowZeroStock_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub chkShowZeroStock_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles chkShowZeroStock.CheckedChanged
         dgItem.Rows.Clear()
         cmbSearch.Focus()
     End Sub

@@ -1,7 +1,7 @@
 Partial Public Class OrderPurchase
     Inherits System.Windows.Forms.Form
 
-    Private Sub cmdDiscountReset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdDiscountReset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDiscountReset.Click
         ' Values pass through FormatNumber, so group commas are stripped before Val. A zero footer
         ' discount means there is nothing to reset.
         If Val(footer.Rows(0).Cells(12).Value.ToString.Trim.Replace(",", "")) = 0 Then Exit Sub
@@ -47,7 +47,7 @@ Partial Public Class OrderPurchase
             txtRoundOff.Text = FormatNumber(Math.Round(Val(lblGrdTotal.Text.Trim.Replace(",", "")), 0, MidpointRounding.AwayFromZero) - Val(lblGrdTotal.Text.Trim.Replace(",", "")), PRD)
         End If
     End Sub
-    Private Sub dtDate_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub dtDate_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtDate.ValueChanged
         If dtDate.Value < #7/1/2017# Then GstVat("VAT") Else GstVat("GST")
     End Sub
     Private Sub GstVat(ByVal GV As String)
@@ -55,7 +55,7 @@ Partial Public Class OrderPurchase
         dgbill.Columns(14).HeaderText = GV & "(%)" : dgbill.Columns(15).HeaderText = GV & "(" & cur & ")"
         dgItem.Columns(14).HeaderText = GV & "(%)" : dgItem.Columns(15).HeaderText = GV & "(" & cur & ")"
     End Sub
-    Private Sub chkURD_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkURD_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkURD.CheckedChanged
         ' The Static flag keeps the programmatic toggle below from re-entering this handler.
         Static reverting As Boolean
         If reverting Then Exit Sub
@@ -71,7 +71,7 @@ Partial Public Class OrderPurchase
     Private Sub btnDiscAmount_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
         If dgItem.Rows.Count > 0 Then dgItem.Focus() Else cmbSearch.Focus()
     End Sub
-    Private Sub cmbSearch_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbSearch_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbSearch.TextChanged
         ' Search-as-you-type is skipped in the Fast modes, for the placeholder text and for blank
         ' input.
         If TypeAndSearch = True And cmbBillMode.Text <> "Fast" And cmbBillMode.Text <> "Fast2" Then

@@ -179,7 +179,7 @@ Partial Public Class OrderPurchase
         ColItemAmount.DefaultCellStyle.NullValue = FormatNumber(0, PRD)
 
     End Sub
-    Private Sub menuPSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub menuPSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuPSave.Click
         ' An empty bill can still be saved after confirmation; answering No cancels before
         ' anything is written.
         If dgbill.Rows.Count = 0 Then

@@ -181,7 +181,7 @@ Partial Public Class OrderPurchase
   ''' Validates the form, stores the supplier, spreads the overall discount, applies rounding, then
   ''' inserts or updates the order.
   ''' </summary>
-  Private Sub menuSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+  Private Sub menuSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuSave.Click
     If dgbill.Rows.Count = 0 Then
       If MsgBox("The entry contains no particulars in the list. Are you still want to continue?", MsgBoxStyle.YesNo, "Empty List") = MsgBoxResult.No Then
         Exit Sub

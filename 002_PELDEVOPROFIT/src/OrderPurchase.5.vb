@@ -6,7 +6,7 @@ Imports System.Data.SqlClient
 Partial Public Class OrderPurchase
     Inherits System.Windows.Forms.Form
 
-    Private Sub menuRe_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub menuRe_Click(sender As System.Object, e As System.EventArgs) Handles menuRe.Click
         Dim Msg As MsgBoxResult = MsgBox("The current data on the fields will be cleared. Are you sure want to make a new entry?", MsgBoxStyle.YesNo, "Alert")
         If Msg = MsgBoxResult.Yes Then
             NewEntry()
@@ -209,7 +209,7 @@ Partial Public Class OrderPurchase
 
     End Sub
 
-    Private Sub cmbname_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cmbname_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cmbname.KeyPress
         ' When EnAlt is set, exactly one keypress is dropped and the flag is cleared.
         If EnAlt = 1 Then
             EnAlt = 0
@@ -236,7 +236,7 @@ Partial Public Class OrderPurchase
         End If
     End Sub
 
-    Private Sub cmbname_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmbname_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbname.TextChanged
         Me.Text = cmbname.Text & " - PURCHASEORDER ENTRY"
         ' This runs a database lookup on every change to the name text.
         DistNameGen()
@@ -281,7 +281,7 @@ Partial Public Class OrderPurchase
         End If
     End Sub
 
-    Private Sub txtcontact_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtcontact_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtcontact.KeyPress
         If e.KeyChar = ChrW(Keys.Return) Then
             txtTIN.Focus()
             e.Handled = True

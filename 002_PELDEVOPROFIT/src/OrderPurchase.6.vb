@@ -2,7 +2,7 @@ Imports System.Data.SqlClient
 Partial Public Class OrderPurchase
     Inherits System.Windows.Forms.Form
 
-    Private Sub dgbill_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgbill_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgbill.CellClick
         Try
             With dgbill
                 Dim row As Integer = .CurrentCell.RowIndex
@@ -41,7 +41,7 @@ Partial Public Class OrderPurchase
         End Try
     End Sub
 
-    Private Sub txtadd_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtadd_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtadd.KeyPress
         ' Square brackets are rejected, and an apostrophe is stored as a backtick.
         If e.KeyChar = "[" Or e.KeyChar = "]" Then
             e.Handled = True : Beep()
@@ -50,7 +50,7 @@ Partial Public Class OrderPurchase
         End If
     End Sub
 
-    Private Sub menuDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub menuDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuDelete.Click
         If menuDelete.Enabled = True Then
             Select Case MsgBox("Are you sure want to cancel this Purchase Order?", MsgBoxStyle.YesNo, "Cancel Confirmation")
                 Case MsgBoxResult.Yes
@@ -75,7 +75,7 @@ Partial Public Class OrderPurchase
         conSales.Close()
     End Sub
 
-    Private Sub txtDiscAll_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtDiscAll_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDiscAll.KeyPress
         If e.KeyChar = Chr(Keys.Enter) Then
             cmbSearch.Focus()
             e.Handled = True
@@ -92,14 +92,14 @@ Partial Public Class OrderPurchase
         End If
     End Sub
 
-    Private Sub txtDiscAll_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtDiscAll_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDiscAll.TextChanged
         ' Grand total = total - discount + round-off. For example, 1,250.00 - 50.00 + (-0.40) =
         ' 1,199.60.
         lblGrdTotal.Text = FormatNumber(Val(lblTotal.Text.Trim().Replace(",", "")) - Val(txtDiscAll.Text.Trim.Replace(",", "")) + Val(txtRoundOff.Text.Trim().Replace(",", "")).ToString(), PRD)
     End Sub
 
 
-    Private Sub txtTIN_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtTIN_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtTIN.KeyPress
         If e.KeyChar = Chr(13) Then
             txtadd.Focus()
             e.Handled = True
@@ -111,7 +111,7 @@ Partial Public Class OrderPurchase
     End Sub
 
 
-    Private Sub txtRoundOff_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtRoundOff_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtRoundOff.KeyPress
         If e.KeyChar = Chr(Keys.Enter) Then
             cmbSearch.Focus()
             e.Handled = True
@@ -146,11 +146,11 @@ Partial Public Class OrderPurchase
         txtRoundOff.Select(txtRoundOff.Text.Length, txtRoundOff.Text.Length)
     End Sub
 
-    Private Sub txtRoundOff_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtRoundOff_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtRoundOff.TextChanged
         lblGrdTotal.Text = FormatNumber(Val(lblTotal.Text.Trim().Replace(",", "")) - Val(txtDiscAll.Text.Trim.Replace(",", "")) + Val(txtRoundOff.Text.Trim().Replace(",", "")).ToString(), PRD)
     End Sub
 
-    Private Sub lbltotal_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub lbltotal_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblTotal.TextChanged
         ' A percentage above 0 recomputes the discount from footer column 13 whenever the total
         ' changes. With 0 or an empty box, a typed discount amount is kept.
         If Val(txtDiscAllPercent.Text.Trim.Replace(",", "")) > 0 Then
@@ -159,7 +159,7 @@ Partial Public Class OrderPurchase
         lblGrdTotal.Text = FormatNumber(Val(lblTotal.Text.Trim().Replace(",", "")) - Val(txtDiscAll.Text.Trim.Replace(",", "")) + Val(txtRoundOff.Text.Trim().Replace(",", "")).ToString(), PRD)
     End Sub
 
-    Private Sub cmdDue_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdDue_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDue.Click
         Dim conBalance As New SqlClient.SqlConnection
         Dim Debit As Double = 0
         Dim cmdGetInfo As SqlClient.SqlCommand
@@ -189,7 +189,7 @@ Partial Public Class OrderPurchase
         MsgBox("Balance (" & cr & ") : " & FormatNumber(Debit, PRD) & " /-", MsgBoxStyle.Information, "Balance [" & cmbname.Text.Trim() & "]")
     End Sub
 
-    Private Sub menuBarCode_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub menuBarCode_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles menuBarCode.Click
         Dim conBarCode As New SqlClient.SqlConnection
         Dim cmdBarCode As SqlClient.SqlCommand
         Dim drRead As SqlClient.SqlDataReader
@@ -225,7 +225,7 @@ Partial Public Class OrderPurchase
         conBarCode.Close()
     End Sub
 
-    Private Sub cmdLoadContact_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdLoadContact_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdLoadContact.Click
         If txtcontact.Text.Trim <> "" Then
             ' ContactGen stays True while the supplier fields are refilled and is reset
             ' afterwards.
@@ -261,7 +261,7 @@ Partial Public Class OrderPurchase
         End If
     End Sub
 
-    Private Sub txtDiscAllPercent_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtDiscAllPercent_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDiscAllPercent.KeyPress
         If e.KeyChar = Chr(Keys.Enter) Then
             cmbSearch.Focus()
             e.Handled = True
@@ -278,7 +278,7 @@ Partial Public Class OrderPurchase
         End If
     End Sub
 
-    Private Sub txtDiscAllPercent_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtDiscAllPercent_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDiscAllPercent.TextChanged
         DiscPercentCalc()
     End Sub
     Private Sub DiscPercentCalc()

@@ -11,7 +11,7 @@ Partial Public Class OrderPurchase
     ''' not printed. Coordinates are in the page's default unit of hundredths of an inch, so the S
     ''' layout is about 2.8 inches wide.
     ''' </summary>
-    Private Sub PrintDocumentBill_PrintPage(sender As Object, e As PrintPageEventArgs)
+    Private Sub PrintDocumentBill_PrintPage(sender As Object, e As PrintPageEventArgs) Handles PrintDocumentBill.PrintPage
 
         ' i is declared at method level, not in the For statements, because its value after the
         ' item loop positions the closing rule and the summary block.

@@ -3,7 +3,7 @@ Partial Public Class OrderPurchase
 
 #Region "Variable Declaration"
 #End Region
-    Private Sub menuExport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub menuExport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuExport.Click
         If Me.dgbill.Rows.Count = 0 Then
             ' An empty pick list is still allowed once the user confirms.
             If MsgBox("The entry contains no particulars in the list. Are you still want to continue?", MsgBoxStyle.YesNo, "Empty List") = MsgBoxResult.No Then Exit Sub
@@ -37,17 +37,17 @@ Partial Public Class OrderPurchase
         End If
     End Sub
 
-    Private Sub chkRoundOff_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkRoundOff_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkRoundOff.CheckedChanged
         txtRoundOff.Text = ""
         If chkRoundOff.Checked = True Then txtRoundOff.Text = FormatNumber((Math.Round(Val(lblGrdTotal.Text.Trim.Replace(",", "")), 0, MidpointRounding.AwayFromZero) - Val(lblGrdTotal.Text.Trim.Replace(",", ""))), PRD)
     End Sub
 
-    Private Sub cmbSearch_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmbSearch_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbSearch.GotFocus
         ' "Search..." is a placeholder. It is cleared on focus and put back on leave when the box
         ' is empty, and searches skip it.
         If cmbSearch.Text.Trim = "Search..." Then cmbSearch.Text = ""
     End Sub
-    Private Sub cmbSearch_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cmbSearch_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cmbSearch.KeyPress
         If e.KeyChar = Chr(Keys.Enter) Then
             ' In the Fast modes, Enter treats the text as a barcode.
             If cmbBillMode.Text = "Fast" Or cmbBillMode.Text = "Fast2" Then
@@ -87,7 +87,7 @@ Partial Public Class OrderPurchase
             End If
         End If
     End Sub
-    Private Sub cmbSearch_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmbSearch_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbSearch.LostFocus
         If cmbSearch.Text.Trim = "" Then cmbSearch.Text = "Search..."
     End Sub
     Private Sub loader(ByVal ItemName As String, ByVal Typed As Boolean)

@@ -3,7 +3,7 @@ Partial Public Class OrderSales
 
 
 #Region "dgItem"
-    Private Sub dgItem_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgItem_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgItem.CellClick
 
         Try
             With dgItem
@@ -78,7 +78,7 @@ Partial Public Class OrderSales
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub dgItem_CellValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs)
+    Private Sub dgItem_CellValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles dgItem.CellValidating
         If dgItem.CurrentCell.ColumnIndex = 7 Then
             ' When unitCalc returns False the edit is cancelled and the cell keeps focus.
             If unitCalc(e.FormattedValue, Val(dgItem.CurrentRow.Cells(18).Value.ToString.Replace(",", ""))) = False Then
@@ -88,7 +88,7 @@ Partial Public Class OrderSales
         End If
 
     End Sub
-    Private Sub dgItem_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgItem_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgItem.CellValueChanged
 
         Dim rw As DataGridViewRow = dgItem.CurrentRow
 

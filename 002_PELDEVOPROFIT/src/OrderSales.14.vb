@@ -83,7 +83,7 @@ Partial Public Class OrderSales
         cnItem.Close()
     End Function
 
-    Private Sub dgItem_EditingControlShowing(sender As Object, e As DataGridViewEditingControlShowingEventArgs)
+    Private Sub dgItem_EditingControlShowing(sender As Object, e As DataGridViewEditingControlShowingEventArgs) Handles dgItem.EditingControlShowing
         ' Column 7 gets no key filtering. Every other column's editor is cast to TextBox, so a
         ' non-text editor there would throw.
         If dgItem.CurrentCell.ColumnIndex <> 7 Then
@@ -131,7 +131,7 @@ Partial Public Class OrderSales
         End If
     End Sub
 
-    Private Sub dgItem_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub dgItem_KeyDown(sender As Object, e As KeyEventArgs) Handles dgItem.KeyDown
         If e.KeyCode = Keys.Enter Then
             jItemRow = dgItem.CurrentCell.RowIndex
         End If
@@ -140,14 +140,14 @@ Partial Public Class OrderSales
     ''' <summary>
     ''' Enter runs the row handler and is marked handled so the character goes no further.
     ''' </summary>
-    Private Sub dgItem_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub dgItem_KeyPress(sender As Object, e As KeyPressEventArgs) Handles dgItem.KeyPress
         If e.KeyChar = Chr(13) Then
             Call dgItemKeyPress()
             e.Handled = True
         End If
     End Sub
 
-    Private Sub dgItem_SelectionChanged(sender As Object, e As EventArgs)
+    Private Sub dgItem_SelectionChanged(sender As Object, e As EventArgs) Handles dgItem.SelectionChanged
         ' Rows without an item code show no stock.
         If Not IsNothing(dgItem.CurrentRow.Cells(1).Value) Then
             Dim strItemCode As String
@@ -181,13 +181,13 @@ Partial Public Class OrderSales
         End If
     End Sub
 
-    Private Sub cmbSearch_GotFocus(sender As Object, e As EventArgs)
+    Private Sub cmbSearch_GotFocus(sender As Object, e As EventArgs) Handles cmbSearch.GotFocus
         If cmbSearch.Text.Trim = "Search..." Then
             cmbSearch.Text = ""
         End If
     End Sub
 
-    Private Sub cmbSearch_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub cmbSearch_KeyPress(sender As Object, e As KeyPressEventArgs) Handles cmbSearch.KeyPress
         ' The placeholder "Search..." and empty text are never searched.
         If e.KeyChar = Chr(Keys.Enter) Then
             ' In the fast modes Enter loads by barcode.
@@ -232,13 +232,13 @@ Partial Public Class OrderSales
         End If
     End Sub
 
-    Private Sub cmbSearch_LostFocus(sender As Object, e As EventArgs)
+    Private Sub cmbSearch_LostFocus(sender As Object, e As EventArgs) Handles cmbSearch.LostFocus
         If cmbSearch.Text.Trim = "" Then
             cmbSearch.Text = "Search..."
         End If
     End Sub
 
-    Private Sub cmbVATMethod_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cmbVATMethod_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbVATMethod.SelectedIndexChanged
         ' The amount column is locked only for Exclusive when BoolQtyOnRate is off.
         If cmbVATMethod.Text = "Exclusive" And BoolQtyOnRate = False Then
             ColItemAmount.ReadOnly = True
@@ -253,7 +253,7 @@ Partial Public Class OrderSales
         End If
     End Sub
 
-    Private Sub cmbBillMode_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cmbBillMode_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbBillMode.SelectedIndexChanged
         ' The description box is in the tab order only in the "2" modes.
         If cmbBillMode.Text = "Fast2" Or cmbBillMode.Text = "Normal2" Then
             txtDesc.TabStop = True
@@ -263,7 +263,7 @@ Partial Public Class OrderSales
         cmbSearch.Focus()
     End Sub
 
-    Private Sub cmbArea_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub cmbArea_KeyPress(sender As Object, e As KeyPressEventArgs) Handles cmbArea.KeyPress
         If e.KeyChar = Chr(13) Then
             cmbSearch.Focus()
             e.Handled = True
@@ -277,12 +277,12 @@ Partial Public Class OrderSales
         End If
     End Sub
 
-    Private Sub chkShowZeroStock_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chkShowZeroStock_CheckedChanged(sender As Object, e As EventArgs) Handles chkShowZeroStock.CheckedChanged
         dgItem.Rows.Clear()
         cmbSearch.Focus()
     End Sub
 
-    Private Sub cmdDiscountReset_Click(sender As Object, e As EventArgs)
+    Private Sub cmdDiscountReset_Click(sender As Object, e As EventArgs) Handles cmdDiscountReset.Click
         ' Runs only when the footer's discount total in column 11 is non-zero. Each row's discount
         ' is added back into column 12 before column 11 is zeroed, so no amount is lost.
         If Val(footer.Rows.Item(0).Cells(11).Value.ToString.Trim.Replace(",", "")) <> 0 Then
@@ -333,7 +333,7 @@ Partial Public Class OrderSales
         End If
     End Sub
 
-    Private Sub dtDate_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub dtDate_ValueChanged(sender As Object, e As EventArgs) Handles dtDate.ValueChanged
         ' Bills dated before the cutoff get VAT labels, and later ones get GST labels.
         If dtDate.Value < #7/1/2017# Then
             GstVat("VAT")
@@ -358,7 +358,7 @@ Partial Public Class OrderSales
         colItemTaxAmount.HeaderText = GV & "(" & cur & ")"
     End Sub
 
-    Private Sub cmbSearch_TextChanged(sender As Object, e As EventArgs)
+    Private Sub cmbSearch_TextChanged(sender As Object, e As EventArgs) Handles cmbSearch.TextChanged
         ' Type-and-search loads on every change, but never in the fast modes and never for the
         ' placeholder text.
         If TypeAndSearch And cmbBillMode.Text <> "Fast" And cmbBillMode.Text <> "Fast2" Then

@@ -31,7 +31,7 @@ Partial Public Class OrderSales
         End If
         newcon.Close()
     End Sub
-    Private Sub menuRe_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub menuRe_Click(sender As System.Object, e As System.EventArgs) Handles menuRe.Click
         If MsgBox("The current data on the fields will be cleared. Are you sure want to make a new entry?", vbYesNo, "Alert") = vbYes Then
             NewEntry()
         End If
@@ -81,7 +81,7 @@ Partial Public Class OrderSales
             cmbname.Focus()
         End If
     End Sub
-    Private Sub cmbname_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cmbname_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs) Handles cmbname.KeyPress
         If e.KeyChar = Chr(13) Then
             ' Enter moves on only once a name has been typed.
             If cmbname.Text.Trim = "" = False Then
@@ -95,7 +95,7 @@ Partial Public Class OrderSales
             e.KeyChar = "`"
         End If
     End Sub
-    Private Sub cmbname_TextChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub cmbname_TextChanged(sender As System.Object, e As System.EventArgs) Handles cmbname.TextChanged
         Me.Text = cmbname.Text & " - " & cmbHeader.Text
         patnamegen()
     End Sub
@@ -131,7 +131,7 @@ Partial Public Class OrderSales
             newcon.Close()
         End If
     End Sub
-    Private Sub cmbdc_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cmbdc_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs) Handles cmbdc.KeyPress
         If e.KeyChar = Chr(13) Then
             txtadd.Focus()
             e.Handled = True
@@ -142,7 +142,7 @@ Partial Public Class OrderSales
             e.KeyChar = "`"
         End If
     End Sub
-    Private Sub txtcontact_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtcontact_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtcontact.KeyPress
         If e.KeyChar = Chr(13) Then
             txtTIN.Focus()
             e.Handled = True
@@ -154,7 +154,7 @@ Partial Public Class OrderSales
             End If
         End If
     End Sub
-    Private Sub dgbill_CellClick(sender As System.Object, e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgbill_CellClick(sender As System.Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgbill.CellClick
         Try
             With dgbill
                 Dim X As Integer = .CurrentCell.RowIndex
@@ -197,7 +197,7 @@ Partial Public Class OrderSales
 
         End Try
     End Sub
-    Private Sub txtadd_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtadd_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtadd.KeyPress
         If e.KeyChar = "[" Or e.KeyChar = "]" Then
             e.Handled = True
             Beep()
@@ -205,7 +205,7 @@ Partial Public Class OrderSales
             e.KeyChar = "`"
         End If
     End Sub
-    Private Sub txtDiscAll_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtDiscAll_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtDiscAll.KeyPress
         If e.KeyChar = Chr(13) Then
             cmbSearch.Focus()
             e.Handled = True
@@ -225,12 +225,12 @@ Partial Public Class OrderSales
             End If
         End If
     End Sub
-    Private Sub txtDiscAll_TextChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub txtDiscAll_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtDiscAll.TextChanged
         ' Grand total = total − discount + round off. For example, 1,250.00 − 50 + (−0.50) gives
         ' 1,199.50.
         lblGrdTotal.Text = FormatNumber(Val(lblTotal.Text.Trim.Replace(",", "")) - Val(txtDiscAll.Text.Trim.Replace(",", "")) + Val(txtRoundOff.Text.Trim.Replace(",", "")).ToString, SRD)
     End Sub
-    Private Sub txtRoundOff_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtRoundOff_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtRoundOff.KeyPress
         If e.KeyChar = Chr(13) Then
             cmbSearch.Focus()
             e.Handled = True
@@ -272,10 +272,10 @@ Partial Public Class OrderSales
             txtRoundOff.Select(txtRoundOff.Text.Length, txtRoundOff.Text.Length)
         End If
     End Sub
-    Private Sub txtRoundOff_TextChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub txtRoundOff_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtRoundOff.TextChanged
         lblGrdTotal.Text = FormatNumber(Val(lblTotal.Text.Trim.Replace(",", "")) - Val(txtDiscAll.Text.Trim.Replace(",", "")) + Val(txtRoundOff.Text.Trim.Replace(",", "")).ToString, SRD)
     End Sub
-    Private Sub txtTIN_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtTIN_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtTIN.KeyPress
         If e.KeyChar = Chr(13) Then
             cmbdc.Focus()
             e.Handled = True
@@ -286,9 +286,9 @@ Partial Public Class OrderSales
             End If
         End If
     End Sub
-    Private Sub txtTIN_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtTIN_TextChanged(sender As Object, e As EventArgs) Handles txtTIN.TextChanged
     End Sub
-    Private Sub txtDesc_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtDesc_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtDesc.KeyPress
         If e.KeyChar = "[" Or e.KeyChar = "]" Then
             e.Handled = True
             Beep()
@@ -296,7 +296,7 @@ Partial Public Class OrderSales
             e.KeyChar = "`"
         End If
     End Sub
-    Private Sub lbltotal_TextChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub lbltotal_TextChanged(sender As System.Object, e As System.EventArgs) Handles lblTotal.TextChanged
         If Val(txtDiscAllPercent.Text.Trim.Replace(",", "")) > 0 Then
             ' A percentage discount is recomputed from footer cell 12 whenever the total changes.
             ' For example, 2,000.00 at 5% gives 100.00.

@@ -5,7 +5,7 @@ Partial Public Class OrderSales
     ''' Shows the customer's balance from invoices, sales returns and receipts, matched by the name
     ''' in cmbname.
     ''' </summary>
-    Private Sub cmdDue_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmdDue_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdDue.Click
         Dim cn As New SqlClient.SqlConnection
         Dim bal As Double = 0
         With cn
@@ -38,7 +38,7 @@ Partial Public Class OrderSales
         cn.Close()
         MsgBox("Balance (" & cur & ") : " & FormatNumber(bal, SRD) & " /-", MsgBoxStyle.Information, "Balance [" & cmbname.Text.Trim & "]")
     End Sub
-    Private Sub cmdLoadContact_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmdLoadContact_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdLoadContact.Click
         If txtcontact.Text.Trim <> "" Then
             ' ContactGen is True only while this lookup fills the customer fields.
             ContactGen = True
@@ -172,7 +172,7 @@ Partial Public Class OrderSales
     ''' <summary>
     ''' Same steps as menuSave_Click, then printer(1) once the order is stored.
     ''' </summary>
-    Private Sub menuPSave_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub menuPSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles menuPSave.Click
         'validation
         If dgbill.Rows.Count = 0 Then
             Select Case MsgBox("The entry contains no particulars in the list. Are you still want to continue?", MsgBoxStyle.YesNo, "Empty List")
@@ -215,7 +215,7 @@ Partial Public Class OrderSales
     ''' <summary>
     ''' Same steps as menuSave_Click, then printer(2) once the order is stored.
     ''' </summary>
-    Private Sub menuExport_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub menuExport_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles menuExport.Click
         'validation
         If dgbill.Rows.Count = 0 Then
             Select Case MsgBox("The entry contains no particulars in the list. Are you still want to continue?", MsgBoxStyle.YesNo, "Empty List")

@@ -214,7 +214,7 @@ Partial Public Class OrderSales
 
     End Sub
 
-    Private Sub menuDelete_Click(sender As Object, e As EventArgs)
+    Private Sub menuDelete_Click(sender As Object, e As EventArgs) Handles menuDelete.Click
         If menuDelete.Enabled = True Then
             If MsgBox("Are you sure want to cancel this Entry?", MsgBoxStyle.YesNo, "Cancel Confirmation") = MsgBoxResult.Yes Then
                 MoveToRestoreBin()
@@ -247,7 +247,7 @@ Partial Public Class OrderSales
     ''' Only digits, a single decimal point and Backspace get through; every other key beeps. Enter
     ''' moves the focus to the search box instead of adding a character.
     ''' </summary>
-    Private Sub txtDiscAllPercent_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtDiscAllPercent_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtDiscAllPercent.KeyPress
         Dim i, j As Integer
 
         If e.KeyChar = Chr(Keys.Enter) Then
@@ -272,7 +272,7 @@ Partial Public Class OrderSales
         End If
     End Sub
 
-    Private Sub txtDiscAllPercent_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtDiscAllPercent_TextChanged(sender As Object, e As EventArgs) Handles txtDiscAllPercent.TextChanged
         DiscPercentCalc()
     End Sub
 

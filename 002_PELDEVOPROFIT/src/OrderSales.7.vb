@@ -3,7 +3,7 @@ Imports DGVfooter_Basic.DGVfooter
 Partial Public Class OrderSales
     Inherits System.Windows.Forms.Form
 
-    Private Sub menuInvoice_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub menuInvoice_Click(sender As System.Object, e As System.EventArgs) Handles menuInvoice.Click
         If cmbname.Text.Trim = "" Then
             MsgBox("*Don't leave necessory Customer detail fields blank.", MsgBoxStyle.Exclamation, "Validation")
             cmbname.Focus()
@@ -59,7 +59,7 @@ Partial Public Class OrderSales
     End Sub
 
 
-    Private Sub cmdProfit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdProfit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdProfit.Click
         ' Profit is the grand total minus the column 18 footer total, e.g. 1,500.00 - 1,200.00 =
         ' 300.00. Commas are stripped first because Val stops at the first comma, so Val("1,500")
         ' would give 1.

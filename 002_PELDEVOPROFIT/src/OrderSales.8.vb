@@ -7,7 +7,7 @@ Partial Public Class OrderSales
     ''' "M" on 400 and "L" on 580. Any other value, empty included, uses the 800-wide page layout.
     ''' e.HasMorePages is never set, so the bill always prints as one page.
     ''' </summary>
-    Private Sub PrintDocumentBill_PrintPage(sender As Object, e As Printing.PrintPageEventArgs)
+    Private Sub PrintDocumentBill_PrintPage(sender As Object, e As Printing.PrintPageEventArgs) Handles PrintDocumentBill.PrintPage
         Dim aa As String
         Dim col As Integer
         ' In single-line If form every statement joined by a colon belongs to its branch. "Roll

@@ -5,11 +5,11 @@ Imports DGVfooter_Basic
 Partial Public Class OrderSales
     Inherits System.Windows.Forms.Form
 
-    Private Sub cmbHeader_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbHeader_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbHeader.SelectedIndexChanged
         Me.Text = cmbname.Text & " - " & cmbHeader.Text
     End Sub
 
-    Private Sub dgbill_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgbill_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgbill.CellDoubleClick
         ' Any exception ends the handler silently. Steps already done stay done, and the row stays
         ' on the bill.
         Try
@@ -146,7 +146,7 @@ Partial Public Class OrderSales
         End Try
     End Sub
 
-    Private Sub chkRoundOff_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkRoundOff_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkRoundOff.CheckedChanged
         ' Unchecking leaves the round-off empty.
         txtRoundOff.Text = ""
         If chkRoundOff.Checked = True Then

@@ -239,7 +239,7 @@ Partial Public Class Production
 
     End Function
 
-    Private Sub menuPSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub menuPSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuPSave.Click
 
         ' An empty list is allowed, but only after the user confirms.
         If dgbill.Rows.Count = 0 Then

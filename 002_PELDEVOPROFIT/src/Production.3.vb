@@ -305,7 +305,7 @@ Partial Public Class Production
         End If
 
     End Sub
-    Private Sub menuSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub menuSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuSave.Click
         If dgbill.Rows.Count = 0 Then
             If MsgBox("The entry contains no particulars in the list. Are you still want to continue?", MsgBoxStyle.YesNo, "Empty List") = MsgBoxResult.No Then Exit Sub
         End If
@@ -449,7 +449,7 @@ Partial Public Class Production
         End If
         BillConnection.Close()
     End Sub
-    Private Sub menuRe_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub menuRe_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuRe.Click
         If MsgBox("The current data on the fields will be cleared. Are you sure want to make a new entry?", MsgBoxStyle.YesNo, "Alert") = MsgBoxResult.Yes Then
             NewEntry()
         End If

@@ -158,7 +158,7 @@ Partial Public Class Production
         reader.Close()
         conn.Close()
     End Sub
-    Private Sub dgbill_CellClick(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgbill_CellClick(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgbill.CellClick
         Try
             With dgbill
                 Dim irw As Integer
@@ -205,7 +205,7 @@ Partial Public Class Production
             e.KeyChar = "`"
         End If
     End Sub
-    Private Sub menuDelete_Click(sender As Object, e As System.EventArgs)
+    Private Sub menuDelete_Click(sender As Object, e As System.EventArgs) Handles menuDelete.Click
         If menuDelete.Enabled = True Then
             If MsgBox("Are you sure want to cancel this invoice?", vbYesNo, "Cancel Confirmation") = vbYes Then
                 ' Stock is returned before the entry is marked not present. Both steps select by
@@ -254,7 +254,7 @@ Partial Public Class Production
         cmd.Dispose()
         conn.Close()
     End Sub
-    Private Sub txtDesc_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtDesc_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtDesc.KeyPress
         If e.KeyChar = "[" Or e.KeyChar = "]" Then
             e.Handled = True
             Beep()
@@ -262,7 +262,7 @@ Partial Public Class Production
             e.KeyChar = "`"
         End If
     End Sub
-    Private Sub menuExport_Click(sender As Object, e As System.EventArgs)
+    Private Sub menuExport_Click(sender As Object, e As System.EventArgs) Handles menuExport.Click
         If dgbill.Rows.Count = 0 Then
 
             If MsgBox("The entry contains no particulars in the list. Are you still want to continue?", vbYesNo, "Empty List") = vbNo Then Exit Sub
@@ -383,7 +383,7 @@ Partial Public Class Production
             End If
         End With
     End Sub
-    Private Sub dgbill_CellDoubleClick(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgbill_CellDoubleClick(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgbill.CellDoubleClick
         Try
             With dgbill
                 Dim irw As Integer

@@ -58,13 +58,13 @@ Partial Public Class Production
     End Sub
 
 
-    Private Sub cmbSearch_GotFocus(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub cmbSearch_GotFocus(ByVal sender As Object, ByVal e As EventArgs) Handles cmbSearch.GotFocus
         If cmbSearch.Text.Trim = "Search..." Then
             cmbSearch.Text = ""
         End If
     End Sub
 
-    Private Sub cmbcat_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cmbcat_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cmbcat.KeyPress
         If e.KeyChar = Chr(13) Then
             If cmbcat.Text <> "" Then
                 cmbItemSpec.Focus()
@@ -141,7 +141,7 @@ Partial Public Class Production
         SQLcon.Close()
     End Sub
 
-    Private Sub cmbSearch_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cmbSearch_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cmbSearch.KeyPress
         If e.KeyChar = Chr(13) Then
             ' Fast modes add an item directly by code or barcode instead of listing matches.
             If cmbBillMode.Text = "Fast" Or cmbBillMode.Text = "Fast2" Then
@@ -177,7 +177,7 @@ Partial Public Class Production
             e.KeyChar = Chr(96)
         End If
     End Sub
-    Private Sub cmbSearch_LostFocus(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub cmbSearch_LostFocus(ByVal sender As Object, ByVal e As EventArgs) Handles cmbSearch.LostFocus
         If cmbSearch.Text.Trim = "" Then
             cmbSearch.Text = "Search..."
         End If

@@ -64,7 +64,7 @@ Partial Public Class Production
         End With
 
     End Sub
-    Private Sub dgItem_CellClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs)
+    Private Sub dgItem_CellClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles dgItem.CellClick
         Try
             With dgItem
                 jItemRow = .CurrentCell.RowIndex
@@ -107,7 +107,7 @@ Partial Public Class Production
         End Try
 
     End Sub
-    Private Sub dgItem_CellValidating(sender As Object, e As System.Windows.Forms.DataGridViewCellValidatingEventArgs)
+    Private Sub dgItem_CellValidating(sender As Object, e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles dgItem.CellValidating
         ' Column 7 holds the unit. Cancelling keeps the cell in edit until unitCalc accepts the
         ' typed unit.
         If dgItem.CurrentCell.ColumnIndex = 7 Then
@@ -164,7 +164,7 @@ Partial Public Class Production
 
 #Region "Invoice Preparation"
 
-    Private Sub dgItem_EditingControlShowing(sender As Object, e As DataGridViewEditingControlShowingEventArgs)
+    Private Sub dgItem_EditingControlShowing(sender As Object, e As DataGridViewEditingControlShowingEventArgs) Handles dgItem.EditingControlShowing
         ' The unit column is left out so it accepts any text. Other columns get the Enter and
         ' character filters.
         If dgItem.CurrentCell.ColumnIndex <> 7 Then
@@ -214,7 +214,7 @@ Partial Public Class Production
 
 
     End Sub
-    Private Sub dgItem_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub dgItem_KeyDown(sender As Object, e As KeyEventArgs) Handles dgItem.KeyDown
         If e.KeyCode = Keys.Enter Then
             ' Only records the row. The add happens in dgItem_KeyPress.
             jItemRow = dgItem.CurrentCell.RowIndex
@@ -230,7 +230,7 @@ Partial Public Class Production
 #End Region
 
 #Region "Selection Changed"
-    Private Sub dgItem_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub dgItem_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgItem.SelectionChanged
         If dgItem.CurrentRow IsNot Nothing AndAlso Not IsNothing(dgItem.CurrentRow.Cells(1).Value) Then
             Dim conn As New SqlConnection("Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=YOUR_DB_USER;Password='YOUR_DB_PASSWORD'")
             conn.Open()
@@ -264,7 +264,7 @@ Partial Public Class Production
 
 #Region "Bill Mode"
 
-    Private Sub cmbBillMode_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cmbBillMode_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbBillMode.SelectedIndexChanged
         ' Only the "2" modes send focus to txtDesc after a line is added, so only they make it a
         ' tab stop.
         If cmbBillMode.Text = "Fast2" Or cmbBillMode.Text = "Normal2" Then
@@ -295,7 +295,7 @@ Partial Public Class Production
 
 #Region "Show Zero Stock"
 
-    Private Sub chkShowZeroStock_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chkShowZeroStock_CheckedChanged(sender As Object, e As EventArgs) Handles chkShowZeroStock.CheckedChanged
         dgItem.Rows.Clear()
         cmbSearch.Focus()
     End Sub
@@ -304,7 +304,7 @@ Partial Public Class Production
 
 #Region "Rename ItemCode"
 
-    Private Sub dgItem_CellValueChanged(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgItem_CellValueChanged(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgItem.CellValueChanged
         With Me.dgItem.CurrentRow
             If Not IsNothing(dgItem.CurrentRow) AndAlso Not Me.boolItemEdit Then
                 Me.boolItemEdit = True
@@ -316,7 +316,7 @@ Partial Public Class Production
 #End Region
 
 #Region "Type to Search"
-    Private Sub cmbSearch_TextChanged(sender As Object, e As EventArgs)
+    Private Sub cmbSearch_TextChanged(sender As Object, e As EventArgs) Handles cmbSearch.TextChanged
         ' Fast modes do not search on each keystroke. The "Search..." placeholder and empty text
         ' are ignored.
         If TypeAndSearch = True And cmbBillMode.Text <> "Fast" And cmbBillMode.Text <> "Fast2" Then
@@ -327,15 +327,15 @@ Partial Public Class Production
 
 #Region "ListSpec"
 
-    Private Sub cmbItemSpec_Click(sender As Object, e As EventArgs)
+    Private Sub cmbItemSpec_Click(sender As Object, e As EventArgs) Handles cmbItemSpec.Click
         DropDownSpec()
     End Sub
-    Private Sub cmbItemSpec_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub cmbItemSpec_KeyDown(sender As Object, e As KeyEventArgs) Handles cmbItemSpec.KeyDown
         If e.KeyCode = Keys.Down Then
             DropDownSpec()
         End If
     End Sub
-    Private Sub cmbItemSpec_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub cmbItemSpec_KeyPress(sender As Object, e As KeyPressEventArgs) Handles cmbItemSpec.KeyPress
         If e.KeyChar = ChrW(13) Then
             txtQty.Focus()
             listSpec.Visible = False
@@ -361,11 +361,11 @@ Partial Public Class Production
             End If
         End If
     End Sub
-    Private Sub listSpec_DoubleClick(sender As Object, e As EventArgs)
+    Private Sub listSpec_DoubleClick(sender As Object, e As EventArgs) Handles listSpec.DoubleClick
         listSpec.Visible = False
         cmbItemSpec.Focus()
     End Sub
-    Private Sub listSpec_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub listSpec_KeyPress(sender As Object, e As KeyPressEventArgs) Handles listSpec.KeyPress
         If e.KeyChar() = Chr(13) Then
             listSpec.Visible = False
             cmbUnit.Focus()
@@ -373,7 +373,7 @@ Partial Public Class Production
         End If
     End Sub
 
-    Private Sub listSpec_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub listSpec_SelectedIndexChanged(sender As Object, e As EventArgs) Handles listSpec.SelectedIndexChanged
         If listSpec.SelectedItems.Count > 0 Then
             SpecListClick = True
             ' Clearing first makes TextChanged fire even when the same code is selected again.

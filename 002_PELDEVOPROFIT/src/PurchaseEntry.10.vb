@@ -52,7 +52,7 @@ Partial Public Class PurchaseEntry
         If e.KeyChar = "'" Then e.KeyChar = "`"
     End Sub
 
-    Private Sub txtBankPaid_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtBankPaid_TextChanged(sender As Object, e As EventArgs) Handles txtBankPaid.TextChanged
         ' The reference number is shown only when a positive bank amount is entered.
         If Val(txtBankPaid.Text.Trim) > 0 Then
             lblNr.Visible = True
@@ -63,7 +63,7 @@ Partial Public Class PurchaseEntry
         End If
     End Sub
 
-    Private Sub txtNr_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtNr_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtNr.KeyPress
         If e.KeyChar = Chr(13) Then
             cmbSearch.Focus()
             e.Handled = True
@@ -73,7 +73,7 @@ Partial Public Class PurchaseEntry
         End If
     End Sub
 
-    Private Sub cmdLoadContact_Click(sender As Object, e As EventArgs)
+    Private Sub cmdLoadContact_Click(sender As Object, e As EventArgs) Handles cmdLoadContact.Click
         If txtcontact.Text.Trim <> "" Then
             ' ContactGen stays True while these fields are cleared and refilled, and goes back to
             ' False only after the reader and connection are closed.
@@ -108,7 +108,7 @@ Partial Public Class PurchaseEntry
         End If
 
     End Sub
-    Private Sub txtDiscAllPercent_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtDiscAllPercent_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtDiscAllPercent.KeyPress
         If e.KeyChar = Chr(13) Then
             cmbSearch.Focus()
             e.Handled = True
@@ -133,7 +133,7 @@ Partial Public Class PurchaseEntry
         End If
     End Sub
 
-    Private Sub txtDiscAllPercent_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtDiscAllPercent_TextChanged(sender As Object, e As EventArgs) Handles txtDiscAllPercent.TextChanged
         DiscPercentCalc()
     End Sub
     Private Sub DiscPercentCalc()
@@ -146,7 +146,7 @@ Partial Public Class PurchaseEntry
         End If
     End Sub
 
-    Private Sub chkAutoAmount_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chkAutoAmount_CheckedChanged(sender As Object, e As EventArgs) Handles chkAutoAmount.CheckedChanged
         GrpAmountPaid.Enabled = chkAutoAmount.Checked
         ' Turning auto amount off zeroes both cash and bank.
         If chkAutoAmount.Checked = False Then

@@ -3,7 +3,7 @@ Imports System.Data.SqlClient
 Partial Public Class PurchaseEntry
     Inherits System.Windows.Forms.Form
 
-    Private Sub cmdBulkSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdBulkSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBulkSave.Click
         If txtBulkUnit.Text.Trim = "" Then
             MsgBox("*Don't leave the Unit field blank.", MsgBoxStyle.Exclamation, "Validation")
             txtBulkUnit.Focus()

@@ -82,7 +82,7 @@ Partial Public Class PurchaseEntry
         End If
     End Sub
 
-    Private Sub dgBulkSpec_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgBulkSpec_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgBulkSpec.CellClick
         Try
             With dgBulkSpec
                 Dim rowIndex As Integer = .CurrentCell.RowIndex

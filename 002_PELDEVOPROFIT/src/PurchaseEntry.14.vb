@@ -43,11 +43,11 @@ Partial Public Class PurchaseEntry
     ''' "Search..." is placeholder text; it is cleared on focus and put back when the box is left
     ''' empty.
     ''' </summary>
-    Private Sub cmbSearch_GotFocus(sender As Object, e As System.EventArgs)
+    Private Sub cmbSearch_GotFocus(sender As Object, e As System.EventArgs) Handles cmbSearch.GotFocus
         If cmbSearch.Text.Trim = "Search..." Then cmbSearch.Text = ""
     End Sub
 
-    Private Sub cmbSearch_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cmbSearch_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles cmbSearch.KeyPress
         If e.KeyChar = Chr(13) Then
             If cmbBillMode.Text = "Fast" Or cmbBillMode.Text = "Fast2" Then
                 If cmbSearch.Text.Trim <> "Search..." And cmbSearch.Text.Trim <> "" Then
@@ -91,7 +91,7 @@ Partial Public Class PurchaseEntry
         End If
     End Sub
 
-    Private Sub cmbSearch_LostFocus(sender As Object, e As System.EventArgs)
+    Private Sub cmbSearch_LostFocus(sender As Object, e As System.EventArgs) Handles cmbSearch.LostFocus
         If cmbSearch.Text.Trim = "" Then cmbSearch.Text = "Search..."
     End Sub
 

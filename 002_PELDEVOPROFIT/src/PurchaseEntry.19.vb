@@ -9,7 +9,7 @@ Partial Public Class PurchaseEntry
     ''' reduced by this line's values before the row is removed, so the totals stay right when the
     ''' line is added again. Any exception is swallowed, and the bill row is then left in place.
     ''' </summary>
-    Private Sub dgbill_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs)
+    Private Sub dgbill_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgbill.CellDoubleClick
         Try
             Dim X As Integer
             Dim dg As DataGridView = dgbill
@@ -156,7 +156,7 @@ Partial Public Class PurchaseEntry
         End If
     End Sub
 
-    Private Sub cmbVATMethod_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cmbVATMethod_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbVATMethod.SelectedIndexChanged
         ' The amount column can be edited unless the method is Exclusive and BoolQtyOnRate is off.
         If cmbVATMethod.Text = "Exclusive" And BoolQtyOnRate = False Then
             ColItemAmount.ReadOnly = True
@@ -173,7 +173,7 @@ Partial Public Class PurchaseEntry
         If Not txtDiscAllPercent.Text.Trim = "" Then DiscPercentCalc()
     End Sub
 
-    Private Sub cmbBillMode_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cmbBillMode_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbBillMode.SelectedIndexChanged
         If cmbBillMode.Text = "Fast2" Or cmbBillMode.Text = "Normal2" Then
             txtDesc.TabStop = True
         Else
@@ -183,7 +183,7 @@ Partial Public Class PurchaseEntry
         cmbSearch.Focus()
     End Sub
 
-    Private Sub cmbSearch_TextChanged(sender As Object, e As EventArgs)
+    Private Sub cmbSearch_TextChanged(sender As Object, e As EventArgs) Handles cmbSearch.TextChanged
         ' Search-as-you-type runs only when TypeAndSearch is set and the mode is not Fast or
         ' Fast2. The "Search..." placeholder is ignored.
         If TypeAndSearch = True And Not cmbBillMode.Text = "Fast" And Not cmbBillMode.Text = "Fast2" Then
@@ -196,7 +196,7 @@ Partial Public Class PurchaseEntry
         End If
     End Sub
 
-    Private Sub cmbArea_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub cmbArea_KeyPress(sender As Object, e As KeyPressEventArgs) Handles cmbArea.KeyPress
         If e.KeyChar = ChrW(Keys.Enter) Then
             cmbSearch.Focus()
             e.Handled = True
@@ -207,12 +207,12 @@ Partial Public Class PurchaseEntry
             e.KeyChar = Chr(96)
         End If
     End Sub
-    Private Sub chkShowZeroStock_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chkShowZeroStock_CheckedChanged(sender As Object, e As EventArgs) Handles chkShowZeroStock.CheckedChanged
         dgItem.Rows.Clear()
         colItemItemCode.ReadOnly = True
         cmbSearch.Focus()
     End Sub
-    Private Sub cmdDiscountReset_Click(sender As Object, e As EventArgs)
+    Private Sub cmdDiscountReset_Click(sender As Object, e As EventArgs) Handles cmdDiscountReset.Click
         ' Runs only when the footer discount total is not zero.
         If Val(footer.Rows(0).Cells(12).Value.ToString.Trim.Replace(",", "")) <> 0 Then
             Dim SubFinDiscAmt As Double = 0
@@ -272,7 +272,7 @@ Partial Public Class PurchaseEntry
             End If
         End If
     End Sub
-    Private Sub dtDate_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub dtDate_ValueChanged(sender As Object, e As EventArgs) Handles dtDate.ValueChanged
         ' Bills dated before the cutoff use VAT labels, and later bills use GST labels.
         If dtDate.Value < New Date(2017, 7, 1) Then
             GstVat("VAT")
@@ -296,7 +296,7 @@ Partial Public Class PurchaseEntry
         dgItem.Columns(15).HeaderText = GV & "(" & cur & ")"
     End Sub
 
-    Private Sub txtBulkHSN_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtBulkHSN_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtBulkHSN.KeyPress
         If e.KeyChar = ChrW(Keys.Enter) Then
             txtBulkUnit.Focus()
             e.Handled = True

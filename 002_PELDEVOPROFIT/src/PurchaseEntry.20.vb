@@ -4,7 +4,7 @@ Imports System.Math
 Partial Public Class PurchaseEntry
     Inherits System.Windows.Forms.Form
 
-    Private Sub txtBulkCess_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtBulkCess_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtBulkCess.KeyPress
         If e.KeyChar = ChrW(13) Then
             txtBulkDiscount.Focus()
             e.Handled = True
@@ -32,7 +32,7 @@ Partial Public Class PurchaseEntry
     ''' <summary>
     ''' URD can only be toggled while the bill has no lines. Toggling it clears the item grid.
     ''' </summary>
-    Private Sub chkURD_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkURD_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkURD.Click
         If dgbill.Rows.Count > 0 Then
             MsgBox("The list contains some Particulars." & vbCrLf & "Remove all to change URD.", MsgBoxStyle.Exclamation, "Alert")
         Else
@@ -42,7 +42,7 @@ Partial Public Class PurchaseEntry
             cmbSearch.Focus()
         End If
     End Sub
-    Private Sub chkURD_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkURD_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkURD.CheckedChanged
         If dgbill.Rows.Count > 0 Then
             MsgBox("The list contains some Particulars." & vbCrLf & "Remove all to change URD.", MsgBoxStyle.Exclamation, "Alert")
             ' Setting Checked back inside CheckedChanged raises this handler again.
@@ -88,7 +88,7 @@ Partial Public Class PurchaseEntry
             colItemItemCode.ReadOnly = False
         End With
     End Sub
-    Private Sub cmbBulkBatch_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cmbBulkBatch_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cmbBulkBatch.KeyPress
         If e.KeyChar = ChrW(13) Then
             txtBulkQuantity.Focus()
             e.Handled = True
@@ -147,7 +147,7 @@ Partial Public Class PurchaseEntry
             cn.Close()
         End If
     End Sub
-    Private Sub cmbItemGroup_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cmbItemGroup_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cmbItemGroup.KeyPress
         If e.KeyChar = "[" Or e.KeyChar = "]" Then
             e.Handled = True
             Beep()
@@ -156,7 +156,7 @@ Partial Public Class PurchaseEntry
             e.Handled = True
         End If
     End Sub
-    Private Sub menuStockControlForm_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub menuStockControlForm_Click(sender As System.Object, e As System.EventArgs) Handles menuStockControlForm.Click
         ' An empty bill may still be saved once the user confirms.
         If dgbill.Rows.Count = 0 Then
             If MsgBox("The entry contains no particulars in the list. Are you still want to continue?", MsgBoxStyle.YesNo, "Empty List") = MsgBoxResult.No Then Exit Sub
@@ -211,12 +211,12 @@ Partial Public Class PurchaseEntry
             dgDeduct.Rows.Clear()
         End If
     End Sub
-    Private Sub chkItemGroup_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkItemGroup_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkItemGroup.CheckedChanged
         cmbItemGroup.Enabled = Not chkItemGroup.Checked
     End Sub
-    Private Sub txtBillNumber_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtBillNumber_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtBillNumber.TextChanged
     End Sub
-    Private Sub txtRef_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtRef_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtRef.KeyPress
         If e.KeyChar = ChrW(13) Then
             cmbPOS.Focus()
             e.Handled = True
@@ -229,7 +229,7 @@ Partial Public Class PurchaseEntry
             e.KeyChar = Chr(Asc("`"))
         End If
     End Sub
-    Private Sub cmbPOS_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cmbPOS_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles cmbPOS.KeyPress
         If e.KeyChar = Chr(13) Then
             txtadd.Focus()
             e.Handled = True
@@ -244,7 +244,7 @@ Partial Public Class PurchaseEntry
             txtBulkQuantity.Text = ""
         End If
     End Sub
-    Private Sub chkNewItem_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkNewItem_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkNewItem.CheckedChanged
         If chkNewItem.Checked Then
             dgItem.Rows.Clear()
             cmbSearch.Focus()

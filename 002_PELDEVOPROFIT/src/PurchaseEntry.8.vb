@@ -148,7 +148,7 @@ Partial Public Class PurchaseEntry
         sqlrd.Close()
         conn.Close()
     End Sub
-    Private Sub cmbname_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cmbname_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cmbname.KeyPress
         ' Enter moves on only when a name is entered. With a blank name, Enter is passed through.
         If e.KeyChar = vbCr Then
             If cmbname.Text.Trim <> "" Then
@@ -164,7 +164,7 @@ Partial Public Class PurchaseEntry
             e.KeyChar = Char.Parse("`")
         End If
     End Sub
-    Private Sub cmbname_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmbname_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbname.TextChanged
         Me.Text = cmbname.Text & " - PURCHASE ENTRY"
         DistNameGen()
     End Sub
@@ -198,7 +198,7 @@ Partial Public Class PurchaseEntry
             conn.Close()
         End If
     End Sub
-    Private Sub txtBillNumber_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtBillNumber_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtBillNumber.KeyPress
         If e.KeyChar = vbCr Then
             txtRef.Focus()
             e.Handled = True
@@ -209,7 +209,7 @@ Partial Public Class PurchaseEntry
             e.KeyChar = Char.Parse("`")
         End If
     End Sub
-    Private Sub txtcontact_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtcontact_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtcontact.KeyPress
 
         If e.KeyChar = vbCr Then
             txtTIN.Focus()

@@ -7,7 +7,7 @@ Partial Public Class PurchaseEntry
     ''' row's values, and then the rows are renumbered. Any exception is swallowed, so an update
     ''' that stops partway is left as it is without notice.
     ''' </summary>
-    Private Sub dgbill_CellClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs)
+    Private Sub dgbill_CellClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles dgbill.CellClick
         Try
             With dgbill
                 Dim currentRowIndex As Integer = .CurrentCell.RowIndex
@@ -45,7 +45,7 @@ Partial Public Class PurchaseEntry
         End Try
     End Sub
 
-    Private Sub txtadd_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
+    Private Sub txtadd_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles txtadd.KeyPress
         ' Square brackets are rejected, and a typed apostrophe becomes a backtick.
         If e.KeyChar = "[" Or e.KeyChar = "]" Then
             e.Handled = True
@@ -100,7 +100,7 @@ Partial Public Class PurchaseEntry
         connection.Close()
     End Sub
 
-    Private Sub txtDiscAll_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
+    Private Sub txtDiscAll_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles txtDiscAll.KeyPress
         ' Enter moves focus to cmbSearch. Otherwise only digits, backspace and one decimal point
         ' get through. Pasted text is not checked.
         If e.KeyChar = Chr(13) Then
@@ -121,13 +121,13 @@ Partial Public Class PurchaseEntry
             End If
         End If
     End Sub
-    Private Sub txtDiscAll_TextChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub txtDiscAll_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtDiscAll.TextChanged
         ' Grand total = total − discount + round-off. Example: 1,000.00 − 50 + (−0.25) = 949.75.
         ' Commas are removed first because Val stops at the first character it cannot read.
         lblGrdTotal.Text = FormatNumber(Val(lblTotal.Text.Trim.Replace(",", "")) - Val(txtDiscAll.Text.Trim.Replace(",", "")) + Val(txtRoundOff.Text.Trim.Replace(",", "")).ToString, PRD)
     End Sub
 
-    Private Sub txtTIN_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
+    Private Sub txtTIN_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles txtTIN.KeyPress
         If e.KeyChar = Chr(13) Then
             txtBillNumber.Focus()
             e.Handled = True
@@ -138,7 +138,7 @@ Partial Public Class PurchaseEntry
             End If
         End If
     End Sub
-    Private Sub txtRoundOff_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
+    Private Sub txtRoundOff_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles txtRoundOff.KeyPress
         If e.KeyChar = Chr(13) Then
             cmbSearch.Focus()
             e.Handled = True
@@ -173,18 +173,18 @@ Partial Public Class PurchaseEntry
         ' append.
         txtRoundOff.Select(txtRoundOff.Text.Length, txtRoundOff.Text.Length)
     End Sub
-    Private Sub txtRoundOff_TextChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub txtRoundOff_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtRoundOff.TextChanged
         lblGrdTotal.Text = FormatNumber(Val(lblTotal.Text.Trim.Replace(",", "")) - Val(txtDiscAll.Text.Trim.Replace(",", "")) + Val(txtRoundOff.Text.Trim.Replace(",", "")).ToString, PRD)
     End Sub
 
-    Private Sub lbltotal_TextChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub lbltotal_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles lblTotal.TextChanged
         ' With a percent above 0, discount = footer cell 13 × percent / 100. Example: 2,000.00 at
         ' 5 gives 100.00. A blank or zero percent leaves a typed discount alone.
         If Val(txtDiscAllPercent.Text.Trim.Replace(",", "")) > 0 Then txtDiscAll.Text = FormatNumber(Val(CType(footer, DataGridView).Rows(0).Cells(13).Value.ToString.Trim.Replace(",", "")) * Val(txtDiscAllPercent.Text.Trim.Replace(",", "")) / 100, PRD)
         lblGrdTotal.Text = FormatNumber(Val(lblTotal.Text.Trim.Replace(",", "")) - Val(txtDiscAll.Text.Trim.Replace(",", "")) + Val(txtRoundOff.Text.Trim.Replace(",", "")).ToString, PRD)
     End Sub
 
-    Private Sub lblGrdTotal_TextChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub lblGrdTotal_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles lblGrdTotal.TextChanged
         ' When auto amount is on, the side AutoAmountCash does not pick stays fixed and the other
         ' side gets the remainder, floored at 0.00. Example: a grand total of 1,000 with bank 300
         ' gives cash 700. Bank 1,200 gives cash 0.00.
@@ -206,7 +206,7 @@ Partial Public Class PurchaseEntry
             End If
         End If
     End Sub
-    Private Sub txtAmountPaid_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
+    Private Sub txtAmountPaid_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles txtAmountPaid.KeyPress
         ' This is the same filter as the discount box but without Enter handling.
         If Asc(e.KeyChar) < 48 Or Asc(e.KeyChar) > 57 Then
             If Asc(e.KeyChar) <> 46 And e.KeyChar <> Chr(8) Then
@@ -223,7 +223,7 @@ Partial Public Class PurchaseEntry
             End If
         End If
     End Sub
-    Private Sub txtBankPaid_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
+    Private Sub txtBankPaid_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles txtBankPaid.KeyPress
         If Asc(e.KeyChar) < 48 Or Asc(e.KeyChar) > 57 Then
             If Asc(e.KeyChar) <> 46 And e.KeyChar <> Chr(8) Then
                 e.Handled = True
@@ -240,7 +240,7 @@ Partial Public Class PurchaseEntry
         End If
     End Sub
 
-    Private Sub cmdDue_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdDue_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDue.Click
         Dim connection As New SqlConnection
         Dim Balance As Double = 0
         connection.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='<password>'"

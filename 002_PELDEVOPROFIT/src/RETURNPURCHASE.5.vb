@@ -136,7 +136,7 @@ Partial Public Class ReturnPurchase
         consl.Close()
 
     End Sub
-    Private Sub menuRe_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub menuRe_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuRe.Click
         'A function to make a new entry by deleting the existing details on the controls
 
 

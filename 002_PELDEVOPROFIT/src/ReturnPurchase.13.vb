@@ -34,15 +34,15 @@ Partial Public Class ReturnPurchase
         End If
     End Sub
 
-    Private Sub dgItem_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub dgItem_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dgItem.KeyDown
         If e.KeyCode = Keys.Enter Then jItemRow = dgItem.CurrentCell.RowIndex
     End Sub
 
-    Private Sub dgItem_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub dgItem_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles dgItem.KeyPress
         If e.KeyChar = ChrW(Keys.Enter) Then dgItemKeyPress() : e.Handled = True
     End Sub
 
-    Private Sub dgItem_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub dgItem_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgItem.SelectionChanged
         If Not IsNothing(dgItem.CurrentRow.Cells(1).Value) Then
             Dim Con As New SqlClient.SqlConnection
             Con.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=<db-user>;Password='<db-password>'"
@@ -62,7 +62,7 @@ Partial Public Class ReturnPurchase
         End If
     End Sub
 
-    Private Sub cmbVATMethod_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbVATMethod_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbVATMethod.SelectedIndexChanged
         ' The amount column is locked only for exclusive tax when rate is not derived from
         ' quantity.
         If cmbVATMethod.Text = "Exclusive" And BoolQtyOnRate = False Then
@@ -76,7 +76,7 @@ Partial Public Class ReturnPurchase
         If Not txtDiscAllPercent.Text.Trim = "" Then DiscPercentCalc()
     End Sub
 
-    Private Sub cmbBillMode_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmbBillMode_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbBillMode.SelectedIndexChanged
         ' The description field joins the tab order only in Fast2 and Normal2 modes.
         If cmbBillMode.Text = "Fast2" Or cmbBillMode.Text = "Normal2" Then
             txtDesc.TabStop = True
@@ -85,7 +85,7 @@ Partial Public Class ReturnPurchase
         End If
         cmbSearch.Focus()
     End Sub
-    Private Sub cmbArea_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cmbArea_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cmbArea.KeyPress
         If e.KeyChar = ChrW(Keys.Enter) Then
             cmbSearch.Focus() : e.Handled = True
         ElseIf e.KeyChar = "[" Or e.KeyChar = "]" Then
@@ -96,11 +96,11 @@ Partial Public Class ReturnPurchase
     End Sub
 
 
-    Private Sub chkShowZeroStock_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub chkShowZeroStock_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkShowZeroStock.CheckedChanged
         dgItem.Rows.Clear() : cmbSearch.Focus()
     End Sub
 
-    Private Sub cmdDiscountReset_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmdDiscountReset_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdDiscountReset.Click
         ' A zero discount total in the footer means there is nothing to reset, so the grid is left
         ' untouched.
         If Val(footer.Rows(0).Cells(10).Value.ToString.Trim.Replace(",", "")) = 0 Then Exit Sub
@@ -150,7 +150,7 @@ Partial Public Class ReturnPurchase
         End If
     End Sub
 
-    Private Sub txtBillNumber_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtBillNumber_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtBillNumber.KeyPress
         If e.KeyChar = ChrW(Keys.Enter) Then
             txtadd.Focus() : e.Handled = True
         ElseIf e.KeyChar = "[" Or e.KeyChar = "]" Then
@@ -161,7 +161,7 @@ Partial Public Class ReturnPurchase
     End Sub
 
 
-    Private Sub dtDate_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub dtDate_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtDate.ValueChanged
         ' Bills dated before the literal date get VAT labels, and all later bills get GST labels.
         If dtDate.Value < #7/1/2017# Then GstVat("VAT") Else GstVat("GST")
     End Sub
@@ -175,7 +175,7 @@ Partial Public Class ReturnPurchase
         dgItem.Columns(12).HeaderText = GV & "(%)" : dgItem.Columns(13).HeaderText = GV & "(" & cur & ")"
     End Sub
 
-    Private Sub chkURD_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub chkURD_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkURD.CheckedChanged
         If dgbill.Rows.Count > 0 Then
             MsgBox("The list contains some Particulars." & vbNewLine & "Remove all to change URD.", MsgBoxStyle.Exclamation, "Alert")
             chkURD.Checked = Not chkURD.Checked
@@ -188,7 +188,7 @@ Partial Public Class ReturnPurchase
     End Sub
 
 
-    Private Sub cmbSearch_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmbSearch_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbSearch.TextChanged
         ' Search-as-you-type is skipped in the Fast modes, for an empty box, and for the
         ' placeholder text.
         If TypeAndSearch = True And Not cmbBillMode.Text = "Fast" And Not cmbBillMode.Text = "Fast2" Then

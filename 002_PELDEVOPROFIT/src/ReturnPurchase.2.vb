@@ -266,7 +266,7 @@ Partial Public Class ReturnPurchase
     ''' saved, the overall discount is spread and round-off is computed. Only then is it saved or
     ''' updated, printed, and the add and deduct grids cleared.
     ''' </summary>
-    Private Sub menuPSave_Click(sender As Object, e As EventArgs)
+    Private Sub menuPSave_Click(sender As Object, e As EventArgs) Handles menuPSave.Click
         ' An empty list is allowed, but only after the user confirms it.
         If dgbill.Rows.Count = 0 Then
             If MsgBox("The entry contains no particulars in the list. Are you still want to continue?", MsgBoxStyle.YesNo, "Empty List") = MsgBoxResult.No Then

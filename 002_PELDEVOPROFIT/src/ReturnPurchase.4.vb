@@ -153,7 +153,7 @@ Partial Public Class ReturnPurchase
         End If
 
     End Sub
-    Private Sub menuSave_Click(sender As Object, e As EventArgs)
+    Private Sub menuSave_Click(sender As Object, e As EventArgs) Handles menuSave.Click
         If dgbill.Rows.Count = 0 Then
             Dim msgbtn As Integer = MsgBox("The entry contains no particulars in the list. Are you still want to continue?", vbYesNo, "Empty List")
             If msgbtn = vbNo Then

@@ -8,7 +8,7 @@ Imports DGVfooter_Basic.DGVfooter
 Partial Public Class ReturnPurchase
     Inherits System.Windows.Forms.Form
 
-    Private Sub cmbname_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cmbname_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles cmbname.KeyPress
         If e.KeyChar = Chr(13) Then
             If Not cmbname.Text.Trim = "" Then
                 txtcontact.Focus()
@@ -22,7 +22,7 @@ Partial Public Class ReturnPurchase
             e.KeyChar = Chr(96)
         End If
     End Sub
-    Private Sub cmbname_TextChanged(sender As Object, e As System.EventArgs)
+    Private Sub cmbname_TextChanged(sender As Object, e As System.EventArgs) Handles cmbname.TextChanged
         Me.Text = cmbname.Text + " - DEBIT NOTE"
         DistNameGen()
     End Sub
@@ -62,7 +62,7 @@ Partial Public Class ReturnPurchase
             MyConnection1.Close()
         End If
     End Sub
-    Private Sub txtcontact_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtcontact_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtcontact.KeyPress
         If e.KeyChar = Chr(13) Then
             txtTIN.Focus()
             e.Handled = True
@@ -74,7 +74,7 @@ Partial Public Class ReturnPurchase
             End If
         End If
     End Sub
-    Private Sub dgbill_CellClick(sender As System.Object, e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgbill_CellClick(sender As System.Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgbill.CellClick
         Try
             With dgbill
                 Dim I1 As Integer
@@ -122,7 +122,7 @@ Partial Public Class ReturnPurchase
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub txtadd_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtadd_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtadd.KeyPress
         If e.KeyChar = "[" Or e.KeyChar = "]" Then
             e.Handled = True
             Beep()
@@ -130,7 +130,7 @@ Partial Public Class ReturnPurchase
             e.KeyChar = Chr(96)
         End If
     End Sub
-    Private Sub menuDelete_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub menuDelete_Click(sender As System.Object, e As System.EventArgs) Handles menuDelete.Click
         If menuDelete.Enabled = True Then
             If MsgBox("Are you sure want to cancel this entry?", vbYesNo, "Cancel Confirmation") = vbYes Then
                 ' Stock is put back first, while the note's lines can still be matched by PRNum.
@@ -175,7 +175,7 @@ Partial Public Class ReturnPurchase
         cmdSQL.Dispose()
         MyConnection1.Close()
     End Sub
-    Private Sub txtDiscAll_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtDiscAll_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtDiscAll.KeyPress
         Dim n As Integer
         If e.KeyChar = Chr(13) Then
             cmbSearch.Focus()
@@ -196,12 +196,12 @@ Partial Public Class ReturnPurchase
             End If
         End If
     End Sub
-    Private Sub txtDiscAll_TextChanged(sender As Object, e As System.EventArgs)
+    Private Sub txtDiscAll_TextChanged(sender As Object, e As System.EventArgs) Handles txtDiscAll.TextChanged
         ' Grand total = total - discount + round-off, where the round-off may be negative. For
         ' example, 1,250.00 - 50.00 + (-0.25) = 1,199.75.
         lblGrdTotal.Text = FormatNumber(Val(lblTotal.Text.Trim.Replace(",", "")) - Val(txtDiscAll.Text.Trim.Replace(",", "")) + CDbl(Val(txtRoundOff.Text.Trim.Replace(",", "")).ToString), PRD, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
     End Sub
-    Private Sub txtTIN_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtTIN_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtTIN.KeyPress
         If e.KeyChar = Chr(13) Then
             txtBillNumber.Focus()
             e.Handled = True
@@ -212,7 +212,7 @@ Partial Public Class ReturnPurchase
             End If
         End If
     End Sub
-    Private Sub txtRoundOff_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtRoundOff_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtRoundOff.KeyPress
         Dim n As Integer
         If e.KeyChar = Chr(13) Then
             cmbSearch.Focus()
@@ -251,10 +251,10 @@ Partial Public Class ReturnPurchase
             txtRoundOff.Select(txtRoundOff.Text.Length, txtRoundOff.Text.Length)
         End If
     End Sub
-    Private Sub txtRoundOff_TextChanged(sender As Object, e As System.EventArgs)
+    Private Sub txtRoundOff_TextChanged(sender As Object, e As System.EventArgs) Handles txtRoundOff.TextChanged
         lblGrdTotal.Text = FormatNumber(Val(lblTotal.Text.Trim.Replace(",", "")) - Val(txtDiscAll.Text.Trim.Replace(",", "")) + CDbl(Val(txtRoundOff.Text.Trim.Replace(",", "")).ToString), PRD, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
     End Sub
-    Private Sub lbltotal_TextChanged(sender As Object, e As System.EventArgs)
+    Private Sub lbltotal_TextChanged(sender As Object, e As System.EventArgs) Handles lblTotal.TextChanged
         If Val(txtDiscAllPercent.Text.Trim.Replace(",", "")) > 0 Then
             ' The percentage discount is taken from footer cell 10, not from lblTotal. For
             ' example, 1,000.00 at 5% gives 50.00.
@@ -267,7 +267,7 @@ Partial Public Class ReturnPurchase
     ''' <summary>
     ''' BoolDontAmountPaid = True stops the paid fields from being recalculated.
     ''' </summary>
-    Private Sub lblGrdTotal_TextChanged(sender As Object, e As System.EventArgs)
+    Private Sub lblGrdTotal_TextChanged(sender As Object, e As System.EventArgs) Handles lblGrdTotal.TextChanged
         If BoolDontAmountPaid = False Then
             If chkAutoAmount.Checked = True Then
                 ' AutoAmountCash picks which field absorbs the balance. Cash gets grand total
@@ -291,7 +291,7 @@ Partial Public Class ReturnPurchase
             End If
         End If
     End Sub
-    Private Sub txtAmountPaid_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtAmountPaid_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtAmountPaid.KeyPress
         Dim n As Integer
         ' Enter is not handled here, so it is rejected with a beep like any other non-digit.
         If Asc(e.KeyChar) < 48 Or Asc(e.KeyChar) > 57 Then
@@ -309,7 +309,7 @@ Partial Public Class ReturnPurchase
             End If
         End If
     End Sub
-    Private Sub txtBankPaid_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtBankPaid_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtBankPaid.KeyPress
         Dim n As Integer
         If Asc(e.KeyChar) < 48 Or Asc(e.KeyChar) > 57 Then
             If Not Asc(e.KeyChar) = 46 And Not e.KeyChar = Chr(8) Then

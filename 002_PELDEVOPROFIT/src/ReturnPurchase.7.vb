@@ -5,7 +5,7 @@ Imports DGVfooter_Basic.DGVfooter
 Partial Public Class ReturnPurchase
     Inherits System.Windows.Forms.Form
 
-    Private Sub cmdDue_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdDue_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDue.Click
 
         Dim CNX As New SqlConnection()
         Dim aDue As Double = 0.0
@@ -38,7 +38,7 @@ Partial Public Class ReturnPurchase
         MsgBox("Balance (" & cur & ") : " & FormatNumber(aDue, PRD) & " /-", MsgBoxStyle.Information, "Balance [" & cmbname.Text.Trim & "]")
     End Sub
 
-    Private Sub txtDesc_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtDesc_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDesc.KeyPress
         ' Square brackets are refused with a beep, and an apostrophe is stored as a backtick.
         If e.KeyChar = "[" Or e.KeyChar = "]" Then
             e.Handled = True
@@ -48,7 +48,7 @@ Partial Public Class ReturnPurchase
         End If
     End Sub
 
-    Private Sub txtBankPaid_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtBankPaid_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtBankPaid.TextChanged
         ' The cheque number fields appear only while the bank amount parses as greater than zero.
         If Val(txtBankPaid.Text.Trim) > 0 Then
             lblNr.Visible = True
@@ -59,7 +59,7 @@ Partial Public Class ReturnPurchase
         End If
     End Sub
 
-    Private Sub txtNr_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtNr_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtNr.KeyPress
         If e.KeyChar = Chr(13) Then
             cmbSearch.Focus()
             e.Handled = True
@@ -71,7 +71,7 @@ Partial Public Class ReturnPurchase
         End If
     End Sub
 
-    Private Sub cmdLoadContact_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdLoadContact_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdLoadContact.Click
         If txtcontact.Text.Trim <> "" Then
             ' ContactGen is True only while this lookup rewrites the fields, and it is set back
             ' only after the reader and connection close.
@@ -111,7 +111,7 @@ Partial Public Class ReturnPurchase
         End If
     End Sub
 
-    Private Sub txtDiscAllPercent_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtDiscAllPercent_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDiscAllPercent.KeyPress
         If e.KeyChar = Chr(13) Then
             cmbSearch.Focus()
             e.Handled = True
@@ -132,7 +132,7 @@ Partial Public Class ReturnPurchase
         End If
     End Sub
 
-    Private Sub txtDiscAllPercent_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtDiscAllPercent_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDiscAllPercent.TextChanged
         DiscPercentCalc()
     End Sub
 
@@ -147,7 +147,7 @@ Partial Public Class ReturnPurchase
         End If
     End Sub
 
-    Private Sub chkAutoAmount_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkAutoAmount_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkAutoAmount.CheckedChanged
         GrpAmountPaid.Enabled = chkAutoAmount.Checked
         ' With auto amount off, the paid group is disabled and both amounts are reset to zero.
         If Not chkAutoAmount.Checked Then

@@ -11,7 +11,7 @@ Partial Public Class ReturnPurchase
     ''' Draws the whole return bill in this one call, as a single page, in one of four layouts
     ''' chosen by strBillSize.
     ''' </summary>
-    Private Sub PrintDocumentBill_PrintPage(sender As Object, e As Printing.PrintPageEventArgs)
+    Private Sub PrintDocumentBill_PrintPage(sender As Object, e As Printing.PrintPageEventArgs) Handles PrintDocumentBill.PrintPage
         ' "S", "M" and "L" pick the small, medium and large layouts. Any other value, including a
         ' lowercase letter or an empty string, falls to the full-width layout in the Else branch.
         ' Each branch repeats the same sections with its own widths, fonts and row steps, so a

@@ -6,7 +6,7 @@ Imports System.Math
 Partial Public Class ReturnPurchase
     Inherits System.Windows.Forms.Form
 
-    Private Sub chkRoundOff_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chkRoundOff_CheckedChanged(sender As Object, e As EventArgs) Handles chkRoundOff.CheckedChanged
         txtRoundOff.Text = ""
         If chkRoundOff.Checked = True Then
             ' Round-off is the whole-rupee total minus the exact total, signed: 1234.56 gives 1235
@@ -16,7 +16,7 @@ Partial Public Class ReturnPurchase
         End If
     End Sub
 
-    Private Sub dgbill_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgbill_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgbill.CellDoubleClick
         Try
             Dim dtGrd As DataGridView
             dtGrd = dgbill
@@ -112,13 +112,13 @@ Partial Public Class ReturnPurchase
         End Try
     End Sub
 
-    Private Sub cmbSearch_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmbSearch_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbSearch.GotFocus
         ' "Search..." is a placeholder and is cleared on focus, then restored on leaving if the
         ' box is empty.
         If cmbSearch.Text.Trim = "Search..." Then cmbSearch.Text = ""
     End Sub
 
-    Private Sub cmbSearch_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cmbSearch_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cmbSearch.KeyPress
         If e.KeyChar = Microsoft.VisualBasic.ChrW(Keys.Return) Then
             If cmbBillMode.Text = "Fast" Or cmbBillMode.Text = "Fast2" Then
                 ' In Fast modes the text is taken as a barcode.
@@ -163,7 +163,7 @@ Partial Public Class ReturnPurchase
 
     End Sub
 
-    Private Sub cmbSearch_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmbSearch_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbSearch.LostFocus
         If cmbSearch.Text.Trim = "" Then cmbSearch.Text = "Search..."
     End Sub
 

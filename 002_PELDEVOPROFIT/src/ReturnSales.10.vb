@@ -8,7 +8,7 @@ Imports System.Data.SqlClient
 Partial Public Class ReturnSales
     Inherits Form
 
-    Private Sub PrintDocumentBill_PrintPage(sender As Object, e As System.Drawing.Printing.PrintPageEventArgs)
+    Private Sub PrintDocumentBill_PrintPage(sender As Object, e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocumentBill.PrintPage
         Dim Vat As String
         Dim VatIndex As Integer
 

@@ -7,7 +7,7 @@ Partial Public Class ReturnSales
     ''' the footer and total, then deletes it from the bill. All cell reads use the current row, so
     ''' the removal has to come last.
     ''' </summary>
-    Private Sub dgbill_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgbill_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgbill.CellDoubleClick
         Try
             With dgbill
                 Dim Row As Integer = .CurrentCell.RowIndex
@@ -99,7 +99,7 @@ Partial Public Class ReturnSales
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub chkRoundOff_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkRoundOff_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkRoundOff.CheckedChanged
         txtRoundOff.Text = ""
         ' Round-off is the rounded grand total minus the total. Examples: 1234.56 gives +0.44,
         ' 1234.30 gives -0.30, and 1234.50 gives +0.50 (away from zero). Unchecked leaves it

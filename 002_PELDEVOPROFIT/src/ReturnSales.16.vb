@@ -285,7 +285,7 @@ Partial Public Class ReturnSales
 
 #Region "Date"
 
-    Private Sub dtDate_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub dtDate_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtDate.ValueChanged
         ' Bills dated before the date literal use VAT labels; bills on or after it use GST.
         If dtDate.Value < #07/01/2017# Then
             GstVat("VAT")

@@ -150,7 +150,7 @@ Partial Public Class ReturnSales
         con.Close()
 
     End Sub
-    Private Sub cmbname_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cmbname_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cmbname.KeyPress
         If e.KeyChar = Chr(13) Then
             If Not cmbname.Text.Trim = "" Then
                 txtcontact.Focus()
@@ -165,7 +165,7 @@ Partial Public Class ReturnSales
         End If
     End Sub
 
-    Private Sub cmbname_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbname_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbname.TextChanged
         Me.Text = cmbname.Text & " - " & "CREDIT NOTE"
         PatNameGen()
     End Sub
@@ -202,7 +202,7 @@ Partial Public Class ReturnSales
         End If
     End Sub
 
-    Private Sub txtcontact_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtcontact_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtcontact.KeyPress
         If e.KeyChar = Chr(13) Then
             txtTIN.Focus()
             e.Handled = True

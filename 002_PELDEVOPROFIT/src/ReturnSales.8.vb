@@ -6,7 +6,7 @@ Imports System.Text.RegularExpressions
 Partial Public Class ReturnSales
     Inherits System.Windows.Forms.Form
 
-    Private Sub dgbill_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgbill_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgbill.CellClick
         Try
             With Me.dgbill
                 Dim currentRowIndex As Integer = .CurrentCell.RowIndex
@@ -49,7 +49,7 @@ Partial Public Class ReturnSales
         End Try
     End Sub
 
-    Private Sub txtadd_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtadd_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtadd.KeyPress
         If e.KeyChar = "[" Or e.KeyChar = "]" Then
             e.Handled = True
             Beep()
@@ -105,7 +105,7 @@ Partial Public Class ReturnSales
         CMD.Dispose()
         CN.Close()
     End Sub
-    Private Sub txtDiscAll_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtDiscAll_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDiscAll.TextChanged
         lblGrdTotal.Text = FormatNumber(Val(lblTotal.Text.Trim().Replace(",", "")) - Val(txtDiscAll.Text.Trim().Replace(",", "")) - Val(lblRedeem.Text.Trim().Replace(",", "")) + CDbl(Val(txtRoundOff.Text.Trim().Replace(",", "")).ToString()), SRD)
     End Sub
 
@@ -113,7 +113,7 @@ Partial Public Class ReturnSales
     ''' Round-off accepts digits, one point, one leading minus and backspace. Enter moves to
     ''' cmbSearch.
     ''' </summary>
-    Private Sub txtRoundOff_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtRoundOff_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtRoundOff.KeyPress
         If (e.KeyChar = Chr(13)) Then 'if enter key is pressed
             Me.cmbSearch.Focus()
             e.Handled = True
@@ -153,14 +153,14 @@ Partial Public Class ReturnSales
         End If
     End Sub
 
-    Private Sub txtRoundOff_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtRoundOff_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtRoundOff.TextChanged
         lblGrdTotal.Text = FormatNumber(Val(lblTotal.Text.Trim().Replace(",", "")) - Val(txtDiscAll.Text.Trim().Replace(",", "")) - Val(lblRedeem.Text.Trim().Replace(",", "")) + CDbl(Val(txtRoundOff.Text.Trim().Replace(",", "")).ToString()), SRD)
     End Sub
 
     ''' <summary>
     ''' Only ASCII letters, digits and backspace are allowed. Enter moves on to txtBillNumber.
     ''' </summary>
-    Private Sub txtTIN_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtTIN_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtTIN.KeyPress
         If (e.KeyChar = Chr(13)) Then 'if enter key is pressed
             Me.txtBillNumber.Focus()
             e.Handled = True
@@ -178,7 +178,7 @@ Partial Public Class ReturnSales
     ''' A percent above zero overwrites the discount amount with footer column 12 × percent / 100,
     ''' so 2,000.00 at 5 becomes 100.00. At zero, a typed amount is kept.
     ''' </summary>
-    Private Sub lbltotal_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub lbltotal_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblTotal.TextChanged
         If Val(txtDiscAllPercent.Text.Trim().Replace(",", "")) > 0 Then
             txtDiscAll.Text = FormatNumber(Val(footer.Rows(0).Cells(12).Value.ToString().Trim().Replace(",", "")) * Val(txtDiscAllPercent.Text.Trim().Replace(",", "")) / 100, SRD)
         End If
@@ -195,7 +195,7 @@ Partial Public Class ReturnSales
     ''' checked, one payment field is derived from the grand total minus the other, and never goes
     ''' below zero.
     ''' </summary>
-    Private Sub lblGrdTotal_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub lblGrdTotal_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblGrdTotal.TextChanged
         If BoolDontAmountPaid = False Then
             If chkAutoAmount.Checked = True Then
                 If AutoAmountCash = True Then
@@ -223,7 +223,7 @@ Partial Public Class ReturnSales
     ''' Cash paid takes only digits, a single point and backspace, so typing cannot make it
     ''' negative.
     ''' </summary>
-    Private Sub txtAmountPaid_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtAmountPaid_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtAmountPaid.KeyPress
         If Asc(e.KeyChar) < 48 Or Asc(e.KeyChar) > 57 Then
             If Asc(e.KeyChar) <> 46 And e.KeyChar <> ControlChars.Back Then
                 e.Handled = True
@@ -244,7 +244,7 @@ Partial Public Class ReturnSales
     ''' <summary>
     ''' Bank paid follows the same rule as cash paid.
     ''' </summary>
-    Private Sub txtBankPaid_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtBankPaid_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtBankPaid.KeyPress
         If Asc(e.KeyChar) < 48 Or Asc(e.KeyChar) > 57 Then
             If Asc(e.KeyChar) <> 46 And e.KeyChar <> ControlChars.Back Then
                 e.Handled = True
@@ -306,7 +306,7 @@ Partial Public Class ReturnSales
             Exit Sub
         End If
     End Sub
-    Private Sub txtBankPaid_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtBankPaid_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtBankPaid.TextChanged
         ' Only the sign matters here, so commas are not stripped. "1,500.00" reads as 1 and still
         ' shows txtNr.
         If Val(txtBankPaid.Text.Trim()) > 0 Then
@@ -318,7 +318,7 @@ Partial Public Class ReturnSales
         End If
     End Sub
 
-    Private Sub txtNr_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtNr_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtNr.KeyPress
         If (e.KeyChar = Chr(13)) Then
             Me.cmbSearch.Focus()
             e.Handled = True

@@ -8,7 +8,7 @@ Partial Public Class ReturnSales
 #End Region
 
 #Region "Button for Generating Contact"
-    Private Sub cmdLoadContact_Click(sender As Object, e As EventArgs)
+    Private Sub cmdLoadContact_Click(sender As Object, e As EventArgs) Handles cmdLoadContact.Click
         If txtcontact.Text.Trim <> "" Then
             ' True only while this lookup fills the customer fields.
             ContactGen = True
@@ -53,7 +53,7 @@ Partial Public Class ReturnSales
     End Sub
 #End Region
 #Region "Text box for Add Discount"
-    Private Sub txtDiscAllPercent_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtDiscAllPercent_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDiscAllPercent.KeyPress
 
         ' Enter moves on to cmbSearch. Other keys are limited to digits, backspace and a single
         ' decimal point, and a second point is rejected.
@@ -75,7 +75,7 @@ Partial Public Class ReturnSales
             End If
         End If
     End Sub
-    Private Sub txtDiscAllPercent_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtDiscAllPercent_TextChanged(sender As Object, e As EventArgs) Handles txtDiscAllPercent.TextChanged
         DiscPercentCalc()
     End Sub
     Private Sub DiscPercentCalc()
@@ -90,7 +90,7 @@ Partial Public Class ReturnSales
     End Sub
 #End Region
 #Region "On Change Enb/Dib for Auto Amount Give"
-    Private Sub chkAutoAmount_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chkAutoAmount_CheckedChanged(sender As Object, e As EventArgs) Handles chkAutoAmount.CheckedChanged
         GrpAmountPaid.Enabled = chkAutoAmount.Checked
 
         ' Unticking clears both payment fields so no stale split remains.
@@ -124,7 +124,7 @@ Partial Public Class ReturnSales
     End Sub
 #End Region
 #Region "Button for Redeem Points"
-    Private Sub chkRedeem_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chkRedeem_CheckedChanged(sender As Object, e As EventArgs) Handles chkRedeem.CheckedChanged
         txtRedeem.Enabled = chkRedeem.Checked
 
         Dim CardPoints As String
@@ -138,7 +138,7 @@ Partial Public Class ReturnSales
             txtRedeem.Text = ""
         End If
     End Sub
-    Private Sub cmdViewCardPoints_Click(sender As Object, e As EventArgs)
+    Private Sub cmdViewCardPoints_Click(sender As Object, e As EventArgs) Handles cmdViewCardPoints.Click
         Dim CardPoints As String
         CardPoints = ViewCardDetails()
         MsgBox(CardPoints, vbInformation, "Membership Detail")
@@ -220,7 +220,7 @@ Partial Public Class ReturnSales
         ConPoints.Close()
 
     End Function
-    Private Sub txtMembership_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtMembership_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtMembership.KeyPress
         If e.KeyChar = Chr(13) Then
             If txtMembership.Text.Trim <> "" Then
                 Dim CardPoints As String
@@ -238,7 +238,7 @@ Partial Public Class ReturnSales
             End If
         End If
     End Sub
-    Private Sub txtMembership_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtMembership_TextChanged(sender As Object, e As EventArgs) Handles txtMembership.TextChanged
         ' The view button shows only when the card box holds non-blank text.
         If Len(txtMembership.Text.Trim) > 0 Then
             cmdViewCardPoints.Visible = True
@@ -247,7 +247,7 @@ Partial Public Class ReturnSales
 
         End If
     End Sub
-    Private Sub txtRedeem_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtRedeem_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtRedeem.KeyPress
         ' This uses the same key rules as the discount percent box.
         If e.KeyChar = Chr(13) Then
             cmbSearch.Focus()
@@ -267,7 +267,7 @@ Partial Public Class ReturnSales
             End If
         End If
     End Sub
-    Private Sub txtRedeem_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtRedeem_TextChanged(sender As Object, e As EventArgs) Handles txtRedeem.TextChanged
         lblRedeem.Text = txtRedeem.Text.Trim
         ' Grand total = total − discount − redeemed points + round-off. For example, 1,000.00 − 50
         ' − 25 + 0.50 gives 925.50.

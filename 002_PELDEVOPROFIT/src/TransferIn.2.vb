@@ -204,7 +204,7 @@ Partial Public Class TransferIn
 #End Region
 
 #Region "Menu Segment"
-    Private Sub menuPSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub menuPSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuPSave.Click
         ' An empty list only needs confirming, but a name is always required.
         If dgbill.Rows.Count = 0 Then
             If MsgBox("The entry contains no particulars in the list. Are you still want to continue?", MsgBoxStyle.YesNo, "Empty List") = MsgBoxResult.No Then

@@ -109,7 +109,7 @@ Partial Public Class TransferIn
         conn.Close()
     End Sub
 
-    Private Sub cmbname_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cmbname_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cmbname.KeyPress
         ' Enter moves to the contact field only when a name is given.
         If e.KeyChar = Chr(13) Then
             If cmbname.Text.Trim <> "" Then
@@ -124,7 +124,7 @@ Partial Public Class TransferIn
         End If
     End Sub
 
-    Private Sub cmbname_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmbname_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbname.TextChanged
         Me.Text = cmbname.Text & " - " & lblhead.Text.Trim
         patnamegen()
     End Sub
@@ -137,7 +137,7 @@ Partial Public Class TransferIn
     ''' <summary>
     ''' Only digits, '+' and Backspace are accepted. Enter moves to the address field.
     ''' </summary>
-    Private Sub txtcontact_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtcontact_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtcontact.KeyPress
         If e.KeyChar = Chr(13) Then
             txtadd.Focus()
             e.Handled = True
@@ -148,7 +148,7 @@ Partial Public Class TransferIn
         End If
     End Sub
 
-    Private Sub dgbill_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgbill_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgbill.CellClick
         Try
             With dgbill
                 Dim rwin As Integer
@@ -182,7 +182,7 @@ Partial Public Class TransferIn
         End Try
     End Sub
 
-    Private Sub txtadd_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtadd_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtadd.KeyPress
         If e.KeyChar = "[" Or e.KeyChar = "]" Then
             e.Handled = True : Beep()
         ElseIf e.KeyChar = "'" Then
@@ -191,7 +191,7 @@ Partial Public Class TransferIn
     End Sub
 
 
-    Private Sub menuDelete_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub menuDelete_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles menuDelete.Click
         If menuDelete.Enabled Then
             If MsgBox("Are you sure want to cancel this Entry?", MsgBoxStyle.YesNo, "Cancel Confirmation") = MsgBoxResult.Yes Then
                 ' Stock is reversed first, while TfrNum still names this entry. After that the
@@ -233,7 +233,7 @@ Partial Public Class TransferIn
         cnn.Close()
     End Sub
 
-    Private Sub txtDesc_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtDesc_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtDesc.KeyPress
         If e.KeyChar = "[" Or e.KeyChar = "]" Then
             e.Handled = True : Beep()
         ElseIf e.KeyChar = "'" Then
@@ -241,7 +241,7 @@ Partial Public Class TransferIn
         End If
     End Sub
 
-    Private Sub menuExport_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub menuExport_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles menuExport.Click
         If dgbill.Rows.Count = 0 Then
             If MsgBox("The entry contains no particulars in the list. Are you still want to continue?", MsgBoxStyle.YesNo, "Empty List") = MsgBoxResult.No Then Exit Sub
         End If
@@ -261,7 +261,7 @@ Partial Public Class TransferIn
         If AutoNewInvoice Then NewEntry()
     End Sub
 
-    Private Sub cmdLoadContact_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub cmdLoadContact_Click(sender As System.Object, e As System.EventArgs) Handles cmdLoadContact.Click
         If Not txtcontact.Text.Trim = "" Then
 
             ' ContactGen stays True only while the fields are filled from this lookup.

@@ -6,7 +6,7 @@ Partial Public Class TransferIn
     ''' Clicking column 0 of an item row commits that row to the bill. Clicks on any other column
     ''' only record the row in jItemRow.
     ''' </summary>
-    Private Sub dgItem_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgItem_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgItem.CellClick
         Dim x As Integer
         Try
             With dgItem
@@ -70,7 +70,7 @@ Partial Public Class TransferIn
     ''' <summary>
     ''' Square brackets are refused with a beep. An apostrophe is changed to a backtick.
     ''' </summary>
-    Private Sub cmbItemGroup_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cmbItemGroup_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cmbItemGroup.KeyPress
         If e.KeyChar = "[" Or e.KeyChar = "]" Then
             e.Handled = True
             Beep()
@@ -80,7 +80,7 @@ Partial Public Class TransferIn
             e.Handled = True
         End If
     End Sub
-    Private Sub dgItem_CellValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs)
+    Private Sub dgItem_CellValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles dgItem.CellValidating
         With dgItem
             ' Column 7 holds the unit. Setting Cancel keeps focus in the cell until a known unit
             ' is entered.
@@ -156,7 +156,7 @@ Partial Public Class TransferIn
         End With
     End Function
 
-    Private Sub dgItem_EditingControlShowing(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs)
+    Private Sub dgItem_EditingControlShowing(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles dgItem.EditingControlShowing
         With dgItem
             If Not .CurrentCell.ColumnIndex = 7 Then
                 ' Every column except the unit column gets key filtering and Enter handling.
@@ -204,18 +204,18 @@ Partial Public Class TransferIn
             End If
         End If
     End Sub
-    Private Sub dgItem_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub dgItem_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dgItem.KeyDown
         If e.KeyCode = Keys.Enter Then
             jItemRow = dgItem.CurrentCell.RowIndex
         End If
     End Sub
-    Private Sub dgItem_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub dgItem_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles dgItem.KeyPress
         If e.KeyChar = ChrW(Keys.Return) Then
             dgItemKeyPress()
             e.Handled = True
         End If
     End Sub
-    Private Sub dgItem_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub dgItem_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgItem.SelectionChanged
         ' Rows with no item code are skipped, such as the blank new row.
         If Not IsNothing(dgItem.CurrentRow.Cells(1).Value) Then
             Dim strItem As String
@@ -245,7 +245,7 @@ Partial Public Class TransferIn
             cn.Close()
         End If
     End Sub
-    Private Sub cmbBillMode_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmbBillMode_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbBillMode.SelectedIndexChanged
         If cmbBillMode.Text = "Fast2" Or cmbBillMode.Text = "Normal2" Then
             ' txtDesc is in the tab order only in the "2" modes, the same modes that move focus to
             ' it after an add.
@@ -254,7 +254,7 @@ Partial Public Class TransferIn
         End If
         cmbSearch.Focus()
     End Sub
-    Private Sub cmbArea_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cmbArea_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cmbArea.KeyPress
         If e.KeyChar = ChrW(Keys.Enter) Then
             cmbSearch.Focus()
             e.Handled = True
@@ -266,12 +266,12 @@ Partial Public Class TransferIn
             e.KeyChar = "`"
         End If
     End Sub
-    Private Sub chkShowZeroStock_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub chkShowZeroStock_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkShowZeroStock.CheckedChanged
         ' The grid is cleared so the next search runs again with the zero-stock setting applied.
         dgItem.Rows.Clear()
         cmbSearch.Focus()
     End Sub
-    Private Sub dtDate_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub dtDate_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtDate.ValueChanged
         ' VB date literals are always month/day/year, so this is 1 July 2017 at midnight. Any time
         ' on that day or later counts as GST.
         If dtDate.Value < #7/1/2017# Then
@@ -287,7 +287,7 @@ Partial Public Class TransferIn
         colBillTax.HeaderText = GV & "(%)"
         colItemTax.HeaderText = GV & "(%)"
     End Sub
-    Private Sub txtBillNumber_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtBillNumber_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtBillNumber.KeyPress
         ' Enter moves on to txtadd instead of being typed into the bill number.
         If e.KeyChar = ChrW(Keys.Enter) Then
             txtadd.Focus()

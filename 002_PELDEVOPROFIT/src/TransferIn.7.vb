@@ -9,7 +9,7 @@ Partial Public Class TransferIn
     Inherits System.Windows.Forms.Form
 
 #Region "XML EXPORT"
-    Private Sub MenuImportXML_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MenuImportXML_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuImportXML.Click
         With OpenFileImport
 
             Dim xmlDoc As New Xml.XmlDocument
@@ -82,7 +82,7 @@ Partial Public Class TransferIn
         End With
     End Sub
 #End Region
-    Private Sub dgItem_CellValueChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgItem_CellValueChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgItem.CellValueChanged
         Dim rw As DataGridViewRow = dgItem.CurrentRow
         If Not IsNothing(dgItem.CurrentRow) Then
             ' Writing cells 14 and 15 raises CellValueChanged again. This flag stops that nested
@@ -103,10 +103,10 @@ Partial Public Class TransferIn
         rw = Nothing
     End Sub
 
-    Private Sub dgbill_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgbill_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgbill.CellContentClick
 
     End Sub
-    Private Sub cmbSearch_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmbSearch_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbSearch.TextChanged
         ' Live search runs only when type-and-search is on and the bill mode is neither Fast nor
         ' Fast2. The placeholder "Search..." and blank text never trigger a load.
         If TypeAndSearch And cmbBillMode.Text <> "Fast" And cmbBillMode.Text <> "Fast2" Then
@@ -116,7 +116,7 @@ Partial Public Class TransferIn
         End If
     End Sub
 
-    Private Sub chkItemGroup_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub chkItemGroup_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkItemGroup.CheckedChanged
         ' A ticked box disables the group picker.
         cmbItemGroup.Enabled = Not chkItemGroup.Checked
     End Sub

@@ -5,7 +5,7 @@ Partial Public Class TransferIn
     ''' This moves a bill line back into the editor. It reloads the line, takes its amounts off the
     ''' footer, shows its group and stock, records column 13 in dgDeduct, and drops the line.
     ''' </summary>
-    Private Sub dgbill_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgbill_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgbill.CellDoubleClick
         Try
             With dgbill
                 Dim rwIdx As Integer = .CurrentCell.RowIndex
@@ -94,12 +94,12 @@ Partial Public Class TransferIn
 
     End Sub
 
-    Private Sub cmbSearch_GotFocus(sender As Object, e As System.EventArgs)
+    Private Sub cmbSearch_GotFocus(sender As Object, e As System.EventArgs) Handles cmbSearch.GotFocus
         If cmbSearch.Text.Trim = "Search..." Then
             cmbSearch.Text = ""
         End If
     End Sub
-    Private Sub cmbSearch_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cmbSearch_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cmbSearch.KeyPress
         ' On Enter, Fast modes look up a barcode. Type-and-search jumps to the quantity column of
         ' the first result. Otherwise a full search runs.
         If e.KeyChar = Chr(13) Then
@@ -137,7 +137,7 @@ Partial Public Class TransferIn
         End If
     End Sub
 
-    Private Sub cmbSearch_LostFocus(sender As Object, e As System.EventArgs)
+    Private Sub cmbSearch_LostFocus(sender As Object, e As System.EventArgs) Handles cmbSearch.LostFocus
         If cmbSearch.Text.Trim = "" Then
             cmbSearch.Text = "Search..."
         End If

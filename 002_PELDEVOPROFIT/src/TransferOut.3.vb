@@ -3,7 +3,7 @@ Imports System.Data.SqlClient
 Partial Public Class TransferOut
     Inherits System.Windows.Forms.Form
 
-    Private Sub menuSave_Click(sender As Object, e As EventArgs)
+    Private Sub menuSave_Click(sender As Object, e As EventArgs) Handles menuSave.Click
         ' An empty item list may still be saved after confirmation, but a blank name always stops
         ' the save.
         If dgbill.Rows.Count = 0 Then
@@ -164,7 +164,7 @@ Partial Public Class TransferOut
         cn.Close()
     End Sub
 
-    Private Sub menuRe_Click(sender As Object, e As EventArgs)
+    Private Sub menuRe_Click(sender As Object, e As EventArgs) Handles menuRe.Click
         Dim i = MsgBox("The current data on the fields will be cleared. Are you sure want to make a new entry?", MsgBoxStyle.YesNo, "Alert")
         If i = MsgBoxResult.Yes Then
             NewEntry()
@@ -351,7 +351,7 @@ Partial Public Class TransferOut
         cn.Close()
     End Sub
 
-    Private Sub cmbname_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub cmbname_KeyPress(sender As Object, e As KeyPressEventArgs) Handles cmbname.KeyPress
         ' Enter moves on to the contact field only when a name has been typed.
         Dim s As Boolean = (e.KeyChar = Chr(Keys.Return))
         If s = True Then
@@ -376,7 +376,7 @@ Partial Public Class TransferOut
         End If
     End Sub
 
-    Private Sub cmbname_TextChanged(sender As Object, e As EventArgs)
+    Private Sub cmbname_TextChanged(sender As Object, e As EventArgs) Handles cmbname.TextChanged
         Me.Text = cmbname.Text & " - " & lblhead.Text.Trim
         patnamegen()
     End Sub
@@ -384,7 +384,7 @@ Partial Public Class TransferOut
     Private Sub patnamegen()
     End Sub
 
-    Private Sub txtcontact_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtcontact_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtcontact.KeyPress
         ' Enter is checked first so it moves focus rather than being rejected by the digit filter.
         Dim s As Boolean = (e.KeyChar = Chr(Keys.Return))
         If s = True Then

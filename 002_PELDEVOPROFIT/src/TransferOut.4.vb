@@ -3,7 +3,7 @@ Imports System.Data.SqlClient
 Partial Public Class TransferOut
     Inherits System.Windows.Forms.Form
 
-    Private Sub dgbill_CellClick(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgbill_CellClick(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgbill.CellClick
         Try
             With dgbill
                 Dim RowInd = .CurrentCell.RowIndex
@@ -38,7 +38,7 @@ Partial Public Class TransferOut
         End Try
     End Sub
 
-    Private Sub txtadd_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtadd_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtadd.KeyPress
         ' Square brackets are refused with a beep, and a single quote is typed as a backtick, so
         ' neither character reaches the text.
         If CStr(e.KeyChar) = "[" Or CStr(e.KeyChar) = "]" Then
@@ -49,7 +49,7 @@ Partial Public Class TransferOut
         End If
     End Sub
 
-    Private Sub menuDelete_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub menuDelete_Click(sender As System.Object, e As System.EventArgs) Handles menuDelete.Click
         If menuDelete.Enabled = True Then
             If MsgBox("Are you sure want to cancel this invoice?", MsgBoxStyle.YesNo, "Cancel Confirmation") = MsgBoxResult.Yes Then
                 ' Both database steps use the current TfrNum, so they run before NewEntry.
@@ -89,7 +89,7 @@ Partial Public Class TransferOut
         conn.Close()
     End Sub
 
-    Private Sub txtDesc_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtDesc_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtDesc.KeyPress
         If CStr(e.KeyChar) = "[" Or CStr(e.KeyChar) = "]" Then
             e.Handled = True
             Beep()
@@ -98,7 +98,7 @@ Partial Public Class TransferOut
         End If
     End Sub
 
-    Private Sub menuExport_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub menuExport_Click(sender As System.Object, e As System.EventArgs) Handles menuExport.Click
         ' An empty list can still be saved and exported after the user confirms.
         If dgbill.Rows.Count = 0 Then
             If MsgBox("The entry contains no particulars in the list. Are you still want to continue?", MsgBoxStyle.YesNo, "Empty List") = MsgBoxResult.No Then
@@ -221,7 +221,7 @@ Partial Public Class TransferOut
         End With
     End Sub
 
-    Private Sub cmdLoadContact_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub cmdLoadContact_Click(sender As System.Object, e As System.EventArgs) Handles cmdLoadContact.Click
         If txtcontact.Text.Trim <> "" Then
             ' ContactGen is True only while the fields below are being filled from the lookup.
             ContactGen = True
@@ -253,7 +253,7 @@ Partial Public Class TransferOut
     ''' Moves a bill line back into dgItem for editing and takes its amounts out of the footer
     ''' totals.
     ''' </summary>
-    Private Sub dgbill_CellDoubleClick(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgbill_CellDoubleClick(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgbill.CellDoubleClick
         Try
             With dgbill
                 Dim RowInd = .CurrentCell.RowIndex
@@ -322,14 +322,14 @@ Partial Public Class TransferOut
         End Try
     End Sub
 
-    Private Sub cmbSearch_GotFocus(sender As Object, e As System.EventArgs)
+    Private Sub cmbSearch_GotFocus(sender As Object, e As System.EventArgs) Handles cmbSearch.GotFocus
         ' "Search..." is placeholder text and is never searched for.
         If cmbSearch.Text.Trim = "Search..." Then
             cmbSearch.Text = ""
         End If
     End Sub
 
-    Private Sub cmbSearch_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cmbSearch_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles cmbSearch.KeyPress
         If e.KeyChar = Microsoft.VisualBasic.ChrW(13) Then
             ' In Fast and Fast2 modes, Enter searches by barcode. With TypeAndSearch it jumps to
             ' the quantity cell of the first item row, and otherwise it searches by name.
@@ -366,7 +366,7 @@ Partial Public Class TransferOut
         End If
     End Sub
 
-    Private Sub cmbSearch_LostFocus(sender As Object, e As System.EventArgs)
+    Private Sub cmbSearch_LostFocus(sender As Object, e As System.EventArgs) Handles cmbSearch.LostFocus
         ' An empty box gets the placeholder back.
         If cmbSearch.Text.Trim = "" Then
             cmbSearch.Text = "Search..."

@@ -2,7 +2,7 @@ Imports System.Data.SqlClient
 Partial Public Class TransferOut
     Inherits System.Windows.Forms.Form
 
-    Private Sub dgItem_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgItem_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgItem.CellClick
         Try
             With dgItem
                 jItemRow = .CurrentCell.RowIndex
@@ -60,7 +60,7 @@ Partial Public Class TransferOut
         End Try
     End Sub
 
-    Private Sub dgItem_CellValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs)
+    Private Sub dgItem_CellValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles dgItem.CellValidating
         If dgItem.CurrentCell.ColumnIndex = 7 Then
             If unitCalc(e.FormattedValue, Val(dgItem.CurrentRow.Cells(12).Value.ToString.Replace(",", ""))) = 0 Then
                 ' Cancelling keeps the unit cell in edit mode until a valid unit is entered.
@@ -136,7 +136,7 @@ Partial Public Class TransferOut
         End If
     End Function
 
-    Private Sub dgItem_EditingControlShowing(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs)
+    Private Sub dgItem_EditingControlShowing(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles dgItem.EditingControlShowing
         ' The unit column is left out, so it keeps free text and is checked only on validation.
         If dgItem.CurrentCell.ColumnIndex <> 7 Then
             AddHandler CType(e.Control, TextBox).KeyDown, AddressOf TextBox_KeyDown
@@ -181,20 +181,20 @@ Partial Public Class TransferOut
         End If
     End Sub
 
-    Private Sub dgItem_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub dgItem_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dgItem.KeyDown
         If e.KeyCode = Keys.Enter Then
             ' The row is recorded on KeyDown because the grid may have moved to another row by the
             ' time KeyPress arrives.
             jItemRow = dgItem.CurrentCell.RowIndex
         End If
     End Sub
-    Private Sub dgItem_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub dgItem_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles dgItem.KeyPress
         If e.KeyChar = ChrW(Keys.Enter) Then
             dgItemKeyPress()
             e.Handled = True
         End If
     End Sub
-    Private Sub dgItem_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub dgItem_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgItem.SelectionChanged
         If Not IsNothing(dgItem.CurrentRow.Cells(1).Value) Then
             Dim cnAdmin As New SqlConnection
             With cnAdmin
@@ -238,7 +238,7 @@ Partial Public Class TransferOut
         End If
         cmbSearch.Focus()
     End Sub
-    Private Sub cmbArea_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cmbArea_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cmbArea.KeyPress
         If e.KeyChar = ChrW(Keys.Enter) Then
             cmbSearch.Focus()
             e.Handled = True
@@ -250,12 +250,12 @@ Partial Public Class TransferOut
         End If
     End Sub
 
-    Private Sub chkShowZeroStock_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub chkShowZeroStock_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkShowZeroStock.CheckedChanged
         dgItem.Rows.Clear()
         cmbSearch.Focus()
     End Sub
 
-    Private Sub dtDate_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub dtDate_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtDate.ValueChanged
         ' Dates before the literal cutoff label the tax columns VAT, and all later dates label
         ' them GST.
         If dtDate.Value < #7/1/2017# Then
@@ -269,7 +269,7 @@ Partial Public Class TransferOut
         colBillTax.HeaderText = GV & "(%)"
         colItemTax.HeaderText = GV & "(%)"
     End Sub
-    Private Sub cmbShipName_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cmbShipName_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cmbShipName.KeyPress
         If e.KeyChar = ChrW(Keys.Enter) Then
             ' Enter on an empty name is not handled, so focus stays in the name box.
             If Not cmbShipName.Text.Trim = "" Then
@@ -283,7 +283,7 @@ Partial Public Class TransferOut
             e.KeyChar = "`"
         End If
     End Sub
-    Private Sub txtShipContact_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtShipContact_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtShipContact.KeyPress
         If e.KeyChar = ChrW(Keys.Enter) Then
             txtShipTIN.Focus()
             e.Handled = True
@@ -295,7 +295,7 @@ Partial Public Class TransferOut
             End If
         End If
     End Sub
-    Private Sub txtShipTIN_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtShipTIN_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtShipTIN.KeyPress
         If e.KeyChar = ChrW(Keys.Enter) Then
             txtShipAddress.Focus()
             e.Handled = True
@@ -306,7 +306,7 @@ Partial Public Class TransferOut
             End If
         End If
     End Sub
-    Private Sub txtShipAddress_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtShipAddress_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtShipAddress.KeyPress
         If e.KeyChar = "[" Or e.KeyChar = "]" Then
             e.Handled = True
             Beep()

@@ -6,7 +6,7 @@ Imports System.Data.OleDb
 Partial Public Class TransferOut
     Inherits System.Windows.Forms.Form
 
-    Private Sub cmbShipArea_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub cmbShipArea_KeyPress(sender As Object, e As KeyPressEventArgs) Handles cmbShipArea.KeyPress
 
         If e.KeyChar = ChrW(13) Then
             cmbSearch.Focus()
@@ -19,7 +19,7 @@ Partial Public Class TransferOut
         End If
     End Sub
 
-    Private Sub cmdShipLoadContact_Click(sender As Object, e As EventArgs)
+    Private Sub cmdShipLoadContact_Click(sender As Object, e As EventArgs) Handles cmdShipLoadContact.Click
 
         If (txtShipContact.Text.Trim = "") Then Exit Sub
         ' The flag stops the name lookup from running while cmbShipName is filled below. Without
@@ -67,7 +67,7 @@ Partial Public Class TransferOut
 
     End Sub
 
-    Private Sub cmbShipName_TextChanged(sender As Object, e As EventArgs)
+    Private Sub cmbShipName_TextChanged(sender As Object, e As EventArgs) Handles cmbShipName.TextChanged
         If (ShipContactGen = True) Then Exit Sub
 
         Dim cn1 As SqlConnection
@@ -104,7 +104,7 @@ Partial Public Class TransferOut
         cn1.Close()
     End Sub
 
-    Private Sub dgItem_CellValueChanged(sender As Object, e As DataGridViewCellEventArgs)
+    Private Sub dgItem_CellValueChanged(sender As Object, e As DataGridViewCellEventArgs) Handles dgItem.CellValueChanged
         Dim rowItems As DataGridViewRow
         rowItems = dgItem.CurrentRow
         If Not IsNothing(dgItem.CurrentRow) Then
@@ -139,7 +139,7 @@ Partial Public Class TransferOut
         rowItems = Nothing
     End Sub
 
-    Private Sub cmbSearch_TextChanged(sender As Object, e As EventArgs)
+    Private Sub cmbSearch_TextChanged(sender As Object, e As EventArgs) Handles cmbSearch.TextChanged
         ' Searching is skipped in the Fast and Fast2 modes, and for the placeholder or empty text.
         If TypeAndSearch = True And cmbBillMode.Text <> "Fast" And cmbBillMode.Text <> "Fast2" Then
             If (cmbSearch.Text.Trim <> "Search..." And cmbSearch.Text.Trim <> "") Then loader(cmbSearch.Text.Trim, True)

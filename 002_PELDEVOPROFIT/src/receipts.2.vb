@@ -131,11 +131,11 @@ Balance due as on " + Now.ToString("dd-MMM-yyyy") + " : " + WA.PrmCr + " " + For
         Return Result
     End Function
 
-    Private Sub GrpDistList_Enter(sender As System.Object, e As System.EventArgs)
+    Private Sub GrpDistList_Enter(sender As System.Object, e As System.EventArgs) Handles GrpDistList.Enter
 
     End Sub
 
-    Private Sub BWSMSSender2_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs)
+    Private Sub BWSMSSender2_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BWSMSSender2.DoWork
 
         Dim Clsnt As System.Net.WebClient
         Dim myURL As String
@@ -224,7 +224,7 @@ Balance due as on " + Now.ToString("dd-MMM-yyyy") + " : " + WA.PrmCr + " " + For
 
     End Sub
 
-    Private Sub BWSMSSender3_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs)
+    Private Sub BWSMSSender3_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BWSMSSender3.DoWork
 
         Dim Clsnt As System.Net.WebClient
         Dim myURL As String
@@ -313,7 +313,7 @@ Balance due as on " + Now.ToString("dd-MMM-yyyy") + " : " + WA.PrmCr + " " + For
 
     End Sub
 
-    Private Sub txtNr_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtNr_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtNr.KeyPress
 
         If e.KeyChar = Chr(13) Then
             cmdAdd_Click(sender, e)
@@ -327,14 +327,14 @@ Balance due as on " + Now.ToString("dd-MMM-yyyy") + " : " + WA.PrmCr + " " + For
 
     End Sub
 
-    Private Sub cmbCrDr_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cmbCrDr_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles cmbCrDr.KeyPress
         If e.KeyChar = Chr(13) Then
             cmbMode.Focus()
             e.Handled = True
         End If
     End Sub
 
-    Private Sub cmdNew_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub cmdNew_Click(sender As System.Object, e As System.EventArgs) Handles cmdNew.Click
         GrpDistList.Visible = True
         grpInvoice.Visible = False
     End Sub

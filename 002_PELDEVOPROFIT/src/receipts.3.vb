@@ -6,7 +6,7 @@ Partial Public Class receipts
     Friend WithEvents dgacc As System.Windows.Forms.DataGridView
 
 
-    Private Sub cmdInvoice_Click(sender As Object, e As EventArgs)
+    Private Sub cmdInvoice_Click(sender As Object, e As EventArgs) Handles cmdInvoice.Click
 
         Dim checkconn As New SqlConnection
         Dim Serial As Integer = 1
@@ -43,7 +43,7 @@ Partial Public Class receipts
         grpInvoice.Visible = True
     End Sub
 
-    Private Sub dgacc_CellContentClick(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgacc_CellContentClick(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgacc.CellContentClick
         Try
             ' Only column 0, the "Select" cell, fills in the chosen invoice.
             If dgacc.CurrentCell.ColumnIndex = 0 Then
@@ -57,7 +57,7 @@ Partial Public Class receipts
         End Try
     End Sub
 
-    Private Sub Label2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Label2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label2.Click
 
     End Sub
 End Class

@@ -99,7 +99,7 @@ Partial Public Class receipts
         sqlCon.Close()
     End Sub
 
-    Private Sub txtamt_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtamt_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtamt.KeyPress
         ' Enter moves on to the narration box. Only digits, backspace and a single decimal point
         ' are accepted.
         If e.KeyChar = Chr(13) Then
@@ -198,7 +198,7 @@ Partial Public Class receipts
         End If
     End Sub
 
-    Private Sub dgPay_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgPay_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgPay.CellContentClick
 
         Try
             With dgPay
@@ -347,14 +347,14 @@ Partial Public Class receipts
         PrintBill.Dispose()
     End Sub
 
-    Private Sub dtDate_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub dtDate_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles dtDate.KeyPress
         If e.KeyChar = Chr(13) Then
             cmbCrDr.Focus()
             e.Handled = True
         End If
     End Sub
 
-    Private Sub txtSearch_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtSearch_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtSearch.KeyPress
         If e.KeyChar = Chr(13) Then
             LoaderList()
             e.Handled = True
@@ -366,16 +366,16 @@ Partial Public Class receipts
         End If
     End Sub
 
-    Private Sub txtSearch_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtSearch_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSearch.GotFocus
         ' This clears the placeholder so the user types into an empty box.
         If txtSearch.Text.Trim = "Search..." Then txtSearch.Text = "" 'to set value into blank
     End Sub
 
-    Private Sub txtSearch_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtSearch_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSearch.LostFocus
         If txtSearch.Text.Trim = "" Then txtSearch.Text = "Search..." 'get back original value while empty
     End Sub
 
-    Private Sub dgNameList_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgNameList_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgNameList.CellContentClick
         Try
             If dgNameList.CurrentCell.ColumnIndex = 0 Then
                 With dgNameList
@@ -395,10 +395,10 @@ Partial Public Class receipts
 
     End Sub
 
-    Private Sub dtDate_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub dtDate_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtDate.ValueChanged
     End Sub
 
-    Private Sub cmbMode_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cmbMode_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cmbMode.KeyPress
         If e.KeyChar = Chr(13) Then
             txtamt.Focus()
             e.Handled = True
