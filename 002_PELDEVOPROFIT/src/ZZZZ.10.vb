@@ -187,7 +187,7 @@ Partial Public Class ZZZZ
             If work.PrmSendSMS = True Then
                 If SMSCount >= 1 Then
                     If Len(work.PrmName) > 10 Then
-                        work.PrmName = Left(work.PrmName, 7) & "..."
+                        work.PrmName = Strings.Left(work.PrmName, 7) & "..."
                     End If
 
                     If Not Val(work.PrmCashPaid.Trim.Replace(",", "")) + Val(work.PrmBankPaid.Trim.Replace(",", "")) = Val(work.PrmGrdTotal.Trim.Replace(",", "")) Then
@@ -274,7 +274,7 @@ Partial Public Class ZZZZ
             If work.PrmSendSMS = True Then
                 If SMSCount >= 1 Then
                     If Len(work.PrmName) > 10 Then
-                        work.PrmName = Left(work.PrmName, 7) & "..."
+                        work.PrmName = Strings.Left(work.PrmName, 7) & "..."
                     End If
 
                     If Not Val(work.PrmCashPaid.Trim.Replace(",", "")) + Val(work.PrmBankPaid.Trim.Replace(",", "")) = Val(work.PrmGrdTotal.Trim.Replace(",", "")) Then

@@ -198,7 +198,7 @@ Partial Public Class ZZZZ
         End If
 
         rp.SetParameterValue("GrdTotal", lblGrdTotal.Text)
-        rp.SetParameterValue("InWords", "In words : " & SpellNumber(lblGrdTotal.Text.Replace(",", ""), cr))
+        rp.SetParameterValue("InWords", "In words : " & SpellNumber(lblGrdTotal.Text.Replace(",", "")))
         rp.SetParameterValue("ThisIsA", "This is a computer generated invoice.")
 
         ' A6 is sent as the C6 envelope size. A value not listed here keeps the paper size saved

@@ -121,6 +121,8 @@ Partial Public Class ZZZZ
     Dim TotalPur As Double
     Dim DuePending As Double
     Dim VATPer As Double
+    Dim SMSCount As Long
+    Dim SenderID As String
     ''' <summary>
     ''' Booleans default to False, so these three flags begin cleared for every new form instance.
     ''' </summary>
