@@ -30,6 +30,20 @@ Partial Public Class OrderSales
         cnt.Close()
     End Sub
 
+    Private Sub OrderSales_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Me.KeyDown
+        If e.KeyCode = Keys.Escape Then
+            Me.Close()
+        ElseIf e.KeyCode = Keys.Space AndAlso e.Modifiers = Keys.Control Then
+            cmbSearch.Focus()
+        ElseIf e.KeyCode = Keys.F AndAlso e.Modifiers = Keys.Control Then
+            If cmbBillMode.SelectedIndex = 4 Then
+                cmbBillMode.SelectedIndex = 0
+            Else
+                cmbBillMode.SelectedIndex = cmbBillMode.SelectedIndex + 1
+            End If
+        End If
+    End Sub
+
     Private Sub about_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Runs on every close, so the order is released however the form is shut.
         CloseFlag()
