@@ -6,6 +6,60 @@ Imports System.Data.SqlClient
 Partial Public Class OrderPurchase
     Inherits System.Windows.Forms.Form
 
+    Private Sub OrderPurchase_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+        If e.KeyCode = Keys.Escape Then
+            Me.Close()
+        ElseIf e.KeyCode = Keys.Space AndAlso e.Modifiers = Keys.Control Then
+            cmbSearch.Focus()
+        ElseIf e.KeyCode = Keys.F AndAlso e.Modifiers = Keys.Control Then
+            If cmbBillMode.SelectedIndex = 4 Then
+                cmbBillMode.SelectedIndex = 0
+            Else
+                cmbBillMode.SelectedIndex = cmbBillMode.SelectedIndex + 1
+            End If
+        End If
+    End Sub
+
+    Private Sub CloseFlag()
+        If updt = 1 Then
+            Dim cn As New SqlConnection
+            cn.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='<password>'"
+            cn.Open()
+            Dim cmd As SqlCommand = cn.CreateCommand
+            cmd.CommandText = "UPDATE PURCHASEORDER SET OpenFlag=0 WHERE PONumber LIKE @PONum"
+            cmd.Parameters.AddWithValue("@PONum", If(PONum, ""))
+            cmd.ExecuteNonQuery()
+            cmd.Dispose()
+            cn.Close()
+        End If
+    End Sub
+
+    Private Sub about_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        CloseFlag()
+        Me.WindowState = FormWindowState.Normal
+    End Sub
+
+    Private Sub bill_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Me.MdiParent = MDIMain
+        Me.MinimizeBox = Minimizer
+        dtDate.MaxDate = Today.AddDays(1).AddSeconds(-1)
+        dtDate.Value = Now
+        dtDate.MinDate = #1/1/2000#
+        dtDate.Enabled = changeDate
+        dtDate.Checked = False
+        menuBarCode.Enabled = AllowBarcode
+        ' currncy also builds the footer (InitializeFooter).
+        currncy()
+        If cmbBillMode.Text = "Fast" Then
+            cmbSearch.Focus()
+        ElseIf cmbBillMode.Text = "Fast2" Then
+            txtDesc.Focus()
+        Else
+            cmbname.Focus()
+        End If
+        If FrAcNum <> "" Then FrAcNumDisplayer()
+    End Sub
+
     Private Sub menuRe_Click(sender As System.Object, e As System.EventArgs) Handles menuRe.Click
         Dim Msg As MsgBoxResult = MsgBox("The current data on the fields will be cleared. Are you sure want to make a new entry?", MsgBoxStyle.YesNo, "Alert")
         If Msg = MsgBoxResult.Yes Then
