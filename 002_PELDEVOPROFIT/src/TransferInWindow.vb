@@ -1,3 +1,4 @@
+Imports System.Data.SqlClient
 Partial Public Class TransferIn
     Inherits System.Windows.Forms.Form
 
@@ -267,6 +268,222 @@ Partial Public Class TransferIn
                 Next
             End If
         End If
+    End Sub
+
+    Private Sub TransferIn_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+        If e.KeyCode = Keys.Escape Then
+            Me.Close()
+        ElseIf e.KeyCode = Keys.Space AndAlso e.Modifiers = Keys.Control Then
+            cmbSearch.Focus()
+        ElseIf e.KeyCode = Keys.F AndAlso e.Modifiers = Keys.Control Then
+            ' Ctrl+F steps through bill modes and wraps from index 4 back to 0. This assumes
+            ' cmbBillMode holds at least five entries; with fewer, the increment goes past the
+            ' last index.
+            If cmbBillMode.SelectedIndex = 4 Then
+                cmbBillMode.SelectedIndex = 0
+            Else
+                cmbBillMode.SelectedIndex = cmbBillMode.SelectedIndex + 1
+            End If
+        End If
+    End Sub
+
+    Private Sub CloseFlag()
+        If updt = 1 Then
+            Dim cn As New SqlConnection
+            With cn
+                .ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=<db-user>;Password='<db-password>'"
+                .Open()
+            End With
+            Dim cmd As SqlCommand
+            cmd = cn.CreateCommand
+            cmd.CommandText = "UPDATE TRANSFERIN SET OpenFlag=0 WHERE TfrNumber LIKE @TfrNum"
+            cmd.Parameters.AddWithValue("@TfrNum", TfrNum)
+            cmd.ExecuteNonQuery()
+            cmd.Dispose()
+            cn.Close()
+        End If
+    End Sub
+
+    Private Sub about_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        CloseFlag()
+        Me.WindowState = FormWindowState.Normal
+    End Sub
+
+    Private Sub bill_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Me.MdiParent = MDIMain
+        Me.MinimizeBox = Minimizer
+
+        ' Latest allowed moment is one second before tomorrow (today at 23:59:59), so any time
+        ' today can be picked but no future date.
+        dtDate.MaxDate = Today.AddDays(1).AddSeconds(-1)
+        dtDate.Value = Now
+        ' Value is set to Now before MinDate. Now already lies inside both bounds, so no setter
+        ' rejects it.
+        dtDate.MinDate = #1/1/2000#
+        dtDate.Enabled = changeDate
+        dtDate.Checked = False
+        InitializeFooter()
+        currncy()
+        Beginer()
+        ' Initial focus depends on bill mode: "Fast" goes to the item search, "Fast2" to the
+        ' description box, and any other mode to the name box.
+        If cmbBillMode.Text = "Fast" Then
+            cmbSearch.Focus()
+        ElseIf cmbBillMode.Text = "Fast2" Then
+            txtDesc.Focus()
+        Else
+            cmbname.Focus()
+        End If
+        ' Account details are shown only when an account number is already set.
+        If FrAcNum <> "" Then
+            FrAcNumDisplayer()
+        End If
+    End Sub
+
+    Private Sub Beginer()
+        Dim cn As New SqlConnection
+        Dim cmdItems As SqlCommand
+        Dim dr As SqlDataReader
+        Dim stk As String = ""
+        With cn
+            .ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=<db-user>;Password='<db-password>'"
+            .Open()
+        End With
+        cmdItems = cn.CreateCommand
+        ' When zero stock is hidden, only items with nonzero stock are listed.
+        If Not chkShowZeroStock.Checked Then
+            stk = " AND Stock<>0"
+        End If
+        ' Cleared first so that calling this again does not duplicate entries.
+        cmbSearch.Items.Clear()
+        ' Items whose names appear in INVDLT are left out even if Present is 1.
+        cmdItems.CommandText = "SELECT DISTINCT(Name) FROM ITEMS WHERE Name NOT IN(SELECT Name FROM INVDLT) AND Present=1" & stk & " ORDER BY Name"
+        dr = cmdItems.ExecuteReader
+        cmdItems.Dispose()
+        While dr.Read = True
+            cmbSearch.Items.Add(dr.Item("Name"))
+        End While
+        dr.Close()
+        cmdItems.CommandText = "SELECT * FROM FEES ORDER BY Name"
+        dr = cmdItems.ExecuteReader
+        cmdItems.Dispose()
+        While dr.Read = True
+            cmbSearch.Items.Add(dr.Item("Name"))
+        End While
+        dr.Close()
+        cn.Close()
+    End Sub
+
+    Private Sub InitializeFooter()
+        footer = New DGVfooter_Basic.DGVfooter.DGVfooter_Basic(dgbill)
+        With footer
+            ' Totals are not computed by the footer; code must write them into these cells.
+            .AutoCalc = False
+            .Font = lblDgFont.Font
+            .ForeColor = Color.FromArgb(255, 255, 192)
+            .DefaultCellStyle.BackColor = Color.FromArgb(64, 64, 64)
+            .Rows(0).Cells(0).Value = ""
+            .Rows(0).Cells(1).Value = ""
+            .Rows(0).Cells(2).Value = ""
+            .Columns(2).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft
+            .Rows(0).Cells(3).Value = ""
+            .Rows(0).Cells(4).Value = ""
+            .Rows(0).Cells(5).Value = ""
+            ' Quantity total is copied from lblQty with thousands separators stripped, e.g.
+            ' "1,250" becomes "1250".
+            .Rows(0).Cells(6).Value = lblQty.Text.Trim.Replace(",", "")
+            .Columns(6).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+            .Rows(0).Cells(7).Value = ""
+            .Rows(0).Cells(8).Value = "0.00"
+            .Columns(8).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+            .Rows(0).Cells(9).Value = ""
+            .Columns(9).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+            .Rows(0).Cells(10).Value = ""
+            .Columns(10).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+            .Rows(0).Cells(11).Value = ""
+            .Columns(11).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+            .Rows(0).Cells(12).Value = ""
+            .Columns(12).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+            .Rows(0).Cells(13).Value = ""
+            ' Cell 13 is filled but its column stays hidden.
+            .Columns(13).Visible = False
+            .Rows(0).Cells(14).Value = ""
+            .Columns(14).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+            .Rows(0).Cells(15).Value = ""
+            .Columns(15).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+        End With
+    End Sub
+
+    Private Sub currncy()
+        Dim conn As New SqlClient.SqlConnection
+        Dim col As String = "Yes"
+        conn.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName &
+            ";User Id=UserPeldevoProfit;Password='YOUR_DB_PASSWORD'"
+        conn.Open()
+        Dim cmnd As SqlClient.SqlCommand = conn.CreateCommand
+        Dim dtrd As SqlClient.SqlDataReader
+
+
+        cmnd.CommandText = "SELECT * FROM FORMAT"
+        dtrd = cmnd.ExecuteReader()
+        cmnd.Dispose()
+        If dtrd.Read Then
+            cur = dtrd!Currency
+            colItemRate.HeaderText = "Rate(" & cur & ")"
+            colItemSRate.HeaderText = "S.Rate(" & cur & ")"
+            colItemMRP.HeaderText = "MRP(" & cur & ")"
+            colItemStockValue.HeaderText = "Stock Value(" & cur & ")"
+            colItemResaleValue.HeaderText = "Resale Value(" & cur & ")"
+
+            colBillRate.HeaderText = "Rate(" & cur & ")"
+            colBillSRate.HeaderText = "S.Rate(" & cur & ")"
+            colBillMRP.HeaderText = "MRP(" & cur & ")"
+
+            ColBillStockValue.HeaderText = "Stock Value(" & cur & ")"
+            ColBillResaleValue.HeaderText = "Resale Value(" & cur & ")"
+
+            footer.Rows(0).Cells(2).Value = "Total (" & cur & ") :"
+            ' QtyDecimal has to be read before the footer total and the quantity column's
+            ' empty-cell text are formatted with it.
+            QtyDecimal = dtrd!QtyDecimal
+            footer.Rows(0).Cells(6).Value = FormatNumber(footer.Rows(0).Cells(6).Value, QtyDecimal)
+            col = dtrd!DisplayPRateColumn
+            ' When the cess option is off, both cess grid columns and footer column 12 are hidden.
+            If dtrd!CessOption = False Then
+                colBillCess.Visible = False
+                footer.Columns(12).Visible = False
+                colItemCess.Visible = False
+            End If
+            chkShowZeroStock.Checked = dtrd!ShowZeroStock
+            cmbBillMode.Text = dtrd!BillMode
+            AutoNewInvoice = dtrd!AutoNewInvoice
+            TypeAndSearch = dtrd!TypeAndSearch
+        End If
+        dtrd.Close()
+        cmnd.CommandText = "SELECT * FROM FORMATPRINT"
+        dtrd = cmnd.ExecuteReader()
+        cmnd.Dispose()
+        If dtrd.Read Then
+            ItemDesc = dtrd!ItemDescription.ToString
+            txtDesc.Text = ItemDesc
+        End If
+        dtrd.Close()
+        conn.Close()
+        ' Empty cells show a space or a formatted zero instead of a blank value.
+        colItemItemCode.DefaultCellStyle.NullValue = " "
+        colItemParticulars.DefaultCellStyle.NullValue = " "
+        colItemItemSpec.DefaultCellStyle.NullValue = " "
+        colItemHSN.DefaultCellStyle.NullValue = " "
+        colItemUnit.DefaultCellStyle.NullValue = " "
+        colItemQty.DefaultCellStyle.NullValue = FormatNumber(0, QtyDecimal)
+        colItemRate.DefaultCellStyle.NullValue = "0.00"
+        colItemSRate.DefaultCellStyle.NullValue = "0.00"
+        colItemMRP.DefaultCellStyle.NullValue = "0.00"
+        colItemTax.DefaultCellStyle.NullValue = "0.00"
+        colItemCess.DefaultCellStyle.NullValue = "0.00"
+        colItemStockValue.DefaultCellStyle.NullValue = "0.00"
+        colItemResaleValue.DefaultCellStyle.NullValue = "0.00"
+
     End Sub
 
 End Class
