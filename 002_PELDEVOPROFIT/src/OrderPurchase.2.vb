@@ -5,7 +5,6 @@ Imports CrystalDecisions.CrystalReports.Engine
 Partial Public Class OrderPurchase
     Inherits System.Windows.Forms.Form
 
-    Dim AutoAmountCash As Boolean
 
     Private Sub InitializeFooter()
         footer = New DGVfooter_Basic.DGVfooter.DGVfooter_Basic(dgbill)
@@ -49,7 +48,6 @@ Partial Public Class OrderPurchase
             .Height = 25
         End With
     End Sub
-    Dim VATBifur As Boolean
     ''' <summary>
     ''' Loads the prefix, format and print settings from the first row of each table. If a table has
     ''' no row, the related fields keep their previous values.
@@ -181,7 +179,7 @@ Partial Public Class OrderPurchase
         ColItemAmount.DefaultCellStyle.NullValue = FormatNumber(0, PRD)
 
     End Sub
-    Private Sub menuPSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub menuPSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuPSave.Click
         ' An empty bill can still be saved after confirmation; answering No cancels before
         ' anything is written.
         If dgbill.Rows.Count = 0 Then
