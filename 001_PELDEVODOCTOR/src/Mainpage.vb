@@ -16,7 +16,7 @@ Partial Public Class Main
 
     Private DocMail, DocName, DocPh As String
 
-    Dim Apps As List(Of Calendar.Appointment)
+    Dim Apps As New List(Of Calendar.Appointment)
 
     Private Sub BWMail_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BWMail.DoWork
 
@@ -298,7 +298,7 @@ Partial Public Class Main
         Dim dr As MySqlDataReader
         Try
             My.Computer.Network.Ping("www.alerts-portal.example")
-            conn.ConnectionString = "SERVER=203.0.113.10; PORT=3306; " &
+            conn.ConnectionString = "SERVER=" & My.Settings.VendorServer & "; PORT=3306; " &
         "DATABASE=ckeyin_CKEYSTORAGE; UID=<DB_USER>; PWD=<DB_PASSWORD>;"
             conn.Open()
             comm = conn.CreateCommand
@@ -324,7 +324,7 @@ Partial Public Class Main
         Dim conn As New MySqlConnection
         Dim comm As MySqlCommand
         Try
-            conn.ConnectionString = "SERVER=203.0.113.10; PORT=3306; " &
+            conn.ConnectionString = "SERVER=" & My.Settings.VendorServer & "; PORT=3306; " &
         "DATABASE=ckeyin_CKEYSTORAGE; UID=<DB_USER>; PWD=<DB_PASSWORD>;"
             conn.Open()
             comm = conn.CreateCommand

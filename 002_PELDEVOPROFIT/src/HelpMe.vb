@@ -25,7 +25,7 @@ Public Class HelpMe
         Dim mycomm As New SqlClient.SqlCommand
         Dim myread As SqlClient.SqlDataReader
         CDKey = ""
-        myconn.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=PROFITSTORAGE;User Id=<DB_USER>;Password='<DB_PASSWORD>'"
+        myconn.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & If(DBName = "DOCTORSTORAGE", DBName, "PROFITSTORAGE") & ";User Id=<DB_USER>;Password='<DB_PASSWORD>'"
         myconn.Open()
         mycomm = myconn.CreateCommand
         mycomm.CommandText = "SELECT * FROM MASTER"
@@ -53,7 +53,7 @@ Public Class HelpMe
             CName = ""
             CNumber = ""
             Try
-                conn.ConnectionString = "SERVER=203.0.113.10; PORT=3306; DATABASE=ckeyin_CKEYSTORAGE; UID=<DB_USER>; PWD=<DB_PASSWORD>;"
+                conn.ConnectionString = "SERVER=" & My.Settings.VendorServer & "; PORT=3306; DATABASE=ckeyin_CKEYSTORAGE; UID=<DB_USER>; PWD=<DB_PASSWORD>;"
                 conn.Open()
                 Dim Comm As MySqlCommand = conn.CreateCommand
                 Comm.CommandText = "SELECT CustomerName, ContactNumber FROM PROFITMASTER WHERE CDKey LIKE @CDKey"
