@@ -73,6 +73,7 @@ Public Class DoctorReport
         Setup()
         Me.Text = lblhead.Text
         currncy()
+        dgacc.Columns.Clear()
         If KeyCol <> "" Then
             Dim view As New DataGridViewButtonColumn
             view.HeaderText = ""
