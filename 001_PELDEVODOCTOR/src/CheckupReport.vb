@@ -22,10 +22,12 @@ Public Class CheckupReport
         Cols = {"CTime|Date", "ChkNo|Checkup No.", "PID|Patient ID", "Name|Patient Name", "Detail|Case"}
         KeyCol = "ChkNo"
         PatCol = "PID"
-        For Each p As String In Parts
-            cmbIn.Items.Add(p.Split("|")(0))
-        Next
-        cmbIn.SelectedIndex = 0
+        If cmbIn.Items.Count = 0 Then
+            For Each p As String In Parts
+                cmbIn.Items.Add(p.Split("|")(0))
+            Next
+            cmbIn.SelectedIndex = 0
+        End If
     End Sub
 
     Protected Overrides Function NewReport() As ReportClass
