@@ -1,0 +1,28 @@
+Imports System.Reflection
+
+' Shared by both test projects: runs a step of a screen and answers the message boxes it shows, the way a
+' user would press a button, returning each box as "caption|message".
+Friend Module Dialogs
+    Friend Function Answer(reply As DialogResult, stepToRun As Action) As List(Of String)
+        Dim shown As New List(Of String)
+        Dim watcher As New Timer With {.Interval = 50}
+        AddHandler watcher.Tick,
+            Sub()
+                For Each box As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                    If box.GetType().Name = "MessageBoxForm" Then
+                        Dim text = box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                        shown.Add(box.Text & "|" & CStr(text.GetValue(box)))
+                        box.DialogResult = reply
+                    End If
+                Next
+            End Sub
+        watcher.Start()
+        Try
+            stepToRun()
+        Finally
+            watcher.Stop()
+            watcher.Dispose()
+        End Try
+        Return shown
+    End Function
+End Module
