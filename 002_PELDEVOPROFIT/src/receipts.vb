@@ -30,6 +30,87 @@ Partial Public Class receipts
     Friend WithEvents lblDueAmount As System.Windows.Forms.Label
     Friend WithEvents lblInvoiceDate As System.Windows.Forms.Label
 
+    Private Sub receipts_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+        If e.KeyCode = Keys.Escape Then
+            Me.Close()
+        ElseIf e.KeyCode = Keys.Enter AndAlso e.Modifiers = Keys.Control Then
+            cmdAdd_Click(sender, e)
+        End If
+    End Sub
+
+    Private Sub receipts_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Me.MdiParent = MDIMain
+        Me.MinimizeBox = Minimizer
+        dtDate.MaxDate = Today.AddDays(1).AddSeconds(-1)
+        dtDate.Value = Now
+        Dim sqlCon As New SqlConnection
+        sqlCon.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='YOUR_DB_PASSWORD'"
+        sqlCon.Open()
+        Dim command As SqlCommand = sqlCon.CreateCommand
+        command.CommandText = "SELECT * FROM FORMATPREFIX"
+        Dim reader As SqlDataReader = command.ExecuteReader
+        command.Dispose()
+        If reader.Read Then strPrefix = reader.Item("ReceiptPrefix").ToString
+        reader.Close()
+        command.CommandText = "SELECT * FROM FORMAT"
+        reader = command.ExecuteReader
+        command.Dispose()
+        If reader.Read Then cr = reader.Item("Currency").ToString
+        reader.Close()
+        sqlCon.Close()
+        lblamt.Text = "Amount(" & cr & ") :"
+        cmbCrDr.Text = "Debit"
+        cmbMode.Text = "Cash"
+        LoaderList()
+    End Sub
+
+    Private Sub LoaderList()
+        Dim sqlCon As New SqlConnection
+        sqlCon.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='YOUR_DB_PASSWORD'"
+        sqlCon.Open()
+        Dim command As SqlCommand = sqlCon.CreateCommand
+        If txtSearch.Text.Trim = "" Or txtSearch.Text.Trim = "Search..." Then
+            command.CommandText = "SELECT Name, TIN, ContactNumber, Address FROM CLIENTS ORDER BY Name ASC"
+        Else
+            command.CommandText = "SELECT Name, TIN, ContactNumber, Address FROM CLIENTS WHERE Name LIKE '%' + @Name + '%' ORDER BY Name ASC"
+            command.Parameters.AddWithValue("@Name", txtSearch.Text.Trim)
+        End If
+        Dim reader As SqlDataReader = command.ExecuteReader
+        command.Dispose()
+        dgNameList.Rows.Clear()
+        While reader.Read
+            dgNameList.Rows.Add("Select", reader.Item("Name").ToString, reader.Item("TIN").ToString, reader.Item("ContactNumber").ToString, reader.Item("Address").ToString)
+        End While
+        reader.Close()
+        sqlCon.Close()
+    End Sub
+
+    Private Sub cmdAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAdd.Click
+        If lblCustName.Text.Trim = "" Then
+            MsgBox("Select a customer from the list.", MsgBoxStyle.Exclamation, "Validation")
+            txtSearch.Focus()
+            Exit Sub
+        ElseIf Val(txtamt.Text.Trim.Replace(",", "")) = 0 Then
+            MsgBox("Don't leave the Amount field blank.", MsgBoxStyle.Exclamation, "Validation")
+            txtamt.Focus()
+            Exit Sub
+        End If
+        ' An edit replaces the entry: the old one (EntNum, taken from the grid) is deleted first.
+        If cmdAdd.Text = "Save Edit" Then deleter()
+        saver()
+        DebitAmountCalculator()
+        txtamt.Text = ""
+        txtNr.Text = ""
+        lblInvoice.Text = ""
+        lblBillNumber.Text = ""
+        lblInvoiceDate.Text = ""
+        lblDueAmount.Text = ""
+        cmdAdd.Text = "Add Entry"
+        dtDate.MinDate = #1/1/2000#
+        dtDate.MaxDate = Today.AddDays(1).AddSeconds(-1)
+        dtDate.Focus()
+    End Sub
+
     Private Sub saver() 'to save
         Dim sqlCon As New SqlConnection
         Dim Bdate As Date = dtDate.Value
