@@ -159,8 +159,9 @@ Namespace Global.Calendar
             For d = 0 To DaysToShow - 1
                 Dim x As Single = HourLabelWidth + d * dayWidth
                 Dim day As Date = StartDate.AddDays(d)
-                Dim sf As New StringFormat With {.Alignment = StringAlignment.Center, .LineAlignment = StringAlignment.Center}
-                g.DrawString(day.ToString("ddd dd MMM"), Font, If(day = Date.Today, Brushes.DarkBlue, Brushes.Black), New RectangleF(x, 0, dayWidth, HeaderHeight), sf)
+                Using sf As New StringFormat With {.Alignment = StringAlignment.Center, .LineAlignment = StringAlignment.Center}
+                    g.DrawString(day.ToString("ddd dd MMM"), Font, If(day = Date.Today, Brushes.DarkBlue, Brushes.Black), New RectangleF(x, 0, dayWidth, HeaderHeight), sf)
+                End Using
                 g.DrawLine(Pens.DarkGray, x, 0, x, ClientSize.Height)
             Next
 
@@ -219,7 +220,9 @@ Namespace Global.Calendar
                 g.FillRectangle(bar, r.X, r.Y, 5, r.Height)
                 If DrawAllAppBorder Then g.DrawRectangle(p, r.X, r.Y, r.Width, r.Height) Else g.DrawRectangle(Pens.Gray, r.X, r.Y, r.Width, r.Height)
             End Using
-            g.DrawString(If(a.Title, ""), Font, Brushes.Black, New RectangleF(r.X + 7, r.Y + 1, r.Width - 8, r.Height - 2))
+            Using sf As New StringFormat With {.FormatFlags = StringFormatFlags.LineLimit, .Trimming = StringTrimming.EllipsisWord}
+                g.DrawString(If(a.Title, ""), Font, Brushes.Black, New RectangleF(r.X + 7, r.Y + 1, r.Width - 8, r.Height - 2), sf)
+            End Using
         End Sub
 
     End Class

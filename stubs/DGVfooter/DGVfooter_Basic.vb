@@ -31,12 +31,11 @@ Namespace Global.DGVfooter_Basic.DGVfooter
             Rows.Add()
             Height = 25
             lastHeight = Height
-            AddHandler grid.ColumnAdded, Sub(s, e) AddFooterColumn(e.Column)
-            AddHandler grid.ColumnRemoved, Sub(s, e) If FooterColumn(e.Column) IsNot Nothing Then Columns.Remove(FooterColumn(e.Column))
+            AddHandler grid.Columns.CollectionChanged, Sub(s, e) FollowColumns()
             AddHandler grid.ColumnWidthChanged, Sub(s, e) If FooterColumn(e.Column) IsNot Nothing Then FooterColumn(e.Column).Width = e.Column.Width
             AddHandler grid.ColumnStateChanged, Sub(s, e) If FooterColumn(e.Column) IsNot Nothing Then FooterColumn(e.Column).Visible = e.Column.Visible
             AddHandler grid.RowHeadersWidthChanged, Sub(s, e) RowHeadersWidth = grid.RowHeadersWidth
-            AddHandler grid.Scroll, Sub(s, e) FollowScroll()
+            AddHandler grid.Paint, Sub(s, e) FollowScroll()
             AddHandler grid.LocationChanged, Sub(s, e) PlaceUnderGrid()
             AddHandler grid.SizeChanged, Sub(s, e) PlaceUnderGrid()
             If grid.Parent IsNot Nothing Then JoinParent() Else AddHandler grid.ParentChanged, Sub(s, e) If Parent Is Nothing AndAlso grid.Parent IsNot Nothing Then JoinParent()
@@ -46,6 +45,17 @@ Namespace Global.DGVfooter_Basic.DGVfooter
             Dim f As New DataGridViewTextBoxColumn With {.Name = c.Name, .Tag = c, .MinimumWidth = c.MinimumWidth,
                 .Width = c.Width, .Visible = c.Visible, .SortMode = DataGridViewColumnSortMode.NotSortable}
             Columns.Insert(Math.Min(c.Index, Columns.Count), f)
+        End Sub
+
+        ''' <summary>Drops the footer columns whose grid column is gone and adds one for each new grid column.</summary>
+        Private Sub FollowColumns()
+            For i = Columns.Count - 1 To 0 Step -1
+                If Not grid.Columns.Contains(CType(Columns(i).Tag, DataGridViewColumn)) Then Columns.RemoveAt(i)
+            Next
+            For Each c As DataGridViewColumn In grid.Columns
+                If FooterColumn(c) Is Nothing Then AddFooterColumn(c)
+            Next
+            If Rows.Count = 0 AndAlso Columns.Count > 0 Then Rows.Add()
         End Sub
 
         Private Function FooterColumn(ByVal c As DataGridViewColumn) As DataGridViewColumn
@@ -83,6 +93,8 @@ Namespace Global.DGVfooter_Basic.DGVfooter
 
         Protected Overrides Sub OnSelectionChanged(ByVal e As EventArgs)
             MyBase.OnSelectionChanged(e)
+            ' A totals line has no current cell or selection to show.
+            If CurrentCell IsNot Nothing Then CurrentCell = Nothing
             If SelectedCells.Count > 0 Then ClearSelection()
         End Sub
 

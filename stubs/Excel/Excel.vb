@@ -159,6 +159,14 @@ Namespace Global.Microsoft.Office.Interop.Excel
     End Class
 
     Public Class Worksheet
+        ''' <summary>What the sheet keeps for one cell.</summary>
+        Friend Class Cell
+            Public Value As Object
+            Public Style As Object
+            Public HorizontalAlignment As Object
+            Public NumberFormat As Object
+        End Class
+
         Friend ReadOnly CellMap As New Dictionary(Of Point, Cell)
         Friend SheetStyle As Object
 
@@ -207,8 +215,8 @@ Namespace Global.Microsoft.Office.Interop.Excel
             For r = 1 To If(used.Count = 0, 0, used.Max(Function(p) p.Y))
                 Dim fields As New List(Of String)
                 For c = 1 To used.Max(Function(p) p.X)
-                    Dim cell As Cell = Nothing
-                    Dim v As String = If(CellMap.TryGetValue(New Point(c, r), cell), Convert.ToString(cell.Value), "")
+                    Dim kept As Cell = Nothing
+                    Dim v As String = If(CellMap.TryGetValue(New Point(c, r), kept), Convert.ToString(kept.Value), "")
                     If v.IndexOfAny({","c, """"c, ControlChars.Cr, ControlChars.Lf}) >= 0 Then v = """" & v.Replace("""", """""") & """"
                     fields.Add(v)
                 Next
@@ -256,13 +264,6 @@ Namespace Global.Microsoft.Office.Interop.Excel
         End Sub
     End Class
 
-    Friend Class Cell
-        Public Value As Object
-        Public Style As Object
-        Public HorizontalAlignment As Object
-        Public NumberFormat As Object
-    End Class
-
     ''' <summary>A block of cells (rows r1 to r2, columns c1 to c2); r2 = 0 means the whole sheet.</summary>
     Public Class Range
         Private ReadOnly sheet As Worksheet
@@ -284,7 +285,7 @@ Namespace Global.Microsoft.Office.Interop.Excel
             End Set
         End Property
 
-        Private ReadOnly Property OneCell As Cell
+        Private ReadOnly Property OneCell As Worksheet.Cell
             Get
                 Return If(r2 = r1 AndAlso c2 = c1, sheet.CellAt(r1, c1), Nothing)
             End Get
