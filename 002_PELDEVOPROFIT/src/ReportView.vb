@@ -14,7 +14,7 @@ Public Class ReportView
     Protected footer As DGVfooter_Basic.DGVfooter.DGVfooter_Basic
     ''' <summary>"Alias|Header": Alias is the query's column ("" for one the screen fills). A header
     ''' ending in # is an amount and ~ a quantity, both totalled in the footer; = an amount not
-    ''' totalled (a balance); ? a tick box holding 1 or 0.</summary>
+    ''' totalled (a balance) and ^ a quantity not totalled; ? a tick box holding 1 or 0.</summary>
     Protected Cols() As String
     Protected Sql As String
     ''' <summary>True for a report "as on" one date: the From Date is hidden.</summary>
@@ -37,6 +37,10 @@ Public Class ReportView
 
     ''' <summary>Runs before the query on the same command, e.g. to add an opening balance row.</summary>
     Protected Overridable Sub BeforeRows(ByVal cmd As SqlCommand)
+    End Sub
+
+    ''' <summary>Runs after the query's rows are in, before the footer is filled.</summary>
+    Protected Overridable Sub AfterRows()
     End Sub
 
     Private Sub ReportView_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
@@ -69,10 +73,10 @@ Public Class ReportView
             Else
                 col = New DataGridViewTextBoxColumn
                 col.ReadOnly = True
-                If "#~=".Contains(Strings.Right(head, 1)) Then
+                If "#~=^".Contains(Strings.Right(head, 1)) Then
                     col.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-                    If Not head.EndsWith("~") Then head = head.TrimEnd("#", "=") & "(" & cr & ")"
-                    head = head.TrimEnd("~")
+                    If "#=".Contains(Strings.Right(head, 1)) Then head = head.TrimEnd("#", "=") & "(" & cr & ")"
+                    head = head.TrimEnd("~", "^")
                 End If
             End If
             col.HeaderText = head
@@ -156,6 +160,7 @@ Public Class ReportView
         End While
         rd.Close()
         con.Close()
+        AfterRows()
         For i As Integer = 0 To Cols.Length - 1
             Dim head As String = Cols(i).Split("|")(1)
             If head.EndsWith("#") Then
@@ -184,10 +189,10 @@ Public Class ReportView
             If IsDBNull(v) OrElse v Is Nothing Then v = ""
             If head.EndsWith("?") Then
                 cells(i) = 0
-            ElseIf "#~=".Contains(Strings.Right(head, 1)) Then
-                Dim n As Double = Val(v.ToString.Replace(",", ""))
-                If Not head.EndsWith("=") Then Tot(i) += n
-                cells(i) = FormatNumber(n, If(head.EndsWith("~"), QtyDecimal, 2))
+            ElseIf "#~=^".Contains(Strings.Right(head, 1)) Then
+                Dim n As Double = If(TypeOf v Is String, Val(v.ToString.Replace(",", "")), CDbl(v))
+                If "#~".Contains(Strings.Right(head, 1)) Then Tot(i) += n
+                cells(i) = FormatNumber(n, If("~^".Contains(Strings.Right(head, 1)), QtyDecimal, 2))
             ElseIf TypeOf v Is Date Then
                 cells(i) = CDate(v).ToString("dd-MMM-yyyy")
             Else

@@ -1,0 +1,24 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class SalesReceipt
+    Inherits ReportView
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.SuspendLayout()
+        '
+        'lblhead
+        '
+        Me.lblhead.Text = "SALES - RECEIPTS REPORT"
+        '
+        'SalesReceipt
+        '
+        Me.Name = "SalesReceipt"
+        Me.Text = "SALES - RECEIPTS REPORT"
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+End Class

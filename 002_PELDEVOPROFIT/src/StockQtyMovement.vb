@@ -1,0 +1,65 @@
+Imports CrystalDecisions.CrystalReports.Engine
+
+''' <summary>
+''' Stock Movement: the quantities of the items searched for (Search by name or code) that came in
+''' and went out in the period: purchases, credit notes, transfers in and stock added (in); sales,
+''' debit notes, transfers out, losses and stock deducted (out); with a running balance.
+''' </summary>
+Public Class StockQtyMovement
+    Protected Overrides Sub Setup()
+        Cols = {"TDate|Date", "Particular|Particular", "RefNo|Ref. No.", "Item|Item", "QIn|In~", "QOut|Out~", "|Balance^"}
+        Sql = "SELECT * FROM(SELECT T.BillTime AS TDate, 'Purchase' AS Particular, T.BillNumber AS RefNo, I.Category+' '+I.ItemSpec " & _
+              "AS Item, I.UnitValue AS QIn, 0 AS QOut FROM PURCHASEITEMS I INNER JOIN PURCHASE T ON " & _
+              "T.PurchaseNumber=I.PurchaseNumber WHERE T.BillTime>=@FromDate AND T.BillTime<@ToDate AND T.Present=1 AND " & _
+              "(I.Category LIKE @Search OR I.ItemSpec LIKE @Search OR I.ItemCode LIKE @Search) UNION ALL SELECT T.BillTime AS " & _
+              "TDate, 'Credit Note' AS Particular, Right(T.ReturnSalesNumber,8) AS RefNo, I.Category+' '+I.ItemSpec AS Item, " & _
+              "I.UnitValue AS QIn, 0 AS QOut FROM RETURNSALESITEMS I INNER JOIN RETURNSALES T ON " & _
+              "T.ReturnSalesNumber=I.ReturnSalesNumber WHERE T.BillTime>=@FromDate AND T.BillTime<@ToDate AND T.Present=1 AND " & _
+              "(I.Category LIKE @Search OR I.ItemSpec LIKE @Search OR I.ItemCode LIKE @Search) UNION ALL SELECT T.BillTime AS " & _
+              "TDate, 'Transfer In' AS Particular, Right(T.TfrNumber,8) AS RefNo, I.Category+' '+I.ItemSpec AS Item, " & _
+              "I.UnitValue AS QIn, 0 AS QOut FROM TRANSFERINITEMS I INNER JOIN TRANSFERIN T ON T.TfrNumber=I.TfrNumber WHERE " & _
+              "T.BillTime>=@FromDate AND T.BillTime<@ToDate AND T.Present=1 AND (I.Category LIKE @Search OR I.ItemSpec LIKE " & _
+              "@Search OR I.ItemCode LIKE @Search) UNION ALL SELECT T.BillTime AS TDate, 'Sales' AS Particular, " & _
+              "T.Prefix+Right(T.BillNumber,8) AS RefNo, I.Category+' '+I.ItemSpec AS Item, 0 AS QIn, I.UnitValue AS QOut FROM " & _
+              "TAXINVOICEITEMS I INNER JOIN TAXINVOICE T ON T.BillNumber=I.BillNumber WHERE T.BillTime>=@FromDate AND " & _
+              "T.BillTime<@ToDate AND T.Present=1 AND (I.Category LIKE @Search OR I.ItemSpec LIKE @Search OR I.ItemCode LIKE " & _
+              "@Search) UNION ALL SELECT T.BillTime AS TDate, 'Debit Note' AS Particular, Right(T.ReturnPurchaseNumber,8) AS " & _
+              "RefNo, I.Category+' '+I.ItemSpec AS Item, 0 AS QIn, I.UnitValue AS QOut FROM RETURNPURCHASEITEMS I INNER JOIN " & _
+              "RETURNPURCHASE T ON T.ReturnPurchaseNumber=I.ReturnPurchaseNumber WHERE T.BillTime>=@FromDate AND " & _
+              "T.BillTime<@ToDate AND T.Present=1 AND (I.Category LIKE @Search OR I.ItemSpec LIKE @Search OR I.ItemCode LIKE " & _
+              "@Search) UNION ALL SELECT T.BillTime AS TDate, 'Transfer Out' AS Particular, Right(T.TfrNumber,8) AS RefNo, " & _
+              "I.Category+' '+I.ItemSpec AS Item, 0 AS QIn, I.UnitValue AS QOut FROM TRANSFEROUTITEMS I INNER JOIN TRANSFEROUT " & _
+              "T ON T.TfrNumber=I.TfrNumber WHERE T.BillTime>=@FromDate AND T.BillTime<@ToDate AND T.Present=1 AND (I.Category " & _
+              "LIKE @Search OR I.ItemSpec LIKE @Search OR I.ItemCode LIKE @Search) UNION ALL SELECT LossDate AS TDate, 'Loss of Stock' " & _
+              "AS Particular, '-' AS RefNo, Category+' '+ItemSpec AS Item, 0 AS QIn, UnitValue AS QOut FROM STOCKLOSS WHERE " & _
+              "LossDate>=@FromDate AND LossDate<@ToDate AND (Category LIKE @Search OR ItemSpec LIKE @Search OR ItemCode LIKE " & _
+              "@Search) UNION ALL SELECT AdjustDate AS TDate, 'Stock Adjustment' AS Particular, '-' AS RefNo, Category+' '+ItemSpec " & _
+              "AS Item, (CASE WHEN AddDeduct LIKE 'Add' THEN UnitValue ELSE 0 END) AS QIn, (CASE WHEN AddDeduct LIKE 'Deduct' " & _
+              "THEN UnitValue ELSE 0 END) AS QOut FROM STOCKADJUST WHERE AdjustDate>=@FromDate AND AdjustDate<@ToDate AND " & _
+              "(Category LIKE @Search OR ItemSpec LIKE @Search OR ItemCode LIKE @Search))X ORDER BY TDate"
+    End Sub
+
+    Protected Overrides Function NewReport() As ReportClass
+        Return New crStockMovement
+    End Function
+
+    Protected Overrides Sub Params(ByVal rpt As ReportClass)
+        rpt.SetParameterValue("BillType", lblhead.Text.Trim & " : " & fromDate.ToString("dd MMMM yyyy") & " - " & toDate.ToString("dd MMMM yyyy"))
+        rpt.SetParameterValue("Item", If(txtSearch.Text.Trim = "Search...", "All Items", txtSearch.Text.Trim))
+        rpt.SetParameterValue("DebitTotal", T(4))
+        rpt.SetParameterValue("CreditTotal", T(5))
+        rpt.SetParameterValue("InStock", FormatNumber(balance, QtyDecimal))
+    End Sub
+
+    Private balance As Double
+
+    Protected Overrides Sub BeforeRows(ByVal cmd As System.Data.SqlClient.SqlCommand)
+        balance = 0
+    End Sub
+
+    Protected Overrides Sub AddRow(ByVal vals() As Object)
+        balance += CDbl(vals(4)) - CDbl(vals(5))
+        vals(6) = balance
+        MyBase.AddRow(vals)
+    End Sub
+End Class
