@@ -324,7 +324,4 @@ Partial Public Class ZZZZ
     Private Sub cmbItemSpec_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles cmbItemSpec.SelectedIndexChanged
 
     End Sub
-    Private Sub cmbItemSpec_MouseClick(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles cmbItemSpec.MouseClick
-
-    End Sub
 End Class
