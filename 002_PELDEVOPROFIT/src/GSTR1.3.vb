@@ -30,6 +30,27 @@ Partial Public Class GSTR1
         ftrHSN.Rows(0).Cells(8).Value = FormatNumber(hsnSGST, 2, , , TriState.False)
         ftrHSN.Rows(0).Cells(9).Value = FormatNumber(hsnCess, 2, , , TriState.False)
     End Sub
+    Private Sub GSTR1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+        If e.KeyCode = Keys.Escape Then
+            Me.Close()
+        End If
+    End Sub
+
+    Private Sub about_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        Me.WindowState = FormWindowState.Normal
+    End Sub
+
+    Private Sub acc_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Me.MdiParent = MDIMain
+        Me.MinimizeBox = Minimizer
+        ' The footers must exist before IncomeDisplayer and Totals write into them.
+        InitializeFooter()
+        currncy()
+        dtFrom.Value = "1-" & MonthName(Today.Month, False) & "-" & Year(Today)
+        IncomeDisplayer()
+        Totals()
+    End Sub
+
     Private Sub cmdRefresh_Click(sender As Object, e As System.EventArgs) Handles cmdRefresh.Click
         ' Unlike cmdGen, this leaves the footer totals as they were.
         IncomeDisplayer()
