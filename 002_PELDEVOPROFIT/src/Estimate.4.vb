@@ -301,7 +301,7 @@ Partial Public Class Estimate
             e.KeyChar = Char.Parse("`")
         End If
     End Sub
-    Private Sub lbltotal_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub lbltotal_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblTotal.TextChanged
         If Val(txtDiscAllPercent.Text.Trim.Replace(",", "")) > 0 Then
             ' The percentage discount is taken from footer cell 12, not from the total. 10 percent
             ' of 500 gives 50.00. Setting txtDiscAll then fires its own TextChanged.

@@ -63,7 +63,7 @@ Partial Public Class Expense
         lblTotal.Text = qty
     End Sub
     'menuPSave_Click saves the entry and prints it
-    Private Sub menuPSave_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub menuPSave_Click(ByVal sender As Object, ByVal e As EventArgs) Handles menuPSave.Click
         If dgbill.Rows.Count = 0 Then
             If MsgBox("The entry contains no particulars in the list. Are you still want to continue?", MsgBoxStyle.YesNo, "Empty List") = MsgBoxResult.No Then Exit Sub
         End If
@@ -95,7 +95,7 @@ Partial Public Class Expense
     End Sub
 
     'menuExport_Click saves the entry and exports it
-    Private Sub menuExport_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub menuExport_Click(ByVal sender As Object, ByVal e As EventArgs) Handles menuExport.Click
 
         If dgbill.Rows.Count = 0 Then
             If MsgBox("The entry contains no particulars in the list. Are you still want to continue?", MsgBoxStyle.YesNo, "Empty List") = MsgBoxResult.No Then Exit Sub

@@ -159,7 +159,7 @@ Partial Public Class ItemsSub
         End If
     End Function
 
-    Private Sub cmdadd_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub cmdadd_Click(sender As System.Object, e As System.EventArgs) Handles cmdadd.Click
         If txtItemCode.Text.Trim = "" Then
             MsgBox("*Don't leave the Item Code field blank.", MsgBoxStyle.Exclamation, "Validation")
             txtItemCode.Focus()

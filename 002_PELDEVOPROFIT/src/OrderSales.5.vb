@@ -71,7 +71,7 @@ Partial Public Class OrderSales
             ContactGen = False
         End If
     End Sub
-    Private Sub menuSave_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub menuSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles menuSave.Click
         'validation
         If dgbill.Rows.Count = 0 Then
             Select Case MsgBox("The entry contains no particulars in the list. Are you still want to continue?", MsgBoxStyle.YesNo, "Empty List")

@@ -79,7 +79,7 @@ Partial Public Class Production
         End If
     End Sub
 
-    Private Sub cmbcat_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub cmbcat_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cmbcat.SelectedIndexChanged
         'Loading Specifications according to item type...
 
         Dim SQLcon As New SqlConnection

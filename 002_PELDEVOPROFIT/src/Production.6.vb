@@ -220,7 +220,7 @@ Partial Public Class Production
             jItemRow = dgItem.CurrentCell.RowIndex
         End If
     End Sub
-    Private Sub dgItem_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub dgItem_KeyPress(sender As Object, e As KeyPressEventArgs) Handles dgItem.KeyPress
         If e.KeyChar() = Chr(13) Then
             dgItemKeyPress()
             e.Handled = True
@@ -388,7 +388,7 @@ Partial Public Class Production
         End If
     End Sub
 
-    Private Sub cmbItemSpec_TextChanged(sender As Object, e As EventArgs)
+    Private Sub cmbItemSpec_TextChanged(sender As Object, e As EventArgs) Handles cmbItemSpec.TextChanged
         If Not SpecListClick Then
             ' A scanned barcode is kept. Manual typing clears it and resets BC.
             If Not barcodePress Then

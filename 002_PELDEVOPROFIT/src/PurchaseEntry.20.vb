@@ -67,7 +67,7 @@ Partial Public Class PurchaseEntry
             contextBarcode.Show(dgItem, New Point(e.X, e.Y))
         End If
     End Sub
-    Private Sub contextBarcode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub contextBarcode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles contextBarcode.Click
         With dgItem
             ' The generated code is six date digits plus four characters drawn from allowChrs, ten
             ' characters in all.
@@ -101,7 +101,7 @@ Partial Public Class PurchaseEntry
             e.KeyChar = Chr(Asc("`"))
         End If
     End Sub
-    Private Sub cmdBulkGen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdBulkGen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBulkGen.Click
         If txtBulkItemCode.Text.Trim <> Nothing Then
             Dim cn As New SqlClient.SqlConnection
             cn.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=YOUR_DB_USER;Password='YOUR_DB_PASSWORD'"

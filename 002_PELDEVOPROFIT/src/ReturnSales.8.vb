@@ -262,7 +262,7 @@ Partial Public Class ReturnSales
         End If
     End Sub
 
-    Private Sub cmdDue_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdDue_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDue.Click
         Dim CN As New SqlClient.SqlConnection
         Dim Bal As Double = 0.0
         

@@ -275,7 +275,7 @@ Partial Public Class ReturnSales
     End Sub
 #End Region
 #Region "Button for Auto Entry of Existing Customer"
-    Private Sub cmdGenContact_Click(sender As Object, e As EventArgs)
+    Private Sub cmdGenContact_Click(sender As Object, e As EventArgs) Handles cmdGenContact.Click
         Dim ConGen As New SqlConnection
         ConGen.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='YOUR_DB_PASSWORD'"
         ConGen.Open()
