@@ -139,7 +139,7 @@ Namespace Global.Calendar
             Dim workEnd As New TimeSpan(WorkingHourEnd, WorkingMinuteEnd, 0)
 
             ' Half-hour rows: working hours on white, the rest shaded; hour labels on the left.
-            For h = scroll.Value To 47
+            For h As Integer = scroll.Value To 47
                 Dim t As TimeSpan = TimeSpan.FromMinutes(h * 30)
                 Dim y As Integer = TimeY(t)
                 If y > ClientSize.Height Then Exit For
@@ -156,7 +156,7 @@ Namespace Global.Calendar
 
             ' Day headers and the lines between days.
             g.FillRectangle(SystemBrushes.Control, 0, 0, ClientSize.Width, HeaderHeight)
-            For d = 0 To DaysToShow - 1
+            For d As Integer = 0 To DaysToShow - 1
                 Dim x As Single = HourLabelWidth + d * dayWidth
                 Dim day As Date = StartDate.AddDays(d)
                 Using sf As New StringFormat With {.Alignment = StringAlignment.Center, .LineAlignment = StringAlignment.Center}
@@ -170,7 +170,7 @@ Namespace Global.Calendar
             RaiseEvent ResolveAppointments(Me, args)
             If args.Appointments Is Nothing Then Return
             g.SetClip(New Rectangle(HourLabelWidth, HeaderHeight, area, ClientSize.Height - HeaderHeight))
-            For d = 0 To DaysToShow - 1
+            For d As Integer = 0 To DaysToShow - 1
                 Dim day As Date = StartDate.AddDays(d)
                 Dim apps = args.Appointments.Where(Function(a) a IsNot Nothing AndAlso a.StartDate < day.AddDays(1) AndAlso a.EndDate > day).OrderBy(Function(a) a.StartDate).ToList()
                 DrawDay(g, day, apps, HourLabelWidth + d * dayWidth, dayWidth)
@@ -192,7 +192,7 @@ Namespace Global.Calendar
                 Loop
                 Dim laneEnds As New List(Of Date)
                 Dim lanes As New List(Of Integer)
-                For Each a In group
+                For Each a As Appointment In group
                     Dim lane As Integer = laneEnds.FindIndex(Function(t) t <= a.StartDate)
                     If lane < 0 Then
                         laneEnds.Add(a.EndDate)
@@ -203,7 +203,7 @@ Namespace Global.Calendar
                     lanes.Add(lane)
                 Next
                 Dim laneWidth As Single = width / laneEnds.Count
-                For k = 0 To group.Count - 1
+                For k As Integer = 0 To group.Count - 1
                     DrawAppointment(g, day, group(k), x + lanes(k) * laneWidth, laneWidth)
                 Next
                 i += group.Count

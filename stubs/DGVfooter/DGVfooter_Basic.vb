@@ -49,7 +49,7 @@ Namespace Global.DGVfooter_Basic.DGVfooter
 
         ''' <summary>Drops the footer columns whose grid column is gone and adds one for each new grid column.</summary>
         Private Sub FollowColumns()
-            For i = Columns.Count - 1 To 0 Step -1
+            For i As Integer = Columns.Count - 1 To 0 Step -1
                 If Not grid.Columns.Contains(CType(Columns(i).Tag, DataGridViewColumn)) Then Columns.RemoveAt(i)
             Next
             For Each c As DataGridViewColumn In grid.Columns

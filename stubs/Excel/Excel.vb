@@ -212,9 +212,9 @@ Namespace Global.Microsoft.Office.Interop.Excel
         Friend Sub WriteText(ByVal file As String)
             Dim used = CellMap.Where(Function(c) c.Value.Value IsNot Nothing).Select(Function(c) c.Key).ToList()
             Dim text As New StringBuilder
-            For r = 1 To If(used.Count = 0, 0, used.Max(Function(p) p.Y))
+            For r As Integer = 1 To If(used.Count = 0, 0, used.Max(Function(p) p.Y))
                 Dim fields As New List(Of String)
-                For c = 1 To used.Max(Function(p) p.X)
+                For c As Integer = 1 To used.Max(Function(p) p.X)
                     Dim kept As Cell = Nothing
                     Dim v As String = If(CellMap.TryGetValue(New Point(c, r), kept), Convert.ToString(kept.Value), "")
                     If v.IndexOfAny({","c, """"c, ControlChars.Cr, ControlChars.Lf}) >= 0 Then v = """" & v.Replace("""", """""") & """"
@@ -297,7 +297,7 @@ Namespace Global.Microsoft.Office.Interop.Excel
                 If OneCell IsNot Nothing Then Return OneCell.Value
                 If r2 = 0 Then Return Nothing
                 Dim values(r2 - r1 + 1, c2 - c1 + 1) As Object
-                For Each p In sheet.CellMap
+                For Each p As KeyValuePair(Of Point, Worksheet.Cell) In sheet.CellMap
                     If p.Key.Y >= r1 AndAlso p.Key.Y <= r2 AndAlso p.Key.X >= c1 AndAlso p.Key.X <= c2 Then
                         values(p.Key.Y - r1 + 1, p.Key.X - c1 + 1) = p.Value.Value
                     End If
