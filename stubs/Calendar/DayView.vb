@@ -137,6 +137,8 @@ Namespace Global.Calendar
             Dim dayWidth As Single = CSng(area) / DaysToShow
             Dim workStart As New TimeSpan(WorkingHourStart, WorkingMinuteStart, 0)
             Dim workEnd As New TimeSpan(WorkingHourEnd, WorkingMinuteEnd, 0)
+            ' One page of the scroll bar is what fits, so the last page ends at midnight.
+            scroll.LargeChange = Math.Max(1, (ClientSize.Height - HeaderHeight) \ HalfHourHeight)
 
             ' Half-hour rows: working hours on white, the rest shaded; hour labels on the left.
             For h As Integer = scroll.Value To 47
