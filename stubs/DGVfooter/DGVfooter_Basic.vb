@@ -32,10 +32,8 @@ Namespace Global.DGVfooter_Basic.DGVfooter
             Height = 25
             lastHeight = Height
             AddHandler grid.Columns.CollectionChanged, Sub(s, e) FollowColumns()
-            AddHandler grid.ColumnWidthChanged, Sub(s, e) If FooterColumn(e.Column) IsNot Nothing Then FooterColumn(e.Column).Width = e.Column.Width
-            AddHandler grid.ColumnStateChanged, Sub(s, e) If FooterColumn(e.Column) IsNot Nothing Then FooterColumn(e.Column).Visible = e.Column.Visible
-            AddHandler grid.RowHeadersWidthChanged, Sub(s, e) RowHeadersWidth = grid.RowHeadersWidth
-            AddHandler grid.Paint, Sub(s, e) FollowScroll()
+            AddHandler grid.ColumnWidthChanged, Sub(s, e) FollowGrid()
+            AddHandler grid.Paint, Sub(s, e) FollowGrid()
             AddHandler grid.LocationChanged, Sub(s, e) PlaceUnderGrid()
             AddHandler grid.SizeChanged, Sub(s, e) PlaceUnderGrid()
             If grid.Parent IsNot Nothing Then JoinParent() Else AddHandler grid.ParentChanged, Sub(s, e) If Parent Is Nothing AndAlso grid.Parent IsNot Nothing Then JoinParent()
@@ -87,7 +85,15 @@ Namespace Global.DGVfooter_Basic.DGVfooter
             SetBounds(grid.Left, grid.Bottom, grid.Width, Height)
         End Sub
 
-        Private Sub FollowScroll()
+        ''' <summary>Takes over the grid's column widths and visibility, row header and horizontal scroll.</summary>
+        Private Sub FollowGrid()
+            For Each f As DataGridViewColumn In Columns
+                Dim c As DataGridViewColumn = CType(f.Tag, DataGridViewColumn)
+                If f.Width <> c.Width Then f.Width = c.Width
+                If f.Visible <> c.Visible Then f.Visible = c.Visible
+            Next
+            If RowHeadersVisible <> grid.RowHeadersVisible Then RowHeadersVisible = grid.RowHeadersVisible
+            If RowHeadersWidth <> grid.RowHeadersWidth Then RowHeadersWidth = grid.RowHeadersWidth
             If HorizontalScrollingOffset <> grid.HorizontalScrollingOffset Then HorizontalScrollingOffset = grid.HorizontalScrollingOffset
         End Sub
 
