@@ -10,8 +10,8 @@ Public Class ExpenseComplete
         Sql = "SELECT T.BillTime AS BillTime, T.RefNumber AS BillNo, T.Name AS Name, I.Category+' '+I.ItemSpec AS Item, I.Qty " & _
               "AS Qty, I.Unit AS Unit, I.Rate AS Rate, I.Qty*I.Rate AS Gross, I.Discount AS Discount, I.VAT AS VAT, I.Amount " & _
               "AS Amount FROM EXPENSEITEMS I INNER JOIN EXPENSE T ON T.ExpNumber=I.ExpNumber WHERE T.BillTime>=@FromDate AND " & _
-              "T.BillTime<@ToDate AND T.Present=1 AND (T.Name LIKE @Search OR I.Category LIKE @Search OR I.ItemCode LIKE " & _
-              "@Search) ORDER BY T.BillTime, T.ExpNumber"
+              "T.BillTime<@ToDate AND T.Present=1 AND (T.Name LIKE @Search OR I.Category LIKE @Search) ORDER BY T.BillTime, " & _
+              "T.ExpNumber"
     End Sub
 
     Protected Overrides Function NewReport() As ReportClass
