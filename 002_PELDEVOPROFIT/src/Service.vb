@@ -226,6 +226,7 @@ Public Class Service
             If rd("HeaderReport") = 1 Then lines(i) = rd("H" & (i + 1)).ToString Else lines(i) = ""
         Next
         Dim strSign As String = rd("Signature").ToString
+        Dim strTerms As String = rd("SrvFooter").ToString
         rd.Close()
         cmd.CommandText = "SELECT CompDate FROM SERVICE WHERE ServiceNumber LIKE @ServiceNumber"
         cmd.Parameters.AddWithValue("@ServiceNumber", SvcNum)
@@ -256,7 +257,7 @@ Public Class Service
         report.SetParameterValue("Note", txtNote.Text.Trim)
         report.SetParameterValue("Items", items)
         report.SetParameterValue("CompDate", compDate)
-        report.SetParameterValue("terms", "")
+        report.SetParameterValue("terms", strTerms)
         report.SetParameterValue("UserName", UserName)
         report.SetParameterValue("Signature", strSign)
         PrintBill.crvbill.ReportSource = report
