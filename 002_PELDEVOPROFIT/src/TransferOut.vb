@@ -221,12 +221,6 @@ Partial Public Class TransferOut
         Dim DataGridViewCellStyle20 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
         Dim DataGridViewCellStyle21 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
         Dim DataGridViewCellStyle22 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
-        Dim DataGridViewCellStyle23 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
-        Dim DataGridViewCellStyle24 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
-        Dim DataGridViewCellStyle25 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
-        Dim DataGridViewCellStyle26 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
-        Dim DataGridViewCellStyle27 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
-        Dim DataGridViewCellStyle28 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
         Me.dgbill = New System.Windows.Forms.DataGridView()
         Me.lblhead = New System.Windows.Forms.Label()
         Me.lblckey = New System.Windows.Forms.Label()
@@ -366,9 +360,6 @@ Partial Public Class TransferOut
         '
         Me.dgbill.AllowUserToAddRows = False
         Me.dgbill.AllowUserToDeleteRows = False
-        Me.dgbill.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
-            Or System.Windows.Forms.AnchorStyles.Left) _
-            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.dgbill.BackgroundColor = System.Drawing.Color.FromArgb(CType(CType(145, Byte), Integer), CType(CType(85, Byte), Integer), CType(CType(45, Byte), Integer))
         Me.dgbill.CellBorderStyle = System.Windows.Forms.DataGridViewCellBorderStyle.SingleVertical
         Me.dgbill.ClipboardCopyMode = System.Windows.Forms.DataGridViewClipboardCopyMode.EnableAlwaysIncludeHeaderText
@@ -385,15 +376,14 @@ Partial Public Class TransferOut
         Me.dgbill.DefaultCellStyle = DataGridViewCellStyle1
         Me.dgbill.EditMode = System.Windows.Forms.DataGridViewEditMode.EditProgrammatically
         Me.dgbill.EnableHeadersVisualStyles = False
-        Me.dgbill.Location = New System.Drawing.Point(0, 0)
-        Me.dgbill.MultiSelect = False
+        Me.dgbill.Location = New System.Drawing.Point(-1, 168)
         Me.dgbill.Name = "dgbill"
         Me.dgbill.ReadOnly = True
         Me.dgbill.RowHeadersVisible = False
         Me.dgbill.RowHeadersWidthSizeMode = System.Windows.Forms.DataGridViewRowHeadersWidthSizeMode.DisableResizing
         Me.dgbill.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
-        Me.dgbill.Size = New System.Drawing.Size(1218, 223)
-        Me.dgbill.TabIndex = 1
+        Me.dgbill.Size = New System.Drawing.Size(1190, 209)
+        Me.dgbill.TabIndex = 2
         Me.dgbill.TabStop = False
         '
         'lblhead
@@ -403,9 +393,9 @@ Partial Public Class TransferOut
         Me.lblhead.BackColor = System.Drawing.Color.Black
         Me.lblhead.Font = New System.Drawing.Font("Calibri", 15.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblhead.ForeColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
-        Me.lblhead.Location = New System.Drawing.Point(1, 0)
+        Me.lblhead.Location = New System.Drawing.Point(0, 0)
         Me.lblhead.Name = "lblhead"
-        Me.lblhead.Size = New System.Drawing.Size(1228, 38)
+        Me.lblhead.Size = New System.Drawing.Size(1189, 38)
         Me.lblhead.TabIndex = 15
         Me.lblhead.Text = "TRANSFER OUT"
         Me.lblhead.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
@@ -417,7 +407,7 @@ Partial Public Class TransferOut
         Me.lblckey.BackColor = System.Drawing.Color.Transparent
         Me.lblckey.Font = New System.Drawing.Font("Calibri", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblckey.ForeColor = System.Drawing.Color.Black
-        Me.lblckey.Location = New System.Drawing.Point(1091, 626)
+        Me.lblckey.Location = New System.Drawing.Point(1014, 624)
         Me.lblckey.Name = "lblckey"
         Me.lblckey.Size = New System.Drawing.Size(88, 13)
         Me.lblckey.TabIndex = 14
@@ -430,10 +420,10 @@ Partial Public Class TransferOut
         Me.lblbillno.BackColor = System.Drawing.Color.Black
         Me.lblbillno.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblbillno.ForeColor = System.Drawing.Color.Yellow
-        Me.lblbillno.Location = New System.Drawing.Point(919, 11)
+        Me.lblbillno.Location = New System.Drawing.Point(959, 11)
         Me.lblbillno.Name = "lblbillno"
         Me.lblbillno.Size = New System.Drawing.Size(32, 19)
-        Me.lblbillno.TabIndex = 36
+        Me.lblbillno.TabIndex = 156
         Me.lblbillno.Text = "O..."
         Me.lblbillno.Visible = False
         '
@@ -444,11 +434,11 @@ Partial Public Class TransferOut
         Me.lblBillType.BackColor = System.Drawing.Color.Black
         Me.lblBillType.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblBillType.ForeColor = System.Drawing.Color.Yellow
-        Me.lblBillType.Location = New System.Drawing.Point(788, 11)
+        Me.lblBillType.Location = New System.Drawing.Point(818, 11)
         Me.lblBillType.Name = "lblBillType"
-        Me.lblBillType.Size = New System.Drawing.Size(114, 19)
-        Me.lblBillType.TabIndex = 37
-        Me.lblBillType.Text = "Entry Number :"
+        Me.lblBillType.Size = New System.Drawing.Size(96, 19)
+        Me.lblBillType.TabIndex = 157
+        Me.lblBillType.Text = "SO Number :"
         Me.lblBillType.Visible = False
         '
         'cmbname
@@ -462,7 +452,7 @@ Partial Public Class TransferOut
         Me.cmbname.Location = New System.Drawing.Point(0, 0)
         Me.cmbname.MaxLength = 50
         Me.cmbname.Name = "cmbname"
-        Me.cmbname.Size = New System.Drawing.Size(263, 26)
+        Me.cmbname.Size = New System.Drawing.Size(257, 26)
         Me.cmbname.Sorted = True
         Me.cmbname.TabIndex = 0
         '
@@ -473,10 +463,10 @@ Partial Public Class TransferOut
         Me.lbladd.BackColor = System.Drawing.Color.Transparent
         Me.lbladd.Font = New System.Drawing.Font("Calibri", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lbladd.ForeColor = System.Drawing.Color.Black
-        Me.lbladd.Location = New System.Drawing.Point(717, 67)
+        Me.lbladd.Location = New System.Drawing.Point(711, 68)
         Me.lbladd.Name = "lbladd"
         Me.lbladd.Size = New System.Drawing.Size(65, 18)
-        Me.lbladd.TabIndex = 122
+        Me.lbladd.TabIndex = 62
         Me.lbladd.Text = "Address :"
         '
         'txtadd
@@ -485,12 +475,12 @@ Partial Public Class TransferOut
         Me.txtadd.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
         Me.txtadd.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.txtadd.Font = New System.Drawing.Font("Calibri", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtadd.Location = New System.Drawing.Point(791, 67)
+        Me.txtadd.Location = New System.Drawing.Point(785, 66)
         Me.txtadd.MaxLength = 100
         Me.txtadd.Multiline = True
         Me.txtadd.Name = "txtadd"
-        Me.txtadd.Size = New System.Drawing.Size(252, 53)
-        Me.txtadd.TabIndex = 2
+        Me.txtadd.Size = New System.Drawing.Size(243, 53)
+        Me.txtadd.TabIndex = 1
         Me.txtadd.TabStop = False
         '
         'lblcn
@@ -511,10 +501,10 @@ Partial Public Class TransferOut
         Me.txtcontact.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
         Me.txtcontact.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.txtcontact.Font = New System.Drawing.Font("Calibri", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtcontact.Location = New System.Drawing.Point(318, 67)
+        Me.txtcontact.Location = New System.Drawing.Point(284, 66)
         Me.txtcontact.MaxLength = 13
         Me.txtcontact.Name = "txtcontact"
-        Me.txtcontact.Size = New System.Drawing.Size(248, 26)
+        Me.txtcontact.Size = New System.Drawing.Size(242, 26)
         Me.txtcontact.TabIndex = 1
         Me.txtcontact.TabStop = False
         '
@@ -524,11 +514,11 @@ Partial Public Class TransferOut
         Me.lblname.AutoSize = True
         Me.lblname.BackColor = System.Drawing.Color.Transparent
         Me.lblname.Font = New System.Drawing.Font("Calibri", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblname.Location = New System.Drawing.Point(170, 42)
+        Me.lblname.Location = New System.Drawing.Point(156, 41)
         Me.lblname.Name = "lblname"
-        Me.lblname.Size = New System.Drawing.Size(129, 18)
-        Me.lblname.TabIndex = 120
-        Me.lblname.Text = "*Distributor Name :"
+        Me.lblname.Size = New System.Drawing.Size(122, 18)
+        Me.lblname.TabIndex = 57
+        Me.lblname.Text = "*Customer Name :"
         Me.lblname.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
         'dgAdd
@@ -537,37 +527,13 @@ Partial Public Class TransferOut
         Me.dgAdd.AllowUserToDeleteRows = False
         Me.dgAdd.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom), System.Windows.Forms.AnchorStyles)
         Me.dgAdd.BackgroundColor = System.Drawing.Color.FromArgb(CType(CType(145, Byte), Integer), CType(CType(85, Byte), Integer), CType(CType(45, Byte), Integer))
-        DataGridViewCellStyle2.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
-        DataGridViewCellStyle2.BackColor = System.Drawing.SystemColors.Control
-        DataGridViewCellStyle2.Font = New System.Drawing.Font("Calibri", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        DataGridViewCellStyle2.ForeColor = System.Drawing.SystemColors.WindowText
-        DataGridViewCellStyle2.SelectionBackColor = System.Drawing.SystemColors.Highlight
-        DataGridViewCellStyle2.SelectionForeColor = System.Drawing.SystemColors.HighlightText
-        DataGridViewCellStyle2.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.dgAdd.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle2
         Me.dgAdd.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.dgAdd.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DataGridViewTextBoxColumn1, Me.Column17, Me.DataGridViewTextBoxColumn3})
-        DataGridViewCellStyle3.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
-        DataGridViewCellStyle3.BackColor = System.Drawing.SystemColors.Window
-        DataGridViewCellStyle3.Font = New System.Drawing.Font("Calibri", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        DataGridViewCellStyle3.ForeColor = System.Drawing.SystemColors.ControlText
-        DataGridViewCellStyle3.SelectionBackColor = System.Drawing.SystemColors.Highlight
-        DataGridViewCellStyle3.SelectionForeColor = System.Drawing.SystemColors.HighlightText
-        DataGridViewCellStyle3.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
-        Me.dgAdd.DefaultCellStyle = DataGridViewCellStyle3
-        Me.dgAdd.Location = New System.Drawing.Point(118, 142)
+        Me.dgAdd.Location = New System.Drawing.Point(103, 148)
         Me.dgAdd.Name = "dgAdd"
         Me.dgAdd.ReadOnly = True
-        DataGridViewCellStyle4.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
-        DataGridViewCellStyle4.BackColor = System.Drawing.SystemColors.Control
-        DataGridViewCellStyle4.Font = New System.Drawing.Font("Calibri", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        DataGridViewCellStyle4.ForeColor = System.Drawing.SystemColors.WindowText
-        DataGridViewCellStyle4.SelectionBackColor = System.Drawing.SystemColors.Highlight
-        DataGridViewCellStyle4.SelectionForeColor = System.Drawing.SystemColors.HighlightText
-        DataGridViewCellStyle4.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.dgAdd.RowHeadersDefaultCellStyle = DataGridViewCellStyle4
         Me.dgAdd.RowHeadersVisible = False
-        Me.dgAdd.Size = New System.Drawing.Size(496, 63)
+        Me.dgAdd.Size = New System.Drawing.Size(491, 69)
         Me.dgAdd.TabIndex = 96
         Me.dgAdd.TabStop = False
         Me.dgAdd.Visible = False
@@ -578,37 +544,13 @@ Partial Public Class TransferOut
         Me.dgDeduct.AllowUserToDeleteRows = False
         Me.dgDeduct.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom), System.Windows.Forms.AnchorStyles)
         Me.dgDeduct.BackgroundColor = System.Drawing.Color.FromArgb(CType(CType(145, Byte), Integer), CType(CType(85, Byte), Integer), CType(CType(45, Byte), Integer))
-        DataGridViewCellStyle5.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
-        DataGridViewCellStyle5.BackColor = System.Drawing.SystemColors.Control
-        DataGridViewCellStyle5.Font = New System.Drawing.Font("Calibri", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        DataGridViewCellStyle5.ForeColor = System.Drawing.SystemColors.WindowText
-        DataGridViewCellStyle5.SelectionBackColor = System.Drawing.SystemColors.Highlight
-        DataGridViewCellStyle5.SelectionForeColor = System.Drawing.SystemColors.HighlightText
-        DataGridViewCellStyle5.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.dgDeduct.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle5
         Me.dgDeduct.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.dgDeduct.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DataGridViewTextBoxColumn2, Me.Column16, Me.DataGridViewTextBoxColumn4})
-        DataGridViewCellStyle6.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
-        DataGridViewCellStyle6.BackColor = System.Drawing.SystemColors.Window
-        DataGridViewCellStyle6.Font = New System.Drawing.Font("Calibri", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        DataGridViewCellStyle6.ForeColor = System.Drawing.SystemColors.ControlText
-        DataGridViewCellStyle6.SelectionBackColor = System.Drawing.SystemColors.Highlight
-        DataGridViewCellStyle6.SelectionForeColor = System.Drawing.SystemColors.HighlightText
-        DataGridViewCellStyle6.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
-        Me.dgDeduct.DefaultCellStyle = DataGridViewCellStyle6
-        Me.dgDeduct.Location = New System.Drawing.Point(613, 142)
+        Me.dgDeduct.Location = New System.Drawing.Point(595, 148)
         Me.dgDeduct.Name = "dgDeduct"
         Me.dgDeduct.ReadOnly = True
-        DataGridViewCellStyle7.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
-        DataGridViewCellStyle7.BackColor = System.Drawing.SystemColors.Control
-        DataGridViewCellStyle7.Font = New System.Drawing.Font("Calibri", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        DataGridViewCellStyle7.ForeColor = System.Drawing.SystemColors.WindowText
-        DataGridViewCellStyle7.SelectionBackColor = System.Drawing.SystemColors.Highlight
-        DataGridViewCellStyle7.SelectionForeColor = System.Drawing.SystemColors.HighlightText
-        DataGridViewCellStyle7.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.dgDeduct.RowHeadersDefaultCellStyle = DataGridViewCellStyle7
         Me.dgDeduct.RowHeadersVisible = False
-        Me.dgDeduct.Size = New System.Drawing.Size(472, 63)
+        Me.dgDeduct.Size = New System.Drawing.Size(472, 69)
         Me.dgDeduct.TabIndex = 97
         Me.dgDeduct.TabStop = False
         Me.dgDeduct.Visible = False
@@ -619,25 +561,25 @@ Partial Public Class TransferOut
         Me.txtDesc.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
         Me.txtDesc.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.txtDesc.Font = New System.Drawing.Font("Calibri", 10.0!)
-        Me.txtDesc.Location = New System.Drawing.Point(882, 9)
+        Me.txtDesc.Location = New System.Drawing.Point(888, 9)
         Me.txtDesc.MaxLength = 75
         Me.txtDesc.Multiline = True
         Me.txtDesc.Name = "txtDesc"
         Me.txtDesc.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
-        Me.txtDesc.Size = New System.Drawing.Size(240, 37)
-        Me.txtDesc.TabIndex = 1
+        Me.txtDesc.Size = New System.Drawing.Size(240, 34)
+        Me.txtDesc.TabIndex = 0
         '
         'Label14
         '
         Me.Label14.Anchor = System.Windows.Forms.AnchorStyles.Top
         Me.Label14.AutoSize = True
         Me.Label14.BackColor = System.Drawing.Color.Transparent
-        Me.Label14.Font = New System.Drawing.Font("Calibri", 11.0!)
-        Me.Label14.Location = New System.Drawing.Point(794, 10)
+        Me.Label14.Font = New System.Drawing.Font("Calibri", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label14.Location = New System.Drawing.Point(767, 9)
         Me.Label14.Name = "Label14"
-        Me.Label14.Size = New System.Drawing.Size(85, 36)
+        Me.Label14.Size = New System.Drawing.Size(117, 18)
         Me.Label14.TabIndex = 137
-        Me.Label14.Text = "Item" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "Description :"
+        Me.Label14.Text = "Item Description :"
         '
         'Panel1
         '
@@ -645,9 +587,9 @@ Partial Public Class TransferOut
         Me.Panel1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.Panel1.Controls.Add(Me.cmbname)
         Me.Panel1.Font = New System.Drawing.Font("Calibri", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Panel1.Location = New System.Drawing.Point(318, 40)
+        Me.Panel1.Location = New System.Drawing.Point(294, 40)
         Me.Panel1.Name = "Panel1"
-        Me.Panel1.Size = New System.Drawing.Size(265, 26)
+        Me.Panel1.Size = New System.Drawing.Size(265, 25)
         Me.Panel1.TabIndex = 0
         Me.Panel1.TabStop = True
         '
@@ -657,15 +599,16 @@ Partial Public Class TransferOut
         Me.dtDate.CalendarForeColor = System.Drawing.Color.Black
         Me.dtDate.CalendarTitleForeColor = System.Drawing.Color.Black
         Me.dtDate.Checked = False
-        Me.dtDate.CustomFormat = "dd MMMM yyyy"
+        Me.dtDate.CustomFormat = "dd MMMM yyyy hh:mm:ss tt"
         Me.dtDate.Enabled = False
         Me.dtDate.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.dtDate.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-        Me.dtDate.Location = New System.Drawing.Point(136, 5)
+        Me.dtDate.Location = New System.Drawing.Point(133, 6)
         Me.dtDate.Name = "dtDate"
         Me.dtDate.ShowCheckBox = True
-        Me.dtDate.Size = New System.Drawing.Size(219, 27)
-        Me.dtDate.TabIndex = 116
+        Me.dtDate.ShowUpDown = True
+        Me.dtDate.Size = New System.Drawing.Size(280, 27)
+        Me.dtDate.TabIndex = 158
         Me.dtDate.TabStop = False
         '
         'cmdLoadContact
@@ -674,8 +617,8 @@ Partial Public Class TransferOut
         Me.cmdLoadContact.BackColor = System.Drawing.Color.Transparent
         Me.cmdLoadContact.FlatAppearance.MouseOverBackColor = System.Drawing.Color.DimGray
         Me.cmdLoadContact.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.cmdLoadContact.Font = New System.Drawing.Font("Calibri", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.cmdLoadContact.Location = New System.Drawing.Point(565, 67)
+        Me.cmdLoadContact.Font = New System.Drawing.Font("Calibri", 14.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdLoadContact.Location = New System.Drawing.Point(525, 66)
         Me.cmdLoadContact.Name = "cmdLoadContact"
         Me.cmdLoadContact.Size = New System.Drawing.Size(18, 26)
         Me.cmdLoadContact.TabIndex = 152
@@ -684,14 +627,15 @@ Partial Public Class TransferOut
         '
         'lblDgFont
         '
-        Me.lblDgFont.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.lblDgFont.Anchor = System.Windows.Forms.AnchorStyles.Bottom
         Me.lblDgFont.AutoSize = True
         Me.lblDgFont.BackColor = System.Drawing.Color.Transparent
-        Me.lblDgFont.Font = New System.Drawing.Font("Calibri", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblDgFont.Location = New System.Drawing.Point(592, 104)
+        Me.lblDgFont.Font = New System.Drawing.Font("Calibri", 9.75!, System.Drawing.FontStyle.Bold)
+        Me.lblDgFont.ForeColor = System.Drawing.Color.Black
+        Me.lblDgFont.Location = New System.Drawing.Point(1055, 66)
         Me.lblDgFont.Name = "lblDgFont"
         Me.lblDgFont.Size = New System.Drawing.Size(49, 15)
-        Me.lblDgFont.TabIndex = 178
+        Me.lblDgFont.TabIndex = 177
         Me.lblDgFont.Text = "Dg Font"
         Me.lblDgFont.Visible = False
         '
@@ -701,10 +645,10 @@ Partial Public Class TransferOut
         Me.lblQty.BackColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
         Me.lblQty.Font = New System.Drawing.Font("Calibri", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblQty.ForeColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
-        Me.lblQty.Location = New System.Drawing.Point(625, 619)
+        Me.lblQty.Location = New System.Drawing.Point(787, 617)
         Me.lblQty.Name = "lblQty"
         Me.lblQty.Size = New System.Drawing.Size(93, 24)
-        Me.lblQty.TabIndex = 206
+        Me.lblQty.TabIndex = 201
         Me.lblQty.Text = "0.000"
         Me.lblQty.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.lblQty.Visible = False
@@ -715,17 +659,20 @@ Partial Public Class TransferOut
         '
         'GroupBox4
         '
-        Me.GroupBox4.Anchor = System.Windows.Forms.AnchorStyles.Top
-        Me.GroupBox4.BackColor = System.Drawing.Color.BurlyWood
-        Me.GroupBox4.Controls.Add(Me.Panel7)
-        Me.GroupBox4.Controls.Add(Me.GroupBox5)
-        Me.GroupBox4.Controls.Add(Me.Label23)
-        Me.GroupBox4.Controls.Add(Me.Label22)
-        Me.GroupBox4.ForeColor = System.Drawing.Color.Black
-        Me.GroupBox4.Location = New System.Drawing.Point(6, 175)
+        Me.GroupBox4.Anchor = System.Windows.Forms.AnchorStyles.Bottom
+        Me.GroupBox4.Controls.Add(Me.chkShowZeroStock)
+        Me.GroupBox4.Controls.Add(Me.Panel22)
+        Me.GroupBox4.Controls.Add(Me.Label36)
+        Me.GroupBox4.Controls.Add(Me.Label8)
+        Me.GroupBox4.Controls.Add(Me.Panel4)
+        Me.GroupBox4.Controls.Add(Me.lblStock)
+        Me.GroupBox4.Controls.Add(Me.dgItem)
+        Me.GroupBox4.Controls.Add(Me.txtDesc)
+        Me.GroupBox4.Controls.Add(Me.Label14)
+        Me.GroupBox4.Location = New System.Drawing.Point(-1, 407)
         Me.GroupBox4.Name = "GroupBox4"
-        Me.GroupBox4.Size = New System.Drawing.Size(364, 302)
-        Me.GroupBox4.TabIndex = 200
+        Me.GroupBox4.Size = New System.Drawing.Size(1189, 176)
+        Me.GroupBox4.TabIndex = 2
         Me.GroupBox4.TabStop = False
         '
         'dgItem
@@ -739,23 +686,23 @@ Partial Public Class TransferOut
         Me.dgItem.ColumnHeadersBorderStyle = System.Windows.Forms.DataGridViewHeaderBorderStyle.[Single]
         Me.dgItem.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.DisableResizing
         Me.dgItem.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.colItemDlt, Me.colItemItemCode, Me.colItemParticulars, Me.colItemItemSpec, Me.Column2, Me.colItemHSN, Me.colItemQty, Me.colItemUnit, Me.colItemRate, Me.colItemSRate, Me.colItemMRP, Me.colItemTax, Me.colItemCess, Me.colItemValue, Me.colItemStockValue, Me.colItemResaleValue})
-        DataGridViewCellStyle8.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
-        DataGridViewCellStyle8.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
-        DataGridViewCellStyle8.Font = New System.Drawing.Font("Calibri", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        DataGridViewCellStyle8.ForeColor = System.Drawing.SystemColors.ControlText
-        DataGridViewCellStyle8.SelectionBackColor = System.Drawing.Color.BurlyWood
-        DataGridViewCellStyle8.SelectionForeColor = System.Drawing.SystemColors.ControlText
-        DataGridViewCellStyle8.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
-        Me.dgItem.DefaultCellStyle = DataGridViewCellStyle8
+        DataGridViewCellStyle2.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle2.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        DataGridViewCellStyle2.Font = New System.Drawing.Font("Calibri", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        DataGridViewCellStyle2.ForeColor = System.Drawing.SystemColors.ControlText
+        DataGridViewCellStyle2.SelectionBackColor = System.Drawing.Color.BurlyWood
+        DataGridViewCellStyle2.SelectionForeColor = System.Drawing.SystemColors.ControlText
+        DataGridViewCellStyle2.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.dgItem.DefaultCellStyle = DataGridViewCellStyle2
         Me.dgItem.EditMode = System.Windows.Forms.DataGridViewEditMode.EditOnKeystroke
         Me.dgItem.EnableHeadersVisualStyles = False
-        Me.dgItem.Location = New System.Drawing.Point(3, 51)
+        Me.dgItem.Location = New System.Drawing.Point(2, 51)
         Me.dgItem.MultiSelect = False
         Me.dgItem.Name = "dgItem"
         Me.dgItem.RowHeadersVisible = False
         Me.dgItem.RowHeadersWidthSizeMode = System.Windows.Forms.DataGridViewRowHeadersWidthSizeMode.DisableResizing
         Me.dgItem.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.CellSelect
-        Me.dgItem.Size = New System.Drawing.Size(1222, 115)
+        Me.dgItem.Size = New System.Drawing.Size(1185, 124)
         Me.dgItem.TabIndex = 17
         Me.dgItem.TabStop = False
         '
@@ -766,10 +713,10 @@ Partial Public Class TransferOut
         Me.MenuStrip1.Dock = System.Windows.Forms.DockStyle.None
         Me.MenuStrip1.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.menuSave, Me.menuPSave, Me.menuExport, Me.menuRe, Me.menuDelete})
-        Me.MenuStrip1.Location = New System.Drawing.Point(569, 585)
+        Me.MenuStrip1.Location = New System.Drawing.Point(346, 589)
         Me.MenuStrip1.Name = "MenuStrip1"
-        Me.MenuStrip1.Size = New System.Drawing.Size(611, 27)
-        Me.MenuStrip1.TabIndex = 202
+        Me.MenuStrip1.Size = New System.Drawing.Size(591, 27)
+        Me.MenuStrip1.TabIndex = 207
         Me.MenuStrip1.Text = "MenuStrip1"
         '
         'menuSave
@@ -817,21 +764,22 @@ Partial Public Class TransferOut
         Me.lblStock.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.lblStock.Font = New System.Drawing.Font("Calibri", 8.0!)
         Me.lblStock.ForeColor = System.Drawing.Color.Black
-        Me.lblStock.Location = New System.Drawing.Point(492, 34)
+        Me.lblStock.Location = New System.Drawing.Point(389, 34)
         Me.lblStock.Name = "lblStock"
-        Me.lblStock.Size = New System.Drawing.Size(303, 13)
+        Me.lblStock.Size = New System.Drawing.Size(347, 13)
         Me.lblStock.TabIndex = 136
         Me.lblStock.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'Panel4
         '
-        Me.Panel4.Anchor = System.Windows.Forms.AnchorStyles.Bottom
+        Me.Panel4.Anchor = System.Windows.Forms.AnchorStyles.Top
         Me.Panel4.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.Panel4.Controls.Add(Me.cmbSearch)
-        Me.Panel4.Location = New System.Drawing.Point(492, 10)
+        Me.Panel4.Location = New System.Drawing.Point(389, 10)
         Me.Panel4.Name = "Panel4"
-        Me.Panel4.Size = New System.Drawing.Size(303, 25)
+        Me.Panel4.Size = New System.Drawing.Size(347, 25)
         Me.Panel4.TabIndex = 2
+        Me.Panel4.TabStop = True
         '
         'cmbSearch
         '
@@ -844,7 +792,7 @@ Partial Public Class TransferOut
         Me.cmbSearch.Location = New System.Drawing.Point(0, 0)
         Me.cmbSearch.MaxLength = 48
         Me.cmbSearch.Name = "cmbSearch"
-        Me.cmbSearch.Size = New System.Drawing.Size(301, 26)
+        Me.cmbSearch.Size = New System.Drawing.Size(345, 26)
         Me.cmbSearch.Sorted = True
         Me.cmbSearch.TabIndex = 1
         Me.cmbSearch.Text = "Search..."
@@ -854,10 +802,10 @@ Partial Public Class TransferOut
         Me.Panel6.Anchor = System.Windows.Forms.AnchorStyles.Top
         Me.Panel6.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.Panel6.Controls.Add(Me.cmbArea)
-        Me.Panel6.Location = New System.Drawing.Point(791, 121)
+        Me.Panel6.Location = New System.Drawing.Point(785, 120)
         Me.Panel6.Name = "Panel6"
-        Me.Panel6.Size = New System.Drawing.Size(252, 25)
-        Me.Panel6.TabIndex = 207
+        Me.Panel6.Size = New System.Drawing.Size(243, 25)
+        Me.Panel6.TabIndex = 1
         '
         'cmbArea
         '
@@ -870,23 +818,21 @@ Partial Public Class TransferOut
         Me.cmbArea.Location = New System.Drawing.Point(0, 0)
         Me.cmbArea.MaxLength = 30
         Me.cmbArea.Name = "cmbArea"
-        Me.cmbArea.Size = New System.Drawing.Size(250, 26)
+        Me.cmbArea.Size = New System.Drawing.Size(241, 26)
         Me.cmbArea.TabIndex = 1
         Me.cmbArea.TabStop = False
         '
         'Label6
         '
         Me.Label6.Anchor = System.Windows.Forms.AnchorStyles.Top
-        Me.Label6.BackColor = System.Drawing.Color.LightGreen
-        Me.Label6.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Label6.Font = New System.Drawing.Font("Calibri", 8.0!)
-        Me.Label6.ForeColor = System.Drawing.Color.Black
-        Me.Label6.Location = New System.Drawing.Point(15, 33)
+        Me.Label6.AutoSize = True
+        Me.Label6.BackColor = System.Drawing.Color.Transparent
+        Me.Label6.Font = New System.Drawing.Font("Calibri", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label6.Location = New System.Drawing.Point(732, 121)
         Me.Label6.Name = "Label6"
-        Me.Label6.Size = New System.Drawing.Size(109, 13)
-        Me.Label6.TabIndex = 200
-        Me.Label6.Text = "NEW PARTICULAR"
-        Me.Label6.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.Label6.Size = New System.Drawing.Size(44, 18)
+        Me.Label6.TabIndex = 209
+        Me.Label6.Text = "Area :"
         '
         'chkShowZeroStock
         '
@@ -897,10 +843,10 @@ Partial Public Class TransferOut
         Me.chkShowZeroStock.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.chkShowZeroStock.Font = New System.Drawing.Font("Calibri", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.chkShowZeroStock.ForeColor = System.Drawing.Color.Black
-        Me.chkShowZeroStock.Location = New System.Drawing.Point(408, 7)
+        Me.chkShowZeroStock.Location = New System.Drawing.Point(302, 9)
         Me.chkShowZeroStock.Name = "chkShowZeroStock"
         Me.chkShowZeroStock.Size = New System.Drawing.Size(83, 17)
-        Me.chkShowZeroStock.TabIndex = 215
+        Me.chkShowZeroStock.TabIndex = 216
         Me.chkShowZeroStock.TabStop = False
         Me.chkShowZeroStock.Text = "Show 0 stock"
         Me.chkShowZeroStock.UseVisualStyleBackColor = False
@@ -910,9 +856,9 @@ Partial Public Class TransferOut
         Me.TabPage2.BackColor = System.Drawing.Color.DarkGray
         Me.TabPage2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.TabPage2.Controls.Add(Me.Panel8)
+        Me.TabPage2.Controls.Add(Me.Panel7)
         Me.TabPage2.Controls.Add(Me.Label11)
         Me.TabPage2.Controls.Add(Me.Label7)
-        Me.TabPage2.Controls.Add(Me.Label8)
         Me.TabPage2.Location = New System.Drawing.Point(4, 22)
         Me.TabPage2.Name = "TabPage2"
         Me.TabPage2.Padding = New System.Windows.Forms.Padding(3)
@@ -938,7 +884,7 @@ Partial Public Class TransferOut
         Me.Label10.AutoSize = True
         Me.Label10.BackColor = System.Drawing.Color.Transparent
         Me.Label10.Font = New System.Drawing.Font("Calibri", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label10.Location = New System.Drawing.Point(183, 67)
+        Me.Label10.Location = New System.Drawing.Point(175, 68)
         Me.Label10.Name = "Label10"
         Me.Label10.Size = New System.Drawing.Size(116, 18)
         Me.Label10.TabIndex = 123
@@ -1036,7 +982,7 @@ Partial Public Class TransferOut
         Me.Panel22.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.Panel22.Controls.Add(Me.cmbBillMode)
         Me.Panel22.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Panel22.Location = New System.Drawing.Point(189, 30)
+        Me.Panel22.Location = New System.Drawing.Point(218, 30)
         Me.Panel22.Name = "Panel22"
         Me.Panel22.Size = New System.Drawing.Size(78, 20)
         Me.Panel22.TabIndex = 213
@@ -1063,7 +1009,7 @@ Partial Public Class TransferOut
         Me.Label36.AutoSize = True
         Me.Label36.BackColor = System.Drawing.Color.Transparent
         Me.Label36.Font = New System.Drawing.Font("Calibri", 8.0!)
-        Me.Label36.Location = New System.Drawing.Point(133, 31)
+        Me.Label36.Location = New System.Drawing.Point(161, 30)
         Me.Label36.Name = "Label36"
         Me.Label36.Size = New System.Drawing.Size(56, 13)
         Me.Label36.TabIndex = 214
@@ -1082,17 +1028,15 @@ Partial Public Class TransferOut
         Me.colBillItemCode.HeaderText = "Item code"
         Me.colBillItemCode.Name = "colBillItemCode"
         Me.colBillItemCode.ReadOnly = True
-        Me.colBillItemCode.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.colBillItemCode.Width = 75
         '
         'colBillParticular
         '
-        DataGridViewCellStyle9.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
-        Me.colBillParticular.DefaultCellStyle = DataGridViewCellStyle9
+        DataGridViewCellStyle3.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        Me.colBillParticular.DefaultCellStyle = DataGridViewCellStyle3
         Me.colBillParticular.HeaderText = "Particulars"
         Me.colBillParticular.Name = "colBillParticulars"
         Me.colBillParticular.ReadOnly = True
-        Me.colBillParticular.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.colBillParticular.Width = 150
         '
         'colBillItemSpec
@@ -1100,31 +1044,28 @@ Partial Public Class TransferOut
         Me.colBillItemSpec.HeaderText = "Specification"
         Me.colBillItemSpec.Name = "colBillItemSpec"
         Me.colBillItemSpec.ReadOnly = True
-        Me.colBillItemSpec.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.colBillItemSpec.Width = 125
+        Me.colBillItemSpec.Width = 150
         '
         'Column1
         '
-        DataGridViewCellStyle10.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.Column1.DefaultCellStyle = DataGridViewCellStyle10
+        DataGridViewCellStyle4.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        Me.Column1.DefaultCellStyle = DataGridViewCellStyle4
         Me.Column1.HeaderText = "Batch"
         Me.Column1.Name = "Column1"
         Me.Column1.ReadOnly = True
-        Me.Column1.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.Column1.Width = 75
+        Me.Column1.Width = 50
         '
         'colBillHSN
         '
         Me.colBillHSN.HeaderText = "HSN"
         Me.colBillHSN.Name = "colBillHSN"
         Me.colBillHSN.ReadOnly = True
-        Me.colBillHSN.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.colBillHSN.Width = 50
         '
         'colBillQty
         '
-        DataGridViewCellStyle11.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.colBillQty.DefaultCellStyle = DataGridViewCellStyle11
+        DataGridViewCellStyle5.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        Me.colBillQty.DefaultCellStyle = DataGridViewCellStyle5
         Me.colBillQty.HeaderText = "Quantity"
         Me.colBillQty.Name = "colBillQty"
         Me.colBillQty.ReadOnly = True
@@ -1133,8 +1074,8 @@ Partial Public Class TransferOut
         '
         'colBillUnit
         '
-        DataGridViewCellStyle12.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
-        Me.colBillUnit.DefaultCellStyle = DataGridViewCellStyle12
+        DataGridViewCellStyle6.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        Me.colBillUnit.DefaultCellStyle = DataGridViewCellStyle6
         Me.colBillUnit.HeaderText = "Unit"
         Me.colBillUnit.Name = "colBillUnit"
         Me.colBillUnit.ReadOnly = True
@@ -1143,8 +1084,8 @@ Partial Public Class TransferOut
         '
         'colBillRate
         '
-        DataGridViewCellStyle13.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.colBillRate.DefaultCellStyle = DataGridViewCellStyle13
+        DataGridViewCellStyle7.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        Me.colBillRate.DefaultCellStyle = DataGridViewCellStyle7
         Me.colBillRate.HeaderText = "Rate(Rs)"
         Me.colBillRate.Name = "colBillRate"
         Me.colBillRate.ReadOnly = True
@@ -1153,18 +1094,17 @@ Partial Public Class TransferOut
         '
         'colBillMRP
         '
-        DataGridViewCellStyle14.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.colBillMRP.DefaultCellStyle = DataGridViewCellStyle14
-        Me.colBillMRP.HeaderText = "MRP"
+        DataGridViewCellStyle8.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        Me.colBillMRP.DefaultCellStyle = DataGridViewCellStyle8
+        Me.colBillMRP.HeaderText = "MRP(Rs)"
         Me.colBillMRP.Name = "colBillMRP"
         Me.colBillMRP.ReadOnly = True
-        Me.colBillMRP.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.colBillMRP.Width = 70
         '
         'colBillTax
         '
-        DataGridViewCellStyle15.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.colBillTax.DefaultCellStyle = DataGridViewCellStyle15
+        DataGridViewCellStyle9.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        Me.colBillTax.DefaultCellStyle = DataGridViewCellStyle9
         Me.colBillTax.HeaderText = "Tax(%)"
         Me.colBillTax.Name = "colBillTax"
         Me.colBillTax.ReadOnly = True
@@ -1173,23 +1113,19 @@ Partial Public Class TransferOut
         '
         'colBillCess
         '
-        DataGridViewCellStyle16.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.colBillCess.DefaultCellStyle = DataGridViewCellStyle16
+        DataGridViewCellStyle10.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        Me.colBillCess.DefaultCellStyle = DataGridViewCellStyle10
         Me.colBillCess.HeaderText = "Cess(%)"
-        Me.colBillCess.MaxInputLength = 5
         Me.colBillCess.Name = "colBillCess"
         Me.colBillCess.ReadOnly = True
-        Me.colBillCess.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.colBillCess.Width = 50
         '
         'colBillValue
         '
-        Me.colBillValue.HeaderText = "Value"
+        Me.colBillValue.HeaderText = "Value(Rs)"
         Me.colBillValue.Name = "colBillValue"
         Me.colBillValue.ReadOnly = True
-        Me.colBillValue.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.colBillValue.Visible = False
-        Me.colBillValue.Width = 50
         '
         'colItemDlt
         '
@@ -1201,36 +1137,33 @@ Partial Public Class TransferOut
         '
         'colItemItemCode
         '
-        Me.colItemItemCode.HeaderText = "Item Code"
-        Me.colItemItemCode.MaxInputLength = 20
+        Me.colItemItemCode.HeaderText = "Item code"
         Me.colItemItemCode.Name = "colItemItemCode"
         Me.colItemItemCode.ReadOnly = True
         Me.colItemItemCode.Width = 75
         '
         'colItemParticulars
         '
-        DataGridViewCellStyle17.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
-        Me.colItemParticulars.DefaultCellStyle = DataGridViewCellStyle17
+        DataGridViewCellStyle11.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        Me.colItemParticulars.DefaultCellStyle = DataGridViewCellStyle11
         Me.colItemParticulars.HeaderText = "Particulars"
-        Me.colItemParticulars.MaxInputLength = 50
         Me.colItemParticulars.Name = "colItemParticulars"
+        Me.colItemParticulars.ReadOnly = True
         Me.colItemParticulars.Width = 150
         '
         'colItemItemSpec
         '
         Me.colItemItemSpec.HeaderText = "Specification"
-        Me.colItemItemSpec.MaxInputLength = 50
         Me.colItemItemSpec.Name = "colItemItemSpec"
-        Me.colItemItemSpec.Width = 125
+        Me.colItemItemSpec.ReadOnly = True
+        Me.colItemItemSpec.Width = 150
         '
         'Column2
         '
-        DataGridViewCellStyle18.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.Column2.DefaultCellStyle = DataGridViewCellStyle18
+        DataGridViewCellStyle12.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        Me.Column2.DefaultCellStyle = DataGridViewCellStyle12
         Me.Column2.HeaderText = "Batch"
         Me.Column2.Name = "Column2"
-        Me.Column2.ReadOnly = True
-        Me.Column2.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.Column2.Width = 50
         '
         'colItemHSN
@@ -1242,18 +1175,17 @@ Partial Public Class TransferOut
         '
         'colItemQty
         '
-        DataGridViewCellStyle19.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.colItemQty.DefaultCellStyle = DataGridViewCellStyle19
+        DataGridViewCellStyle13.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        Me.colItemQty.DefaultCellStyle = DataGridViewCellStyle13
         Me.colItemQty.HeaderText = "Quantity"
-        Me.colItemQty.MaxInputLength = 10
         Me.colItemQty.Name = "colItemQty"
         Me.colItemQty.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.colItemQty.Width = 65
         '
         'colItemUnit
         '
-        DataGridViewCellStyle20.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
-        Me.colItemUnit.DefaultCellStyle = DataGridViewCellStyle20
+        DataGridViewCellStyle14.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        Me.colItemUnit.DefaultCellStyle = DataGridViewCellStyle14
         Me.colItemUnit.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.colItemUnit.HeaderText = "Unit"
         Me.colItemUnit.Name = "colItemUnit"
@@ -1262,10 +1194,9 @@ Partial Public Class TransferOut
         '
         'colItemRate
         '
-        DataGridViewCellStyle21.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.colItemRate.DefaultCellStyle = DataGridViewCellStyle21
+        DataGridViewCellStyle15.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        Me.colItemRate.DefaultCellStyle = DataGridViewCellStyle15
         Me.colItemRate.HeaderText = "Rate(Rs)"
-        Me.colItemRate.MaxInputLength = 10
         Me.colItemRate.Name = "colItemRate"
         Me.colItemRate.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.colItemRate.Width = 75
@@ -1278,30 +1209,28 @@ Partial Public Class TransferOut
         '
         'colItemMRP
         '
-        DataGridViewCellStyle22.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        DataGridViewCellStyle22.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.colItemMRP.DefaultCellStyle = DataGridViewCellStyle22
-        Me.colItemMRP.HeaderText = "MRP"
-        Me.colItemMRP.MaxInputLength = 10
+        DataGridViewCellStyle16.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle16.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colItemMRP.DefaultCellStyle = DataGridViewCellStyle16
+        Me.colItemMRP.HeaderText = "MRP(Rs)"
         Me.colItemMRP.Name = "colItemMRP"
         Me.colItemMRP.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.colItemMRP.Width = 70
         '
         'colItemTax
         '
-        DataGridViewCellStyle23.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        DataGridViewCellStyle23.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
-        Me.colItemTax.DefaultCellStyle = DataGridViewCellStyle23
+        DataGridViewCellStyle17.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle17.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.colItemTax.DefaultCellStyle = DataGridViewCellStyle17
         Me.colItemTax.HeaderText = "Tax(%)"
-        Me.colItemTax.MaxInputLength = 5
         Me.colItemTax.Name = "colItemTax"
         Me.colItemTax.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.colItemTax.Width = 50
         '
         'colItemCess
         '
-        DataGridViewCellStyle24.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.colItemCess.DefaultCellStyle = DataGridViewCellStyle24
+        DataGridViewCellStyle18.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        Me.colItemCess.DefaultCellStyle = DataGridViewCellStyle18
         Me.colItemCess.HeaderText = "Cess(%)"
         Me.colItemCess.MaxInputLength = 5
         Me.colItemCess.Name = "colItemCess"
@@ -1317,8 +1246,8 @@ Partial Public Class TransferOut
         '
         'DataGridViewTextBoxColumn1
         '
-        DataGridViewCellStyle25.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
-        Me.DataGridViewTextBoxColumn1.DefaultCellStyle = DataGridViewCellStyle25
+        DataGridViewCellStyle19.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        Me.DataGridViewTextBoxColumn1.DefaultCellStyle = DataGridViewCellStyle19
         Me.DataGridViewTextBoxColumn1.HeaderText = "ItemCode"
         Me.DataGridViewTextBoxColumn1.Name = "DataGridViewTextBoxColumn1"
         Me.DataGridViewTextBoxColumn1.ReadOnly = True
@@ -1326,14 +1255,14 @@ Partial Public Class TransferOut
         '
         'Column17
         '
-        Me.Column17.HeaderText = "Description"
+        Me.Column17.HeaderText = "Batch"
         Me.Column17.Name = "Column17"
         Me.Column17.ReadOnly = True
         '
         'DataGridViewTextBoxColumn3
         '
-        DataGridViewCellStyle26.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.DataGridViewTextBoxColumn3.DefaultCellStyle = DataGridViewCellStyle26
+        DataGridViewCellStyle20.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        Me.DataGridViewTextBoxColumn3.DefaultCellStyle = DataGridViewCellStyle20
         Me.DataGridViewTextBoxColumn3.HeaderText = "Quantity"
         Me.DataGridViewTextBoxColumn3.Name = "DataGridViewTextBoxColumn3"
         Me.DataGridViewTextBoxColumn3.ReadOnly = True
@@ -1341,8 +1270,8 @@ Partial Public Class TransferOut
         '
         'DataGridViewTextBoxColumn2
         '
-        DataGridViewCellStyle27.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
-        Me.DataGridViewTextBoxColumn2.DefaultCellStyle = DataGridViewCellStyle27
+        DataGridViewCellStyle21.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        Me.DataGridViewTextBoxColumn2.DefaultCellStyle = DataGridViewCellStyle21
         Me.DataGridViewTextBoxColumn2.HeaderText = "ItemCode"
         Me.DataGridViewTextBoxColumn2.Name = "DataGridViewTextBoxColumn2"
         Me.DataGridViewTextBoxColumn2.ReadOnly = True
@@ -1356,8 +1285,8 @@ Partial Public Class TransferOut
         '
         'DataGridViewTextBoxColumn4
         '
-        DataGridViewCellStyle28.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.DataGridViewTextBoxColumn4.DefaultCellStyle = DataGridViewCellStyle28
+        DataGridViewCellStyle22.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        Me.DataGridViewTextBoxColumn4.DefaultCellStyle = DataGridViewCellStyle22
         Me.DataGridViewTextBoxColumn4.HeaderText = "Quantity"
         Me.DataGridViewTextBoxColumn4.Name = "DataGridViewTextBoxColumn4"
         Me.DataGridViewTextBoxColumn4.ReadOnly = True
@@ -1365,29 +1294,29 @@ Partial Public Class TransferOut
         '
         'Label1
         '
-        Me.Label1.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.Label1.Anchor = System.Windows.Forms.AnchorStyles.Bottom
         Me.Label1.AutoSize = True
         Me.Label1.BackColor = System.Drawing.Color.Transparent
-        Me.Label1.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label1.Location = New System.Drawing.Point(210, 10)
+        Me.Label1.Font = New System.Drawing.Font("Calibri", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label1.Location = New System.Drawing.Point(757, 598)
         Me.Label1.Name = "Label1"
-        Me.Label1.Size = New System.Drawing.Size(51, 19)
-        Me.Label1.TabIndex = 133
-        Me.Label1.Text = "Topic :"
-        Me.Label1.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.Label1.Size = New System.Drawing.Size(31, 15)
+        Me.Label1.TabIndex = 197
+        Me.Label1.Text = "0.00"
+        Me.Label1.Visible = False
         '
         'Label4
         '
         Me.Label4.Anchor = System.Windows.Forms.AnchorStyles.Top
-        Me.Label4.BackColor = System.Drawing.Color.LightSkyBlue
+        Me.Label4.BackColor = System.Drawing.Color.LightGreen
         Me.Label4.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.Label4.Font = New System.Drawing.Font("Calibri", 8.0!)
         Me.Label4.ForeColor = System.Drawing.Color.Black
-        Me.Label4.Location = New System.Drawing.Point(15, 21)
+        Me.Label4.Location = New System.Drawing.Point(12, 34)
         Me.Label4.Name = "Label4"
-        Me.Label4.Size = New System.Drawing.Size(109, 13)
-        Me.Label4.TabIndex = 202
-        Me.Label4.Text = "SERVICE PARTICULAR"
+        Me.Label4.Size = New System.Drawing.Size(120, 13)
+        Me.Label4.TabIndex = 200
+        Me.Label4.Text = "CUSTOM PARTICULAR"
         Me.Label4.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
         'Label8
@@ -1396,10 +1325,10 @@ Partial Public Class TransferOut
         Me.Label8.AutoSize = True
         Me.Label8.BackColor = System.Drawing.Color.Transparent
         Me.Label8.Font = New System.Drawing.Font("Calibri", 8.0!)
-        Me.Label8.Location = New System.Drawing.Point(123, 11)
+        Me.Label8.Location = New System.Drawing.Point(152, 10)
         Me.Label8.Name = "Label8"
         Me.Label8.Size = New System.Drawing.Size(67, 13)
-        Me.Label8.TabIndex = 207
+        Me.Label8.TabIndex = 208
         Me.Label8.Text = "TAX Method :"
         '
         'TransferOut
@@ -1408,7 +1337,25 @@ Partial Public Class TransferOut
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.BurlyWood
         Me.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
-        Me.ClientSize = New System.Drawing.Size(1226, 647)
+        Me.ClientSize = New System.Drawing.Size(1189, 647)
+        Me.Controls.Add(Me.dgbill)
+        Me.Controls.Add(Me.Panel6)
+        Me.Controls.Add(Me.Label6)
+        Me.Controls.Add(Me.MenuStrip1)
+        Me.Controls.Add(Me.GroupBox4)
+        Me.Controls.Add(Me.lblQty)
+        Me.Controls.Add(Me.lblDgFont)
+        Me.Controls.Add(Me.dtDate)
+        Me.Controls.Add(Me.lblBillType)
+        Me.Controls.Add(Me.lblbillno)
+        Me.Controls.Add(Me.cmdLoadContact)
+        Me.Controls.Add(Me.txtadd)
+        Me.Controls.Add(Me.lbladd)
+        Me.Controls.Add(Me.lblcn)
+        Me.Controls.Add(Me.txtcontact)
+        Me.Controls.Add(Me.lblname)
+        Me.Controls.Add(Me.lblhead)
+        Me.Controls.Add(Me.lblckey)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
         Me.Icon = Global.PELDEVO_PROFIT.My.Resources.Resources.iconSmall
         Me.KeyPreview = True
@@ -1417,50 +1364,30 @@ Partial Public Class TransferOut
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "TRANSFER OUT"
         Me.ResumeLayout(False)
-        Me.Controls.Add(Me.dgbill)
-        Me.Controls.Add(Me.lblhead)
-        Me.Controls.Add(Me.lblckey)
-        Me.Controls.Add(Me.lblbillno)
-        Me.Controls.Add(Me.lblBillType)
-        Me.Controls.Add(Me.lbladd)
-        Me.Controls.Add(Me.txtadd)
-        Me.Controls.Add(Me.lblcn)
-        Me.Controls.Add(Me.txtcontact)
-        Me.Controls.Add(Me.lblname)
+        Me.PerformLayout()
         Me.Controls.Add(Me.dgAdd)
         Me.Controls.Add(Me.dgDeduct)
-        Me.Controls.Add(Me.txtDesc)
-        Me.Controls.Add(Me.Label14)
         Me.Controls.Add(Me.Panel1)
-        Me.Controls.Add(Me.dtDate)
-        Me.Controls.Add(Me.cmdLoadContact)
-        Me.Controls.Add(Me.lblDgFont)
-        Me.Controls.Add(Me.lblQty)
-        Me.Controls.Add(Me.GroupBox4)
-        Me.Controls.Add(Me.dgItem)
-        Me.Controls.Add(Me.MenuStrip1)
-        Me.Controls.Add(Me.lblStock)
-        Me.Controls.Add(Me.Panel4)
-        Me.Controls.Add(Me.Panel6)
-        Me.Controls.Add(Me.Label6)
-        Me.Controls.Add(Me.chkShowZeroStock)
         Me.Controls.Add(Me.tabAddressBilling)
         Me.Controls.Add(Me.txtShipAddress)
         Me.Controls.Add(Me.Label10)
         Me.Controls.Add(Me.cmbShipArea)
         Me.Controls.Add(Me.Label13)
+        Me.Controls.Add(Me.Label22)
         Me.Controls.Add(Me.cmbShipName)
         Me.Controls.Add(Me.txtShipContact)
         Me.Controls.Add(Me.txtShipTIN)
         Me.Controls.Add(Me.cmdShipLoadContact)
         Me.Controls.Add(Me.txtShipVehicle)
+        Me.Controls.Add(Me.Label23)
+        Me.Controls.Add(Me.GroupBox5)
         Me.Controls.Add(Me.btnShipRoad)
         Me.Controls.Add(Me.btnShipAir)
         Me.Controls.Add(Me.btnShipSea)
-        Me.Controls.Add(Me.Panel22)
-        Me.Controls.Add(Me.Label36)
-        Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.Label4)
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+        Me.Controls.Add(Me.Label1)
         CType(Me.dgbill, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.dgAdd, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.dgDeduct, System.ComponentModel.ISupportInitialize).EndInit()
