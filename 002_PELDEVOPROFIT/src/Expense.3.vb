@@ -289,7 +289,7 @@ Partial Public Class Expense
             Else
                 With FolderExport
                     .Description = "Browse the Target location and press OK to export the Expense Entry."
-                    If .ShowDialog = System.Windows.Forms.DialogResult.OK Then
+                    If .ShowDialog = Windows.Forms.DialogResult.OK Then
                         ' Commas, slashes, backslashes and dots are removed from the party name
                         ' before it is used in the file name.
                         rprt.ExportToDisk(ExportFormatType.PortableDocFormat, .SelectedPath & "\Expense_" & lblbillno.Text.Trim & "_" & cmbname.Text.Trim.Replace(",", "").Replace("/", "").Replace("\", "").Replace(".", "") & ".pdf")
