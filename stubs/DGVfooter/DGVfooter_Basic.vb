@@ -31,12 +31,9 @@ Namespace Global.DGVfooter_Basic.DGVfooter
             Rows.Add()
             Height = 25
             lastHeight = Height
-            AddHandler grid.ColumnAdded, Sub(s, e) AddFooterColumn(e.Column)
-            AddHandler grid.ColumnRemoved, Sub(s, e) If FooterColumn(e.Column) IsNot Nothing Then Columns.Remove(FooterColumn(e.Column))
-            AddHandler grid.ColumnWidthChanged, Sub(s, e) If FooterColumn(e.Column) IsNot Nothing Then FooterColumn(e.Column).Width = e.Column.Width
-            AddHandler grid.ColumnStateChanged, Sub(s, e) If FooterColumn(e.Column) IsNot Nothing Then FooterColumn(e.Column).Visible = e.Column.Visible
-            AddHandler grid.RowHeadersWidthChanged, Sub(s, e) RowHeadersWidth = grid.RowHeadersWidth
-            AddHandler grid.Scroll, Sub(s, e) FollowScroll()
+            AddHandler grid.Columns.CollectionChanged, Sub(s, e) FollowColumns()
+            AddHandler grid.ColumnWidthChanged, Sub(s, e) FollowGrid()
+            AddHandler grid.Paint, Sub(s, e) FollowGrid()
             AddHandler grid.LocationChanged, Sub(s, e) PlaceUnderGrid()
             AddHandler grid.SizeChanged, Sub(s, e) PlaceUnderGrid()
             If grid.Parent IsNot Nothing Then JoinParent() Else AddHandler grid.ParentChanged, Sub(s, e) If Parent Is Nothing AndAlso grid.Parent IsNot Nothing Then JoinParent()
@@ -46,6 +43,17 @@ Namespace Global.DGVfooter_Basic.DGVfooter
             Dim f As New DataGridViewTextBoxColumn With {.Name = c.Name, .Tag = c, .MinimumWidth = c.MinimumWidth,
                 .Width = c.Width, .Visible = c.Visible, .SortMode = DataGridViewColumnSortMode.NotSortable}
             Columns.Insert(Math.Min(c.Index, Columns.Count), f)
+        End Sub
+
+        ''' <summary>Drops the footer columns whose grid column is gone and adds one for each new grid column.</summary>
+        Private Sub FollowColumns()
+            For i As Integer = Columns.Count - 1 To 0 Step -1
+                If Not grid.Columns.Contains(CType(Columns(i).Tag, DataGridViewColumn)) Then Columns.RemoveAt(i)
+            Next
+            For Each c As DataGridViewColumn In grid.Columns
+                If FooterColumn(c) Is Nothing Then AddFooterColumn(c)
+            Next
+            If Rows.Count = 0 AndAlso Columns.Count > 0 Then Rows.Add()
         End Sub
 
         Private Function FooterColumn(ByVal c As DataGridViewColumn) As DataGridViewColumn
@@ -77,12 +85,22 @@ Namespace Global.DGVfooter_Basic.DGVfooter
             SetBounds(grid.Left, grid.Bottom, grid.Width, Height)
         End Sub
 
-        Private Sub FollowScroll()
+        ''' <summary>Takes over the grid's column widths and visibility, row header and horizontal scroll.</summary>
+        Private Sub FollowGrid()
+            For Each f As DataGridViewColumn In Columns
+                Dim c As DataGridViewColumn = CType(f.Tag, DataGridViewColumn)
+                If f.Width <> c.Width Then f.Width = c.Width
+                If f.Visible <> c.Visible Then f.Visible = c.Visible
+            Next
+            If RowHeadersVisible <> grid.RowHeadersVisible Then RowHeadersVisible = grid.RowHeadersVisible
+            If RowHeadersWidth <> grid.RowHeadersWidth Then RowHeadersWidth = grid.RowHeadersWidth
             If HorizontalScrollingOffset <> grid.HorizontalScrollingOffset Then HorizontalScrollingOffset = grid.HorizontalScrollingOffset
         End Sub
 
         Protected Overrides Sub OnSelectionChanged(ByVal e As EventArgs)
             MyBase.OnSelectionChanged(e)
+            ' A totals line has no current cell or selection to show.
+            If CurrentCell IsNot Nothing Then CurrentCell = Nothing
             If SelectedCells.Count > 0 Then ClearSelection()
         End Sub
 
