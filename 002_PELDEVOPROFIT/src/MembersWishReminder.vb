@@ -68,7 +68,12 @@ Public Class MembersWishReminder
         SMSBulk.dgSendList.Rows.Clear()
         For Each row As DataGridViewRow In dgWish.Rows
             If CStr(row.Cells(0).Value) = "1" And row.Cells(2).Value.ToString <> "" Then
-                SMSBulk.dgSendList.Rows.Add("Remove", row.Cells(1).Value.ToString, row.Cells(2).Value.ToString)
+                ' One wish a number, even when both days fall together.
+                Dim listed As Boolean = False
+                For Each s As DataGridViewRow In SMSBulk.dgSendList.Rows
+                    If s.Cells(2).Value.ToString = row.Cells(2).Value.ToString Then listed = True
+                Next
+                If Not listed Then SMSBulk.dgSendList.Rows.Add("Remove", row.Cells(1).Value.ToString, row.Cells(2).Value.ToString)
             End If
         Next
         SMSBulk.txtText.Text = "Dear @name, warm wishes on your special day."

@@ -58,6 +58,8 @@ Public Class ReportView
     Private Sub ReportView_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.MdiParent = MDIMain
         Me.MinimizeBox = Minimizer
+        ' Setting MdiParent can raise Load a second time (Mono); the grid is laid out once.
+        If footer IsNot Nothing Then Exit Sub
         Setup()
         currncy()
         dgacc.Columns.Clear()

@@ -31,6 +31,8 @@ Public Class Service
         cmd.CommandText = "SELECT * FROM EDITSRVITEM ORDER BY Item ASC"
         Dim rd As SqlDataReader = cmd.ExecuteReader
         cmd.Dispose()
+        cmbItem.Items.Clear()
+        cmbComplaint.Items.Clear()
         While rd.Read
             cmbItem.Items.Add(rd("Item").ToString)
         End While
