@@ -184,7 +184,7 @@ Namespace Global.System.Data.SqlClient
         End Function
 
         Private Shared Function Match(text As String, pattern As String) As Match
-            Return Regex.Match(text, "^" & pattern.Replace("NAME", Name).Replace("LIT", Lit) & "\s*$", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
+            Return Regex.Match(text, "^" & pattern.Replace("{N}", Name).Replace("{L}", Lit) & "\s*$", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
         End Function
 
         Private Shared Function Run(conn As SqlConnection, text As String, prm As Dictionary(Of String, Object)) As SqlDataReader
@@ -197,19 +197,19 @@ Namespace Global.System.Data.SqlClient
                 Return Run(conn, text.Substring(close + 1), prm)
             End If
 
-            m = Match(text, "CREATE\s+DATABASE\s+NAME\s+ON\s*\(\s*FILENAME\s*=\s*LIT\s*\).*FOR\s+ATTACH")
+            m = Match(text, "CREATE\s+DATABASE\s+{N}\s+ON\s*\(\s*FILENAME\s*=\s*{L}\s*\).*FOR\s+ATTACH")
             If m.Success Then Return Attach(NameOf_(m.Groups(1).Value, prm), HostPath(LitOf(m.Groups(2).Value, prm)))
-            m = Match(text, "BACKUP\s+DATABASE\s+NAME\s+TO\s+DISK\s*=\s*LIT(?:\s+WITH\s+INIT)?")
+            m = Match(text, "BACKUP\s+DATABASE\s+{N}\s+TO\s+DISK\s*=\s*{L}(?:\s+WITH\s+INIT)?")
             If m.Success Then Return Backup(NameOf_(m.Groups(1).Value, prm), HostPath(LitOf(m.Groups(2).Value, prm)))
-            m = Match(text, "RESTORE\s+DATABASE\s+NAME\s+FROM\s+DISK\s*=\s*LIT(\s+WITH\s+.*)?")
+            m = Match(text, "RESTORE\s+DATABASE\s+{N}\s+FROM\s+DISK\s*=\s*{L}(\s+WITH\s+.*)?")
             If m.Success Then Return Restore(NameOf_(m.Groups(1).Value, prm), HostPath(LitOf(m.Groups(2).Value, prm)), m.Groups(3).Value, prm)
-            m = Match(text, "DROP\s+DATABASE\s+NAME")
+            m = Match(text, "DROP\s+DATABASE\s+{N}")
             If m.Success Then Return DropDatabase(NameOf_(m.Groups(1).Value, prm))
-            m = Match(text, "(CREATE|ALTER|DROP)\s+LOGIN\s+NAME(?:\s+WITH\s+PASSWORD\s*=\s*LIT|\s+(ENABLE|DISABLE))?")
+            m = Match(text, "(CREATE|ALTER|DROP)\s+LOGIN\s+{N}(?:\s+WITH\s+PASSWORD\s*=\s*{L}|\s+(ENABLE|DISABLE))?")
             If m.Success Then Return Login(m.Groups(1).Value.ToUpperInvariant(), NameOf_(m.Groups(2).Value, prm), m.Groups(3).Value, m.Groups(4).Value.ToUpperInvariant(), prm)
-            m = Match(text, "(CREATE|DROP)\s+USER\s+NAME(?:\s+FOR\s+LOGIN\s+NAME)?")
+            m = Match(text, "(CREATE|DROP)\s+USER\s+{N}(?:\s+FOR\s+LOGIN\s+{N})?")
             If m.Success Then Return User(conn, m.Groups(1).Value.ToUpperInvariant(), NameOf_(m.Groups(2).Value, prm), NameOf_(m.Groups(3).Value, prm))
-            m = Match(text, "EXEC(?:UTE)?\s+sp_addrolemember\s+LIT\s*,\s*LIT")
+            m = Match(text, "EXEC(?:UTE)?\s+sp_addrolemember\s+{L}\s*,\s*{L}")
             If m.Success Then Return AddRoleMember(conn, LitOf(m.Groups(1).Value, prm), LitOf(m.Groups(2).Value, prm))
 
             If Regex.IsMatch(text, "\bSYS\s*\.\s*(DATABASES|SERVER_PRINCIPALS|DATABASE_PRINCIPALS)\b", RegexOptions.IgnoreCase) Then
