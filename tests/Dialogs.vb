@@ -1,7 +1,7 @@
 Imports System.Reflection
 
-' Shared by both test projects: runs a step of a screen and answers the message boxes it shows, the way a
-' user would press a button, returning each box as "caption|message".
+' Shared by both test projects: presses a screen's buttons and answers the message boxes a step shows, the way
+' a user would, returning each box as "caption|message".
 Friend Module Dialogs
     Friend Function Answer(reply As DialogResult, stepToRun As Action) As List(Of String)
         Dim shown As New List(Of String)
@@ -25,4 +25,10 @@ Friend Module Dialogs
         End Try
         Return shown
     End Function
+
+    ''' <summary>Raises a control's Click as a user's click does, also where the control is not on screen
+    ''' (a screen whose MDI parent the test does not show).</summary>
+    Friend Sub Press(control As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, {EventArgs.Empty})
+    End Sub
 End Module

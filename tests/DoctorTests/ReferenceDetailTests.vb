@@ -15,11 +15,11 @@ Public Class ReferenceDetailTests
         screen.txtspcl.Text = "Cardiology"
         screen.txtph.Text = "9845012345"
         screen.txtadd.Text = "MG Road"
-        screen.cmdadd.PerformClick()
+        Dialogs.Press(screen.cmdadd)
         Assert.Equal("Cardiology", TestDb.Scalar("DOCTORSTORAGE", "SELECT Specialist FROM REFERENCE WHERE Name = 'Dr. Rao'"))
 
         screen.txtname.Text = "dr. rao"
-        Dim shown = Dialogs.Answer(DialogResult.OK, Sub() screen.cmdadd.PerformClick())
+        Dim shown = Dialogs.Answer(DialogResult.OK, Sub() Dialogs.Press(screen.cmdadd))
         Assert.Equal({"Existing Reference Detail|This reference detail is existing."}, shown)
         Assert.Equal(1L, CLng(TestDb.Scalar("DOCTORSTORAGE", "SELECT COUNT(*) FROM REFERENCE")))
         screen.Close()
