@@ -1,8 +1,10 @@
 ' Stands in for the SQL Server Express instance itself: its list of databases (master), logins, users and
 ' roles, BACKUP/RESTORE/ATTACH/DROP DATABASE, and the running of each statement. A database is one SQLite
-' file opened through Mono.Data.Sqlite; the list of databases, logins and users is the SQLite file
+' file opened through Mono.Data.Sqlite; the list of databases (name, file) and the logins are the SQLite file
 ' "sqlserver-master.db" in the folder named by the environment variable SQLSTANDIN_DIR (default: the
-' program's folder). Dates are kept as text yyyy-MM-dd HH:mm:ss.
+' program's folder). As in SQL Server, a database's own users and role members live inside it (tables
+' standin_users and standin_role_members, made when the first user is created). Dates are kept as text
+' yyyy-MM-dd HH:mm:ss.
 Imports System.Globalization
 Imports System.IO
 Imports System.Text.RegularExpressions
@@ -31,9 +33,7 @@ Namespace Global.System.Data.SqlClient
         Friend Shared Function OpenMaster() As SqliteConnection
             Dim c = OpenFile(MasterFile())
             Exec(c, "CREATE TABLE IF NOT EXISTS databases(name TEXT COLLATE NOCASE PRIMARY KEY, file TEXT);" &
-                    "CREATE TABLE IF NOT EXISTS logins(name TEXT COLLATE NOCASE PRIMARY KEY, password TEXT, enabled INT);" &
-                    "CREATE TABLE IF NOT EXISTS users(db TEXT COLLATE NOCASE, name TEXT COLLATE NOCASE, login TEXT COLLATE NOCASE, PRIMARY KEY(db, name));" &
-                    "CREATE TABLE IF NOT EXISTS rolemembers(db TEXT COLLATE NOCASE, role TEXT COLLATE NOCASE, member TEXT COLLATE NOCASE, PRIMARY KEY(db, role, member))")
+                    "CREATE TABLE IF NOT EXISTS logins(name TEXT COLLATE NOCASE PRIMARY KEY, password TEXT, enabled INT)")
             Return c
         End Function
 
@@ -66,7 +66,11 @@ Namespace Global.System.Data.SqlClient
         Private Shared Function Setting(cs As String, ParamArray keys() As String) As String
             For Each part In cs.Split(";"c)
                 Dim i = part.IndexOf("="c)
-                If i > 0 AndAlso keys.Contains(part.Substring(0, i).Trim().ToLowerInvariant()) Then Return part.Substring(i + 1).Trim().Trim("'"c, """"c)
+                If i > 0 AndAlso keys.Contains(part.Substring(0, i).Trim().ToLowerInvariant()) Then
+                    Dim v = part.Substring(i + 1).Trim()
+                    If v.Length > 1 AndAlso (v(0) = "'"c OrElse v(0) = """"c) AndAlso v.EndsWith(v(0)) Then v = v.Substring(1, v.Length - 2).Replace(v(0) & v(0), v(0))
+                    Return v
+                End If
             Next
             Return ""
         End Function
@@ -212,10 +216,13 @@ Namespace Global.System.Data.SqlClient
             m = Match(text, "EXEC(?:UTE)?\s+sp_addrolemember\s+{L}\s*,\s*{L}")
             If m.Success Then Return AddRoleMember(conn, LitOf(m.Groups(1).Value, prm), LitOf(m.Groups(2).Value, prm))
 
-            If Regex.IsMatch(text, "\bSYS\s*\.\s*(DATABASES|SERVER_PRINCIPALS|DATABASE_PRINCIPALS)\b", RegexOptions.IgnoreCase) Then
+            If Regex.IsMatch(text, "\bSYS\s*\.\s*DATABASE_PRINCIPALS\b", RegexOptions.IgnoreCase) Then
+                Principals(conn.Sqlite)
+                text = Regex.Replace(text, "\bSYS\s*\.\s*DATABASE_PRINCIPALS\b", "(SELECT name FROM standin_users UNION ALL SELECT 'dbo' UNION ALL SELECT 'guest' UNION ALL SELECT 'public' UNION ALL SELECT 'db_owner')", RegexOptions.IgnoreCase)
+            End If
+            If Regex.IsMatch(text, "\bSYS\s*\.\s*(DATABASES|SERVER_PRINCIPALS)\b", RegexOptions.IgnoreCase) Then
                 text = Regex.Replace(text, "\bSYS\s*\.\s*DATABASES\b", "(SELECT name FROM databases UNION ALL SELECT 'master' UNION ALL SELECT 'tempdb' UNION ALL SELECT 'model' UNION ALL SELECT 'msdb')", RegexOptions.IgnoreCase)
                 text = Regex.Replace(text, "\bSYS\s*\.\s*SERVER_PRINCIPALS\b", "(SELECT name FROM logins UNION ALL SELECT 'sa')", RegexOptions.IgnoreCase)
-                text = Regex.Replace(text, "\bSYS\s*\.\s*DATABASE_PRINCIPALS\b", "(SELECT name FROM users WHERE db='" & conn.DatabaseName.Replace("'", "''") & "' UNION ALL SELECT 'dbo' UNION ALL SELECT 'guest' UNION ALL SELECT 'public' UNION ALL SELECT role FROM rolemembers WHERE db='" & conn.DatabaseName.Replace("'", "''") & "')", RegexOptions.IgnoreCase)
                 Using master = OpenMaster()
                     Return RunSqlite(master, text, prm)
                 End Using
@@ -298,7 +305,7 @@ Namespace Global.System.Data.SqlClient
             Using m = OpenMaster()
                 Dim file = Scalar(m, "SELECT file FROM databases WHERE name=@p0", db)
                 If file Is Nothing Then Throw New SqlException("Cannot drop the database '" & db & "', because it does not exist or you do not have permission.")
-                Exec(m, "DELETE FROM databases WHERE name=@p0; DELETE FROM users WHERE db=@p0; DELETE FROM rolemembers WHERE db=@p0", db)
+                Exec(m, "DELETE FROM databases WHERE name=@p0", db)
                 IO.File.Delete(CStr(file))
             End Using
             Return New SqlDataReader
@@ -321,28 +328,33 @@ Namespace Global.System.Data.SqlClient
             Return New SqlDataReader
         End Function
 
+        Private Shared Sub Principals(c As SqliteConnection)
+            Exec(c, "CREATE TABLE IF NOT EXISTS standin_users(name TEXT COLLATE NOCASE PRIMARY KEY, login TEXT COLLATE NOCASE);" &
+                    "CREATE TABLE IF NOT EXISTS standin_role_members(role TEXT COLLATE NOCASE, member TEXT COLLATE NOCASE, PRIMARY KEY(role, member))")
+        End Sub
+
         Private Shared Function User(conn As SqlConnection, verb As String, name As String, login As String) As SqlDataReader
-            Using m = OpenMaster()
-                Dim known = Scalar(m, "SELECT name FROM users WHERE db=@p0 AND name=@p1", conn.DatabaseName, name) IsNot Nothing
-                If verb = "CREATE" Then
-                    If known Then Throw New SqlException("User, group, or role '" & name & "' already exists in the current database.")
+            Principals(conn.Sqlite)
+            Dim known = Scalar(conn.Sqlite, "SELECT name FROM standin_users WHERE name=@p0", name) IsNot Nothing
+            If verb = "CREATE" Then
+                If known Then Throw New SqlException("User, group, or role '" & name & "' already exists in the current database.")
+                Using m = OpenMaster()
                     If Scalar(m, "SELECT name FROM logins WHERE name=@p0", login) Is Nothing Then Throw New SqlException("'" & login & "' is not a valid login or you do not have permission.")
-                    Exec(m, "INSERT INTO users VALUES(@p0, @p1, @p2)", conn.DatabaseName, name, login)
-                Else
-                    If Not known Then Throw New SqlException("Cannot drop the user '" & name & "', because it does not exist or you do not have permission.")
-                    Exec(m, "DELETE FROM users WHERE db=@p0 AND name=@p1; DELETE FROM rolemembers WHERE db=@p0 AND member=@p1", conn.DatabaseName, name)
-                End If
-            End Using
+                End Using
+                Exec(conn.Sqlite, "INSERT INTO standin_users VALUES(@p0, @p1)", name, login)
+            Else
+                If Not known Then Throw New SqlException("Cannot drop the user '" & name & "', because it does not exist or you do not have permission.")
+                Exec(conn.Sqlite, "DELETE FROM standin_users WHERE name=@p0; DELETE FROM standin_role_members WHERE member=@p0", name)
+            End If
             Return New SqlDataReader
         End Function
 
         Private Shared Function AddRoleMember(conn As SqlConnection, role As String, member As String) As SqlDataReader
-            Using m = OpenMaster()
-                If Scalar(m, "SELECT name FROM users WHERE db=@p0 AND name=@p1", conn.DatabaseName, member) Is Nothing Then
-                    Throw New SqlException("User or role '" & member & "' does not exist in this database.")
-                End If
-                Exec(m, "INSERT OR IGNORE INTO rolemembers VALUES(@p0, @p1, @p2)", conn.DatabaseName, role, member)
-            End Using
+            Principals(conn.Sqlite)
+            If Scalar(conn.Sqlite, "SELECT name FROM standin_users WHERE name=@p0", member) Is Nothing Then
+                Throw New SqlException("User or role '" & member & "' does not exist in this database.")
+            End If
+            Exec(conn.Sqlite, "INSERT OR IGNORE INTO standin_role_members VALUES(@p0, @p1)", role, member)
             Return New SqlDataReader
         End Function
     End Class

@@ -7,7 +7,8 @@ Imports Mono.Data.Sqlite
 
 Namespace Global.System.Data.SqlClient
 
-    ''' <summary>A token; Kind s=string, i=identifier/keyword, n=number, p=@parameter, o=operator, g=(group).</summary>
+    ''' <summary>A token; Kind s=string, i=identifier/keyword, n=number, p=@parameter, o=operator, g=(group),
+    ''' c=CASE ... END (its inner tokens as Kids).</summary>
     Friend Class Tok
         Friend Kind As Char
         Friend Text As String
@@ -60,6 +61,8 @@ Namespace Global.System.Data.SqlClient
             {"ISNULL", "IFNULL"}, {"LEFT", "tsql_left"}, {"RIGHT", "tsql_right"}, {"LEN", "tsql_len"}, {"GETDATE", "tsql_getdate"},
             {"YEAR", "tsql_year"}, {"MONTH", "tsql_month"}, {"DAY", "tsql_day"}, {"ISNUMERIC", "tsql_isnumeric"},
             {"DATEADD", "tsql_dateadd"}, {"DATEDIFF", "tsql_datediff"}, {"DATEPART", "tsql_datepart"}}
+        ' Words that SQLite reserves and T-SQL does not: here they are names (a column Limit).
+        Private Shared ReadOnly SqliteOnly As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase) From {"LIMIT", "OFFSET", "GLOB", "REGEXP", "MATCH", "NOTNULL", "INDEXED", "RETURNING", "NOTHING"}
         Private Shared ReadOnly TextTypes As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase) From {"VARCHAR", "NVARCHAR", "CHAR", "NCHAR", "TEXT", "NTEXT"}
         Private Shared ReadOnly Schemas As New Dictionary(Of String, SchemaInfo)
 
@@ -99,7 +102,8 @@ Namespace Global.System.Data.SqlClient
                     While j < s.Length AndAlso Not (s(j) = "'"c AndAlso Not (j + 1 < s.Length AndAlso s(j + 1) = "'"c))
                         j += If(s(j) = "'"c, 2, 1)
                     End While
-                    cur.Add(New Tok("s"c, s.Substring(st, Math.Min(j, s.Length - 1) - st + 1)))
+                    If j >= s.Length Then Throw New SqlException("Unclosed quotation mark after the character string '" & s.Substring(st + 1) & "'.")
+                    cur.Add(New Tok("s"c, s.Substring(st, j - st + 1)))
                     i = j + 1
                 ElseIf c = "["c OrElse c = """"c Then
                     Dim j = s.IndexOf(If(c = "["c, "]"c, c), i + 1)
@@ -147,7 +151,15 @@ Namespace Global.System.Data.SqlClient
             Dim prev As Tok = Nothing
             For Each t In list
                 If prev IsNot Nothing AndAlso Not t.IsOp(".") AndAlso Not prev.IsOp(".") AndAlso Not (t.Kind = "g"c AndAlso prev.Kind = "i"c) Then sb.Append(" "c)
-                sb.Append(If(t.Kind = "g"c, "(" & Render(t.Kids) & ")", t.Text))
+                If t.Kind = "g"c Then
+                    sb.Append("(" & Render(t.Kids) & ")")
+                ElseIf t.Kind = "c"c Then
+                    sb.Append("CASE " & Render(t.Kids) & " END")
+                ElseIf t.Kind = "i"c AndAlso SqliteOnly.Contains(t.Text) Then
+                    sb.Append("[" & t.Text & "]")
+                Else
+                    sb.Append(t.Text)
+                End If
                 prev = t
             Next
             Return sb.ToString()
@@ -226,6 +238,12 @@ Namespace Global.System.Data.SqlClient
                 Dim g = toks.FindIndex(Function(t) t.Kind = "g"c)
                 toks(g).Kids = JoinTop(SplitTop(toks(g).Kids).Select(Function(it) ColumnDef(it)))
             End If
+            If toks(0).IsWord("DROP") AndAlso toks.Count > 3 AndAlso toks(1).IsWord("TABLE") Then
+                For Each t In SplitTop(toks.GetRange(2, toks.Count - 2))
+                    result.Add(New SqlStatement With {.Sql = "DROP TABLE " & Render(t)})
+                Next
+                Return result
+            End If
             If toks(0).IsWord("ALTER") AndAlso toks.Count > 3 AndAlso toks(1).IsWord("TABLE") Then
                 For Each q In AlterTable(c, toks)
                     result.Add(New SqlStatement With {.Sql = q})
@@ -239,8 +257,22 @@ Namespace Global.System.Data.SqlClient
 
         ''' <summary>Function names, CONVERT/CAST, string +, inline FOREIGN KEY REFERENCES; inner groups first.</summary>
         Private Shared Sub Rewrite(list As List(Of Tok))
+            Dim at = list.FindIndex(Function(t) t.IsWord("CASE"))
+            While at >= 0
+                Dim depth = 0, e = at
+                For e = at To list.Count - 1
+                    If list(e).IsWord("CASE") Then depth += 1
+                    If list(e).IsWord("END") Then depth -= 1
+                    If depth = 0 Then Exit For
+                Next
+                If e >= list.Count Then Throw New SqlException("Incorrect syntax near the keyword 'CASE'.")
+                Dim inner = list.GetRange(at + 1, e - at - 1)
+                list.RemoveRange(at, e - at + 1)
+                list.Insert(at, New Tok("c"c, "", inner))
+                at = list.FindIndex(at + 1, Function(t) t.IsWord("CASE"))
+            End While
             For Each t In list
-                If t.Kind = "g"c Then Rewrite(t.Kids)
+                If t.Kind = "g"c OrElse t.Kind = "c"c Then Rewrite(t.Kids)
             Next
             Dim i = 0
             While i < list.Count
@@ -280,7 +312,7 @@ Namespace Global.System.Data.SqlClient
         End Function
 
         Private Shared Function OperandStart(t As Tok) As Boolean
-            If t.Kind = "i"c Then Return t.IsWord("CASE") OrElse Not Keywords.Contains(t.Text)
+            If t.Kind = "i"c Then Return Not Keywords.Contains(t.Text)
             Return t.Kind <> "o"c OrElse t.IsOp("-") OrElse t.IsOp("+") OrElse t.IsOp("~")
         End Function
 
@@ -289,14 +321,6 @@ Namespace Global.System.Data.SqlClient
                 p += 1
             End While
             If p >= l.Count Then Return p
-            If l(p).IsWord("CASE") Then
-                Dim depth = 0
-                For q = p To l.Count - 1
-                    If l(q).IsWord("CASE") Then depth += 1
-                    If l(q).IsWord("END") Then depth -= 1 : If depth = 0 Then Return q + 1
-                Next
-                Return l.Count
-            End If
             If l(p).Kind = "o"c OrElse (l(p).Kind = "i"c AndAlso Keywords.Contains(l(p).Text)) Then Return p
             p += 1
             While p < l.Count
@@ -392,7 +416,7 @@ Namespace Global.System.Data.SqlClient
         Private Shared Sub Mark(l As List(Of Tok), schema As SchemaInfo, st As SqlStatement, handled As HashSet(Of Tok))
             For i = 0 To l.Count - 1
                 Dim t = l(i)
-                If t.Kind = "g"c Then Mark(t.Kids, schema, st, handled) : Continue For
+                If t.Kind = "g"c OrElse t.Kind = "c"c Then Mark(t.Kids, schema, st, handled) : Continue For
                 If t.Kind = "p"c AndAlso Not st.Params.Contains(t.Text) Then st.Params.Add(t.Text)
                 If (t.Kind <> "s"c AndAlso t.Kind <> "p"c) OrElse handled.Contains(t) Then Continue For
                 Dim col As Tok = Nothing
