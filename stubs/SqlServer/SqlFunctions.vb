@@ -10,13 +10,15 @@ Namespace Global.System.Data.SqlClient
         Private Shared Registered As Boolean
 
         Friend Shared Sub Register()
-            If Registered Then Return
-            Registered = True
-            For Each t In {GetType(TsqlPlus), GetType(TsqlLeft), GetType(TsqlRight), GetType(TsqlLen), GetType(TsqlGetDate),
-                           GetType(TsqlYear), GetType(TsqlMonth), GetType(TsqlDay), GetType(TsqlDateAdd), GetType(TsqlDateDiff),
-                           GetType(TsqlDatePart), GetType(TsqlIsNumeric), GetType(TsqlDate), GetType(TsqlDateTime)}
-                SqliteFunction.RegisterFunction(t)
-            Next
+            SyncLock GetType(SqlFunctions)
+                If Registered Then Return
+                Registered = True
+                For Each t In {GetType(TsqlPlus), GetType(TsqlLeft), GetType(TsqlRight), GetType(TsqlLen), GetType(TsqlGetDate),
+                               GetType(TsqlYear), GetType(TsqlMonth), GetType(TsqlDay), GetType(TsqlDateAdd), GetType(TsqlDateDiff),
+                               GetType(TsqlDatePart), GetType(TsqlIsNumeric), GetType(TsqlDate), GetType(TsqlDateTime)}
+                    SqliteFunction.RegisterFunction(t)
+                Next
+            End SyncLock
         End Sub
 
         Friend Shared Function IsNull(v As Object) As Boolean

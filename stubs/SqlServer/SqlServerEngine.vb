@@ -171,7 +171,7 @@ Namespace Global.System.Data.SqlClient
             Next
             Try
                 Return Run(conn, cmd.CommandText, prm)
-            Catch ex As SqliteException
+            Catch ex As Exception When Not TypeOf ex Is SqlException
                 Throw New SqlException(ex.Message, ex)
             End Try
         End Function
