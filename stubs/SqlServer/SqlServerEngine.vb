@@ -167,7 +167,9 @@ Namespace Global.System.Data.SqlClient
             End If
             Dim prm As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
             For Each p In cmd.Parameters.Items
-                prm(If(p.ParameterName.StartsWith("@"), "", "@") & p.ParameterName) = p.Value
+                Dim n = If(p.ParameterName.StartsWith("@"), "", "@") & p.ParameterName
+                If prm.ContainsKey(n) Then Throw New SqlException("The variable name '" & n & "' has already been declared. Variable names must be unique within a query batch or stored procedure.")
+                prm(n) = p.Value
             Next
             Try
                 Return Run(conn, cmd.CommandText, prm)
