@@ -413,10 +413,14 @@ Namespace Global.System.Data.SqlClient
         End Function
 
         ''' <summary>A value next to a column (col = v, v &lt; col, col LIKE v, col BETWEEN v AND v) takes that column's kind.</summary>
-        Private Shared Sub Mark(l As List(Of Tok), schema As SchemaInfo, st As SqlStatement, handled As HashSet(Of Tok))
+        Private Shared Sub Mark(l As List(Of Tok), schema As SchemaInfo, st As SqlStatement, handled As HashSet(Of Tok), Optional joined As Boolean = False)
             For i = 0 To l.Count - 1
                 Dim t = l(i)
-                If t.Kind = "g"c OrElse t.Kind = "c"c Then Mark(t.Kids, schema, st, handled) : Continue For
+                If t.Kind = "g"c OrElse t.Kind = "c"c Then
+                    ' Operands of a + (a LIKE pattern '%' + @x + '%') are text, not dates.
+                    Mark(t.Kids, schema, st, handled, t.Kind = "g"c AndAlso i > 0 AndAlso l(i - 1).IsWord("tsql_plus"))
+                    Continue For
+                End If
                 If t.Kind = "p"c AndAlso Not st.Params.Contains(t.Text) Then st.Params.Add(t.Text)
                 If (t.Kind <> "s"c AndAlso t.Kind <> "p"c) OrElse handled.Contains(t) Then Continue For
                 Dim col As Tok = Nothing
@@ -430,9 +434,9 @@ Namespace Global.System.Data.SqlClient
                 ElseIf i >= 4 AndAlso l(i - 1).IsWord("AND") AndAlso l(i - 3).IsWord("BETWEEN") Then
                     col = l(i - 4)
                 End If
-                Dim kind As String = ""
-                If col IsNot Nothing AndAlso col.Kind = "i"c Then schema.Kinds.TryGetValue(col.Bare, kind)
-                Apply(t, If(kind, ""), st)
+                Dim kind As String = If(joined, "text", ""), known As String = Nothing
+                If col IsNot Nothing AndAlso col.Kind = "i"c AndAlso schema.Kinds.TryGetValue(col.Bare, known) Then kind = known
+                Apply(t, kind, st)
             Next
         End Sub
 
