@@ -42,7 +42,7 @@ Namespace Global.System.Data.SqlClient
             Dim s = Text(v)
             If Date.TryParseExact(s, {"yyyy-MM-dd HH:mm:ss", "yyyy-MM-dd HH:mm:ss.FFFFFFF", "yyyy-MM-dd", "yyyy-MM-ddTHH:mm:ss"},
                                   CultureInfo.InvariantCulture, DateTimeStyles.None, d) Then Return True
-            Return SqlServerEngine.ParseDateText(s, d)
+            Return SqlServerEngine.ParseDateText(s, d, True)
         End Function
 
         Friend Shared Function Iso(d As Date) As String

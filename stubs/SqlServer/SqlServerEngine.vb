@@ -117,7 +117,9 @@ Namespace Global.System.Data.SqlClient
         End Function
 
         ''' <summary>Text that SQL Server would read as a date: the current culture's formats and ISO.</summary>
-        Friend Shared Function ParseDateText(s As String, ByRef d As Date, Optional timeAlone As Boolean = False) As Boolean
+        Friend Shared Function ParseDateText(s As String, ByRef d As Date, Optional forDateColumn As Boolean = False) As Boolean
+            Dim timeAlone = forDateColumn
+            If forDateColumn AndAlso Not TimeLike.IsMatch(s) AndAlso Date.TryParse(s, CultureInfo.CurrentCulture, DateTimeStyles.AllowWhiteSpaces, d) Then Return True
             If DateLike.IsMatch(s) Then
                 If Date.TryParse(s, CultureInfo.CurrentCulture, DateTimeStyles.AllowWhiteSpaces, d) Then Return True
                 If Date.TryParse(s, CultureInfo.InvariantCulture, DateTimeStyles.AllowWhiteSpaces, d) Then Return True
@@ -141,6 +143,7 @@ Namespace Global.System.Data.SqlClient
                 If kind = "date" AndAlso s.Trim() = "" Then Return "1900-01-01 00:00:00"
                 If kind = "num" AndAlso s.Trim() = "" Then Return 0L
                 If (kind = "date" OrElse kind = "") AndAlso ParseDateText(s, d, kind = "date") Then Return SqlFunctions.Iso(d)
+                If kind = "date" Then Throw New SqlException("Conversion failed when converting date and/or time from character string.")
             End If
             Return v
         End Function

@@ -424,6 +424,7 @@ Namespace Global.System.Data.SqlClient
                 If t.Kind = "p"c AndAlso Not st.Params.Contains(t.Text) Then st.Params.Add(t.Text)
                 If (t.Kind <> "s"c AndAlso t.Kind <> "p"c) OrElse handled.Contains(t) Then Continue For
                 Dim col As Tok = Nothing
+                Dim liked = (i >= 1 AndAlso l(i - 1).IsWord("LIKE")) OrElse (i + 1 < l.Count AndAlso l(i + 1).IsWord("LIKE"))
                 If i >= 2 AndAlso IsCompare(l(i - 1)) Then
                     col = l(i - 2)
                     If col.IsWord("NOT") AndAlso i >= 3 Then col = l(i - 3)
@@ -435,7 +436,7 @@ Namespace Global.System.Data.SqlClient
                     col = l(i - 4)
                 End If
                 Dim kind As String = If(joined, "text", ""), known As String = Nothing
-                If col IsNot Nothing AndAlso col.Kind = "i"c AndAlso schema.Kinds.TryGetValue(col.Bare, known) Then kind = known
+                If col IsNot Nothing AndAlso col.Kind = "i"c AndAlso schema.Kinds.TryGetValue(col.Bare, known) Then kind = If(liked AndAlso known = "date", "", known)
                 Apply(t, kind, st)
             Next
         End Sub
