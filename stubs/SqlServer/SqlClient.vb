@@ -37,7 +37,6 @@ Namespace Global.System.Data.SqlClient
             Return New SqlCommand With {.Connection = Me}
         End Function
 
-
         ''' <summary>No pool is kept: every Close releases the file at once.</summary>
         Public Shared Sub ClearAllPools()
         End Sub
@@ -51,7 +50,6 @@ Namespace Global.System.Data.SqlClient
         Public Property CommandTimeout As Integer = 30
         Public ReadOnly Property Parameters As New SqlParameterCollection
 
-
         Public Function ExecuteNonQuery() As Integer
             Return SqlServerEngine.Execute(Me, False).RecordsAffected
         End Function
@@ -62,7 +60,7 @@ Namespace Global.System.Data.SqlClient
 
         Public Function ExecuteScalar() As Object
             Dim rd = SqlServerEngine.Execute(Me, True)
-            If rd.Read() AndAlso rd.FieldCount > 0 Then Return rd(0)
+            If rd.Read() AndAlso rd.FieldCount > 0 Then Return rd.ValueAt(0)
             Return Nothing
         End Function
 
@@ -122,18 +120,16 @@ Namespace Global.System.Data.SqlClient
             Return Position < Rows.Count
         End Function
 
-        Default Public ReadOnly Property Item(i As Integer) As Object
-            Get
-                If Position < 0 OrElse Position >= Rows.Count Then Throw New InvalidOperationException("Invalid attempt to read when no data is present.")
-                Return Rows(Position)(i)
-            End Get
-        End Property
+        Friend Function ValueAt(i As Integer) As Object
+            If Position < 0 OrElse Position >= Rows.Count Then Throw New InvalidOperationException("Invalid attempt to read when no data is present.")
+            Return Rows(Position)(i)
+        End Function
 
         Default Public ReadOnly Property Item(name As String) As Object
             Get
                 Dim i = Names.FindIndex(Function(n) String.Equals(n, name, StringComparison.OrdinalIgnoreCase))
                 If i < 0 Then Throw New IndexOutOfRangeException(name)
-                Return Item(i)
+                Return ValueAt(i)
             End Get
         End Property
 
