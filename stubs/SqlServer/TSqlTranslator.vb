@@ -524,7 +524,9 @@ Namespace Global.System.Data.SqlClient
             Dim table = toks(2).Bare, verb = toks(3).Text.ToUpperInvariant()
             Dim rest = toks.GetRange(4, toks.Count - 4)
             Dim done As New List(Of String)
-            If verb = "ADD" AndAlso rest.Count > 0 AndAlso rest(0).IsWord("CONSTRAINT") Then
+            ' ALTER TABLE t DROP name (no COLUMN word) drops a constraint, as in T-SQL.
+            If verb = "DROP" AndAlso rest.Count = 1 Then rest.Insert(0, New Tok("i"c, "CONSTRAINT"))
+            If verb = "ADD" AndAlso rest.Count > 0 AndAlso (rest(0).IsWord("CONSTRAINT") OrElse rest(0).IsWord("PRIMARY") OrElse rest(0).IsWord("FOREIGN")) Then
                 Rebuild(c, table, Sub(items)
                                       If rest.Any(Function(t) t.IsWord("PRIMARY")) Then
                                           Dim auto = items.FirstOrDefault(Function(it) it.Any(Function(t) t.IsWord("AUTOINCREMENT")))
@@ -581,8 +583,11 @@ Namespace Global.System.Data.SqlClient
                                           Next
                                       End If
                                   End Sub)
+            ElseIf verb = "DROP" AndAlso rest.Count > 1 AndAlso rest(0).IsWord("COLUMN") Then
+                For Each col In SplitTop(rest.GetRange(1, rest.Count - 1))
+                    done.Add("ALTER TABLE [" & table & "] DROP COLUMN " & Render(col))
+                Next
             Else
-                If verb = "DROP" AndAlso rest.Count > 0 AndAlso Not rest(0).IsWord("COLUMN") Then rest.Insert(0, New Tok("i"c, "COLUMN"))
                 done.Add("ALTER TABLE [" & table & "] " & verb & " " & Render(rest))
             End If
             Return done
