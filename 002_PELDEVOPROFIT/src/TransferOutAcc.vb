@@ -143,7 +143,7 @@ Public Class TransferOutAcc
 
         For Each row As DataGridViewRow In dgacc.Rows
             Dim val0 As String = row.Cells(1).Value.ToString, val1 As String = row.Cells(2).Value.ToString, val2 As String = row.Cells(3).Value.ToString, val3 As String = row.Cells(4).Value.ToString, val4 As String = row.Cells(5).Value.ToString
-            Dim val5 As String = row.Cells(6).Value.ToString, val6 As String = row.Cells(7).Value.ToString, val7 As String = row.Cells(8).Value.ToString, val8 As String = row.Cells(9).Value.ToString, val9 As String = row.Cells(10).Value.ToString
+            Dim val5 As String = "", val6 As String = "", val7 As String = "", val8 As String = "", val9 As String = ""
 
             dt.Rows.Add(val0, val1, val2, val3, val4, val5, val6, val7, val8, val9)
         Next row

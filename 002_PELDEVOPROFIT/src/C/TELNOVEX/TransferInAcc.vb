@@ -127,9 +127,7 @@ Public Class TransferInAcc
 
         For Each SelectedRow In dgacc.Rows
             AddTable.Rows.Add(SelectedRow.Cells(1).Value.ToString(), SelectedRow.Cells(2).Value.ToString(), SelectedRow.Cells(3).Value.ToString(),
-                              SelectedRow.Cells(4).Value.ToString(), SelectedRow.Cells(5).Value.ToString(), SelectedRow.Cells(6).Value.ToString(),
-                              SelectedRow.Cells(7).Value.ToString(), SelectedRow.Cells(8).Value.ToString(), SelectedRow.Cells(9).Value.ToString(),
-                              SelectedRow.Cells(10).Value.ToString())
+                              SelectedRow.Cells(4).Value.ToString(), SelectedRow.Cells(5).Value.ToString())
         Next
 
         Dim cryRpt As New cracc
