@@ -101,6 +101,12 @@ Friend Module ReportData
         Return g.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells(col).FormattedValue)).ToArray()
     End Function
 
+    ''' <summary>The texts of one grid row, left to right.</summary>
+    Friend Function Row(screen As Form, index As Integer, Optional grid As String = "dgacc") As String()
+        Dim g = Find(Of DataGridView)(screen, grid)
+        Return g.Rows(index).Cells.Cast(Of DataGridViewCell)().Select(Function(c) CStr(c.FormattedValue)).ToArray()
+    End Function
+
     ''' <summary>Presses a screen's Print button and returns the text that the report viewer (PrintBill) showed,
     ''' closing the viewer as a user would.</summary>
     Friend Function Printed(screen As Form, Optional button As String = "cmdprint") As String
