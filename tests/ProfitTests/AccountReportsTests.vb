@@ -1,0 +1,92 @@
+Imports PELDEVO_PROFIT
+
+' Accounts: expenses, receipts, payments, debtors, creditors, cash book, day book and bank statement, on the
+' shared documents (ReportData).
+Public Class AccountReportsTests
+    Public Sub New()
+        ReportData.Fresh()
+    End Sub
+
+    <Fact>
+    Public Sub ExpenseOverallView()
+        Dim screen = Open(New ExpenseAcc, March1)
+        Assert.Equal({"E-9"}, Column(screen, 1))
+        Assert.Equal({"", "", "Total :", "18.00", "118.00", "118.00", "0.00", "0.00"}, Footer(screen))
+        Assert.Contains("total = 118.00", Printed(screen))
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ExpenseCompleteView()
+        Dim screen = Open(New ExpenseComplete, March1)
+        Assert.Equal({"Electricity March"}, Column(screen, 3))
+        Assert.Equal({"", "", "", "Total :", "1.000", "", "", "100.00", "0.00", "18.00", "118.00"}, Footer(screen))
+        Assert.Contains("total = 118.00", Printed(screen))
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ReceiptsReport()
+        Dim screen = Open(New ReceiptAcc, March1)
+        Assert.Equal({"RC25000001"}, Column(screen, 1))
+        Assert.Equal({"", "", "", "", "Total :", "12.00", "0.00"}, Footer(screen))
+        Assert.Contains("total = 12.00", Printed(screen))
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub PaymentsReport()
+        Dim screen = Open(New PaymentAcc, March1)
+        Assert.Equal({"PY25000001"}, Column(screen, 1))
+        Assert.Equal({"", "", "", "", "Total :", "100.00", "0.00"}, Footer(screen))
+        Assert.Contains("total = 100.00", Printed(screen))
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub DebtorsAreTheCustomersWhoStillOwe()
+        Dim screen = Open(New DebtorPerson)
+        Assert.Equal({"0", "1", "Ravi", "9845000001", "10.00"}, Row(screen, 0))
+        Assert.Equal("10.00", Footer(screen)(4))
+        Assert.Contains("BillType = DEBTORS REPORT AS ON 31 March 2026", Printed(screen))
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub CreditorsAreTheDistributorsStillOwed()
+        Dim screen = Open(New Creditors)
+        Assert.Equal({"Supplier A", "9845000002", "100.00"}, Row(screen, 0))
+        Assert.Contains("total = 100.00", Printed(screen))
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub CashBookRunsTheCashBalance()
+        Dim screen = Open(New CashBook, March1)
+        Assert.Equal(11, Column(screen, 0).Length)
+        Assert.Equal({"17-Mar-2026", "Deposited to Bank", "Counter", "0.00", "500.00", "290.80"}, Row(screen, 10))
+        Assert.Equal({"", "", "Total :", "1,312.80", "1,022.00", ""}, Footer(screen))
+        Assert.Contains("CreditTotal = 1312.80", Printed(screen))
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub DayBookBalancesTheDaysEntries()
+        Dim screen = Open(New DayBook, March1)
+        Assert.Equal({"3", "05-Mar-2026", "Supplier A", "", "Purchase", "SA-77", "400.00", "0.00"}, Row(screen, 2))
+        Assert.Equal({"24", "31-Mar-2026", "Balance C/F", "", "", "", "0.00", "610.00"}, Row(screen, 23))
+        Dim report = Printed(screen)
+        Assert.Contains("DebitTotal = 2,016.80", report)
+        Assert.Contains("CreditTotal = 2,016.80", report)
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub BankStatementListsWhatWentThroughTheBank()
+        Dim screen = Open(New BankReport, March1)
+        Assert.Equal({"Opening Balance", "Received from Ravi", "Paid to Power Co", "Deposit", "Closing Balance"}, Column(screen, 2, "DgOther"))
+        Assert.Equal({"5", "31-Mar-2026", "Closing Balance", "0.00", "600.00", "", ""}, Row(screen, 4, "DgOther"))
+        Assert.Contains("DebitTotal = 600.00", Printed(screen, "cmdPrint"))
+        screen.Close()
+    End Sub
+End Class
