@@ -92,7 +92,7 @@ Friend Module ReportData
     Friend Function Footer(screen As Form, Optional grid As String = "dgacc") As String()
         Dim g = Find(Of DataGridView)(screen, grid)
         Dim f = g.Parent.Controls.OfType(Of DGVfooter_Basic.DGVfooter.DGVfooter_Basic)().First()
-        Return f.Rows(0).Cells.Cast(Of DataGridViewCell)().Select(Function(c) CStr(c.Value)).ToArray()
+        Return f.Rows(0).Cells.Cast(Of DataGridViewCell)().Select(Function(c) Convert.ToString(c.Value)).ToArray()
     End Function
 
     ''' <summary>The texts of one grid column, top to bottom.</summary>

@@ -1,0 +1,47 @@
+Imports PELDEVO_PROFIT
+
+' Reports › VAT/GST column views (Alt+F1 to Alt+F4): one column pair per tax rate, on the shared documents (ReportData).
+Public Class VATColumnViewTests
+    Public Sub New()
+        ReportData.Fresh()
+    End Sub
+
+    <Fact>
+    Public Sub SalesColumnViewHasAColumnPairPerRate()
+        Dim screen = Open(New VATColSales, March1)
+        Assert.Equal({"Sales @ 5%", "Tax O/P - 5%", "Sales @ 12%", "Tax O/P - 12%"}, Headers(screen).Skip(6).Take(4).ToArray())
+        Assert.Equal({"", "", "Total(Rs) :", "", "", "", "200.00", "10.00", "150.00", "18.00", "378.00", ""}, Footer(screen))
+        Assert.Contains("TotCol5 = 378.00", Printed(screen))
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub PurchaseColumnView()
+        Dim screen = Open(New VATColPurchase, March1)
+        Assert.Equal({"Purchase @ 12%", "Tax I/P - 12%"}, Headers(screen).Skip(6).Take(2).ToArray())
+        Assert.Equal({"", "", "Total(Rs) :", "", "", "", "400.00", "48.00", "448.00", ""}, Footer(screen))
+        Assert.Contains("TotCol3 = 448.00", Printed(screen))
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub CreditNoteColumnView()
+        Dim screen = Open(New VATColReturnSales, March1)
+        Assert.Equal({"26000001[SR]"}, Column(screen, 3))
+        Assert.Equal({"", "", "Total(Rs) :", "", "", "", "", "50.00", "6.00", "56.00", ""}, Footer(screen))
+        Assert.Contains("TotCol3 = 56.00", Printed(screen))
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub DebitNoteColumnView()
+        Dim screen = Open(New VATColReturnPurchase, March1)
+        Assert.Equal({"", "", "Total(Rs) :", "", "", "", "40.00", "4.80", "44.80", ""}, Footer(screen))
+        Assert.Contains("TotCol3 = 44.80", Printed(screen))
+        screen.Close()
+    End Sub
+
+    Private Function Headers(screen As Form) As String()
+        Return ReportData.Find(Of DataGridView)(screen, "dgacc").Columns.Cast(Of DataGridViewColumn)().Select(Function(c) c.HeaderText).ToArray()
+    End Function
+End Class
