@@ -1,0 +1,35 @@
+Imports PELDEVO_PROFIT
+
+' Reports › Profit: profit status, partial profit and the profit and loss account, on the shared documents (ReportData).
+Public Class ProfitReportsTests
+    Public Sub New()
+        ReportData.Fresh()
+    End Sub
+
+    <Fact>
+    Public Sub ProfitStatusSetsCostAgainstSales()
+        Dim screen = Open(New ProfitStatus, March1)
+        Assert.Equal({"INV26000001", "INV26000002"}, Column(screen, 1))
+        Assert.Equal({"", "", "Total :", "270.00", "350.00", "80.00"}, Footer(screen))
+        Assert.Contains("CreditTotal = 350.00", Printed(screen))
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub PartialProfitByItem()
+        Dim screen = Open(New PartialProfit, March1)
+        Assert.Equal({"32.00", "60.00", "16.00"}, Column(screen, 8))
+        Assert.Equal("108.00", screen.lblProfitTotal.Text.Replace(",", "").Split(" "c).Last())
+        Assert.Contains("ProfitTotal = 108.00", Printed(screen))
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ProfitAndLossBalancesWithTheNetLoss()
+        Dim screen = Open(New ProfitAndLoss, March1)
+        Assert.Equal({"Net Loss", "0.00", "240.00"}, Row(screen, 6))
+        Assert.Equal({"Total :", "630.00", "630.00"}, Footer(screen))
+        Assert.Contains("DebitTotal = 630.00", Printed(screen))
+        screen.Close()
+    End Sub
+End Class

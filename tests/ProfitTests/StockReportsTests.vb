@@ -1,0 +1,70 @@
+Imports PELDEVO_PROFIT
+
+' Reports › Stock: stock in hand, opening and closing stock, quantities in and out, movement, adjustments and
+' losses, on the shared documents (ReportData).
+Public Class StockReportsTests
+    Public Sub New()
+        ReportData.Fresh()
+    End Sub
+
+    <Fact>
+    Public Sub StockInHandValuesTheItems()
+        Dim screen = Open(New Stock, generate:="")
+        Assert.Equal({"B1", "P1"}, Column(screen, 0))
+        Assert.Equal({"", "", "Total :", "150.000", "", "", "11,500.00", "", "15,000.00"}, Footer(screen))
+        Assert.Contains("PSVTotal = 11500.00", Printed(screen))
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub OpeningStock()
+        Dim screen = Open(New StockOpening, generate:="")
+        Assert.Equal({"", "", "Total :", "30.000", "", "", "2,300.00"}, Footer(screen))
+        Assert.Contains("ValueTotal = 2300.00", Printed(screen))
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ClosingStockCountsEveryMovementUpToTheDate()
+        Dim screen = Open(New StockClosing)
+        Assert.Equal({"16.000", "20.000"}, Column(screen, 4, "dgStock"))
+        Assert.Equal({"", "", "", "", "36.000", "", "3,200.00", "", "216.00", "", "0.00", "3,416.00"}, Footer(screen, "dgStock"))
+        Assert.Contains("totTotal = 3416.00", Printed(screen))
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub QuantityInAndOutFromTheOpening()
+        Dim screen = Open(New StockQtyInOut, March1)
+        Assert.Equal({"1", "B1", "Book A4", "", "10.000", "7.000", "1.000", "16.000"}, Row(screen, 0))
+        Assert.Equal({"2", "P1", "Pen Blue", "", "20.000", "11.000", "11.000", "20.000"}, Row(screen, 1))
+        Assert.Contains("ClStock = 36.000", Printed(screen))
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub StockMovementRunsTheBalance()
+        Dim screen = Open(New StockQtyMovement, March1)
+        Assert.Equal({"Purchase", "Sales", "Sales", "Sales", "Loss of Stock", "Stock Adjustment", "Credit Note", "Debit Note", "Transfer In", "Transfer Out"}, Column(screen, 1))
+        Assert.Equal({"", "", "", "Total :", "18.000", "12.000", ""}, Footer(screen))
+        Assert.Contains("InStock = 6.000", Printed(screen))
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub StockAdjustmentReport()
+        Dim screen = Open(New StockAdjustmentAcc, March1)
+        Assert.Equal({"1", "11 March 2026", "B1", "Book   A4", "Add", "3.000", "Nos"}, Row(screen, 0))
+        Assert.Contains("1 | 11 March 2026 | B1 | Book   A4 | Add | 3.000 | Nos", Printed(screen))
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub LossOfStockReport()
+        Dim screen = Open(New StockLossAc, March1)
+        Assert.Equal({"Damaged"}, Column(screen, 3))
+        Assert.Equal({"", "", "", "Total :", "2.000", "", "80.00"}, Footer(screen))
+        Assert.Contains("total = 80.00", Printed(screen))
+        screen.Close()
+    End Sub
+End Class
