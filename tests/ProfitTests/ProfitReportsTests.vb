@@ -25,6 +25,21 @@ Public Class ProfitReportsTests
     End Sub
 
     <Fact>
+    Public Sub TransactionChartPlotsTheYearsMonthlyTotals()
+        Dim screen As New TransactionChart
+        screen.Show()
+        screen.dtDate.Value = March1
+        Dialogs.Press(screen.cmdGen)
+        Dim chart = screen.ChartView.Series
+        Assert.Equal({"March"}, chart("Sales").Points.Select(Function(p) p.AxisLabel).ToArray())
+        Assert.Equal({378.0, 448.0, 56.0, 44.8}, {"Sales", "Purchase", "Sales Return", "Purchase Return"}.Select(Function(s) chart(s).Points(0).YValues(0)).ToArray())
+        screen.cmbChartType.Text = "Bar"
+        Assert.Equal("Bar", chart("Purchase Return").ChartType.ToString())
+        Application.DoEvents()
+        screen.Close()
+    End Sub
+
+    <Fact>
     Public Sub ProfitAndLossBalancesWithTheNetLoss()
         Dim screen = Open(New ProfitAndLoss, March1)
         Assert.Equal({"Net Loss", "0.00", "240.00"}, Row(screen, 6))
