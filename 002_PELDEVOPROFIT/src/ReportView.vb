@@ -90,6 +90,9 @@ Public Class ReportView
         footer.Font = lblDgFont.Font
         footer.ForeColor = Color.FromArgb(255, 255, 192)
         footer.DefaultCellStyle.BackColor = Color.FromArgb(64, 64, 64)
+        For i As Integer = 0 To Cols.Length - 1
+            If "#~".Contains(Strings.Right(Cols(i), 1)) Then footer.Columns(i).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+        Next
         If AsOn Then
             lblfrom.Visible = False
             Panel1.Visible = False
