@@ -198,7 +198,7 @@ Public Class ProductionAcc
         crReport.SetParameterValue("line5", line5)
         crReport.SetParameterValue("fromdate", "From Date : " & fromDate.ToString("dd MMMM yyyy"))
         crReport.SetParameterValue("todate", "To Date : " & toDate.ToString("dd MMMM yyyy"))
-        crReport.SetParameterValue("BillType", "SALES REPORT - OVERALL VIEW")
+        crReport.SetParameterValue("BillType", lblhead.Text.Trim)
         ' Any other ReportSize value leaves the report's own paper size. A6 is mapped to the C6
         ' envelope size.
         If reportSize = "A4" Then
