@@ -9,12 +9,22 @@ Namespace Global.DGVfooter_Basic.DGVfooter
 
         Private ReadOnly grid As DataGridView
         Private lastHeight As Integer
+        Private Retired As Boolean
+        ' A grid has one footer: one made again for the same grid (Mono raises a form's Load a second time
+        ' when the Load sets MdiParent) takes the earlier one's place.
+        Private Shared ReadOnly Footers As New Runtime.CompilerServices.ConditionalWeakTable(Of DataGridView, DGVfooter_Basic)
 
         ''' <summary>Kept for the callers, which only set it False: the footer never sums by itself.</summary>
         Public Property AutoCalc As Boolean
 
         Public Sub New(ByVal grid As DataGridView)
             Me.grid = grid
+            Dim earlier As DGVfooter_Basic = Nothing
+            If Footers.TryGetValue(grid, earlier) Then
+                Footers.Remove(grid)
+                earlier.Retire()
+            End If
+            Footers.Add(grid, Me)
             AllowUserToAddRows = False
             AllowUserToDeleteRows = False
             AllowUserToResizeColumns = False
@@ -36,7 +46,14 @@ Namespace Global.DGVfooter_Basic.DGVfooter
             AddHandler grid.Paint, Sub(s, e) FollowGrid()
             AddHandler grid.LocationChanged, Sub(s, e) PlaceUnderGrid()
             AddHandler grid.SizeChanged, Sub(s, e) PlaceUnderGrid()
-            If grid.Parent IsNot Nothing Then JoinParent() Else AddHandler grid.ParentChanged, Sub(s, e) If Parent Is Nothing AndAlso grid.Parent IsNot Nothing Then JoinParent()
+            If grid.Parent IsNot Nothing Then JoinParent() Else AddHandler grid.ParentChanged, Sub(s, e) If Parent Is Nothing AndAlso grid.Parent IsNot Nothing AndAlso Not Retired Then JoinParent()
+        End Sub
+
+        Private Sub Retire()
+            Retired = True
+            If Parent Is Nothing Then Return
+            If Dock = DockStyle.None Then grid.Height += Height
+            Parent.Controls.Remove(Me)
         End Sub
 
         Private Sub AddFooterColumn(ByVal c As DataGridViewColumn)
@@ -47,6 +64,7 @@ Namespace Global.DGVfooter_Basic.DGVfooter
 
         ''' <summary>Drops the footer columns whose grid column is gone and adds one for each new grid column.</summary>
         Private Sub FollowColumns()
+            If Retired Then Return
             For i As Integer = Columns.Count - 1 To 0 Step -1
                 If Not grid.Columns.Contains(CType(Columns(i).Tag, DataGridViewColumn)) Then Columns.RemoveAt(i)
             Next
@@ -81,12 +99,13 @@ Namespace Global.DGVfooter_Basic.DGVfooter
         End Sub
 
         Private Sub PlaceUnderGrid()
-            If Parent Is Nothing OrElse Dock <> DockStyle.None Then Return
+            If Parent Is Nothing OrElse Dock <> DockStyle.None OrElse Retired Then Return
             SetBounds(grid.Left, grid.Bottom, grid.Width, Height)
         End Sub
 
         ''' <summary>Takes over the grid's column widths and visibility, row header and horizontal scroll.</summary>
         Private Sub FollowGrid()
+            If Retired Then Return
             For Each f As DataGridViewColumn In Columns
                 Dim c As DataGridViewColumn = CType(f.Tag, DataGridViewColumn)
                 If f.Width <> c.Width Then f.Width = c.Width
