@@ -190,7 +190,7 @@ Partial Public Class MDIMain
         Try : ReturnPurchaseComplete.Close() : Catch ex As Exception : End Try
         ReturnPurchaseComplete.Show()
     End Sub
-    Private Sub SRCompleteViewMenu_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CreditNoteCompleteViewMenu.Click
+    Private Sub SRCompleteViewMenu_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CreditNoteCompleteViewMenu.Click, ReturnCompleteView.Click
         Try : ReturnSalesComplete.Close() : Catch ex As Exception : End Try
         ReturnSalesComplete.Show()
     End Sub
