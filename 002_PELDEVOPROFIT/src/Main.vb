@@ -58,7 +58,7 @@ Public Class Main
             ' The quantity shown is opening plus current stock, to QtyDecimal places. For example,
             ' Stock 10.5 and OStock 2 with QtyDecimal 2 shows "12.50".
             dgitem.Rows.Add(j, Bdr.Item("Name").ToString, FormatNumber(Bdr.Item("Stock") + Bdr.Item("OStock"), QtyDecimal), Bdr.Item("Unit"), Bdr.Item("HSN"), FormatNumber(Bdr.Item("PRate"), 2), FormatNumber(Bdr.Item("SRate"), 2), FormatNumber(Bdr.Item("MRP"), 2), _
-                            FormatNumber(Bdr.Item("VAT"), 2), FormatNumber(Bdr.Item("Cess"), 2), FormatNumber(Bdr.Item("DiscountPercent"), 2), "View", "View")
+                            FormatNumber(Bdr.Item("VAT"), 2), FormatNumber(Bdr.Item("Cess"), 2), FormatNumber(Bdr.Item("DiscountPercent"), 2), "View")
             j += 1
         End While
         Bdr.Close()
