@@ -414,7 +414,8 @@ Partial Public Class MDIMain
             If .ShowDialog = System.Windows.Forms.DialogResult.OK Then
                 ' The folder must end in \Data in any case, such as E:\BACKUP PELDEVO PROFIT\<date
                 ' folder>\Data, and must not be on drive C.
-                If UCase(Microsoft.VisualBasic.Right(.SelectedPath, 5)) <> "\DATA" Then
+                ' The folder dialog gives this machine's separator ("/" here), which the check reads as "\".
+                If UCase(Microsoft.VisualBasic.Right(.SelectedPath.Replace("/", "\"), 5)) <> "\DATA" Then
                     MsgBox("Select the valid database folder.", MsgBoxStyle.Exclamation, "Invalid Database Folder")
                     Exit Sub
                 ElseIf UCase(Microsoft.VisualBasic.Left(.SelectedPath, 1)) = "C" Then
