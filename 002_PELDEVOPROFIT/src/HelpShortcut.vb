@@ -24,6 +24,8 @@ Public Class HelpShortcut
     Private Sub Loader()
         ' Each array fills Column1 with the key and Column2 with the behaviour, in that order.
         ' Rows are appended, so Loader must run once per form, as it does from Load.
+        ' Mono raises Load a second time for an MDI child: the list starts empty each time.
+        dgDoc.Rows.Clear()
         dgDoc.Rows.Add(New Object() {"Ctrl + Enter", "Add"})
         dgDoc.Rows.Add(New Object() {"Ctrl + S [Transactions]", "Save"})
         dgDoc.Rows.Add(New Object() {"Ctrl + P [Transactions & Reports]", "Print"})
