@@ -4,6 +4,8 @@ Imports PELDEVO_PROFIT
 Public Class StartTests
     Public Sub New()
         TestDb.Fresh(GetType(splash), "PROFITSTORAGE")
+        ' The program's application framework (AuthenticationMode.Windows) runs it as the Windows user.
+        Threading.Thread.CurrentPrincipal = New Security.Principal.WindowsPrincipal(Security.Principal.WindowsIdentity.GetCurrent())
     End Sub
 
     <Fact>
