@@ -413,13 +413,18 @@ Namespace Global.System.Data.SqlClient
         End Function
 
         ''' <summary>A value next to a column (col = v, v &lt; col, col LIKE v, col BETWEEN v AND v) takes that column's kind.</summary>
-        Private Shared Sub Mark(l As List(Of Tok), schema As SchemaInfo, st As SqlStatement, handled As HashSet(Of Tok))
+        Private Shared Sub Mark(l As List(Of Tok), schema As SchemaInfo, st As SqlStatement, handled As HashSet(Of Tok), Optional joined As Boolean = False)
             For i = 0 To l.Count - 1
                 Dim t = l(i)
-                If t.Kind = "g"c OrElse t.Kind = "c"c Then Mark(t.Kids, schema, st, handled) : Continue For
+                If t.Kind = "g"c OrElse t.Kind = "c"c Then
+                    ' Operands of a + (a LIKE pattern '%' + @x + '%') are text, not dates.
+                    Mark(t.Kids, schema, st, handled, t.Kind = "g"c AndAlso i > 0 AndAlso l(i - 1).IsWord("tsql_plus"))
+                    Continue For
+                End If
                 If t.Kind = "p"c AndAlso Not st.Params.Contains(t.Text) Then st.Params.Add(t.Text)
                 If (t.Kind <> "s"c AndAlso t.Kind <> "p"c) OrElse handled.Contains(t) Then Continue For
                 Dim col As Tok = Nothing
+                Dim liked = (i >= 1 AndAlso l(i - 1).IsWord("LIKE")) OrElse (i + 1 < l.Count AndAlso l(i + 1).IsWord("LIKE"))
                 If i >= 2 AndAlso IsCompare(l(i - 1)) Then
                     col = l(i - 2)
                     If col.IsWord("NOT") AndAlso i >= 3 Then col = l(i - 3)
@@ -430,9 +435,9 @@ Namespace Global.System.Data.SqlClient
                 ElseIf i >= 4 AndAlso l(i - 1).IsWord("AND") AndAlso l(i - 3).IsWord("BETWEEN") Then
                     col = l(i - 4)
                 End If
-                Dim kind As String = ""
-                If col IsNot Nothing AndAlso col.Kind = "i"c Then schema.Kinds.TryGetValue(col.Bare, kind)
-                Apply(t, If(kind, ""), st)
+                Dim kind As String = If(joined, "text", ""), known As String = Nothing
+                If col IsNot Nothing AndAlso col.Kind = "i"c AndAlso schema.Kinds.TryGetValue(col.Bare, known) Then kind = If(liked AndAlso known = "date", "", known)
+                Apply(t, kind, st)
             Next
         End Sub
 
@@ -519,7 +524,9 @@ Namespace Global.System.Data.SqlClient
             Dim table = toks(2).Bare, verb = toks(3).Text.ToUpperInvariant()
             Dim rest = toks.GetRange(4, toks.Count - 4)
             Dim done As New List(Of String)
-            If verb = "ADD" AndAlso rest.Count > 0 AndAlso rest(0).IsWord("CONSTRAINT") Then
+            ' ALTER TABLE t DROP name (no COLUMN word) drops a constraint, as in T-SQL.
+            If verb = "DROP" AndAlso rest.Count = 1 Then rest.Insert(0, New Tok("i"c, "CONSTRAINT"))
+            If verb = "ADD" AndAlso rest.Count > 0 AndAlso (rest(0).IsWord("CONSTRAINT") OrElse rest(0).IsWord("PRIMARY") OrElse rest(0).IsWord("FOREIGN")) Then
                 Rebuild(c, table, Sub(items)
                                       If rest.Any(Function(t) t.IsWord("PRIMARY")) Then
                                           Dim auto = items.FirstOrDefault(Function(it) it.Any(Function(t) t.IsWord("AUTOINCREMENT")))
@@ -576,8 +583,11 @@ Namespace Global.System.Data.SqlClient
                                           Next
                                       End If
                                   End Sub)
+            ElseIf verb = "DROP" AndAlso rest.Count > 1 AndAlso rest(0).IsWord("COLUMN") Then
+                For Each col In SplitTop(rest.GetRange(1, rest.Count - 1))
+                    done.Add("ALTER TABLE [" & table & "] DROP COLUMN " & Render(col))
+                Next
             Else
-                If verb = "DROP" AndAlso rest.Count > 0 AndAlso Not rest(0).IsWord("COLUMN") Then rest.Insert(0, New Tok("i"c, "COLUMN"))
                 done.Add("ALTER TABLE [" & table & "] " & verb & " " & Render(rest))
             End If
             Return done
