@@ -104,7 +104,9 @@ Namespace Global.System.Data.SqlClient
             p = p.Replace("\"c, "/"c)
             If IO.File.Exists(p) OrElse Directory.Exists(p) Then Return p
             Dim cur = If(p.StartsWith("/"), "/", "")
-            For Each seg In p.Split("/"c)
+            For Each part In p.Split("/"c)
+                ' Windows drops the spaces and dots that end a file or folder name.
+                Dim seg = If(part = "." OrElse part = "..", part, part.TrimEnd(" "c, "."c))
                 If seg = "" Then Continue For
                 Dim cand = Path.Combine(cur, seg)
                 If Not IO.File.Exists(cand) AndAlso Not Directory.Exists(cand) AndAlso Directory.Exists(If(cur = "", ".", cur)) Then
