@@ -156,6 +156,8 @@ Partial Public Class Estimate
     End Sub
 
     Private Sub dgItem_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgItem.CellValueChanged
+        ' Mono raises this for each value while Rows.Add(values) fills a new row (.NET fills it first): skip until its last cell is set.
+        If IsNothing(dgItem.Rows(e.RowIndex).Cells(dgItem.ColumnCount - 1).Value) Then Exit Sub
 
         With dgItem.CurrentRow
 

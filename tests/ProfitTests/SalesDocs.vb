@@ -1,0 +1,32 @@
+Imports System.Reflection
+Imports PELDEVO_PROFIT
+
+' Shared by the sales document tests: the items and customer they bill, and the user's steps on a
+' document screen (type in the search box and press Enter, then click "Add" on the found row).
+Friend Module SalesDocs
+    Const Db = "PROFITSTORAGE"
+
+    Friend Sub Seed()
+        TestDb.Execute(Db, "INSERT INTO ITEMS(ItemCode,Name,ItemSpec,ItemGroup,HSN,Unit,VAT,Cess,PurchasePrice,SalesPrice,MRP,DiscountPercent,Stock,OStock,ORate,MOQ,Present,Batch,BarCode,WSPrice,GoodsType,Note) VALUES('1','Pen','','','9608','Nos',18,0,8,10,12,0,100,0,8,0,1,'','1',9,0,'')")
+        TestDb.Execute(Db, "INSERT INTO ITEMS(ItemCode,Name,ItemSpec,ItemGroup,HSN,Unit,VAT,Cess,PurchasePrice,SalesPrice,MRP,DiscountPercent,Stock,OStock,ORate,MOQ,Present,Batch,BarCode,WSPrice,GoodsType,Note) VALUES('2','Notebook','','','4820','Nos',12,0,30,50,55,0,40,0,30,0,1,'','2',45,0,'')")
+        TestDb.Execute(Db, "INSERT INTO CLIENTS VALUES('Ravi Traders','9845012345','MG Road','29ABCDE1234F1Z5','Bangalore','S. Rate','','')")
+    End Sub
+
+    ''' <summary>The text of the newest page in the Crystal stand-in's print spool folder.</summary>
+    Friend Function LastPrinted() As String
+        Dim spool = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Printed")
+        Return IO.File.ReadAllText(IO.Directory.GetFiles(spool).OrderBy(Function(p) IO.File.GetLastWriteTimeUtc(p)).Last())
+    End Function
+
+    Friend Sub Key(box As Control, c As Char)
+        GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, {New KeyPressEventArgs(c)})
+    End Sub
+
+    Friend Sub AddItem(screen As Form, search As ComboBox, found As DataGridView, name As String, qty As Double)
+        search.Text = name
+        Key(search, ChrW(13))
+        found.Rows(0).Cells(6).Value = qty.ToString()
+        found.CurrentCell = found.Rows(0).Cells(0)
+        GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(found, {New DataGridViewCellEventArgs(0, 0)})
+    End Sub
+End Module
