@@ -10,6 +10,8 @@ Partial Public Class Estimate
 
     Private Sub bill_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.MdiParent = MDIMain
+        ' Mono raises Load again inside the line above (the handle is recreated); that Load has done the rest.
+        If footer IsNot Nothing Then Exit Sub
         Me.MinimizeBox = Minimizer
         ' MaxDate is one second before tomorrow, so any time today can be picked but no later day.
         ' It is set before Value so that Now is already in range.

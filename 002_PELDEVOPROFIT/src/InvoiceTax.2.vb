@@ -48,6 +48,8 @@ Partial Public Class InvoiceTax
     End Sub
     Private Sub bill_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         MdiParent = MDIMain
+        ' Mono raises Load again inside the line above (the handle is recreated); that Load has done the rest.
+        If footer IsNot Nothing Then Exit Sub
         MinimizeBox = Minimizer
         ' MaxDate is the last second of today, so no future date can be picked. For example, today
         ' 00:00 plus one day minus one second is 23:59:59 today. Now always falls inside that

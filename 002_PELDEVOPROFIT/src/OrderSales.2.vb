@@ -52,6 +52,8 @@ Partial Public Class OrderSales
 
     Private Sub bill_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         MdiParent = MDIMain
+        ' Mono raises Load again inside the line above (the handle is recreated); that Load has done the rest.
+        If footer IsNot Nothing Then Exit Sub
         MinimizeBox = Minimizer
 
         ' Allows dates from 1 Jan 2000 up to 23:59:59 today, so no future day can be picked.

@@ -51,6 +51,8 @@ Partial Public Class ReturnSales
 
     Private Sub bill_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         MdiParent = MDIMain
+        ' Mono raises Load again inside the line above (the handle is recreated); that Load has done the rest.
+        If footer IsNot Nothing Then Exit Sub
         MinimizeBox = Minimizer
         ' MaxDate is set before Value, and Value equals it, so the assignment stays inside the
         ' allowed range and cannot throw.

@@ -31,6 +31,51 @@ Public Class InvoiceTaxTests
         Dim bill = SalesDocs.LastPrinted()
         Assert.Contains("PELDEVO STORES", bill)
         Assert.Contains("One Hundred Forty Seven Rupees", bill)
-        screen.Close()
+        SalesDocs.CloseScreen(screen)
+    End Sub
+
+    <Fact>
+    Public Sub ExportsACashBillAsPdf()
+        TestDb.Execute(Db, "UPDATE FORMATPRINT SET Attributes='No VAT-Max'")
+        Dim screen As New InvoiceTax
+        screen.Show()
+        Assert.Equal("Customer", screen.cmbname.Text)
+        SalesDocs.AddItem(screen, screen.cmbSearch, screen.dgItem, "Pen", 2)
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "peldevo-pdf-" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(folder)
+        SalesDocs.ChooseFolder(screen.FolderExport, folder, Sub() screen.menuExport.PerformClick())
+        Dim pdf = IO.Directory.GetFiles(folder).Single()
+        Assert.Equal("INVOICE_26000001_Customer.pdf".Replace("26", Now.ToString("yy")), IO.Path.GetFileName(pdf))
+        Assert.Contains("Twenty Four Rupees", IO.File.ReadAllText(pdf))
+        Assert.Equal(98.0, CDbl(TestDb.Scalar(Db, "SELECT Stock FROM ITEMS WHERE ItemCode='1'")))
+        SalesDocs.CloseScreen(screen)
+    End Sub
+
+    <Fact>
+    Public Sub LoadsEditsAndCancelsASavedBill()
+        Dim screen As New InvoiceTax
+        screen.Show()
+        screen.cmbname.Text = "Ravi Traders"
+        SalesDocs.AddItem(screen, screen.cmbSearch, screen.dgItem, "Pen", 3)
+        Dialogs.Answer(DialogResult.OK, Sub() screen.menuSave.PerformClick())
+        Dim number = CStr(TestDb.Scalar(Db, "SELECT BillNumber FROM TAXINVOICE"))
+        SalesDocs.CloseScreen(screen)
+
+        FrAcNum = number
+        screen = New InvoiceTax
+        screen.Show()
+        Assert.Equal("Ravi Traders", screen.cmbname.Text)
+        Assert.Equal("Pen", screen.dgbill.Rows(0).Cells(2).Value)
+        SalesDocs.AddItem(screen, screen.cmbSearch, screen.dgItem, "Notebook", 1)
+        Dialogs.Answer(DialogResult.OK, Sub() screen.menuSave.PerformClick())
+        Assert.Equal(2L, CLng(TestDb.Scalar(Db, "SELECT COUNT(*) FROM TAXINVOICEITEMS WHERE BillNumber='" & number & "'")))
+        Assert.Equal(39.0, CDbl(TestDb.Scalar(Db, "SELECT Stock FROM ITEMS WHERE ItemCode='2'")))
+
+        Dim shown = Dialogs.Answer(DialogResult.Yes, Sub() screen.menuDelete.PerformClick())
+        Assert.Equal({"Cancel Confirmation|Are you sure want to cancel this invoice?", "Cancelled|Tax Invoice cancelled successfully."}, shown)
+        Assert.Equal(0L, CLng(TestDb.Scalar(Db, "SELECT Present FROM TAXINVOICE")))
+        Assert.Equal(100.0, CDbl(TestDb.Scalar(Db, "SELECT Stock FROM ITEMS WHERE ItemCode='1'")))
+        Assert.Equal(40.0, CDbl(TestDb.Scalar(Db, "SELECT Stock FROM ITEMS WHERE ItemCode='2'")))
+        SalesDocs.CloseScreen(screen)
     End Sub
 End Class

@@ -18,6 +18,31 @@ Friend Module SalesDocs
         Return IO.File.ReadAllText(IO.Directory.GetFiles(spool).OrderBy(Function(p) IO.File.GetLastWriteTimeUtc(p)).Last())
     End Function
 
+    ''' <summary>Runs a step that asks for a folder (the dialog opens on the one given) and answers OK.</summary>
+    Friend Sub ChooseFolder(dialog As FolderBrowserDialog, folder As String, stepToRun As Action)
+        dialog.SelectedPath = folder
+        Dim watcher As New Timer With {.Interval = 50}
+        AddHandler watcher.Tick,
+            Sub()
+                For Each box As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                    If box.Text = "Browse For Folder" Then box.DialogResult = DialogResult.OK
+                Next
+            End Sub
+        watcher.Start()
+        Try
+            stepToRun()
+        Finally
+            watcher.Stop()
+            watcher.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>Closes a screen as the user does, raising its FormClosing. (Under Mono a hidden MDI child's Close
+    ''' skips FormClosing and leaves a disposed child that breaks later modal dialogs, so the form is left.)</summary>
+    Friend Sub CloseScreen(screen As Form)
+        GetType(Form).GetMethod("OnFormClosing", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(screen, {New FormClosingEventArgs(CloseReason.UserClosing, False)})
+    End Sub
+
     Friend Sub Key(box As Control, c As Char)
         GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, {New KeyPressEventArgs(c)})
     End Sub
