@@ -89,8 +89,8 @@ Partial Public Class OrderSales
 
     End Sub
     Private Sub dgItem_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgItem.CellValueChanged
-        ' Mono raises this for each value while Rows.Add(values) fills a new row (.NET fills it first): skip until its last cell is set.
-        If IsNothing(dgItem.Rows(e.RowIndex).Cells(dgItem.ColumnCount - 1).Value) Then Exit Sub
+        ' Mono raises this for each value while Rows.Add(values) fills a new row, left to right (.NET fills it first): skip those.
+        If e.ColumnIndex + 1 < dgItem.ColumnCount AndAlso IsNothing(dgItem.Rows(e.RowIndex).Cells(e.ColumnIndex + 1).Value) Then Exit Sub
 
         Dim rw As DataGridViewRow = dgItem.CurrentRow
 

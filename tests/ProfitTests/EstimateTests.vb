@@ -1,0 +1,49 @@
+Imports PELDEVO_PROFIT
+
+' Transaction > Estimate / Quotation (F3): save, print, and make an invoice or a sales order of it.
+Public Class EstimateTests
+    Const Db = "PROFITSTORAGE"
+
+    Public Sub New()
+        TestDb.Fresh(GetType(Estimate), Db)
+        ServerName = "LocalHost" : DBName = Db : UserName = "Admin"
+        SalesDocs.Seed()
+        TestDb.Execute(Db, "UPDATE FORMATPRINT SET PrintPreview='No'")
+    End Sub
+
+    <Fact>
+    Public Sub SavesPrintsAndMakesAnInvoice()
+        Dim screen As New Estimate
+        screen.Show()
+        screen.cmbname.Text = "Ravi Traders"
+        SalesDocs.AddItem(screen, screen.cmbSearch, screen.dgItem, "Pen", 3)
+        SalesDocs.AddItem(screen, screen.cmbSearch, screen.dgItem, "Notebook", 2)
+        Assert.Empty(Dialogs.Answer(DialogResult.OK, Sub() screen.menuPSave.PerformClick()))
+        Assert.Equal(147.0, CDbl(TestDb.Scalar(Db, "SELECT Total FROM ESTIMATE")))
+        Assert.Equal(2L, CLng(TestDb.Scalar(Db, "SELECT COUNT(*) FROM ESTIMATEITEMS")))
+        Assert.Equal(100.0, CDbl(TestDb.Scalar(Db, "SELECT Stock FROM ITEMS WHERE ItemCode='1'")))
+        Assert.Contains("One Hundred Forty Seven Rupees", SalesDocs.LastPrinted())
+
+        screen.menuInvoice.PerformClick()
+        Dim invoice = Application.OpenForms.OfType(Of InvoiceTax)().Single()
+        Assert.Equal("Ravi Traders", invoice.cmbname.Text)
+        Assert.Equal(2, invoice.dgbill.Rows.Count)
+        Dialogs.Answer(DialogResult.OK, Sub() invoice.menuSave.PerformClick())
+        Assert.Equal(147.0, CDbl(TestDb.Scalar(Db, "SELECT Total FROM TAXINVOICE")))
+        Assert.Equal(97.0, CDbl(TestDb.Scalar(Db, "SELECT Stock FROM ITEMS WHERE ItemCode='1'")))
+    End Sub
+
+    <Fact>
+    Public Sub MakesASalesOrder()
+        Dim screen As New Estimate
+        screen.Show()
+        screen.cmbname.Text = "Ravi Traders"
+        SalesDocs.AddItem(screen, screen.cmbSearch, screen.dgItem, "Notebook", 4)
+        Dialogs.Answer(DialogResult.OK, Sub() screen.menuSalesOrder.PerformClick())
+        Dim order = Application.OpenForms.OfType(Of OrderSales)().Single()
+        Assert.Equal("Notebook", order.dgbill.Rows(0).Cells(2).Value)
+        Assert.Equal(1L, CLng(TestDb.Scalar(Db, "SELECT COUNT(*) FROM ESTIMATE")))
+        Dialogs.Answer(DialogResult.OK, Sub() order.menuSave.PerformClick())
+        Assert.Equal(224.0, CDbl(TestDb.Scalar(Db, "SELECT Total FROM SALESORDER")))
+    End Sub
+End Class
