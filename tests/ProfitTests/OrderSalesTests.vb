@@ -1,0 +1,34 @@
+Imports PELDEVO_PROFIT
+
+' Transaction > Order Entry > Sales Order / Job Order: save, print, and make an invoice of it.
+Public Class OrderSalesTests
+    Const Db = "PROFITSTORAGE"
+
+    Public Sub New()
+        TestDb.Fresh(GetType(OrderSales), Db)
+        ServerName = "LocalHost" : DBName = Db : UserName = "Admin"
+        SalesDocs.Seed()
+        TestDb.Execute(Db, "UPDATE FORMATPRINT SET PrintPreview='No'")
+    End Sub
+
+    <Fact>
+    Public Sub SavesPrintsAndMakesAnInvoice()
+        Dim screen As New OrderSales
+        screen.Show()
+        screen.cmbname.Text = "Ravi Traders"
+        SalesDocs.AddItem(screen, screen.cmbSearch, screen.dgItem, "Pen", 3)
+        SalesDocs.AddItem(screen, screen.cmbSearch, screen.dgItem, "Notebook", 2)
+        Assert.Empty(Dialogs.Answer(DialogResult.OK, Sub() screen.menuPSave.PerformClick()))
+        Assert.Equal(147.0, CDbl(TestDb.Scalar(Db, "SELECT Total FROM SALESORDER")))
+        Assert.Equal(2L, CLng(TestDb.Scalar(Db, "SELECT COUNT(*) FROM SALESORDERITEMS")))
+        Assert.Contains("One Hundred Forty Seven Rupees", SalesDocs.LastPrinted())
+
+        screen.menuInvoice.PerformClick()
+        Dim invoice = Application.OpenForms.OfType(Of InvoiceTax)().Single()
+        Assert.Equal(screen.lblbillno.Text, invoice.txtOrderNumber.Text)
+        Dialogs.Answer(DialogResult.OK, Sub() invoice.menuSave.PerformClick())
+        Assert.Equal(screen.lblbillno.Text, TestDb.Scalar(Db, "SELECT OrderNumber FROM TAXINVOICE"))
+        Assert.Equal(97.0, CDbl(TestDb.Scalar(Db, "SELECT Stock FROM ITEMS WHERE ItemCode='1'")))
+        Assert.Equal(38.0, CDbl(TestDb.Scalar(Db, "SELECT Stock FROM ITEMS WHERE ItemCode='2'")))
+    End Sub
+End Class
