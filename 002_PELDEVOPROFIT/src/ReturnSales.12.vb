@@ -67,11 +67,13 @@ Partial Public Class ReturnSales
         ctmpdr.Dispose()
 
         While tdr.Read
-            ' Amount less Cess and VAT gives the taxable value, e.g. 118 - 0 - 18 = 100.
-            dgItem.Rows.Add("Add", tdr("ItemCode").ToString, tdr("Category").ToString, tdr("ItemSpec").ToString, tdr("HSN").ToString, FormatNumber(tdr("Qty"), QtyDecimal), _
+            ' Amount less Cess and VAT gives the taxable value, e.g. 118 - 0 - 18 = 100. The row takes the
+            ' shape the bill's own lines get (dgbill_CellDoubleClick): units, free flag and rates per unit.
+            dgItem.Rows.Add("Add", tdr("ItemCode").ToString, tdr("Category").ToString, tdr("ItemSpec").ToString, tdr("Batch").ToString, tdr("HSN").ToString, FormatNumber(tdr("Qty"), QtyDecimal), _
             "", FormatNumber(tdr("Rate"), SRD), FormatNumber(tdr("MRP"), SRD), FormatNumber(tdr("DiscountPercent"), 2), FormatNumber(tdr("Discount"), SRD), _
             FormatNumber(tdr("Amount") - tdr("Cess") - tdr("VAT"), SRD), FormatNumber(tdr("VATPercent"), SRD), FormatNumber(tdr("VAT"), SRD), FormatNumber(tdr("CessPercent"), SRD), _
-            FormatNumber(tdr("Cess"), SRD), FormatNumber(tdr("Amount"), SRD), tdr("UnitValue"), FormatNumber(tdr("ProductAmount"), SRD), tdr("PStatus"))
+            FormatNumber(tdr("Cess"), SRD), FormatNumber(tdr("Amount"), SRD), tdr("UnitValue") / tdr("Qty"), FormatNumber(tdr("ProductAmount"), SRD), If(tdr("PStatus") = "Free", 1, 0), _
+            "0.00", FormatNumber(tdr("ProductAmount") / tdr("Qty") * If(optInputVat = 0, 100 / (100 + tdr("VATPercent")), 1), SRD), FormatNumber(tdr("Rate"), SRD))
             cll = New DataGridViewComboBoxCell
             ' Cells(7) holds the unit combo. The stored unit is put in its list and selected.
             cll = dgItem.Rows(dgItem.Rows.Count - 1).Cells(7)
