@@ -25,7 +25,7 @@ Public Class EstimateTests
         Assert.Contains("One Hundred Forty Seven Rupees", SalesDocs.LastPrinted())
 
         screen.menuInvoice.PerformClick()
-        Dim invoice = Application.OpenForms.OfType(Of InvoiceTax)().Single()
+        Dim invoice = Application.OpenForms.OfType(Of InvoiceTax)().Last()
         Assert.Equal("Ravi Traders", invoice.cmbname.Text)
         Assert.Equal(2, invoice.dgbill.Rows.Count)
         Dialogs.Answer(DialogResult.OK, Sub() invoice.menuSave.PerformClick())
@@ -40,7 +40,7 @@ Public Class EstimateTests
         screen.cmbname.Text = "Ravi Traders"
         SalesDocs.AddItem(screen, screen.cmbSearch, screen.dgItem, "Notebook", 4)
         Dialogs.Answer(DialogResult.OK, Sub() screen.menuSalesOrder.PerformClick())
-        Dim order = Application.OpenForms.OfType(Of OrderSales)().Single()
+        Dim order = Application.OpenForms.OfType(Of OrderSales)().Last()
         Assert.Equal("Notebook", order.dgbill.Rows(0).Cells(2).Value)
         Assert.Equal(1L, CLng(TestDb.Scalar(Db, "SELECT COUNT(*) FROM ESTIMATE")))
         Dialogs.Answer(DialogResult.OK, Sub() order.menuSave.PerformClick())

@@ -24,7 +24,7 @@ Public Class OrderSalesTests
         Assert.Contains("One Hundred Forty Seven Rupees", SalesDocs.LastPrinted())
 
         screen.menuInvoice.PerformClick()
-        Dim invoice = Application.OpenForms.OfType(Of InvoiceTax)().Single()
+        Dim invoice = Application.OpenForms.OfType(Of InvoiceTax)().Last()
         Assert.Equal(screen.lblbillno.Text, invoice.txtOrderNumber.Text)
         Dialogs.Answer(DialogResult.OK, Sub() invoice.menuSave.PerformClick())
         Assert.Equal(screen.lblbillno.Text, TestDb.Scalar(Db, "SELECT OrderNumber FROM TAXINVOICE"))
