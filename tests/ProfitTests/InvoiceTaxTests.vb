@@ -78,4 +78,82 @@ Public Class InvoiceTaxTests
         Assert.Equal(40.0, CDbl(TestDb.Scalar(Db, "SELECT Stock FROM ITEMS WHERE ItemCode='2'")))
         SalesDocs.CloseScreen(screen)
     End Sub
+
+    ' Rules the bills rest on: tax split, bill discount, stock alert, numbering, refusals.
+
+    <Fact>
+    Public Sub InterStateBillsChargeIgstAndIntraStateSplitsItIntoCgstAndSgst()
+        TestDb.Execute(Db, "UPDATE FORMATPRINT SET PrintPreview='No'")
+        Dim screen As New InvoiceTax
+        screen.Show()
+        screen.chkInterState.Checked = True
+        SalesDocs.AddItem(screen, screen.cmbSearch, screen.dgItem, "Pen", 10)
+        Dialogs.Answer(DialogResult.OK, Sub() screen.menuPSave.PerformClick())
+        Dim bill = SalesDocs.LastPrinted()
+        Assert.Contains("totIGST = 18" & Environment.NewLine, bill)
+        Assert.Contains("totCGST = 0", bill)
+        Assert.Equal(1L, CLng(TestDb.Scalar(Db, "SELECT InterState FROM TAXINVOICE")))
+
+        screen.chkIntraState.Checked = True
+        Dialogs.Answer(DialogResult.OK, Sub() screen.menuPSave.PerformClick())
+        bill = SalesDocs.LastPrinted()
+        Assert.Contains("totIGST = 0", bill)
+        Assert.Contains("totCGST = 9", bill)
+        Assert.Contains("totSGST = 9", bill)
+    End Sub
+
+    <Fact>
+    Public Sub ABillDiscountIsSpreadOverTheLinesBeforeTax()
+        Dim screen As New InvoiceTax
+        screen.Show()
+        SalesDocs.AddItem(screen, screen.cmbSearch, screen.dgItem, "Pen", 10)
+        SalesDocs.AddItem(screen, screen.cmbSearch, screen.dgItem, "Notebook", 2)
+        ' 100 + 18% and 100 + 12% make 230; 23 off the grand total is 10% off each line before tax.
+        screen.txtDiscAll.Text = "23"
+        Dialogs.Answer(DialogResult.OK, Sub() screen.menuSave.PerformClick())
+        Assert.Equal(10.0, CDbl(TestDb.Scalar(Db, "SELECT Discount FROM TAXINVOICEITEMS WHERE ItemCode='1'")), 2)
+        Assert.Equal(16.2, CDbl(TestDb.Scalar(Db, "SELECT VAT FROM TAXINVOICEITEMS WHERE ItemCode='1'")), 2)
+        Assert.Equal(10.8, CDbl(TestDb.Scalar(Db, "SELECT VAT FROM TAXINVOICEITEMS WHERE ItemCode='2'")), 2)
+        Assert.Equal(207.0, CDbl(TestDb.Scalar(Db, "SELECT Total FROM TAXINVOICE")))
+    End Sub
+
+    <Fact>
+    Public Sub MoreThanTheStockAsksFirstAndNoLeavesTheLineOut()
+        Dim screen As New InvoiceTax
+        screen.Show()
+        Dim shown = Dialogs.Answer(DialogResult.No, Sub() SalesDocs.AddItem(screen, screen.cmbSearch, screen.dgItem, "Notebook", 41))
+        Assert.Equal({"Not Enough Stock|Not enough stock available. Only 40.000 Nos is/are available." & vbCrLf & "Continue Anyway?"}, shown)
+        Assert.Equal(0, screen.dgbill.Rows.Count)
+        Dialogs.Answer(DialogResult.Yes, Sub() SalesDocs.AddItem(screen, screen.cmbSearch, screen.dgItem, "Notebook", 41))
+        Assert.Equal(1, screen.dgbill.Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub BillsAreNumberedWithinTheirFinancialYear()
+        Dim screen As New InvoiceTax
+        screen.Show()
+        Dim numbers As New List(Of String)
+        For Each day In {New Date(Today.Year, 2, 15), Today, Today}
+            screen.dtDate.Value = day
+            SalesDocs.AddItem(screen, screen.cmbSearch, screen.dgItem, "Pen", 1)
+            Dialogs.Answer(DialogResult.OK, Sub() screen.menuSave.PerformClick())
+            numbers.Add(screen.lblbillno.Text)
+            Dialogs.Answer(DialogResult.Yes, Sub() screen.menuRe.PerformClick())
+        Next
+        Dim y = Today.Year Mod 100
+        Assert.Equal({(y - 1).ToString("00") & "000001", y.ToString("00") & "000001", y.ToString("00") & "000002"}, numbers)
+    End Sub
+
+    <Fact>
+    Public Sub AnEmptyListOrABlankCustomerIsRefused()
+        Dim screen As New InvoiceTax
+        screen.Show()
+        Dim shown = Dialogs.Answer(DialogResult.No, Sub() screen.menuSave.PerformClick())
+        Assert.Equal({"Empty List|The entry contains no particulars in the list. Are you still want to continue?"}, shown)
+        SalesDocs.AddItem(screen, screen.cmbSearch, screen.dgItem, "Pen", 1)
+        screen.cmbname.Text = ""
+        shown = Dialogs.Answer(DialogResult.OK, Sub() screen.menuSave.PerformClick())
+        Assert.Equal({"Validation|*Don't leave necessory Customer detail fields blank."}, shown)
+        Assert.Equal(0L, CLng(TestDb.Scalar(Db, "SELECT COUNT(*) FROM TAXINVOICE")))
+    End Sub
 End Class
