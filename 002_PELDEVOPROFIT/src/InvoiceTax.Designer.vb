@@ -241,6 +241,31 @@ Partial Class InvoiceTax
         CType(Me.dgAdd, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.dgDeduct, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.dgItem, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.TabBill.SuspendLayout()
+        Me.Panel1.SuspendLayout()
+        Me.Panel2.SuspendLayout()
+        Me.GrpAmountPaid.SuspendLayout()
+        Me.grpExisting.SuspendLayout()
+        Me.TabPage3.SuspendLayout()
+        Me.Panel10.SuspendLayout()
+        Me.GroupBox3.SuspendLayout()
+        Me.Panel3.SuspendLayout()
+        Me.TabPage4.SuspendLayout()
+        Me.grpMembership.SuspendLayout()
+        Me.GroupBox4.SuspendLayout()
+        Me.Panel4.SuspendLayout()
+        Me.Panel5.SuspendLayout()
+        Me.Panel22.SuspendLayout()
+        Me.Panel6.SuspendLayout()
+        Me.GroupBox1.SuspendLayout()
+        Me.TabPage2.SuspendLayout()
+        Me.Panel7.SuspendLayout()
+        Me.Panel8.SuspendLayout()
+        Me.GroupBox5.SuspendLayout()
+        Me.Panel9.SuspendLayout()
+        Me.tabAddressBilling.SuspendLayout()
+        Me.TabBillingAddress.SuspendLayout()
+        Me.TbBill.SuspendLayout()
         Me.SuspendLayout()
         '
         'dgbill
@@ -263,15 +288,16 @@ Partial Class InvoiceTax
         Me.dgbill.DefaultCellStyle = DataGridViewCellStyle1
         Me.dgbill.EditMode = System.Windows.Forms.DataGridViewEditMode.EditProgrammatically
         Me.dgbill.EnableHeadersVisualStyles = False
-        Me.dgbill.Location = New System.Drawing.Point(-1, 168)
+        Me.dgbill.Location = New System.Drawing.Point(0, 0)
         Me.dgbill.Name = "dgbill"
         Me.dgbill.ReadOnly = True
         Me.dgbill.RowHeadersVisible = False
         Me.dgbill.RowHeadersWidthSizeMode = System.Windows.Forms.DataGridViewRowHeadersWidthSizeMode.DisableResizing
         Me.dgbill.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
-        Me.dgbill.Size = New System.Drawing.Size(1190, 209)
+        Me.dgbill.Size = New System.Drawing.Size(1183, 219)
         Me.dgbill.TabIndex = 2
         Me.dgbill.TabStop = False
+        Me.dgbill.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right, System.Windows.Forms.AnchorStyles)
         '
         'lblhead
         '
@@ -293,7 +319,7 @@ Partial Class InvoiceTax
         Me.lblckey.BackColor = System.Drawing.Color.Transparent
         Me.lblckey.Font = New System.Drawing.Font("Calibri", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblckey.ForeColor = System.Drawing.Color.Black
-        Me.lblckey.Location = New System.Drawing.Point(1014, 624)
+        Me.lblckey.Location = New System.Drawing.Point(1052, 653)
         Me.lblckey.Name = "lblckey"
         Me.lblckey.Size = New System.Drawing.Size(88, 13)
         Me.lblckey.TabIndex = 14
@@ -344,12 +370,12 @@ Partial Class InvoiceTax
         '
         'lbladd
         '
-        Me.lbladd.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.lbladd.Anchor = System.Windows.Forms.AnchorStyles.None
         Me.lbladd.AutoSize = True
         Me.lbladd.BackColor = System.Drawing.Color.Transparent
         Me.lbladd.Font = New System.Drawing.Font("Calibri", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lbladd.ForeColor = System.Drawing.Color.Black
-        Me.lbladd.Location = New System.Drawing.Point(711, 68)
+        Me.lbladd.Location = New System.Drawing.Point(17, 31)
         Me.lbladd.Name = "lbladd"
         Me.lbladd.Size = New System.Drawing.Size(65, 18)
         Me.lbladd.TabIndex = 62
@@ -357,15 +383,15 @@ Partial Class InvoiceTax
         '
         'txtadd
         '
-        Me.txtadd.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.txtadd.Anchor = System.Windows.Forms.AnchorStyles.None
         Me.txtadd.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
         Me.txtadd.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.txtadd.Font = New System.Drawing.Font("Calibri", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtadd.Location = New System.Drawing.Point(785, 66)
+        Me.txtadd.Location = New System.Drawing.Point(85, 30)
         Me.txtadd.MaxLength = 100
         Me.txtadd.Multiline = True
         Me.txtadd.Name = "txtadd"
-        Me.txtadd.Size = New System.Drawing.Size(243, 53)
+        Me.txtadd.Size = New System.Drawing.Size(252, 45)
         Me.txtadd.TabIndex = 1
         Me.txtadd.TabStop = False
         '
@@ -487,9 +513,9 @@ Partial Class InvoiceTax
         Me.lbllblbar.BackColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
         Me.lbllblbar.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lbllblbar.ForeColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
-        Me.lbllblbar.Location = New System.Drawing.Point(-1, 378)
+        Me.lbllblbar.Location = New System.Drawing.Point(0, 414)
         Me.lbllblbar.Name = "lbllblbar"
-        Me.lbllblbar.Size = New System.Drawing.Size(1190, 28)
+        Me.lbllblbar.Size = New System.Drawing.Size(1191, 28)
         Me.lbllblbar.TabIndex = 98
         Me.lbllblbar.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
@@ -500,7 +526,7 @@ Partial Class InvoiceTax
         Me.txtDiscAll.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.txtDiscAll.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtDiscAll.ForeColor = System.Drawing.Color.Red
-        Me.txtDiscAll.Location = New System.Drawing.Point(388, 379)
+        Me.txtDiscAll.Location = New System.Drawing.Point(346, 415)
         Me.txtDiscAll.MaxLength = 10
         Me.txtDiscAll.Name = "txtDiscAll"
         Me.txtDiscAll.Size = New System.Drawing.Size(79, 27)
@@ -514,9 +540,9 @@ Partial Class InvoiceTax
         Me.lblGrdTotal.BackColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
         Me.lblGrdTotal.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblGrdTotal.ForeColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
-        Me.lblGrdTotal.Location = New System.Drawing.Point(896, 378)
+        Me.lblGrdTotal.Location = New System.Drawing.Point(954, 414)
         Me.lblGrdTotal.Name = "lblGrdTotal"
-        Me.lblGrdTotal.Size = New System.Drawing.Size(170, 28)
+        Me.lblGrdTotal.Size = New System.Drawing.Size(142, 28)
         Me.lblGrdTotal.TabIndex = 100
         Me.lblGrdTotal.Text = "0.00"
         Me.lblGrdTotal.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -528,7 +554,7 @@ Partial Class InvoiceTax
         Me.lblGrdBar.BackColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
         Me.lblGrdBar.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblGrdBar.ForeColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
-        Me.lblGrdBar.Location = New System.Drawing.Point(742, 383)
+        Me.lblGrdBar.Location = New System.Drawing.Point(830, 418)
         Me.lblGrdBar.Name = "lblGrdBar"
         Me.lblGrdBar.Size = New System.Drawing.Size(118, 19)
         Me.lblGrdBar.TabIndex = 101
@@ -541,7 +567,7 @@ Partial Class InvoiceTax
         Me.lblDiscBar2.BackColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
         Me.lblDiscBar2.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblDiscBar2.ForeColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
-        Me.lblDiscBar2.Location = New System.Drawing.Point(187, 383)
+        Me.lblDiscBar2.Location = New System.Drawing.Point(142, 419)
         Me.lblDiscBar2.Name = "lblDiscBar2"
         Me.lblDiscBar2.Size = New System.Drawing.Size(97, 19)
         Me.lblDiscBar2.TabIndex = 162
@@ -554,7 +580,7 @@ Partial Class InvoiceTax
         Me.txtRoundOff.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.txtRoundOff.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtRoundOff.ForeColor = System.Drawing.Color.Red
-        Me.txtRoundOff.Location = New System.Drawing.Point(653, 379)
+        Me.txtRoundOff.Location = New System.Drawing.Point(582, 415)
         Me.txtRoundOff.MaxLength = 7
         Me.txtRoundOff.Name = "txtRoundOff"
         Me.txtRoundOff.Size = New System.Drawing.Size(82, 27)
@@ -589,11 +615,11 @@ Partial Class InvoiceTax
         '
         'chkCust
         '
-        Me.chkCust.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.chkCust.Anchor = System.Windows.Forms.AnchorStyles.None
         Me.chkCust.AutoSize = True
         Me.chkCust.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.chkCust.Font = New System.Drawing.Font("Calibri", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.chkCust.Location = New System.Drawing.Point(785, 142)
+        Me.chkCust.Location = New System.Drawing.Point(350, 5)
         Me.chkCust.Name = "chkCust"
         Me.chkCust.Size = New System.Drawing.Size(116, 22)
         Me.chkCust.TabIndex = 2
@@ -604,9 +630,10 @@ Partial Class InvoiceTax
         'TabBill
         '
         Me.TabBill.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom), System.Windows.Forms.AnchorStyles)
+        Me.TabBill.Controls.Add(Me.TbBill)
         Me.TabBill.Controls.Add(Me.TabPage3)
         Me.TabBill.Controls.Add(Me.TabPage4)
-        Me.TabBill.Location = New System.Drawing.Point(0, 141)
+        Me.TabBill.Location = New System.Drawing.Point(0, 167)
         Me.TabBill.Name = "TabBill"
         Me.TabBill.SelectedIndex = 0
         Me.TabBill.Size = New System.Drawing.Size(1191, 245)
@@ -619,7 +646,7 @@ Partial Class InvoiceTax
         Me.txtDesc.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
         Me.txtDesc.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.txtDesc.Font = New System.Drawing.Font("Calibri", 10.0!)
-        Me.txtDesc.Location = New System.Drawing.Point(888, 9)
+        Me.txtDesc.Location = New System.Drawing.Point(898, 10)
         Me.txtDesc.MaxLength = 75
         Me.txtDesc.Multiline = True
         Me.txtDesc.Name = "txtDesc"
@@ -633,7 +660,7 @@ Partial Class InvoiceTax
         Me.Label14.AutoSize = True
         Me.Label14.BackColor = System.Drawing.Color.Transparent
         Me.Label14.Font = New System.Drawing.Font("Calibri", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label14.Location = New System.Drawing.Point(767, 9)
+        Me.Label14.Location = New System.Drawing.Point(778, 10)
         Me.Label14.Name = "Label14"
         Me.Label14.Size = New System.Drawing.Size(117, 18)
         Me.Label14.TabIndex = 137
@@ -646,7 +673,7 @@ Partial Class InvoiceTax
         Me.ChkSendSMS.Enabled = False
         Me.ChkSendSMS.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.ChkSendSMS.Font = New System.Drawing.Font("Calibri", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ChkSendSMS.Location = New System.Drawing.Point(172, 126)
+        Me.ChkSendSMS.Location = New System.Drawing.Point(12, 98)
         Me.ChkSendSMS.Name = "ChkSendSMS"
         Me.ChkSendSMS.Size = New System.Drawing.Size(75, 19)
         Me.ChkSendSMS.TabIndex = 2
@@ -660,20 +687,21 @@ Partial Class InvoiceTax
         Me.Panel1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.Panel1.Controls.Add(Me.cmbname)
         Me.Panel1.Font = New System.Drawing.Font("Calibri", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Panel1.Location = New System.Drawing.Point(294, 40)
+        Me.Panel1.Location = New System.Drawing.Point(284, 40)
         Me.Panel1.Name = "Panel1"
-        Me.Panel1.Size = New System.Drawing.Size(265, 25)
+        Me.Panel1.Size = New System.Drawing.Size(259, 25)
         Me.Panel1.TabIndex = 0
         Me.Panel1.TabStop = True
         '
         'Panel2
         '
-        Me.Panel2.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.Panel2.Controls.Add(Me.cmbTopic)
+        Me.Panel2.Anchor = System.Windows.Forms.AnchorStyles.None
         Me.Panel2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.Panel2.Font = New System.Drawing.Font("Calibri", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Panel2.Location = New System.Drawing.Point(284, 40)
+        Me.Panel2.Location = New System.Drawing.Point(600, 34)
         Me.Panel2.Name = "Panel2"
-        Me.Panel2.Size = New System.Drawing.Size(259, 25)
+        Me.Panel2.Size = New System.Drawing.Size(267, 28)
         Me.Panel2.TabIndex = 0
         Me.Panel2.TabStop = True
         '
@@ -687,7 +715,7 @@ Partial Class InvoiceTax
         Me.GrpAmountPaid.Controls.Add(Me.Label15)
         Me.GrpAmountPaid.Controls.Add(Me.Label12)
         Me.GrpAmountPaid.Controls.Add(Me.lblNr)
-        Me.GrpAmountPaid.Location = New System.Drawing.Point(39, 578)
+        Me.GrpAmountPaid.Location = New System.Drawing.Point(39, 604)
         Me.GrpAmountPaid.Name = "GrpAmountPaid"
         Me.GrpAmountPaid.Size = New System.Drawing.Size(542, 50)
         Me.GrpAmountPaid.TabIndex = 3
@@ -739,7 +767,7 @@ Partial Class InvoiceTax
         Me.chkSendOwner.Enabled = False
         Me.chkSendOwner.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.chkSendOwner.Font = New System.Drawing.Font("Calibri", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.chkSendOwner.Location = New System.Drawing.Point(256, 126)
+        Me.chkSendOwner.Location = New System.Drawing.Point(12, 119)
         Me.chkSendOwner.Name = "chkSendOwner"
         Me.chkSendOwner.Size = New System.Drawing.Size(128, 19)
         Me.chkSendOwner.TabIndex = 2
@@ -779,8 +807,15 @@ Partial Class InvoiceTax
         'TabPage3
         '
         Me.TabPage3.BackColor = System.Drawing.Color.FromArgb(CType(CType(145, Byte), Integer), CType(CType(85, Byte), Integer), CType(CType(45, Byte), Integer))
+        Me.TabPage3.Controls.Add(Me.Label18)
+        Me.TabPage3.Controls.Add(Me.txtRefNumber)
+        Me.TabPage3.Controls.Add(Me.txtOrderNumber)
         Me.TabPage3.Controls.Add(Me.Label1)
-        Me.TabPage3.Controls.Add(Me.Panel5)
+        Me.TabPage3.Controls.Add(Me.Panel2)
+        Me.TabPage3.Controls.Add(Me.Label16)
+        Me.TabPage3.Controls.Add(Me.txtNote)
+        Me.TabPage3.Controls.Add(Me.Label17)
+        Me.TabPage3.Controls.Add(Me.Label4)
         Me.TabPage3.Location = New System.Drawing.Point(4, 22)
         Me.TabPage3.Name = "TabPage3"
         Me.TabPage3.Size = New System.Drawing.Size(1183, 219)
@@ -789,7 +824,7 @@ Partial Class InvoiceTax
         '
         'txtNote
         '
-        Me.txtNote.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.txtNote.Anchor = System.Windows.Forms.AnchorStyles.None
         Me.txtNote.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.txtNote.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtNote.Location = New System.Drawing.Point(225, 117)
@@ -803,49 +838,49 @@ Partial Class InvoiceTax
         '
         'Label16
         '
-        Me.Label16.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.Label16.Anchor = System.Windows.Forms.AnchorStyles.None
         Me.Label16.AutoSize = True
         Me.Label16.BackColor = System.Drawing.Color.Transparent
         Me.Label16.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label16.ForeColor = System.Drawing.Color.Black
-        Me.Label16.Location = New System.Drawing.Point(49, 83)
+        Me.Label16.Location = New System.Drawing.Point(222, 95)
         Me.Label16.Name = "Label16"
         Me.Label16.Size = New System.Drawing.Size(61, 19)
         Me.Label16.TabIndex = 123
-        Me.Label16.Text = "P. Rate :"
+        Me.Label16.Text = "Note :"
         Me.Label16.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
         'Label17
         '
-        Me.Label17.Anchor = System.Windows.Forms.AnchorStyles.Top
-        Me.Label17.AutoSize = True
+        Me.Label17.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.Label17.AutoSize = False
         Me.Label17.BackColor = System.Drawing.Color.Transparent
-        Me.Label17.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label17.Font = New System.Drawing.Font("Calibri", 9.0!)
         Me.Label17.ForeColor = System.Drawing.Color.Black
-        Me.Label17.Location = New System.Drawing.Point(209, 81)
+        Me.Label17.Location = New System.Drawing.Point(223, 170)
         Me.Label17.Name = "Label17"
-        Me.Label17.Size = New System.Drawing.Size(62, 19)
+        Me.Label17.Size = New System.Drawing.Size(300, 15)
         Me.Label17.TabIndex = 124
-        Me.Label17.Text = "S. Rate :"
+        Me.Label17.Text = "*The note will join Footer in the print copy."
         Me.Label17.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
         'Label18
         '
-        Me.Label18.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.Label18.Anchor = System.Windows.Forms.AnchorStyles.None
         Me.Label18.AutoSize = True
         Me.Label18.BackColor = System.Drawing.Color.Transparent
         Me.Label18.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label18.ForeColor = System.Drawing.Color.Black
-        Me.Label18.Location = New System.Drawing.Point(59, 113)
+        Me.Label18.Location = New System.Drawing.Point(221, 12)
         Me.Label18.Name = "Label18"
         Me.Label18.Size = New System.Drawing.Size(47, 19)
         Me.Label18.TabIndex = 125
-        Me.Label18.Text = "MRP :"
+        Me.Label18.Text = "Ref. No. :"
         Me.Label18.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
         'txtRefNumber
         '
-        Me.txtRefNumber.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.txtRefNumber.Anchor = System.Windows.Forms.AnchorStyles.None
         Me.txtRefNumber.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer))
         Me.txtRefNumber.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.txtRefNumber.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -920,7 +955,7 @@ Partial Class InvoiceTax
         Me.lblDiscBar.BackColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
         Me.lblDiscBar.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblDiscBar.ForeColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
-        Me.lblDiscBar.Location = New System.Drawing.Point(335, 383)
+        Me.lblDiscBar.Location = New System.Drawing.Point(286, 419)
         Me.lblDiscBar.Name = "lblDiscBar"
         Me.lblDiscBar.Size = New System.Drawing.Size(53, 19)
         Me.lblDiscBar.TabIndex = 163
@@ -933,7 +968,7 @@ Partial Class InvoiceTax
         Me.txtDiscAllPercent.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.txtDiscAllPercent.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtDiscAllPercent.ForeColor = System.Drawing.Color.Red
-        Me.txtDiscAllPercent.Location = New System.Drawing.Point(283, 379)
+        Me.txtDiscAllPercent.Location = New System.Drawing.Point(241, 415)
         Me.txtDiscAllPercent.MaxLength = 5
         Me.txtDiscAllPercent.Name = "txtDiscAllPercent"
         Me.txtDiscAllPercent.Size = New System.Drawing.Size(44, 27)
@@ -949,7 +984,7 @@ Partial Class InvoiceTax
         Me.cmdProfit.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.cmdProfit.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.cmdProfit.ForeColor = System.Drawing.Color.Black
-        Me.cmdProfit.Location = New System.Drawing.Point(1070, 378)
+        Me.cmdProfit.Location = New System.Drawing.Point(1100, 414)
         Me.cmdProfit.Name = "cmdProfit"
         Me.cmdProfit.Size = New System.Drawing.Size(57, 28)
         Me.cmdProfit.TabIndex = 168
@@ -965,7 +1000,7 @@ Partial Class InvoiceTax
         Me.chkAutoAmount.CheckState = System.Windows.Forms.CheckState.Checked
         Me.chkAutoAmount.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.chkAutoAmount.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.chkAutoAmount.Location = New System.Drawing.Point(21, 579)
+        Me.chkAutoAmount.Location = New System.Drawing.Point(21, 605)
         Me.chkAutoAmount.Name = "chkAutoAmount"
         Me.chkAutoAmount.Size = New System.Drawing.Size(12, 11)
         Me.chkAutoAmount.TabIndex = 200
@@ -1200,16 +1235,16 @@ Partial Class InvoiceTax
         '
         'Label1
         '
-        Me.Label1.Anchor = System.Windows.Forms.AnchorStyles.Bottom
+        Me.Label1.Anchor = System.Windows.Forms.AnchorStyles.None
         Me.Label1.AutoSize = True
         Me.Label1.BackColor = System.Drawing.Color.Transparent
         Me.Label1.Font = New System.Drawing.Font("Calibri", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label1.Location = New System.Drawing.Point(757, 598)
+        Me.Label1.Location = New System.Drawing.Point(600, 12)
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(31, 15)
         Me.Label1.TabIndex = 197
-        Me.Label1.Text = "0.00"
-        Me.Label1.Visible = False
+        Me.Label1.Text = "Topic :"
+        Me.Label1.Visible = True
         '
         'Panel3
         '
@@ -1370,7 +1405,7 @@ Partial Class InvoiceTax
         Me.Label21.BackColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
         Me.Label21.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label21.ForeColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
-        Me.Label21.Location = New System.Drawing.Point(668, 393)
+        Me.Label21.Location = New System.Drawing.Point(668, 419)
         Me.Label21.Name = "Label21"
         Me.Label21.Size = New System.Drawing.Size(74, 19)
         Me.Label21.TabIndex = 191
@@ -1383,7 +1418,7 @@ Partial Class InvoiceTax
         Me.lblRedeem.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.lblRedeem.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblRedeem.ForeColor = System.Drawing.Color.Red
-        Me.lblRedeem.Location = New System.Drawing.Point(739, 389)
+        Me.lblRedeem.Location = New System.Drawing.Point(739, 415)
         Me.lblRedeem.Name = "lblRedeem"
         Me.lblRedeem.Size = New System.Drawing.Size(85, 27)
         Me.lblRedeem.TabIndex = 192
@@ -1411,7 +1446,7 @@ Partial Class InvoiceTax
         Me.chkRoundOff.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.chkRoundOff.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.chkRoundOff.ForeColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
-        Me.chkRoundOff.Location = New System.Drawing.Point(515, 382)
+        Me.chkRoundOff.Location = New System.Drawing.Point(455, 417)
         Me.chkRoundOff.Name = "chkRoundOff"
         Me.chkRoundOff.Size = New System.Drawing.Size(124, 23)
         Me.chkRoundOff.TabIndex = 205
@@ -1434,9 +1469,10 @@ Partial Class InvoiceTax
         Me.GroupBox4.Controls.Add(Me.Label3)
         Me.GroupBox4.Controls.Add(Me.Label5)
         Me.GroupBox4.Controls.Add(Me.Label2)
-        Me.GroupBox4.Location = New System.Drawing.Point(-1, 407)
+        Me.GroupBox4.Controls.Add(Me.Panel5)
+        Me.GroupBox4.Location = New System.Drawing.Point(0, 440)
         Me.GroupBox4.Name = "GroupBox4"
-        Me.GroupBox4.Size = New System.Drawing.Size(1189, 176)
+        Me.GroupBox4.Size = New System.Drawing.Size(1191, 160)
         Me.GroupBox4.TabIndex = 2
         Me.GroupBox4.TabStop = False
         '
@@ -1461,13 +1497,13 @@ Partial Class InvoiceTax
         Me.dgItem.DefaultCellStyle = DataGridViewCellStyle8
         Me.dgItem.EditMode = System.Windows.Forms.DataGridViewEditMode.EditOnKeystroke
         Me.dgItem.EnableHeadersVisualStyles = False
-        Me.dgItem.Location = New System.Drawing.Point(2, 51)
+        Me.dgItem.Location = New System.Drawing.Point(1, 51)
         Me.dgItem.MultiSelect = False
         Me.dgItem.Name = "dgItem"
         Me.dgItem.RowHeadersVisible = False
         Me.dgItem.RowHeadersWidthSizeMode = System.Windows.Forms.DataGridViewRowHeadersWidthSizeMode.DisableResizing
         Me.dgItem.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.CellSelect
-        Me.dgItem.Size = New System.Drawing.Size(1185, 124)
+        Me.dgItem.Size = New System.Drawing.Size(1189, 107)
         Me.dgItem.TabIndex = 17
         Me.dgItem.TabStop = False
         '
@@ -1478,7 +1514,7 @@ Partial Class InvoiceTax
         Me.MenuStrip1.Dock = System.Windows.Forms.DockStyle.None
         Me.MenuStrip1.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.menuSave, Me.menuPSave, Me.menuExport, Me.menuRe, Me.menuDelete})
-        Me.MenuStrip1.Location = New System.Drawing.Point(346, 589)
+        Me.MenuStrip1.Location = New System.Drawing.Point(590, 609)
         Me.MenuStrip1.Name = "MenuStrip1"
         Me.MenuStrip1.Size = New System.Drawing.Size(591, 27)
         Me.MenuStrip1.TabIndex = 207
@@ -1529,9 +1565,9 @@ Partial Class InvoiceTax
         Me.lblStock.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.lblStock.Font = New System.Drawing.Font("Calibri", 8.0!)
         Me.lblStock.ForeColor = System.Drawing.Color.Black
-        Me.lblStock.Location = New System.Drawing.Point(389, 34)
+        Me.lblStock.Location = New System.Drawing.Point(423, 33)
         Me.lblStock.Name = "lblStock"
-        Me.lblStock.Size = New System.Drawing.Size(347, 13)
+        Me.lblStock.Size = New System.Drawing.Size(337, 13)
         Me.lblStock.TabIndex = 136
         Me.lblStock.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
@@ -1542,7 +1578,7 @@ Partial Class InvoiceTax
         Me.Label2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.Label2.Font = New System.Drawing.Font("Calibri", 8.0!)
         Me.Label2.ForeColor = System.Drawing.Color.Black
-        Me.Label2.Location = New System.Drawing.Point(13, 33)
+        Me.Label2.Location = New System.Drawing.Point(12, 34)
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(120, 13)
         Me.Label2.TabIndex = 200
@@ -1556,7 +1592,7 @@ Partial Class InvoiceTax
         Me.Label3.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.Label3.Font = New System.Drawing.Font("Calibri", 8.0!)
         Me.Label3.ForeColor = System.Drawing.Color.Black
-        Me.Label3.Location = New System.Drawing.Point(13, 9)
+        Me.Label3.Location = New System.Drawing.Point(12, 10)
         Me.Label3.Name = "Label3"
         Me.Label3.Size = New System.Drawing.Size(120, 13)
         Me.Label3.TabIndex = 201
@@ -1570,7 +1606,7 @@ Partial Class InvoiceTax
         Me.Label5.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.Label5.Font = New System.Drawing.Font("Calibri", 8.0!)
         Me.Label5.ForeColor = System.Drawing.Color.Black
-        Me.Label5.Location = New System.Drawing.Point(13, 21)
+        Me.Label5.Location = New System.Drawing.Point(12, 22)
         Me.Label5.Name = "Label5"
         Me.Label5.Size = New System.Drawing.Size(120, 13)
         Me.Label5.TabIndex = 202
@@ -1582,9 +1618,9 @@ Partial Class InvoiceTax
         Me.Panel4.Anchor = System.Windows.Forms.AnchorStyles.Top
         Me.Panel4.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.Panel4.Controls.Add(Me.cmbSearch)
-        Me.Panel4.Location = New System.Drawing.Point(389, 10)
+        Me.Panel4.Location = New System.Drawing.Point(423, 9)
         Me.Panel4.Name = "Panel4"
-        Me.Panel4.Size = New System.Drawing.Size(347, 25)
+        Me.Panel4.Size = New System.Drawing.Size(337, 25)
         Me.Panel4.TabIndex = 2
         Me.Panel4.TabStop = True
         '
@@ -1599,7 +1635,7 @@ Partial Class InvoiceTax
         Me.cmbSearch.Location = New System.Drawing.Point(0, 0)
         Me.cmbSearch.MaxLength = 48
         Me.cmbSearch.Name = "cmbSearch"
-        Me.cmbSearch.Size = New System.Drawing.Size(345, 26)
+        Me.cmbSearch.Size = New System.Drawing.Size(335, 26)
         Me.cmbSearch.Sorted = True
         Me.cmbSearch.TabIndex = 1
         Me.cmbSearch.Text = "Search..."
@@ -1610,7 +1646,7 @@ Partial Class InvoiceTax
         Me.Panel5.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.Panel5.Controls.Add(Me.cmbVATMethod)
         Me.Panel5.Font = New System.Drawing.Font("Calibri", 10.0!)
-        Me.Panel5.Location = New System.Drawing.Point(218, 9)
+        Me.Panel5.Location = New System.Drawing.Point(251, 9)
         Me.Panel5.Name = "Panel5"
         Me.Panel5.Size = New System.Drawing.Size(78, 20)
         Me.Panel5.TabIndex = 207
@@ -1637,7 +1673,7 @@ Partial Class InvoiceTax
         Me.Label8.AutoSize = True
         Me.Label8.BackColor = System.Drawing.Color.Transparent
         Me.Label8.Font = New System.Drawing.Font("Calibri", 8.0!)
-        Me.Label8.Location = New System.Drawing.Point(152, 10)
+        Me.Label8.Location = New System.Drawing.Point(186, 11)
         Me.Label8.Name = "Label8"
         Me.Label8.Size = New System.Drawing.Size(67, 13)
         Me.Label8.TabIndex = 208
@@ -1649,7 +1685,7 @@ Partial Class InvoiceTax
         Me.Panel22.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.Panel22.Controls.Add(Me.cmbBillMode)
         Me.Panel22.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Panel22.Location = New System.Drawing.Point(218, 30)
+        Me.Panel22.Location = New System.Drawing.Point(251, 30)
         Me.Panel22.Name = "Panel22"
         Me.Panel22.Size = New System.Drawing.Size(78, 20)
         Me.Panel22.TabIndex = 213
@@ -1676,7 +1712,7 @@ Partial Class InvoiceTax
         Me.Label36.AutoSize = True
         Me.Label36.BackColor = System.Drawing.Color.Transparent
         Me.Label36.Font = New System.Drawing.Font("Calibri", 8.0!)
-        Me.Label36.Location = New System.Drawing.Point(161, 30)
+        Me.Label36.Location = New System.Drawing.Point(196, 31)
         Me.Label36.Name = "Label36"
         Me.Label36.Size = New System.Drawing.Size(56, 13)
         Me.Label36.TabIndex = 214
@@ -1684,12 +1720,12 @@ Partial Class InvoiceTax
         '
         'Panel6
         '
-        Me.Panel6.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.Panel6.Anchor = System.Windows.Forms.AnchorStyles.None
         Me.Panel6.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.Panel6.Controls.Add(Me.cmbArea)
-        Me.Panel6.Location = New System.Drawing.Point(785, 120)
+        Me.Panel6.Location = New System.Drawing.Point(85, 78)
         Me.Panel6.Name = "Panel6"
-        Me.Panel6.Size = New System.Drawing.Size(243, 25)
+        Me.Panel6.Size = New System.Drawing.Size(252, 25)
         Me.Panel6.TabIndex = 1
         '
         'cmbArea
@@ -1709,11 +1745,11 @@ Partial Class InvoiceTax
         '
         'Label6
         '
-        Me.Label6.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.Label6.Anchor = System.Windows.Forms.AnchorStyles.None
         Me.Label6.AutoSize = True
         Me.Label6.BackColor = System.Drawing.Color.Transparent
         Me.Label6.Font = New System.Drawing.Font("Calibri", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label6.Location = New System.Drawing.Point(732, 121)
+        Me.Label6.Location = New System.Drawing.Point(38, 79)
         Me.Label6.Name = "Label6"
         Me.Label6.Size = New System.Drawing.Size(44, 18)
         Me.Label6.TabIndex = 209
@@ -1728,7 +1764,7 @@ Partial Class InvoiceTax
         Me.chkShowZeroStock.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.chkShowZeroStock.Font = New System.Drawing.Font("Calibri", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.chkShowZeroStock.ForeColor = System.Drawing.Color.Black
-        Me.chkShowZeroStock.Location = New System.Drawing.Point(302, 9)
+        Me.chkShowZeroStock.Location = New System.Drawing.Point(334, 9)
         Me.chkShowZeroStock.Name = "chkShowZeroStock"
         Me.chkShowZeroStock.Size = New System.Drawing.Size(83, 17)
         Me.chkShowZeroStock.TabIndex = 216
@@ -1743,7 +1779,7 @@ Partial Class InvoiceTax
         Me.cmdDiscountReset.FlatAppearance.MouseOverBackColor = System.Drawing.Color.DimGray
         Me.cmdDiscountReset.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.cmdDiscountReset.Font = New System.Drawing.Font("Calibri", 14.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.cmdDiscountReset.Location = New System.Drawing.Point(466, 379)
+        Me.cmdDiscountReset.Location = New System.Drawing.Point(425, 415)
         Me.cmdDiscountReset.Name = "cmdDiscountReset"
         Me.cmdDiscountReset.Size = New System.Drawing.Size(18, 27)
         Me.cmdDiscountReset.TabIndex = 210
@@ -1791,19 +1827,28 @@ Partial Class InvoiceTax
         '
         'TabPage2
         '
-        Me.TabPage2.BackColor = System.Drawing.Color.DarkGray
+        Me.TabPage2.BackColor = System.Drawing.Color.FromArgb(CType(CType(145, Byte), Integer), CType(CType(85, Byte), Integer), CType(CType(45, Byte), Integer))
         Me.TabPage2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.TabPage2.Controls.Add(Me.Panel9)
+        Me.TabPage2.Controls.Add(Me.Label22)
         Me.TabPage2.Controls.Add(Me.Panel8)
-        Me.TabPage2.Controls.Add(Me.Panel7)
-        Me.TabPage2.Controls.Add(Me.Label11)
+        Me.TabPage2.Controls.Add(Me.Label10)
+        Me.TabPage2.Controls.Add(Me.txtShipContact)
+        Me.TabPage2.Controls.Add(Me.cmdShipLoadContact)
+        Me.TabPage2.Controls.Add(Me.Label23)
+        Me.TabPage2.Controls.Add(Me.txtShipTIN)
         Me.TabPage2.Controls.Add(Me.Label7)
+        Me.TabPage2.Controls.Add(Me.Panel7)
+        Me.TabPage2.Controls.Add(Me.Label13)
+        Me.TabPage2.Controls.Add(Me.txtShipVehicle)
+        Me.TabPage2.Controls.Add(Me.Label11)
+        Me.TabPage2.Controls.Add(Me.txtShipAddress)
+        Me.TabPage2.Controls.Add(Me.GroupBox5)
         Me.TabPage2.Location = New System.Drawing.Point(4, 22)
         Me.TabPage2.Name = "TabPage2"
         Me.TabPage2.Padding = New System.Windows.Forms.Padding(3)
-        Me.TabPage2.Size = New System.Drawing.Size(1136, 207)
+        Me.TabPage2.Size = New System.Drawing.Size(527, 104)
         Me.TabPage2.TabIndex = 1
-        Me.TabPage2.Text = "Other Items"
+        Me.TabPage2.Text = "Shipping Address"
         '
         'GroupBox2
         '
@@ -1815,14 +1860,15 @@ Partial Class InvoiceTax
         Me.GroupBox2.TabIndex = 211
         Me.GroupBox2.TabStop = False
         Me.GroupBox2.Text = "Tax Type"
+        Me.GroupBox2.Visible = False
         '
         'Label7
         '
-        Me.Label7.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.Label7.Anchor = System.Windows.Forms.AnchorStyles.None
         Me.Label7.AutoSize = True
         Me.Label7.BackColor = System.Drawing.Color.Transparent
         Me.Label7.Font = New System.Drawing.Font("Calibri", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label7.Location = New System.Drawing.Point(738, 124)
+        Me.Label7.Location = New System.Drawing.Point(27, 83)
         Me.Label7.Name = "Label7"
         Me.Label7.Size = New System.Drawing.Size(44, 18)
         Me.Label7.TabIndex = 208
@@ -1830,101 +1876,106 @@ Partial Class InvoiceTax
         '
         'Label10
         '
-        Me.Label10.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.Label10.Anchor = System.Windows.Forms.AnchorStyles.None
         Me.Label10.AutoSize = True
         Me.Label10.BackColor = System.Drawing.Color.Transparent
         Me.Label10.Font = New System.Drawing.Font("Calibri", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label10.Location = New System.Drawing.Point(175, 68)
+        Me.Label10.Location = New System.Drawing.Point(8, 31)
         Me.Label10.Name = "Label10"
         Me.Label10.Size = New System.Drawing.Size(116, 18)
         Me.Label10.TabIndex = 123
-        Me.Label10.Text = "Contact Number :"
+        Me.Label10.Text = "Contact :"
         '
         'Panel7
         '
-        Me.Panel7.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.Panel7.Controls.Add(Me.cmbShipArea)
+        Me.Panel7.Anchor = System.Windows.Forms.AnchorStyles.None
         Me.Panel7.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel7.Location = New System.Drawing.Point(102, 154)
+        Me.Panel7.Location = New System.Drawing.Point(75, 81)
         Me.Panel7.Name = "Panel7"
-        Me.Panel7.Size = New System.Drawing.Size(152, 26)
+        Me.Panel7.Size = New System.Drawing.Size(175, 25)
         Me.Panel7.TabIndex = 208
         '
         'Label11
         '
-        Me.Label11.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.Label11.Anchor = System.Windows.Forms.AnchorStyles.None
         Me.Label11.AutoSize = True
         Me.Label11.BackColor = System.Drawing.Color.Transparent
         Me.Label11.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label11.ForeColor = System.Drawing.Color.Black
-        Me.Label11.Location = New System.Drawing.Point(222, 52)
+        Me.Label11.Location = New System.Drawing.Point(258, 31)
         Me.Label11.Name = "Label11"
         Me.Label11.Size = New System.Drawing.Size(44, 19)
         Me.Label11.TabIndex = 122
-        Me.Label11.Text = "Unit :"
+        Me.Label11.Text = "Address :"
         Me.Label11.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
         'Label13
         '
-        Me.Label13.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.Label13.Anchor = System.Windows.Forms.AnchorStyles.None
         Me.Label13.AutoSize = True
         Me.Label13.BackColor = System.Drawing.Color.Transparent
         Me.Label13.Font = New System.Drawing.Font("Calibri", 10.0!)
         Me.Label13.ForeColor = System.Drawing.Color.Black
-        Me.Label13.Location = New System.Drawing.Point(67, 54)
+        Me.Label13.Location = New System.Drawing.Point(262, 5)
         Me.Label13.Name = "Label13"
         Me.Label13.Size = New System.Drawing.Size(39, 17)
         Me.Label13.TabIndex = 203
-        Me.Label13.Text = "HSN :"
+        Me.Label13.Text = "Vehicle :"
         Me.Label13.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
         'Label22
         '
-        Me.Label22.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.Label22.Anchor = System.Windows.Forms.AnchorStyles.None
         Me.Label22.AutoSize = True
         Me.Label22.BackColor = System.Drawing.Color.Transparent
         Me.Label22.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label22.ForeColor = System.Drawing.Color.Black
-        Me.Label22.Location = New System.Drawing.Point(8, 182)
+        Me.Label22.Location = New System.Drawing.Point(20, 5)
         Me.Label22.Name = "Label22"
         Me.Label22.Size = New System.Drawing.Size(91, 19)
         Me.Label22.TabIndex = 129
-        Me.Label22.Text = "Description :"
+        Me.Label22.Text = "Name :"
         Me.Label22.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
         'Panel8
         '
-        Me.Panel8.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.Panel8.Controls.Add(Me.cmbShipName)
+        Me.Panel8.Anchor = System.Windows.Forms.AnchorStyles.None
         Me.Panel8.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel8.Location = New System.Drawing.Point(330, 30)
+        Me.Panel8.Location = New System.Drawing.Point(75, 3)
         Me.Panel8.Name = "Panel8"
-        Me.Panel8.Size = New System.Drawing.Size(93, 20)
+        Me.Panel8.Size = New System.Drawing.Size(175, 25)
         Me.Panel8.TabIndex = 198
         '
         'Label23
         '
-        Me.Label23.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.Label23.Anchor = System.Windows.Forms.AnchorStyles.None
         Me.Label23.AutoSize = True
         Me.Label23.BackColor = System.Drawing.Color.Transparent
         Me.Label23.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label23.ForeColor = System.Drawing.Color.Black
-        Me.Label23.Location = New System.Drawing.Point(0, 126)
+        Me.Label23.Location = New System.Drawing.Point(14, 57)
         Me.Label23.Name = "Label23"
         Me.Label23.Size = New System.Drawing.Size(99, 19)
         Me.Label23.TabIndex = 130
-        Me.Label23.Text = "Specification :"
+        Me.Label23.Text = "GSTIN :"
         Me.Label23.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
         'GroupBox5
         '
-        Me.GroupBox5.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.GroupBox5.Controls.Add(Me.btnShipRoad)
+        Me.GroupBox5.Controls.Add(Me.btnShipAir)
+        Me.GroupBox5.Controls.Add(Me.btnShipSea)
+        Me.GroupBox5.Anchor = System.Windows.Forms.AnchorStyles.None
         Me.GroupBox5.Font = New System.Drawing.Font("Calibri", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.GroupBox5.ForeColor = System.Drawing.Color.Black
-        Me.GroupBox5.Location = New System.Drawing.Point(106, 12)
+        Me.GroupBox5.Location = New System.Drawing.Point(260, 74)
         Me.GroupBox5.Name = "GroupBox5"
-        Me.GroupBox5.Size = New System.Drawing.Size(107, 37)
+        Me.GroupBox5.Size = New System.Drawing.Size(260, 30)
         Me.GroupBox5.TabIndex = 201
         Me.GroupBox5.TabStop = False
-        Me.GroupBox5.Text = "Product status"
+        Me.GroupBox5.Text = "Route"
         '
         'lblCess
         '
@@ -1942,11 +1993,11 @@ Partial Class InvoiceTax
         '
         'Label24
         '
-        Me.Label24.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.Label24.Anchor = System.Windows.Forms.AnchorStyles.None
         Me.Label24.AutoSize = True
         Me.Label24.BackColor = System.Drawing.Color.Transparent
         Me.Label24.Font = New System.Drawing.Font("Calibri", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label24.Location = New System.Drawing.Point(735, 41)
+        Me.Label24.Location = New System.Drawing.Point(40, 5)
         Me.Label24.Name = "Label24"
         Me.Label24.Size = New System.Drawing.Size(40, 18)
         Me.Label24.TabIndex = 216
@@ -1954,12 +2005,12 @@ Partial Class InvoiceTax
         '
         'Panel9
         '
-        Me.Panel9.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.Panel9.Anchor = System.Windows.Forms.AnchorStyles.None
         Me.Panel9.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.Panel9.Controls.Add(Me.cmbPOS)
-        Me.Panel9.Location = New System.Drawing.Point(785, 40)
+        Me.Panel9.Location = New System.Drawing.Point(85, 3)
         Me.Panel9.Name = "Panel9"
-        Me.Panel9.Size = New System.Drawing.Size(243, 25)
+        Me.Panel9.Size = New System.Drawing.Size(252, 25)
         Me.Panel9.TabIndex = 215
         '
         'cmbPOS
@@ -1994,17 +2045,15 @@ Partial Class InvoiceTax
         '
         'Label4
         '
-        Me.Label4.Anchor = System.Windows.Forms.AnchorStyles.Top
-        Me.Label4.BackColor = System.Drawing.Color.LightGreen
-        Me.Label4.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Label4.Font = New System.Drawing.Font("Calibri", 8.0!)
-        Me.Label4.ForeColor = System.Drawing.Color.Black
-        Me.Label4.Location = New System.Drawing.Point(12, 34)
+        Me.Label4.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.Label4.Location = New System.Drawing.Point(391, 12)
         Me.Label4.Name = "Label4"
-        Me.Label4.Size = New System.Drawing.Size(120, 13)
         Me.Label4.TabIndex = 200
-        Me.Label4.Text = "CUSTOM PARTICULAR"
-        Me.Label4.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.Label4.Text = "Order No. :"
+        Me.Label4.AutoSize = True
+        Me.Label4.BackColor = System.Drawing.Color.Transparent
+        Me.Label4.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label4.ForeColor = System.Drawing.Color.Black
         '
         'DataGridViewTextBoxColumn1
         '
@@ -2357,21 +2406,147 @@ Partial Class InvoiceTax
         Me.colItemTax.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.colItemTax.Width = 50
         '
+        'tabAddressBilling
+        '
+        Me.tabAddressBilling.Controls.Add(Me.TabBillingAddress)
+        Me.tabAddressBilling.Controls.Add(Me.TabPage2)
+        Me.tabAddressBilling.Name = "tabAddressBilling"
+        Me.tabAddressBilling.Location = New System.Drawing.Point(655, 38)
+        Me.tabAddressBilling.Size = New System.Drawing.Size(535, 130)
+        Me.tabAddressBilling.TabStop = False
+        '
+        'TabBillingAddress
+        '
+        Me.TabBillingAddress.Controls.Add(Me.Label24)
+        Me.TabBillingAddress.Controls.Add(Me.Panel9)
+        Me.TabBillingAddress.Controls.Add(Me.lbladd)
+        Me.TabBillingAddress.Controls.Add(Me.txtadd)
+        Me.TabBillingAddress.Controls.Add(Me.Label6)
+        Me.TabBillingAddress.Controls.Add(Me.Panel6)
+        Me.TabBillingAddress.Controls.Add(Me.chkCust)
+        Me.TabBillingAddress.Name = "TabBillingAddress"
+        Me.TabBillingAddress.BackColor = System.Drawing.Color.FromArgb(CType(CType(145, Byte), Integer), CType(CType(85, Byte), Integer), CType(CType(45, Byte), Integer))
+        Me.TabBillingAddress.Location = New System.Drawing.Point(4, 22)
+        Me.TabBillingAddress.Size = New System.Drawing.Size(527, 104)
+        Me.TabBillingAddress.Text = "Billing Address"
+        '
+        'cmbShipName
+        '
+        Me.cmbShipName.Name = "cmbShipName"
+        Me.cmbShipName.Location = New System.Drawing.Point(0, 0)
+        Me.cmbShipName.Size = New System.Drawing.Size(173, 26)
+        '
+        'txtShipContact
+        '
+        Me.txtShipContact.Name = "txtShipContact"
+        Me.txtShipContact.Location = New System.Drawing.Point(75, 29)
+        Me.txtShipContact.Size = New System.Drawing.Size(155, 26)
+        '
+        'cmdShipLoadContact
+        '
+        Me.cmdShipLoadContact.Name = "cmdShipLoadContact"
+        Me.cmdShipLoadContact.Location = New System.Drawing.Point(230, 29)
+        Me.cmdShipLoadContact.Size = New System.Drawing.Size(20, 26)
+        '
+        'txtShipTIN
+        '
+        Me.txtShipTIN.Name = "txtShipTIN"
+        Me.txtShipTIN.Location = New System.Drawing.Point(75, 55)
+        Me.txtShipTIN.Size = New System.Drawing.Size(175, 26)
+        '
+        'cmbShipArea
+        '
+        Me.cmbShipArea.Name = "cmbShipArea"
+        Me.cmbShipArea.Location = New System.Drawing.Point(0, 0)
+        Me.cmbShipArea.Size = New System.Drawing.Size(173, 26)
+        '
+        'txtShipVehicle
+        '
+        Me.txtShipVehicle.Name = "txtShipVehicle"
+        Me.txtShipVehicle.Location = New System.Drawing.Point(330, 3)
+        Me.txtShipVehicle.Size = New System.Drawing.Size(190, 26)
+        '
+        'txtShipAddress
+        '
+        Me.txtShipAddress.Name = "txtShipAddress"
+        Me.txtShipAddress.Location = New System.Drawing.Point(330, 29)
+        Me.txtShipAddress.Size = New System.Drawing.Size(190, 45)
+        Me.txtShipAddress.Multiline = True
+        '
+        'btnShipRoad
+        '
+        Me.btnShipRoad.Name = "btnShipRoad"
+        Me.btnShipRoad.Location = New System.Drawing.Point(10, 10)
+        Me.btnShipRoad.Size = New System.Drawing.Size(70, 18)
+        Me.btnShipRoad.Text = "Road"
+        Me.btnShipRoad.Checked = True
+        '
+        'btnShipAir
+        '
+        Me.btnShipAir.Name = "btnShipAir"
+        Me.btnShipAir.Location = New System.Drawing.Point(90, 10)
+        Me.btnShipAir.Size = New System.Drawing.Size(70, 18)
+        Me.btnShipAir.Text = "Air"
+        '
+        'btnShipSea
+        '
+        Me.btnShipSea.Name = "btnShipSea"
+        Me.btnShipSea.Location = New System.Drawing.Point(170, 10)
+        Me.btnShipSea.Size = New System.Drawing.Size(70, 18)
+        Me.btnShipSea.Text = "Sea"
+        '
+        'TbBill
+        '
+        Me.TbBill.Controls.Add(Me.dgAdd)
+        Me.TbBill.Controls.Add(Me.dgDeduct)
+        Me.TbBill.Controls.Add(Me.dgbill)
+        Me.TbBill.Name = "TbBill"
+        Me.TbBill.BackColor = System.Drawing.Color.FromArgb(CType(CType(145, Byte), Integer), CType(CType(85, Byte), Integer), CType(CType(45, Byte), Integer))
+        Me.TbBill.Location = New System.Drawing.Point(4, 22)
+        Me.TbBill.Size = New System.Drawing.Size(1183, 219)
+        Me.TbBill.Text = "Particulars"
+        Me.TbBill.Padding = New System.Windows.Forms.Padding(3)
+        '
+        'txtOrderNumber
+        '
+        Me.txtOrderNumber.Name = "txtOrderNumber"
+        Me.txtOrderNumber.Location = New System.Drawing.Point(395, 34)
+        Me.txtOrderNumber.Size = New System.Drawing.Size(163, 27)
+        Me.txtOrderNumber.MaxLength = 10
+        Me.txtOrderNumber.Anchor = System.Windows.Forms.AnchorStyles.None
+        '
+        'lblReturns
+        '
+        Me.lblReturns.Name = "lblReturns"
+        Me.lblReturns.Anchor = System.Windows.Forms.AnchorStyles.Bottom
+        Me.lblReturns.AutoSize = True
+        Me.lblReturns.BackColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.lblReturns.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblReturns.ForeColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.lblReturns.Location = New System.Drawing.Point(2, 419)
+        '
+        'lblLessReturn
+        '
+        Me.lblLessReturn.Name = "lblLessReturn"
+        Me.lblLessReturn.Anchor = System.Windows.Forms.AnchorStyles.Bottom
+        Me.lblLessReturn.BackColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.lblLessReturn.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblLessReturn.ForeColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.lblLessReturn.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblLessReturn.Location = New System.Drawing.Point(72, 414)
+        Me.lblLessReturn.Size = New System.Drawing.Size(68, 28)
+        '
         'InvoiceTax
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.BurlyWood
         Me.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
-        Me.ClientSize = New System.Drawing.Size(1189, 647)
-        Me.Controls.Add(Me.dgbill)
-        Me.Controls.Add(Me.Label24)
+        Me.ClientSize = New System.Drawing.Size(1191, 673)
         Me.Controls.Add(Me.lblCess)
         Me.Controls.Add(Me.GroupBox1)
         Me.Controls.Add(Me.lblTIN)
         Me.Controls.Add(Me.cmdDiscountReset)
-        Me.Controls.Add(Me.Panel6)
-        Me.Controls.Add(Me.Label6)
         Me.Controls.Add(Me.MenuStrip1)
         Me.Controls.Add(Me.GroupBox4)
         Me.Controls.Add(Me.chkRoundOff)
@@ -2393,17 +2568,17 @@ Partial Class InvoiceTax
         Me.Controls.Add(Me.cmdLoadContact)
         Me.Controls.Add(Me.grpExisting)
         Me.Controls.Add(Me.Panel3)
-        Me.Controls.Add(Me.Panel2)
-        Me.Controls.Add(Me.txtadd)
-        Me.Controls.Add(Me.chkCust)
         Me.Controls.Add(Me.txtTIN)
         Me.Controls.Add(Me.txtRoundOff)
         Me.Controls.Add(Me.lblGrdBar)
         Me.Controls.Add(Me.lblGrdTotal)
         Me.Controls.Add(Me.txtDiscAll)
+        Me.Controls.Add(Me.lblRedeem)
+        Me.Controls.Add(Me.Label21)
+        Me.Controls.Add(Me.lblLessReturn)
+        Me.Controls.Add(Me.lblReturns)
         Me.Controls.Add(Me.lbllblbar)
         Me.Controls.Add(Me.Label9)
-        Me.Controls.Add(Me.lbladd)
         Me.Controls.Add(Me.lblcn)
         Me.Controls.Add(Me.txtcontact)
         Me.Controls.Add(Me.lblname)
@@ -2416,50 +2591,69 @@ Partial Class InvoiceTax
         Me.Name = "InvoiceTax"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "TAX INVOICE"
-        Me.ResumeLayout(False)
-        Me.PerformLayout()
-        Me.Controls.Add(Me.dgAdd)
-        Me.Controls.Add(Me.dgDeduct)
         Me.Controls.Add(Me.TabBill)
         Me.Controls.Add(Me.ChkSendSMS)
         Me.Controls.Add(Me.Panel1)
         Me.Controls.Add(Me.GrpAmountPaid)
         Me.Controls.Add(Me.chkSendOwner)
-        Me.Controls.Add(Me.txtNote)
-        Me.Controls.Add(Me.Label16)
-        Me.Controls.Add(Me.Label17)
-        Me.Controls.Add(Me.Label18)
-        Me.Controls.Add(Me.txtRefNumber)
         Me.Controls.Add(Me.chkAutoAmount)
-        Me.Controls.Add(Me.cmbTopic)
-        Me.Controls.Add(Me.Label21)
-        Me.Controls.Add(Me.lblRedeem)
-        Me.Controls.Add(Me.tabAddressBilling)
         Me.Controls.Add(Me.GroupBox2)
-        Me.Controls.Add(Me.txtShipAddress)
-        Me.Controls.Add(Me.Label10)
-        Me.Controls.Add(Me.cmbShipArea)
-        Me.Controls.Add(Me.Label13)
-        Me.Controls.Add(Me.Label22)
-        Me.Controls.Add(Me.cmbShipName)
-        Me.Controls.Add(Me.txtShipContact)
-        Me.Controls.Add(Me.txtShipTIN)
-        Me.Controls.Add(Me.cmdShipLoadContact)
-        Me.Controls.Add(Me.txtShipVehicle)
-        Me.Controls.Add(Me.Label23)
-        Me.Controls.Add(Me.GroupBox5)
-        Me.Controls.Add(Me.btnShipRoad)
-        Me.Controls.Add(Me.btnShipAir)
-        Me.Controls.Add(Me.btnShipSea)
         Me.Controls.Add(Me.lblReturnBillNumber)
-        Me.Controls.Add(Me.lblReturns)
-        Me.Controls.Add(Me.lblLessReturn)
-        Me.Controls.Add(Me.Label4)
-        Me.Controls.Add(Me.txtOrderNumber)
+        Me.Controls.Add(Me.tabAddressBilling)
         CType(Me.dgbill, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.dgAdd, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.dgDeduct, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.dgItem, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.TbBill.ResumeLayout(False)
+        Me.TbBill.PerformLayout()
+        Me.TabBillingAddress.ResumeLayout(False)
+        Me.TabBillingAddress.PerformLayout()
+        Me.tabAddressBilling.ResumeLayout(False)
+        Me.tabAddressBilling.PerformLayout()
+        Me.Panel9.ResumeLayout(False)
+        Me.Panel9.PerformLayout()
+        Me.GroupBox5.ResumeLayout(False)
+        Me.GroupBox5.PerformLayout()
+        Me.Panel8.ResumeLayout(False)
+        Me.Panel8.PerformLayout()
+        Me.Panel7.ResumeLayout(False)
+        Me.Panel7.PerformLayout()
+        Me.TabPage2.ResumeLayout(False)
+        Me.TabPage2.PerformLayout()
+        Me.GroupBox1.ResumeLayout(False)
+        Me.GroupBox1.PerformLayout()
+        Me.Panel6.ResumeLayout(False)
+        Me.Panel6.PerformLayout()
+        Me.Panel22.ResumeLayout(False)
+        Me.Panel22.PerformLayout()
+        Me.Panel5.ResumeLayout(False)
+        Me.Panel5.PerformLayout()
+        Me.Panel4.ResumeLayout(False)
+        Me.Panel4.PerformLayout()
+        Me.GroupBox4.ResumeLayout(False)
+        Me.GroupBox4.PerformLayout()
+        Me.grpMembership.ResumeLayout(False)
+        Me.grpMembership.PerformLayout()
+        Me.TabPage4.ResumeLayout(False)
+        Me.TabPage4.PerformLayout()
+        Me.Panel3.ResumeLayout(False)
+        Me.Panel3.PerformLayout()
+        Me.GroupBox3.ResumeLayout(False)
+        Me.GroupBox3.PerformLayout()
+        Me.Panel10.ResumeLayout(False)
+        Me.Panel10.PerformLayout()
+        Me.TabPage3.ResumeLayout(False)
+        Me.TabPage3.PerformLayout()
+        Me.grpExisting.ResumeLayout(False)
+        Me.grpExisting.PerformLayout()
+        Me.GrpAmountPaid.ResumeLayout(False)
+        Me.GrpAmountPaid.PerformLayout()
+        Me.Panel2.ResumeLayout(False)
+        Me.Panel2.PerformLayout()
+        Me.Panel1.ResumeLayout(False)
+        Me.Panel1.PerformLayout()
+        Me.TabBill.ResumeLayout(False)
+        Me.TabBill.PerformLayout()
         Me.ResumeLayout(False)
         Me.PerformLayout()
 
