@@ -103,6 +103,19 @@ Public Class InvoiceTaxTests
     End Sub
 
     <Fact>
+    Public Sub InclusivePricesTakeTheTaxOutOfTheRate()
+        Dim screen As New InvoiceTax
+        screen.Show()
+        screen.cmbVATMethod.Text = "Inclusive"
+        SalesDocs.AddItem(screen, screen.cmbSearch, screen.dgItem, "Pen", 3)
+        Dialogs.Answer(DialogResult.OK, Sub() screen.menuSave.PerformClick())
+        ' 3 x 10.00 with 18% inside: 25.42 before tax, 4.58 tax, 30.00 in all.
+        Assert.Equal(4.58, CDbl(TestDb.Scalar(Db, "SELECT VAT FROM TAXINVOICEITEMS")), 2)
+        Assert.Equal(30.0, CDbl(TestDb.Scalar(Db, "SELECT Amount FROM TAXINVOICEITEMS")), 2)
+        Assert.Equal(30.0, CDbl(TestDb.Scalar(Db, "SELECT Total FROM TAXINVOICE")))
+    End Sub
+
+    <Fact>
     Public Sub ABillDiscountIsSpreadOverTheLinesBeforeTax()
         Dim screen As New InvoiceTax
         screen.Show()
