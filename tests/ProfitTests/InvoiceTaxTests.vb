@@ -136,6 +136,19 @@ Public Class InvoiceTaxTests
     End Sub
 
     <Fact>
+    Public Sub FastModeBillsAScannedBarcodeAtOnce()
+        Dim screen As New InvoiceTax
+        screen.Show()
+        screen.cmbBillMode.Text = "Fast"
+        screen.cmbSearch.Text = "2"
+        SalesDocs.Key(screen.cmbSearch, ChrW(13))
+        Assert.Equal("Notebook", screen.dgbill.Rows(0).Cells(2).Value)
+        Assert.Equal("56.00", screen.lblTotal.Text)
+        Dialogs.Answer(DialogResult.OK, Sub() screen.menuSave.PerformClick())
+        Assert.Equal(39.0, CDbl(TestDb.Scalar(Db, "SELECT Stock FROM ITEMS WHERE ItemCode='2'")))
+    End Sub
+
+    <Fact>
     Public Sub MoreThanTheStockAsksFirstAndNoLeavesTheLineOut()
         Dim screen As New InvoiceTax
         screen.Show()
