@@ -98,7 +98,7 @@ Partial Public Class InvoiceTax
                     ' NetTotal + Discount is the rate before discount. TotalAmount - VATAmount -
                     ' CessAmount equals NetTotal. The last column keeps the item's stored VAT
                     ' rate, even when COT has set VAT to 0.
-                    dgbill.Rows.Add(rwCnt + 1, R1("ItemCode").ToString, R1("Name").ToString, R1("ItemSpec").ToString & vbNewLine & txtDesc.Text.Trim, R1("Batch").ToString, R1("HSN").ToString, FormatNumber(1, QtyDecimal), R1("Unit"), FormatNumber(NetTotal + Discount, SRD), FormatNumber(R1("MRP"), SRD), FormatNumber(R1("DiscountPercent"), 2), FormatNumber(Discount, SRD), FormatNumber(TotalAmount - VATAmount - CessAmount, SRD), FormatNumber(VAT, SRD), FormatNumber(VATAmount, SRD), FormatNumber(Cess, SRD), FormatNumber(CessAmount, SRD), FormatNumber(TotalAmount, SRD), "1", FormatNumber(Purchase, SRD), "Priced", R1("VAT"))
+                    dgbill.Rows.Add(rwCnt + 1, R1("ItemCode").ToString, R1("Name").ToString, R1("ItemSpec").ToString & vbNewLine & txtDesc.Text.Trim, R1("Batch").ToString, R1("HSN").ToString, FormatNumber(1, QtyDecimal), R1("Unit"), FormatNumber(NetTotal + Discount, SRD), FormatNumber(R1("MRP"), SRD), FormatNumber(R1("DiscountPercent"), 2), FormatNumber(Discount, SRD), FormatNumber(TotalAmount - VATAmount - CessAmount, SRD), FormatNumber(VAT, SRD), FormatNumber(VATAmount, SRD), FormatNumber(Cess, SRD), FormatNumber(CessAmount, SRD), FormatNumber(TotalAmount, SRD), "1", FormatNumber(Purchase, SRD), "Priced")
 
                     rwCnt += 1
                     ' FormatNumber adds group separators, and Val stops at a comma, so commas are

@@ -60,7 +60,7 @@ Namespace Global.System.Data.SqlClient
 
         Public Function ExecuteScalar() As Object
             Dim rd = SqlServerEngine.Execute(Me, True)
-            If rd.Read() AndAlso rd.FieldCount > 0 Then Return rd.ValueAt(0)
+            If rd.Read() AndAlso rd.FieldCount > 0 Then Return rd.GetValue(0)
             Return Nothing
         End Function
 
@@ -95,46 +95,195 @@ Namespace Global.System.Data.SqlClient
         End Property
     End Class
 
-    ''' <summary>Holds the rows of the result as read; the file is not kept busy while the code reads.</summary>
+    ''' <summary>Holds the rows of the result as read; the file is not kept busy while the code reads. A
+    ''' DbDataReader, so that DataTable.Load can read it.</summary>
     Public Class SqlDataReader
+        Inherits Data.Common.DbDataReader
 
         Friend Names As New List(Of String)
         Friend Rows As New List(Of Object())
-        Friend RecordsAffected As Integer
+        Friend Affected As Integer
         Private Position As Integer = -1
+        Private Closed As Boolean
 
-        Public ReadOnly Property HasRows As Boolean
+        Public Overrides ReadOnly Property HasRows As Boolean
             Get
                 Return Rows.Count > 0
             End Get
         End Property
 
-        Friend ReadOnly Property FieldCount As Integer
+        Public Overrides ReadOnly Property FieldCount As Integer
             Get
                 Return Names.Count
             End Get
         End Property
 
-        Public Function Read() As Boolean
+        Public Overrides Function Read() As Boolean
             Position += 1
             Return Position < Rows.Count
         End Function
 
-        Friend Function ValueAt(i As Integer) As Object
-            If Position < 0 OrElse Position >= Rows.Count Then Throw New InvalidOperationException("Invalid attempt to read when no data is present.")
-            Return Rows(Position)(i)
-        End Function
-
-        Default Public ReadOnly Property Item(name As String) As Object
+        Default Public Overrides ReadOnly Property Item(i As Integer) As Object
             Get
-                Dim i = Names.FindIndex(Function(n) String.Equals(n, name, StringComparison.OrdinalIgnoreCase))
-                If i < 0 Then Throw New IndexOutOfRangeException(name)
-                Return ValueAt(i)
+                If Position < 0 OrElse Position >= Rows.Count Then Throw New InvalidOperationException("Invalid attempt to read when no data is present.")
+                Return Rows(Position)(i)
             End Get
         End Property
 
-        Public Sub Close()
+        Default Public Overrides ReadOnly Property Item(name As String) As Object
+            Get
+                Return Item(GetOrdinal(name))
+            End Get
+        End Property
+
+        Public Overrides Sub Close()
+            Closed = True
         End Sub
+
+        Public Overrides Function GetOrdinal(name As String) As Integer
+            Dim i = Names.FindIndex(Function(n) String.Equals(n, name, StringComparison.OrdinalIgnoreCase))
+            If i < 0 Then Throw New IndexOutOfRangeException(name)
+            Return i
+        End Function
+
+        Public Overrides Function GetName(i As Integer) As String
+            Return Names(i)
+        End Function
+
+        ''' <summary>The type of the column's first value that is not NULL.</summary>
+        Public Overrides Function GetFieldType(i As Integer) As Type
+            For Each r In Rows
+                If r(i) IsNot Nothing AndAlso Not TypeOf r(i) Is DBNull Then Return r(i).GetType()
+            Next
+            Return GetType(String)
+        End Function
+
+        Public Overrides Function GetSchemaTable() As DataTable
+            Dim t As New DataTable("SchemaTable")
+            t.Columns.Add("ColumnName", GetType(String))
+            t.Columns.Add("ColumnOrdinal", GetType(Integer))
+            t.Columns.Add("ColumnSize", GetType(Integer))
+            t.Columns.Add("DataType", GetType(Type))
+            t.Columns.Add("AllowDBNull", GetType(Boolean))
+            t.Columns.Add("IsKey", GetType(Boolean))
+            t.Columns.Add("IsUnique", GetType(Boolean))
+            t.Columns.Add("IsAutoIncrement", GetType(Boolean))
+            t.Columns.Add("IsReadOnly", GetType(Boolean))
+            t.Columns.Add("BaseTableName", GetType(String))
+            t.Columns.Add("BaseColumnName", GetType(String))
+            For i = 0 To Names.Count - 1
+                t.Rows.Add(Names(i), i, -1, GetFieldType(i), True, False, False, False, False, DBNull.Value, Names(i))
+            Next
+            Return t
+        End Function
+
+        Public Overrides Function GetValue(i As Integer) As Object
+            Return Item(i)
+        End Function
+
+        Public Overrides Function GetValues(values() As Object) As Integer
+            Dim n = Math.Min(values.Length, FieldCount)
+            Array.Copy(Rows(Position), values, n)
+            Return n
+        End Function
+
+        Public Overrides Function IsDBNull(i As Integer) As Boolean
+            Return Item(i) Is Nothing OrElse TypeOf Item(i) Is DBNull
+        End Function
+
+        Public Overrides Function NextResult() As Boolean
+            Return False
+        End Function
+
+        Public Overrides ReadOnly Property IsClosed As Boolean
+            Get
+                Return Closed
+            End Get
+        End Property
+
+        Public Overrides ReadOnly Property RecordsAffected As Integer
+            Get
+                Return Affected
+            End Get
+        End Property
+
+        Public Overrides ReadOnly Property Depth As Integer
+            Get
+                Return 0
+            End Get
+        End Property
+
+        Public Overrides Function GetEnumerator() As IEnumerator
+            Return New Data.Common.DbEnumerator(Me)
+        End Function
+
+        Public Overrides Function GetDataTypeName(i As Integer) As String
+            Return GetFieldType(i).Name
+        End Function
+
+        Public Overrides Function GetBoolean(i As Integer) As Boolean
+            Return Convert.ToBoolean(Item(i))
+        End Function
+
+        Public Overrides Function GetByte(i As Integer) As Byte
+            Return Convert.ToByte(Item(i))
+        End Function
+
+        Public Overrides Function GetBytes(i As Integer, dataOffset As Long, buffer() As Byte, bufferOffset As Integer, length As Integer) As Long
+            Dim data = CType(Item(i), Byte())
+            If buffer Is Nothing Then Return data.Length
+            Dim n = CInt(Math.Max(0, Math.Min(length, data.Length - dataOffset)))
+            Array.Copy(data, dataOffset, buffer, bufferOffset, n)
+            Return n
+        End Function
+
+        Public Overrides Function GetChar(i As Integer) As Char
+            Return Convert.ToChar(Item(i))
+        End Function
+
+        Public Overrides Function GetChars(i As Integer, dataOffset As Long, buffer() As Char, bufferOffset As Integer, length As Integer) As Long
+            Dim data = Convert.ToString(Item(i)).ToCharArray()
+            If buffer Is Nothing Then Return data.Length
+            Dim n = CInt(Math.Max(0, Math.Min(length, data.Length - dataOffset)))
+            Array.Copy(data, dataOffset, buffer, bufferOffset, n)
+            Return n
+        End Function
+
+        Public Overrides Function GetDateTime(i As Integer) As Date
+            Return Convert.ToDateTime(Item(i))
+        End Function
+
+        Public Overrides Function GetDecimal(i As Integer) As Decimal
+            Return Convert.ToDecimal(Item(i))
+        End Function
+
+        Public Overrides Function GetDouble(i As Integer) As Double
+            Return Convert.ToDouble(Item(i))
+        End Function
+
+        Public Overrides Function GetFloat(i As Integer) As Single
+            Return Convert.ToSingle(Item(i))
+        End Function
+
+        Public Overrides Function GetGuid(i As Integer) As Guid
+            Return New Guid(Convert.ToString(Item(i)))
+        End Function
+
+        Public Overrides Function GetInt16(i As Integer) As Short
+            Return Convert.ToInt16(Item(i))
+        End Function
+
+        Public Overrides Function GetInt32(i As Integer) As Integer
+            Return Convert.ToInt32(Item(i))
+        End Function
+
+        Public Overrides Function GetInt64(i As Integer) As Long
+            Return Convert.ToInt64(Item(i))
+        End Function
+
+        Public Overrides Function GetString(i As Integer) As String
+            Return Convert.ToString(Item(i))
+        End Function
     End Class
 
     Public Class SqlException

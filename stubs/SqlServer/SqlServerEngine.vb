@@ -133,10 +133,17 @@ Namespace Global.System.Data.SqlClient
             Return False
         End Function
 
-        ''' <summary>A value given to a column of this kind ("date", "text", "num" or "" when unknown).</summary>
+        ''' <summary>A value given to a column of this kind ("date", "text", "num", "bit" or "" when unknown).</summary>
         Friend Shared Function ToStored(v As Object, kind As String) As Object
             If v Is Nothing OrElse TypeOf v Is DBNull Then Return DBNull.Value
             If TypeOf v Is Date Then Return SqlFunctions.Iso(CDate(v))
+            ' A bit keeps 1 for any value but zero, and takes the text 'True' and 'False'.
+            If kind = "bit" AndAlso (TypeOf v Is String OrElse TypeOf v Is Boolean OrElse IsNumeric(v)) Then
+                Dim b As Boolean
+                If Boolean.TryParse(CStr(v).Trim(), b) Then Return If(b, 1L, 0L)
+                If IsNumeric(v) Then Return If(CDbl(v) <> 0, 1L, 0L)
+                If CStr(v).Trim() = "" Then Return 0L
+            End If
             If TypeOf v Is Boolean Then Return If(CBool(v), 1L, 0L)
             If TypeOf v Is Decimal OrElse TypeOf v Is Single Then Return CDbl(v)
             If TypeOf v Is Char Then v = CStr(v)
@@ -260,7 +267,7 @@ Namespace Global.System.Data.SqlClient
                                 result.Rows.Add(row)
                             End While
                         End If
-                        result.RecordsAffected += Math.Max(0, r.RecordsAffected)
+                        result.Affected += Math.Max(0, r.RecordsAffected)
                     End Using
                 End Using
             Next

@@ -194,8 +194,9 @@ Namespace Global.System.Data.SqlClient
             type = If(type, "").ToUpperInvariant()
             If type.Contains("DATE") OrElse type.Contains("TIME") Then Return "date"
             If type.Contains("CHAR") OrElse type.Contains("TEXT") Then Return "text"
+            If type.Contains("BIT") Then Return "bit"
             If type.Contains("INT") OrElse type.Contains("FLOAT") OrElse type.Contains("REAL") OrElse type.Contains("DEC") OrElse
-               type.Contains("MONEY") OrElse type.Contains("NUMERIC") OrElse type.Contains("BIT") OrElse type.Contains("DOUBLE") Then Return "num"
+               type.Contains("MONEY") OrElse type.Contains("NUMERIC") OrElse type.Contains("DOUBLE") Then Return "num"
             Return ""
         End Function
 
@@ -422,6 +423,12 @@ Namespace Global.System.Data.SqlClient
                     Continue For
                 End If
                 If t.Kind = "p"c AndAlso Not st.Params.Contains(t.Text) Then st.Params.Add(t.Text)
+                ' bitcolumn = -1 (Val of a ticked box) is 1, as SQL Server's bit keeps it.
+                If t.Kind = "o"c AndAlso t.Text = "-" AndAlso i >= 2 AndAlso i + 1 < l.Count AndAlso l(i + 1).Kind = "n"c AndAlso
+                   l(i - 1).Kind = "o"c AndAlso l(i - 1).Text = "=" AndAlso l(i - 2).Kind = "i"c Then
+                    Dim bit As String = Nothing
+                    If schema.Kinds.TryGetValue(l(i - 2).Bare, bit) AndAlso bit = "bit" Then t.Text = ""
+                End If
                 If (t.Kind <> "s"c AndAlso t.Kind <> "p"c) OrElse handled.Contains(t) Then Continue For
                 Dim col As Tok = Nothing
                 Dim liked = (i >= 1 AndAlso l(i - 1).IsWord("LIKE")) OrElse (i + 1 < l.Count AndAlso l(i + 1).IsWord("LIKE"))

@@ -18,31 +18,6 @@ Public Class FileTests
         Window.Show()
     End Sub
 
-    ''' <summary>Runs a step that opens a folder dialog: the dialog is answered OK with the folder already set,
-    ''' every message box with OK; returns the message boxes as "caption|message".</summary>
-    Private Shared Function ChooseFolder(stepToRun As Action) As List(Of String)
-        Dim shown As New List(Of String)
-        Dim watcher As New Timer With {.Interval = 50}
-        AddHandler watcher.Tick,
-            Sub()
-                For Each box As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                    If box.GetType().Name = "MessageBoxForm" Then
-                        shown.Add(box.Text & "|" & CStr(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box)))
-                        box.DialogResult = DialogResult.OK
-                    ElseIf box.Modal Then
-                        box.DialogResult = DialogResult.OK
-                    End If
-                Next
-            End Sub
-        watcher.Start()
-        Try
-            stepToRun()
-        Finally
-            watcher.Dispose()
-        End Try
-        Return shown
-    End Function
-
     Private Sub CloseWindow()
         SignOut = 1
         If Not Window.IsDisposed Then Window.Close()
@@ -51,7 +26,7 @@ Public Class FileTests
     <Fact>
     Public Sub BackupDatabaseWritesTheDataAndItsCompanyList()
         Window.FolderBackup.SelectedPath = Dir
-        Dim shown = ChooseFolder(Sub() Window.DBBackupMenu.PerformClick())
+        Dim shown = Dialogs.Answer(DialogResult.OK, Sub() Window.DBBackupMenu.PerformClick())
         Assert.Equal({"Backup Taken|Back up taken successfully."}, shown)
         Dim data = Path.Combine(Dir, "BACKUP PELDEVO PROFIT", Now.Date.ToString("dd MMMM yyyy"), "Data")
         Assert.True(File.Exists(Path.Combine(data, "PROFITSTORAGE.bak")))
@@ -120,7 +95,7 @@ Public Class FileTests
     Public Sub AnExportedCompanyImportsAsANewCompany()
         TestDb.Execute("PROFITSTORAGE", "INSERT INTO INVDEF(Name) VALUES('SOAP')")
         Window.FolderBackup.SelectedPath = Dir
-        Assert.Equal({"Export Successfull|Company exported successfully."}, ChooseFolder(Sub() Window.ExportCompanyMenu.PerformClick()))
+        Assert.Equal({"Export Successfull|Company exported successfully."}, Dialogs.Answer(DialogResult.OK, Sub() Window.ExportCompanyMenu.PerformClick()))
         Dim exported = Directory.GetFiles(Path.Combine(Dir, "COMPANY EXPORT PELDEVO PROFIT", "PROFITSTORAGE", Now.Date.ToString("dd MMMM yyyy"))).Single()
 
         Dim name = "IMPORT " & Chr(65 + Now.Millisecond Mod 26) & Chr(65 + Now.Second Mod 26)
@@ -155,10 +130,10 @@ Public Class FileTests
     <Fact>
     Public Sub RecoverBringsBackTheBackedUpData()
         Window.FolderBackup.SelectedPath = Dir
-        ChooseFolder(Sub() Window.DBBackupMenu.PerformClick())
+        Dialogs.Answer(DialogResult.OK, Sub() Window.DBBackupMenu.PerformClick())
         TestDb.Execute("PROFITSTORAGE", "UPDATE DEMO SET DemoCount=9")
         Window.FolderRecover.SelectedPath = Dir
-        Assert.Equal({"Invalid Database Folder|Select the valid database folder."}, ChooseFolder(Sub() Window.DBRecoverMenu.PerformClick()))
+        Assert.Equal({"Invalid Database Folder|Select the valid database folder."}, Dialogs.Answer(DialogResult.OK, Sub() Window.DBRecoverMenu.PerformClick()))
         Run(Window, "Recover", Path.Combine(Dir, "BACKUP PELDEVO PROFIT", Now.Date.ToString("dd MMMM yyyy"), "Data"))
         Assert.Equal(0L, CLng(TestDb.Scalar("PROFITSTORAGE", "SELECT DemoCount FROM DEMO")))
         CloseWindow()

@@ -97,7 +97,7 @@ Public Class InvoiceTaxTests
         Dim bill = SalesDocs.LastPrinted()
         Assert.Contains("totIGST = 18" & Environment.NewLine, bill)
         Assert.Contains("totCGST = 0", bill)
-        Assert.Equal(1L, CLng(TestDb.Scalar(Db, "SELECT InterState FROM TAXINVOICE")))
+        Assert.Equal(1L, CLng(TestDb.Scalar(Db, "SELECT COUNT(*) FROM TAXINVOICE WHERE InterState = 1")))
 
         screen.chkIntraState.Checked = True
         Dialogs.Answer(DialogResult.OK, Sub() screen.menuPSave.PerformClick())

@@ -21,20 +21,7 @@ Friend Module SalesDocs
     ''' <summary>Runs a step that asks for a folder (the dialog opens on the one given) and answers OK.</summary>
     Friend Sub ChooseFolder(dialog As FolderBrowserDialog, folder As String, stepToRun As Action)
         dialog.SelectedPath = folder
-        Dim watcher As New Timer With {.Interval = 50}
-        AddHandler watcher.Tick,
-            Sub()
-                For Each box As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                    If box.Text = "Browse For Folder" Then box.DialogResult = DialogResult.OK
-                Next
-            End Sub
-        watcher.Start()
-        Try
-            stepToRun()
-        Finally
-            watcher.Stop()
-            watcher.Dispose()
-        End Try
+        Dialogs.Answer(DialogResult.OK, stepToRun)
     End Sub
 
     ''' <summary>Closes a screen as the user does, raising its FormClosing. (Under Mono a hidden MDI child's Close
