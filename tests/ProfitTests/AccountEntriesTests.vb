@@ -1,0 +1,84 @@
+Imports PELDEVO_PROFIT
+
+' Transaction > Receipts Entry, Payments Entry, Bank Entry and Cash Entry, on the shared documents (ReportData):
+' Ravi owes 10 on invoice 2026000001 (322, 300 paid on the bill, 12 received), Supplier A is owed 100.
+Public Class AccountEntriesTests
+    Public Sub New()
+        ReportData.Fresh()
+    End Sub
+
+    Private Function Q(sql As String) As String
+        Return Convert.ToString(TestDb.Scalar(Db, sql))
+    End Function
+
+    <Fact>
+    Public Sub ReceiptAgainstACustomersBillByBankIsSavedAndPrinted()
+        Dim screen As New receipts
+        screen.Show()
+        ClickCell(screen.dgNameList, 0, 0)
+        Assert.Equal("Ravi", screen.lblCustName.Text)
+        Assert.Equal("10.00", screen.DgClient.Rows(0).Cells(3).Value)
+        Dialogs.Press(screen.cmdInvoice)
+        Assert.Equal({"Select", "1", "10-Mar-2026 10:00:00 AM", "INV26000001", "322.00", "0.00", "200.00", "100.00", "22.00", "12.00", "10.00", "2026000001"},
+                     screen.dgacc.Rows(0).Cells.Cast(Of DataGridViewCell)().Select(Function(c) CStr(c.FormattedValue)).ToArray())
+        ClickCell(screen.dgacc, 0, 0)
+        screen.cmbMode.Text = "Bank"
+        screen.txtamt.Text = "10"
+        screen.txtNr.Text = "NEFT 77"
+        Dialogs.Press(screen.cmdAdd)
+        Assert.Equal("Ravi|10.0|Bank|NEFT 77|Debit|2026000001", Q("SELECT ClientName||'|'||Amount||'|'||Mode||'|'||BankNote||'|'||CrDr||'|'||BillNumber FROM RECEIPT WHERE EntryNumber = '2026000001'"))
+        Assert.Equal("0.00", screen.DgClient.Rows(0).Cells(3).Value)
+        Assert.Equal(2, screen.dgPay.Rows.Count)
+
+        Dim report = Viewed(Sub() ClickCell(screen.dgPay, 1, 11))
+        Assert.Contains("Billno = Receipt Number : 26000001", report)
+        Assert.Contains("Amount = 10.00", report)
+        Assert.Contains("ModeOfPayment = Bank", report)
+        Shut(screen)
+    End Sub
+
+    <Fact>
+    Public Sub PaymentAgainstADistributorsPurchaseIsSavedAndPrinted()
+        Dim screen As New Payments
+        screen.Show()
+        ClickCell(screen.dgNameList, 0, 0)
+        Assert.Equal("Supplier A", screen.lblDistName.Text)
+        Assert.Equal("100.00", screen.lblDue.Text)
+        screen.cmbBill.SelectedIndex = 1
+        screen.txtamt.Text = "100"
+        Dialogs.Press(screen.cmdAdd)
+        Assert.Equal("Supplier A|100.0|Cash|Credit|2026000001", Q("SELECT DistributorName||'|'||Amount||'|'||Mode||'|'||CrDr||'|'||BillNumber FROM PAYMENT WHERE EntryNumber = '2026000001'"))
+        Assert.Equal("0.00", screen.lblDue.Text)
+        Dim report = Viewed(Sub() ClickCell(screen.dgPay, 1, screen.ColumnPrint.Index))
+        Assert.Contains("Billno = Payment Number : 26000001", report)
+        Assert.Contains("ReceivedPaidFromTo = Paid to", report)
+        Shut(screen)
+    End Sub
+
+    <Fact>
+    Public Sub BankAndCashEntriesReachTheBankStatementAndTheCashBook()
+        Dim bank As New Bank
+        bank.Show()
+        bank.cmbType.Text = "Withdrawal"
+        bank.txtamt.Text = "200"
+        bank.txtNr.Text = "ATM"
+        Dialogs.Press(bank.cmdAdd)
+        Assert.Equal("200.00", bank.lblWithdrawal.Text)
+        Shut(bank)
+        Dim cash As New Cash
+        cash.Show()
+        cash.cmbType.Text = "Drawing"
+        cash.txtamt.Text = "50"
+        Dialogs.Press(cash.cmdAdd)
+        Assert.Equal("Drawing|50.0|1", Q("SELECT TransType||'|'||Amount||'|'||ID FROM CASH WHERE TransType = 'Drawing'"))
+        Shut(cash)
+
+        Dim statement = Open(New BankReport, Today, Today)
+        Assert.Equal({"Opening Balance", "Withdrawal", "Closing Balance"}, Column(statement, 2, "DgOther"))
+        Assert.Contains("ATM", Row(statement, 1, "DgOther"))
+        Shut(statement)
+        Dim book = Open(New CashBook, Today, Today)
+        Assert.Equal({"Balance B/F", "Withdrawn from Bank", "Drawing"}, Column(book, 1))
+        Shut(book)
+    End Sub
+End Class
