@@ -1,0 +1,81 @@
+Imports PELDEVO_PROFIT
+
+' Edit > Customers Detail (client, Ctrl+F1): the customer list that the bills and receipts pick from.
+Public Class CustomersTests
+    Public Sub New()
+        ReportData.Fresh()
+    End Sub
+
+    Private Function Names(screen As client) As String()
+        Return screen.dgpat.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(2).Value)).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub AddsEditsSearchesExportsAndDeletesCustomers()
+        Dim screen As New client
+        screen.Show()
+        screen.txtname.Text = "Asha"
+        screen.txtcontact.Text = "9845011111"
+        screen.txtadd.Text = "Hill Road"
+        screen.cmbArea.Text = "Town"
+        Dialogs.Press(screen.cmdadd)
+        Assert.Equal("9845011111|Hill Road|Town|S. Rate", TestDb.Scalar(Db, "SELECT ContactNumber||'|'||Address||'|'||Area||'|'||PriceMode FROM CLIENTS WHERE Name = 'Asha'"))
+        Assert.Equal({"Asha", "Ravi"}, Names(screen))
+
+        ClickCell(screen.dgpat, 0, 0)
+        Assert.Equal("Save Edit", screen.cmdadd.Text)
+        screen.txtcontact.Text = "9845022222"
+        Dialogs.Press(screen.cmdadd)
+        Assert.Equal("9845022222", TestDb.Scalar(Db, "SELECT ContactNumber FROM CLIENTS WHERE Name = 'Asha'"))
+
+        screen.txtSearch.Text = "Hill"
+        screen.txtSearch.Focus()
+        Dim search As New KeyPressEventArgs(ChrW(13))
+        GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(screen.txtSearch, {search})
+        Assert.Equal({"Asha"}, Names(screen))
+
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "customers-" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(folder)
+        screen.FolderExport.SelectedPath = folder
+        Dim shown = ChooseFolder(Sub() Dialogs.Press(screen.cmdExportCSV))
+        Assert.Equal({"Exported|CSV exported successfully."}, shown)
+        Dim csv = IO.File.ReadAllLines(IO.Path.Combine(folder, "CustomerList.csv"))
+        Assert.Equal(2, csv.Length)
+        Assert.StartsWith("Asha,,9845022222,,Asha,", csv(1))
+
+        shown = Dialogs.Answer(DialogResult.Yes, Sub() ClickCell(screen.dgpat, 0, 1))
+        Assert.Equal({"Delete Record|Are you sure want to delete this record?"}, shown)
+        Assert.Equal(0L, CLng(TestDb.Scalar(Db, "SELECT COUNT(*) FROM CLIENTS WHERE Name = 'Asha'")))
+        Shut(screen)
+    End Sub
+
+    ''' <summary>Runs a step that asks for a folder, accepting the folder the dialog opens on, and answers the
+    ''' message boxes that follow.</summary>
+    Private Function ChooseFolder(stepToRun As Action) As List(Of String)
+        Dim watcher As New Timer With {.Interval = 50}
+        AddHandler watcher.Tick,
+            Sub()
+                For Each box As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                    For Each b In AllControls(box).OfType(Of Button)().Where(Function(x) x.Text = "OK" AndAlso box.GetType().Name <> "MessageBoxForm")
+                        b.PerformClick()
+                    Next
+                Next
+            End Sub
+        watcher.Start()
+        Try
+            Return Dialogs.Answer(DialogResult.OK, stepToRun)
+        Finally
+            watcher.Stop()
+            watcher.Dispose()
+        End Try
+    End Function
+
+    Private Iterator Function AllControls(parent As Control) As IEnumerable(Of Control)
+        For Each c As Control In parent.Controls
+            Yield c
+            For Each d In AllControls(c)
+                Yield d
+            Next
+        Next
+    End Function
+End Class
