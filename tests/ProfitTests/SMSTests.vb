@@ -1,0 +1,72 @@
+Imports PELDEVO_PROFIT
+
+' SMS > My SMS, Contacts and Bulk SMS. The menus show the add-on's activation screen, which refuses here
+' (the purchase check stays), so the screens are opened by the tests themselves. The vendor's gateway and
+' SMS account (My.Settings.VendorServer, here this machine, where nothing answers) cannot be reached.
+Public Class SMSTests
+    Public Sub New()
+        ReportData.Fresh()
+    End Sub
+
+    <Fact>
+    Public Sub MySMSSaysTheBalanceCannotBeHadAndRefusesARecharge()
+        Dim screen As New SMSMySMS
+        screen.Show()
+        Dim waited = Stopwatch.StartNew()
+        While screen.lblCount.Text <> "Error connecting to the Internet" AndAlso waited.ElapsedMilliseconds < 10000
+            Application.DoEvents()
+        End While
+        Assert.Equal("Error connecting to the Internet", screen.lblCount.Text)
+        screen.txtRechargeKey.Text = "AB12CD34"
+        Dim shown = Dialogs.Answer(DialogResult.OK, Sub() Dialogs.Press(screen.cmdRecharge))
+        Assert.Equal({"Internet Connection Required|Please check for a proper internet connection and try again later."}, shown)
+        Shut(screen)
+    End Sub
+
+    <Fact>
+    Public Sub ContactsAndTheirGroupsAreAddedEditedAndDeleted()
+        Dim screen As New Contacts
+        screen.Show()
+        For Each contact In {({"Asha", "9845011111"}), ({"Ravi", "9845000001"})}
+            screen.txtname.Text = contact(0)
+            screen.txtcontact.Text = contact(1)
+            screen.cmbGroup.Text = "Gold"
+            Dialogs.Press(screen.cmdadd)
+        Next
+        Assert.Equal(2L, CLng(TestDb.Scalar(Db, "SELECT COUNT(*) FROM CONTACTLIST WHERE ConGroup = 'Gold'")))
+        Assert.Equal({"Gold"}, screen.cmbGroup.Items.Cast(Of Object)().Select(Function(g) g.ToString()).ToArray())
+
+        ClickCell(screen.dgpat, 0, 0)
+        screen.cmbGroup.Text = "Silver"
+        Dialogs.Press(screen.cmdadd)
+        Assert.Equal("Silver", TestDb.Scalar(Db, "SELECT ConGroup FROM CONTACTLIST WHERE Name = 'Asha'"))
+
+        Dim shown = Dialogs.Answer(DialogResult.Yes, Sub() ClickCell(screen.dgpat, 1, 1))
+        Assert.Equal({"Delete|Are you sure want to delete this contact?"}, shown)
+        Assert.Equal("Asha", TestDb.Scalar(Db, "SELECT GROUP_CONCAT(Name) FROM CONTACTLIST"))
+        Assert.Equal({"Silver"}, screen.cmbGroup.Items.Cast(Of Object)().Select(Function(g) g.ToString()).ToArray())
+        Shut(screen)
+    End Sub
+
+    <Fact>
+    Public Sub BulkSMSTakesContactsAndAGroupAndReportsThatSendingFailed()
+        TestDb.Execute(Db, "INSERT INTO CONTACTLIST(Name,ContactNumber,ConGroup) VALUES('Asha','9845011111','Gold')")
+        TestDb.Execute(Db, "INSERT INTO CONTACTLIST(Name,ContactNumber,ConGroup) VALUES('Ravi','9845000001','Gold')")
+        TestDb.Execute(Db, "INSERT INTO CONTACTLIST(Name,ContactNumber,ConGroup) VALUES('Mohan','9845033333','Silver')")
+        Dim screen = PELDEVO_PROFIT.My.MyProject.Forms.SMSBulk
+        screen.Show()
+        screen.dgContacts.Rows(1).Cells(0).Value = "1"
+        Dialogs.Press(screen.cmdAddSelected)
+        screen.cmbGroup.Text = "Gold"
+        Dialogs.Press(screen.cmdAddGroup)
+        Assert.Equal({"Mohan", "Asha", "Ravi"}, screen.dgSendList.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(1).Value)).ToArray())
+        screen.txtText.Text = "Dear @name, our sale starts today."
+        Dim waited = Stopwatch.StartNew()
+        Dim shown = Dialogs.Answer(DialogResult.OK, Sub() Dialogs.Press(screen.cmdSend))
+        Assert.True(waited.ElapsedMilliseconds < 10000)
+        Assert.Single(shown)
+        Assert.StartsWith("SMS Sending Failed|", shown(0))
+        Assert.Empty(Application.OpenForms.OfType(Of SMSSending)())
+        Shut(screen)
+    End Sub
+End Class
