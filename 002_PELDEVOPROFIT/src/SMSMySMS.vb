@@ -14,7 +14,8 @@ Public Class SMSMySMS
 
         If SMSCount = -1 Or SenderID = "" Then
             Control.CheckForIllegalCrossThreadCalls = False
-            BWGetFromNet.RunWorkerAsync()
+            ' Mono raises Load again inside the first (MdiParent): the lookup is started once.
+            If Not BWGetFromNet.IsBusy Then BWGetFromNet.RunWorkerAsync()
         Else
             lblCount.Text = SMSCount
         End If
