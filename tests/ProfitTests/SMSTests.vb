@@ -10,8 +10,13 @@ Public Class SMSTests
 
     <Fact>
     Public Sub MySMSSaysTheBalanceCannotBeHadAndRefusesARecharge()
+        ' Under a shown MDI parent, as in the program, Mono raises the screen's Load twice.
+        Dim main = PELDEVO_PROFIT.My.MyProject.Forms.MDIMain
+        main.Show()
         Dim screen As New SMSMySMS
         screen.Show()
+        main.Hide()
+        Assert.False(screen.IsDisposed)
         Dim waited = Stopwatch.StartNew()
         While screen.lblCount.Text <> "Error connecting to the Internet" AndAlso waited.ElapsedMilliseconds < 10000
             Application.DoEvents()
