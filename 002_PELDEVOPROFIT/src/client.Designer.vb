@@ -530,7 +530,7 @@ Partial Class client
         '
         'FolderExport
         '
-        Me.FolderExport.RootFolder = System.Environment.SpecialFolder.DesktopDirectory
+        Me.FolderExport.RootFolder = System.Environment.SpecialFolder.Desktop
         '
         'ChkUpdateTrans
         '
