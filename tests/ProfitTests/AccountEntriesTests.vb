@@ -38,6 +38,21 @@ Public Class AccountEntriesTests
     End Sub
 
     <Fact>
+    Public Sub EditingAReceiptReplacesItWithinItsOwnYear()
+        Dim screen As New receipts
+        screen.Show()
+        ClickCell(screen.dgNameList, 0, 0)
+        ClickCell(screen.dgPay, 0, 0)
+        Assert.Equal("Save Edit", screen.cmdAdd.Text)
+        Assert.Equal({New Date(2025, 4, 1), New Date(2026, 3, 31)}, {screen.dtDate.MinDate, screen.dtDate.MaxDate})
+        screen.txtamt.Text = "15"
+        Dialogs.Press(screen.cmdAdd)
+        Assert.Equal("2025000001|15.0|2026-03-16 00:00:00|2026000001", Q("SELECT GROUP_CONCAT(EntryNumber||'|'||Amount||'|'||ReceiptDate||'|'||BillNumber) FROM RECEIPT"))
+        Assert.Equal("7.00", screen.DgClient.Rows(0).Cells(3).Value)
+        Shut(screen)
+    End Sub
+
+    <Fact>
     Public Sub PaymentAgainstADistributorsPurchaseIsSavedAndPrinted()
         Dim screen As New Payments
         screen.Show()
