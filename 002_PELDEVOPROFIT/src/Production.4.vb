@@ -122,7 +122,7 @@ Partial Public Class Production
             txtQty.Text = FormatNumber(reader.Item("Qty"), QtyDecimal)
             cmbUnit.Text = reader.Item("Unit").ToString
             txtValue.Text = reader.Item("UnitValue")
-            BoolCompleted = reader.Item("Completed")
+            BoolCompleted = reader.Item("Completion")
 
             ' Present is 0 after MoveToRestoreBin. A cancelled entry then loads with save, export
             ' and cancel all disabled.

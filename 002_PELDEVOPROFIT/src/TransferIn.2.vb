@@ -104,7 +104,7 @@ Partial Public Class TransferIn
                             ' The VALUES list follows the ITEMS column order by position: nineteen
                             ' values, with fixed zeros and a 1 in the middle and the item code
                             ' given twice. Any change to the table's columns must be matched here.
-                            cmdAuto.CommandText = "INSERT INTO ITEMS VALUES(@ItemCode,@Name,@ItemSpec, @ItemGroup, @HSN, @Unit,@VAT,@Cess,@PRate,@SRate,@MRP, 0, 0, 0, 0, 0, 1,@Batch,@ItemCode)"
+                            cmdAuto.CommandText = "INSERT INTO ITEMS VALUES(@ItemCode,@Name,@ItemSpec, @ItemGroup, @HSN, @Unit,@VAT,@Cess,@PRate,@SRate,@MRP, 0, 0, 0, 0, 0, 1,@Batch,@ItemCode,@SRate,1,'')"
                             cmdAuto.Parameters.AddWithValue("@ItemCode", iCode)
                             cmdAuto.Parameters.AddWithValue("@Name", If(iName, ""))
                             cmdAuto.Parameters.AddWithValue("@ItemSpec", iSpec)
@@ -141,7 +141,7 @@ Partial Public Class TransferIn
                     End If
                     If msgVal = vbYes Then
                         cmdAuto.Parameters.Clear()
-                        cmdAuto.CommandText = "INSERT INTO ITEMS VALUES(@ItemCode,@Name,@ItemSpec, @ItemGroup, @HSN, @Unit,@VAT,@Cess,@PRate,@SRate,@MRP, 0, 0, 0, 0, 0, 1,@Batch,@ItemCode)"
+                        cmdAuto.CommandText = "INSERT INTO ITEMS VALUES(@ItemCode,@Name,@ItemSpec, @ItemGroup, @HSN, @Unit,@VAT,@Cess,@PRate,@SRate,@MRP, 0, 0, 0, 0, 0, 1,@Batch,@ItemCode,@SRate,1,'')"
                         cmdAuto.Parameters.AddWithValue("@ItemCode", iCode)
                         cmdAuto.Parameters.AddWithValue("@Name", If(iName, ""))
                         cmdAuto.Parameters.AddWithValue("@ItemSpec", iSpec)

@@ -275,7 +275,7 @@ Partial Public Class TransferIn
             ' Only the first row returned fills the fields.
             SQL.CommandText = "SELECT Name, TIN, Address, Area FROM " & _
             "(SELECT Name, TIN, Address, Area FROM CLIENTS WHERE ContactNumber LIKE @Contact UNION ALL " & _
-            "SELECT Name, TIN, Address, Area FROM TRANSFERIN WHERE ContactNumber LIKE @Contact)X"
+            "SELECT Name, '' AS TIN, Address, Area FROM TRANSFERIN WHERE ContactNumber LIKE @Contact)X"
             SQL.Parameters.AddWithValue("@Contact", txtcontact.Text.Trim)
             Dim sqlRead As SqlDataReader
             sqlRead = SQL.ExecuteReader

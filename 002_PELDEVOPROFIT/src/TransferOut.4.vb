@@ -230,7 +230,7 @@ Partial Public Class TransferOut
             Dim cmd As SqlCommand = conn.CreateCommand
             ' Looks up the contact in both saved clients and earlier transfers. Only the first row
             ' read is used.
-            cmd.CommandText = "SELECT Name, TIN, Address, Area FROM (SELECT Name, TIN, Address, Area FROM CLIENTS WHERE ContactNumber LIKE @Contact UNION ALL SELECT Name, TIN, Address, Area FROM TRANSFEROUT WHERE ContactNumber LIKE @Contact)X"
+            cmd.CommandText = "SELECT Name, TIN, Address, Area FROM (SELECT Name, TIN, Address, Area FROM CLIENTS WHERE ContactNumber LIKE @Contact UNION ALL SELECT Name, '' AS TIN, Address, Area FROM TRANSFEROUT WHERE ContactNumber LIKE @Contact)X"
             cmd.Parameters.AddWithValue("@Contact", txtcontact.Text.Trim)
             Dim dtr As SqlDataReader = cmd.ExecuteReader
             cmd.Dispose()

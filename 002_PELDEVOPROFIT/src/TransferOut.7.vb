@@ -41,7 +41,7 @@ Partial Public Class TransferOut
             ' Clients and earlier transfers are both searched, but only the first row read is
             ' used. LIKE gets no added wildcards, so it matches the typed text as entered.
             .CommandText = "SELECT Name, TIN, Address, Area FROM (SELECT Name, TIN, Address, Area FROM CLIENTS WHERE ContactNumber LIKE @Contact UNION ALL " _
-            & "SELECT Name, TIN, Address, Area FROM TRANSFEROUT WHERE ContactNumber LIKE @Contact)X"
+            & "SELECT Name, '' AS TIN, Address, Area FROM TRANSFEROUT WHERE ContactNumber LIKE @Contact)X"
             .Parameters.AddWithValue("@Contact", txtShipContact.Text.Trim)
             dr1 = .ExecuteReader
         End With
@@ -83,7 +83,7 @@ Partial Public Class TransferOut
         cmd1 = cn1.CreateCommand
         With cmd1
             .CommandText = "SELECT Name, TIN, ContactNumber, Address, Area, PriceMode FROM (SELECT Name, TIN, ContactNumber, Address, Area, PriceMode FROM CLIENTS WHERE Name LIKE @Name " _
-            & "UNION ALL SELECT Name, TIN, ContactNumber, Address, Area, '' AS PriceMode FROM TRANSFEROUT WHERE Name LIKE @Name)X"
+            & "UNION ALL SELECT Name, '' AS TIN, ContactNumber, Address, Area, '' AS PriceMode FROM TRANSFEROUT WHERE Name LIKE @Name)X"
             .Parameters.AddWithValue("@Name", cmbShipName.Text.Trim)
             dr1 = .ExecuteReader
         End With
