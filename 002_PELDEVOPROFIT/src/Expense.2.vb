@@ -46,6 +46,8 @@ Partial Public Class Expense
     Private Sub bill_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.MdiParent = MDIMain
         Me.MinimizeBox = Minimizer
+        ' Setting MdiParent can raise Load a second time (Mono); the entry is set up once.
+        If footer IsNot Nothing Then Exit Sub
         ' Midnight plus one day minus one second is 23:59:59 today, so any time today can be
         ' picked but no later day.
         dtDate.MaxDate = Today.AddDays(1).AddSeconds(-1)

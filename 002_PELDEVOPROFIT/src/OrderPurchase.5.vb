@@ -42,6 +42,8 @@ Partial Public Class OrderPurchase
     Private Sub bill_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.MdiParent = MDIMain
         Me.MinimizeBox = Minimizer
+        ' Setting MdiParent can raise Load a second time (Mono); the entry is set up once.
+        If footer IsNot Nothing Then Exit Sub
         dtDate.MaxDate = Today.AddDays(1).AddSeconds(-1)
         dtDate.Value = Now
         dtDate.MinDate = #1/1/2000#

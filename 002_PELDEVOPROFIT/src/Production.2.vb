@@ -43,6 +43,8 @@ Partial Public Class Production
     Private Sub bill_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.MdiParent = MDIMain
         Me.MinimizeBox = Minimizer
+        ' Setting MdiParent can raise Load a second time (Mono); the entry is set up once.
+        If footer IsNot Nothing Then Exit Sub
 
         ' Latest selectable moment is 23:59:59 today, so future dates cannot be picked. MaxDate is
         ' set before Value so that Now always fits the range.

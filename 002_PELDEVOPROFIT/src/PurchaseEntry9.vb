@@ -95,6 +95,8 @@ Partial Public Class PurchaseEntry
 
         Me.MdiParent = MDIMain
         Me.MinimizeBox = Minimizer
+        ' Setting MdiParent can raise Load a second time (Mono); the entry is set up once.
+        If footer IsNot Nothing Then Exit Sub
 
         ' Value must fall between MinDate and MaxDate, or the assignment throws
         ' ArgumentOutOfRangeException. Setting MaxDate to today first lets today's date be

@@ -53,6 +53,8 @@ Partial Public Class ReturnPurchase
     Private Sub bill_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.MdiParent = MDIMain
         Me.MinimizeBox = Minimizer
+        ' Setting MdiParent can raise Load a second time (Mono); the entry is set up once.
+        If footer IsNot Nothing Then Exit Sub
         ' Dates run from the fixed minimum up to today, so a future date cannot be picked.
         dtDate.MaxDate = Today
         dtDate.Value = Today

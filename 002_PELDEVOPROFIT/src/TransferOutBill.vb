@@ -54,6 +54,8 @@ Partial Public Class TransferOut
     Private Sub bill_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.MdiParent = MDIMain
         Me.MinimizeBox = Minimizer
+        ' Setting MdiParent can raise Load a second time (Mono); the entry is set up once.
+        If footer IsNot Nothing Then Exit Sub
 
         ' Latest allowed moment is one second before tomorrow (today at 23:59:59), so any time
         ' today can be picked but no future date.

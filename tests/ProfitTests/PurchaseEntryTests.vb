@@ -1,0 +1,145 @@
+Imports System.Reflection
+Imports PELDEVO_PROFIT
+
+' Transaction > Purchase Entry (F6): a purchase from a distributor raises the stock.
+Public Class PurchaseEntryTests
+    Public Sub New()
+        TestDb.Fresh(GetType(InvoiceTax), "PROFITSTORAGE")
+        ServerName = "LocalHost" : DBName = "PROFITSTORAGE" : UserName = "Admin" : FrAcNum = ""
+        Stockroom.Item("P1", "Pen", 10, 18, 5)
+        Stockroom.Item("B1", "Book", 50, 12, 0)
+    End Sub
+
+    <Fact>
+    Public Sub PurchasesSeveralItemsWithGstAndDiscount()
+        Dim screen As New PurchaseEntry
+        screen.Show()
+        screen.cmbname.Text = "Asha Traders"
+        Stockroom.Buy(screen.cmbSearch, screen.dgItem, "Pen", 10, 5)
+        Stockroom.Buy(screen.cmbSearch, screen.dgItem, "Book", 4, 0)
+        Dim shown = Dialogs.Answer(DialogResult.OK, Sub() screen.menuSave.PerformClick())
+        Assert.Equal({"Saved|Entry saved successfully."}, shown)
+        Assert.Equal(20.0, Stockroom.Stock("P1"))
+        Assert.Equal(14.0, Stockroom.Stock("B1"))
+        ' 10 x 10 less 5% = 95 + 18% GST = 112.10; 4 x 50 = 200 + 12% = 224
+        Assert.Equal(112.1, CDbl(TestDb.Scalar("PROFITSTORAGE", "SELECT Amount FROM PURCHASEITEMS WHERE ItemCode = 'P1'")), 2)
+        Assert.Equal(336.0, CDbl(TestDb.Scalar("PROFITSTORAGE", "SELECT Total FROM PURCHASE")))
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub SavesAndPrintsAndSendsTheItemsBoughtToBarcodeLabels()
+        Dim screen As New PurchaseEntry
+        screen.Show()
+        screen.cmbname.Text = "Asha Traders"
+        Stockroom.Buy(screen.cmbSearch, screen.dgItem, "Pen", 3, 0)
+        Dim bill = Stockroom.Viewed(Sub() screen.menuPSave.PerformClick())
+        Assert.Contains("1 | Pen	Blue /  | 3.000 | NOS | 10.00 | 0.00 | 18.00 | 5.40 | 35.40", bill)
+        Assert.Contains("GrdTotal = 35.00", bill)
+        Assert.Equal(13.0, Stockroom.Stock("P1"))
+
+        screen.menuBarCode.PerformClick()
+        Dim barcodes = Stockroom.Open(Of BarCodeGen)()
+        Assert.Equal("P1", barcodes.dgPrint.Rows(0).Cells(2).Value)
+        Dim labels = Stockroom.Viewed(Sub() Dialogs.Press(barcodes.cmdprint))
+        Assert.Equal(3, Text.RegularExpressions.Regex.Matches(labels, "!P1!").Count)
+    End Sub
+
+    <Fact>
+    Public Sub LoadsEditsAndCancelsASavedPurchase()
+        Dim screen As New PurchaseEntry
+        screen.Show()
+        screen.cmbname.Text = "Asha Traders"
+        Stockroom.Buy(screen.cmbSearch, screen.dgItem, "Pen", 10, 0)
+        Dialogs.Answer(DialogResult.OK, Sub() screen.menuSave.PerformClick())
+        Stockroom.Close(screen)
+
+        FrAcNum = CStr(TestDb.Scalar("PROFITSTORAGE", "SELECT PurchaseNumber FROM PURCHASE"))
+        screen = New PurchaseEntry
+        screen.Show()
+        Assert.Equal("Asha Traders", screen.cmbname.Text)
+        screen.dgbill.CurrentCell = screen.dgbill.Rows(0).Cells(2)
+        Stockroom.Raise(screen.dgbill, "OnCellDoubleClick", New DataGridViewCellEventArgs(2, 0))
+        Stockroom.Cell(screen.dgItem, 6, 12)
+        Stockroom.Key(screen.dgItem, ChrW(13))
+        Dialogs.Answer(DialogResult.OK, Sub() screen.menuSave.PerformClick())
+        Assert.Equal(22.0, Stockroom.Stock("P1"))
+
+        Dim shown = Dialogs.Answer(DialogResult.Yes, Sub() screen.menuDelete.PerformClick())
+        Assert.Equal({"Cancel Confirmation|Are you sure want to cancel this entry?", "Cancelled|Purchase Entry cancelled successfully."}, shown)
+        Assert.Equal(10.0, Stockroom.Stock("P1"))
+        Assert.Equal(0L, CLng(TestDb.Scalar("PROFITSTORAGE", "SELECT Present FROM PURCHASE")))
+        screen.Close()
+    End Sub
+End Class
+
+' Input steps shared by the purchase and stock screens' tests: typed keys, menu clicks, grid clicks, stock rows.
+Friend Module Stockroom
+    Friend Sub Item(code As String, name As String, rate As Double, gst As Double, discount As Double)
+        TestDb.Execute("PROFITSTORAGE", "INSERT INTO ITEMS VALUES('" & code & "','" & name & "','Blue','','9608','NOS'," & gst & ",0," & rate & "," & rate * 1.5 & "," & rate * 2 & "," & discount & ",10,0,0,0,1,'','" & code & "'," & rate * 1.5 & ",1,'')")
+    End Sub
+
+    Friend Function Stock(code As String) As Double
+        Return CDbl(TestDb.Scalar("PROFITSTORAGE", "SELECT Stock FROM ITEMS WHERE ItemCode = '" & code & "'"))
+    End Function
+
+    ''' <summary>What closing a screen does to its entry (its FormClosing). Mono raises none for an MDI child whose parent
+    ''' is not shown, and closing one there breaks later message boxes, so the window itself stays.</summary>
+    Friend Sub Close(screen As Form)
+        Raise(screen, "OnFormClosing", New FormClosingEventArgs(CloseReason.UserClosing, False))
+    End Sub
+
+    ''' <summary>Runs a step that opens the report viewer (PrintBill) and returns what the viewer shows, closing it.</summary>
+    Friend Function Viewed(stepToRun As Action) As String
+        Dim shown As String = Nothing
+        Dim watcher As New Timer With {.Interval = 50}
+        AddHandler watcher.Tick,
+            Sub()
+                For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                    If TypeOf f Is PrintBill AndAlso f.Visible Then
+                        shown = CType(f, PrintBill).crvbill.Text
+                        f.Close()
+                    End If
+                Next
+            End Sub
+        watcher.Start()
+        Try
+            stepToRun()
+        Finally
+            watcher.Stop()
+            watcher.Dispose()
+        End Try
+        Return shown
+    End Function
+
+    ''' <summary>The screen of that kind that the program has open (its default instance).</summary>
+    Friend Function Open(Of T As Form)() As T
+        Return Application.OpenForms.OfType(Of T)().First()
+    End Function
+
+    Friend Sub Key(control As Control, key As Char)
+        Raise(control, "OnKeyPress", New KeyPressEventArgs(key))
+    End Sub
+
+    Friend Sub KeyDown(control As Control, key As Keys)
+        Raise(control, "OnKeyDown", New KeyEventArgs(key))
+    End Sub
+
+    Friend Sub Raise(target As Object, method As String, args As EventArgs)
+        target.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {args.GetType()}, Nothing).Invoke(target, {args})
+    End Sub
+
+    ''' <summary>Searches an item, types its quantity and discount percent and takes the row into the bill with Enter.</summary>
+    Friend Sub Buy(search As ComboBox, grid As DataGridView, name As String, qty As Double, discountPercent As Double)
+        search.Text = name
+        Key(search, ChrW(13))
+        Cell(grid, 6, qty)
+        Cell(grid, 11, discountPercent)
+        Key(grid, ChrW(13))
+    End Sub
+
+    Friend Sub Cell(grid As DataGridView, col As Integer, value As Object)
+        grid.CurrentCell = grid.Rows(0).Cells(col)
+        grid.CurrentCell.Value = value.ToString()
+    End Sub
+End Module
