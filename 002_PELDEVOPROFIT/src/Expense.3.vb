@@ -137,17 +137,17 @@ Partial Public Class Expense
                     ' Grid cells map to Field0 through Field10 in this order, which is not the
                     ' order of the cell indexes. Field11 stays empty.
                     dt.Rows.Add(c, _
-                                row.Cells(2).Value.ToString & vbTab & _
-                                row.Cells(3).Value.ToString, _
-                                row.Cells(6).Value.ToString, _
-                                row.Cells(7).Value.ToString, _
-                                row.Cells(8).Value.ToString, _
-                                row.Cells(11).Value.ToString, _
-                                row.Cells(13).Value.ToString, _
-                                row.Cells(14).Value.ToString, _
-                                row.Cells(12).Value.ToString, _
+                                row.Cells(1).Value.ToString & vbTab & _
+                                row.Cells(2).Value.ToString, _
+                                row.Cells(4).Value.ToString, _
                                 row.Cells(5).Value.ToString, _
-                                row.Cells(10).Value.ToString)
+                                row.Cells(6).Value.ToString, _
+                                row.Cells(8).Value.ToString, _
+                                row.Cells(10).Value.ToString, _
+                                row.Cells(11).Value.ToString, _
+                                row.Cells(12).Value.ToString, _
+                                row.Cells(3).Value.ToString, _
+                                row.Cells(7).Value.ToString)
 
                     c = c + 1
                 End If

@@ -100,7 +100,8 @@ Partial Public Class Expense
         Dim headERate As Double, row As DataGridViewRow
         Dim VatCnt As Double, ADMCnt As Double, ExRate As Double, ADMRate As Double
         row = dgItem.CurrentRow
-        If IsNothing(dgItem.CurrentRow) = False Then
+        ' Mono fills a row added with values cell by cell, raising this for each (the next cell still empty); .NET fills it first.
+        If IsNothing(dgItem.CurrentRow) = False AndAlso Not IsNothing(dgItem.Rows(e.RowIndex).Cells(Math.Min(e.ColumnIndex + 1, dgItem.ColumnCount - 1)).Value) Then
             ' Writing cells below raises this event again. The flag stops that nested call from
             ' working the row out a second time.
             If boolItemEdit = False Then

@@ -109,7 +109,8 @@ Partial Public Class OrderPurchase
 
         Dim rowITEM As DataGridViewRow = dgItem.CurrentRow
 
-        If IsNothing(dgItem.CurrentRow) = False Then
+        ' Mono fills a row added with values cell by cell, raising this for each (the next cell still empty); .NET fills it first.
+        If IsNothing(dgItem.CurrentRow) = False AndAlso Not IsNothing(dgItem.Rows(e.RowIndex).Cells(Math.Min(e.ColumnIndex + 1, dgItem.ColumnCount - 1)).Value) Then
             If boolItemEdit = False Then
                 ' The guard must be set before any cell write below, or each write would re-enter
                 ' this handler.

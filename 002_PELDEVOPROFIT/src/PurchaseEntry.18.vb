@@ -9,8 +9,8 @@ Partial Public Class PurchaseEntry
 
     Private Sub dgItem_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgItem.CellValueChanged
         Dim gr As DataGridViewRow = dgItem.CurrentRow
-        ' Mono fills a row added with values cell by cell and raises this for each; .NET fills it before it joins the grid.
-        If IsNothing(dgItem.CurrentRow) = False AndAlso Not IsNothing(dgItem.Rows(e.RowIndex).Cells(dgItem.ColumnCount - 1).Value) Then
+        ' Mono fills a row added with values cell by cell, raising this for each (the next cell still empty); .NET fills it first.
+        If IsNothing(dgItem.CurrentRow) = False AndAlso Not IsNothing(dgItem.Rows(e.RowIndex).Cells(Math.Min(e.ColumnIndex + 1, dgItem.ColumnCount - 1)).Value) Then
             ' Writing cells below raises CellValueChanged again; this flag makes those nested
             ' calls skip recalculation until the reset at the end.
             If boolItemEdit = False Then

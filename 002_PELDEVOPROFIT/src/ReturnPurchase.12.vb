@@ -103,7 +103,8 @@ Partial Public Class ReturnPurchase
 
     Private Sub dgItem_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgItem.CellValueChanged
         Dim gItmRow As DataGridViewRow = dgItem.CurrentRow
-        If Not IsNothing(dgItem.CurrentRow) Then
+        ' Mono fills a row added with values cell by cell, raising this for each (the next cell still empty); .NET fills it first.
+        If Not IsNothing(dgItem.CurrentRow) AndAlso Not IsNothing(dgItem.Rows(e.RowIndex).Cells(Math.Min(e.ColumnIndex + 1, dgItem.ColumnCount - 1)).Value) Then
             ' Guards against re-entry: the cell writes below raise CellValueChanged again, and
             ' without this flag the recalculation would recurse.
             If boolItemEdit = True Then Exit Sub

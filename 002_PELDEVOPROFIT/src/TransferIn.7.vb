@@ -84,7 +84,8 @@ Partial Public Class TransferIn
 #End Region
     Private Sub dgItem_CellValueChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgItem.CellValueChanged
         Dim rw As DataGridViewRow = dgItem.CurrentRow
-        If Not IsNothing(dgItem.CurrentRow) Then
+        ' Mono fills a row added with values cell by cell, raising this for each (the next cell still empty); .NET fills it first.
+        If Not IsNothing(dgItem.CurrentRow) AndAlso Not IsNothing(dgItem.Rows(e.RowIndex).Cells(Math.Min(e.ColumnIndex + 1, dgItem.ColumnCount - 1)).Value) Then
             ' Writing cells 14 and 15 raises CellValueChanged again. This flag stops that nested
             ' call from recalculating.
             If Not boolItemEdit Then

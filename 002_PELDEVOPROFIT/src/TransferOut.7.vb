@@ -107,7 +107,8 @@ Partial Public Class TransferOut
     Private Sub dgItem_CellValueChanged(sender As Object, e As DataGridViewCellEventArgs) Handles dgItem.CellValueChanged
         Dim rowItems As DataGridViewRow
         rowItems = dgItem.CurrentRow
-        If Not IsNothing(dgItem.CurrentRow) Then
+        ' Mono fills a row added with values cell by cell, raising this for each (the next cell still empty); .NET fills it first.
+        If Not IsNothing(dgItem.CurrentRow) AndAlso Not IsNothing(dgItem.Rows(e.RowIndex).Cells(Math.Min(e.ColumnIndex + 1, dgItem.ColumnCount - 1)).Value) Then
             ' Writing cells 14 and 15 below raises this event again; the flag makes that nested
             ' call skip, so the totals are worked out only once per edit.
             If boolItemEdit = False Then

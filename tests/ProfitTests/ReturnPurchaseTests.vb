@@ -1,0 +1,22 @@
+Imports PELDEVO_PROFIT
+
+' Transaction > Returns > Debit Note (F8): goods returned to a distributor leave the stock.
+Public Class ReturnPurchaseTests
+    Public Sub New()
+        TestDb.Fresh(GetType(InvoiceTax), "PROFITSTORAGE")
+        ServerName = "LocalHost" : DBName = "PROFITSTORAGE" : UserName = "Admin" : FrAcNum = ""
+        Stockroom.Item("P1", "Pen", 10, 18, 0)
+    End Sub
+
+    <Fact>
+    Public Sub AReturnLowersTheStock()
+        Dim screen As New ReturnPurchase
+        screen.Show()
+        screen.cmbname.Text = "Asha Traders"
+        Stockroom.Buy(screen.cmbSearch, screen.dgItem, "Pen", 4, 0)
+        Dim shown = Dialogs.Answer(DialogResult.OK, Sub() screen.menuSave.PerformClick())
+        Assert.Equal({"Saved|Entry saved successfully."}, shown)
+        Assert.Equal(6.0, Stockroom.Stock("P1"))
+        Assert.Equal(47.2, CDbl(TestDb.Scalar("PROFITSTORAGE", "SELECT Amount FROM RETURNPURCHASEITEMS WHERE ItemCode = 'P1'")), 2)
+    End Sub
+End Class
