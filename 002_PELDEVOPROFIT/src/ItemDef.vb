@@ -21,6 +21,8 @@ Public Class ItemDef
     Private Sub setbill_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.MdiParent = MDIMain
         Me.MinimizeBox = PublicModule.Minimizer
+        ' Setting MdiParent can raise Load a second time (Mono); the name was taken (and cleared) by the first.
+        If itemName <> "" Then Exit Sub
         ' The shared item name is taken once and then cleared. Each opening of this form needs
         ' PublicModule.ItemNameSub set again just before it.
         itemName = PublicModule.ItemNameSub

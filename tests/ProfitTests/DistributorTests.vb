@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports PELDEVO_PROFIT
 
 ' Edit > Distributors Detail (Ctrl+F2): the distributors' list.
@@ -6,11 +5,6 @@ Public Class DistributorTests
     Public Sub New()
         TestDb.Fresh(GetType(InvoiceTax), "PROFITSTORAGE")
         ServerName = "LocalHost" : DBName = "PROFITSTORAGE" : UserName = "Admin"
-    End Sub
-
-    Private Shared Sub ClickCell(grid As DataGridView, row As Integer, col As Integer)
-        grid.CurrentCell = grid.Rows(row).Cells(col)
-        GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(col, row)})
     End Sub
 
     <Fact>
@@ -23,12 +17,12 @@ Public Class DistributorTests
         Dialogs.Press(screen.cmdadd)
         Assert.Equal("MG Road", TestDb.Scalar("PROFITSTORAGE", "SELECT Address FROM DISTRIBUTOR WHERE Name = 'Asha Traders'"))
 
-        ClickCell(screen.dgdoc, 0, 0)
+        Stockroom.ClickCell(screen.dgdoc, 0, 0)
         screen.txtadd.Text = "Brigade Road"
         Dialogs.Press(screen.cmdadd)
         Assert.Equal("Brigade Road", TestDb.Scalar("PROFITSTORAGE", "SELECT Address FROM DISTRIBUTOR WHERE Name = 'Asha Traders'"))
 
-        Dim shown = Dialogs.Answer(DialogResult.Yes, Sub() ClickCell(screen.dgdoc, 0, 1))
+        Dim shown = Dialogs.Answer(DialogResult.Yes, Sub() Stockroom.ClickCell(screen.dgdoc, 0, 1))
         Assert.Equal({"Delete Record|Are you sure want to delete this record?"}, shown)
         Assert.Equal(0L, CLng(TestDb.Scalar("PROFITSTORAGE", "SELECT COUNT(*) FROM DISTRIBUTOR")))
         screen.Close()

@@ -117,6 +117,11 @@ Friend Module Stockroom
         Return Application.OpenForms.OfType(Of T)().First()
     End Function
 
+    Friend Sub ClickCell(grid As DataGridView, row As Integer, col As Integer)
+        grid.CurrentCell = grid.Rows(row).Cells(col)
+        Raise(grid, "OnCellContentClick", New DataGridViewCellEventArgs(col, row))
+    End Sub
+
     Friend Sub Key(control As Control, key As Char)
         Raise(control, "OnKeyPress", New KeyPressEventArgs(key))
     End Sub

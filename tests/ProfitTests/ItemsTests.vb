@@ -1,0 +1,62 @@
+Imports PELDEVO_PROFIT
+
+' Edit > Items Detail (Ctrl+F4): items, their sub-items (codes, specifications, batches) and default values;
+' removing an item to the removed list and restoring it.
+Public Class ItemsTests
+    Public Sub New()
+        TestDb.Fresh(GetType(InvoiceTax), "PROFITSTORAGE")
+        ServerName = "LocalHost" : DBName = "PROFITSTORAGE" : UserName = "Admin" : ItemNameSub = ""
+    End Sub
+
+    <Fact>
+    Public Sub DefinesAnItemWithASubItemAndItsDefaults()
+        Dim sub1 As New ItemsSub
+        sub1.Show()
+        sub1.txtItemCode.Text = "P1"
+        sub1.cmbName.Text = "Pen"
+        sub1.cmbSpec.Text = "Blue"
+        sub1.cmbUnit.Text = "NOS"
+        sub1.txtPurchasePrice.Text = "10"
+        sub1.txtOpStock.Text = "25"
+        Dialogs.Press(sub1.cmdadd)
+        Assert.Equal("Blue|25.0|10.0", TestDb.Scalar("PROFITSTORAGE", "SELECT ItemSpec || '|' || OStock || '|' || PurchasePrice FROM ITEMS WHERE ItemCode = 'P1'"))
+
+        Dim list As New Items
+        list.Show()
+        Assert.Equal("Pen", list.dgitem.Rows(1).Cells(1).Value)
+        ItemNameSub = "Pen"
+        Dim defaults As New ItemDef
+        defaults.Show()
+        defaults.txtSalesPrice.Text = "15"
+        Dim shown = Dialogs.Answer(DialogResult.OK, Sub() Dialogs.Press(defaults.cmdSave))
+        Assert.Equal({"Updated|Updates saved successfully."}, shown)
+        Assert.Equal(15.0, CDbl(TestDb.Scalar("PROFITSTORAGE", "SELECT SalesPrice FROM INVDEF WHERE Name = 'Pen'")))
+    End Sub
+
+    <Fact>
+    Public Sub RemovesAnItemAndRestoresIt()
+        Stockroom.Item("P1", "Pen", 10, 18, 0)
+        TestDb.Execute("PROFITSTORAGE", "INSERT INTO INVDEF VALUES('Pen','9608',10,15,20,'NOS',18,0,0)")
+        Dim list As New Items
+        list.Show()
+        Dim shown = Dialogs.Answer(DialogResult.Yes, Sub() Stockroom.ClickCell(list.dgitem, 1, 0))
+        Assert.Equal({"Remove|Are you sure want to move this Item to removed list?"}, shown)
+        Assert.Equal("Pen", TestDb.Scalar("PROFITSTORAGE", "SELECT Name FROM INVDLT"))
+
+        Dim removed As New ItemsRemoved
+        removed.Show()
+        Dialogs.Answer(DialogResult.Yes, Sub() Stockroom.ClickCell(removed.dgOld, 0, 0))
+        Assert.Equal(0L, CLng(TestDb.Scalar("PROFITSTORAGE", "SELECT COUNT(*) FROM INVDLT")))
+    End Sub
+
+    <Fact>
+    Public Sub RefusesASubItemWithNoSpecification()
+        Dim sub1 As New ItemsSub
+        sub1.Show()
+        sub1.txtItemCode.Text = "P1"
+        sub1.cmbName.Text = "Pen"
+        Dim shown = Dialogs.Answer(DialogResult.OK, Sub() Dialogs.Press(sub1.cmdadd))
+        Assert.Equal({"Validation|*Don't leave the Specification field blank."}, shown)
+        Assert.Equal(0L, CLng(TestDb.Scalar("PROFITSTORAGE", "SELECT COUNT(*) FROM ITEMS")))
+    End Sub
+End Class
