@@ -1,0 +1,51 @@
+Imports PELDEVO_PROFIT
+
+' Transaction > Loss of Stock Entry (F10) and Stock Adjustment (F11).
+Public Class StockTests
+    Public Sub New()
+        TestDb.Fresh(GetType(InvoiceTax), "PROFITSTORAGE")
+        ServerName = "LocalHost" : DBName = "PROFITSTORAGE" : UserName = "Admin"
+        Stockroom.Item("P1", "Pen", 10, 18, 0)
+    End Sub
+
+    <Fact>
+    Public Sub ALossLowersTheStockWithItsReason()
+        Dim screen As New StockLoss
+        screen.Show()
+        screen.txtBarCode.Text = "P1"
+        Stockroom.Key(screen.txtBarCode, ChrW(13))
+        Assert.Equal("Pen", screen.cmbcat.Text)
+        screen.cmbReason.Text = "Damaged"
+        screen.txtQty.Text = "3"
+        screen.cmbUnit.Text = "NOS"
+        screen.txtamt.Text = "30"
+        Dialogs.Press(screen.cmdAdd)
+        Assert.Equal(7.0, Stockroom.Stock("P1"))
+        Assert.Equal("Damaged", TestDb.Scalar("PROFITSTORAGE", "SELECT Reason FROM STOCKLOSS WHERE ItemCode = 'P1'"))
+    End Sub
+
+    <Fact>
+    Public Sub ALossNeedsAQuantity()
+        Dim screen As New StockLoss
+        screen.Show()
+        screen.txtBarCode.Text = "P1"
+        Stockroom.Key(screen.txtBarCode, ChrW(13))
+        Dim shown = Dialogs.Answer(DialogResult.OK, Sub() Dialogs.Press(screen.cmdAdd))
+        Assert.Equal({"Validation|Don't leave the Quantity field blank."}, shown)
+        Assert.Equal(10.0, Stockroom.Stock("P1"))
+    End Sub
+
+    <Fact>
+    Public Sub AnAdjustmentAddsOrDeductsWithItsNote()
+        Dim screen As New StockAdjustment
+        screen.Show()
+        screen.cmbSearch.Text = "Pen"
+        Stockroom.Key(screen.cmbSearch, ChrW(13))
+        Stockroom.Cell(screen.dgItem, 5, "Deduct")
+        Stockroom.Cell(screen.dgItem, 6, 4)
+        Stockroom.Cell(screen.dgItem, 9, "Count")
+        Stockroom.Key(screen.dgItem, ChrW(13))
+        Assert.Equal(6.0, Stockroom.Stock("P1"))
+        Assert.Equal("Count", TestDb.Scalar("PROFITSTORAGE", "SELECT Note FROM STOCKADJUST WHERE ItemCode = 'P1'"))
+    End Sub
+End Class
