@@ -63,9 +63,10 @@ Partial Public Class TransferIn
                                          xmlNode.Item("MRP").InnerText, xmlNode.Item("Tax").InnerText, xmlNode.Item("Cess").InnerText, xmlNode.Item("UnitValue").InnerText, _
                                          FormatNumber(IAmount, 2), FormatNumber(SAmount, 2), xmlNode.Item("IGroup").InnerText)
                     rwCnt += 1
+                    ' The file's UnitValue is the line's units (factor × qty); the check here takes the factor, as from the item grid.
                     res = NewItemStockAdder(xmlNode.Item("ItemCode").InnerText.Trim, xmlNode.Item("ItemName").InnerText.Trim, xmlNode.Item("ItemSpec").InnerText.Trim, _
                          xmlNode.Item("IGroup").InnerText.Trim, xmlNode.Item("Batch").InnerText.Trim, xmlNode.Item("HSN").InnerText.Trim, xmlNode.Item("Unit").InnerText.Trim, Val(xmlNode.Item("Tax").InnerText.Trim.Replace(",", "")), Val(xmlNode.Item("Cess").InnerText.Trim.Replace(",", "")), Val(xmlNode.Item("Rate").InnerText.Trim.Replace(",", "")), _
-                  Val(xmlNode.Item("SRate").InnerText.Trim.Replace(",", "")), Val(xmlNode.Item("MRP").InnerText.Trim.Replace(",", "")), False, Val(xmlNode.Item("UnitValue").InnerText.Trim.Replace(",", "")), False)
+                  Val(xmlNode.Item("SRate").InnerText.Trim.Replace(",", "")), Val(xmlNode.Item("MRP").InnerText.Trim.Replace(",", "")), False, Val(xmlNode.Item("UnitValue").InnerText.Trim.Replace(",", "")) / Val(xmlNode.Item("Qty").InnerText.Replace(",", "")), False)
                     ' A result of 2 ends the whole import. Rows already added stay in the grid,
                     ' and the footer totals are not written.
                     If res = 2 Then Exit Sub

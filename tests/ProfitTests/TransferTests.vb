@@ -1,0 +1,58 @@
+Imports PELDEVO_PROFIT
+
+' Transaction > Stock Transfer Entry: stock sent out of one company (Transfer Out, exported as XML) leaves it and
+' arrives in another company (Transfer In, importing that XML).
+Public Class TransferTests
+    Private ReadOnly Folder As String
+
+    Public Sub New()
+        Folder = TestDb.Fresh(GetType(InvoiceTax), "PROFITSTORAGE")
+        ServerName = "LocalHost" : DBName = "PROFITSTORAGE" : UserName = "Admin" : FrAcNum = ""
+        Stockroom.Item("P1", "Pen", 10, 18, 0)
+    End Sub
+
+    <Fact>
+    Public Sub TransferOutLowersTheStock()
+        Dim screen As New TransferOut
+        screen.Show()
+        screen.cmbname.Text = "Branch Two"
+        screen.cmbSearch.Text = "Pen"
+        Stockroom.Key(screen.cmbSearch, ChrW(13))
+        Stockroom.Cell(screen.dgItem, 6, 4)
+        Stockroom.Key(screen.dgItem, ChrW(13))
+        Dim shown = Dialogs.Answer(DialogResult.OK, Sub() screen.menuSave.PerformClick())
+        Assert.Equal({"Saved|Entry saved successfully."}, shown)
+        Assert.Equal(6.0, Stockroom.Stock("P1"))
+        Assert.Equal("Branch Two", TestDb.Scalar("PROFITSTORAGE", "SELECT Name FROM TRANSFEROUT"))
+    End Sub
+
+    <Fact>
+    Public Sub StockSentOutArrivesInTheOtherCompany()
+        Dim out As New TransferOut
+        out.Show()
+        out.cmbname.Text = "Branch Two"
+        out.cmbSearch.Text = "Pen"
+        Stockroom.Key(out.cmbSearch, ChrW(13))
+        Stockroom.Cell(out.dgItem, 6, 4)
+        Stockroom.Key(out.dgItem, ChrW(13))
+        out.FolderXML.SelectedPath = Folder
+        Dim shown = Dialogs.Answer(DialogResult.OK, Sub() Stockroom.Choose(Sub() out.menuExport.PerformClick()))
+        Assert.Equal({"Exported|Transfer entry exported successfully.", "Saved and Exported|Save and Export completed."}, shown)
+        Assert.Equal(6.0, Stockroom.Stock("P1"))
+        Dim xml = IO.Directory.GetFiles(Folder, "Transfer_*.xml").Single()
+
+        ' The other company: its own database, where the pen is not yet an item.
+        IO.File.Copy(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Pristine", "Storage.mdf"), IO.Path.Combine(Folder, "Other.mdf"))
+        TestDb.Execute("master", "CREATE DATABASE OTHERCOMPANY ON (FILENAME = '" & IO.Path.Combine(Folder, "Other.mdf") & "') FOR ATTACH")
+        DBName = "OTHERCOMPANY"
+        Dim tin As New TransferIn
+        tin.Show()
+        tin.cmbname.Text = "Head Office"
+        tin.OpenFileImport.FileName = xml
+        Dim asked = Dialogs.Answer(DialogResult.Yes, Sub() Stockroom.Choose(Sub() tin.MenuImportXML.PerformClick()))
+        Assert.Equal({"New Item|This looks like a new Item to the Stock. Are you sure want to add it?"}, asked)
+        Dialogs.Answer(DialogResult.OK, Sub() tin.menuSave.PerformClick())
+        Assert.Equal(4.0, CDbl(TestDb.Scalar("OTHERCOMPANY", "SELECT Stock FROM ITEMS WHERE ItemCode = 'P1'")))
+        Assert.Equal(6.0, Stockroom.Stock("P1"))
+    End Sub
+End Class
