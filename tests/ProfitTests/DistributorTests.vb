@@ -25,7 +25,6 @@ Public Class DistributorTests
         Dim shown = Dialogs.Answer(DialogResult.Yes, Sub() Stockroom.ClickCell(screen.dgdoc, 0, 1))
         Assert.Equal({"Delete Record|Are you sure want to delete this record?"}, shown)
         Assert.Equal(0L, CLng(TestDb.Scalar("PROFITSTORAGE", "SELECT COUNT(*) FROM DISTRIBUTOR")))
-        screen.Close()
     End Sub
 
     <Fact>
@@ -34,6 +33,5 @@ Public Class DistributorTests
         screen.Show()
         Dim shown = Dialogs.Answer(DialogResult.OK, Sub() Dialogs.Press(screen.cmdadd))
         Assert.Equal({"Validation|*Don't leave necessory fields blank."}, shown)
-        screen.Close()
     End Sub
 End Class

@@ -24,7 +24,6 @@ Public Class PurchaseEntryTests
         ' 10 x 10 less 5% = 95 + 18% GST = 112.10; 4 x 50 = 200 + 12% = 224
         Assert.Equal(112.1, CDbl(TestDb.Scalar("PROFITSTORAGE", "SELECT Amount FROM PURCHASEITEMS WHERE ItemCode = 'P1'")), 2)
         Assert.Equal(336.0, CDbl(TestDb.Scalar("PROFITSTORAGE", "SELECT Total FROM PURCHASE")))
-        screen.Close()
     End Sub
 
     <Fact>
@@ -69,7 +68,6 @@ Public Class PurchaseEntryTests
         Assert.Equal({"Cancel Confirmation|Are you sure want to cancel this entry?", "Cancelled|Purchase Entry cancelled successfully."}, shown)
         Assert.Equal(10.0, Stockroom.Stock("P1"))
         Assert.Equal(0L, CLng(TestDb.Scalar("PROFITSTORAGE", "SELECT Present FROM PURCHASE")))
-        screen.Close()
     End Sub
 End Class
 
@@ -84,7 +82,7 @@ Friend Module Stockroom
     End Function
 
     ''' <summary>What closing a screen does to its entry (its FormClosing). Mono raises none for an MDI child whose parent
-    ''' is not shown, and closing one there breaks later message boxes, so the window itself stays.</summary>
+    ''' is not shown, and closing one there breaks later message boxes, so the window itself stays (tests leave their screens open).</summary>
     Friend Sub Close(screen As Form)
         Raise(screen, "OnFormClosing", New FormClosingEventArgs(CloseReason.UserClosing, False))
     End Sub
