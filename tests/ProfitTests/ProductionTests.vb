@@ -1,0 +1,42 @@
+Imports PELDEVO_PROFIT
+
+' Transaction > Production: raw items go into a product; completing it adds the product to the stock.
+Public Class ProductionTests
+    Public Sub New()
+        TestDb.Fresh(GetType(InvoiceTax), "PROFITSTORAGE")
+        ServerName = "LocalHost" : DBName = "PROFITSTORAGE" : UserName = "Admin" : FrAcNum = ""
+        Stockroom.Item("P1", "Pen", 10, 18, 0)
+        Stockroom.Item("K1", "Kit", 100, 18, 0)
+        ' Goods types as Items Detail sets them: 0 raw material, 3 the product made.
+        TestDb.Execute("PROFITSTORAGE", "UPDATE ITEMS SET GoodsType = CASE ItemCode WHEN 'K1' THEN 3 ELSE 0 END")
+    End Sub
+
+    <Fact>
+    Public Sub CompletingAProductionConsumesTheRawItemsAndAddsTheProduct()
+        Dim screen As New Production
+        screen.Show()
+        screen.txtBarCode.Text = "K1"
+        Stockroom.Key(screen.txtBarCode, ChrW(13))
+        Assert.Equal("Kit", screen.cmbcat.Text)
+        screen.txtQty.Text = "2"
+        screen.cmbUnit.Text = "NOS"
+        screen.txtValue.Text = "1"
+        screen.cmbSearch.Text = "Pen"
+        Stockroom.Key(screen.cmbSearch, ChrW(13))
+        Stockroom.Cell(screen.dgItem, 6, 6)
+        Stockroom.Key(screen.dgItem, ChrW(13))
+        Dim shown = Dialogs.Answer(DialogResult.OK, Sub() screen.menuCompleteProduction.PerformClick())
+        Assert.Equal({"Completed|Production completed successfully."}, shown)
+        Assert.Equal(4.0, Stockroom.Stock("P1"))
+        Assert.Equal(12.0, Stockroom.Stock("K1"))
+        Assert.Equal(1L, CLng(TestDb.Scalar("PROFITSTORAGE", "SELECT Completion FROM PRODUCTION")))
+    End Sub
+
+    <Fact>
+    Public Sub RefusesAProductionWithNoProduct()
+        Dim screen As New Production
+        screen.Show()
+        Dim shown = Dialogs.Answer(DialogResult.Yes, Sub() screen.menuSave.PerformClick())
+        Assert.Equal({"Empty List|The entry contains no particulars in the list. Are you still want to continue?", "Validation|*Don't leave necessory Item Code field blank."}, shown)
+    End Sub
+End Class
