@@ -29,7 +29,7 @@ Public Class ProductionTests
         Assert.Equal({"Completed|Production completed successfully."}, shown)
         Assert.Equal(4.0, Stockroom.Stock("P1"))
         Assert.Equal(12.0, Stockroom.Stock("K1"))
-        Assert.Equal(1L, CLng(TestDb.Scalar("PROFITSTORAGE", "SELECT Completion FROM PRODUCTION")))
+        Assert.True(CBool(TestDb.Scalar("PROFITSTORAGE", "SELECT Completion FROM PRODUCTION")))
     End Sub
 
     <Fact>

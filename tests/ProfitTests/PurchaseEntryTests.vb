@@ -67,7 +67,7 @@ Public Class PurchaseEntryTests
         Dim shown = Dialogs.Answer(DialogResult.Yes, Sub() screen.menuDelete.PerformClick())
         Assert.Equal({"Cancel Confirmation|Are you sure want to cancel this entry?", "Cancelled|Purchase Entry cancelled successfully."}, shown)
         Assert.Equal(10.0, Stockroom.Stock("P1"))
-        Assert.Equal(0L, CLng(TestDb.Scalar("PROFITSTORAGE", "SELECT Present FROM PURCHASE")))
+        Assert.False(CBool(TestDb.Scalar("PROFITSTORAGE", "SELECT Present FROM PURCHASE")))
     End Sub
 End Class
 
