@@ -36,6 +36,8 @@ Public Class ItemsExcel
     Private Sub fees_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Me.MdiParent = MDIMain
         Me.MinimizeBox = Minimizer
+        ' Setting MdiParent can raise Load a second time (Mono); the column choices are loaded once.
+        If dgSelectColumn.Rows.Count > 0 Then Exit Sub
         ColLoader()
         currncy()
 
