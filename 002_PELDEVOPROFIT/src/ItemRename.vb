@@ -23,6 +23,8 @@ Public Class ItemRename
     End Sub
     Private Sub Main_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.MdiParent = MDIMain
+        ' Setting MdiParent can raise Load a second time (Mono); the code was taken (and cleared) by the first.
+        If lblItemCode.Text <> "" Then Exit Sub
         lblItemCode.Text = ItemCodeSub
         ' ItemCodeSub is cleared once read, so the next open of this form starts with an empty
         ' code unless the caller sets it again.

@@ -5,7 +5,7 @@ Imports PELDEVO_PROFIT
 Public Class ItemsTests
     Public Sub New()
         TestDb.Fresh(GetType(InvoiceTax), "PROFITSTORAGE")
-        ServerName = "LocalHost" : DBName = "PROFITSTORAGE" : UserName = "Admin" : ItemNameSub = ""
+        ServerName = "LocalHost" : DBName = "PROFITSTORAGE" : UserName = "Admin" : ItemNameSub = "" : ItemCodeSub = ""
     End Sub
 
     <Fact>
@@ -47,6 +47,29 @@ Public Class ItemsTests
         removed.Show()
         Dialogs.Answer(DialogResult.Yes, Sub() Stockroom.ClickCell(removed.dgOld, 0, 0))
         Assert.Equal(0L, CLng(TestDb.Scalar("PROFITSTORAGE", "SELECT COUNT(*) FROM INVDLT")))
+    End Sub
+
+    <Fact>
+    Public Sub RenamesAnItemAndAddsAUnitConversion()
+        Stockroom.Item("P1", "Pen", 10, 18, 0)
+        ' As the sub-items list opens them (ItemsSub.3.vb): the code handed over, the item row given.
+        ItemCodeSub = "P1"
+        Dim rename As New ItemRename
+        rename.Show()
+        Assert.Equal("Pen", rename.txtItem.Text)
+        rename.txtItem.Text = "Gel Pen"
+        Dim shown = Dialogs.Answer(DialogResult.OK, Sub() Dialogs.Press(rename.cmdRename))
+        Assert.Equal({"Rename Successful|The Item is successfully Renamed."}, shown)
+        Assert.Equal("Gel Pen", TestDb.Scalar("PROFITSTORAGE", "SELECT Name FROM ITEMS WHERE ItemCode = 'P1'"))
+
+        Dim units As New UnitConversion
+        units.dgItem.Rows.Add("P1", "Gel Pen", "Blue", "NOS")
+        units.Show()
+        units.cmbUnit.Text = "BOX"
+        units.txtValue.Text = "10"
+        units.txtPPrice.Text = "95"
+        Dialogs.Press(units.cmdadd)
+        Assert.Equal("10.0|95.0", TestDb.Scalar("PROFITSTORAGE", "SELECT UnitValue || '|' || PurchasePrice FROM UNITS WHERE ItemCode = 'P1' AND Unit = 'BOX'"))
     End Sub
 
     <Fact>
