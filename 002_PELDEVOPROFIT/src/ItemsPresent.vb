@@ -29,6 +29,8 @@ Public Class ItemsPresent
     Private Sub restore_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.MdiParent = MDIMain
         Me.MinimizeBox = Minimizer
+        ' Setting MdiParent can raise Load a second time (Mono); the item was taken (and cleared) by the first.
+        If lblItem.Text <> "" Then Exit Sub
         ' A non-empty ItemCodeSub means a specific coded item was chosen, so the search runs by
         ' item code. Otherwise only the name is known, and rows are matched on Category.
         If ItemCodeSub <> "" Then

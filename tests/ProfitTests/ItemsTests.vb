@@ -73,6 +73,22 @@ Public Class ItemsTests
     End Sub
 
     <Fact>
+    Public Sub ShowsTheEntriesAnItemIsPresentIn()
+        Stockroom.Item("P1", "Pen", 10, 18, 0)
+        Dim purchase As New PurchaseEntry
+        purchase.Show()
+        purchase.cmbname.Text = "Asha Traders"
+        Stockroom.Buy(purchase.cmbSearch, purchase.dgItem, "Pen", 2, 0)
+        Dialogs.Answer(DialogResult.OK, Sub() purchase.menuSave.PerformClick())
+
+        ItemCodeSub = "P1" : ItemNameSub = "Pen" : ItemSpecSub = "Blue"
+        Dim present As New ItemsPresent
+        present.Show()
+        Assert.Equal("P1 - Pen - Blue", present.lblItem.Text)
+        Assert.Equal("Asha Traders", present.dgPurchase.Rows(0).Cells(3).Value)
+    End Sub
+
+    <Fact>
     Public Sub RefusesASubItemWithNoSpecification()
         Dim sub1 As New ItemsSub
         sub1.Show()
