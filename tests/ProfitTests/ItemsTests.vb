@@ -50,6 +50,24 @@ Public Class ItemsTests
     End Sub
 
     <Fact>
+    Public Sub RetiresASubItemInUseAndRestoresIt()
+        Stockroom.Item("P1", "Pen", 10, 18, 0)
+        TestDb.Execute("PROFITSTORAGE", "INSERT INTO STOCKLOSS VALUES('2026-12-01 00:00:00','Pen','Damaged',1,'NOS',10,1,1,'P1','Blue','')")
+        ItemNameSub = "Pen"
+        Dim subItems As New ItemsSub
+        subItems.Show()
+        Assert.Equal("P1", subItems.dgitem.Rows(0).Cells(2).Value)
+        Dim shown = Dialogs.Answer(DialogResult.Yes, Sub() Stockroom.ClickCell(subItems.dgitem, 0, 1))
+        Assert.Equal({"Remove Item|This Item Code is present in some transactions. Are you sure want to move this Item to removed list?"}, shown)
+        Assert.False(CBool(TestDb.Scalar("PROFITSTORAGE", "SELECT Present FROM ITEMS WHERE ItemCode = 'P1'")))
+
+        Dim removed As New ItemsSubRemoved
+        removed.Show()
+        Dialogs.Answer(DialogResult.Yes, Sub() Stockroom.ClickCell(removed.dgOld, 0, 0))
+        Assert.True(CBool(TestDb.Scalar("PROFITSTORAGE", "SELECT Present FROM ITEMS WHERE ItemCode = 'P1'")))
+    End Sub
+
+    <Fact>
     Public Sub RenamesAnItemAndAddsAUnitConversion()
         Stockroom.Item("P1", "Pen", 10, 18, 0)
         ' As the sub-items list opens them (ItemsSub.3.vb): the code handed over, the item row given.
