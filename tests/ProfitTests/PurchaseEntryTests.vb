@@ -45,6 +45,16 @@ Public Class PurchaseEntryTests
     End Sub
 
     <Fact>
+    Public Sub RefusesAPurchaseWithNoDistributor()
+        Dim screen As New PurchaseEntry
+        screen.Show()
+        Stockroom.Buy(screen.cmbSearch, screen.dgItem, "Pen", 1, 0)
+        Dim shown = Dialogs.Answer(DialogResult.OK, Sub() screen.menuSave.PerformClick())
+        Assert.Equal({"Validation|*Don't leave necessory Distributor detail fields blank."}, shown)
+        Assert.Equal(10.0, Stockroom.Stock("P1"))
+    End Sub
+
+    <Fact>
     Public Sub LoadsEditsAndCancelsASavedPurchase()
         Dim screen As New PurchaseEntry
         screen.Show()
