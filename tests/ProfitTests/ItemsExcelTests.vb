@@ -33,6 +33,29 @@ Public Class ItemsExcelTests
     End Sub
 
     <Fact>
+    Public Sub ImportsASheetIntoAPurchase()
+        Stockroom.Item("P1", "Pen", 10, 18, 0)
+        Dim book = IO.Path.Combine(Folder, "bill.csv")
+        IO.File.WriteAllText(book, "P1,Pen,Blue,,,9608,NOS,18,0,10,15,20,0,5,P1,15,Finished,Gel" & vbCrLf)
+        Dim screen As New ItemsExcel
+        screen.Show()
+        screen.lblExcelLoc.Text = book
+        Dialogs.Press(screen.btnImport)
+        screen.menuPurchaseEntry.PerformClick()
+        Dim until = Now.AddSeconds(20)
+        While Not screen.PanMain.Enabled AndAlso Now < until
+            Application.DoEvents()
+        End While
+        Dim purchase = Application.OpenForms.OfType(Of PurchaseEntry)().Single()
+        Assert.Equal("P1", purchase.dgbill.Rows(0).Cells(1).Value)
+        purchase.cmbname.Text = "Asha Traders"
+        Dim shown = Dialogs.Answer(DialogResult.OK, Sub() purchase.menuSave.PerformClick())
+        Assert.Equal({"Saved|Entry saved successfully."}, shown)
+        Assert.Equal(15.0, Stockroom.Stock("P1"))
+        Assert.Equal(59.0, CDbl(TestDb.Scalar("PROFITSTORAGE", "SELECT Amount FROM PURCHASEITEMS WHERE ItemCode = 'P1'")), 2)
+    End Sub
+
+    <Fact>
     Public Sub RefusesAnImportWithNoWorkbook()
         Dim screen As New ItemsExcel
         screen.Show()
