@@ -28,6 +28,18 @@ Public Class DistributorTests
     End Sub
 
     <Fact>
+    Public Sub RefusesTheSameNameTwice()
+        Dim screen As New Distributor
+        screen.Show()
+        screen.txtname.Text = "Asha Traders"
+        Dialogs.Press(screen.cmdadd)
+        screen.txtname.Text = "asha traders"
+        Dim shown = Dialogs.Answer(DialogResult.OK, Sub() Dialogs.Press(screen.cmdadd))
+        Assert.Equal({"Existing Distributor Detail|This distributor detail is existing."}, shown)
+        Assert.Equal(1L, CLng(TestDb.Scalar("PROFITSTORAGE", "SELECT COUNT(*) FROM DISTRIBUTOR")))
+    End Sub
+
+    <Fact>
     Public Sub RefusesAnEmptyName()
         Dim screen As New Distributor
         screen.Show()

@@ -107,6 +107,22 @@ Public Class ItemsTests
     End Sub
 
     <Fact>
+    Public Sub RefusesARemovedNameAndAnExistingCode()
+        Stockroom.Item("P1", "Pen", 10, 18, 0)
+        TestDb.Execute("PROFITSTORAGE", "INSERT INTO INVDLT VALUES('Ink')")
+        Dim sub1 As New ItemsSub
+        sub1.Show()
+        sub1.txtItemCode.Text = "I1" : sub1.cmbName.Text = "Ink" : sub1.cmbSpec.Text = "Blue" : sub1.cmbUnit.Text = "NOS"
+        Dim shown = Dialogs.Answer(DialogResult.OK, Sub() Dialogs.Press(sub1.cmdadd))
+        Assert.Equal({"Non Exisitng Name|This Item Name is in the removed list. Hence cannot be created."}, shown)
+
+        sub1.txtItemCode.Text = "P1" : sub1.cmbName.Text = "Pen"
+        shown = Dialogs.Answer(DialogResult.OK, Sub() Dialogs.Press(sub1.cmdadd))
+        Assert.Equal({"Existing Item|This Item detail is existing."}, shown)
+        Assert.Equal(1L, CLng(TestDb.Scalar("PROFITSTORAGE", "SELECT COUNT(*) FROM ITEMS")))
+    End Sub
+
+    <Fact>
     Public Sub RefusesASubItemWithNoSpecification()
         Dim sub1 As New ItemsSub
         sub1.Show()

@@ -45,6 +45,24 @@ Public Class PurchaseEntryTests
     End Sub
 
     <Fact>
+    Public Sub NumbersAnEntryInItsFinancialYearAndAsksBeforeOverpaying()
+        Dim screen As New PurchaseEntry
+        screen.Show()
+        screen.cmbname.Text = "Asha Traders"
+        Stockroom.Buy(screen.cmbSearch, screen.dgItem, "Pen", 1, 0)
+        screen.txtAmountPaid.Text = "500"
+        Dim shown = Dialogs.Answer(DialogResult.No, Sub() screen.menuSave.PerformClick())
+        Assert.Equal({"Alert|The input of Amount Paid is more than the Grand Total. Are you sure want to continue?"}, shown)
+        Assert.Equal(0L, CLng(TestDb.Scalar("PROFITSTORAGE", "SELECT COUNT(*) FROM PURCHASE")))
+
+        ' January to March belong to the financial year that began the April before.
+        screen.txtAmountPaid.Text = ""
+        screen.dtDate.Value = New Date(Today.Year - 1, 2, 15)
+        Dialogs.Answer(DialogResult.OK, Sub() screen.menuSave.PerformClick())
+        Assert.Equal((Today.Year - 2) & "000001", TestDb.Scalar("PROFITSTORAGE", "SELECT PurchaseNumber FROM PURCHASE"))
+    End Sub
+
+    <Fact>
     Public Sub RefusesAPurchaseWithNoDistributor()
         Dim screen As New PurchaseEntry
         screen.Show()

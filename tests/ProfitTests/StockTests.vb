@@ -22,6 +22,11 @@ Public Class StockTests
         Dialogs.Press(screen.cmdAdd)
         Assert.Equal(7.0, Stockroom.Stock("P1"))
         Assert.Equal("Damaged", TestDb.Scalar("PROFITSTORAGE", "SELECT Reason FROM STOCKLOSS WHERE ItemCode = 'P1'"))
+
+        ' Deleting the entry puts the stock back.
+        Dialogs.Answer(DialogResult.Yes, Sub() Stockroom.ClickCell(screen.dgPay, 0, 1))
+        Assert.Equal(10.0, Stockroom.Stock("P1"))
+        Assert.Equal(0L, CLng(TestDb.Scalar("PROFITSTORAGE", "SELECT COUNT(*) FROM STOCKLOSS")))
     End Sub
 
     <Fact>
@@ -47,5 +52,12 @@ Public Class StockTests
         Stockroom.Key(screen.dgItem, ChrW(13))
         Assert.Equal(6.0, Stockroom.Stock("P1"))
         Assert.Equal("Count", TestDb.Scalar("PROFITSTORAGE", "SELECT Note FROM STOCKADJUST WHERE ItemCode = 'P1'"))
+
+        screen.cmbSearch.Text = "Pen"
+        Stockroom.Key(screen.cmbSearch, ChrW(13))
+        Stockroom.Cell(screen.dgItem, 5, "Add")
+        Stockroom.Cell(screen.dgItem, 6, 2)
+        Stockroom.Key(screen.dgItem, ChrW(13))
+        Assert.Equal(8.0, Stockroom.Stock("P1"))
     End Sub
 End Class
