@@ -56,6 +56,27 @@ Public Class ItemsExcelTests
     End Sub
 
     <Fact>
+    Public Sub ImportsASheetIntoADebitNote()
+        Stockroom.Item("P1", "Pen", 10, 18, 0)
+        Dim book = IO.Path.Combine(Folder, "return.csv")
+        IO.File.WriteAllText(book, "P1,Pen,Blue,,,9608,NOS,18,0,10,15,20,0,3,P1,15,Finished,Gel" & vbCrLf)
+        Dim screen As New ItemsExcel
+        screen.Show()
+        screen.lblExcelLoc.Text = book
+        Dialogs.Press(screen.btnImport)
+        screen.menuDebitNote.PerformClick()
+        Dim until = Now.AddSeconds(20)
+        While Not screen.PanMain.Enabled AndAlso Now < until
+            Application.DoEvents()
+        End While
+        Dim debit = Application.OpenForms.OfType(Of ReturnPurchase)().Single()
+        debit.cmbname.Text = "Asha Traders"
+        Dim shown = Dialogs.Answer(DialogResult.OK, Sub() debit.menuSave.PerformClick())
+        Assert.Equal({"Saved|Entry saved successfully."}, shown)
+        Assert.Equal(7.0, Stockroom.Stock("P1"))
+    End Sub
+
+    <Fact>
     Public Sub RefusesAnImportWithNoWorkbook()
         Dim screen As New ItemsExcel
         screen.Show()
