@@ -138,9 +138,9 @@ Friend Module Stockroom
         Return shown
     End Function
 
-    ''' <summary>The screen of that kind that the program has open (its default instance).</summary>
+    ''' <summary>The screen of that kind that the program opened last.</summary>
     Friend Function Open(Of T As Form)() As T
-        Return Application.OpenForms.OfType(Of T)().First()
+        Return Application.OpenForms.OfType(Of T)().Last()
     End Function
 
     ''' <summary>Runs a step that opens a file or folder dialog and presses its OK, taking the name set on it beforehand.</summary>
