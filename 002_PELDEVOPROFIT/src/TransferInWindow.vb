@@ -34,7 +34,8 @@ Partial Public Class TransferIn
                     ' Column 13 goes back as a per-unit figure by dividing by the quantity in
                     ' column 6. For example, 250 over 5 gives 50. Commas are stripped first
                     ' because Val stops at the first comma, so "1,250" would read as 1.
-                    dgItem.Rows.Add(.Cells(0).Value.ToString, .Cells(1).Value.ToString, .Cells(2).Value.ToString, Descr, .Cells(4).Value.ToString, .Cells(5).Value.ToString, .Cells(6).Value.ToString, "", .Cells(8).Value.ToString, .Cells(9).Value.ToString, .Cells(10).Value.ToString, .Cells(11).Value.ToString, .Cells(12).Value.ToString, Val(.Cells(13).Value.ToString.Trim.Replace(",", "")) / Val(.Cells(6).Value.ToString.Trim.Replace(",", "")), .Cells(14).Value.ToString, .Cells(15).Value.ToString, .Cells(16).Value.ToString)
+                    ' The item grid has 16 columns: .NET drops a 17th value, Mono refuses the row, so the bill's group (cell 16) is not passed.
+                    dgItem.Rows.Add(.Cells(0).Value.ToString, .Cells(1).Value.ToString, .Cells(2).Value.ToString, Descr, .Cells(4).Value.ToString, .Cells(5).Value.ToString, .Cells(6).Value.ToString, "", .Cells(8).Value.ToString, .Cells(9).Value.ToString, .Cells(10).Value.ToString, .Cells(11).Value.ToString, .Cells(12).Value.ToString, Val(.Cells(13).Value.ToString.Trim.Replace(",", "")) / Val(.Cells(6).Value.ToString.Trim.Replace(",", "")), .Cells(14).Value.ToString, .Cells(15).Value.ToString)
 
                     Dim dgC As New DataGridViewComboBoxCell
                     dgC = DirectCast(dgItem.Rows(0).Cells(7), DataGridViewComboBoxCell)

@@ -51,8 +51,13 @@ Public Class TransferTests
         tin.OpenFileImport.FileName = xml
         Dim asked = Dialogs.Answer(DialogResult.Yes, Sub() Stockroom.Choose(Sub() tin.MenuImportXML.PerformClick()))
         Assert.Equal({"New Item|This looks like a new Item to the Stock. Are you sure want to add it?"}, asked)
+        ' A line taken back for editing: 4 received become 5.
+        tin.dgbill.CurrentCell = tin.dgbill.Rows(0).Cells(2)
+        Stockroom.Raise(tin.dgbill, "OnCellDoubleClick", New DataGridViewCellEventArgs(2, 0))
+        Stockroom.Cell(tin.dgItem, 6, 5)
+        Stockroom.Key(tin.dgItem, ChrW(13))
         Dialogs.Answer(DialogResult.OK, Sub() tin.menuSave.PerformClick())
-        Assert.Equal(4.0, CDbl(TestDb.Scalar("OTHERCOMPANY", "SELECT Stock FROM ITEMS WHERE ItemCode = 'P1'")))
+        Assert.Equal(5.0, CDbl(TestDb.Scalar("OTHERCOMPANY", "SELECT Stock FROM ITEMS WHERE ItemCode = 'P1'")))
         Assert.Equal(6.0, Stockroom.Stock("P1"))
     End Sub
 End Class
