@@ -18,5 +18,10 @@ Public Class ReturnPurchaseTests
         Assert.Equal({"Saved|Entry saved successfully."}, shown)
         Assert.Equal(6.0, Stockroom.Stock("P1"))
         Assert.Equal(47.2, CDbl(TestDb.Scalar("PROFITSTORAGE", "SELECT Amount FROM RETURNPURCHASEITEMS WHERE ItemCode = 'P1'")), 2)
+
+        ' Cancelling the saved note puts the goods back.
+        shown = Dialogs.Answer(DialogResult.Yes, Sub() screen.menuDelete.PerformClick())
+        Assert.Equal({"Cancel Confirmation|Are you sure want to cancel this entry?", "Cancelled|Debit Note cancelled successfully."}, shown)
+        Assert.Equal(10.0, Stockroom.Stock("P1"))
     End Sub
 End Class
