@@ -41,7 +41,7 @@ Partial Public Class TransferOut
             ' Clients and earlier transfers are both searched, but only the first row read is
             ' used. LIKE gets no added wildcards, so it matches the typed text as entered.
             .CommandText = "SELECT Name, TIN, Address, Area FROM (SELECT Name, TIN, Address, Area FROM CLIENTS WHERE ContactNumber LIKE @Contact UNION ALL " _
-            & "SELECT Name, TIN, Address, Area FROM TRANSFEROUT WHERE ContactNumber LIKE @Contact)X"
+            & "SELECT Name, '' AS TIN, Address, Area FROM TRANSFEROUT WHERE ContactNumber LIKE @Contact)X"
             .Parameters.AddWithValue("@Contact", txtShipContact.Text.Trim)
             dr1 = .ExecuteReader
         End With
@@ -83,7 +83,7 @@ Partial Public Class TransferOut
         cmd1 = cn1.CreateCommand
         With cmd1
             .CommandText = "SELECT Name, TIN, ContactNumber, Address, Area, PriceMode FROM (SELECT Name, TIN, ContactNumber, Address, Area, PriceMode FROM CLIENTS WHERE Name LIKE @Name " _
-            & "UNION ALL SELECT Name, TIN, ContactNumber, Address, Area, '' AS PriceMode FROM TRANSFEROUT WHERE Name LIKE @Name)X"
+            & "UNION ALL SELECT Name, '' AS TIN, ContactNumber, Address, Area, '' AS PriceMode FROM TRANSFEROUT WHERE Name LIKE @Name)X"
             .Parameters.AddWithValue("@Name", cmbShipName.Text.Trim)
             dr1 = .ExecuteReader
         End With
@@ -107,7 +107,8 @@ Partial Public Class TransferOut
     Private Sub dgItem_CellValueChanged(sender As Object, e As DataGridViewCellEventArgs) Handles dgItem.CellValueChanged
         Dim rowItems As DataGridViewRow
         rowItems = dgItem.CurrentRow
-        If Not IsNothing(dgItem.CurrentRow) Then
+        ' Mono fills a row added with values cell by cell, raising this for each (the next cell still empty); .NET fills it first.
+        If Not IsNothing(dgItem.CurrentRow) AndAlso Not IsNothing(dgItem.Rows(e.RowIndex).Cells(Math.Min(e.ColumnIndex + 1, dgItem.ColumnCount - 1)).Value) Then
             ' Writing cells 14 and 15 below raises this event again; the flag makes that nested
             ' call skip, so the totals are worked out only once per edit.
             If boolItemEdit = False Then

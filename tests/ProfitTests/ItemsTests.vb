@@ -1,0 +1,135 @@
+Imports PELDEVO_PROFIT
+
+' Edit > Items Detail (Ctrl+F4): items, their sub-items (codes, specifications, batches) and default values;
+' removing an item to the removed list and restoring it.
+Public Class ItemsTests
+    Public Sub New()
+        TestDb.Fresh(GetType(InvoiceTax), "PROFITSTORAGE")
+        ServerName = "LocalHost" : DBName = "PROFITSTORAGE" : UserName = "Admin" : ItemNameSub = "" : ItemCodeSub = ""
+    End Sub
+
+    <Fact>
+    Public Sub DefinesAnItemWithASubItemAndItsDefaults()
+        Dim sub1 As New ItemsSub
+        sub1.Show()
+        sub1.txtItemCode.Text = "P1"
+        sub1.cmbName.Text = "Pen"
+        sub1.cmbSpec.Text = "Blue"
+        sub1.cmbUnit.Text = "NOS"
+        sub1.txtPurchasePrice.Text = "10"
+        sub1.txtOpStock.Text = "25"
+        Dialogs.Press(sub1.cmdadd)
+        Assert.Equal("Blue|25.0|10.0", TestDb.Scalar("PROFITSTORAGE", "SELECT ItemSpec || '|' || OStock || '|' || PurchasePrice FROM ITEMS WHERE ItemCode = 'P1'"))
+
+        Dim list As New Items
+        list.Show()
+        Assert.Equal("Pen", list.dgitem.Rows(1).Cells(1).Value)
+        ItemNameSub = "Pen"
+        Dim defaults As New ItemDef
+        defaults.Show()
+        defaults.txtSalesPrice.Text = "15"
+        Dim shown = Dialogs.Answer(DialogResult.OK, Sub() Dialogs.Press(defaults.cmdSave))
+        Assert.Equal({"Updated|Updates saved successfully."}, shown)
+        Assert.Equal(15.0, CDbl(TestDb.Scalar("PROFITSTORAGE", "SELECT SalesPrice FROM INVDEF WHERE Name = 'Pen'")))
+    End Sub
+
+    <Fact>
+    Public Sub RemovesAnItemAndRestoresIt()
+        Stockroom.Item("P1", "Pen", 10, 18, 0)
+        TestDb.Execute("PROFITSTORAGE", "INSERT INTO INVDEF VALUES('Pen','9608',10,15,20,'NOS',18,0,0)")
+        Dim list As New Items
+        list.Show()
+        Dim shown = Dialogs.Answer(DialogResult.Yes, Sub() Stockroom.ClickCell(list.dgitem, 1, 0))
+        Assert.Equal({"Remove|Are you sure want to move this Item to removed list?"}, shown)
+        Assert.Equal("Pen", TestDb.Scalar("PROFITSTORAGE", "SELECT Name FROM INVDLT"))
+
+        Dim removed As New ItemsRemoved
+        removed.Show()
+        Dialogs.Answer(DialogResult.Yes, Sub() Stockroom.ClickCell(removed.dgOld, 0, 0))
+        Assert.Equal(0L, CLng(TestDb.Scalar("PROFITSTORAGE", "SELECT COUNT(*) FROM INVDLT")))
+    End Sub
+
+    <Fact>
+    Public Sub RetiresASubItemInUseAndRestoresIt()
+        Stockroom.Item("P1", "Pen", 10, 18, 0)
+        TestDb.Execute("PROFITSTORAGE", "INSERT INTO STOCKLOSS VALUES('2026-12-01 00:00:00','Pen','Damaged',1,'NOS',10,1,1,'P1','Blue','')")
+        ItemNameSub = "Pen"
+        Dim subItems As New ItemsSub
+        subItems.Show()
+        Assert.Equal("P1", subItems.dgitem.Rows(0).Cells(2).Value)
+        Dim shown = Dialogs.Answer(DialogResult.Yes, Sub() Stockroom.ClickCell(subItems.dgitem, 0, 1))
+        Assert.Equal({"Remove Item|This Item Code is present in some transactions. Are you sure want to move this Item to removed list?"}, shown)
+        Assert.False(CBool(TestDb.Scalar("PROFITSTORAGE", "SELECT Present FROM ITEMS WHERE ItemCode = 'P1'")))
+
+        Dim removed As New ItemsSubRemoved
+        removed.Show()
+        Dialogs.Answer(DialogResult.Yes, Sub() Stockroom.ClickCell(removed.dgOld, 0, 0))
+        Assert.True(CBool(TestDb.Scalar("PROFITSTORAGE", "SELECT Present FROM ITEMS WHERE ItemCode = 'P1'")))
+    End Sub
+
+    <Fact>
+    Public Sub RenamesAnItemAndAddsAUnitConversion()
+        Stockroom.Item("P1", "Pen", 10, 18, 0)
+        ' As the sub-items list opens them (ItemsSub.3.vb): the code handed over, the item row given.
+        ItemCodeSub = "P1"
+        Dim rename As New ItemRename
+        rename.Show()
+        Assert.Equal("Pen", rename.txtItem.Text)
+        rename.txtItem.Text = "Gel Pen"
+        Dim shown = Dialogs.Answer(DialogResult.OK, Sub() Dialogs.Press(rename.cmdRename))
+        Assert.Equal({"Rename Successful|The Item is successfully Renamed."}, shown)
+        Assert.Equal("Gel Pen", TestDb.Scalar("PROFITSTORAGE", "SELECT Name FROM ITEMS WHERE ItemCode = 'P1'"))
+
+        Dim units As New UnitConversion
+        units.dgItem.Rows.Add("P1", "Gel Pen", "Blue", "NOS")
+        units.Show()
+        units.cmbUnit.Text = "BOX"
+        units.txtValue.Text = "10"
+        units.txtPPrice.Text = "95"
+        Dialogs.Press(units.cmdadd)
+        Assert.Equal("10.0|95.0", TestDb.Scalar("PROFITSTORAGE", "SELECT UnitValue || '|' || PurchasePrice FROM UNITS WHERE ItemCode = 'P1' AND Unit = 'BOX'"))
+    End Sub
+
+    <Fact>
+    Public Sub ShowsTheEntriesAnItemIsPresentIn()
+        Stockroom.Item("P1", "Pen", 10, 18, 0)
+        Dim purchase As New PurchaseEntry
+        purchase.Show()
+        purchase.cmbname.Text = "Asha Traders"
+        Stockroom.Buy(purchase.cmbSearch, purchase.dgItem, "Pen", 2, 0)
+        Dialogs.Answer(DialogResult.OK, Sub() purchase.menuSave.PerformClick())
+
+        ItemCodeSub = "P1" : ItemNameSub = "Pen" : ItemSpecSub = "Blue"
+        Dim present As New ItemsPresent
+        present.Show()
+        Assert.Equal("P1 - Pen - Blue", present.lblItem.Text)
+        Assert.Equal("Asha Traders", present.dgPurchase.Rows(0).Cells(3).Value)
+    End Sub
+
+    <Fact>
+    Public Sub RefusesARemovedNameAndAnExistingCode()
+        Stockroom.Item("P1", "Pen", 10, 18, 0)
+        TestDb.Execute("PROFITSTORAGE", "INSERT INTO INVDLT VALUES('Ink')")
+        Dim sub1 As New ItemsSub
+        sub1.Show()
+        sub1.txtItemCode.Text = "I1" : sub1.cmbName.Text = "Ink" : sub1.cmbSpec.Text = "Blue" : sub1.cmbUnit.Text = "NOS"
+        Dim shown = Dialogs.Answer(DialogResult.OK, Sub() Dialogs.Press(sub1.cmdadd))
+        Assert.Equal({"Non Exisitng Name|This Item Name is in the removed list. Hence cannot be created."}, shown)
+
+        sub1.txtItemCode.Text = "P1" : sub1.cmbName.Text = "Pen"
+        shown = Dialogs.Answer(DialogResult.OK, Sub() Dialogs.Press(sub1.cmdadd))
+        Assert.Equal({"Existing Item|This Item detail is existing."}, shown)
+        Assert.Equal(1L, CLng(TestDb.Scalar("PROFITSTORAGE", "SELECT COUNT(*) FROM ITEMS")))
+    End Sub
+
+    <Fact>
+    Public Sub RefusesASubItemWithNoSpecification()
+        Dim sub1 As New ItemsSub
+        sub1.Show()
+        sub1.txtItemCode.Text = "P1"
+        sub1.cmbName.Text = "Pen"
+        Dim shown = Dialogs.Answer(DialogResult.OK, Sub() Dialogs.Press(sub1.cmdadd))
+        Assert.Equal({"Validation|*Don't leave the Specification field blank."}, shown)
+        Assert.Equal(0L, CLng(TestDb.Scalar("PROFITSTORAGE", "SELECT COUNT(*) FROM ITEMS")))
+    End Sub
+End Class
