@@ -15,13 +15,13 @@ Public Class AccountEntriesTests
     Public Sub ReceiptAgainstACustomersBillByBankIsSavedAndPrinted()
         Dim screen As New receipts
         screen.Show()
-        ClickCell(screen.dgNameList, 0, 0)
+        ClickButtonCell(screen.dgNameList, 0, 0)
         Assert.Equal("Ravi", screen.lblCustName.Text)
         Assert.Equal("10.00", screen.DgClient.Rows(0).Cells(3).Value)
         Dialogs.Press(screen.cmdInvoice)
         Assert.Equal({"Select", "1", "10-Mar-2026 10:00:00 AM", "INV26000001", "322.00", "0.00", "200.00", "100.00", "22.00", "12.00", "10.00", "2026000001"},
                      screen.dgacc.Rows(0).Cells.Cast(Of DataGridViewCell)().Select(Function(c) CStr(c.FormattedValue)).ToArray())
-        ClickCell(screen.dgacc, 0, 0)
+        ClickButtonCell(screen.dgacc, 0, 0)
         screen.cmbMode.Text = "Bank"
         screen.txtamt.Text = "10"
         screen.txtNr.Text = "NEFT 77"
@@ -30,7 +30,7 @@ Public Class AccountEntriesTests
         Assert.Equal("0.00", screen.DgClient.Rows(0).Cells(3).Value)
         Assert.Equal(2, screen.dgPay.Rows.Count)
 
-        Dim report = Viewed(Sub() ClickCell(screen.dgPay, 1, 11))
+        Dim report = Viewed(Sub() ClickButtonCell(screen.dgPay, 1, 11))
         Assert.Contains("Billno = Receipt Number : 26000001", report)
         Assert.Contains("Amount = 10.00", report)
         Assert.Contains("ModeOfPayment = Bank", report)
@@ -41,8 +41,8 @@ Public Class AccountEntriesTests
     Public Sub EditingAReceiptReplacesItWithinItsOwnYear()
         Dim screen As New receipts
         screen.Show()
-        ClickCell(screen.dgNameList, 0, 0)
-        ClickCell(screen.dgPay, 0, 0)
+        ClickButtonCell(screen.dgNameList, 0, 0)
+        ClickButtonCell(screen.dgPay, 0, 0)
         Assert.Equal("Save Edit", screen.cmdAdd.Text)
         Assert.Equal({New Date(2025, 4, 1), New Date(2026, 3, 31)}, {screen.dtDate.MinDate, screen.dtDate.MaxDate})
         screen.txtamt.Text = "15"
@@ -56,7 +56,7 @@ Public Class AccountEntriesTests
     Public Sub PaymentAgainstADistributorsPurchaseIsSavedAndPrinted()
         Dim screen As New Payments
         screen.Show()
-        ClickCell(screen.dgNameList, 0, 0)
+        ClickButtonCell(screen.dgNameList, 0, 0)
         Assert.Equal("Supplier A", screen.lblDistName.Text)
         Assert.Equal("100.00", screen.lblDue.Text)
         screen.cmbBill.SelectedIndex = 1
@@ -64,7 +64,7 @@ Public Class AccountEntriesTests
         Dialogs.Press(screen.cmdAdd)
         Assert.Equal("Supplier A|100.0|Cash|Credit|2026000001", Q("SELECT DistributorName||'|'||Amount||'|'||Mode||'|'||CrDr||'|'||BillNumber FROM PAYMENT WHERE EntryNumber = '2026000001'"))
         Assert.Equal("0.00", screen.lblDue.Text)
-        Dim report = Viewed(Sub() ClickCell(screen.dgPay, 1, screen.ColumnPrint.Index))
+        Dim report = Viewed(Sub() ClickButtonCell(screen.dgPay, 1, screen.ColumnPrint.Index))
         Assert.Contains("Billno = Payment Number : 26000001", report)
         Assert.Contains("ReceivedPaidFromTo = Paid to", report)
         Shut(screen)

@@ -14,9 +14,9 @@ Public Class BarCodeGenTests
         Dim screen As New BarCodeGen
         screen.Show()
         Assert.Equal(2, screen.dgOld.Rows.Count)
-        Stockroom.ClickCell(screen.dgOld, 1, 6)
+        ClickCell(screen.dgOld, 1, 6)
         screen.dgPrint.Rows(0).Cells(5).Value = 2
-        Dim labels = Stockroom.Viewed(Sub() Dialogs.Press(screen.cmdprint))
+        Dim labels = Viewed(Sub() Dialogs.Press(screen.cmdprint))
         Assert.Equal(2, Text.RegularExpressions.Regex.Matches(labels, "!P1!").Count)
         Assert.Contains("MRP(Rs) : 20.00", labels)
         Assert.DoesNotContain("!B1!", labels)

@@ -22,7 +22,7 @@ Public Class CustomersTests
         Assert.Equal("9845011111|Hill Road|Town|S. Rate", TestDb.Scalar(Db, "SELECT ContactNumber||'|'||Address||'|'||Area||'|'||PriceMode FROM CLIENTS WHERE Name = 'Asha'"))
         Assert.Equal({"Asha", "Ravi"}, Names(screen))
 
-        ClickCell(screen.dgpat, 0, 0)
+        ClickButtonCell(screen.dgpat, 0, 0)
         Assert.Equal("Save Edit", screen.cmdadd.Text)
         screen.txtcontact.Text = "9845022222"
         Dialogs.Press(screen.cmdadd)
@@ -43,7 +43,7 @@ Public Class CustomersTests
         Assert.Equal(2, csv.Length)
         Assert.StartsWith("Asha,,9845022222,,Asha,", csv(1))
 
-        shown = Dialogs.Answer(DialogResult.Yes, Sub() ClickCell(screen.dgpat, 0, 1))
+        shown = Dialogs.Answer(DialogResult.Yes, Sub() ClickButtonCell(screen.dgpat, 0, 1))
         Assert.Equal({"Delete Record|Are you sure want to delete this record?"}, shown)
         Assert.Equal(0L, CLng(TestDb.Scalar(Db, "SELECT COUNT(*) FROM CLIENTS WHERE Name = 'Asha'")))
         Shut(screen)

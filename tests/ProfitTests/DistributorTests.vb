@@ -17,12 +17,12 @@ Public Class DistributorTests
         Dialogs.Press(screen.cmdadd)
         Assert.Equal("MG Road", TestDb.Scalar("PROFITSTORAGE", "SELECT Address FROM DISTRIBUTOR WHERE Name = 'Asha Traders'"))
 
-        Stockroom.ClickCell(screen.dgdoc, 0, 0)
+        ClickCell(screen.dgdoc, 0, 0)
         screen.txtadd.Text = "Brigade Road"
         Dialogs.Press(screen.cmdadd)
         Assert.Equal("Brigade Road", TestDb.Scalar("PROFITSTORAGE", "SELECT Address FROM DISTRIBUTOR WHERE Name = 'Asha Traders'"))
 
-        Dim shown = Dialogs.Answer(DialogResult.Yes, Sub() Stockroom.ClickCell(screen.dgdoc, 0, 1))
+        Dim shown = Dialogs.Answer(DialogResult.Yes, Sub() ClickCell(screen.dgdoc, 0, 1))
         Assert.Equal({"Delete Record|Are you sure want to delete this record?"}, shown)
         Assert.Equal(0L, CLng(TestDb.Scalar("PROFITSTORAGE", "SELECT COUNT(*) FROM DISTRIBUTOR")))
     End Sub

@@ -2,11 +2,11 @@ Imports System.Reflection
 Imports PELDEVO_PROFIT
 
 ' Shared by the entry screens' tests (receipts, payments, bank, cash, customers, service, SMS, members):
-' a grid's cell is clicked as a user clicks it, and the report viewer's text is read as a user sees it.
+' a grid's button cell is clicked as a user clicks it, and a screen is shut.
 Friend Module EntryScreens
     ''' <summary>Makes the cell current and raises the grid's CellClick and CellContentClick, as a click on a
     ''' button cell does (the screens handle one or the other).</summary>
-    Friend Sub ClickCell(grid As DataGridView, row As Integer, col As Integer)
+    Friend Sub ClickButtonCell(grid As DataGridView, row As Integer, col As Integer)
         grid.CurrentCell = grid.Rows(row).Cells(col)
         Dim args As New DataGridViewCellEventArgs(col, row)
         For Each raiser In {"OnCellClick", "OnCellContentClick"}
@@ -21,25 +21,4 @@ Friend Module EntryScreens
         Application.DoEvents()
     End Sub
 
-    ''' <summary>Runs a step that opens the report viewer (PrintBill) and returns the text it showed, closing it
-    ''' as a user would.</summary>
-    Friend Function Viewed(stepToRun As Action) As String
-        Dim shown As String = Nothing
-        Dim watcher As New Timer With {.Interval = 50}
-        AddHandler watcher.Tick,
-            Sub()
-                For Each viewer In Application.OpenForms.OfType(Of PrintBill)().ToList()
-                    shown = viewer.crvbill.Text
-                    viewer.Close()
-                Next
-            End Sub
-        watcher.Start()
-        Try
-            stepToRun()
-        Finally
-            watcher.Stop()
-            watcher.Dispose()
-        End Try
-        Return shown
-    End Function
 End Module

@@ -14,9 +14,9 @@ Public Class ExpenseTests
         screen.Show()
         screen.cmbname.Text = "City Transport"
         screen.cmbSearch.Text = "Freight"
-        Stockroom.Key(screen.cmbSearch, ChrW(13))
+        Key(screen.cmbSearch, ChrW(13))
         Stockroom.Cell(screen.dgItem, 4, 2)
-        Stockroom.Key(screen.dgItem, ChrW(13))
+        Key(screen.dgItem, ChrW(13))
         Dim shown = Dialogs.Answer(DialogResult.OK, Sub() screen.menuSave.PerformClick())
         Assert.Equal({"Saved|Entry saved successfully."}, shown)
         Assert.Equal(210.0, CDbl(TestDb.Scalar("PROFITSTORAGE", "SELECT Total FROM EXPENSE")))
@@ -27,7 +27,7 @@ Public Class ExpenseTests
         screen = New Expense
         screen.Show()
         Assert.Equal("City Transport", screen.cmbname.Text)
-        Dim bill = Stockroom.Viewed(Sub() screen.menuPSave.PerformClick())
+        Dim bill = Viewed(Sub() screen.menuPSave.PerformClick())
         Assert.Contains("Freight", bill)
     End Sub
 

@@ -141,7 +141,7 @@ Public Class InvoiceTaxTests
         screen.Show()
         screen.cmbBillMode.Text = "Fast"
         screen.cmbSearch.Text = "2"
-        SalesDocs.Key(screen.cmbSearch, ChrW(13))
+        Key(screen.cmbSearch, ChrW(13))
         Assert.Equal("Notebook", screen.dgbill.Rows(0).Cells(2).Value)
         Assert.Equal("56.00", screen.lblTotal.Text)
         Dialogs.Answer(DialogResult.OK, Sub() screen.menuSave.PerformClick())

@@ -46,7 +46,7 @@ Public Class ItemsExcelTests
         While Not screen.PanMain.Enabled AndAlso Now < until
             Application.DoEvents()
         End While
-        Dim purchase = Stockroom.Open(Of PurchaseEntry)()
+        Dim purchase = Opened(Of PurchaseEntry)()
         Assert.Equal("P1", purchase.dgbill.Rows(0).Cells(1).Value)
         purchase.cmbname.Text = "Asha Traders"
         Dim shown = Dialogs.Answer(DialogResult.OK, Sub() purchase.menuSave.PerformClick())
@@ -69,7 +69,7 @@ Public Class ItemsExcelTests
         While Not screen.PanMain.Enabled AndAlso Now < until
             Application.DoEvents()
         End While
-        Dim debit = Stockroom.Open(Of ReturnPurchase)()
+        Dim debit = Opened(Of ReturnPurchase)()
         debit.cmbname.Text = "Asha Traders"
         Dim shown = Dialogs.Answer(DialogResult.OK, Sub() debit.menuSave.PerformClick())
         Assert.Equal({"Saved|Entry saved successfully."}, shown)

@@ -39,13 +39,13 @@ Public Class ItemsTests
         TestDb.Execute("PROFITSTORAGE", "INSERT INTO INVDEF VALUES('Pen','9608',10,15,20,'NOS',18,0,0)")
         Dim list As New Items
         list.Show()
-        Dim shown = Dialogs.Answer(DialogResult.Yes, Sub() Stockroom.ClickCell(list.dgitem, 1, 0))
+        Dim shown = Dialogs.Answer(DialogResult.Yes, Sub() ClickCell(list.dgitem, 1, 0))
         Assert.Equal({"Remove|Are you sure want to move this Item to removed list?"}, shown)
         Assert.Equal("Pen", TestDb.Scalar("PROFITSTORAGE", "SELECT Name FROM INVDLT"))
 
         Dim removed As New ItemsRemoved
         removed.Show()
-        Dialogs.Answer(DialogResult.Yes, Sub() Stockroom.ClickCell(removed.dgOld, 0, 0))
+        Dialogs.Answer(DialogResult.Yes, Sub() ClickCell(removed.dgOld, 0, 0))
         Assert.Equal(0L, CLng(TestDb.Scalar("PROFITSTORAGE", "SELECT COUNT(*) FROM INVDLT")))
     End Sub
 
@@ -57,13 +57,13 @@ Public Class ItemsTests
         Dim subItems As New ItemsSub
         subItems.Show()
         Assert.Equal("P1", subItems.dgitem.Rows(0).Cells(2).Value)
-        Dim shown = Dialogs.Answer(DialogResult.Yes, Sub() Stockroom.ClickCell(subItems.dgitem, 0, 1))
+        Dim shown = Dialogs.Answer(DialogResult.Yes, Sub() ClickCell(subItems.dgitem, 0, 1))
         Assert.Equal({"Remove Item|This Item Code is present in some transactions. Are you sure want to move this Item to removed list?"}, shown)
         Assert.False(CBool(TestDb.Scalar("PROFITSTORAGE", "SELECT Present FROM ITEMS WHERE ItemCode = 'P1'")))
 
         Dim removed As New ItemsSubRemoved
         removed.Show()
-        Dialogs.Answer(DialogResult.Yes, Sub() Stockroom.ClickCell(removed.dgOld, 0, 0))
+        Dialogs.Answer(DialogResult.Yes, Sub() ClickCell(removed.dgOld, 0, 0))
         Assert.True(CBool(TestDb.Scalar("PROFITSTORAGE", "SELECT Present FROM ITEMS WHERE ItemCode = 'P1'")))
     End Sub
 

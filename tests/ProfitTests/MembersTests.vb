@@ -22,7 +22,7 @@ Public Class MembersTests
         Dim shown = Dialogs.Answer(DialogResult.OK, Sub() Dialogs.Press(screen.cmdadd))
         Assert.Equal({"Validation|The Card Number M-101 is already given to a member."}, shown)
 
-        ClickCell(screen.dgMembers, 0, screen.ColumnEdit.Index)
+        ClickButtonCell(screen.dgMembers, 0, screen.ColumnEdit.Index)
         screen.txtPointRatio.Text = "2"
         Dialogs.Press(screen.cmdadd)
         Assert.Equal("Asha|9845011111|2.0|" & Today.AddYears(-30).ToString("yyyy-MM-dd"), TestDb.Scalar(Db, "SELECT Name||'|'||Mobile||'|'||PointRatio||'|'||substr(DOB,1,10) FROM MEMBERS WHERE CardNumber = 'M-101'"))

@@ -20,7 +20,7 @@ Public Class OrderPurchaseTests
         Assert.Equal(53.1, CDbl(TestDb.Scalar("PROFITSTORAGE", "SELECT Amount FROM PURCHASEORDERITEMS WHERE ItemCode = 'P1'")), 2)
         Assert.Equal(10.0, Stockroom.Stock("P1"))
 
-        Dim bill = Stockroom.Viewed(Sub() screen.menuPSave.PerformClick())
+        Dim bill = Viewed(Sub() screen.menuPSave.PerformClick())
         Assert.Contains("billtype = PURCHASE ORDER", bill)
         Assert.Equal(1L, CLng(TestDb.Scalar("PROFITSTORAGE", "SELECT COUNT(*) FROM PURCHASEORDER")))
     End Sub

@@ -16,15 +16,15 @@ Public Class ProductionTests
         Dim screen As New Production
         screen.Show()
         screen.txtBarCode.Text = "K1"
-        Stockroom.Key(screen.txtBarCode, ChrW(13))
+        Key(screen.txtBarCode, ChrW(13))
         Assert.Equal("Kit", screen.cmbcat.Text)
         screen.txtQty.Text = "2"
         screen.cmbUnit.Text = "NOS"
         screen.txtValue.Text = "1"
         screen.cmbSearch.Text = "Pen"
-        Stockroom.Key(screen.cmbSearch, ChrW(13))
+        Key(screen.cmbSearch, ChrW(13))
         Stockroom.Cell(screen.dgItem, 6, 6)
-        Stockroom.Key(screen.dgItem, ChrW(13))
+        Key(screen.dgItem, ChrW(13))
         Dim shown = Dialogs.Answer(DialogResult.OK, Sub() screen.menuCompleteProduction.PerformClick())
         Assert.Equal({"Completed|Production completed successfully."}, shown)
         Assert.Equal(4.0, Stockroom.Stock("P1"))

@@ -32,15 +32,15 @@ Public Class PurchaseEntryTests
         screen.Show()
         screen.cmbname.Text = "Asha Traders"
         Stockroom.Buy(screen.cmbSearch, screen.dgItem, "Pen", 3, 0)
-        Dim bill = Stockroom.Viewed(Sub() screen.menuPSave.PerformClick())
+        Dim bill = Viewed(Sub() screen.menuPSave.PerformClick())
         Assert.Contains("1 | Pen	Blue /  | 3.000 | NOS | 10.00 | 0.00 | 18.00 | 5.40 | 35.40", bill)
         Assert.Contains("GrdTotal = 35.00", bill)
         Assert.Equal(13.0, Stockroom.Stock("P1"))
 
         screen.menuBarCode.PerformClick()
-        Dim barcodes = Stockroom.Open(Of BarCodeGen)()
+        Dim barcodes = Opened(Of BarCodeGen)()
         Assert.Equal("P1", barcodes.dgPrint.Rows(0).Cells(2).Value)
-        Dim labels = Stockroom.Viewed(Sub() Dialogs.Press(barcodes.cmdprint))
+        Dim labels = Viewed(Sub() Dialogs.Press(barcodes.cmdprint))
         Assert.Equal(3, Text.RegularExpressions.Regex.Matches(labels, "!P1!").Count)
     End Sub
 
@@ -86,9 +86,9 @@ Public Class PurchaseEntryTests
         screen.Show()
         Assert.Equal("Asha Traders", screen.cmbname.Text)
         screen.dgbill.CurrentCell = screen.dgbill.Rows(0).Cells(2)
-        Stockroom.Raise(screen.dgbill, "OnCellDoubleClick", New DataGridViewCellEventArgs(2, 0))
+        Raise(screen.dgbill, "OnCellDoubleClick", New DataGridViewCellEventArgs(2, 0))
         Stockroom.Cell(screen.dgItem, 6, 12)
-        Stockroom.Key(screen.dgItem, ChrW(13))
+        Key(screen.dgItem, ChrW(13))
         Dialogs.Answer(DialogResult.OK, Sub() screen.menuSave.PerformClick())
         Assert.Equal(22.0, Stockroom.Stock("P1"))
 
@@ -113,76 +113,6 @@ Friend Module Stockroom
     ''' is not shown, and closing one there breaks later message boxes, so the window itself stays (tests leave their screens open).</summary>
     Friend Sub Close(screen As Form)
         Raise(screen, "OnFormClosing", New FormClosingEventArgs(CloseReason.UserClosing, False))
-    End Sub
-
-    ''' <summary>Runs a step that opens the report viewer (PrintBill) and returns what the viewer shows, closing it.</summary>
-    Friend Function Viewed(stepToRun As Action) As String
-        Dim shown As String = Nothing
-        Dim watcher As New Timer With {.Interval = 50}
-        AddHandler watcher.Tick,
-            Sub()
-                For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                    If TypeOf f Is PrintBill AndAlso f.Visible Then
-                        shown = CType(f, PrintBill).crvbill.Text
-                        f.Close()
-                    End If
-                Next
-            End Sub
-        watcher.Start()
-        Try
-            stepToRun()
-        Finally
-            watcher.Stop()
-            watcher.Dispose()
-        End Try
-        Return shown
-    End Function
-
-    ''' <summary>The screen of that kind that the program opened last.</summary>
-    Friend Function Open(Of T As Form)() As T
-        Return Application.OpenForms.OfType(Of T)().Last()
-    End Function
-
-    ''' <summary>Runs a step that opens a file or folder dialog and presses its OK, taking the name set on it beforehand.</summary>
-    Friend Sub Choose(stepToRun As Action)
-        Dim watcher As New Timer With {.Interval = 50}
-        AddHandler watcher.Tick,
-            Sub()
-                For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                    If f.GetType().Namespace = "System.Windows.Forms" AndAlso f.GetType().Name <> "MessageBoxForm" AndAlso f.Visible Then
-                        Dim ok = Buttons(f).FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Open")
-                        If ok Is Nothing Then f.DialogResult = DialogResult.OK Else ok.PerformClick()
-                    End If
-                Next
-            End Sub
-        watcher.Start()
-        Try
-            stepToRun()
-        Finally
-            watcher.Stop()
-            watcher.Dispose()
-        End Try
-    End Sub
-
-    Private Function Buttons(parent As Control) As IEnumerable(Of Button)
-        Return parent.Controls.OfType(Of Button)().Concat(parent.Controls.Cast(Of Control)().SelectMany(Function(c) Buttons(c)))
-    End Function
-
-    Friend Sub ClickCell(grid As DataGridView, row As Integer, col As Integer)
-        grid.CurrentCell = grid.Rows(row).Cells(col)
-        Raise(grid, "OnCellContentClick", New DataGridViewCellEventArgs(col, row))
-    End Sub
-
-    Friend Sub Key(control As Control, key As Char)
-        Raise(control, "OnKeyPress", New KeyPressEventArgs(key))
-    End Sub
-
-    Friend Sub KeyDown(control As Control, key As Keys)
-        Raise(control, "OnKeyDown", New KeyEventArgs(key))
-    End Sub
-
-    Friend Sub Raise(target As Object, method As String, args As EventArgs)
-        target.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {args.GetType()}, Nothing).Invoke(target, {args})
     End Sub
 
     ''' <summary>Searches an item, types its quantity and discount percent and takes the row into the bill with Enter.</summary>

@@ -15,13 +15,13 @@ Public Class ReferencesFeesTests
         Dialogs.Press(screen.cmdadd)
         Assert.Equal("Dealer|-|-", TestDb.Scalar(Db, "SELECT Specialist||'|'||ContactNumber||'|'||Address FROM REFERENCE WHERE Name = 'Dr. Rao'"))
 
-        ClickCell(screen.dgdoc, 0, 0)
+        ClickButtonCell(screen.dgdoc, 0, 0)
         screen.txtph.Text = "9845012345"
         Dialogs.Press(screen.cmdadd)
         Assert.Equal("9845012345", TestDb.Scalar(Db, "SELECT ContactNumber FROM REFERENCE WHERE Name = 'Dr. Rao'"))
         Assert.Equal("9845012345", screen.dgdoc.Rows(0).Cells(4).Value)
 
-        Dialogs.Answer(DialogResult.Yes, Sub() ClickCell(screen.dgdoc, 0, 1))
+        Dialogs.Answer(DialogResult.Yes, Sub() ClickButtonCell(screen.dgdoc, 0, 1))
         Assert.Equal(0L, CLng(TestDb.Scalar(Db, "SELECT COUNT(*) FROM REFERENCE")))
         Assert.Equal(0, screen.dgdoc.Rows.Count)
         Shut(screen)
@@ -40,13 +40,13 @@ Public Class ReferencesFeesTests
         Assert.Equal("Nos|250.0|18.0|9987", TestDb.Scalar(Db, "SELECT Unit||'|'||Rate||'|'||VAT||'|'||HSN FROM FEES WHERE Name = 'Repair'"))
         Assert.Equal({"Repair"}, screen.CmbParticular.Items.Cast(Of String)().ToArray())
 
-        ClickCell(screen.dgitem, 0, 0)
+        ClickButtonCell(screen.dgitem, 0, 0)
         screen.txtrate.Text = "1,300.00"
         Dialogs.Press(screen.cmdadd)
         Assert.Equal(1300.0, CDbl(TestDb.Scalar(Db, "SELECT Rate FROM FEES WHERE Name = 'Repair'")))
         Assert.Equal("1,300.00", screen.dgitem.Rows(0).Cells(5).Value)
 
-        Dialogs.Answer(DialogResult.Yes, Sub() ClickCell(screen.dgitem, 0, 1))
+        Dialogs.Answer(DialogResult.Yes, Sub() ClickButtonCell(screen.dgitem, 0, 1))
         Assert.Equal(0L, CLng(TestDb.Scalar(Db, "SELECT COUNT(*) FROM FEES")))
         Shut(screen)
     End Sub

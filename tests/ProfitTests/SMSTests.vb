@@ -41,12 +41,12 @@ Public Class SMSTests
         Assert.Equal(2L, CLng(TestDb.Scalar(Db, "SELECT COUNT(*) FROM CONTACTLIST WHERE ConGroup = 'Gold'")))
         Assert.Equal({"Gold"}, screen.cmbGroup.Items.Cast(Of Object)().Select(Function(g) g.ToString()).ToArray())
 
-        ClickCell(screen.dgpat, 0, 0)
+        ClickButtonCell(screen.dgpat, 0, 0)
         screen.cmbGroup.Text = "Silver"
         Dialogs.Press(screen.cmdadd)
         Assert.Equal("Silver", TestDb.Scalar(Db, "SELECT ConGroup FROM CONTACTLIST WHERE Name = 'Asha'"))
 
-        Dim shown = Dialogs.Answer(DialogResult.Yes, Sub() ClickCell(screen.dgpat, 1, 1))
+        Dim shown = Dialogs.Answer(DialogResult.Yes, Sub() ClickButtonCell(screen.dgpat, 1, 1))
         Assert.Equal({"Delete|Are you sure want to delete this contact?"}, shown)
         Assert.Equal("Asha", TestDb.Scalar(Db, "SELECT GROUP_CONCAT(Name) FROM CONTACTLIST"))
         Assert.Equal({"Silver"}, screen.cmbGroup.Items.Cast(Of Object)().Select(Function(g) g.ToString()).ToArray())

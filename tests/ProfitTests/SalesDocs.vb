@@ -30,10 +30,6 @@ Friend Module SalesDocs
         GetType(Form).GetMethod("OnFormClosing", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(screen, {New FormClosingEventArgs(CloseReason.UserClosing, False)})
     End Sub
 
-    Friend Sub Key(box As Control, c As Char)
-        GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, {New KeyPressEventArgs(c)})
-    End Sub
-
     Friend Sub AddItem(screen As Form, search As ComboBox, found As DataGridView, name As String, qty As Double)
         search.Text = name
         Key(search, ChrW(13))

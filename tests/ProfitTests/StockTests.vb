@@ -13,7 +13,7 @@ Public Class StockTests
         Dim screen As New StockLoss
         screen.Show()
         screen.txtBarCode.Text = "P1"
-        Stockroom.Key(screen.txtBarCode, ChrW(13))
+        Key(screen.txtBarCode, ChrW(13))
         Assert.Equal("Pen", screen.cmbcat.Text)
         screen.cmbReason.Text = "Damaged"
         screen.txtQty.Text = "3"
@@ -24,7 +24,7 @@ Public Class StockTests
         Assert.Equal("Damaged", TestDb.Scalar("PROFITSTORAGE", "SELECT Reason FROM STOCKLOSS WHERE ItemCode = 'P1'"))
 
         ' Deleting the entry puts the stock back.
-        Dialogs.Answer(DialogResult.Yes, Sub() Stockroom.ClickCell(screen.dgPay, 0, 1))
+        Dialogs.Answer(DialogResult.Yes, Sub() ClickCell(screen.dgPay, 0, 1))
         Assert.Equal(10.0, Stockroom.Stock("P1"))
         Assert.Equal(0L, CLng(TestDb.Scalar("PROFITSTORAGE", "SELECT COUNT(*) FROM STOCKLOSS")))
     End Sub
@@ -34,7 +34,7 @@ Public Class StockTests
         Dim screen As New StockLoss
         screen.Show()
         screen.txtBarCode.Text = "P1"
-        Stockroom.Key(screen.txtBarCode, ChrW(13))
+        Key(screen.txtBarCode, ChrW(13))
         Dim shown = Dialogs.Answer(DialogResult.OK, Sub() Dialogs.Press(screen.cmdAdd))
         Assert.Equal({"Validation|Don't leave the Quantity field blank."}, shown)
         Assert.Equal(10.0, Stockroom.Stock("P1"))
@@ -45,19 +45,19 @@ Public Class StockTests
         Dim screen As New StockAdjustment
         screen.Show()
         screen.cmbSearch.Text = "Pen"
-        Stockroom.Key(screen.cmbSearch, ChrW(13))
+        Key(screen.cmbSearch, ChrW(13))
         Stockroom.Cell(screen.dgItem, 5, "Deduct")
         Stockroom.Cell(screen.dgItem, 6, 4)
         Stockroom.Cell(screen.dgItem, 9, "Count")
-        Stockroom.Key(screen.dgItem, ChrW(13))
+        Key(screen.dgItem, ChrW(13))
         Assert.Equal(6.0, Stockroom.Stock("P1"))
         Assert.Equal("Count", TestDb.Scalar("PROFITSTORAGE", "SELECT Note FROM STOCKADJUST WHERE ItemCode = 'P1'"))
 
         screen.cmbSearch.Text = "Pen"
-        Stockroom.Key(screen.cmbSearch, ChrW(13))
+        Key(screen.cmbSearch, ChrW(13))
         Stockroom.Cell(screen.dgItem, 5, "Add")
         Stockroom.Cell(screen.dgItem, 6, 2)
-        Stockroom.Key(screen.dgItem, ChrW(13))
+        Key(screen.dgItem, ChrW(13))
         Assert.Equal(8.0, Stockroom.Stock("P1"))
     End Sub
 End Class

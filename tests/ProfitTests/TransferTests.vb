@@ -17,9 +17,9 @@ Public Class TransferTests
         screen.Show()
         screen.cmbname.Text = "Branch Two"
         screen.cmbSearch.Text = "Pen"
-        Stockroom.Key(screen.cmbSearch, ChrW(13))
+        Key(screen.cmbSearch, ChrW(13))
         Stockroom.Cell(screen.dgItem, 6, 4)
-        Stockroom.Key(screen.dgItem, ChrW(13))
+        Key(screen.dgItem, ChrW(13))
         Dim shown = Dialogs.Answer(DialogResult.OK, Sub() screen.menuSave.PerformClick())
         Assert.Equal({"Saved|Entry saved successfully."}, shown)
         Assert.Equal(6.0, Stockroom.Stock("P1"))
@@ -32,11 +32,11 @@ Public Class TransferTests
         out.Show()
         out.cmbname.Text = "Branch Two"
         out.cmbSearch.Text = "Pen"
-        Stockroom.Key(out.cmbSearch, ChrW(13))
+        Key(out.cmbSearch, ChrW(13))
         Stockroom.Cell(out.dgItem, 6, 4)
-        Stockroom.Key(out.dgItem, ChrW(13))
+        Key(out.dgItem, ChrW(13))
         out.FolderXML.SelectedPath = Folder
-        Dim shown = Dialogs.Answer(DialogResult.OK, Sub() Stockroom.Choose(Sub() out.menuExport.PerformClick()))
+        Dim shown = Dialogs.Answer(DialogResult.OK, Sub() Choose(Sub() out.menuExport.PerformClick()))
         Assert.Equal({"Exported|Transfer entry exported successfully.", "Saved and Exported|Save and Export completed."}, shown)
         Assert.Equal(6.0, Stockroom.Stock("P1"))
         Dim xml = IO.Directory.GetFiles(Folder, "Transfer_*.xml").Single()
@@ -49,13 +49,13 @@ Public Class TransferTests
         tin.Show()
         tin.cmbname.Text = "Head Office"
         tin.OpenFileImport.FileName = xml
-        Dim asked = Dialogs.Answer(DialogResult.Yes, Sub() Stockroom.Choose(Sub() tin.MenuImportXML.PerformClick()))
+        Dim asked = Dialogs.Answer(DialogResult.Yes, Sub() Choose(Sub() tin.MenuImportXML.PerformClick()))
         Assert.Equal({"New Item|This looks like a new Item to the Stock. Are you sure want to add it?"}, asked)
         ' A line taken back for editing: 4 received become 5.
         tin.dgbill.CurrentCell = tin.dgbill.Rows(0).Cells(2)
-        Stockroom.Raise(tin.dgbill, "OnCellDoubleClick", New DataGridViewCellEventArgs(2, 0))
+        Raise(tin.dgbill, "OnCellDoubleClick", New DataGridViewCellEventArgs(2, 0))
         Stockroom.Cell(tin.dgItem, 6, 5)
-        Stockroom.Key(tin.dgItem, ChrW(13))
+        Key(tin.dgItem, ChrW(13))
         Dialogs.Answer(DialogResult.OK, Sub() tin.menuSave.PerformClick())
         Assert.Equal(5.0, CDbl(TestDb.Scalar("OTHERCOMPANY", "SELECT Stock FROM ITEMS WHERE ItemCode = 'P1'")))
         Assert.Equal(6.0, Stockroom.Stock("P1"))

@@ -1,0 +1,77 @@
+Imports System.Reflection
+Imports PELDEVO_PROFIT
+
+' Shared by PROFIT's screen tests: a user's input (keys, grid clicks, file and folder dialogs) raised through
+' the screens' own handlers, the screen the program opened last, and what the report viewer shows.
+Friend Module Screens
+    ''' <summary>Runs a step that opens the report viewer (PrintBill) and returns what the viewer shows, closing it.</summary>
+    Friend Function Viewed(stepToRun As Action) As String
+        Dim shown As String = Nothing
+        Dim watcher As New Timer With {.Interval = 50}
+        AddHandler watcher.Tick,
+            Sub()
+                For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                    If TypeOf f Is PrintBill AndAlso f.Visible Then
+                        shown = CType(f, PrintBill).crvbill.Text
+                        f.Close()
+                    End If
+                Next
+            End Sub
+        watcher.Start()
+        Try
+            stepToRun()
+        Finally
+            watcher.Stop()
+            watcher.Dispose()
+        End Try
+        Return shown
+    End Function
+
+    ''' <summary>The screen of that kind that the program opened last.</summary>
+    Friend Function Opened(Of T As Form)() As T
+        Return Application.OpenForms.OfType(Of T)().Last()
+    End Function
+
+    ''' <summary>Runs a step that opens a file or folder dialog and presses its OK, taking the name set on it beforehand.</summary>
+    Friend Sub Choose(stepToRun As Action)
+        Dim watcher As New Timer With {.Interval = 50}
+        AddHandler watcher.Tick,
+            Sub()
+                For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                    If f.GetType().Namespace = "System.Windows.Forms" AndAlso f.GetType().Name <> "MessageBoxForm" AndAlso f.Visible Then
+                        Dim ok = Buttons(f).FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Open")
+                        If ok Is Nothing Then f.DialogResult = DialogResult.OK Else ok.PerformClick()
+                    End If
+                Next
+            End Sub
+        watcher.Start()
+        Try
+            stepToRun()
+        Finally
+            watcher.Stop()
+            watcher.Dispose()
+        End Try
+    End Sub
+
+    Private Function Buttons(parent As Control) As IEnumerable(Of Button)
+        Return parent.Controls.OfType(Of Button)().Concat(parent.Controls.Cast(Of Control)().SelectMany(Function(c) Buttons(c)))
+    End Function
+
+    Friend Sub ClickCell(grid As DataGridView, row As Integer, col As Integer)
+        grid.CurrentCell = grid.Rows(row).Cells(col)
+        Raise(grid, "OnCellContentClick", New DataGridViewCellEventArgs(col, row))
+    End Sub
+
+    Friend Sub Key(control As Control, key As Char)
+        Raise(control, "OnKeyPress", New KeyPressEventArgs(key))
+    End Sub
+
+    Friend Sub KeyDown(control As Control, key As Keys)
+        Raise(control, "OnKeyDown", New KeyEventArgs(key))
+    End Sub
+
+    Friend Sub Raise(target As Object, method As String, args As EventArgs)
+        target.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {args.GetType()}, Nothing).Invoke(target, {args})
+    End Sub
+
+End Module
