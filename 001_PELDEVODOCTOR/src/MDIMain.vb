@@ -249,6 +249,7 @@ Public Class MDIMain
 
         ' Loader must come after PCDLoader, which fills the two keys it compares.
         Loader()
+        Me.PerformLayout()
         Main.Show()
     End Sub
 
