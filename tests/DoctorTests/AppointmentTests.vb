@@ -109,4 +109,35 @@ Public Class AppointmentTests
         Assert.Equal({"Appointment Limit|Are you sure want to continue with the appointment? You already crossed your limits for Cleaning."}, limit)
         Assert.Equal(1L, Count("SELECT COUNT(*) FROM APPOINTMENT"))
     End Sub
+
+    <Fact>
+    Public Sub SearchPatientPicksAPatientMainNextShowsTheNextInAndSwitchUserReturnsToSignIn()
+        TestDb.Execute("DOCTORSTORAGE", "INSERT INTO PATIENT VALUES('2026000007', 'Sita Devi', 'Female', '-', '-', '-', '9845000007', '', '1990-01-01 00:00:00')")
+        Dim search = Forms.SearchPatient
+        Dialogs.Press(Book.btnsearch)
+        search.txtSearch.Text = "sita"
+        Application.DoEvents()
+        search.dgPatient.CurrentCell = search.dgPatient.Rows(0).Cells(0)
+        Dim raise = GetType(DataGridView).GetMethod("OnCellDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance)
+        raise.Invoke(search.dgPatient, {New DataGridViewCellEventArgs(0, 0)})
+        Assert.Equal("2026000007", Book.lblPID.Text)
+        Assert.Equal("Sita Devi", Book.txtname.Text)
+        Assert.False(Book.txtname.Enabled)
+
+        TestDb.Execute("DOCTORSTORAGE", "INSERT INTO APPOINTMENT VALUES('" & Today.ToString("yyyy-MM-dd") & " 00:00:00', '" & Today.ToString("yyyy-MM-dd") & " 11:00:00', '2026000007', '', 'NextIn', 1, 15)")
+        Dialogs.Press(Book.cmdNextIn)
+        Dim display = Forms.MainNext
+        Dim until = Now.AddSeconds(5)
+        While display.lblNextPatient.Text <> "Sita Devi" AndAlso Now < until
+            Application.DoEvents()
+        End While
+        Assert.Equal("Sita Devi", display.lblNextPatient.Text)
+        display.Close()
+
+        Dim shown = Dialogs.Answer(DialogResult.Yes, Sub() Dialogs.Press(Book.lblSignOut))
+        Assert.Equal({"switch User|Are you sure want to switch user?"}, shown)
+        Assert.True(Forms.front.Visible)
+        Assert.Empty(Application.OpenForms.OfType(Of MDIMain))
+        Forms.front.Close()
+    End Sub
 End Class
