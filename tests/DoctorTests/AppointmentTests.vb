@@ -9,6 +9,7 @@ Public Class AppointmentTests
     Private ReadOnly Day As New Date(2026, 12, 14)
 
     Public Sub New()
+        Session.Begin()
         TestDb.Fresh(GetType(Main), "DOCTORSTORAGE")
         ServerName = "LocalHost"
         DataLocation = "Data"
@@ -38,8 +39,7 @@ Public Class AppointmentTests
     End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        SignOut = 1
-        Forms.MDIMain.Close()
+        Session.SignOff()
     End Sub
 
     Private Function Count(sql As String) As Long

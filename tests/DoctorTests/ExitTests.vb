@@ -8,6 +8,7 @@ Public Class ExitTests
     Private ReadOnly Dir As String
 
     Public Sub New()
+        Session.Begin()
         Dir = TestDb.Fresh(GetType(MDIMain), "DOCTORSTORAGE")
         ServerName = "LocalHost"
         DataLocation = Path.Combine(Dir, "Data")
@@ -19,8 +20,7 @@ Public Class ExitTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        SignOut = 1
-        Forms.MDIMain.Close()
+        Session.SignOff()
     End Sub
 
     ' Runs a step that opens a folder dialog and chooses the folder the dialog was given, as the user's OK does.

@@ -5,6 +5,7 @@ Public Class LoginTests
     Private ReadOnly Forms As PELDEVO_DOCTOR.My.MyProject.MyForms = PELDEVO_DOCTOR.My.MyProject.Forms
 
     Public Sub New()
+        Session.Begin()
         TestDb.Fresh(GetType(front), "DOCTORSTORAGE")
         ServerName = "LocalHost"
     End Sub
@@ -17,10 +18,6 @@ Public Class LoginTests
         Return Dialogs.Answer(DialogResult.OK, Sub() Dialogs.Press(login.cmdin))
     End Function
 
-    Private Sub SignOutQuietly()
-        SignOut = 1
-        Forms.MDIMain.Close()
-    End Sub
 
     <Fact>
     Public Sub WrongPasswordIsRefusedTheHintShownAndTheRightOneOpensTheMainWindow()
@@ -36,7 +33,9 @@ Public Class LoginTests
         Assert.True(Forms.MDIMain.UsersMasterMenu.Enabled)
         Assert.True(Forms.MDIMain.RemoveDoctorMenu.Enabled)
         Assert.Equal(1, ChkPerm)
-        SignOutQuietly()
+        Assert.False(Forms.Main.cmdMail.Enabled)
+        Assert.False(Forms.Main.cmdSMS.Enabled)
+        Session.SignOff()
     End Sub
 
     <Fact>
@@ -53,6 +52,28 @@ Public Class LoginTests
         Assert.False(mdi.DBBackupMenu.Enabled)
         Assert.Equal(0, ChkPerm)
         Assert.Equal(0, SMSPerm)
-        SignOutQuietly()
+        Session.SignOff()
     End Sub
 End Class
+
+' Signed-in sessions in tests. Mono still delivers window messages queued for a screen that has just closed
+' (paint, mouse); handling one makes it reach for the disposed screen's window. Such late messages are
+' dropped here; any other exception from the message loop is printed.
+Friend Module Session
+    Private Installed As Boolean
+
+    Friend Sub Begin()
+        If Installed Then Return
+        Installed = True
+        AddHandler Application.ThreadException,
+            Sub(sender, e)
+                If Not TypeOf e.Exception Is ObjectDisposedException Then Console.WriteLine(e.Exception)
+            End Sub
+    End Sub
+
+    Friend Sub SignOff()
+        SignOut = 1
+        PELDEVO_DOCTOR.My.MyProject.Forms.MDIMain.Close()
+        Application.DoEvents()
+    End Sub
+End Module

@@ -6,6 +6,7 @@ Public Class SmsHelpTests
     Private ReadOnly Forms As PELDEVO_DOCTOR.My.MyProject.MyForms = PELDEVO_DOCTOR.My.MyProject.Forms
 
     Public Sub New()
+        Session.Begin()
         TestDb.Fresh(GetType(regSMS), "DOCTORSTORAGE")
         ServerName = "LocalHost"
         DBName = "DOCTORSTORAGE"
@@ -14,9 +15,7 @@ Public Class SmsHelpTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        SignOut = 1
-        Forms.MDIMain.Close()
-        Application.DoEvents()
+        Session.SignOff()
     End Sub
 
     <Fact>

@@ -6,6 +6,7 @@ Public Class ToolsTests
     Private ReadOnly Forms As PELDEVO_DOCTOR.My.MyProject.MyForms = PELDEVO_DOCTOR.My.MyProject.Forms
 
     Public Sub New()
+        Session.Begin()
         TestDb.Fresh(GetType(setbill), "DOCTORSTORAGE")
         ServerName = "LocalHost"
         DBName = "DOCTORSTORAGE"
@@ -14,8 +15,7 @@ Public Class ToolsTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        SignOut = 1
-        Forms.MDIMain.Close()
+        Session.SignOff()
     End Sub
 
     <Fact>
