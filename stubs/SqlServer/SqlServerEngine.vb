@@ -104,7 +104,9 @@ Namespace Global.System.Data.SqlClient
             p = p.Replace("\"c, "/"c)
             If IO.File.Exists(p) OrElse Directory.Exists(p) Then Return p
             Dim cur = If(p.StartsWith("/"), "/", "")
-            For Each seg In p.Split("/"c)
+            For Each part In p.Split("/"c)
+                ' Windows drops the spaces and dots that end a file or folder name.
+                Dim seg = If(part = "." OrElse part = "..", part, part.TrimEnd(" "c, "."c))
                 If seg = "" Then Continue For
                 Dim cand = Path.Combine(cur, seg)
                 If Not IO.File.Exists(cand) AndAlso Not Directory.Exists(cand) AndAlso Directory.Exists(If(cur = "", ".", cur)) Then
@@ -117,7 +119,9 @@ Namespace Global.System.Data.SqlClient
         End Function
 
         ''' <summary>Text that SQL Server would read as a date: the current culture's formats and ISO.</summary>
-        Friend Shared Function ParseDateText(s As String, ByRef d As Date, Optional timeAlone As Boolean = False) As Boolean
+        Friend Shared Function ParseDateText(s As String, ByRef d As Date, Optional forDateColumn As Boolean = False) As Boolean
+            Dim timeAlone = forDateColumn
+            If forDateColumn AndAlso Not TimeLike.IsMatch(s) AndAlso Date.TryParse(s, CultureInfo.CurrentCulture, DateTimeStyles.AllowWhiteSpaces, d) Then Return True
             If DateLike.IsMatch(s) Then
                 If Date.TryParse(s, CultureInfo.CurrentCulture, DateTimeStyles.AllowWhiteSpaces, d) Then Return True
                 If Date.TryParse(s, CultureInfo.InvariantCulture, DateTimeStyles.AllowWhiteSpaces, d) Then Return True
@@ -129,10 +133,17 @@ Namespace Global.System.Data.SqlClient
             Return False
         End Function
 
-        ''' <summary>A value given to a column of this kind ("date", "text", "num" or "" when unknown).</summary>
+        ''' <summary>A value given to a column of this kind ("date", "text", "num", "bit" or "" when unknown).</summary>
         Friend Shared Function ToStored(v As Object, kind As String) As Object
             If v Is Nothing OrElse TypeOf v Is DBNull Then Return DBNull.Value
             If TypeOf v Is Date Then Return SqlFunctions.Iso(CDate(v))
+            ' A bit keeps 1 for any value but zero, and takes the text 'True' and 'False'.
+            If kind = "bit" AndAlso (TypeOf v Is String OrElse TypeOf v Is Boolean OrElse IsNumeric(v)) Then
+                Dim b As Boolean
+                If Boolean.TryParse(CStr(v).Trim(), b) Then Return If(b, 1L, 0L)
+                If IsNumeric(v) Then Return If(CDbl(v) <> 0, 1L, 0L)
+                If CStr(v).Trim() = "" Then Return 0L
+            End If
             If TypeOf v Is Boolean Then Return If(CBool(v), 1L, 0L)
             If TypeOf v Is Decimal OrElse TypeOf v Is Single Then Return CDbl(v)
             If TypeOf v Is Char Then v = CStr(v)
@@ -141,6 +152,7 @@ Namespace Global.System.Data.SqlClient
                 If kind = "date" AndAlso s.Trim() = "" Then Return "1900-01-01 00:00:00"
                 If kind = "num" AndAlso s.Trim() = "" Then Return 0L
                 If (kind = "date" OrElse kind = "") AndAlso ParseDateText(s, d, kind = "date") Then Return SqlFunctions.Iso(d)
+                If kind = "date" Then Throw New SqlException("Conversion failed when converting date and/or time from character string.")
             End If
             Return v
         End Function
@@ -167,7 +179,9 @@ Namespace Global.System.Data.SqlClient
             End If
             Dim prm As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
             For Each p In cmd.Parameters.Items
-                prm(If(p.ParameterName.StartsWith("@"), "", "@") & p.ParameterName) = p.Value
+                Dim n = If(p.ParameterName.StartsWith("@"), "", "@") & p.ParameterName
+                If prm.ContainsKey(n) Then Throw New SqlException("The variable name '" & n & "' has already been declared. Variable names must be unique within a query batch or stored procedure.")
+                prm(n) = p.Value
             Next
             Try
                 Return Run(conn, cmd.CommandText, prm)
@@ -253,7 +267,7 @@ Namespace Global.System.Data.SqlClient
                                 result.Rows.Add(row)
                             End While
                         End If
-                        result.RecordsAffected += Math.Max(0, r.RecordsAffected)
+                        result.Affected += Math.Max(0, r.RecordsAffected)
                     End Using
                 End Using
             Next

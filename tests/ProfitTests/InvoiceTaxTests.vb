@@ -1,0 +1,190 @@
+Imports System.Reflection
+Imports PELDEVO_PROFIT
+
+' Transaction > Invoice (F1): the tax invoice screen.
+Public Class InvoiceTaxTests
+    Const Db = "PROFITSTORAGE"
+
+    Public Sub New()
+        TestDb.Fresh(GetType(InvoiceTax), Db)
+        ServerName = "LocalHost" : DBName = Db : UserName = "Admin"
+        SalesDocs.Seed()
+    End Sub
+
+    <Fact>
+    Public Sub BillsACustomerSeveralItemsAndLowersTheStock()
+        Dim screen As New InvoiceTax
+        screen.Show()
+        screen.cmbname.Text = "Ravi Traders"
+        SalesDocs.AddItem(screen, screen.cmbSearch, screen.dgItem, "Pen", 3)
+        SalesDocs.AddItem(screen, screen.cmbSearch, screen.dgItem, "Notebook", 2)
+        Assert.Equal(2, screen.dgbill.Rows.Count)
+        TestDb.Execute(Db, "UPDATE FORMATPRINT SET PrintPreview='No', H1='PELDEVO STORES'")
+        Dim shown = Dialogs.Answer(DialogResult.OK, Sub() screen.menuPSave.PerformClick())
+        Assert.Empty(shown)
+        Assert.Equal(97.0, CDbl(TestDb.Scalar(Db, "SELECT Stock FROM ITEMS WHERE ItemCode='1'")))
+        Assert.Equal(38.0, CDbl(TestDb.Scalar(Db, "SELECT Stock FROM ITEMS WHERE ItemCode='2'")))
+        Assert.Equal(2L, CLng(TestDb.Scalar(Db, "SELECT COUNT(*) FROM TAXINVOICEITEMS")))
+        ' 3 x 10 + 18% = 35.40, 2 x 50 + 12% = 112.00: 147.40, rounded off to 147.
+        Assert.Equal(147.0, CDbl(TestDb.Scalar(Db, "SELECT Total FROM TAXINVOICE")))
+        Assert.Equal(-0.4, CDbl(TestDb.Scalar(Db, "SELECT RoundOff FROM TAXINVOICE")), 2)
+        Dim bill = SalesDocs.LastPrinted()
+        Assert.Contains("PELDEVO STORES", bill)
+        Assert.Contains("One Hundred Forty Seven Rupees", bill)
+        SalesDocs.CloseScreen(screen)
+    End Sub
+
+    <Fact>
+    Public Sub ExportsACashBillAsPdf()
+        TestDb.Execute(Db, "UPDATE FORMATPRINT SET Attributes='No VAT-Max'")
+        Dim screen As New InvoiceTax
+        screen.Show()
+        Assert.Equal("Customer", screen.cmbname.Text)
+        SalesDocs.AddItem(screen, screen.cmbSearch, screen.dgItem, "Pen", 2)
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "peldevo-pdf-" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(folder)
+        SalesDocs.ChooseFolder(screen.FolderExport, folder, Sub() screen.menuExport.PerformClick())
+        Dim pdf = IO.Directory.GetFiles(folder).Single()
+        Assert.Equal("INVOICE_26000001_Customer.pdf".Replace("26", Now.ToString("yy")), IO.Path.GetFileName(pdf))
+        Assert.Contains("Twenty Four Rupees", IO.File.ReadAllText(pdf))
+        Assert.Equal(98.0, CDbl(TestDb.Scalar(Db, "SELECT Stock FROM ITEMS WHERE ItemCode='1'")))
+        SalesDocs.CloseScreen(screen)
+    End Sub
+
+    <Fact>
+    Public Sub LoadsEditsAndCancelsASavedBill()
+        Dim screen As New InvoiceTax
+        screen.Show()
+        screen.cmbname.Text = "Ravi Traders"
+        SalesDocs.AddItem(screen, screen.cmbSearch, screen.dgItem, "Pen", 3)
+        Dialogs.Answer(DialogResult.OK, Sub() screen.menuSave.PerformClick())
+        Dim number = CStr(TestDb.Scalar(Db, "SELECT BillNumber FROM TAXINVOICE"))
+        SalesDocs.CloseScreen(screen)
+
+        FrAcNum = number
+        screen = New InvoiceTax
+        screen.Show()
+        Assert.Equal("Ravi Traders", screen.cmbname.Text)
+        Assert.Equal("Pen", screen.dgbill.Rows(0).Cells(2).Value)
+        screen.dgbill.CurrentCell = screen.dgbill.Rows(0).Cells(0)
+        Dim shown = Dialogs.Answer(DialogResult.Yes, Sub() GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(screen.dgbill, {New DataGridViewCellEventArgs(0, 0)}))
+        Assert.Equal({"Delete Record|Are you sure want to delete this record?"}, shown)
+        SalesDocs.AddItem(screen, screen.cmbSearch, screen.dgItem, "Notebook", 1)
+        Dialogs.Answer(DialogResult.OK, Sub() screen.menuSave.PerformClick())
+        Assert.Equal("Notebook", TestDb.Scalar(Db, "SELECT Category FROM TAXINVOICEITEMS WHERE BillNumber='" & number & "'"))
+        Assert.Equal(100.0, CDbl(TestDb.Scalar(Db, "SELECT Stock FROM ITEMS WHERE ItemCode='1'")))
+        Assert.Equal(39.0, CDbl(TestDb.Scalar(Db, "SELECT Stock FROM ITEMS WHERE ItemCode='2'")))
+        Assert.Equal(56.0, CDbl(TestDb.Scalar(Db, "SELECT Total FROM TAXINVOICE")))
+
+        shown = Dialogs.Answer(DialogResult.Yes, Sub() screen.menuDelete.PerformClick())
+        Assert.Equal({"Cancel Confirmation|Are you sure want to cancel this invoice?", "Cancelled|Tax Invoice cancelled successfully."}, shown)
+        Assert.Equal(0L, CLng(TestDb.Scalar(Db, "SELECT Present FROM TAXINVOICE")))
+        Assert.Equal(100.0, CDbl(TestDb.Scalar(Db, "SELECT Stock FROM ITEMS WHERE ItemCode='1'")))
+        Assert.Equal(40.0, CDbl(TestDb.Scalar(Db, "SELECT Stock FROM ITEMS WHERE ItemCode='2'")))
+        SalesDocs.CloseScreen(screen)
+    End Sub
+
+    ' Rules the bills rest on: tax split, bill discount, stock alert, numbering, refusals.
+
+    <Fact>
+    Public Sub InterStateBillsChargeIgstAndIntraStateSplitsItIntoCgstAndSgst()
+        TestDb.Execute(Db, "UPDATE FORMATPRINT SET PrintPreview='No'")
+        Dim screen As New InvoiceTax
+        screen.Show()
+        screen.chkInterState.Checked = True
+        SalesDocs.AddItem(screen, screen.cmbSearch, screen.dgItem, "Pen", 10)
+        Dialogs.Answer(DialogResult.OK, Sub() screen.menuPSave.PerformClick())
+        Dim bill = SalesDocs.LastPrinted()
+        Assert.Contains("totIGST = 18" & Environment.NewLine, bill)
+        Assert.Contains("totCGST = 0", bill)
+        Assert.Equal(1L, CLng(TestDb.Scalar(Db, "SELECT COUNT(*) FROM TAXINVOICE WHERE InterState = 1")))
+
+        screen.chkIntraState.Checked = True
+        Dialogs.Answer(DialogResult.OK, Sub() screen.menuPSave.PerformClick())
+        bill = SalesDocs.LastPrinted()
+        Assert.Contains("totIGST = 0", bill)
+        Assert.Contains("totCGST = 9", bill)
+        Assert.Contains("totSGST = 9", bill)
+    End Sub
+
+    <Fact>
+    Public Sub InclusivePricesTakeTheTaxOutOfTheRate()
+        Dim screen As New InvoiceTax
+        screen.Show()
+        screen.cmbVATMethod.Text = "Inclusive"
+        SalesDocs.AddItem(screen, screen.cmbSearch, screen.dgItem, "Pen", 3)
+        Dialogs.Answer(DialogResult.OK, Sub() screen.menuSave.PerformClick())
+        ' 3 x 10.00 with 18% inside: 25.42 before tax, 4.58 tax, 30.00 in all.
+        Assert.Equal(4.58, CDbl(TestDb.Scalar(Db, "SELECT VAT FROM TAXINVOICEITEMS")), 2)
+        Assert.Equal(30.0, CDbl(TestDb.Scalar(Db, "SELECT Amount FROM TAXINVOICEITEMS")), 2)
+        Assert.Equal(30.0, CDbl(TestDb.Scalar(Db, "SELECT Total FROM TAXINVOICE")))
+    End Sub
+
+    <Fact>
+    Public Sub ABillDiscountIsSpreadOverTheLinesBeforeTax()
+        Dim screen As New InvoiceTax
+        screen.Show()
+        SalesDocs.AddItem(screen, screen.cmbSearch, screen.dgItem, "Pen", 10)
+        SalesDocs.AddItem(screen, screen.cmbSearch, screen.dgItem, "Notebook", 2)
+        ' 100 + 18% and 100 + 12% make 230; 23 off the grand total is 10% off each line before tax.
+        screen.txtDiscAll.Text = "23"
+        Dialogs.Answer(DialogResult.OK, Sub() screen.menuSave.PerformClick())
+        Assert.Equal(10.0, CDbl(TestDb.Scalar(Db, "SELECT Discount FROM TAXINVOICEITEMS WHERE ItemCode='1'")), 2)
+        Assert.Equal(16.2, CDbl(TestDb.Scalar(Db, "SELECT VAT FROM TAXINVOICEITEMS WHERE ItemCode='1'")), 2)
+        Assert.Equal(10.8, CDbl(TestDb.Scalar(Db, "SELECT VAT FROM TAXINVOICEITEMS WHERE ItemCode='2'")), 2)
+        Assert.Equal(207.0, CDbl(TestDb.Scalar(Db, "SELECT Total FROM TAXINVOICE")))
+    End Sub
+
+    <Fact>
+    Public Sub FastModeBillsAScannedBarcodeAtOnce()
+        Dim screen As New InvoiceTax
+        screen.Show()
+        screen.cmbBillMode.Text = "Fast"
+        screen.cmbSearch.Text = "2"
+        SalesDocs.Key(screen.cmbSearch, ChrW(13))
+        Assert.Equal("Notebook", screen.dgbill.Rows(0).Cells(2).Value)
+        Assert.Equal("56.00", screen.lblTotal.Text)
+        Dialogs.Answer(DialogResult.OK, Sub() screen.menuSave.PerformClick())
+        Assert.Equal(39.0, CDbl(TestDb.Scalar(Db, "SELECT Stock FROM ITEMS WHERE ItemCode='2'")))
+    End Sub
+
+    <Fact>
+    Public Sub MoreThanTheStockAsksFirstAndNoLeavesTheLineOut()
+        Dim screen As New InvoiceTax
+        screen.Show()
+        Dim shown = Dialogs.Answer(DialogResult.No, Sub() SalesDocs.AddItem(screen, screen.cmbSearch, screen.dgItem, "Notebook", 41))
+        Assert.Equal({"Not Enough Stock|Not enough stock available. Only 40.000 Nos is/are available." & vbCrLf & "Continue Anyway?"}, shown)
+        Assert.Equal(0, screen.dgbill.Rows.Count)
+        Dialogs.Answer(DialogResult.Yes, Sub() SalesDocs.AddItem(screen, screen.cmbSearch, screen.dgItem, "Notebook", 41))
+        Assert.Equal(1, screen.dgbill.Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub BillsAreNumberedWithinTheirFinancialYear()
+        Dim screen As New InvoiceTax
+        screen.Show()
+        Dim numbers As New List(Of String)
+        For Each day In {New Date(Today.Year, 2, 15), Today, Today}
+            screen.dtDate.Value = day
+            SalesDocs.AddItem(screen, screen.cmbSearch, screen.dgItem, "Pen", 1)
+            Dialogs.Answer(DialogResult.OK, Sub() screen.menuSave.PerformClick())
+            numbers.Add(screen.lblbillno.Text)
+            Dialogs.Answer(DialogResult.Yes, Sub() screen.menuRe.PerformClick())
+        Next
+        Dim y = Today.Year Mod 100
+        Assert.Equal({(y - 1).ToString("00") & "000001", y.ToString("00") & "000001", y.ToString("00") & "000002"}, numbers)
+    End Sub
+
+    <Fact>
+    Public Sub AnEmptyListOrABlankCustomerIsRefused()
+        Dim screen As New InvoiceTax
+        screen.Show()
+        Dim shown = Dialogs.Answer(DialogResult.No, Sub() screen.menuSave.PerformClick())
+        Assert.Equal({"Empty List|The entry contains no particulars in the list. Are you still want to continue?"}, shown)
+        SalesDocs.AddItem(screen, screen.cmbSearch, screen.dgItem, "Pen", 1)
+        screen.cmbname.Text = ""
+        shown = Dialogs.Answer(DialogResult.OK, Sub() screen.menuSave.PerformClick())
+        Assert.Equal({"Validation|*Don't leave necessory Customer detail fields blank."}, shown)
+        Assert.Equal(0L, CLng(TestDb.Scalar(Db, "SELECT COUNT(*) FROM TAXINVOICE")))
+    End Sub
+End Class
