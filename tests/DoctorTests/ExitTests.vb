@@ -23,22 +23,6 @@ Public Class ExitTests
         Session.SignOff()
     End Sub
 
-    ' Runs a step that opens a folder dialog and chooses the folder the dialog was given, as the user's OK does.
-    Private Shared Sub ChooseFolder(stepToRun As Action)
-        Dim watcher As New Timer With {.Interval = 50}
-        AddHandler watcher.Tick, Sub()
-                                     For Each box In Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType.Name = "DialogForm").ToList
-                                         box.DialogResult = DialogResult.OK
-                                     Next
-                                 End Sub
-        watcher.Start()
-        Try
-            stepToRun()
-        Finally
-            watcher.Dispose()
-        End Try
-    End Sub
-
     <Fact>
     Public Sub ExitAsksForABackupAndBackCopiesTheData()
         Dim mdi = Forms.MDIMain
@@ -69,14 +53,14 @@ Public Class ExitTests
         Dim chosen = Path.Combine(Dir, "Stick")
         Directory.CreateDirectory(chosen)
         mdi.FolderBackup.SelectedPath = chosen
-        Dim shown = Dialogs.Answer(DialogResult.OK, Sub() ChooseFolder(Sub() mdi.DBBackupMenu.PerformClick()))
+        Dim shown = Dialogs.Answer(DialogResult.OK, Sub() mdi.DBBackupMenu.PerformClick())
         Assert.Equal({"Backup Taken|Back up taken successfully."}, shown)
         Dim taken = Path.Combine(chosen, "BACKUP PELDEVO DOCTOR", Now.Date.ToString("dd MMMM yyyy"), "Data")
         Assert.True(File.Exists(Path.Combine(taken, "DoctorStorage.bak")))
         Assert.True(File.Exists(Path.Combine(taken, "Reports", "note.txt")))
 
         mdi.FolderRecover.SelectedPath = chosen
-        shown = Dialogs.Answer(DialogResult.OK, Sub() ChooseFolder(Sub() mdi.DBRecoverMenu.PerformClick()))
+        shown = Dialogs.Answer(DialogResult.OK, Sub() mdi.DBRecoverMenu.PerformClick())
         Assert.Equal({"Invalid Database Folder|Select the valid database folder."}, shown)
     End Sub
 
