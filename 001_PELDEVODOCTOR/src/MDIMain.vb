@@ -249,6 +249,7 @@ Public Class MDIMain
 
         ' Loader must come after PCDLoader, which fills the two keys it compares.
         Loader()
+        ' Mono lays out the MDI client area only after Load; Main, docked in it, needs its size now.
         Me.PerformLayout()
         Main.Show()
     End Sub
