@@ -38,7 +38,7 @@ Public Class about
         ' Only the first row of VERSION is used. If the table is empty, lbl0 keeps its empty
         ' designer text.
         If dr.Read Then
-            lbl0.Text = "Product : PELDEVO PROFIT" + vbNewLine + "Version : " + dr("VersionCount").ToString
+            lbl0.Text = "Product : " + If(DBName = "DOCTORSTORAGE", "PELDEVO DOCTOR", "PELDEVO PROFIT") + vbNewLine + "Version : " + dr("VersionCount").ToString
         End If
         dr.Close()
         cn.Close()

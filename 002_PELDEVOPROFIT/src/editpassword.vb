@@ -1,11 +1,15 @@
 Imports System.Data.SqlClient
 Public Class editpassword
+    ' DOCTOR signs its users in from USERMASTER, PROFIT from BILLUSER.
+    Private Function UserTable() As String
+        Return If(DBName = "DOCTORSTORAGE", "USERMASTER", "BILLUSER")
+    End Function
     Private Sub updater()
         Dim con As New SqlConnection
         con.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='DB_PASSWORD_PLACEHOLDER'"
         con.Open()
         Dim cm As SqlCommand = con.CreateCommand
-        cm.CommandText = "UPDATE BILLUSER SET Password=@Password, Clue=@Clue WHERE UserName = @UserName"
+        cm.CommandText = "UPDATE " & UserTable() & " SET Password=@Password, Clue=@Clue WHERE UserName = @UserName"
         cm.Parameters.AddWithValue("@Password", txtpssnew.Text)
         cm.Parameters.AddWithValue("@Clue", txtclue.Text.Trim)
         cm.Parameters.AddWithValue("@UserName", If(UserName, ""))
@@ -18,7 +22,7 @@ Public Class editpassword
         con.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='DB_PASSWORD_PLACEHOLDER'"
         con.Open()
         Dim cmp As SqlCommand = con.CreateCommand
-        cmp.CommandText = "SELECT * FROM BILLUSER WHERE UserName = @UserName"
+        cmp.CommandText = "SELECT * FROM " & UserTable() & " WHERE UserName = @UserName"
         cmp.Parameters.AddWithValue("@UserName", If(UserName, ""))
         Dim k As SqlDataReader
         k = cmp.ExecuteReader
@@ -78,7 +82,7 @@ Public Class editpassword
         con.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='DB_PASSWORD_PLACEHOLDER'"
         con.Open()
         Dim cmp As SqlCommand = con.CreateCommand
-        cmp.CommandText = "SELECT * FROM BILLUSER WHERE UserName = @UserName"
+        cmp.CommandText = "SELECT * FROM " & UserTable() & " WHERE UserName = @UserName"
         cmp.Parameters.AddWithValue("@UserName", If(UserName, ""))
         Dim k As SqlDataReader
         k = cmp.ExecuteReader

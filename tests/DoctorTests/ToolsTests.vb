@@ -60,7 +60,7 @@ Public Class ToolsTests
         change.txtpsscon.Text = "s3cret"
         change.txtclue.Text = "the usual"
         Assert.Equal({"Password Changed|Password Changed Successfully."}, Dialogs.Answer(DialogResult.OK, Sub() Dialogs.Press(change.cmdpss)))
-        Assert.Equal("s3cret", TestDb.Scalar("DOCTORSTORAGE", "SELECT Password FROM BILLUSER WHERE UserName = 'Admin'"))
+        Assert.Equal("s3cret", TestDb.Scalar("DOCTORSTORAGE", "SELECT Password FROM USERMASTER WHERE UserName = 'Admin'"))
     End Sub
 
     <Fact>
