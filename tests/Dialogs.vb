@@ -3,20 +3,17 @@ Imports System.Reflection
 ' Shared by both test projects: presses a screen's buttons and answers the message boxes and folder dialogs a
 ' step shows, the way a user would, returning each message box as "caption|message".
 Friend Module Dialogs
+    Private Watching As Boolean
+
     Friend Function Answer(reply As DialogResult, stepToRun As Action) As List(Of String)
-        ' Under Mono a closed screen whose MDI parent was never shown can stay in Application.OpenForms,
-        ' disposed, and the next modal dialog then returns at once: such forms are taken out first.
-        Dim open = Application.OpenForms
-        Dim remove = open.GetType().GetMethod("Remove", BindingFlags.NonPublic Or BindingFlags.Instance)
-        For Each gone In open.Cast(Of Form)().Where(Function(f) f.IsDisposed).ToList()
-            remove.Invoke(open, {gone})
-        Next
+        ClearDisposed()
         Dim shown As New List(Of String)
+        Dim answered As New HashSet(Of Form)
         Dim watcher As New Timer With {.Interval = 50}
         AddHandler watcher.Tick,
             Sub()
                 For Each box As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                    If box.GetType().Name = "MessageBoxForm" Then
+                    If box.GetType().Name = "MessageBoxForm" AndAlso answered.Add(box) Then
                         Dim text = box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
                         shown.Add(box.Text & "|" & CStr(text.GetValue(box)))
                         box.DialogResult = reply
@@ -35,6 +32,32 @@ Friend Module Dialogs
         End Try
         Return shown
     End Function
+
+    ''' <summary>Starts a test on a clean screen: the screens an earlier test left open are disposed (so the
+    ''' default instances come new), and what Mono still delivers to a disposed screen is dropped.</summary>
+    Friend Sub CloseAll()
+        If Not Watching Then
+            Watching = True
+            AddHandler Application.ThreadException,
+                Sub(sender, e)
+                    If Not TypeOf e.Exception Is ObjectDisposedException Then Console.WriteLine(e.Exception)
+                End Sub
+        End If
+        For Each leftOpen In Application.OpenForms.Cast(Of Form)().Where(Function(f) Not f.IsDisposed).ToList()
+            If Not leftOpen.IsDisposed Then leftOpen.Dispose()
+        Next
+        ClearDisposed()
+    End Sub
+
+    ' Under Mono a closed screen whose MDI parent was never shown can stay in Application.OpenForms, disposed,
+    ' and the next modal dialog then returns at once: such forms are taken out.
+    Private Sub ClearDisposed()
+        Dim open = Application.OpenForms
+        Dim remove = open.GetType().GetMethod("Remove", BindingFlags.NonPublic Or BindingFlags.Instance)
+        For Each gone In open.Cast(Of Form)().Where(Function(f) f.IsDisposed).ToList()
+            remove.Invoke(open, {gone})
+        Next
+    End Sub
 
     ''' <summary>Raises a control's Click as a user's click does, also where the control is not on screen
     ''' (a screen whose MDI parent the test does not show).</summary>
