@@ -137,9 +137,11 @@ Namespace Global.Calendar
             Dim dayWidth As Single = CSng(area) / DaysToShow
             Dim workStart As New TimeSpan(WorkingHourStart, WorkingMinuteStart, 0)
             Dim workEnd As New TimeSpan(WorkingHourEnd, WorkingMinuteEnd, 0)
+            ' One page of the scroll bar is what fits, so the last page ends at midnight.
+            scroll.LargeChange = Math.Max(1, (ClientSize.Height - HeaderHeight) \ HalfHourHeight)
 
             ' Half-hour rows: working hours on white, the rest shaded; hour labels on the left.
-            For h = scroll.Value To 47
+            For h As Integer = scroll.Value To 47
                 Dim t As TimeSpan = TimeSpan.FromMinutes(h * 30)
                 Dim y As Integer = TimeY(t)
                 If y > ClientSize.Height Then Exit For
@@ -156,11 +158,12 @@ Namespace Global.Calendar
 
             ' Day headers and the lines between days.
             g.FillRectangle(SystemBrushes.Control, 0, 0, ClientSize.Width, HeaderHeight)
-            For d = 0 To DaysToShow - 1
+            For d As Integer = 0 To DaysToShow - 1
                 Dim x As Single = HourLabelWidth + d * dayWidth
                 Dim day As Date = StartDate.AddDays(d)
-                Dim sf As New StringFormat With {.Alignment = StringAlignment.Center, .LineAlignment = StringAlignment.Center}
-                g.DrawString(day.ToString("ddd dd MMM"), Font, If(day = Date.Today, Brushes.DarkBlue, Brushes.Black), New RectangleF(x, 0, dayWidth, HeaderHeight), sf)
+                Using sf As New StringFormat With {.Alignment = StringAlignment.Center, .LineAlignment = StringAlignment.Center}
+                    g.DrawString(day.ToString("ddd dd MMM"), Font, If(day = Date.Today, Brushes.DarkBlue, Brushes.Black), New RectangleF(x, 0, dayWidth, HeaderHeight), sf)
+                End Using
                 g.DrawLine(Pens.DarkGray, x, 0, x, ClientSize.Height)
             Next
 
@@ -169,7 +172,7 @@ Namespace Global.Calendar
             RaiseEvent ResolveAppointments(Me, args)
             If args.Appointments Is Nothing Then Return
             g.SetClip(New Rectangle(HourLabelWidth, HeaderHeight, area, ClientSize.Height - HeaderHeight))
-            For d = 0 To DaysToShow - 1
+            For d As Integer = 0 To DaysToShow - 1
                 Dim day As Date = StartDate.AddDays(d)
                 Dim apps = args.Appointments.Where(Function(a) a IsNot Nothing AndAlso a.StartDate < day.AddDays(1) AndAlso a.EndDate > day).OrderBy(Function(a) a.StartDate).ToList()
                 DrawDay(g, day, apps, HourLabelWidth + d * dayWidth, dayWidth)
@@ -191,7 +194,7 @@ Namespace Global.Calendar
                 Loop
                 Dim laneEnds As New List(Of Date)
                 Dim lanes As New List(Of Integer)
-                For Each a In group
+                For Each a As Appointment In group
                     Dim lane As Integer = laneEnds.FindIndex(Function(t) t <= a.StartDate)
                     If lane < 0 Then
                         laneEnds.Add(a.EndDate)
@@ -202,7 +205,7 @@ Namespace Global.Calendar
                     lanes.Add(lane)
                 Next
                 Dim laneWidth As Single = width / laneEnds.Count
-                For k = 0 To group.Count - 1
+                For k As Integer = 0 To group.Count - 1
                     DrawAppointment(g, day, group(k), x + lanes(k) * laneWidth, laneWidth)
                 Next
                 i += group.Count
@@ -219,7 +222,9 @@ Namespace Global.Calendar
                 g.FillRectangle(bar, r.X, r.Y, 5, r.Height)
                 If DrawAllAppBorder Then g.DrawRectangle(p, r.X, r.Y, r.Width, r.Height) Else g.DrawRectangle(Pens.Gray, r.X, r.Y, r.Width, r.Height)
             End Using
-            g.DrawString(If(a.Title, ""), Font, Brushes.Black, New RectangleF(r.X + 7, r.Y + 1, r.Width - 8, r.Height - 2))
+            Using sf As New StringFormat With {.FormatFlags = StringFormatFlags.LineLimit, .Trimming = StringTrimming.EllipsisWord}
+                g.DrawString(If(a.Title, ""), Font, Brushes.Black, New RectangleF(r.X + 7, r.Y + 1, r.Width - 8, r.Height - 2), sf)
+            End Using
         End Sub
 
     End Class
