@@ -320,7 +320,7 @@ Partial Public Class Checkup
     ''' <summary>
     ''' The total is recalculated on every row add and remove so it always matches the grid.
     ''' </summary>
-    Private Sub dgPrescribe_RowsAdded(sender As Object, e As DataGridViewRowsAddedEventArgs) Handles dgPrescribe.RowsAdded
+    Private Sub dgPrescribe_RowsAdded(sender As Object, e As EventArgs) Handles dgPrescribe.RowsAdded, dgPrescribe.CellValueChanged
         SalesAmount()
     End Sub
 
@@ -335,7 +335,7 @@ Partial Public Class Checkup
             ' The running total is kept in the label text. Commas are stripped before Val because
             ' FormatNumber output has group separators. For example, "1,250.00" plus "30" gives
             ' "1,280.00".
-            lblMedRate.Text = Val(lblMedRate.Text.Trim.Replace(",", "")) + Val(dgPrescribe.Rows(i).Cells(4).Value.ToString.Replace(",", ""))
+            lblMedRate.Text = Val(lblMedRate.Text.Trim.Replace(",", "")) + Val((dgPrescribe.Rows(i).Cells(4).Value & "").Replace(",", ""))
         Next
         lblMedRate.Text = FormatNumber(Val(lblMedRate.Text.Trim.Replace(",", "")), 2)
     End Sub

@@ -446,7 +446,7 @@ Partial Public Class Checkup
         End Try
     End Sub
 
-    Private Sub dgFees_RowsAdded(sender As Object, e As DataGridViewRowsAddedEventArgs) Handles dgFees.RowsAdded
+    Private Sub dgFees_RowsAdded(sender As Object, e As EventArgs) Handles dgFees.RowsAdded, dgFees.CellValueChanged
         Amount()
     End Sub
 
@@ -465,7 +465,7 @@ Partial Public Class Checkup
         For a As Integer = 0 To dgFees.Rows.Count - 1
             ' Val reads digits up to the first character it cannot parse, so a non-numeric fee
             ' counts as 0. A Nothing cell throws.
-            lblFeesTotal.Text = Val(lblFeesTotal.Text.Trim.Replace(",", "")) + Val(dgFees.Rows(a).Cells(2).Value.ToString.Replace(",", ""))
+            lblFeesTotal.Text = Val(lblFeesTotal.Text.Trim.Replace(",", "")) + Val((dgFees.Rows(a).Cells(2).Value & "").Replace(",", ""))
         Next
 
         lblFeesTotal.Text = FormatNumber(Val(lblFeesTotal.Text.Trim.Replace(",", "")), 2)
