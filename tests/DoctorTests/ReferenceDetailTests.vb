@@ -3,14 +3,12 @@ Imports PELDEVO_DOCTOR
 ' Edit > References Detail: the referring doctors' list.
 Public Class ReferenceDetailTests
     Public Sub New()
-        TestDb.Fresh(GetType(ReferenceDetail), "DOCTORSTORAGE")
-        ServerName = "LocalHost"
+        Clinic.Start()
     End Sub
 
     <Fact>
     Public Sub AddsAReferenceAndRefusesTheSameNameTwice()
-        Dim screen As New ReferenceDetail
-        screen.Show()
+        Dim screen = Clinic.Open(New ReferenceDetail)
         screen.txtname.Text = "Dr. Rao"
         screen.txtspcl.Text = "Cardiology"
         screen.txtph.Text = "9845012345"

@@ -1,0 +1,60 @@
+Imports PELDEVO_DOCTOR
+
+' A checkup from an appointment (Main's Checkup column): entered, saved, printed, reopened.
+Public Class CheckupTests
+    Public Sub New()
+        Clinic.Start()
+    End Sub
+
+    <Fact>
+    Public Sub SavesTheCheckupOfAnAppointmentAndShowsItAgain()
+        Dim c = Clinic.SavedCheckup()
+        Dim num = CStr(TestDb.Scalar(Clinic.Db, "SELECT CheckupNumber FROM CHECKUP"))
+        Assert.Equal("Crocin|1-0-1 After Food x 5 Days|10.0|25.0", TestDb.Scalar(Clinic.Db, "SELECT Medicine||'|'||Period||'|'||Qty||'|'||Rate FROM PRESCRIPTION"))
+        Assert.Equal("Asha Rao|300.0", TestDb.Scalar(Clinic.Db, "SELECT Name||'|'||Total FROM INVOICE WHERE CheckupNumber='" & num & "'"))
+        Assert.Equal("Fever", TestDb.Scalar(Clinic.Db, "SELECT Complaint FROM CHIEFCOMPLAINT"))
+        Assert.Equal(90.0, TestDb.Scalar(Clinic.Db, "SELECT Stock FROM MEDICINE"))
+        Assert.Equal("Over", TestDb.Scalar(Clinic.Db, "SELECT Status FROM APPOINTMENT"))
+
+        ChkRep = num : ChkFrm = "Income" : PatID = Clinic.Pid : AppUPID = 0 : AppUPDate = ""
+        Dim again = Clinic.Open(New Checkup)
+        Assert.Same(again.TabFees, again.tbCheckup.SelectedTab)
+        Assert.Equal("Consultation", again.dgFees.Rows(0).Cells(1).Value)
+        Assert.Equal("300.00", again.lblFeesTotal.Text)
+        Assert.Equal("Crocin", again.dgPrescribe.Rows(0).Cells(1).Value)
+        Assert.Equal({"Temperature", "Throat", "CBC", "Rest", "Drink water", "Fever"},
+                     {again.dgObserve.Rows(0).Cells(1).Value, again.dgDiagnosis.Rows(0).Cells(1).Value, again.dgInvest.Rows(0).Cells(1).Value,
+                      again.dgTrtPlan.Rows(0).Cells(1).Value, again.dgInstruct.Rows(0).Cells(1).Value, again.dgComplaint.Rows(0).Cells(1).Value})
+        Assert.Equal(num, again.dgDateTime.Rows(0).Cells(1).Value)
+    End Sub
+
+    <Fact>
+    Public Sub SaveAndPrintPrintsThePrescriptionAndPrintPrintsTheInvoice()
+        Clinic.PatientWithAppointment()
+        Dim c = Clinic.CheckupFromAppointment()
+        c.tbCheckup.SelectTab(c.TabPresc) : c.cmbMed.Text = "Crocin" : c.cmdMedAdd.PerformClick()
+        c.tbCheckup.SelectTab(c.TabFees) : c.cmbFeesParticulars.Text = "Consultation" : c.cmdFeesAdd.PerformClick()
+        c.chkPPreview.Checked = False
+
+        Dim prescription = Clinic.Printed(Sub() c.cmdSavePrint.PerformClick())
+        Assert.StartsWith("crReport", prescription)
+        Assert.Contains("1)" & vbTab & vbTab & "Crocin" & vbLf & vbTab & vbTab & vbTab & vbTab & vbTab & "1-0-1 After Food x 5 Days", prescription.Replace(vbCr, ""))
+        Assert.Equal(1L, TestDb.Scalar(Clinic.Db, "SELECT COUNT(*) FROM PRESCRIPTION"))
+
+        Dim invoice = Clinic.Printed(Sub() c.cmdPrintInvoice.PerformClick())
+        Assert.Contains("1 | Consultation | 300.00", invoice)
+        Assert.Contains("2 | Medicine | 25.00", invoice)
+        Assert.Contains("total = 325.00", invoice)
+    End Sub
+
+    <Fact>
+    Public Sub SaveAndAppointSavesAndHandsThePatientToTheAppointmentBook()
+        Clinic.PatientWithAppointment()
+        Dim c = Clinic.CheckupFromAppointment()
+        c.tbCheckup.SelectTab(c.TabComplaint) : c.cmbComplaint.Text = "Fever" : c.cmdComplaintAdd.PerformClick()
+        Dialogs.Answer(DialogResult.Yes, Sub() c.cmdSaveApp.PerformClick())
+        Assert.True(c.IsDisposed)
+        Assert.Equal(Clinic.Pid, PELDEVO_DOCTOR.My.MyProject.Forms.Main.lblPID.Text)
+        Assert.Equal(1L, TestDb.Scalar(Clinic.Db, "SELECT COUNT(*) FROM CHECKUP"))
+    End Sub
+End Class
