@@ -27,6 +27,14 @@ Friend Module Clinic
         Return screen
     End Function
 
+    ''' <summary>Clicks a cell of a grid's button column as the user does: the cell becomes current and the
+    ''' grid raises CellContentClick.</summary>
+    Friend Sub ClickCell(grid As DataGridView, column As Integer, row As Integer)
+        grid.CurrentCell = grid.Rows(row).Cells(column)
+        GetType(DataGridView).GetMethod("OnCellContentClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
+            Invoke(grid, {New DataGridViewCellEventArgs(column, row)})
+    End Sub
+
     ''' <summary>Runs a step and returns what it sent to the printer (the print spool folder).</summary>
     Friend Function Printed(stepToRun As Action) As String
         Dim spool = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Printed")
@@ -51,7 +59,7 @@ Friend Module Clinic
     End Function
 
     ''' <summary>A checkup entered and saved through the Checkup screen: complaint, observation, diagnosis,
-    ''' investigation, treatment plan, the medicine (1-0-1 after food for 5 days: 10 at 2.50), an instruction
+    ''' investigation, treatment plan, the medicine (1-0-1 after food for 5 days: 10 tablets for 25), an instruction
     ''' and the consultation fee. Returns the screen.</summary>
     Friend Function SavedCheckup() As Checkup
         PatientWithAppointment()
