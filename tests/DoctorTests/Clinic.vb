@@ -35,6 +35,38 @@ Friend Module Clinic
             Invoke(grid, {New DataGridViewCellEventArgs(column, row)})
     End Sub
 
+    ''' <summary>Runs a step and answers the Open File dialog it shows with the file given, as the user types
+    ''' the name and presses Open.</summary>
+    Friend Sub PickFile(file As String, stepToRun As Action)
+        Dim watcher As New Timer With {.Interval = 50}
+        AddHandler watcher.Tick,
+            Sub()
+                For Each box As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                    If box.GetType().Name = "DialogForm" Then
+                        Dim all = Controls(box).ToList()
+                        Dim label = all.First(Function(c) c.Text = "File name:")
+                        all.OfType(Of ComboBox).OrderBy(Function(c) Math.Abs(c.Top - label.Top)).First().Text = file
+                        all.OfType(Of Button).First(Function(b) b.Text = "Open").PerformClick()
+                    End If
+                Next
+            End Sub
+        watcher.Start()
+        Try
+            stepToRun()
+        Finally
+            watcher.Dispose()
+        End Try
+    End Sub
+
+    Private Function Controls(parent As Control) As IEnumerable(Of Control)
+        Return parent.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(Controls(c)))
+    End Function
+
+    ''' <summary>Clicks a control that has no PerformClick (a picture, a label).</summary>
+    Friend Sub Click(target As Control)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, {EventArgs.Empty})
+    End Sub
+
     ''' <summary>Runs a step and returns what it sent to the printer (the print spool folder).</summary>
     Friend Function Printed(stepToRun As Action) As String
         Dim spool = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Printed")
