@@ -119,10 +119,10 @@ Partial Public Class Purchase
             ' again.
             If Y = 2 Or Y = 4 Or Y = 5 Or Y = 7 Then
                 ' Commas are removed because Val stops reading at the first non-numeric character.
-                jQty = Val(c.Cells(2).Value.ToString.Trim.Replace(",", ""))
-                jRate = Val(c.Cells(4).Value.ToString.Trim.Replace(",", ""))
-                DiscAmt = Val(c.Cells(5).Value.ToString.Trim.Replace(",", ""))
-                TaxPercent = Val(c.Cells(7).Value.ToString.Trim.Replace(",", ""))
+                jQty = Val((c.Cells(2).Value & "").Trim.Replace(",", ""))
+                jRate = Val((c.Cells(4).Value & "").Trim.Replace(",", ""))
+                DiscAmt = Val((c.Cells(5).Value & "").Trim.Replace(",", ""))
+                TaxPercent = Val((c.Cells(7).Value & "").Trim.Replace(",", ""))
                 If cmbVATMethod.Text = "Inclusive" Then
                     ' Inclusive: the amount already contains tax. Example: qty 2 × rate 59, no
                     ' discount, 18% gives a gross of 118, a base of 100 and tax of 18.
