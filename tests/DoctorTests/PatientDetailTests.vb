@@ -7,7 +7,9 @@ Public Class PatientDetailTests
 
     Public Sub New()
         Clinic.Start()
+        ' As the menu opens it: PatientStatus "Patient", the open list closed, a fresh one shown.
         PatientStatus = "Patient"
+        PELDEVO_DOCTOR.My.MyProject.Forms.PatientDetail.Close()
         Screen = Clinic.Open(PELDEVO_DOCTOR.My.MyProject.Forms.PatientDetail)
     End Sub
 
