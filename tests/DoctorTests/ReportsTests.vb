@@ -12,19 +12,20 @@ Public Class ReportsTests
     End Sub
 
     <Theory>
-    <InlineData("IncomeDaily", "Fees (Rs) : 300.00", "Asha Rao")>
-    <InlineData("IncomeMonthly", "Fees (Rs) : 300.00", "Asha Rao")>
-    <InlineData("IncomeYearly", "Fees (Rs) : 300.00", "Asha Rao")>
-    <InlineData("IncomeComplete", "Amount (Rs) : 300.00", "Consultation")>
-    <InlineData("SalesDaily", "Amount (Rs) : 25.00", "Crocin")>
-    <InlineData("SalesMonthly", "Amount (Rs) : 25.00", "Crocin")>
-    <InlineData("SalesYearly", "Amount (Rs) : 25.00", "Crocin")>
-    <InlineData("expacc", "Tax (Rs) : 18.00   Total (Rs) : 118.00   Paid (Rs) : 118.00", "Power Co")>
-    <InlineData("PurchaseAcc", "Discount (Rs) : 5.00   Tax (Rs) : 12.00   Total (Rs) : 107.00", "Medi Dist")>
-    <InlineData("Form3C", "Fees Received (Rs) : 300.00", "Consultation")>
-    <InlineData("CheckupReport", "", "Asha Rao")>
-    Public Sub ShowsAndPrintsTodaysFigures(screenName As String, totals As String, entry As String)
-        Dim screen = Clinic.Open(CType(Activator.CreateInstance(GetType(DoctorReport).Assembly.GetType("PELDEVO_DOCTOR." & screenName)), DoctorReport))
+    <InlineData("InComeDailyMenu", "Fees (Rs) : 300.00", "Asha Rao")>
+    <InlineData("IncomeMonthlyMenu", "Fees (Rs) : 300.00", "Asha Rao")>
+    <InlineData("IncomeYearlyMenu", "Fees (Rs) : 300.00", "Asha Rao")>
+    <InlineData("IncomeCompleteView", "Amount (Rs) : 300.00", "Consultation")>
+    <InlineData("SalesDailyMenu", "Amount (Rs) : 25.00", "Crocin")>
+    <InlineData("SalesMonthlyMenu", "Amount (Rs) : 25.00", "Crocin")>
+    <InlineData("SalesYearlyMenu", "Amount (Rs) : 25.00", "Crocin")>
+    <InlineData("ExpensesReport", "Tax (Rs) : 18.00   Total (Rs) : 118.00   Paid (Rs) : 118.00", "Power Co")>
+    <InlineData("PurchaseReportMenu", "Discount (Rs) : 5.00   Tax (Rs) : 12.00   Total (Rs) : 107.00", "Medi Dist")>
+    <InlineData("Form3CMenu", "Fees Received (Rs) : 300.00", "Consultation")>
+    <InlineData("CheckupReportMenu", "", "Asha Rao")>
+    Public Sub TheMenuOpensAScreenThatShowsAndPrintsTodaysFigures(menuItem As String, totals As String, entry As String)
+        FindItem(PELDEVO_DOCTOR.My.MyProject.Forms.MDIMain.MenuStrip1.Items, menuItem).PerformClick()
+        Dim screen = Application.OpenForms.OfType(Of DoctorReport).Last()
         Assert.Equal(1, screen.dgacc.Rows.Count)
         Assert.Equal(totals, screen.lblTotal.Text)
         screen.chkPPreview.Checked = False
@@ -43,4 +44,12 @@ Public Class ReportsTests
         Assert.Same(chk.TabPresc, chk.tbCheckup.SelectedTab)
         Assert.Equal("Crocin", chk.dgPrescribe.Rows(0).Cells(1).Value)
     End Sub
+
+    Private Function FindItem(items As ToolStripItemCollection, name As String) As ToolStripMenuItem
+        For Each item In items.OfType(Of ToolStripMenuItem)()
+            Dim found = If(item.Name = name, item, FindItem(item.DropDownItems, name))
+            If found IsNot Nothing Then Return found
+        Next
+        Return Nothing
+    End Function
 End Class
