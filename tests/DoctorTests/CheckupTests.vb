@@ -57,4 +57,20 @@ Public Class CheckupTests
         Assert.Equal(Clinic.Pid, PELDEVO_DOCTOR.My.MyProject.Forms.Main.lblPID.Text)
         Assert.Equal(1L, TestDb.Scalar(Clinic.Db, "SELECT COUNT(*) FROM CHECKUP"))
     End Sub
+
+    <Fact>
+    Public Sub ANewVisitListsTheEarlierCheckupWhichViewShowsAgain()
+        Dim c = Clinic.SavedCheckup()
+        c.cmdNew.PerformClick()
+        c.tbCheckup.SelectTab(c.TabFees)
+        c.cmbFeesParticulars.Text = "Dressing" : c.txtFeesAmount.Text = "150" : c.cmdFeesAdd.PerformClick()
+        Dialogs.Answer(DialogResult.Yes, Sub() c.cmdSave.PerformClick())
+        Assert.Equal("2|1", TestDb.Scalar(Clinic.Db, "SELECT COUNT(*)||'|'||COUNT(DISTINCT CaseNumber) FROM CHECKUP"))
+        Assert.Equal(2, c.dgDateTime.Rows.Count)
+
+        Dim earlier = c.dgDateTime.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(1).Value) = Year(Now) & "000001").Index
+        Clinic.ClickCell(c.dgDateTime, 2, earlier)
+        Assert.Equal("Consultation", c.dgFees.Rows.Cast(Of DataGridViewRow).Single().Cells(1).Value)
+        Assert.Equal("Crocin", c.dgPrescribe.Rows(0).Cells(1).Value)
+    End Sub
 End Class

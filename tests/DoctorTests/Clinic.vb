@@ -6,7 +6,7 @@ Imports PELDEVO_DOCTOR
 ' open in, what the print spool received, and the entries several tests start from.
 Friend Module Clinic
     Friend Const Db As String = "DOCTORSTORAGE"
-    Friend Const Pid As String = "2026000001"
+    Friend ReadOnly Pid As String = Year(Now) & "000001"
 
     Friend Sub Start()
         Dim dir = TestDb.Fresh(GetType(Checkup), Db)
