@@ -3,12 +3,14 @@ Imports PELDEVO_DOCTOR
 ' Edit > References Detail: the referring doctors' list.
 Public Class ReferenceDetailTests
     Public Sub New()
-        Clinic.Start()
+        TestDb.Fresh(GetType(ReferenceDetail), "DOCTORSTORAGE")
+        ServerName = "LocalHost"
     End Sub
 
     <Fact>
     Public Sub AddsAReferenceAndRefusesTheSameNameTwice()
-        Dim screen = Clinic.Open(New ReferenceDetail)
+        Dim screen As New ReferenceDetail
+        screen.Show()
         screen.txtname.Text = "Dr. Rao"
         screen.txtspcl.Text = "Cardiology"
         screen.txtph.Text = "9845012345"
