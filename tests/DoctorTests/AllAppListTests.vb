@@ -2,9 +2,7 @@ Imports PELDEVO_DOCTOR
 
 ' Reports > Appointments Report: the month's appointments, then only the pending or only the done ones.
 Public Class AllAppListTests
-    Public Sub New()
-        Clinic.Start()
-    End Sub
+    Inherits ClinicTest
 
     <Fact>
     Public Sub ListsTheAppointmentsAllPendingAndDone()

@@ -2,9 +2,7 @@ Imports PELDEVO_DOCTOR
 
 ' Edit > Block Appointment (Ctrl+F6): a blocked day refuses the appointments Main books, until the block goes.
 Public Class BlockAppTests
-    Public Sub New()
-        Clinic.Start()
-    End Sub
+    Inherits ClinicTest
 
     <Fact>
     Public Sub ABlockedDayRefusesAppointmentsUntilTheBlockIsDeleted()

@@ -2,9 +2,7 @@ Imports PELDEVO_DOCTOR
 
 ' A checkup from an appointment (Main's Checkup column): entered, saved, printed, reopened.
 Public Class CheckupTests
-    Public Sub New()
-        Clinic.Start()
-    End Sub
+    Inherits ClinicTest
 
     <Fact>
     Public Sub SavesTheCheckupOfAnAppointmentAndShowsItAgain()

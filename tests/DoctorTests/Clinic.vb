@@ -9,6 +9,7 @@ Friend Module Clinic
     Friend ReadOnly Pid As String = Year(Now) & "000001"
 
     Friend Sub Start()
+        Session.Begin()
         Dim dir = TestDb.Fresh(GetType(Checkup), Db)
         ServerName = "LocalHost"
         UserName = "Admin"
@@ -135,3 +136,17 @@ Friend Module Clinic
         Return c
     End Function
 End Module
+
+''' <summary>Base of the clinic screens' test classes: each test starts signed in on a fresh database and
+''' ends signed off, so the next test (and the sign-in tests) find no session open.</summary>
+Public MustInherit Class ClinicTest
+    Implements IDisposable
+
+    Protected Sub New()
+        Clinic.Start()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Session.SignOff()
+    End Sub
+End Class

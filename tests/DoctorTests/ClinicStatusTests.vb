@@ -2,9 +2,7 @@ Imports PELDEVO_DOCTOR
 
 ' Reports > Clinic Status: the counts, and View drills into the patients or appointments counted.
 Public Class ClinicStatusTests
-    Public Sub New()
-        Clinic.Start()
-    End Sub
+    Inherits ClinicTest
 
     <Fact>
     Public Sub CountsAndDrillsDown()

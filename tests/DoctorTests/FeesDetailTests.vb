@@ -2,9 +2,7 @@ Imports PELDEVO_DOCTOR
 
 ' Edit > Fees Structure (Ctrl+F4): the fee names and rates the Checkup screen's Fees tab offers.
 Public Class FeesDetailTests
-    Public Sub New()
-        Clinic.Start()
-    End Sub
+    Inherits ClinicTest
 
     <Fact>
     Public Sub AddsEditsAndDeletesAFee()

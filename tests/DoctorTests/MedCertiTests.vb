@@ -3,9 +3,7 @@ Imports PELDEVO_DOCTOR
 ' Medical certificates: made from a saved checkup (its Medical Certificate button), printed, listed and
 ' printed by Reports > Medical Certificates, and deleted.
 Public Class MedCertiTests
-    Public Sub New()
-        Clinic.Start()
-    End Sub
+    Inherits ClinicTest
 
     <Fact>
     Public Sub CreatesPrintsListsAndDeletesACertificate()

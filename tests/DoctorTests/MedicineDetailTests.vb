@@ -2,9 +2,7 @@ Imports PELDEVO_DOCTOR
 
 ' Edit > Medicines Detail (Ctrl+F3): the medicine master the Checkup screen prescribes from.
 Public Class MedicineDetailTests
-    Public Sub New()
-        Clinic.Start()
-    End Sub
+    Inherits ClinicTest
 
     <Fact>
     Public Sub AddsEditsAndDeletesAMedicine()

@@ -3,10 +3,11 @@ Imports PELDEVO_DOCTOR
 
 ' Edit > Patients Detail (Ctrl+F1): the patients' list, opened as the menu opens it (PatientStatus "Patient").
 Public Class PatientDetailTests
+    Inherits ClinicTest
+
     Private ReadOnly Screen As PatientDetail
 
     Public Sub New()
-        Clinic.Start()
         ' As the menu opens it: PatientStatus "Patient", the open list closed, a fresh one shown.
         PatientStatus = "Patient"
         PELDEVO_DOCTOR.My.MyProject.Forms.PatientDetail.Close()

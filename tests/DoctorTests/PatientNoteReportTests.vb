@@ -2,9 +2,7 @@ Imports PELDEVO_DOCTOR
 
 ' Reports > Patient Note Report: the patients with a note, printed, and View opens a checkup of the patient.
 Public Class PatientNoteReportTests
-    Public Sub New()
-        Clinic.Start()
-    End Sub
+    Inherits ClinicTest
 
     <Fact>
     Public Sub ListsPrintsAndOpensThePatientsWithANote()

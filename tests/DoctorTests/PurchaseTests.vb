@@ -2,8 +2,9 @@ Imports PELDEVO_DOCTOR
 
 ' Transaction > Purchase Entry (F2): medicines bought from a distributor raise their stock; the entry prints.
 Public Class PurchaseTests
+    Inherits ClinicTest
+
     Public Sub New()
-        Clinic.Start()
         Clinic.PatientWithAppointment()
     End Sub
 

@@ -3,8 +3,9 @@ Imports PELDEVO_DOCTOR
 ' Reports menu (issue 18): each screen shows today's figures of a checkup saved through the Checkup screen
 ' (fee 300, Crocin 10 for 25), an expense and a medicine purchase, and prints them.
 Public Class ReportsTests
+    Inherits ClinicTest
+
     Public Sub New()
-        Clinic.Start()
         Clinic.SavedCheckup().Close()
         Dim d = Today.ToString("yyyy-MM-dd") & " 00:00:00"
         TestDb.Execute(Clinic.Db, "INSERT INTO EXPENSE(ExpNumber,BillTime,Name,RefNumber,VAT,Total,Present,AmountPaid,BankPaid) VALUES('E1','" & d & "','Power Co','R-7',18,118,1,100,18)")

@@ -2,9 +2,7 @@ Imports PELDEVO_DOCTOR
 
 ' Edit > Templates (Ctrl+F5): the pick lists of the Checkup screen, here the chief complaints.
 Public Class TemplateEditTests
-    Public Sub New()
-        Clinic.Start()
-    End Sub
+    Inherits ClinicTest
 
     <Fact>
     Public Sub AddsAComplaintRefusesItTwiceAndDeletesIt()
