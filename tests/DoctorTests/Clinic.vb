@@ -63,11 +63,6 @@ Friend Module Clinic
         Return parent.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(Controls(c)))
     End Function
 
-    ''' <summary>Clicks a control that has no PerformClick (a picture, a label).</summary>
-    Friend Sub Click(target As Control)
-        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, {EventArgs.Empty})
-    End Sub
-
     ''' <summary>Types a key into a control (its KeyPress), as Enter in a search box.</summary>
     Friend Sub Press(target As Control, key As Char)
         GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, {New KeyPressEventArgs(key)})

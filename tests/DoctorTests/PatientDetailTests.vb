@@ -30,7 +30,7 @@ Public Class PatientDetailTests
                                     Dim camera = Application.OpenForms.OfType(Of CamCopyPatient).FirstOrDefault()
                                     If camera IsNot Nothing Then browse.Stop() : camera.cmdBrowe.PerformClick()
                                 End Sub
-        Clinic.PickFile(photo, Sub() Clinic.Click(Screen.picPat))
+        Clinic.PickFile(photo, Sub() Dialogs.Press(Screen.picPat))
         Screen.cmdadd.PerformClick()
         Assert.Equal("Ravi Kumar|Male|" & Today.AddYears(-40).ToString("yyyy-MM-dd"), TestDb.Scalar(Clinic.Db, "SELECT Name||'|'||Sex||'|'||substr(DOB,1,10) FROM PATIENT WHERE PatientID='" & Clinic.Pid & "'"))
         Assert.True(File.Exists(Path.Combine(DataLocation, "Images", Clinic.Pid & ".jpg")))
