@@ -1,7 +1,7 @@
 Imports System.Reflection
 
-' Shared by both test projects: presses a screen's buttons and answers the message boxes and folder dialogs a
-' step shows, the way a user would, returning each message box as "caption|message".
+' Shared by both test projects: a user's input raised through the screens' own handlers (buttons, keys, grid
+' cells, closing) and the message boxes and folder dialogs a step shows answered, the way a user would.
 Friend Module Dialogs
     Private Watching As Boolean
 
@@ -64,4 +64,27 @@ Friend Module Dialogs
     Friend Sub Press(control As Control)
         GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, {EventArgs.Empty})
     End Sub
+    ''' <summary>What closing a screen does to its entry (its FormClosing). Mono raises none for an MDI child whose
+    ''' parent is not shown, and closing one there breaks later message boxes, so the window itself stays.</summary>
+    Friend Sub CloseScreen(screen As Form)
+        Raise(screen, "OnFormClosing", New FormClosingEventArgs(CloseReason.UserClosing, False))
+    End Sub
+
+    Friend Sub ClickCell(grid As DataGridView, row As Integer, col As Integer)
+        grid.CurrentCell = grid.Rows(row).Cells(col)
+        Raise(grid, "OnCellContentClick", New DataGridViewCellEventArgs(col, row))
+    End Sub
+
+    Friend Sub Key(control As Control, key As Char)
+        Raise(control, "OnKeyPress", New KeyPressEventArgs(key))
+    End Sub
+
+    Friend Sub KeyDown(control As Control, key As Keys)
+        Raise(control, "OnKeyDown", New KeyEventArgs(key))
+    End Sub
+
+    Friend Sub Raise(target As Object, method As String, args As EventArgs)
+        target.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {args.GetType()}, Nothing).Invoke(target, {args})
+    End Sub
+
 End Module

@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports PELDEVO_DOCTOR
 
 ' Main: the appointment book of a day (list and chart), booking, editing, Next In, deleting, the lists.
@@ -9,7 +8,6 @@ Public Class AppointmentTests
     Private ReadOnly Day As New Date(2026, 12, 14)
 
     Public Sub New()
-        Session.Begin()
         TestDb.Fresh(GetType(Main), "DOCTORSTORAGE")
         ServerName = "LocalHost"
         DataLocation = "Data"
@@ -33,9 +31,7 @@ Public Class AppointmentTests
 
     ' A click on a button cell of the day's list, as the grid raises it.
     Private Function ClickCell(row As Integer, column As Integer, Optional reply As DialogResult = DialogResult.Yes) As List(Of String)
-        Book.dgdoc.CurrentCell = Book.dgdoc.Rows(row).Cells(column)
-        Dim raise = GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.NonPublic Or BindingFlags.Instance)
-        Return Dialogs.Answer(reply, Sub() raise.Invoke(Book.dgdoc, {New DataGridViewCellEventArgs(column, row)}))
+        Return Dialogs.Answer(reply, Sub() Dialogs.ClickCell(Book.dgdoc, row, column))
     End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -118,8 +114,7 @@ Public Class AppointmentTests
         search.txtSearch.Text = "sita"
         Application.DoEvents()
         search.dgPatient.CurrentCell = search.dgPatient.Rows(0).Cells(0)
-        Dim raise = GetType(DataGridView).GetMethod("OnCellDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance)
-        raise.Invoke(search.dgPatient, {New DataGridViewCellEventArgs(0, 0)})
+        Dialogs.Raise(search.dgPatient, "OnCellDoubleClick", New DataGridViewCellEventArgs(0, 0))
         Assert.Equal("2026000007", Book.lblPID.Text)
         Assert.Equal("Sita Devi", Book.txtname.Text)
         Assert.False(Book.txtname.Enabled)

@@ -17,7 +17,7 @@ Public Class BlockAppTests
                      Dialogs.Answer(DialogResult.OK, Sub() refused = book.AppOverLap()))
         Assert.Equal(1, refused)
 
-        Dialogs.Answer(DialogResult.Yes, Sub() Clinic.ClickCell(screen.dgexp, 0, 0))
+        Dialogs.Answer(DialogResult.Yes, Sub() Dialogs.ClickCell(screen.dgexp, 0, 0))
         Assert.Equal(0L, TestDb.Scalar(Clinic.Db, "SELECT COUNT(*) FROM BLOCKAPP"))
         Assert.Empty(Dialogs.Answer(DialogResult.OK, Sub() refused = book.AppOverLap()))
         Assert.Equal(0, refused)

@@ -67,7 +67,7 @@ Public Class CheckupTests
         Assert.Equal(2, c.dgDateTime.Rows.Count)
 
         Dim earlier = c.dgDateTime.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(1).Value) = Year(Now) & "000001").Index
-        Clinic.ClickCell(c.dgDateTime, 2, earlier)
+        Dialogs.ClickCell(c.dgDateTime, earlier, 2)
         Assert.Equal("Consultation", c.dgFees.Rows.Cast(Of DataGridViewRow).Single().Cells(1).Value)
         Assert.Equal("Crocin", c.dgPrescribe.Rows(0).Cells(1).Value)
     End Sub

@@ -9,7 +9,6 @@ Friend Module Clinic
     Friend ReadOnly Pid As String = Year(Now) & "000001"
 
     Friend Sub Start()
-        Session.Begin()
         Dim dir = TestDb.Fresh(GetType(Checkup), Db)
         ServerName = "LocalHost"
         UserName = "Admin"
@@ -27,14 +26,6 @@ Friend Module Clinic
         screen.Show()
         Return screen
     End Function
-
-    ''' <summary>Clicks a cell of a grid's button column as the user does: the cell becomes current and the
-    ''' grid raises CellContentClick.</summary>
-    Friend Sub ClickCell(grid As DataGridView, column As Integer, row As Integer)
-        grid.CurrentCell = grid.Rows(row).Cells(column)
-        GetType(DataGridView).GetMethod("OnCellContentClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
-            Invoke(grid, {New DataGridViewCellEventArgs(column, row)})
-    End Sub
 
     ''' <summary>Runs a step and answers the Open File dialog it shows with the file given, as the user types
     ''' the name and presses Open.</summary>
@@ -62,11 +53,6 @@ Friend Module Clinic
     Private Function Controls(parent As Control) As IEnumerable(Of Control)
         Return parent.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(Controls(c)))
     End Function
-
-    ''' <summary>Types a key into a control (its KeyPress), as Enter in a search box.</summary>
-    Friend Sub Press(target As Control, key As Char)
-        GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, {New KeyPressEventArgs(key)})
-    End Sub
 
     ''' <summary>Runs a step and returns what it showed in the print preview (PrintBill), closing it.</summary>
     Friend Function Previewed(stepToRun As Action) As String

@@ -11,12 +11,12 @@ Public Class ClinicStatusTests
         Dim screen = Clinic.Open(New ClinicStatus)
         Assert.Equal({"2", "1", "1", "1", "0", "1"}, screen.dgDoc.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(1).Value.ToString))
 
-        Clinic.ClickCell(screen.dgDoc, 2, 1)
+        Dialogs.ClickCell(screen.dgDoc, 1, 2)
         Dim patients = Application.OpenForms.OfType(Of PatientDetail).Last()
         Assert.Equal("PATIENTS WITH NO APPOINTMENT", patients.lblhead.Text)
         Assert.Equal("Ravi Kumar", patients.dgdoc.Rows.Cast(Of DataGridViewRow).Single().Cells(3).Value)
 
-        Clinic.ClickCell(screen.dgDoc, 2, 3)
+        Dialogs.ClickCell(screen.dgDoc, 3, 2)
         Assert.Equal("Fever", Application.OpenForms.OfType(Of AllAppList).Last().dgdoc.Rows.Cast(Of DataGridViewRow).Single().Cells(11).Value)
     End Sub
 End Class

@@ -8,7 +8,6 @@ Public Class ExitTests
     Private ReadOnly Dir As String
 
     Public Sub New()
-        Session.Begin()
         Dir = TestDb.Fresh(GetType(MDIMain), "DOCTORSTORAGE")
         ServerName = "LocalHost"
         DataLocation = Path.Combine(Dir, "Data")

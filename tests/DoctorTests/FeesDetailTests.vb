@@ -12,12 +12,12 @@ Public Class FeesDetailTests
         screen.cmdadd.PerformClick()
         Assert.Equal("Consultation|300.0", TestDb.Scalar(Clinic.Db, "SELECT Name||'|'||Rate FROM FEES"))
 
-        Clinic.ClickCell(screen.dgdoc, 0, 0)
+        Dialogs.ClickCell(screen.dgdoc, 0, 0)
         screen.txtRate.Text = "350"
         screen.cmdadd.PerformClick()
         Assert.Equal("Consultation|350.0", TestDb.Scalar(Clinic.Db, "SELECT Name||'|'||Rate FROM FEES"))
 
-        Dialogs.Answer(DialogResult.Yes, Sub() Clinic.ClickCell(screen.dgdoc, 1, 0))
+        Dialogs.Answer(DialogResult.Yes, Sub() Dialogs.ClickCell(screen.dgdoc, 0, 1))
         Assert.Equal(0L, TestDb.Scalar(Clinic.Db, "SELECT COUNT(*) FROM FEES"))
     End Sub
 End Class

@@ -5,7 +5,6 @@ Public Class LoginTests
     Private ReadOnly Forms As PELDEVO_DOCTOR.My.MyProject.MyForms = PELDEVO_DOCTOR.My.MyProject.Forms
 
     Public Sub New()
-        Session.Begin()
         TestDb.Fresh(GetType(front), "DOCTORSTORAGE")
         ServerName = "LocalHost"
     End Sub
@@ -56,21 +55,8 @@ Public Class LoginTests
     End Sub
 End Class
 
-' Signed-in sessions in tests. Mono still delivers window messages queued for a screen that has just closed
-' (paint, mouse); handling one makes it reach for the disposed screen's window. Such late messages are
-' dropped here; any other exception from the message loop is printed.
+' Signed-in sessions in tests: signing off as Switch User does, skipping the backup question.
 Friend Module Session
-    Private Installed As Boolean
-
-    Friend Sub Begin()
-        If Installed Then Return
-        Installed = True
-        AddHandler Application.ThreadException,
-            Sub(sender, e)
-                If Not TypeOf e.Exception Is ObjectDisposedException Then Console.WriteLine(e.Exception)
-            End Sub
-    End Sub
-
     Friend Sub SignOff()
         SignOut = 1
         PELDEVO_DOCTOR.My.MyProject.Forms.MDIMain.Close()

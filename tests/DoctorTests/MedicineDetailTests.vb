@@ -13,13 +13,13 @@ Public Class MedicineDetailTests
         screen.cmdadd.PerformClick()
         Assert.Equal("Tablet|Paracetamol|Crocin|1-0-1|AF|5|2.5|0.0", TestDb.Scalar(Clinic.Db, "SELECT Category||'|'||Generic||'|'||Name||'|'||Frequency||'|'||AfBf||'|'||Duration||'|'||Rate||'|'||Stock FROM MEDICINE"))
 
-        Clinic.ClickCell(screen.dgdoc, 0, 0)
+        Dialogs.ClickCell(screen.dgdoc, 0, 0)
         screen.txtRate.Text = "3"
         screen.cmdadd.PerformClick()
         Assert.Equal(3.0, TestDb.Scalar(Clinic.Db, "SELECT Rate FROM MEDICINE"))
         Assert.Equal(1, screen.dgdoc.Rows.Count)
 
-        Dialogs.Answer(DialogResult.Yes, Sub() Clinic.ClickCell(screen.dgdoc, 1, 0))
+        Dialogs.Answer(DialogResult.Yes, Sub() Dialogs.ClickCell(screen.dgdoc, 0, 1))
         Assert.Equal(0L, TestDb.Scalar(Clinic.Db, "SELECT COUNT(*) FROM MEDICINE"))
     End Sub
 End Class

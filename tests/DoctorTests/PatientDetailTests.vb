@@ -35,13 +35,13 @@ Public Class PatientDetailTests
         Assert.Equal("Ravi Kumar|Male|" & Today.AddYears(-40).ToString("yyyy-MM-dd"), TestDb.Scalar(Clinic.Db, "SELECT Name||'|'||Sex||'|'||substr(DOB,1,10) FROM PATIENT WHERE PatientID='" & Clinic.Pid & "'"))
         Assert.True(File.Exists(Path.Combine(DataLocation, "Images", Clinic.Pid & ".jpg")))
 
-        Clinic.ClickCell(Screen.dgdoc, 0, 0)
+        Dialogs.ClickCell(Screen.dgdoc, 0, 0)
         Assert.Equal("Save Edit", Screen.cmdadd.Text)
         Screen.txtph.Text = "9845011111"
         Screen.cmdadd.PerformClick()
         Assert.Equal("9845011111", TestDb.Scalar(Clinic.Db, "SELECT ContactNumber FROM PATIENT"))
 
-        Dialogs.Answer(DialogResult.Yes, Sub() Clinic.ClickCell(Screen.dgdoc, 1, 0))
+        Dialogs.Answer(DialogResult.Yes, Sub() Dialogs.ClickCell(Screen.dgdoc, 0, 1))
         Assert.Equal(0L, TestDb.Scalar(Clinic.Db, "SELECT COUNT(*) FROM PATIENT"))
         Assert.Equal(0, Screen.dgdoc.Rows.Count)
     End Sub
@@ -50,10 +50,10 @@ Public Class PatientDetailTests
     Public Sub OpensTheCheckupOfAPatientAndHandsThePatientToTheAppointmentBook()
         Clinic.PatientWithAppointment()
         Screen.cmdRefresh.PerformClick()
-        Clinic.ClickCell(Screen.dgdoc, 12, 0)
+        Dialogs.ClickCell(Screen.dgdoc, 0, 12)
         Dim chk = Application.OpenForms.OfType(Of Checkup).Last()
         Assert.Equal("Asha Rao", chk.txtname.Text)
-        Clinic.ClickCell(Screen.dgdoc, 11, 0)
+        Dialogs.ClickCell(Screen.dgdoc, 0, 11)
         Assert.Equal(Clinic.Pid, PELDEVO_DOCTOR.My.MyProject.Forms.Main.lblPID.Text)
         Assert.True(Screen.IsDisposed)
     End Sub

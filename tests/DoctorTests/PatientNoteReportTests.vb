@@ -14,7 +14,7 @@ Public Class PatientNoteReportTests
         screen.chkPPreview.Checked = False
         Assert.Contains("| Asha Rao | General | ", Clinic.Printed(Sub() screen.cmdprint.PerformClick()))
 
-        Assert.Contains("Note|Diabetic", Dialogs.Answer(DialogResult.OK, Sub() Clinic.ClickCell(screen.dgacc, 0, 0)))
+        Assert.Contains("Note|Diabetic", Dialogs.Answer(DialogResult.OK, Sub() Dialogs.ClickCell(screen.dgacc, 0, 0)))
         Assert.Equal("Asha Rao", Application.OpenForms.OfType(Of Checkup).Last().txtname.Text)
     End Sub
 End Class

@@ -13,10 +13,10 @@ Public Class PurchaseTests
         subPurchaseNumber = ""
         Dim screen = Clinic.Open(New Purchase)
         screen.cmbSearch.Text = "Croc"
-        Clinic.Press(screen.cmbSearch, ChrW(13))
+        Dialogs.Key(screen.cmbSearch, ChrW(13))
         screen.dgItem.Rows(0).Cells(2).Value = "20"
         screen.dgItem.Rows(0).Cells(7).Value = "12"
-        Clinic.ClickCell(screen.dgItem, 0, 0)
+        Dialogs.ClickCell(screen.dgItem, 0, 0)
         Assert.Equal("50.00", screen.lblTotal.Text)
 
         Assert.Equal({"Empty Field|Please do not leave the Distributor Name field blank."}, Dialogs.Answer(DialogResult.OK, Sub() screen.cmdSaveInvoice.PerformClick()))

@@ -40,7 +40,7 @@ Public Class ReportsTests
         Dim screen = Clinic.Open(New CheckupReport)
         screen.cmbIn.SelectedItem = "Prescription"
         Assert.Equal("Crocin", screen.dgacc.Rows(0).Cells(screen.dgacc.Columns.Count - 1).Value)
-        Clinic.ClickCell(screen.dgacc, 0, 0)
+        Dialogs.ClickCell(screen.dgacc, 0, 0)
         Dim chk = Application.OpenForms.OfType(Of Checkup).Last()
         Assert.Same(chk.TabPresc, chk.tbCheckup.SelectedTab)
         Assert.Equal("Crocin", chk.dgPrescribe.Rows(0).Cells(1).Value)

@@ -5,7 +5,6 @@ Public Class StartTests
     Private ReadOnly Forms As PELDEVO_DOCTOR.My.MyProject.MyForms = PELDEVO_DOCTOR.My.MyProject.Forms
 
     Public Sub New()
-        Session.Begin()
         TestDb.Fresh(GetType(splash), "DOCTORSTORAGE")
     End Sub
 

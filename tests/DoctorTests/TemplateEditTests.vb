@@ -15,7 +15,7 @@ Public Class TemplateEditTests
         screen.txtComplaint.Text = "fever"
         Assert.Equal({"Existing Chief Complaint|Chief Complaint already exists."}, Dialogs.Answer(DialogResult.OK, Sub() screen.cmdComplaint.PerformClick()))
 
-        Dialogs.Answer(DialogResult.Yes, Sub() Clinic.ClickCell(screen.dgComplaint, 0, 0))
+        Dialogs.Answer(DialogResult.Yes, Sub() Dialogs.ClickCell(screen.dgComplaint, 0, 0))
         Assert.Equal(0L, TestDb.Scalar(Clinic.Db, "SELECT COUNT(*) FROM EDITCOMPLAINT"))
         Assert.Equal(0, screen.dgComplaint.Rows.Count)
     End Sub

@@ -6,7 +6,6 @@ Public Class ToolsTests
     Private ReadOnly Forms As PELDEVO_DOCTOR.My.MyProject.MyForms = PELDEVO_DOCTOR.My.MyProject.Forms
 
     Public Sub New()
-        Session.Begin()
         TestDb.Fresh(GetType(setbill), "DOCTORSTORAGE")
         ServerName = "LocalHost"
         DBName = "DOCTORSTORAGE"

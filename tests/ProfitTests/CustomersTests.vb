@@ -30,8 +30,7 @@ Public Class CustomersTests
 
         screen.txtSearch.Text = "Hill"
         screen.txtSearch.Focus()
-        Dim search As New KeyPressEventArgs(ChrW(13))
-        GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(screen.txtSearch, {search})
+        Dialogs.Key(screen.txtSearch, ChrW(13))
         Assert.Equal({"Asha"}, Names(screen))
 
         Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "customers-" & Guid.NewGuid().ToString("N"))

@@ -22,7 +22,7 @@ Public Class ExpenseTests
         Assert.Equal(210.0, CDbl(TestDb.Scalar("PROFITSTORAGE", "SELECT Total FROM EXPENSE")))
 
         ' Save and Print is offered for an entry opened again (or after New Entry), as the designer has it.
-        Stockroom.Close(screen)
+        CloseScreen(screen)
         FrAcNum = CStr(TestDb.Scalar("PROFITSTORAGE", "SELECT ExpNumber FROM EXPENSE"))
         screen = New Expense
         screen.Show()

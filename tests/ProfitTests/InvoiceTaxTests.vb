@@ -31,7 +31,7 @@ Public Class InvoiceTaxTests
         Dim bill = SalesDocs.LastPrinted()
         Assert.Contains("PELDEVO STORES", bill)
         Assert.Contains("One Hundred Forty Seven Rupees", bill)
-        SalesDocs.CloseScreen(screen)
+        CloseScreen(screen)
     End Sub
 
     <Fact>
@@ -48,7 +48,7 @@ Public Class InvoiceTaxTests
         Assert.Equal("INVOICE_26000001_Customer.pdf".Replace("26", Now.ToString("yy")), IO.Path.GetFileName(pdf))
         Assert.Contains("Twenty Four Rupees", IO.File.ReadAllText(pdf))
         Assert.Equal(98.0, CDbl(TestDb.Scalar(Db, "SELECT Stock FROM ITEMS WHERE ItemCode='1'")))
-        SalesDocs.CloseScreen(screen)
+        CloseScreen(screen)
     End Sub
 
     <Fact>
@@ -59,7 +59,7 @@ Public Class InvoiceTaxTests
         SalesDocs.AddItem(screen, screen.cmbSearch, screen.dgItem, "Pen", 3)
         Dialogs.Answer(DialogResult.OK, Sub() screen.menuSave.PerformClick())
         Dim number = CStr(TestDb.Scalar(Db, "SELECT BillNumber FROM TAXINVOICE"))
-        SalesDocs.CloseScreen(screen)
+        CloseScreen(screen)
 
         FrAcNum = number
         screen = New InvoiceTax
@@ -81,7 +81,7 @@ Public Class InvoiceTaxTests
         Assert.Equal(0L, CLng(TestDb.Scalar(Db, "SELECT Present FROM TAXINVOICE")))
         Assert.Equal(100.0, CDbl(TestDb.Scalar(Db, "SELECT Stock FROM ITEMS WHERE ItemCode='1'")))
         Assert.Equal(40.0, CDbl(TestDb.Scalar(Db, "SELECT Stock FROM ITEMS WHERE ItemCode='2'")))
-        SalesDocs.CloseScreen(screen)
+        CloseScreen(screen)
     End Sub
 
     ' Rules the bills rest on: tax split, bill discount, stock alert, numbering, refusals.

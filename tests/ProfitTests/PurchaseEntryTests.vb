@@ -79,7 +79,7 @@ Public Class PurchaseEntryTests
         screen.cmbname.Text = "Asha Traders"
         Stockroom.Buy(screen.cmbSearch, screen.dgItem, "Pen", 10, 0)
         Dialogs.Answer(DialogResult.OK, Sub() screen.menuSave.PerformClick())
-        Stockroom.Close(screen)
+        CloseScreen(screen)
 
         FrAcNum = CStr(TestDb.Scalar("PROFITSTORAGE", "SELECT PurchaseNumber FROM PURCHASE"))
         screen = New PurchaseEntry
@@ -108,12 +108,6 @@ Friend Module Stockroom
     Friend Function Stock(code As String) As Double
         Return CDbl(TestDb.Scalar("PROFITSTORAGE", "SELECT Stock FROM ITEMS WHERE ItemCode = '" & code & "'"))
     End Function
-
-    ''' <summary>What closing a screen does to its entry (its FormClosing). Mono raises none for an MDI child whose parent
-    ''' is not shown, and closing one there breaks later message boxes, so the window itself stays (tests leave their screens open).</summary>
-    Friend Sub Close(screen As Form)
-        Raise(screen, "OnFormClosing", New FormClosingEventArgs(CloseReason.UserClosing, False))
-    End Sub
 
     ''' <summary>Searches an item, types its quantity and discount percent and takes the row into the bill with Enter.</summary>
     Friend Sub Buy(search As ComboBox, grid As DataGridView, name As String, qty As Double, discountPercent As Double)

@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports PELDEVO_PROFIT
 
 ' Transaction > Returns > Credit Note (F9): goods returned against a bill.
@@ -20,7 +19,7 @@ Public Class ReturnSalesTests
         SalesDocs.AddItem(bill, bill.cmbSearch, bill.dgItem, "Pen", 3)
         SalesDocs.AddItem(bill, bill.cmbSearch, bill.dgItem, "Notebook", 2)
         Dialogs.Answer(DialogResult.OK, Sub() bill.menuSave.PerformClick())
-        SalesDocs.CloseScreen(bill)
+        CloseScreen(bill)
 
         Dim screen As New ReturnSales
         screen.Show()
@@ -29,8 +28,7 @@ Public Class ReturnSalesTests
         screen.dtFrom.Value = Today.AddDays(-1)
         screen.dtTo.Value = Today
         Dialogs.Press(screen.cmdGen)
-        screen.dgacc.CurrentCell = screen.dgacc.Rows(0).Cells(0)
-        GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(screen.dgacc, {New DataGridViewCellEventArgs(0, 0)})
+        Dialogs.ClickCell(screen.dgacc, 0, 0)
         Assert.Equal(bill.lblbillno.Text, screen.txtBillNumber.Text)
         SalesDocs.AddItem(screen, screen.cmbSearch, screen.dgItem, "Pen", 2)
         Assert.Equal(1, screen.dgbill.Rows.Count)

@@ -24,12 +24,6 @@ Friend Module SalesDocs
         Dialogs.Answer(DialogResult.OK, stepToRun)
     End Sub
 
-    ''' <summary>Closes a screen as the user does, raising its FormClosing. (Under Mono a hidden MDI child's Close
-    ''' skips FormClosing and leaves a disposed child that breaks later modal dialogs, so the form is left.)</summary>
-    Friend Sub CloseScreen(screen As Form)
-        GetType(Form).GetMethod("OnFormClosing", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(screen, {New FormClosingEventArgs(CloseReason.UserClosing, False)})
-    End Sub
-
     Friend Sub AddItem(screen As Form, search As ComboBox, found As DataGridView, name As String, qty As Double)
         search.Text = name
         Key(search, ChrW(13))

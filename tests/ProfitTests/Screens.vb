@@ -1,8 +1,8 @@
 Imports System.Reflection
 Imports PELDEVO_PROFIT
 
-' Shared by PROFIT's screen tests: a user's input (keys, grid clicks, file and folder dialogs) raised through
-' the screens' own handlers, the screen the program opened last, and what the report viewer shows.
+' Shared by PROFIT's screen tests: file and folder dialogs answered, the screen the program opened last, and
+' what the report viewer shows.
 Friend Module Screens
     ''' <summary>Runs a step that opens the report viewer (PrintBill) and returns what the viewer shows, closing it.</summary>
     Friend Function Viewed(stepToRun As Action) As String
@@ -56,22 +56,5 @@ Friend Module Screens
     Private Function Buttons(parent As Control) As IEnumerable(Of Button)
         Return parent.Controls.OfType(Of Button)().Concat(parent.Controls.Cast(Of Control)().SelectMany(Function(c) Buttons(c)))
     End Function
-
-    Friend Sub ClickCell(grid As DataGridView, row As Integer, col As Integer)
-        grid.CurrentCell = grid.Rows(row).Cells(col)
-        Raise(grid, "OnCellContentClick", New DataGridViewCellEventArgs(col, row))
-    End Sub
-
-    Friend Sub Key(control As Control, key As Char)
-        Raise(control, "OnKeyPress", New KeyPressEventArgs(key))
-    End Sub
-
-    Friend Sub KeyDown(control As Control, key As Keys)
-        Raise(control, "OnKeyDown", New KeyEventArgs(key))
-    End Sub
-
-    Friend Sub Raise(target As Object, method As String, args As EventArgs)
-        target.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {args.GetType()}, Nothing).Invoke(target, {args})
-    End Sub
 
 End Module
