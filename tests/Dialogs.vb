@@ -59,6 +59,28 @@ Friend Module Dialogs
         Next
     End Sub
 
+    ''' <summary>Runs a step that opens the program's report viewer (PrintBill) and returns what the viewer shows,
+    ''' closing it as a user would.</summary>
+    Friend Function Viewed(stepToRun As Action) As String
+        Dim shown As String = Nothing
+        Dim watcher As New Timer With {.Interval = 50}
+        AddHandler watcher.Tick,
+            Sub()
+                For Each viewer In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "PrintBill" AndAlso f.Visible).ToList()
+                    shown = viewer.Controls.Find("crvbill", True).Single().Text
+                    viewer.Close()
+                Next
+            End Sub
+        watcher.Start()
+        Try
+            stepToRun()
+        Finally
+            watcher.Stop()
+            watcher.Dispose()
+        End Try
+        Return shown
+    End Function
+
     ''' <summary>Raises a control's Click as a user's click does, also where the control is not on screen
     ''' (a screen whose MDI parent the test does not show).</summary>
     Friend Sub Press(control As Control)

@@ -54,26 +54,6 @@ Friend Module Clinic
         Return parent.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(Controls(c)))
     End Function
 
-    ''' <summary>Runs a step and returns what it showed in the print preview (PrintBill), closing it.</summary>
-    Friend Function Previewed(stepToRun As Action) As String
-        Dim shown = ""
-        Dim watcher As New Timer With {.Interval = 50}
-        AddHandler watcher.Tick,
-            Sub()
-                For Each preview In Application.OpenForms.OfType(Of PrintBill)().ToList()
-                    shown = preview.crvbill.Text
-                    preview.Close()
-                Next
-            End Sub
-        watcher.Start()
-        Try
-            stepToRun()
-        Finally
-            watcher.Dispose()
-        End Try
-        Return shown
-    End Function
-
     ''' <summary>Runs a step and returns what it sent to the printer (the print spool folder).</summary>
     Friend Function Printed(stepToRun As Action) As String
         Dim spool = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Printed")

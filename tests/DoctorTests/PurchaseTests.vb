@@ -27,7 +27,7 @@ Public Class PurchaseTests
         Assert.Equal("Crocin|20.0|12.0|50.0", TestDb.Scalar(Clinic.Db, "SELECT Item||'|'||Qty||'|'||TaxPercent||'|'||Amount FROM PURCHASEITEMS"))
         Assert.Equal(120.0, TestDb.Scalar(Clinic.Db, "SELECT Stock FROM MEDICINE"))
 
-        Dim printed = Clinic.Previewed(Sub() screen.cmdPrintInvoice.PerformClick())
+        Dim printed = Dialogs.Viewed(Sub() screen.cmdPrintInvoice.PerformClick())
         Assert.Contains("1 | Crocin | 20.00 | - | 2.23 | 0.00 | 12.00 | 50.00 |", printed)
         Assert.Contains("name = Medi Dist", printed)
         Assert.Equal(120.0, TestDb.Scalar(Clinic.Db, "SELECT Stock FROM MEDICINE"))

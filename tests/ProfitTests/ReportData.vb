@@ -110,22 +110,6 @@ Friend Module ReportData
     ''' <summary>Presses a screen's Print button and returns the text that the report viewer (PrintBill) showed,
     ''' closing the viewer as a user would.</summary>
     Friend Function Printed(screen As Form, Optional button As String = "cmdprint") As String
-        Dim shown As String = Nothing
-        Dim watcher As New Timer With {.Interval = 50}
-        AddHandler watcher.Tick,
-            Sub()
-                For Each viewer In Application.OpenForms.OfType(Of PrintBill)().ToList()
-                    shown = viewer.crvbill.Text
-                    viewer.Close()
-                Next
-            End Sub
-        watcher.Start()
-        Try
-            Dialogs.Press(Find(Of Control)(screen, button))
-        Finally
-            watcher.Stop()
-            watcher.Dispose()
-        End Try
-        Return shown
+        Return Viewed(Sub() Dialogs.Press(Find(Of Control)(screen, button)))
     End Function
 End Module

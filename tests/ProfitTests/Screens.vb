@@ -1,32 +1,8 @@
 Imports System.Reflection
 Imports PELDEVO_PROFIT
 
-' Shared by PROFIT's screen tests: file and folder dialogs answered, the screen the program opened last, and
-' what the report viewer shows.
+' Shared by PROFIT's screen tests: file and folder dialogs answered and the screen the program opened last.
 Friend Module Screens
-    ''' <summary>Runs a step that opens the report viewer (PrintBill) and returns what the viewer shows, closing it.</summary>
-    Friend Function Viewed(stepToRun As Action) As String
-        Dim shown As String = Nothing
-        Dim watcher As New Timer With {.Interval = 50}
-        AddHandler watcher.Tick,
-            Sub()
-                For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                    If TypeOf f Is PrintBill AndAlso f.Visible Then
-                        shown = CType(f, PrintBill).crvbill.Text
-                        f.Close()
-                    End If
-                Next
-            End Sub
-        watcher.Start()
-        Try
-            stepToRun()
-        Finally
-            watcher.Stop()
-            watcher.Dispose()
-        End Try
-        Return shown
-    End Function
-
     ''' <summary>The screen of that kind that the program opened last.</summary>
     Friend Function Opened(Of T As Form)() As T
         Return Application.OpenForms.OfType(Of T)().Last()
