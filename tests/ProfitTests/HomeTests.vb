@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports PELDEVO_PROFIT
 
 ' The home screen "Stock in hand" that the main window opens: the list and its search, the zero-stock switch,
@@ -17,10 +16,6 @@ Public Class HomeTests
         Home = Application.OpenForms.OfType(Of Main)().Single()
     End Sub
 
-    Private Shared Sub Raise(target As Object, handler As String, args As EventArgs)
-        target.GetType().GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, {target, args})
-    End Sub
-
     Private Shared Sub CloseWindow()
         SignOut = 1
         PELDEVO_PROFIT.My.MyProject.Forms.MDIMain.Close()
@@ -31,7 +26,7 @@ Public Class HomeTests
         Assert.Equal({"SOAP", "PASTE"}.OrderBy(Function(n) n), Home.dgitem.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(1).Value)))
         Assert.Equal("6.000", Home.dgitem.Rows(1).Cells(2).Value)
         Home.txtSearch.Text = "oa"
-        Raise(Home, "txtSearch_KeyPress", New KeyPressEventArgs(ChrW(Keys.Enter)))
+        Dialogs.Key(Home.txtSearch, ChrW(Keys.Enter))
         Assert.Equal({"SOAP"}, Home.dgitem.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(1).Value)))
         Home.chkShowZeroStock.Checked = False
         Dialogs.Press(Home.cmdRefresh)
@@ -41,8 +36,7 @@ Public Class HomeTests
 
     <Fact>
     Public Sub ShowsTheSpecificationsAndTheItemsBelowTheirMinimum()
-        Home.dgitem.CurrentCell = Home.dgitem.Rows(1).Cells(11)
-        Raise(Home, "dgitem_CellContentClick", New DataGridViewCellEventArgs(11, 1))
+        Dialogs.ClickCell(Home.dgitem, 1, 11)
         Dim specs = Application.OpenForms.OfType(Of MainSub)().Single()
         Assert.Equal("ITEM SPECIFICATIONS - SOAP", specs.lblhead.Text)
         Assert.Equal({"100 G", "200 G"}, specs.dgSub.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(3).Value)))
