@@ -138,11 +138,11 @@ Namespace Global.System.Data.SqlClient
             If v Is Nothing OrElse TypeOf v Is DBNull Then Return DBNull.Value
             If TypeOf v Is Date Then Return SqlFunctions.Iso(CDate(v))
             ' A bit keeps 1 for any value but zero, and takes the text 'True' and 'False'.
-            If kind = "bit" AndAlso (TypeOf v Is String OrElse TypeOf v Is Boolean OrElse IsNumeric(v)) Then
-                Dim b As Boolean
-                If Boolean.TryParse(CStr(v).Trim(), b) Then Return If(b, 1L, 0L)
+            If kind = "bit" Then
+                Dim b As Boolean, s = Convert.ToString(v).Trim()
+                If Boolean.TryParse(s, b) Then Return If(b, 1L, 0L)
                 If IsNumeric(v) Then Return If(CDbl(v) <> 0, 1L, 0L)
-                If CStr(v).Trim() = "" Then Return 0L
+                If s = "" Then Return 0L
             End If
             If TypeOf v Is Boolean Then Return If(CBool(v), 1L, 0L)
             If TypeOf v Is Decimal OrElse TypeOf v Is Single Then Return CDbl(v)
