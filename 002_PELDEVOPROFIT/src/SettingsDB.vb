@@ -8,6 +8,13 @@ Module PublicModule
     Public AllowBarcode As Boolean
     Public AllowCard As Boolean
     ''' <summary>
+    ''' DOCTOR signs its users in from USERMASTER, PROFIT from BILLUSER; the user and password
+    ''' screens serve both.
+    ''' </summary>
+    Public Function UserTable() As String
+        Return If(DBName = "DOCTORSTORAGE", "USERMASTER", "BILLUSER")
+    End Function
+    ''' <summary>
     ''' Spells an amount in Indian grouping, e.g. "1234.5" gives "One Thousand Two Hundred Thirty
     ''' Four Rupees and Fifty Paisas".
     ''' </summary>

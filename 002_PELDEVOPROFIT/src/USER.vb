@@ -9,6 +9,11 @@ Public Class user
     ''' order is used for the BILLUSER columns in the insert, update and display code.
     ''' </summary>
     Dim per(10) As Integer
+    ''' <summary>
+    ''' DOCTOR's USERMASTER columns, in the order of the permission items this screen shows there
+    ''' (MDIMain.Permissions reads them).
+    ''' </summary>
+    Dim DoctorRights() As String = {"Editing", "Appointment", "Checkup", "Reports", "Trans", "Msg"}
 
 
     Private Sub cmbtype_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cmbtype.KeyPress
@@ -27,20 +32,22 @@ Public Class user
     Private Sub cmbdc_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbtype.SelectedIndexChanged
         Dim i As Integer
         If cmbtype.Text = "Admin" Then
-            For i = 0 To 10
+            For i = 0 To listpermission.Items.Count - 1
                 listpermission.SetItemChecked(i, True)
             Next
         Else
             If cmbtype.Text = "Receptionist" Or cmbtype.Text = "Manager" Then
-                For i = 0 To 10
+                For i = 0 To listpermission.Items.Count - 1
                     listpermission.SetItemChecked(i, True)
                 Next
                 ' Indexes 5, 7 and 8 are the TransReport, Msg and Membership columns.
                 listpermission.SetItemChecked(5, False)
-                listpermission.SetItemChecked(7, False)
-                listpermission.SetItemChecked(8, False)
+                If UserTable() = "BILLUSER" Then
+                    listpermission.SetItemChecked(7, False)
+                    listpermission.SetItemChecked(8, False)
+                End If
             Else
-                For i = 0 To 10
+                For i = 0 To listpermission.Items.Count - 1
                     listpermission.SetItemChecked(i, False)
                 Next
             End If
@@ -70,6 +77,10 @@ Public Class user
     Private Sub user_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.MdiParent = MDIMain
         Me.MinimizeBox = Minimizer
+        If UserTable() = "USERMASTER" Then
+            listpermission.Items.Clear()
+            listpermission.Items.AddRange(New Object() {"Editing masters", "Appointments", "Checkup", "Viewing reports", "Transactions", "Messages"})
+        End If
         Loader()
         listuser.Focus()
     End Sub
@@ -82,7 +93,7 @@ Public Class user
         connection.Open()
 
         selectionquery = connection.CreateCommand
-        selectionquery.CommandText = "SELECT * FROM BILLUSER"
+        selectionquery.CommandText = "SELECT * FROM " & UserTable()
         reading = selectionquery.ExecuteReader
 
         listuser.Items.Clear()
@@ -102,7 +113,7 @@ Public Class user
 
     Private Sub cmdNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdNew.Click
         updt = 0
-        For i = 0 To 10
+        For i = 0 To listpermission.Items.Count - 1
             listpermission.SetItemChecked(i, False)
         Next
         txtuser.Enabled = True
@@ -138,7 +149,7 @@ Public Class user
         connection.Open()
 
         selectionquery = connection.CreateCommand
-        selectionquery.CommandText = "SELECT * FROM BILLUSER WHERE UserName LIKE @UserName"
+        selectionquery.CommandText = "SELECT * FROM " & UserTable() & " WHERE UserName LIKE @UserName"
         selectionquery.Parameters.AddWithValue("@UserName", listuser.SelectedItem.ToString)
         reading = selectionquery.ExecuteReader
 
@@ -154,6 +165,14 @@ Public Class user
             ' Setting the type runs the role preset handler, which can overwrite the checkboxes.
             ' The stored flags below must come after this line so they win.
             cmbtype.Text = reading("Type").ToString
+            If UserTable() = "USERMASTER" Then
+                For i = 0 To 5
+                    listpermission.SetItemChecked(i, CBool(reading(DoctorRights(i))))
+                Next
+                reading.Close()
+                connection.Close()
+                Exit Sub
+            End If
             listpermission.SetItemChecked(0, CBool(reading("Billing")))
             listpermission.SetItemChecked(1, CBool(reading("EstMaking")))
             listpermission.SetItemChecked(2, CBool(reading("Purchase")))
@@ -197,7 +216,7 @@ Public Class user
         If txtuser.Text.Trim <> "Admin" Then
             If txtuser.Text.Trim <> "" And cmbtype.Text <> "" Then
                 Dim i As Integer
-                For i = 0 To 10 Step 1
+                For i = 0 To listpermission.Items.Count - 1 Step 1
                     If listpermission.GetItemChecked(i) = True Then
                         per(i) = 1
                     Else
@@ -226,7 +245,7 @@ Public Class user
         connection.Open()
 
         deletionquery = connection.CreateCommand
-        deletionquery.CommandText = "DELETE FROM BILLUSER WHERE UserName LIKE @UserName"
+        deletionquery.CommandText = "DELETE FROM " & UserTable() & " WHERE UserName LIKE @UserName"
         ' The name box was filled from the selected row by UserDisplayer, so it names the user
         ' shown in the list.
         deletionquery.Parameters.AddWithValue("@UserName", txtuser.Text.Trim)
@@ -249,7 +268,7 @@ Public Class user
         connection.Open()
 
         insertionquery = connection.CreateCommand
-        insertionquery.CommandText = "SELECT UserName FROM BILLUSER WHERE UserName LIKE @UserName"
+        insertionquery.CommandText = "SELECT UserName FROM " & UserTable() & " WHERE UserName LIKE @UserName"
         insertionquery.Parameters.AddWithValue("@UserName", txtuser.Text.Trim)
         reading = insertionquery.ExecuteReader
         insertionquery.Dispose()
@@ -260,7 +279,14 @@ Public Class user
             reading.Close()
             ' New accounts start with an empty Password and the clue 'No Password'. The flags are
             ' 0 or 1 integers written into the text, e.g. Admin gives 1,1,1,1,1,1,1,1,1,1,1.
+            If UserTable() = "USERMASTER" Then
+                insertionquery.CommandText = "INSERT INTO USERMASTER(UserName,Type,Password,Clue,Editing,Appointment,Checkup,Reports,Trans,Msg) VALUES(@UserName,@Type,'','No Password',@R0,@R1,@R2,@R3,@R4,@R5)"
+                For i = 0 To 5
+                    insertionquery.Parameters.AddWithValue("@R" & i, per(i))
+                Next
+            Else
             insertionquery.CommandText = "INSERT INTO BILLUSER(UserName,Type,Password,Clue,Billing,EstMaking,Purchase,OtherTrans,Editing,TransReport,Accounts,Msg,Membership,ChangeDate,ServiceIntake) VALUES(@UserName,@Type,'','No Password'," & per(0) & "," & per(1) & "," & per(2) & "," & per(3) & "," & per(4) & "," & per(5) & "," & per(6) & "," & per(7) & "," & per(8) & "," & per(9) & "," & per(10) & ")"
+            End If
             insertionquery.Parameters.AddWithValue("@Type", cmbtype.Text)
             insertionquery.ExecuteNonQuery()
             insertionquery.Dispose()
@@ -280,7 +306,14 @@ Public Class user
         connection.Open()
 
         updateionquery = connection.CreateCommand
+        If UserTable() = "USERMASTER" Then
+            updateionquery.CommandText = "UPDATE USERMASTER SET Type=@Type, Editing=@R0, Appointment=@R1, Checkup=@R2, Reports=@R3, Trans=@R4, Msg=@R5 WHERE UserName LIKE @UserName"
+            For i = 0 To 5
+                updateionquery.Parameters.AddWithValue("@R" & i, per(i))
+            Next
+        Else
         updateionquery.CommandText = "UPDATE BILLUSER SET Type=@Type, Billing=" & per(0) & ", EstMaking=" & per(1) & ", Purchase=" & per(2) & ", OtherTrans=" & per(3) & ", Editing=" & per(4) & ", TransReport=" & per(5) & ", Accounts=" & per(6) & ", Msg=" & per(7) & ", Membership=" & per(8) & ", ChangeDate=" & per(9) & ", ServiceIntake=" & per(10) & " WHERE UserName LIKE @UserName"
+        End If
         updateionquery.Parameters.AddWithValue("@Type", cmbtype.Text)
         ' The name box is disabled while editing, so it still holds the loaded name. An account
         ' cannot be renamed here.

@@ -1,9 +1,5 @@
 Imports System.Data.SqlClient
 Public Class editpassword
-    ' DOCTOR signs its users in from USERMASTER, PROFIT from BILLUSER.
-    Private Function UserTable() As String
-        Return If(DBName = "DOCTORSTORAGE", "USERMASTER", "BILLUSER")
-    End Function
     Private Sub updater()
         Dim con As New SqlConnection
         con.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='DB_PASSWORD_PLACEHOLDER'"

@@ -71,6 +71,7 @@ Public Class ToolsTests
         users.cmbtype.SelectedItem = "Receptionist"
         Dim shown = Dialogs.Answer(DialogResult.OK, Sub() Dialogs.Press(users.cmdSave))
         Assert.Equal({"User Created|User created successfully." & vbCrLf & "No Password is set, Please Sign In from the created account and set the new password."}, shown)
-        Assert.Equal("Receptionist", TestDb.Scalar("DOCTORSTORAGE", "SELECT Type FROM BILLUSER WHERE UserName = 'Nurse'"))
+        ' DOCTOR's own rights, in USERMASTER where its sign-in reads them: a receptionist gets all but messages.
+        Assert.Equal("Receptionist 1,1,1,1,1,0", TestDb.Scalar("DOCTORSTORAGE", "SELECT Type || ' ' || Editing || ',' || Appointment || ',' || Checkup || ',' || Reports || ',' || Trans || ',' || Msg FROM USERMASTER WHERE UserName = 'Nurse'"))
     End Sub
 End Class

@@ -36,24 +36,6 @@ CREATE TABLE USERMASTER(
     RegNo VARCHAR(12) COLLATE NOCASE,
     Trans SMALLINT);
 
--- PROFIT's user and editpassword screens (linked into DOCTOR) keep their users in BILLUSER.
-CREATE TABLE BILLUSER(
-    UserName VARCHAR(20) COLLATE NOCASE PRIMARY KEY,
-    Type VARCHAR(15) COLLATE NOCASE,
-    Password VARCHAR(20) COLLATE NOCASE,
-    Clue VARCHAR(50) COLLATE NOCASE,
-    Billing BIT,
-    EstMaking BIT,
-    Purchase BIT,
-    OtherTrans BIT,
-    Editing BIT,
-    TransReport BIT,
-    Accounts BIT,
-    Msg BIT,
-    Membership BIT,
-    ChangeDate BIT,
-    ServiceIntake BIT);
-
 -- ---------------------------------------------------------------- settings
 CREATE TABLE FORMAT(
     Currency VARCHAR(5) COLLATE NOCASE,
@@ -466,10 +448,5 @@ INSERT INTO EDITFREQUENCY(Frequency) VALUES('0-0-1'),('0-1-0'),('0-1-1'),('1-0-0
 -- The one user of a new installation: Admin, password admin, every right.
 INSERT INTO USERMASTER(UserName, Type, Password, Clue, Editing, Appointment, Checkup, Reports, Msg, RegNo, Trans)
     VALUES('Admin', 'Admin', 'admin', 'See the README', 1, 1, 1, 1, 1, '-', 1);
-
--- The same Admin for the linked Users Master and Change Password screens (they read BILLUSER).
-INSERT INTO BILLUSER(UserName, Type, Password, Clue, Billing, EstMaking, Purchase, OtherTrans, Editing,
-                     TransReport, Accounts, Msg, Membership, ChangeDate, ServiceIntake)
-    VALUES('Admin', 'Admin', 'admin', 'See the README', 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1);
 
 -- MASTER stays empty: the licence is unregistered and the program starts through Continue Free.
