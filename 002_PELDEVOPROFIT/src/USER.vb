@@ -285,7 +285,7 @@ Public Class user
                     insertionquery.Parameters.AddWithValue("@R" & i, per(i))
                 Next
             Else
-            insertionquery.CommandText = "INSERT INTO BILLUSER(UserName,Type,Password,Clue,Billing,EstMaking,Purchase,OtherTrans,Editing,TransReport,Accounts,Msg,Membership,ChangeDate,ServiceIntake) VALUES(@UserName,@Type,'','No Password'," & per(0) & "," & per(1) & "," & per(2) & "," & per(3) & "," & per(4) & "," & per(5) & "," & per(6) & "," & per(7) & "," & per(8) & "," & per(9) & "," & per(10) & ")"
+                insertionquery.CommandText = "INSERT INTO BILLUSER(UserName,Type,Password,Clue,Billing,EstMaking,Purchase,OtherTrans,Editing,TransReport,Accounts,Msg,Membership,ChangeDate,ServiceIntake) VALUES(@UserName,@Type,'','No Password'," & per(0) & "," & per(1) & "," & per(2) & "," & per(3) & "," & per(4) & "," & per(5) & "," & per(6) & "," & per(7) & "," & per(8) & "," & per(9) & "," & per(10) & ")"
             End If
             insertionquery.Parameters.AddWithValue("@Type", cmbtype.Text)
             insertionquery.ExecuteNonQuery()
@@ -312,7 +312,7 @@ Public Class user
                 updateionquery.Parameters.AddWithValue("@R" & i, per(i))
             Next
         Else
-        updateionquery.CommandText = "UPDATE BILLUSER SET Type=@Type, Billing=" & per(0) & ", EstMaking=" & per(1) & ", Purchase=" & per(2) & ", OtherTrans=" & per(3) & ", Editing=" & per(4) & ", TransReport=" & per(5) & ", Accounts=" & per(6) & ", Msg=" & per(7) & ", Membership=" & per(8) & ", ChangeDate=" & per(9) & ", ServiceIntake=" & per(10) & " WHERE UserName LIKE @UserName"
+            updateionquery.CommandText = "UPDATE BILLUSER SET Type=@Type, Billing=" & per(0) & ", EstMaking=" & per(1) & ", Purchase=" & per(2) & ", OtherTrans=" & per(3) & ", Editing=" & per(4) & ", TransReport=" & per(5) & ", Accounts=" & per(6) & ", Msg=" & per(7) & ", Membership=" & per(8) & ", ChangeDate=" & per(9) & ", ServiceIntake=" & per(10) & " WHERE UserName LIKE @UserName"
         End If
         updateionquery.Parameters.AddWithValue("@Type", cmbtype.Text)
         ' The name box is disabled while editing, so it still holds the loaded name. An account
