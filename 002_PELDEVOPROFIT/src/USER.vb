@@ -40,7 +40,8 @@ Public Class user
                 For i = 0 To listpermission.Items.Count - 1
                     listpermission.SetItemChecked(i, True)
                 Next
-                ' Indexes 5, 7 and 8 are the TransReport, Msg and Membership columns.
+                ' Indexes 5, 7 and 8 are the TransReport, Msg and Membership columns; DOCTOR's list has
+                ' six items, and its index 5 is Msg.
                 listpermission.SetItemChecked(5, False)
                 If UserTable() = "BILLUSER" Then
                     listpermission.SetItemChecked(7, False)
@@ -166,24 +167,22 @@ Public Class user
             ' The stored flags below must come after this line so they win.
             cmbtype.Text = reading("Type").ToString
             If UserTable() = "USERMASTER" Then
-                For i = 0 To 5
+                For i = 0 To DoctorRights.Length - 1
                     listpermission.SetItemChecked(i, CBool(reading(DoctorRights(i))))
                 Next
-                reading.Close()
-                connection.Close()
-                Exit Sub
+            Else
+                listpermission.SetItemChecked(0, CBool(reading("Billing")))
+                listpermission.SetItemChecked(1, CBool(reading("EstMaking")))
+                listpermission.SetItemChecked(2, CBool(reading("Purchase")))
+                listpermission.SetItemChecked(3, CBool(reading("OtherTrans")))
+                listpermission.SetItemChecked(4, CBool(reading("Editing")))
+                listpermission.SetItemChecked(5, CBool(reading("TransReport")))
+                listpermission.SetItemChecked(6, CBool(reading("Accounts")))
+                listpermission.SetItemChecked(7, CBool(reading("Msg")))
+                listpermission.SetItemChecked(8, CBool(reading("Membership")))
+                listpermission.SetItemChecked(9, CBool(reading("ChangeDate")))
+                listpermission.SetItemChecked(10, CBool(reading("ServiceIntake")))
             End If
-            listpermission.SetItemChecked(0, CBool(reading("Billing")))
-            listpermission.SetItemChecked(1, CBool(reading("EstMaking")))
-            listpermission.SetItemChecked(2, CBool(reading("Purchase")))
-            listpermission.SetItemChecked(3, CBool(reading("OtherTrans")))
-            listpermission.SetItemChecked(4, CBool(reading("Editing")))
-            listpermission.SetItemChecked(5, CBool(reading("TransReport")))
-            listpermission.SetItemChecked(6, CBool(reading("Accounts")))
-            listpermission.SetItemChecked(7, CBool(reading("Msg")))
-            listpermission.SetItemChecked(8, CBool(reading("Membership")))
-            listpermission.SetItemChecked(9, CBool(reading("ChangeDate")))
-            listpermission.SetItemChecked(10, CBool(reading("ServiceIntake")))
 
         End If
 
@@ -280,10 +279,8 @@ Public Class user
             ' New accounts start with an empty Password and the clue 'No Password'. The flags are
             ' 0 or 1 integers written into the text, e.g. Admin gives 1,1,1,1,1,1,1,1,1,1,1.
             If UserTable() = "USERMASTER" Then
-                insertionquery.CommandText = "INSERT INTO USERMASTER(UserName,Type,Password,Clue,Editing,Appointment,Checkup,Reports,Trans,Msg) VALUES(@UserName,@Type,'','No Password',@R0,@R1,@R2,@R3,@R4,@R5)"
-                For i = 0 To 5
-                    insertionquery.Parameters.AddWithValue("@R" & i, per(i))
-                Next
+                insertionquery.CommandText = "INSERT INTO USERMASTER(UserName,Type,Password,Clue,Editing,Appointment,Checkup,Reports,Trans,Msg) VALUES(@UserName,@Type,'','No Password',@Editing,@Appointment,@Checkup,@Reports,@Trans,@Msg)"
+                AddDoctorRights(insertionquery)
             Else
                 insertionquery.CommandText = "INSERT INTO BILLUSER(UserName,Type,Password,Clue,Billing,EstMaking,Purchase,OtherTrans,Editing,TransReport,Accounts,Msg,Membership,ChangeDate,ServiceIntake) VALUES(@UserName,@Type,'','No Password'," & per(0) & "," & per(1) & "," & per(2) & "," & per(3) & "," & per(4) & "," & per(5) & "," & per(6) & "," & per(7) & "," & per(8) & "," & per(9) & "," & per(10) & ")"
             End If
@@ -299,6 +296,15 @@ Public Class user
         Return p
     End Function
 
+    ''' <summary>
+    ''' Gives a USERMASTER statement each checked right as the parameter named after its column.
+    ''' </summary>
+    Private Sub AddDoctorRights(ByVal command As SqlClient.SqlCommand)
+        For i = 0 To DoctorRights.Length - 1
+            command.Parameters.AddWithValue("@" & DoctorRights(i), per(i))
+        Next
+    End Sub
+
     Private Sub Updater()
         Dim connection As New SqlClient.SqlConnection
         Dim updateionquery As SqlClient.SqlCommand
@@ -307,10 +313,8 @@ Public Class user
 
         updateionquery = connection.CreateCommand
         If UserTable() = "USERMASTER" Then
-            updateionquery.CommandText = "UPDATE USERMASTER SET Type=@Type, Editing=@R0, Appointment=@R1, Checkup=@R2, Reports=@R3, Trans=@R4, Msg=@R5 WHERE UserName LIKE @UserName"
-            For i = 0 To 5
-                updateionquery.Parameters.AddWithValue("@R" & i, per(i))
-            Next
+            updateionquery.CommandText = "UPDATE USERMASTER SET Type=@Type, Editing=@Editing, Appointment=@Appointment, Checkup=@Checkup, Reports=@Reports, Trans=@Trans, Msg=@Msg WHERE UserName LIKE @UserName"
+            AddDoctorRights(updateionquery)
         Else
             updateionquery.CommandText = "UPDATE BILLUSER SET Type=@Type, Billing=" & per(0) & ", EstMaking=" & per(1) & ", Purchase=" & per(2) & ", OtherTrans=" & per(3) & ", Editing=" & per(4) & ", TransReport=" & per(5) & ", Accounts=" & per(6) & ", Msg=" & per(7) & ", Membership=" & per(8) & ", ChangeDate=" & per(9) & ", ServiceIntake=" & per(10) & " WHERE UserName LIKE @UserName"
         End If
