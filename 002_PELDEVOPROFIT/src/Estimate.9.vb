@@ -9,6 +9,7 @@ Partial Public Class Estimate
         If cmbname.Text.Trim = "" Then
             MsgBox("*Don't leave necessory Customer detail fields blank.", MsgBoxStyle.Exclamation, "Validation")
             cmbname.Focus()
+            Exit Sub
         Else
             ' Thousands separators are stripped so Val reads the whole number, then the value is
             ' reformatted to SRD decimals.

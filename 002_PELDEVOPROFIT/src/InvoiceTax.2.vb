@@ -326,6 +326,9 @@ Partial Public Class InvoiceTax
             ' Only the exact text "Cash" turns AutoAmountCash on.
             If dr("PaymentMode") = "Cash" Then
                 AutoAmountCash = True
+                ' A bill made from an estimate or an order got its total before this was read, so
+                ' the amount paid went to the bank: it moves to cash as on a new bill.
+                txtAmountPaid.Text = txtBankPaid.Text : txtBankPaid.Text = "0.00"
             Else
                 AutoAmountCash = False
             End If
@@ -333,6 +336,13 @@ Partial Public Class InvoiceTax
             ' Commas are stripped before formatting. For example, "1,234.5" with QtyDecimal 2
             ' becomes 1234.50, shown in the current regional format.
             footer.Rows(0).Cells(6).Value = FormatNumber(lblQty.Text.Trim.Replace(",", ""), QtyDecimal)
+            ' The totals an estimate or an order hands over, which the save and the print read
+            ' from the footer; the taxable value is the rate total less the discount.
+            footer.Rows(0).Cells(8).Value = FormatNumber(lblTotRate.Text.Trim.Replace(",", ""), SRD)
+            footer.Rows(0).Cells(11).Value = FormatNumber(lblDiscTotal.Text.Trim.Replace(",", ""), SRD)
+            footer.Rows(0).Cells(12).Value = FormatNumber(Val(lblTotRate.Text.Replace(",", "")) - Val(lblDiscTotal.Text.Replace(",", "")), SRD)
+            footer.Rows(0).Cells(14).Value = FormatNumber(lblVat.Text.Trim.Replace(",", ""), SRD)
+            footer.Rows(0).Cells(19).Value = FormatNumber(lblPAmount.Text.Trim.Replace(",", ""), SRD)
             tnb = CStr(dr("DisplayPRateColumn"))
             cmbPriceMode.Text = CStr(dr("PricingMode"))
             ' With cess off, cess columns are hidden in both grids and in footer columns 15 and

@@ -254,6 +254,13 @@ Partial Public Class OrderSales
             ' Commas are stripped before formatting. For example, "1,250.5" with QtyDecimal 3
             ' gives 1,250.500.
             footer.Rows(0).Cells(6).Value = FormatNumber(lblQty.Text.Trim.Replace(",", ""), QtyDecimal)
+            ' The totals an estimate hands over, which the save and the print read from the
+            ' footer; the taxable value is the rate total less the discount.
+            footer.Rows(0).Cells(8).Value = FormatNumber(lblTotRate.Text.Trim.Replace(",", ""), SRD)
+            footer.Rows(0).Cells(11).Value = FormatNumber(lblDiscTotal.Text.Trim.Replace(",", ""), SRD)
+            footer.Rows(0).Cells(12).Value = FormatNumber(Val(lblTotRate.Text.Replace(",", "")) - Val(lblDiscTotal.Text.Replace(",", "")), SRD)
+            footer.Rows(0).Cells(14).Value = FormatNumber(lblVat.Text.Trim.Replace(",", ""), SRD)
+            footer.Rows(0).Cells(19).Value = FormatNumber(lblPAmount.Text.Trim.Replace(",", ""), SRD)
             cmbVATMethod.Text = dr!OutputVATMethod
             If dr!InputVATMethod = "Exclusive" Then
                 optInputVat = 0

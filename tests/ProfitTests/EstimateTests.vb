@@ -30,6 +30,8 @@ Public Class EstimateTests
         Assert.Equal(2, invoice.dgbill.Rows.Count)
         Dialogs.Answer(DialogResult.OK, Sub() invoice.menuSave.PerformClick())
         Assert.Equal(147.0, CDbl(TestDb.Scalar(Db, "SELECT Total FROM TAXINVOICE")))
+        Assert.Equal(17.4, CDbl(TestDb.Scalar(Db, "SELECT VAT FROM TAXINVOICE")))
+        Assert.Equal(147.0, CDbl(TestDb.Scalar(Db, "SELECT AmountPaid FROM TAXINVOICE")))
         Assert.Equal(97.0, CDbl(TestDb.Scalar(Db, "SELECT Stock FROM ITEMS WHERE ItemCode='1'")))
     End Sub
 
@@ -37,13 +39,19 @@ Public Class EstimateTests
     Public Sub MakesASalesOrder()
         Dim screen As New Estimate
         screen.Show()
+        screen.cmbname.Text = ""
+        Assert.Equal({"Validation|*Don't leave necessory Customer detail fields blank."}, Dialogs.Answer(DialogResult.OK, Sub() screen.menuSalesOrder.PerformClick()))
+        Assert.Empty(Application.OpenForms.OfType(Of OrderSales)())
         screen.cmbname.Text = "Ravi Traders"
+        TestDb.Execute(Db, "UPDATE ITEMS SET DiscountPercent=10 WHERE ItemCode='2'")
         SalesDocs.AddItem(screen, screen.cmbSearch, screen.dgItem, "Notebook", 4)
         Dialogs.Answer(DialogResult.OK, Sub() screen.menuSalesOrder.PerformClick())
         Dim order = Application.OpenForms.OfType(Of OrderSales)().Last()
         Assert.Equal("Notebook", order.dgbill.Rows(0).Cells(2).Value)
         Assert.Equal(1L, CLng(TestDb.Scalar(Db, "SELECT COUNT(*) FROM ESTIMATE")))
         Dialogs.Answer(DialogResult.OK, Sub() order.menuSave.PerformClick())
-        Assert.Equal(224.0, CDbl(TestDb.Scalar(Db, "SELECT Total FROM SALESORDER")))
+        Assert.Equal(218.0, CDbl(TestDb.Scalar(Db, "SELECT Total FROM SALESORDER")))
+        Assert.Equal(5.0, CDbl(TestDb.Scalar(Db, "SELECT DiscountTotal FROM SALESORDER")))
+        Assert.Equal(23.4, CDbl(TestDb.Scalar(Db, "SELECT VAT FROM SALESORDER")))
     End Sub
 End Class

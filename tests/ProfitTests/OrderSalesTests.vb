@@ -28,6 +28,8 @@ Public Class OrderSalesTests
         Assert.Equal(screen.lblbillno.Text, invoice.txtOrderNumber.Text)
         Dialogs.Answer(DialogResult.OK, Sub() invoice.menuSave.PerformClick())
         Assert.Equal(screen.lblbillno.Text, TestDb.Scalar(Db, "SELECT OrderNumber FROM TAXINVOICE"))
+        Assert.Equal(17.4, CDbl(TestDb.Scalar(Db, "SELECT VAT FROM TAXINVOICE")))
+        Assert.Equal(147.0, CDbl(TestDb.Scalar(Db, "SELECT AmountPaid FROM TAXINVOICE")))
         Assert.Equal(97.0, CDbl(TestDb.Scalar(Db, "SELECT Stock FROM ITEMS WHERE ItemCode='1'")))
         Assert.Equal(38.0, CDbl(TestDb.Scalar(Db, "SELECT Stock FROM ITEMS WHERE ItemCode='2'")))
     End Sub
