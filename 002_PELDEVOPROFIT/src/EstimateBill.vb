@@ -217,8 +217,8 @@ Partial Public Class Estimate
             rptD.SetParameterValue("line5", line5)
             rptD.SetParameterValue("cur", cur)
             rptD.SetParameterValue("TinType", lblTIN.Text.Trim)
-            rptD.SetParameterValue("billtype", lblhead.Text.Trim)
-            rptD.SetParameterValue("billno", "Invoice Number : " & lblbillno.Text)
+            rptD.SetParameterValue("billtype", cmbHeader.Text)
+            rptD.SetParameterValue("billno", "Est. No. : " & lblbillno.Text.Trim)
             ' Invoices print the full month name; estimates at 442 use the abbreviated form.
             rptD.SetParameterValue("dateandtime", "Time : " & dtDate.Value.ToString("dd MMMM yyyy hh:mm:ss tt"))
             rptD.SetParameterValue("patname", cmbname.Text.Trim)

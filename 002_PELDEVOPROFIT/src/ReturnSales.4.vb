@@ -154,9 +154,7 @@ Partial Public Class ReturnSales
             crpt.SetParameterValue("cur", cur)
             crpt.SetParameterValue("TinType", lblTIN.Text.Trim)
             crpt.SetParameterValue("billtype", lblhead.Text.Trim)
-            ' The GST path labels the number as an invoice number. The other path labels it as an
-            ' entry number.
-            crpt.SetParameterValue("billno", "Invoice Number : " & lblbillno.Text)
+            crpt.SetParameterValue("billno", "Entry Number : " & lblbillno.Text)
             crpt.SetParameterValue("dateandtime", "Time : " & dtDate.Value.ToString("dd MMMM yyyy hh:mm:ss tt"))
             crpt.SetParameterValue("patname", cmbname.Text.Trim)
             crpt.SetParameterValue("StateCode", cmbPOS.Text.Trim)

@@ -22,7 +22,10 @@ Public Class EstimateTests
         Assert.Equal(147.0, CDbl(TestDb.Scalar(Db, "SELECT Total FROM ESTIMATE")))
         Assert.Equal(2L, CLng(TestDb.Scalar(Db, "SELECT COUNT(*) FROM ESTIMATEITEMS")))
         Assert.Equal(100.0, CDbl(TestDb.Scalar(Db, "SELECT Stock FROM ITEMS WHERE ItemCode='1'")))
-        Assert.Contains("One Hundred Forty Seven Rupees", SalesDocs.LastPrinted())
+        Dim printed = SalesDocs.LastPrinted()
+        Assert.Contains("One Hundred Forty Seven Rupees", printed)
+        Assert.Contains("billtype = QUOTATION", printed)
+        Assert.Contains("billno = Est. No. : ", printed)
 
         screen.menuInvoice.PerformClick()
         Dim invoice = Application.OpenForms.OfType(Of InvoiceTax)().Last()

@@ -21,7 +21,10 @@ Public Class OrderSalesTests
         Assert.Empty(Dialogs.Answer(DialogResult.OK, Sub() screen.menuPSave.PerformClick()))
         Assert.Equal(147.0, CDbl(TestDb.Scalar(Db, "SELECT Total FROM SALESORDER")))
         Assert.Equal(2L, CLng(TestDb.Scalar(Db, "SELECT COUNT(*) FROM SALESORDERITEMS")))
-        Assert.Contains("One Hundred Forty Seven Rupees", SalesDocs.LastPrinted())
+        Dim printed = SalesDocs.LastPrinted()
+        Assert.Contains("One Hundred Forty Seven Rupees", printed)
+        Assert.Contains("billtype = SALES ORDER", printed)
+        Assert.Contains("billno = SO Number : ", printed)
 
         screen.menuInvoice.PerformClick()
         Dim invoice = Application.OpenForms.OfType(Of InvoiceTax)().Last()

@@ -37,5 +37,6 @@ Public Class ReturnSalesTests
         Assert.Equal(24.0, CDbl(TestDb.Scalar(Db, "SELECT Total FROM RETURNSALES")))
         Assert.Equal(CStr(TestDb.Scalar(Db, "SELECT BillNumber FROM TAXINVOICE")), TestDb.Scalar(Db, "SELECT InvoiceNumber FROM RETURNSALES"))
         Assert.Contains("Twenty Four Rupees", SalesDocs.LastPrinted())
+        Assert.Contains("billno = Entry Number : ", SalesDocs.LastPrinted())
     End Sub
 End Class
