@@ -315,6 +315,8 @@ Partial Public Class ReturnSales
         ' The main panel stays disabled while the invoice search box is shown.
         Me.panMain.Enabled = False
         Me.grpInvoice.Visible = True
+        ' The box is added after the main panel, so it lies behind it until brought to the front.
+        Me.grpInvoice.BringToFront()
     End Sub
 
     Private Sub dtFrom_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles dtFrom.KeyPress

@@ -25,6 +25,8 @@ Public Class ReturnSalesTests
         screen.Show()
         screen.cmbname.Text = "Ravi Traders"
         Dialogs.Press(screen.cmdBillSearch)
+        ' The pick list lies over the main panel, where a click reaches it.
+        Assert.Same(screen.grpInvoice, screen.GetChildAtPoint(New Drawing.Point(screen.grpInvoice.Left + screen.grpInvoice.Width \ 2, screen.grpInvoice.Top + screen.grpInvoice.Height \ 2)))
         screen.dtFrom.Value = Today.AddDays(-1)
         screen.dtTo.Value = Today
         Dialogs.Press(screen.cmdGen)
