@@ -7,6 +7,7 @@ Partial Public Class OrderSales
         If cmbname.Text.Trim = "" Then
             MsgBox("*Don't leave necessory Customer detail fields blank.", MsgBoxStyle.Exclamation, "Validation")
             cmbname.Focus()
+            Exit Sub
         Else
             ' Commas are removed before Val, which stops at the first comma. For example,
             ' "1,250.5" becomes 1250.5, shown as "1,250.50" when SRD is 2. Blank text becomes 0.
