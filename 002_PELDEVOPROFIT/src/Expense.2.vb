@@ -55,6 +55,8 @@ Partial Public Class Expense
         dtDate.MinDate = #1/1/2000#
         dtDate.Enabled = changeDate
         dtDate.Checked = False
+        menuPSave.Enabled = True
+        menuExport.Enabled = True
 
         currncy()
         Beginer()

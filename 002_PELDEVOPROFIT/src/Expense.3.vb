@@ -225,10 +225,10 @@ Partial Public Class Expense
                 rprt.SetParameterValue("TotalVAT", "")
                 rprt.SetParameterValue("TotalDisc", "")
             ElseIf BillAtt = "Maximum" Or BillAtt = "Maximum L.Scape" Or BillAtt = "MRP Max" Or BillAtt = "Detailed Max" Then
-                rprt.SetParameterValue("TotalRate", footer.Rows(0).Cells(8).Value)
-                rprt.SetParameterValue("TotalDisc", footer.Rows(0).Cells(11).Value)
-                rprt.SetParameterValue("TotalVAT", footer.Rows(0).Cells(14).Value)
-                rprt.SetParameterValue("TotalQty", footer.Rows(0).Cells(6).Value)
+                rprt.SetParameterValue("TotalRate", footer.Rows(0).Cells(6).Value)
+                rprt.SetParameterValue("TotalDisc", footer.Rows(0).Cells(8).Value)
+                rprt.SetParameterValue("TotalVAT", footer.Rows(0).Cells(11).Value)
+                rprt.SetParameterValue("TotalQty", footer.Rows(0).Cells(4).Value)
                 ' Commas are stripped before Val so that "1,234.50" reads as 1234.5 and is
                 ' reformatted as "1,234.50".
                 rprt.SetParameterValue("TotalAmount", FormatNumber(Val(footer.Rows(0).Cells(12).Value.ToString.Replace(",", "")), 2))
@@ -239,13 +239,13 @@ Partial Public Class Expense
                 rprt.SetParameterValue("TotalQty", "")
             ElseIf BillAtt = "MRP Detailed" Then
                 rprt.SetParameterValue("TotalDisc", FormatNumber(disc, 2))
-                rprt.SetParameterValue("TotalVAT", footer.Rows(0).Cells(14).Value)
-                rprt.SetParameterValue("TotalQty", footer.Rows(0).Cells(6).Value)
+                rprt.SetParameterValue("TotalVAT", footer.Rows(0).Cells(11).Value)
+                rprt.SetParameterValue("TotalQty", footer.Rows(0).Cells(4).Value)
             Else
-                rprt.SetParameterValue("TotalRate", footer.Rows(0).Cells(8).Value)
-                rprt.SetParameterValue("TotalDisc", footer.Rows(0).Cells(11).Value)
+                rprt.SetParameterValue("TotalRate", footer.Rows(0).Cells(6).Value)
+                rprt.SetParameterValue("TotalDisc", footer.Rows(0).Cells(8).Value)
                 rprt.SetParameterValue("TotalVAT", "")
-                rprt.SetParameterValue("TotalQty", footer.Rows(0).Cells(6).Value)
+                rprt.SetParameterValue("TotalQty", footer.Rows(0).Cells(4).Value)
             End If
 
             If BillAtt = "MRP Detailed" Then
@@ -347,6 +347,8 @@ Partial Public Class Expense
         dtDate.Value = Today
         txtDiscAll.Text = ""
         txtRoundOff.Text = ""
+        cmbname.Text = ""
+        txtBillNumber.Text = ""
     End Sub
 
     Private Sub cmbname_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cmbname.KeyPress

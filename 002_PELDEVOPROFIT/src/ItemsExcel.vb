@@ -579,7 +579,7 @@ Public Class ItemsExcel
                 Comd.ExecuteNonQuery()
                 Comd.Dispose()
                 Comd.CommandText = "IF NOT EXISTS(SELECT Name FROM INVDEF WHERE Name LIKE @Name)INSERT INTO INVDEF VALUES(" _
-                            & "@Name,@ItemGroup,@PRate,@SRate,@MRP,@Unit,@VAT,@Cess,@Disc)"
+                            & "@Name,@HSN,@PRate,@SRate,@MRP,@Unit,@VAT,@Cess,@Disc)"
                 Comd.ExecuteNonQuery()
                 Comd.Dispose()
                 countCreate += 1

@@ -210,13 +210,13 @@ Partial Public Class ItemsSub
             End If
         End If
 
-        ' While in edit mode the stock column is Stock plus opening stock, the same sum loader
-        ' shows.
+        ' The stock column is Stock plus opening stock, the same sum loader shows: in edit mode
+        ' txtStock already holds it, and a new item has only its opening stock.
         Dim currentStock As String = txtStock.Text.Trim
         If cmdadd.Text = "Add Item" Then
             currentStock = txtOpStock.Text.Trim
         End If
-        dgitem.Rows.Add("Edit", "Remove", txtItemCode.Text.Trim, cmbSpec.Text.Trim, txtBatch.Text.Trim, cmbGroup.Text.Trim, txtHSN.Text.Trim, FormatNumber(Val(txtVAT.Text.Trim.Replace(",", "")), 2), FormatNumber(Val(txtCess.Text.Trim.Replace(",", "")), 2), FormatNumber(Val(txtOpStock.Text.Trim.Replace(",", "")), QtyDecimal), FormatNumber(Val(txtOpRate.Text.Trim.Replace(",", "")), 2), FormatNumber(Val(currentStock.Replace(",", "")) + Val(txtOpStock.Text.Trim.Replace(",", "")), QtyDecimal), cmbUnit.Text.Trim, FormatNumber(Val(txtMOQ.Text.Trim.Replace(",", "")), QtyDecimal), FormatNumber(Val(txtPurchasePrice.Text.Trim.Replace(",", "")), 2), FormatNumber(Val(txtSalesPrice.Text.Trim.Replace(",", "")), 2), FormatNumber(Val(txtMRP.Text.Trim.Replace(",", "")), 2), FormatNumber(Val(txtWSPrice.Text.Trim.Replace(",", "")), 2), FormatNumber(Val(txtDiscPercent.Text.Trim.Replace(",", "")), 2), txtBarCode.Text.Trim, cmbGoodsType.Text.Trim, txtNote.Text.Trim, "View", "View", "Rename")
+        dgitem.Rows.Add("Edit", "Remove", txtItemCode.Text.Trim, cmbSpec.Text.Trim, txtBatch.Text.Trim, cmbGroup.Text.Trim, txtHSN.Text.Trim, FormatNumber(Val(txtVAT.Text.Trim.Replace(",", "")), 2), FormatNumber(Val(txtCess.Text.Trim.Replace(",", "")), 2), FormatNumber(Val(txtOpStock.Text.Trim.Replace(",", "")), QtyDecimal), FormatNumber(Val(txtOpRate.Text.Trim.Replace(",", "")), 2), FormatNumber(Val(currentStock.Replace(",", "")), QtyDecimal), cmbUnit.Text.Trim, FormatNumber(Val(txtMOQ.Text.Trim.Replace(",", "")), QtyDecimal), FormatNumber(Val(txtPurchasePrice.Text.Trim.Replace(",", "")), 2), FormatNumber(Val(txtSalesPrice.Text.Trim.Replace(",", "")), 2), FormatNumber(Val(txtMRP.Text.Trim.Replace(",", "")), 2), FormatNumber(Val(txtWSPrice.Text.Trim.Replace(",", "")), 2), FormatNumber(Val(txtDiscPercent.Text.Trim.Replace(",", "")), 2), txtBarCode.Text.Trim, cmbGoodsType.Text.Trim, txtNote.Text.Trim, "View", "View", "Rename")
         ' Re-sorting keeps the new or edited row from staying at the end of the grid.
         dgitem.Sort(Column3, System.ComponentModel.ListSortDirection.Ascending)
         ReArrange()

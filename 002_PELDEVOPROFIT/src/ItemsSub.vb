@@ -73,9 +73,9 @@ Partial Public Class ItemsSub
         ' blank. The name box is locked so the item being edited can't be renamed here.
         If ItemNameSub <> "" Then : Me.Text = ItemNameSub : lblhead.Text = ItemNameSub : cmbName.Text = ItemNameSub : ItemNameSub = ""
             loader("AllItemsList...") : cmbName.Enabled = False : End If
-        ' Goods type defaults to "Finished" on every load, including after an existing item has
-        ' been loaded.
-        cmbGoodsType.Text = "Finished" : grpGroup.Enabled = True
+        ' Goods type defaults to "Product", a finished good, on every load, including after an
+        ' existing item has been loaded.
+        cmbGoodsType.Text = "Product" : grpGroup.Enabled = True
     End Sub
     ''' <summary>
     ''' Fills each pick list from the values already used in ITEMS.

@@ -274,10 +274,11 @@ Public Class StockAdjustment
     End Sub
     Private Sub dgItem_CellClick(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgItem.CellClick
         With Me.dgItem
+            JItemRow = .CurrentCell.RowIndex
             If .CurrentCell.ColumnIndex = 0 Then
                 Dim row As DataGridViewRow = Me.dgItem.Rows(JItemRow)
                 saver(row.Cells(1).Value.ToString, row.Cells(2).Value.ToString, row.Cells(3).Value.ToString, row.Cells(4).Value.ToString, row.Cells(5).Value.ToString, FormatNumber(Val(row.Cells(6).Value.ToString.Trim.Replace(",", "")), QtyDecimal), row.Cells(7).Value.ToString, Val(row.Cells(8).Value.ToString.Trim.Replace(",", "")), row.Cells(9).Value.ToString.Trim)
-                dgPay.Rows.Add("Delete", row.Cells(1).Value.ToString, row.Cells(2).Value.ToString, row.Cells(3).Value.ToString, row.Cells(4).Value.ToString, row.Cells(5).Value.ToString, FormatNumber(Val(row.Cells(6).Value.ToString.Trim.Replace(",", "")), QtyDecimal), row.Cells(7).Value.ToString, Val(row.Cells(8).Value.ToString.Trim.Replace(",", "")) / Val(row.Cells(6).Value.ToString.Trim.Replace(",", "")), idu, row.Cells(9).Value.ToString.Trim)
+                dgPay.Rows.Add("Delete", row.Cells(1).Value.ToString, row.Cells(2).Value.ToString, row.Cells(3).Value.ToString, row.Cells(4).Value.ToString, row.Cells(5).Value.ToString, FormatNumber(Val(row.Cells(6).Value.ToString.Trim.Replace(",", "")), QtyDecimal), row.Cells(7).Value.ToString, Val(row.Cells(6).Value.ToString.Trim.Replace(",", "")) / Val(row.Cells(8).Value.ToString.Trim.Replace(",", "")), idu, row.Cells(9).Value.ToString.Trim)
                 If cmbBillMode.Text = "Normal" Or cmbBillMode.Text = "Fast" Then
                     dgItem.Rows.Clear()
                     lblStock.Text = ""
@@ -307,7 +308,7 @@ Public Class StockAdjustment
         With Me.dgItem
             Dim row As DataGridViewRow = Me.dgItem.Rows(JItemRow)
             saver(row.Cells(1).Value.ToString, row.Cells(2).Value.ToString, row.Cells(3).Value.ToString, row.Cells(4).Value.ToString, row.Cells(5).Value.ToString, FormatNumber(Val(row.Cells(6).Value.ToString.Trim.Replace(",", "")), QtyDecimal), row.Cells(7).Value.ToString, Val(row.Cells(8).Value.ToString.Trim.Replace(",", "")), row.Cells(9).Value.ToString.Trim)
-            dgPay.Rows.Add("Delete", row.Cells(1).Value.ToString, row.Cells(2).Value.ToString, row.Cells(3).Value.ToString, row.Cells(4).Value.ToString, row.Cells(5).Value.ToString, FormatNumber(Val(row.Cells(6).Value.ToString.Trim.Replace(",", "")), QtyDecimal), row.Cells(7).Value.ToString, Val(row.Cells(8).Value.ToString.Trim.Replace(",", "")) / Val(row.Cells(6).Value.ToString.Trim.Replace(",", "")), idu, row.Cells(9).Value.ToString.Trim)
+            dgPay.Rows.Add("Delete", row.Cells(1).Value.ToString, row.Cells(2).Value.ToString, row.Cells(3).Value.ToString, row.Cells(4).Value.ToString, row.Cells(5).Value.ToString, FormatNumber(Val(row.Cells(6).Value.ToString.Trim.Replace(",", "")), QtyDecimal), row.Cells(7).Value.ToString, Val(row.Cells(6).Value.ToString.Trim.Replace(",", "")) / Val(row.Cells(8).Value.ToString.Trim.Replace(",", "")), idu, row.Cells(9).Value.ToString.Trim)
             If cmbBillMode.Text = "Normal" Or cmbBillMode.Text = "Fast" Then
                 dgItem.Rows.Clear()
                 lblStock.Text = ""
