@@ -15,20 +15,25 @@ Public Class ExpenseTests
         screen.cmbname.Text = "City Transport"
         screen.cmbSearch.Text = "Freight"
         Key(screen.cmbSearch, ChrW(13))
+        screen.txtBillNumber.Text = "CT-9"
         Stockroom.Cell(screen.dgItem, 4, 2)
         Key(screen.dgItem, ChrW(13))
-        Dim shown = Dialogs.Answer(DialogResult.OK, Sub() screen.menuSave.PerformClick())
-        Assert.Equal({"Saved|Entry saved successfully."}, shown)
+        ' Save and Print is offered from the start; the totals are the expense grid's (2 x 100 + 5% GST).
+        Dim bill = Viewed(Sub() screen.menuPSave.PerformClick())
+        Assert.Contains("TotalRate = 200.00", bill)
+        Assert.Contains("TotalDisc = 0.00", bill)
+        Assert.Contains("TotalQty = 2.000", bill)
         Assert.Equal(210.0, CDbl(TestDb.Scalar("PROFITSTORAGE", "SELECT Total FROM EXPENSE")))
 
-        ' Save and Print is offered for an entry opened again (or after New Entry), as the designer has it.
+        ' New Entry leaves no party or invoice number behind.
+        Dialogs.Answer(DialogResult.Yes, Sub() screen.menuRe.PerformClick())
+        Assert.Equal("|", screen.cmbname.Text & "|" & screen.txtBillNumber.Text)
+
         CloseScreen(screen)
         FrAcNum = CStr(TestDb.Scalar("PROFITSTORAGE", "SELECT ExpNumber FROM EXPENSE"))
         screen = New Expense
         screen.Show()
-        Assert.Equal("City Transport", screen.cmbname.Text)
-        Dim bill = Viewed(Sub() screen.menuPSave.PerformClick())
-        Assert.Contains("Freight", bill)
+        Assert.Equal("City Transport|CT-9", screen.cmbname.Text & "|" & screen.txtBillNumber.Text)
     End Sub
 
     <Fact>

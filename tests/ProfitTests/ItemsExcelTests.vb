@@ -30,6 +30,7 @@ Public Class ItemsExcelTests
         Assert.Equal({"Items imported|2 Item/s are created or updated."}, shown)
         Assert.Equal("25.0|10.0", TestDb.Scalar("PROFITSTORAGE", "SELECT OStock || '|' || PurchasePrice FROM ITEMS WHERE ItemCode = 'P1'"))
         Assert.Equal(55.0, CDbl(TestDb.Scalar("PROFITSTORAGE", "SELECT SalesPrice FROM ITEMS WHERE ItemCode = 'B1'")))
+        Assert.Equal("9608", TestDb.Scalar("PROFITSTORAGE", "SELECT HSN FROM INVDEF WHERE Name = 'Pen'"))
     End Sub
 
     <Fact>

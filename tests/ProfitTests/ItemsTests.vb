@@ -19,7 +19,9 @@ Public Class ItemsTests
         sub1.txtPurchasePrice.Text = "10"
         sub1.txtOpStock.Text = "25"
         Dialogs.Press(sub1.cmdadd)
-        Assert.Equal("Blue|25.0|10.0", TestDb.Scalar("PROFITSTORAGE", "SELECT ItemSpec || '|' || OStock || '|' || PurchasePrice FROM ITEMS WHERE ItemCode = 'P1'"))
+        ' A finished good (Product, 3) with its opening stock in stock once.
+        Assert.Equal("Blue|25.0|10.0|3", TestDb.Scalar("PROFITSTORAGE", "SELECT ItemSpec || '|' || OStock || '|' || PurchasePrice || '|' || GoodsType FROM ITEMS WHERE ItemCode = 'P1'"))
+        Assert.Equal("25.000", sub1.dgitem.Rows(0).Cells(11).Value)
 
         Dim list As New Items
         list.Show()

@@ -24,6 +24,13 @@ Public Class PurchaseEntryTests
         ' 10 x 10 less 5% = 95 + 18% GST = 112.10; 4 x 50 = 200 + 12% = 224
         Assert.Equal(112.1, CDbl(TestDb.Scalar("PROFITSTORAGE", "SELECT Amount FROM PURCHASEITEMS WHERE ItemCode = 'P1'")), 2)
         Assert.Equal(336.0, CDbl(TestDb.Scalar("PROFITSTORAGE", "SELECT Total FROM PURCHASE")))
+
+        ' New Entry starts the resale total afresh: one Book resells at 75 + 12% = 84.
+        Dialogs.Answer(DialogResult.Yes, Sub() screen.menuRe.PerformClick())
+        screen.cmbname.Text = "Asha Traders"
+        Stockroom.Buy(screen.cmbSearch, screen.dgItem, "Book", 1, 0)
+        Dialogs.Answer(DialogResult.OK, Sub() screen.menuSave.PerformClick())
+        Assert.Equal(84.0, CDbl(TestDb.Scalar("PROFITSTORAGE", "SELECT ResaleValue FROM PURCHASE WHERE Total = 56")), 2)
     End Sub
 
     <Fact>

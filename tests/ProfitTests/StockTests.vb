@@ -52,12 +52,16 @@ Public Class StockTests
         Key(screen.dgItem, ChrW(13))
         Assert.Equal(6.0, Stockroom.Stock("P1"))
         Assert.Equal("Count", TestDb.Scalar("PROFITSTORAGE", "SELECT Note FROM STOCKADJUST WHERE ItemCode = 'P1'"))
+        ' Deleting the entry gives the 4 back.
+        Dialogs.Answer(DialogResult.Yes, Sub() ClickCell(screen.dgPay, 0, 0))
+        Assert.Equal(10.0, Stockroom.Stock("P1"))
 
+        ' Add on the second item found adds that item.
+        Stockroom.Item("P2", "Pencil", 5, 18, 0)
         screen.cmbSearch.Text = "Pen"
         Key(screen.cmbSearch, ChrW(13))
-        Stockroom.Cell(screen.dgItem, 5, "Add")
-        Stockroom.Cell(screen.dgItem, 6, 2)
-        Key(screen.dgItem, ChrW(13))
-        Assert.Equal(8.0, Stockroom.Stock("P1"))
+        ClickButtonCell(screen.dgItem, 1, 0)
+        Assert.Equal(11.0, Stockroom.Stock("P2"))
+        Assert.Equal(10.0, Stockroom.Stock("P1"))
     End Sub
 End Class
