@@ -306,6 +306,8 @@ Partial Public Class Checkup
 
                 Saver()
                 updt = 1
+                ' certiDate keeps the checkup time as it was at the first save, as Save keeps it.
+                certiDate = tmCTime.Value
                 ColourChanger()
 
                 ' Adds the new visit to the history grids so it appears without reloading them.
