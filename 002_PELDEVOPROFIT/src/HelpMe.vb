@@ -18,6 +18,7 @@ Public Class HelpMe
     Private Sub about_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.MdiParent = MDIMain
         Me.MinimizeBox = Minimizer
+        If DBName = "DOCTORSTORAGE" Then lbl2.Text = lbl2.Text.Replace("PeldeVo Profit", "PeldeVo Doctor")
         Call VersionLoader()
     End Sub
     Private Sub VersionLoader()
@@ -56,7 +57,7 @@ Public Class HelpMe
                 conn.ConnectionString = "SERVER=" & My.Settings.VendorServer & "; PORT=3306; DATABASE=ckeyin_CKEYSTORAGE; UID=<DB_USER>; PWD=<DB_PASSWORD>;"
                 conn.Open()
                 Dim Comm As MySqlCommand = conn.CreateCommand
-                Comm.CommandText = "SELECT CustomerName, ContactNumber FROM PROFITMASTER WHERE CDKey LIKE @CDKey"
+                Comm.CommandText = "SELECT CustomerName, ContactNumber FROM " & If(DBName = "DOCTORSTORAGE", "DOCTORMASTER", "PROFITMASTER") & " WHERE CDKey LIKE @CDKey"
                 Comm.Parameters.AddWithValue("@CDKey", CDKey)
                 Dim oRead As MySqlDataReader = Comm.ExecuteReader
                 Comm.Dispose()
@@ -72,7 +73,7 @@ Public Class HelpMe
                 Try
                     My.Computer.Network.Ping("www.peldevo.example")
                     Dim sURL As String = "http://bhashsms.com/api/sendmsg.php?user=<SMS_USER>&pass=<SMS_PASSWORD>&sender=MyHelp" & _
-                     "&phone=9000000000" & "&text=Name : " & CName & Chr(13) & Chr(10) & "Product : PeldeVo Profit" & Chr(13) & Chr(10) & "Contact No : " & CNumber & "&priority=ndnd&stype=normal"
+                     "&phone=9000000000" & "&text=Name : " & CName & Chr(13) & Chr(10) & "Product : " & If(DBName = "DOCTORSTORAGE", "PeldeVo Doctor", "PeldeVo Profit") & Chr(13) & Chr(10) & "Contact No : " & CNumber & "&priority=ndnd&stype=normal"
                     Dim objStream As IO.Stream = objClient.OpenRead(sURL)
                     Dim objStreamReader As New IO.StreamReader(objStream)
                     Dim sLine As String
