@@ -1,8 +1,9 @@
 Imports System.Data.SqlClient
 ''' <summary>
-''' Search patient (Main's search button): lists the patients whose ID, name or contact number
-''' holds the text typed. Picking one (double-click or Enter) hands its ID to Main, as
-''' PatientDetail's Appoint column does.
+''' Search patient (Main's search button): lists the patients whose ID, name or either contact
+''' number (the primary one, where the appointment book keeps the mobile, or the second) holds the
+''' text typed. Picking one (double-click or Enter) hands its ID to Main, as PatientDetail's
+''' Appoint column does.
 ''' </summary>
 Public Class SearchPatient
 
@@ -26,7 +27,7 @@ Public Class SearchPatient
         con.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=DOCTORSTORAGE;User Id=UserPeldevoDoctor;Password='YOUR_DB_PASSWORD'"
         con.Open()
         Dim cmd As SqlCommand = con.CreateCommand
-        cmd.CommandText = "SELECT PatientID, Name, Sex, ContactNumber, Address FROM PATIENT WHERE PatientID LIKE @Search OR Name LIKE @Search OR ContactNumber LIKE @Search ORDER BY Name"
+        cmd.CommandText = "SELECT PatientID, Name, Sex, ContactNumber, Address FROM PATIENT WHERE PatientID LIKE @Search OR Name LIKE @Search OR ContactNumber LIKE @Search OR PrimaryContact LIKE @Search ORDER BY Name"
         cmd.Parameters.AddWithValue("@Search", "%" & strSearch & "%")
         Dim rd As SqlDataReader = cmd.ExecuteReader
         cmd.Dispose()
