@@ -255,8 +255,8 @@ Public Class MDIMain
     End Sub
 
     Private Sub Loader()
-        ' AllowSMS is 1 only when the stored PCDKey equals the value macSMS derives from CDKey.
-        ' The SMS menus show regSMS instead of their forms whenever it is 0.
+        ' AllowSMS is True only when the stored PCDKey equals the value macSMS derives from CDKey.
+        ' The SMS menus show regSMS instead of their forms whenever it is False.
         If PCDKey = macSMS(CDKey) Then
             AllowSMS = 1
         Else
@@ -604,7 +604,7 @@ Public Class MDIMain
         Catch ex As Exception
 
         End Try
-        If AllowSMS = 1 Then
+        If AllowSMS = True Then
             SMSMySMS.Show()
         Else
             regSMS.Show()
@@ -618,7 +618,7 @@ Public Class MDIMain
         Catch ex As Exception
 
         End Try
-        If AllowSMS = 1 Then
+        If AllowSMS = True Then
             Contacts.Show()
         Else
             regSMS.Show()
@@ -632,7 +632,7 @@ Public Class MDIMain
         Catch ex As Exception
 
         End Try
-        If AllowSMS = 1 Then
+        If AllowSMS = True Then
             SMSBulk.Show()
         Else
             regSMS.Show()

@@ -56,6 +56,11 @@ Partial Public Class Main
         If txtadd.Text.Trim = "" Then
             txtadd.Text = "-"
         End If
+        '--------------------Code to check appoint time--------------------------
+        ' Before PatSaver, so a refused booking saves no patient.
+        If AppOverLap() = 1 Then
+            Return
+        End If
         If lblPID.Text = "New Patient" Then
             PatSaver()
             Dim bmp As Bitmap
@@ -76,10 +81,6 @@ Partial Public Class Main
         Else
             PatientID = CInt(lblPID.Text)
         End If
-        '--------------------Code to check appoint time--------------------------
-        If AppOverLap() = 1 Then
-            Return
-        End If
         If cmdAppAdd.Text = "Appoint" Then
             saver()
         Else
@@ -99,7 +100,7 @@ Partial Public Class Main
         loader("AllPatList...")
         AppChartLoader()
         lblPID.Text = "New Patient"
-        tmTime.Value = Now
+        tmTime.Value = Date.Parse(Now.ToString("hh:mm tt"))
         txtDur.Text = ""
         cmbTrt.Text = ""
         txtname.Text = ""
@@ -154,7 +155,11 @@ Partial Public Class Main
                  & Me.DtDate.Value.ToString("dd MMMM yyyy") & " " & tmTime.Value.ToString("hh:mm:ss tt") & "' AND DATEADD(Minute,A.Dur,A.AppTime)<='" & Me.DtDate.Value.ToString("dd MMMM yyyy") _
                  & " " & Me.tmTime.Value.AddMinutes(Me.txtDur.Text.Trim).ToString("hh:mm:ss tt") & "') OR (A.AppTime<'" & Me.DtDate.Value.ToString("dd MMMM yyyy") _
                  & " " & Me.tmTime.Value.AddMinutes(Me.txtDur.Text.Trim).ToString("hh:mm:ss tt") & "' AND DATEADD(Minute,A.Dur,AppTime)>='" & Me.DtDate.Value.ToString("dd MMMM yyyy") _
-                 & " " & Me.tmTime.Value.AddMinutes(Me.txtDur.Text.Trim).ToString("hh:mm:ss tt") & "')) AND A.Dur<>0"
+                 & " " & Me.tmTime.Value.AddMinutes(Me.txtDur.Text.Trim).ToString("hh:mm:ss tt") & "')) AND A.Dur<>0 AND NOT (A.AppDate=@EditDate AND A.ID=@EditID)"
+                ' Save Edit leaves out the booking being edited (Idu on appDltDate). Appoint leaves out
+                ' none, as IDs start at 1.
+                AppLeaveComS.Parameters.AddWithValue("@EditDate", appDltDate.ToString("dd MMMM yyyy"))
+                AppLeaveComS.Parameters.AddWithValue("@EditID", If(cmdAppAdd.Text = "Appoint", 0, Idu))
                 AppLReader = AppLeaveComS.ExecuteReader
                 If AppLReader.Read = True Then
                     If MsgBox("The current appointment will overlap your appointment with " & AppLReader.Item("Name") & " for " & AppLReader.Item("Treatment") & " at " & Date.Parse(AppLReader.Item("AppTime")).ToString("hh:mm tt") & " till " & Date.Parse(AppLReader.Item("AppTime")).AddMinutes(AppLReader.Item("Dur")).ToString("hh:mm tt") & "." & vbCrLf & "Are you sure want to continue?", MsgBoxStyle.YesNo, "Appointment Overlap") = MsgBoxResult.Yes Then
@@ -173,8 +178,8 @@ Partial Public Class Main
             ' checked.
             AppLeaveComS.CommandText = "SELECT E.Limit AS Limit, E.Treatment AS Treatment, ISNULL(Count(A.Treatment),0) AS NumTrt FROM EDITAPPTRT E, APPOINTMENT A WHERE A.AppDate='" & Me.DtDate.Value.ToString("dd MMMM yyyy") & "' AND E.Limit>=0 AND " _
                 & "@Trt LIKE '%'+E.Treatment+'%' AND A.Treatment LIKE '%'+E.Treatment+'%' GROUP BY E.Limit, E.Treatment, A.Treatment HAVING ISNULL(Count(A.Treatment),0)>=E.Limit"
-            ' The parameter is added only now. The earlier queries on this command embed all
-            ' values in the text.
+            ' @Trt is added only now. The block query embeds all its values in the text, and the
+            ' overlap query's parameters are not used here.
             AppLeaveComS.Parameters.AddWithValue("@Trt", Me.cmbTrt.Text.Trim)
             AppLReader = AppLeaveComS.ExecuteReader
             If AppLReader.Read = True Then
@@ -233,14 +238,14 @@ Partial Public Class Main
     Private Sub ReArrange()
         txtSearch.Text = "Search..."
         lblPID.Text = "New Patient"
-        tmTime.Value = Now
+        tmTime.Value = Date.Parse(Now.ToString("hh:mm tt"))
         txtDur.Text = ""
         cmbTrt.Text = ""
         cmdAppAdd.Text = "Appoint"
 
-        ' Enables the SMS and mail controls only when both flags are 1. Otherwise they keep their
-        ' current state.
-        If AllowSMS = 1 And SMSPerm = 1 Then
+        ' Enables the SMS and mail controls only when AllowSMS is True and SMSPerm is 1. Otherwise
+        ' they keep their current state.
+        If AllowSMS = True And SMSPerm = 1 Then
             cmdMail.Enabled = True
             cmdSMS.Enabled = True
             chkSMS.Enabled = True

@@ -57,11 +57,12 @@ Partial Public Class Main
         ' This prevents a birth date in the future.
         dtDOB.MaxDate = Today
         txtage.Text = ""
-        tmTime.Value = Now
+        ' The box shows hours and minutes only, so its value keeps no seconds either.
+        tmTime.Value = Date.Parse(Now.ToString("hh:mm tt"))
         ReviewComplaintMailLoader()
-        ' The mail and SMS controls are enabled only when both flags equal 1. Otherwise they keep
-        ' their state.
-        If AllowSMS = 1 And SMSPerm = 1 Then
+        ' The mail and SMS controls are enabled only when AllowSMS is True and SMSPerm is 1.
+        ' Otherwise they keep their state.
+        If AllowSMS = True And SMSPerm = 1 Then
             cmdMail.Enabled = True
             cmdSMS.Enabled = True
             chkSMS.Enabled = True
