@@ -97,6 +97,17 @@ Friend Module Dialogs
         Raise(grid, "OnCellContentClick", New DataGridViewCellEventArgs(col, row))
     End Sub
 
+    ''' <summary>Double-clicks a grid cell as a user does: the pointer moves onto the cell and the grid's window
+    ''' receives the button messages of a double-click (down, up, double-click, up).</summary>
+    Friend Sub DoubleClickCell(grid As DataGridView, row As Integer, col As Integer)
+        Dim cell = grid.GetCellDisplayRectangle(col, row, False)
+        Dim x = cell.X + cell.Width \ 2, y = cell.Y + cell.Height \ 2
+        Cursor.Position = grid.PointToScreen(New Drawing.Point(x, y))
+        For Each msg In {&H201, &H202, &H203, &H202}
+            grid.WindowTarget.OnMessage(Message.Create(grid.Handle, msg, New IntPtr(If(msg = &H202, 0, 1)), New IntPtr(y << 16 Or x)))
+        Next
+    End Sub
+
     Friend Sub Key(control As Control, key As Char)
         Raise(control, "OnKeyPress", New KeyPressEventArgs(key))
     End Sub

@@ -23,7 +23,8 @@ Public Class AppointmentTests
         Book.txtage.Text = "34"
         Book.cmbsex.SelectedItem = "Male"
         Book.txtPrimaryContactNumber.Text = "9845012345"
-        Book.tmTime.Value = Day.AddHours(hour)
+        ' The user sets the hours and minutes the box shows; the seconds stay as the program set them.
+        Book.tmTime.Value = Day.AddHours(hour).AddSeconds(Book.tmTime.Value.Second)
         Book.txtDur.Text = minutes
         Book.cmbTrt.Text = treatment
         Return Dialogs.Answer(reply, Sub() Dialogs.Press(Book.cmdAppAdd))
@@ -50,6 +51,7 @@ Public Class AppointmentTests
         Assert.Equal(1, Book.dgdoc.Rows.Count)
         Assert.Equal("Ravi Kumar", Book.dgdoc.Rows(0).Cells(6).Value)
         Assert.Equal("10:00 AM", Book.dgdoc.Rows(0).Cells(13).Value)
+        Assert.Equal(Day.AddHours(10), TestDb.Scalar("DOCTORSTORAGE", "SELECT AppTime FROM APPOINTMENT"))
 
         Dim chart As List(Of Calendar.Appointment) = Nothing
         AddHandler Book.DVApp.ResolveAppointments, Sub(s, args) chart = args.Appointments
@@ -71,7 +73,7 @@ Public Class AppointmentTests
         ClickCell(0, 0)
         Assert.Equal("Save Edit", Book.cmdAppAdd.Text)
         Book.txtDur.Text = "45"
-        Dialogs.Answer(DialogResult.Yes, Sub() Dialogs.Press(Book.cmdAppAdd))
+        Assert.Empty(Dialogs.Answer(DialogResult.No, Sub() Dialogs.Press(Book.cmdAppAdd)))
         Assert.Equal(45L, Count("SELECT Dur FROM APPOINTMENT"))
         Assert.Equal(1L, Count("SELECT COUNT(*) FROM APPOINTMENT"))
 
@@ -104,6 +106,7 @@ Public Class AppointmentTests
         Dim limit = Appoint("Sita Devi", 16, "20", "Cleaning", DialogResult.No)
         Assert.Equal({"Appointment Limit|Are you sure want to continue with the appointment? You already crossed your limits for Cleaning."}, limit)
         Assert.Equal(1L, Count("SELECT COUNT(*) FROM APPOINTMENT"))
+        Assert.Equal(1L, Count("SELECT COUNT(*) FROM PATIENT"))
     End Sub
 
     <Fact>
@@ -111,10 +114,9 @@ Public Class AppointmentTests
         TestDb.Execute("DOCTORSTORAGE", "INSERT INTO PATIENT VALUES('2026000007', 'Sita Devi', 'Female', '-', '-', '-', '9845000007', '', '1990-01-01 00:00:00')")
         Dim search = Forms.SearchPatient
         Dialogs.Press(Book.btnsearch)
-        search.txtSearch.Text = "sita"
+        search.txtSearch.Text = "9845000007"
         Application.DoEvents()
-        search.dgPatient.CurrentCell = search.dgPatient.Rows(0).Cells(0)
-        Dialogs.Raise(search.dgPatient, "OnCellDoubleClick", New DataGridViewCellEventArgs(0, 0))
+        Dialogs.DoubleClickCell(search.dgPatient, 0, 1)
         Assert.Equal("2026000007", Book.lblPID.Text)
         Assert.Equal("Sita Devi", Book.txtname.Text)
         Assert.False(Book.txtname.Enabled)

@@ -43,6 +43,9 @@ Public Class CheckupTests
         Assert.Contains("1 | Consultation | 300.00", invoice)
         Assert.Contains("2 | Medicine | 25.00", invoice)
         Assert.Contains("total = 325.00", invoice)
+
+        c.cmdMedCerti.PerformClick()
+        Assert.Equal(Today, Application.OpenForms.OfType(Of MedCerti).Last().DtFromDate.Value.Date)
     End Sub
 
     <Fact>

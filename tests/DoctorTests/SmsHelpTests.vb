@@ -18,7 +18,7 @@ Public Class SmsHelpTests
     End Sub
 
     <Fact>
-    Public Sub SmsMenusOpenThePackageRegistrationWhichFailsWithoutTheVendor()
+    Public Sub SmsMenusOpenThePackageRegistrationUntilThePackageIsActivated()
         Dim refused = Dialogs.Answer(DialogResult.OK, Sub() Forms.MDIMain.BulkSMSMenu.PerformClick())
         Assert.Equal({"Package activation|Packages cannot be activated unless the software is registered."}, refused)
 
@@ -31,6 +31,11 @@ Public Class SmsHelpTests
         Dim shown = Dialogs.Answer(DialogResult.OK, Sub() Dialogs.Press(package.cmdreg))
         Assert.Equal({"Internet Connection Needed|Internet connection is needed to register the package. Please connect your computer to the internet."}, shown)
         Assert.Null(TestDb.Scalar("DOCTORSTORAGE", "SELECT PCDKey FROM SMSMASTER"))
+
+        ' A package activation that matches sets AllowSMS = 1 (regSMS); My SMS then opens the SMS screen.
+        AllowSMS = 1
+        Forms.MDIMain.MySMSMenu.PerformClick()
+        Assert.True(Forms.SMSMySMS.Visible)
     End Sub
 
     <Fact>
@@ -42,6 +47,7 @@ Public Class SmsHelpTests
 
         Forms.MDIMain.HelpMeMenu.PerformClick()
         Dim help = Forms.HelpMe
+        Assert.Contains("PeldeVo Doctor.", help.lbl2.Text)
         Dim shown = Dialogs.Answer(DialogResult.OK,
             Sub()
                 Dialogs.Press(help.cmdHelpMe)
