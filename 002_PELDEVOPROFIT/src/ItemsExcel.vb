@@ -74,6 +74,9 @@ Public Class ItemsExcel
         Next
         ' The default mapping puts field n in sheet column n, A to R, one per field in grid order.
         dgSelectColumn.Rows.Add("A", "B", "C", "D", "E", "F", "G", "H", "I", "J", "K", "L", "M", "N", "O", "P", "Q", "R")
+        ' Mono begins editing the first cell as the row is added and stores its still empty box there: the edit is ended and "A" set again.
+        dgSelectColumn.CurrentCell = Nothing
+        dgSelectColumn.Rows(0).Cells(0).Value = "A"
     End Sub
 
     Private Sub currncy()

@@ -14,8 +14,12 @@ Public Class ItemsExcelTests
         Dim book = IO.Path.Combine(Folder, "items.csv")
         IO.File.WriteAllText(book, "P1,Pen,Blue,,STAT,9608,NOS,18,0,10,15,20,0,25,P1,14,Finished,Gel" & vbCrLf &
                                    "B1,Book,Ruled,,STAT,4820,NOS,12,0,40,55,60,0,8,B1,50,Finished,A4" & vbCrLf)
+        ' Under a shown MDI parent, as in the program, the column letters are set up in Load's second run (Mono).
+        Dim main = PELDEVO_PROFIT.My.MyProject.Forms.MDIMain
+        main.Show()
         Dim screen As New ItemsExcel
         screen.Show()
+        main.Hide()
         screen.lblExcelLoc.Text = book
         Dialogs.Press(screen.btnImport)
         Assert.Equal(2, screen.dgitem.Rows.Count)
