@@ -293,12 +293,12 @@ Public Class client
                         txtTIN.Text = .Cells(5).Value.ToString
                         txtadd.Text = .Cells(6).Value.ToString
                         cmbArea.Text = .Cells(7).Value.ToString
-                        ' Focusing a radio button also checks it. Focus then moves on to the
-                        ' contact box.
+                        ' The customer's price mode is checked (focusing its button does not check it
+                        ' under Mono). Focus then moves on to the contact box.
                         If .Cells(8).Value.ToString = "MRP" Then
-                            btnMRP.Focus()
+                            btnMRP.Checked = True
                         Else
-                            btnSalesRate.Focus()
+                            btnSalesRate.Checked = True
                         End If
                         txtcontact.Focus()
                         txtNote.Text = .Cells(9).Value.ToString

@@ -18,9 +18,15 @@ Public Class CustomersTests
         screen.txtcontact.Text = "9845011111"
         screen.txtadd.Text = "Hill Road"
         screen.cmbArea.Text = "Town"
+        screen.btnMRP.PerformClick()
         Dialogs.Press(screen.cmdadd)
-        Assert.Equal("9845011111|Hill Road|Town|S. Rate", TestDb.Scalar(Db, "SELECT ContactNumber||'|'||Address||'|'||Area||'|'||PriceMode FROM CLIENTS WHERE Name = 'Asha'"))
+        Assert.Equal("9845011111|Hill Road|Town|MRP", TestDb.Scalar(Db, "SELECT ContactNumber||'|'||Address||'|'||Area||'|'||PriceMode FROM CLIENTS WHERE Name = 'Asha'"))
         Assert.Equal({"Asha", "Ravi"}, Names(screen))
+
+        ' Editing Ravi (not MRP) after Asha takes his own price mode, not the one last used.
+        ClickButtonCell(screen.dgpat, 1, 0)
+        Dialogs.Press(screen.cmdadd)
+        Assert.Equal("S. Rate", TestDb.Scalar(Db, "SELECT PriceMode FROM CLIENTS WHERE Name = 'Ravi'"))
 
         ClickButtonCell(screen.dgpat, 0, 0)
         Assert.Equal("Save Edit", screen.cmdadd.Text)
