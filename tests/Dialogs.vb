@@ -97,6 +97,15 @@ Friend Module Dialogs
         Raise(grid, "OnCellContentClick", New DataGridViewCellEventArgs(col, row))
     End Sub
 
+    ''' <summary>Ticks or unticks a check-box cell as a click of the mouse on it does.</summary>
+    Friend Sub Tick(grid As DataGridView, row As Integer, col As Integer)
+        Dim box = grid.GetCellDisplayRectangle(col, row, False)
+        Dim click As New MouseEventArgs(MouseButtons.Left, 1, box.X + box.Width \ 2, box.Y + box.Height \ 2, 0)
+        For Each raiser In {"OnMouseDown", "OnMouseUp", "OnMouseClick"}
+            Raise(grid, raiser, click)
+        Next
+    End Sub
+
     Friend Sub Key(control As Control, key As Char)
         Raise(control, "OnKeyPress", New KeyPressEventArgs(key))
     End Sub

@@ -39,7 +39,8 @@ Public Class MembersWishReminder
                 If Not IsDBNull(rd(occ)) Then
                     Dim d As Date = CDate(rd(occ))
                     If d.Month = dtDate.Value.Month And d.Day = dtDate.Value.Day Then
-                        dgWish.Rows.Add("1", rd("Name").ToString, rd("Mobile").ToString, If(occ = "DOB", "Birthday", "Anniversary"), d.ToString("dd-MMM-yyyy"), rd("CardNumber").ToString)
+                        ' The tick is a Boolean: Mono's check-box cell ignores TrueValue "1" (draws it unticked) and a click stores True or False.
+                        dgWish.Rows.Add(True, rd("Name").ToString, rd("Mobile").ToString, If(occ = "DOB", "Birthday", "Anniversary"), d.ToString("dd-MMM-yyyy"), rd("CardNumber").ToString)
                     End If
                 End If
             Next
@@ -67,7 +68,7 @@ Public Class MembersWishReminder
         SMSBulk.Show()
         SMSBulk.dgSendList.Rows.Clear()
         For Each row As DataGridViewRow In dgWish.Rows
-            If CStr(row.Cells(0).Value) = "1" And row.Cells(2).Value.ToString <> "" Then
+            If CBool(row.Cells(0).Value) And row.Cells(2).Value.ToString <> "" Then
                 ' One wish a number, even when both days fall together.
                 Dim listed As Boolean = False
                 For Each s As DataGridViewRow In SMSBulk.dgSendList.Rows

@@ -52,7 +52,8 @@ Public Class SMSBulk
         cmd.Dispose()
         dgContacts.Rows.Clear()
         While rd.Read
-            dgContacts.Rows.Add("0", rd("Name").ToString, rd("ContactNumber").ToString, rd("ConGroup").ToString)
+            ' The tick is a Boolean: Mono's check-box cell ignores TrueValue "1" (draws it unticked) and a click stores True or False.
+            dgContacts.Rows.Add(False, rd("Name").ToString, rd("ContactNumber").ToString, rd("ConGroup").ToString)
         End While
         rd.Close()
         con.Close()
@@ -69,9 +70,9 @@ Public Class SMSBulk
     Private Sub cmdAddSelected_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAddSelected.Click
         dgContacts.EndEdit()
         For Each row As DataGridViewRow In dgContacts.Rows
-            If CStr(row.Cells(0).Value) = "1" Then
+            If CBool(row.Cells(0).Value) Then
                 AddToList(row.Cells(1).Value.ToString, row.Cells(2).Value.ToString)
-                row.Cells(0).Value = "0"
+                row.Cells(0).Value = False
             End If
         Next
     End Sub

@@ -29,10 +29,20 @@ Public Class MembersTests
         Assert.Equal(1, screen.dgMembers.Rows.Count)
         Shut(screen)
 
+        TestDb.Execute(Db, "INSERT INTO MEMBERS(Name,CardNumber,Mobile,DOA) VALUES('Mohan','M-102','9845033333','" & Today.AddYears(-5).ToString("yyyy-MM-dd") & "')")
         Dim wishes As New MembersWishReminder
         wishes.Show()
-        Assert.Equal({"1", "Asha", "9845011111", "Birthday"}, wishes.dgWish.Rows(0).Cells.Cast(Of DataGridViewCell)().Take(4).Select(Function(c) CStr(c.Value)).ToArray())
-        Assert.Equal("1 wish(es) on " & Today.ToString("dd MMMM"), wishes.lblCount.Text)
+        Assert.Equal({"Asha|9845011111|Birthday", "Mohan|9845033333|Anniversary"}, wishes.dgWish.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells(1).Value & "|" & r.Cells(2).Value & "|" & r.Cells(3).Value).ToArray())
+        Assert.Equal("2 wish(es) on " & Today.ToString("dd MMMM"), wishes.lblCount.Text)
+        ' Each wish is shown ticked; Mohan's is unticked, and only Asha goes to Bulk SMS (as with the SMS add-on active).
+        Assert.Equal({True, True}, wishes.dgWish.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells(0).FormattedValue).ToArray())
+        Dialogs.Tick(wishes.dgWish, 1, 0)
+        AllowSMS = True
+        Dialogs.Press(wishes.cmdSMS)
+        AllowSMS = False
+        Dim bulk = PELDEVO_PROFIT.My.MyProject.Forms.SMSBulk
+        Assert.Equal({"Asha"}, bulk.dgSendList.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(1).Value)).ToArray())
+        Shut(bulk)
         Shut(wishes)
     End Sub
 End Class

@@ -60,7 +60,7 @@ Public Class SMSTests
         TestDb.Execute(Db, "INSERT INTO CONTACTLIST(Name,ContactNumber,ConGroup) VALUES('Mohan','9845033333','Silver')")
         Dim screen = PELDEVO_PROFIT.My.MyProject.Forms.SMSBulk
         screen.Show()
-        screen.dgContacts.Rows(1).Cells(0).Value = "1"
+        Dialogs.Tick(screen.dgContacts, 1, 0)
         Dialogs.Press(screen.cmdAddSelected)
         screen.cmbGroup.Text = "Gold"
         Dialogs.Press(screen.cmdAddGroup)
