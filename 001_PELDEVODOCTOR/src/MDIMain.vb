@@ -80,7 +80,8 @@ Public Class MDIMain
                 ' Only a folder named Data is accepted, which is the folder Backup creates under
                 ' its dated directory. The .bak file and the Images and Reports folders are
                 ' expected directly inside it.
-                If UCase(Microsoft.VisualBasic.Right(.SelectedPath, 5)) <> "\DATA" Then
+                ' The folder dialog gives this machine's separator ("/" here), which the check reads as "\".
+                If UCase(Microsoft.VisualBasic.Right(.SelectedPath.Replace("/", "\"), 5)) <> "\DATA" Then
                     MsgBox("Select the valid database folder.", MsgBoxStyle.Exclamation, "Invalid Database Folder")
                     Exit Sub
                 End If
