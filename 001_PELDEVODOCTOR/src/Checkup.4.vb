@@ -47,7 +47,8 @@ Partial Public Class Checkup
             If txtNote.Text.Trim <> "" Then MsgBox(txtNote.Text.Trim, MsgBoxStyle.Information, "Note")
 
             'Load Patient Image
-            If My.Computer.FileSystem.FileExists(DataLocation & "\Images\" & reader.Item("PatientID").ToString & ".jpg") Then
+            ' Mono's File.Exists misses a relative path written with "\" (opening it works), so it is asked with "/".
+            If My.Computer.FileSystem.FileExists((DataLocation & "\Images\" & reader.Item("PatientID").ToString & ".jpg").Replace("\", "/")) Then
 
                 Dim img As Image
                 'Read field and load image into memory and display in picturebox control

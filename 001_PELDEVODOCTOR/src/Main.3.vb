@@ -100,7 +100,8 @@ Partial Public Class Main
                 Dim pic As Image
                 ' A patient's photo is the file <PatientID>.jpg under DataLocation\Images. Without
                 ' that file the default picture is used.
-                If My.Computer.FileSystem.FileExists(DataLocation + "\Images\" & readerSub("PatientID").ToString & ".jpg") Then
+                ' Mono's File.Exists misses a relative path written with "\" (opening it works), so it is asked with "/".
+                If My.Computer.FileSystem.FileExists((DataLocation + "\Images\" & readerSub("PatientID").ToString & ".jpg").Replace("\", "/")) Then
                     Using fsDB As System.IO.Stream = System.IO.File.OpenRead(DataLocation + "\Images\" & readerSub("PatientID").ToString & ".jpg")
                         pic = Bitmap.FromStream(fsDB)
                     End Using

@@ -444,7 +444,8 @@ Public Class PatientDetail
 
                         ' The stream is closed before the image is shown, so the file is not held
                         ' open while it is displayed.
-                        If My.Computer.FileSystem.FileExists(DataLocation & "\Images\" & PatientID & ".jpg") Then
+                        ' Mono's File.Exists misses a relative path written with "\" (opening it works), so it is asked with "/".
+                        If My.Computer.FileSystem.FileExists((DataLocation & "\Images\" & PatientID & ".jpg").Replace("\", "/")) Then
                             Dim imgx As Image
                             Using stream As Stream = File.OpenRead(DataLocation & "\Images\" & PatientID & ".jpg")
                                 imgx = Image.FromStream(stream)

@@ -35,7 +35,13 @@ Public Class PatientDetailTests
         Assert.Equal("Ravi Kumar|Male|" & Today.AddYears(-40).ToString("yyyy-MM-dd"), TestDb.Scalar(Clinic.Db, "SELECT Name||'|'||Sex||'|'||substr(DOB,1,10) FROM PATIENT WHERE PatientID='" & Clinic.Pid & "'"))
         Assert.True(File.Exists(Path.Combine(DataLocation, "Images", Clinic.Pid & ".jpg")))
 
+        ' Edit shows the saved photo (110 x 110), found under DataLocation as shipped: a folder relative to the working one.
+        Dim home = Environment.CurrentDirectory
+        Environment.CurrentDirectory = Path.GetDirectoryName(DataLocation)
+        DataLocation = Path.GetFileName(DataLocation)
         Dialogs.ClickCell(Screen.dgdoc, 0, 0)
+        Environment.CurrentDirectory = home
+        Assert.Equal(New Drawing.Size(110, 110), Screen.picPat.Image.Size)
         Assert.Equal("Save Edit", Screen.cmdadd.Text)
         Screen.txtph.Text = "9845011111"
         Screen.cmdadd.PerformClick()
