@@ -296,7 +296,8 @@ Public Class MedicineDetail
         Me.cmbCat.Text = ""
         Me.cmbGen.Text = ""
         ' cmbAfBf is a drop-down list, so it is cleared through SelectedIndex rather than Text.
-        Me.cmbMedPrd.SelectedIndex = -1
+        ' Frequency is typed as well as chosen: SelectedIndex = -1 leaves typed text in place under Mono.
+        Me.cmbMedPrd.Text = ""
         Me.cmbAfBf.SelectedIndex = -1
         Me.txtDur.Text = ""
         Me.txtRate.Text = ""

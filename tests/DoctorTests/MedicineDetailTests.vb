@@ -12,6 +12,7 @@ Public Class MedicineDetailTests
         screen.cmbMedPrd.Text = "1-0-1" : screen.cmbAfBf.Text = "AF" : screen.txtDur.Text = "5" : screen.txtRate.Text = "2.5"
         screen.cmdadd.PerformClick()
         Assert.Equal("Tablet|Paracetamol|Crocin|1-0-1|AF|5|2.5|0.0", TestDb.Scalar(Clinic.Db, "SELECT Category||'|'||Generic||'|'||Name||'|'||Frequency||'|'||AfBf||'|'||Duration||'|'||Rate||'|'||Stock FROM MEDICINE"))
+        Assert.Equal("", screen.cmbMedPrd.Text)
 
         Dialogs.ClickCell(screen.dgdoc, 0, 0)
         screen.txtRate.Text = "3"
