@@ -71,7 +71,7 @@ Public Class BankReport
             "SELECT Amount AS Withdrawal, 0 AS Deposit FROM RECEIPT WHERE ReceiptDate<@fromDate AND Mode LIKE 'Bank' AND CrDr LIKE 'Credit' UNION ALL "
         strSql9 = "SELECT Amount AS Withdrawal, 0 AS Deposit FROM PAYMENT WHERE PaymentDate<@fromDate AND Mode LIKE 'Bank' AND CrDr LIKE 'Credit' UNION ALL " +
             "SELECT 0 AS Withdrawal, Amount AS Deposit FROM PAYMENT WHERE PaymentDate<@fromDate AND Mode LIKE 'Bank' AND CrDr LIKE 'Debit' UNION ALL "
-        strSql6 = "SELECT BankPaid AS Withdrawal, 0 AS Deposit FROM EXPENSE WHERE BillTime<@fromDate UNION ALL "
+        strSql6 = "SELECT BankPaid AS Withdrawal, 0 AS Deposit FROM EXPENSE WHERE BillTime<@fromDate AND Present=1 UNION ALL "
         strSql7 = "SELECT Amount AS Withdrawal, 0 AS Deposit FROM BANK WHERE BankDate<@fromDate AND TransType LIKE 'Withdrawal' UNION ALL "
         strSql8 = "SELECT 0 AS Withdrawal, Amount AS Deposit FROM BANK WHERE BankDate<@fromDate AND (TransType LIKE 'Deposit' OR TransType LIKE 'Interest'))X"
         ' Every branch must return the same columns in the same order, and every branch but the
@@ -117,7 +117,7 @@ Public Class BankReport
             "SELECT ReceiptDate AS BkDate, 'Paid to '+ClientName AS Particular, Amount AS Withdrawal, 0 AS Deposit, BankNote, 0 AS ID FROM RECEIPT WHERE ReceiptDate>=@fromDate AND ReceiptDate<@toDate AND Mode LIKE 'Bank' AND CrDr LIKE 'Credit' UNION ALL "
         strSql9 = "SELECT PaymentDate AS BkDate, 'Paid to '+DistributorName AS Particular, Amount AS Withdrawal, 0 AS Deposit, BankNote, 0 AS ID FROM PAYMENT WHERE PaymentDate>=@fromDate AND PaymentDate<@toDate AND Mode LIKE 'Bank' AND CrDr LIKE 'Credit' UNION ALL " +
             "SELECT PaymentDate AS BkDate, 'Received from '+DistributorName AS Particular, 0 AS Withdrawal, Amount AS Deposit, BankNote, 0 AS ID FROM PAYMENT WHERE PaymentDate>=@fromDate AND PaymentDate<@toDate AND Mode LIKE 'Bank' AND CrDr LIKE 'Debit' UNION ALL "
-        strSql6 = "SELECT BillTime AS BkDate, 'Paid to '+Name AS Particular, BankPaid AS Withdrawal, 0 AS Deposit, BankNote, 0 AS ID FROM EXPENSE WHERE BillTime>=@fromDate AND BillTime<@toDate UNION ALL "
+        strSql6 = "SELECT BillTime AS BkDate, 'Paid to '+Name AS Particular, BankPaid AS Withdrawal, 0 AS Deposit, BankNote, 0 AS ID FROM EXPENSE WHERE BillTime>=@fromDate AND BillTime<@toDate AND BankPaid>0 AND Present=1 UNION ALL "
         strSql7 = "SELECT BankDate AS BkDate, TransType AS Particular, Amount AS Withdrawal, 0 AS Deposit, BankNote, ID AS ID FROM BANK WHERE BankDate>=@fromDate AND BankDate<@toDate AND TransType LIKE 'Withdrawal' UNION ALL "
         strSql8 = "SELECT BankDate AS BkDate, TransType AS Particular, 0 AS Withdrawal, Amount AS Deposit, BankNote, ID AS ID FROM BANK WHERE BankDate>=@fromDate AND BankDate<@toDate AND (TransType LIKE 'Deposit' OR TransType LIKE 'Interest'))X ORDER BY BkDate"
         myCommand.CommandText = sqlView & strSql1 & strSql2 & strSql3 & strSql4 & strSql5 & strSql9 & strSql6 & strSql7 & strSql8

@@ -49,39 +49,11 @@ Public Class Cash
             Exit Sub
         ElseIf cmdAdd.Text = "Save Edit" Then
             updater()
-            ' The edited row's old amounts (WithAmount from cell 3, DepAmount from cell 4) are
-            ' backed out of the totals before the new amount is applied.
-            If cmbType.Text = "Drawing" Then
-                lblInward.Text = FormatNumber(Val(lblInward.Text.Trim.Replace(",", "")) - WithAmount + Val(txtamt.Text.Trim.Replace(",", "")), 2)
-                lblOutward.Text = FormatNumber(Val(lblOutward.Text.Trim.Replace(",", "")) - DepAmount, 2)
-                lblBalance.Text = FormatNumber(Val(lblBalance.Text.Trim.Replace(",", "")) - (DepAmount - WithAmount) - Val(txtamt.Text.Trim.Replace(",", "")), 2)
-            Else
-                ' Example: balance 1,000.00 and an old row with 200.00 in cell 3, edited to
-                ' Capital 300.00, gives 1,000 - (0 - 200) + 300 = 1,500.00.
-                lblOutward.Text = FormatNumber(Val(lblOutward.Text.Trim.Replace(",", "")) - DepAmount + Val(txtamt.Text.Trim.Replace(",", "")), 2)
-                lblInward.Text = FormatNumber(Val(lblInward.Text.Trim.Replace(",", "")) - WithAmount, 2)
-                lblBalance.Text = FormatNumber(Val(lblBalance.Text.Trim.Replace(",", "")) - (DepAmount - WithAmount) + Val(txtamt.Text.Trim.Replace(",", "")), 2)
-            End If
-            ' The old row is removed by its index and the edited values are added again below as a
-            ' new row with the same idu.
-            dgPassBook.Rows.RemoveAt(j)
         Else
             saver()
-            If cmbType.Text = "Drawing" Then
-                lblInward.Text = FormatNumber(Val(lblInward.Text.Trim.Replace(",", "")) + Val(txtamt.Text.Trim.Replace(",", "")), 2)
-                lblBalance.Text = FormatNumber(Val(lblBalance.Text.Trim.Replace(",", "")) - Val(txtamt.Text.Trim.Replace(",", "")), 2)
-            Else
-                lblOutward.Text = FormatNumber(Val(lblOutward.Text.Trim.Replace(",", "")) + Val(txtamt.Text.Trim.Replace(",", "")), 2)
-                lblBalance.Text = FormatNumber(Val(lblBalance.Text.Trim.Replace(",", "")) + Val(txtamt.Text.Trim.Replace(",", "")), 2)
-            End If
         End If
-        If cmbType.Text.Trim = "Drawing" Then
-            dgPassBook.Rows.Add("Edit", "Delete", cmbType.Text.Trim, FormatNumber(Val(txtamt.Text.Trim.Replace(",", "")), 2), "0.00", txtNr.Text.Trim, idu)
-        Else
-            dgPassBook.Rows.Add("Edit", "Delete", cmbType.Text.Trim, "0.00", FormatNumber(Val(txtamt.Text.Trim.Replace(",", "")), 2), txtNr.Text.Trim, idu)
-        End If
-        ' Sorting on Particulars keeps Capital rows above Drawing rows after an add or edit.
-        dgPassBook.Sort(Column2, System.ComponentModel.ListSortDirection.Ascending)
+        ' The labels and both grids are read again, as Refresh does.
+        BalanceCalculator()
         ReArrange()
     End Sub
     ''' <summary>
@@ -255,10 +227,10 @@ Public Class Cash
         End If
         rd3.Close()
 
-        ' The balance is OutwardTot minus InwardTot over everything dated before the day after the
-        ' picker's date. It is a running figure at the end of that day, not the day's net.
-        ' Example: 5,000.00 out and 3,200.00 in show 1,800.00.
-        lblBalance.Text = FormatNumber((totaloutw - totalinw), 2)
+        ' The balance is the cash in hand, InwardTot minus OutwardTot over everything dated before
+        ' the day after the picker's date. It is a running figure at the end of that day, not the
+        ' day's net. Example: 5,000.00 in and 3,200.00 out show 1,800.00.
+        lblBalance.Text = FormatNumber((totalinw - totaloutw), 2)
         ' Both grids are cleared before refilling so a refresh or date change does not duplicate
         ' rows.
         DgOther.Rows.Clear()
@@ -270,16 +242,16 @@ Public Class Cash
         Dim Totr As Double = 0
         par1 = 1
         par = "SELECT Particular, Outward, Inward, CashNote, ID FROM("
-        ' BillTime uses a half-open range here. The date columns further down are matched with '='
-        ' against dtDate.Value, so they only match values stored with that exact time part.
+        ' BillTime, ReceiptDate and PaymentDate use a half-open range here, as they are saved with the
+        ' time of day. The date columns further down are matched with '=' against dtDate.Value.
         sell = "SELECT 'Received from '+Name AS Particular, 0 AS Outward, AmountPaid AS Inward, '' AS CashNote, 0 AS ID FROM TAXINVOICE WHERE BillTime>='" & dtDate.Value & "' AND BillTime<'" & dtDate.Value.AddDays(1) & "' AND AmountPaid>0 AND Present=1 UNION ALL "
         Purc = "SELECT 'Paid to '+Name AS Particular, AmountPaid AS Outward, 0 AS Inward, '' AS CashNote, 0 AS ID FROM PURCHASE WHERE BillTime>='" & dtDate.Value & "' AND BillTime<'" & dtDate.Value.AddDays(1) & "' AND AmountPaid>0 AND Present=1 UNION ALL "
         RetPu = "SELECT 'Received from '+Name AS Particular, 0 AS Outward, AmountPaid AS Inward, '' AS CashNote, 0 AS ID FROM RETURNPURCHASE WHERE BillTime>='" & dtDate.Value & "' AND BillTime<'" & dtDate.Value.AddDays(1) & "' AND AmountPaid>0 AND Present=1 UNION ALL "
         RetSal = "SELECT 'Paid to '+Name AS Particular, AmountPaid AS Outward, 0 AS Inward, '' AS CashNote, 0 AS ID FROM RETURNSALES WHERE BillTime>='" & dtDate.Value & "' AND BillTime<'" & dtDate.Value.AddDays(1) & "' AND AmountPaid>0 AND Present=1 UNION ALL "
-        rect = "SELECT 'Received from '+ClientName AS Particular, 0 AS Outward, Amount AS Inward, '' AS CashNote, 0 AS ID FROM RECEIPT WHERE ReceiptDate='" & dtDate.Value & "' AND Mode LIKE 'Cash' AND CrDr LIKE 'Debit' UNION ALL " & _
-               "SELECT 'Paid to '+ClientName AS Particular, Amount AS Outward, 0 AS Outward, '' AS CashNote, 0 AS ID FROM RECEIPT WHERE ReceiptDate='" & dtDate.Value & "' AND Mode LIKE 'Cash' AND CrDr LIKE 'Credit' UNION ALL "
-        paym = "SELECT 'Paid to '+DistributorName AS Particular, Amount AS Outward, 0 AS Inward, '' AS CashNote, 0 AS ID FROM PAYMENT WHERE PaymentDate='" & dtDate.Value & "' AND Mode LIKE 'Cash' AND CrDr LIKE 'Credit' UNION ALL " & _
-               "SELECT 'Paid to '+DistributorName AS Particular, 0 AS Outward, Amount AS Outward, '' AS CashNote, 0 AS ID FROM PAYMENT WHERE PaymentDate='" & dtDate.Value & "' AND Mode LIKE 'Cash' AND CrDr LIKE 'Debit' UNION ALL "
+        rect = "SELECT 'Received from '+ClientName AS Particular, 0 AS Outward, Amount AS Inward, '' AS CashNote, 0 AS ID FROM RECEIPT WHERE ReceiptDate>='" & dtDate.Value & "' AND ReceiptDate<'" & dtDate.Value.AddDays(1) & "' AND Mode LIKE 'Cash' AND CrDr LIKE 'Debit' UNION ALL " & _
+               "SELECT 'Paid to '+ClientName AS Particular, Amount AS Outward, 0 AS Outward, '' AS CashNote, 0 AS ID FROM RECEIPT WHERE ReceiptDate>='" & dtDate.Value & "' AND ReceiptDate<'" & dtDate.Value.AddDays(1) & "' AND Mode LIKE 'Cash' AND CrDr LIKE 'Credit' UNION ALL "
+        paym = "SELECT 'Paid to '+DistributorName AS Particular, Amount AS Outward, 0 AS Inward, '' AS CashNote, 0 AS ID FROM PAYMENT WHERE PaymentDate>='" & dtDate.Value & "' AND PaymentDate<'" & dtDate.Value.AddDays(1) & "' AND Mode LIKE 'Cash' AND CrDr LIKE 'Credit' UNION ALL " & _
+               "SELECT 'Paid to '+DistributorName AS Particular, 0 AS Outward, Amount AS Outward, '' AS CashNote, 0 AS ID FROM PAYMENT WHERE PaymentDate>='" & dtDate.Value & "' AND PaymentDate<'" & dtDate.Value.AddDays(1) & "' AND Mode LIKE 'Cash' AND CrDr LIKE 'Debit' UNION ALL "
         upaid = "SELECT 'Paid to '+Name AS Particular, AmountPaid AS Outward, 0 AS Inward, '' AS CashNote, 0 AS ID FROM EXPENSE WHERE BillTime='" & dtDate.Value & "' UNION ALL "
         bank = "SELECT 'Deposited to Bank' AS Particular, Amount AS Outward, 0 AS Inward, BankNote AS CashNote, 0 AS ID FROM BANK WHERE BankDate='" & dtDate.Value & "' AND TransType LIKE 'Deposit' UNION ALL " & _
                "SELECT 'Withdrawn from Bank' AS Particular, 0 AS Outward, Amount AS Inward, BankNote AS CashNote, 0 AS ID FROM BANK WHERE BankDate='" & dtDate.Value & "' AND TransType LIKE 'Withdrawal' UNION ALL "
@@ -330,8 +302,7 @@ Public Class Cash
     Private Sub dgPay_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgPassBook.CellContentClick
         Try
             With dgPassBook
-                ' j is kept so the edit branch of cmdAdd_Click can remove this row when the edit
-                ' is saved.
+                ' j is kept so the delete below can remove this row.
                 j = .CurrentCell.RowIndex
                 If .CurrentCell.ColumnIndex = 0 Then
                     cmbType.Text = .Rows(j).Cells(2).Value.ToString()
@@ -356,9 +327,9 @@ Public Class Cash
                         idu = Integer.Parse(.CurrentRow.Cells(6).Value.ToString())
                         deleter()
                         ' Totals are adjusted in place rather than reloaded: balance drops by cell
-                        ' 4 minus cell 3, outward by cell 4 and inward by cell 3. Example:
-                        ' deleting a row holding 0.00 and 500.00 lowers the balance by 500.00.
-                        lblBalance.Text = FormatNumber(Val(lblBalance.Text.Trim.Replace(",", "")) - (Val(.CurrentRow.Cells(4).Value.ToString.Trim.Replace(",", "")) - Val(.CurrentRow.Cells(3).Value.ToString.Trim.Replace(",", ""))), 2)
+                        ' 3 minus cell 4, outward by cell 4 and inward by cell 3. Example:
+                        ' deleting a Drawing row holding 0.00 and 500.00 raises the balance by 500.00.
+                        lblBalance.Text = FormatNumber(Val(lblBalance.Text.Trim.Replace(",", "")) - (Val(.CurrentRow.Cells(3).Value.ToString.Trim.Replace(",", "")) - Val(.CurrentRow.Cells(4).Value.ToString.Trim.Replace(",", ""))), 2)
                         lblOutward.Text = FormatNumber(Val(lblOutward.Text.Trim.Replace(",", "")) - Val(.CurrentRow.Cells(4).Value.ToString.Trim.Replace(",", "")), 2)
                         lblInward.Text = FormatNumber(Val(lblInward.Text.Trim.Replace(",", "")) - Val(.CurrentRow.Cells(3).Value.ToString.Trim.Replace(",", "")), 2)
                         .Rows.RemoveAt(j)

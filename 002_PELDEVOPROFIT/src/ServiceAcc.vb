@@ -127,7 +127,7 @@ Public Class ServiceAcc
         print.SetParameterValue("line5", header5)
         print.SetParameterValue("fromdate", "From Date : " & fromDate.ToString("dd MMMM yyyy"))
         print.SetParameterValue("todate", "To Date : " & toDate.ToString("dd MMMM yyyy"))
-        print.SetParameterValue("BillType", "SALES REPORT - OVERALL VIEW")
+        print.SetParameterValue("BillType", lblhead.Text.Trim)
         ' "A6" maps to envelope C6, and any value not listed leaves the report's own paper size.
         If ReportSize = "A4" Then
             print.PrintOptions.PaperSize = CrystalDecisions.Shared.PaperSize.PaperA4

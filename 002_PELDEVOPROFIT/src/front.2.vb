@@ -120,6 +120,8 @@ Partial Public Class front
             If txtpss.Text = i("Password").ToString Then
                 UserName = cmbuser.Text.Trim
                 UserType = i("Type").ToString
+                ' A program that may create companies (DisplayComp) may export each one it signs in to.
+                CompAllow = DisplayComp
                 ' A company other than Default gets the login and the version upgrade that splash gives PROFITSTORAGE.
                 If DBName <> "PROFITSTORAGE" Then DBAttacher() : Updater()
                 MDIMain.Show()

@@ -80,12 +80,26 @@ Public Class AccountEntriesTests
         Dialogs.Press(bank.cmdAdd)
         Assert.Equal("200.00", bank.lblWithdrawal.Text)
         Shut(bank)
+        Dim receipt As New receipts
+        receipt.Show()
+        ClickButtonCell(receipt.dgNameList, 0, 0)
+        receipt.txtamt.Text = "5"
+        Dialogs.Press(receipt.cmdAdd)
+        Shut(receipt)
+        ' Cash in hand today: in 1,517.80 (March's 1,312.80, the withdrawal and the receipt) less out 1,072.00
+        ' (March's 1,022.00 and the drawing); an edit to 80 is read again as Refresh reads it.
         Dim cash As New Cash
         cash.Show()
         cash.cmbType.Text = "Drawing"
         cash.txtamt.Text = "50"
         Dialogs.Press(cash.cmdAdd)
         Assert.Equal("Drawing|50.0|1", Q("SELECT TransType||'|'||Amount||'|'||ID FROM CASH WHERE TransType = 'Drawing'"))
+        Assert.Equal({"1,517.80", "1,072.00", "445.80"}, {cash.lblInward.Text, cash.lblOutward.Text, cash.lblBalance.Text})
+        Assert.Equal({"Received from Ravi", "Withdrawn from Bank"}, Column(cash, 1, "DgOther"))
+        ClickButtonCell(cash.dgPassBook, 0, 0)
+        cash.txtamt.Text = "80"
+        Dialogs.Press(cash.cmdAdd)
+        Assert.Equal({"0.00", "80.00", "415.80"}, {Row(cash, 0, "dgPassBook")(3), Row(cash, 0, "dgPassBook")(4), cash.lblBalance.Text})
         Shut(cash)
 
         Dim statement = Open(New BankReport, Today, Today)
@@ -93,7 +107,7 @@ Public Class AccountEntriesTests
         Assert.Contains("ATM", Row(statement, 1, "DgOther"))
         Shut(statement)
         Dim book = Open(New CashBook, Today, Today)
-        Assert.Equal({"Balance B/F", "Withdrawn from Bank", "Drawing"}, Column(book, 1))
+        Assert.Equal({"Balance B/F", "Withdrawn from Bank", "Drawing", "Received from Ravi"}, Column(book, 1))
         Shut(book)
     End Sub
 End Class

@@ -83,9 +83,12 @@ Public Class AccountReportsTests
 
     <Fact>
     Public Sub BankStatementListsWhatWentThroughTheBank()
+        ' Power Co's expense was paid in cash; a cancelled expense paid by bank before March leaves the opening at 0.
+        TestDb.Execute(Db, "INSERT INTO EXPENSE VALUES('2026000002','2026-02-15 00:00:00','Power Co','','','29-Karnataka','','City','E-8',0,0,0,70,0,0,0,0,70,'',0)")
         Dim screen = Open(New BankReport, March1)
-        Assert.Equal({"Opening Balance", "Received from Ravi", "Paid to Power Co", "Deposit", "Closing Balance"}, Column(screen, 2, "DgOther"))
-        Assert.Equal({"5", "31-Mar-2026", "Closing Balance", "0.00", "600.00", "", ""}, Row(screen, 4, "DgOther"))
+        Assert.Equal({"Opening Balance", "Received from Ravi", "Deposit", "Closing Balance"}, Column(screen, 2, "DgOther"))
+        Assert.Equal({"1", "01-Mar-2026", "Opening Balance", "0.00", "0.00", "", ""}, Row(screen, 0, "DgOther"))
+        Assert.Equal({"4", "31-Mar-2026", "Closing Balance", "0.00", "600.00", "", ""}, Row(screen, 3, "DgOther"))
         Assert.Contains("DebitTotal = 600.00", Printed(screen, "cmdPrint"))
         screen.Close()
     End Sub

@@ -83,6 +83,7 @@ Public Class FileTests
         Assert.Empty(Dialogs.Answer(DialogResult.OK, Sub() Dialogs.Press(login.cmdin)))
         Dim opened = Application.OpenForms.OfType(Of MDIMain)().Single()
         Assert.Equal("PELDEVO PROFIT - " & name, opened.Text)
+        Assert.True(opened.ExportCompanyMenu.Enabled)
         Assert.Equal("18.31", TestDb.Scalar(name.Replace(" ", "_"), "SELECT VersionCount FROM VERSION"))
         SignOut = 1
         opened.Close()

@@ -24,6 +24,7 @@ Public Class ServiceIntakeTests
 
         Dim report = Open(New ServiceAcc, Today, Today)
         Assert.Equal({"Ravi", "9845000001", "26000001", "Printer", "Paper jam", "Pending"}, Row(report, 0).Skip(3).Take(6).ToArray())
+        Assert.Contains("BillType = SERVICE INTAKE REPORT", Printed(report))
         ClickButtonCell(report.dgacc, 0, 0)
         Dim opened = Application.OpenForms.OfType(Of Service)().Single()
         Assert.Equal("26000001", opened.lblNum.Text)

@@ -1,6 +1,6 @@
 Imports PELDEVO_PROFIT
 
-' Registration screen, "Continue Free": the demo counts each start and refuses at 50.
+' Registration screen, "Continue Free": the demo counts each start, refuses at 50 and offers no company menus.
 Public Class TrialTests
     Public Sub New()
         TestDb.Fresh(GetType(reg), "PROFITSTORAGE")
@@ -17,7 +17,14 @@ Public Class TrialTests
         Assert.True(screen.IsDisposed)
         Dim login = Application.OpenForms.OfType(Of front)().Single()
         Assert.Equal("Default", login.cmbComp.Text)
-        login.Close()
+        ' The trial creates, imports and exports no company.
+        login.cmbuser.Text = "Admin"
+        login.txtpss.Text = "admin"
+        Dialogs.Press(login.cmdin)
+        Dim window = Application.OpenForms.OfType(Of MDIMain)().Single()
+        Assert.False(window.CreateCompanyMenu.Enabled Or window.ImportCompanyMenu.Enabled Or window.ExportCompanyMenu.Enabled)
+        SignOut = 1
+        window.Close()
     End Sub
 
     <Fact>
