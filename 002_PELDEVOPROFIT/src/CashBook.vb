@@ -8,7 +8,8 @@ Imports CrystalDecisions.CrystalReports.Engine
 ''' </summary>
 Public Class CashBook
     Protected Overrides Sub Setup()
-        Cols = {"TDate|Date", "Particular|Particular", "Note|Narration", "Inward|Receipts#", "Outward|Payments#", "|Balance="}
+        ' In the order of the Bank Statement's report, which prints it.
+        Cols = {"|S.No.", "TDate|Date", "Particular|Particular", "Inward|Receipts#", "Outward|Payments#", "|Balance=", "Note|Narration"}
         Sql = "SELECT * FROM(SELECT BillTime AS TDate, 'Received from '+Name AS Particular, '' AS Note, AmountPaid AS Inward, " & _
               "0 AS Outward FROM TAXINVOICE WHERE BillTime>=@FromDate AND BillTime<@ToDate AND Present=1 AND AmountPaid<>0 " & _
               "UNION ALL SELECT BillTime AS TDate, 'Paid to '+Name AS Particular, '' AS Note, 0 AS Inward, AmountPaid AS " & _
@@ -47,8 +48,8 @@ Public Class CashBook
         rpt.SetParameterValue("BillType", lblhead.Text.Trim)
         rpt.SetParameterValue("fromdate", "From Date : " & fromDate.ToString("dd MMMM yyyy"))
         rpt.SetParameterValue("todate", "To Date : " & toDate.ToString("dd MMMM yyyy"))
-        rpt.SetParameterValue("DebitTotal", T(4))
-        rpt.SetParameterValue("CreditTotal", T(3))
+        rpt.SetParameterValue("DebitTotal", T(3))
+        rpt.SetParameterValue("CreditTotal", T(4))
     End Sub
 
     Private balance As Double
@@ -84,15 +85,16 @@ Public Class CashBook
         balance = 0
         If rd.Read Then
             If rd("Inward") >= rd("Outward") Then
-                AddRow({fromDate, "Balance B/F", "", rd("Inward") - rd("Outward"), 0, Nothing})
+                AddRow({Nothing, fromDate, "Balance B/F", rd("Inward") - rd("Outward"), 0, Nothing, ""})
             Else
-                AddRow({fromDate, "Balance B/F", "", 0, rd("Outward") - rd("Inward"), Nothing})
+                AddRow({Nothing, fromDate, "Balance B/F", 0, rd("Outward") - rd("Inward"), Nothing, ""})
             End If
         End If
         rd.Close()
     End Sub
 
     Protected Overrides Sub AddRow(ByVal vals() As Object)
+        vals(0) = dgacc.Rows.Count + 1
         balance += CDbl(vals(3)) - CDbl(vals(4))
         vals(5) = balance
         MyBase.AddRow(vals)

@@ -7,6 +7,13 @@ Imports CrystalDecisions.CrystalReports.Engine
 ''' (SMSSendingDue reads dtTo and dgDue).
 ''' </summary>
 Public Class DebtorPerson
+    Public Sub New()
+        InitializeComponent()
+        ' This screen's own button is added after the base form was scaled to its font (larger under Mono than in
+        ' the designer): it takes the same scale as Print, in the row of Print and Search.
+        cmdSMS.Bounds = New Rectangle(cmdSMS.Left * cmdprint.Width \ cmdSMS.Width, cmdprint.Top, cmdprint.Width, cmdprint.Height)
+    End Sub
+
     Protected Overrides Sub Setup()
         AsOn = True
         Cols = {"|Select?", "|S.No.", "Name|Customer", "Contact|Contact Number", "Due|Due#"}

@@ -22,6 +22,12 @@ Partial Public Class GSTR1
     Dim b2clTIN As Int32
     Dim b2bInvoiceCount As Int32
     Dim b2bTIN As Int32
+    Dim cdnrAmount As Double
+    Dim cdnrGross As Double
+    Dim cdnrCess As Double
+    Dim cdnurAmount As Double
+    Dim cdnurGross As Double
+    Dim cdnurCess As Double
 
     ''' <summary>
     ''' Rebuilds every GSTR-1 grid and running total for fromDate..toDate from one open connection.
@@ -56,6 +62,12 @@ Partial Public Class GSTR1
         b2clTIN = 0
         b2bInvoiceCount = 0
         b2bTIN = 0
+        cdnrAmount = 0
+        cdnrGross = 0
+        cdnrCess = 0
+        cdnurAmount = 0
+        cdnurGross = 0
+        cdnurCess = 0
 
         Con.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=<db-user>;Password='<db-password>'"
         Con.Open()
@@ -112,6 +124,7 @@ Partial Public Class GSTR1
             End If
         Loop
         Reader.Close()
+        b2bTIN = Distinct(dgB2B, 1)
 
         Cmd.CommandText = "SELECT T.ReturnSalesNumber AS TNumber, T.Prefix AS Prefix, T.RefNumber AS RefNumber, T.InterState AS InterState, T.POS AS POS, T.BillTime AS BillTime, T.Name AS Name, T.TIN AS TIN, I.VATPercent AS TaxPercent, ISNULL(SUM(I.Amount-I.Cess-I.VAT),0) AS Gross, ISNULL(SUM(I.VAT),0) AS TaxAmount, ISNULL(SUM(I.Cess),0) AS CessAmount, T.Total AS Amount " &
                            "FROM RETURNSALESITEMS I INNER JOIN RETURNSALES T ON T.ReturnSalesNumber=I.ReturnSalesNumber " &
@@ -121,7 +134,24 @@ Partial Public Class GSTR1
         Cmd.Dispose()
         dgCDNR.Rows.Clear()
         dgCDNUR.Rows.Clear()
+        OldInvoiceNumber = ""
         Do While Reader.Read
+            ' A credit note to a buyer with a GSTIN goes to CDNR, any other to CDNUR; its number is shown as
+            ' an invoice's is, and RefNumber is the invoice it returns.
+            Gross = Reader("Gross")
+            InvoiceNumber = Reader("Prefix") & Microsoft.VisualBasic.Right(Reader("TNumber"), 8)
+            If Reader("TIN") <> "" Then
+                dgCDNR.Rows.Add("View", Reader("TIN").ToString, Reader("Name"), Reader("RefNumber").ToString, "", InvoiceNumber, Date.Parse(Reader("BillTime").ToString).ToString("dd-MMM-yyyy"), "C", "01-Sales Return", Reader("POS").ToString, FormatNumber(Reader("Amount"), 2, , , TriState.False), FormatNumber(Reader("TaxPercent"), 2, , , TriState.False), FormatNumber(Gross, 2, , , TriState.False), FormatNumber(Reader("CessAmount"), 2, , , TriState.False), "N", Reader("TNumber"))
+                cdnrGross += Gross
+                cdnrCess += Reader("CessAmount")
+                If Reader("TNumber") <> OldInvoiceNumber Then cdnrAmount += Reader("Amount")
+            Else
+                dgCDNUR.Rows.Add("View", "B2CL", InvoiceNumber, Date.Parse(Reader("BillTime").ToString).ToString("dd-MMM-yyyy"), "C", Reader("RefNumber").ToString, "", "01-Sales Return", Reader("POS").ToString, FormatNumber(Reader("Amount"), 2, , , TriState.False), FormatNumber(Reader("TaxPercent"), 2, , , TriState.False), FormatNumber(Gross, 2, , , TriState.False), FormatNumber(Reader("CessAmount"), 2, , , TriState.False), "N", Reader("TNumber"))
+                cdnurGross += Gross
+                cdnurCess += Reader("CessAmount")
+                If Reader("TNumber") <> OldInvoiceNumber Then cdnurAmount += Reader("Amount")
+            End If
+            OldInvoiceNumber = Reader("TNumber")
         Loop
         Reader.Close()
 
@@ -221,5 +251,10 @@ Partial Public Class GSTR1
 
         Con.Close()
     End Sub
+
+    ''' <summary>How many different texts, blanks left out, a grid holds in column col.</summary>
+    Private Function Distinct(ByVal grid As DataGridView, ByVal col As Integer) As Integer
+        Return grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(col).Value.ToString).Where(Function(v) v <> "").Distinct.Count
+    End Function
 
 End Class

@@ -22,7 +22,20 @@ Partial Public Class GSTR1
         ftrB2CS.Rows(0).Cells(3).Value = FormatNumber(b2csGross, 2, , , TriState.False)
         ftrB2CS.Rows(0).Cells(4).Value = FormatNumber(b2csCess, 2, , , TriState.False)
 
-        ftrHSN.Rows(0).Cells(0).Value = 0
+        ftrCDNR.Rows(0).Cells(1).Value = Distinct(dgCDNR, 1)
+        ftrCDNR.Rows(0).Cells(3).Value = Distinct(dgCDNR, 3)
+        ftrCDNR.Rows(0).Cells(5).Value = Distinct(dgCDNR, 15)
+        ftrCDNR.Rows(0).Cells(10).Value = FormatNumber(cdnrAmount, 2, , , TriState.False)
+        ftrCDNR.Rows(0).Cells(12).Value = FormatNumber(cdnrGross, 2, , , TriState.False)
+        ftrCDNR.Rows(0).Cells(13).Value = FormatNumber(cdnrCess, 2, , , TriState.False)
+
+        ftrCDNUR.Rows(0).Cells(2).Value = Distinct(dgCDNUR, 14)
+        ftrCDNUR.Rows(0).Cells(5).Value = Distinct(dgCDNUR, 5)
+        ftrCDNUR.Rows(0).Cells(9).Value = FormatNumber(cdnurAmount, 2, , , TriState.False)
+        ftrCDNUR.Rows(0).Cells(11).Value = FormatNumber(cdnurGross, 2, , , TriState.False)
+        ftrCDNUR.Rows(0).Cells(12).Value = FormatNumber(cdnurCess, 2, , , TriState.False)
+
+        ftrHSN.Rows(0).Cells(0).Value = dgHSN.Rows.Count
         ftrHSN.Rows(0).Cells(4).Value = FormatNumber(hsnAmount, 2, , , TriState.False)
         ftrHSN.Rows(0).Cells(5).Value = FormatNumber(hsnGross, 2, , , TriState.False)
         ftrHSN.Rows(0).Cells(6).Value = FormatNumber(hsnIGST, 2, , , TriState.False)

@@ -95,7 +95,7 @@ Partial Class ReportView
         Me.lblckey.Name = "lblckey"
         Me.lblckey.Size = New System.Drawing.Size(88, 13)
         Me.lblckey.TabIndex = 18
-        Me.lblckey.Text = "A DEMO SOFTWARE PRODUCT"
+        Me.lblckey.Text = "A PELDEVO PRODUCT"
         '
         'cmdprint
         '

@@ -8,8 +8,8 @@ Public Class Stock
     Protected Overrides Sub Setup()
         NoDate = True
         Cols = {"ItemCode|Item Code", "Item|Item", "Batch|Batch", "Stock|Stock~", "Unit|Unit", "PRate|Purchase Rate=", "PValue|Purchase Value#", "SRate|Sales Rate=", "SValue|Sales Value#"}
-        Sql = "SELECT ItemCode, Name+' '+ItemSpec AS Item, Batch, Stock, Unit, PurchasePrice AS PRate, Stock*PurchasePrice AS " & _
-              "PValue, SalesPrice AS SRate, Stock*SalesPrice AS SValue FROM ITEMS WHERE Present=1 AND Name NOT IN (SELECT Name " & _
+        Sql = "SELECT ItemCode, Name+' '+ItemSpec AS Item, Batch, Stock+OStock AS Stock, Unit, PurchasePrice AS PRate, (Stock+OStock)*PurchasePrice AS " & _
+              "PValue, SalesPrice AS SRate, (Stock+OStock)*SalesPrice AS SValue FROM ITEMS WHERE Present=1 AND Name NOT IN (SELECT Name " & _
               "FROM INVDLT) AND (Name LIKE @Search OR ItemSpec LIKE @Search OR ItemCode LIKE @Search) ORDER BY Name, ItemSpec, " & _
               "Batch"
     End Sub

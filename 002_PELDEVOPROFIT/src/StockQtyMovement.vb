@@ -3,7 +3,8 @@ Imports CrystalDecisions.CrystalReports.Engine
 ''' <summary>
 ''' Stock Movement: the quantities of the items searched for (Search by name or code) that came in
 ''' and went out in the period: purchases, credit notes, transfers in and stock added (in); sales,
-''' debit notes, transfers out, losses and stock deducted (out); with a running balance.
+''' debit notes, transfers out, losses and stock deducted (out); item by item, with each item's
+''' running balance from its stock on the From Date.
 ''' </summary>
 Public Class StockQtyMovement
     Protected Overrides Sub Setup()
@@ -36,7 +37,7 @@ Public Class StockQtyMovement
               "@Search) UNION ALL SELECT AdjustDate AS TDate, 'Stock Adjustment' AS Particular, '-' AS RefNo, Category+' '+ItemSpec " & _
               "AS Item, (CASE WHEN AddDeduct LIKE 'Add' THEN UnitValue ELSE 0 END) AS QIn, (CASE WHEN AddDeduct LIKE 'Deduct' " & _
               "THEN UnitValue ELSE 0 END) AS QOut FROM STOCKADJUST WHERE AdjustDate>=@FromDate AND AdjustDate<@ToDate AND " & _
-              "(Category LIKE @Search OR ItemSpec LIKE @Search OR ItemCode LIKE @Search))X ORDER BY TDate"
+              "(Category LIKE @Search OR ItemSpec LIKE @Search OR ItemCode LIKE @Search))X ORDER BY Item, TDate"
     End Sub
 
     Protected Overrides Function NewReport() As ReportClass
@@ -48,18 +49,32 @@ Public Class StockQtyMovement
         rpt.SetParameterValue("Item", If(txtSearch.Text.Trim = "Search...", "All Items", txtSearch.Text.Trim))
         rpt.SetParameterValue("DebitTotal", T(4))
         rpt.SetParameterValue("CreditTotal", T(5))
-        rpt.SetParameterValue("InStock", FormatNumber(balance, QtyDecimal))
+        rpt.SetParameterValue("InStock", FormatNumber(balance.Values.Sum(), QtyDecimal))
     End Sub
 
-    Private balance As Double
+    Private balance As New Dictionary(Of String, Double)(StringComparer.OrdinalIgnoreCase)
 
+    ''' <summary>Each item searched for starts at its stock on the From Date: its opening stock and the same
+    ''' movements before that date.</summary>
     Protected Overrides Sub BeforeRows(ByVal cmd As System.Data.SqlClient.SqlCommand)
-        balance = 0
+        balance.Clear()
+        cmd.Parameters.AddWithValue("@Start", New Date(1900, 1, 1))
+        cmd.CommandText = "SELECT Item, SUM(Q) AS Q FROM(SELECT Name+' '+ItemSpec AS Item, OStock AS Q FROM ITEMS WHERE Name LIKE " & _
+                          "@Search OR ItemSpec LIKE @Search OR ItemCode LIKE @Search UNION ALL SELECT Item, QIn-QOut AS Q FROM(" & _
+                          Sql.Replace(">=@FromDate", ">=@Start").Replace("<@ToDate", "<@FromDate").Replace(" ORDER BY Item, TDate", "") & _
+                          ")Y)Z GROUP BY Item"
+        Dim rd As System.Data.SqlClient.SqlDataReader = cmd.ExecuteReader
+        While rd.Read
+            balance(rd("Item").ToString) = rd("Q")
+        End While
+        rd.Close()
     End Sub
 
     Protected Overrides Sub AddRow(ByVal vals() As Object)
-        balance += CDbl(vals(4)) - CDbl(vals(5))
-        vals(6) = balance
+        Dim q As Double = 0
+        balance.TryGetValue(vals(3).ToString, q)
+        balance(vals(3).ToString) = q + CDbl(vals(4)) - CDbl(vals(5))
+        vals(6) = balance(vals(3).ToString)
         MyBase.AddRow(vals)
     End Sub
 End Class

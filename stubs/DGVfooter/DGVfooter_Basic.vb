@@ -8,7 +8,6 @@ Namespace Global.DGVfooter_Basic.DGVfooter
         Inherits DataGridView
 
         Private ReadOnly grid As DataGridView
-        Private lastHeight As Integer
         Private Retired As Boolean
         ' A grid has one footer: one made again for the same grid (Mono raises a form's Load a second time
         ' when the Load sets MdiParent) takes the earlier one's place.
@@ -40,7 +39,6 @@ Namespace Global.DGVfooter_Basic.DGVfooter
             Next
             Rows.Add()
             Height = 25
-            lastHeight = Height
             AddHandler grid.Columns.CollectionChanged, Sub(s, e) FollowColumns()
             AddHandler grid.ColumnWidthChanged, Sub(s, e) FollowGrid()
             AddHandler grid.Paint, Sub(s, e) FollowGrid()
@@ -123,14 +121,19 @@ Namespace Global.DGVfooter_Basic.DGVfooter
             If SelectedCells.Count > 0 Then ClearSelection()
         End Sub
 
+        ''' <summary>Under a grid that is not docked, the footer takes a change of its height from the grid and
+        ''' stays at the grid's bottom edge, before it is moved (a move made while it is being resized is lost).</summary>
+        Protected Overrides Sub SetBoundsCore(ByVal x As Integer, ByVal y As Integer, ByVal width As Integer, ByVal height As Integer, ByVal specified As BoundsSpecified)
+            If grid IsNot Nothing AndAlso Parent IsNot Nothing AndAlso Dock = DockStyle.None AndAlso Not Retired Then
+                grid.Height -= height - Me.Height
+                y = grid.Bottom
+            End If
+            MyBase.SetBoundsCore(x, y, width, height, specified)
+        End Sub
+
         Protected Overrides Sub OnSizeChanged(ByVal e As EventArgs)
             MyBase.OnSizeChanged(e)
-            If grid Is Nothing Then Return
-            If Parent IsNot Nothing AndAlso Dock = DockStyle.None AndAlso Height <> lastHeight Then
-                grid.Height -= Height - lastHeight
-            End If
-            lastHeight = Height
-            If Rows.Count > 0 Then Rows(0).Height = Math.Max(ClientSize.Height, 2)
+            If grid IsNot Nothing AndAlso Rows.Count > 0 Then Rows(0).Height = Math.Max(ClientSize.Height, 2)
         End Sub
 
     End Class

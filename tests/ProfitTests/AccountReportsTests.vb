@@ -44,11 +44,28 @@ Public Class AccountReportsTests
     End Sub
 
     <Fact>
-    Public Sub DebtorsAreTheCustomersWhoStillOwe()
-        Dim screen = Open(New DebtorPerson)
+    Public Sub DebtorsAreTheCustomersWhoStillOweAndAreSentTheirDue()
+        Dim screen = Open(PELDEVO_PROFIT.My.MyProject.Forms.DebtorPerson)
         Assert.Equal({"0", "1", "Ravi", "9845000001", "10.00"}, Row(screen, 0))
         Assert.Equal("10.00", Footer(screen)(4))
         Assert.Contains("BillType = DEBTORS REPORT AS ON 31 March 2026", Printed(screen))
+        ' Send SMS lies in the row of Print and Search, where a click reaches it; the SMS add-on's purchase check
+        ' stays, so the sending screen is started by the test, and it answers that it is offline.
+        Assert.Equal(screen.cmdprint.Top, screen.cmdSMS.Top)
+        Assert.True(Uncovered(screen.cmdSMS))
+        screen.dgDue.Rows(0).Cells(0).Value = 1
+        Assert.Equal({"Package activation|Packages cannot be activated unless the software is registered."}, Dialogs.Answer(DialogResult.OK, Sub() Dialogs.Press(screen.cmdSMS)))
+        Dim sending As SMSSendingDue = Nothing
+        Dim shown = Dialogs.Answer(DialogResult.OK,
+            Sub()
+                sending = PELDEVO_PROFIT.My.MyProject.Forms.SMSSendingDue
+                sending.Show()
+                Dim waited = Stopwatch.StartNew()
+                While Not sending.IsDisposed AndAlso waited.ElapsedMilliseconds < 10000
+                    Application.DoEvents()
+                End While
+            End Sub)
+        Assert.Equal({"Internet Connection Failed|Check for a proper internet connection."}, shown)
         screen.Close()
     End Sub
 
@@ -64,9 +81,11 @@ Public Class AccountReportsTests
     Public Sub CashBookRunsTheCashBalance()
         Dim screen = Open(New CashBook, March1)
         Assert.Equal(11, Column(screen, 0).Length)
-        Assert.Equal({"17-Mar-2026", "Deposited to Bank", "Counter", "0.00", "500.00", "290.80"}, Row(screen, 10))
-        Assert.Equal({"", "", "Total :", "1,312.80", "1,022.00", ""}, Footer(screen))
-        Assert.Contains("CreditTotal = 1312.80", Printed(screen))
+        Assert.Equal({"11", "17-Mar-2026", "Deposited to Bank", "0.00", "500.00", "290.80", "Counter"}, Row(screen, 10))
+        Assert.Equal({"", "", "Total :", "1,312.80", "1,022.00", "", ""}, Footer(screen))
+        Dim report = Printed(screen)
+        Assert.Contains("DebitTotal = 1312.80", report)
+        Assert.Contains("11 | 17-Mar-2026 | Deposited to Bank | 0.00 | 500.00 | 290.80 | Counter", report)
         screen.Close()
     End Sub
 

@@ -40,11 +40,13 @@ Public Class ProfitReportsTests
     End Sub
 
     <Fact>
-    Public Sub ProfitAndLossBalancesWithTheNetLoss()
+    Public Sub ProfitAndLossCountsTheStockAtCost()
         Dim screen = Open(New ProfitAndLoss, March1)
-        Assert.Equal({"Net Loss", "0.00", "240.00"}, Row(screen, 6))
-        Assert.Equal({"Total :", "630.00", "630.00"}, Footer(screen))
-        Assert.Contains("DebitTotal = 630.00", Printed(screen))
+        Assert.Equal({"Opening Stock", "2,300.00", "0.00"}, Row(screen, 0))
+        Assert.Equal({"Closing Stock", "0.00", "3,200.00"}, Row(screen, 6))
+        Assert.Equal({"Net Profit", "740.00", "0.00"}, Row(screen, 7))
+        Assert.Equal({"Total :", "3,590.00", "3,590.00"}, Footer(screen))
+        Assert.Contains("DebitTotal = 3590.00", Printed(screen))
         screen.Close()
     End Sub
 End Class

@@ -95,6 +95,12 @@ Friend Module ReportData
         Return f.Rows(0).Cells.Cast(Of DataGridViewCell)().Select(Function(c) Convert.ToString(c.Value)).ToArray()
     End Function
 
+    ''' <summary>Whether a click anywhere on a control reaches it: nothing lies over any of its corners.</summary>
+    Friend Function Uncovered(c As Control) As Boolean
+        Return {New Drawing.Point(c.Left + 1, c.Top + 1), New Drawing.Point(c.Right - 2, c.Top + 1), New Drawing.Point(c.Left + 1, c.Bottom - 2),
+                New Drawing.Point(c.Right - 2, c.Bottom - 2)}.All(Function(p) c.Parent.GetChildAtPoint(p) Is c)
+    End Function
+
     ''' <summary>The texts of one grid column, top to bottom.</summary>
     Friend Function Column(screen As Form, col As Integer, Optional grid As String = "dgacc") As String()
         Dim g = Find(Of DataGridView)(screen, grid)

@@ -13,6 +13,7 @@ Public Class ReportViewTests
         Dim screen = Open(New SalesAcc, March31, March1)
         Assert.Equal("378.00", Footer(screen)(5))
         Assert.Contains("fromdate = From Date : 01 March 2026", Printed(screen))
+        Assert.Equal("A PELDEVO PRODUCT", screen.lblckey.Text)
         screen.Close()
 
         Dim columns = Open(New VATColSales, March31, March1)

@@ -11,8 +11,8 @@ Public Class StockReportsTests
     Public Sub StockInHandValuesTheItems()
         Dim screen = Open(New Stock, generate:="")
         Assert.Equal({"B1", "P1"}, Column(screen, 0))
-        Assert.Equal({"", "", "Total :", "150.000", "", "", "11,500.00", "", "15,000.00"}, Footer(screen))
-        Assert.Contains("PSVTotal = 11500.00", Printed(screen))
+        Assert.Equal({"", "", "Total :", "180.000", "", "", "13,800.00", "", "18,000.00"}, Footer(screen))
+        Assert.Contains("PSVTotal = 13800.00", Printed(screen))
         screen.Close()
     End Sub
 
@@ -43,11 +43,12 @@ Public Class StockReportsTests
     End Sub
 
     <Fact>
-    Public Sub StockMovementRunsTheBalance()
+    Public Sub StockMovementRunsEachItemsBalanceFromItsStock()
         Dim screen = Open(New StockQtyMovement, March1)
-        Assert.Equal({"Purchase", "Sales", "Sales", "Sales", "Loss of Stock", "Stock Adjustment", "Credit Note", "Debit Note", "Transfer In", "Transfer Out"}, Column(screen, 1))
+        Assert.Equal({"Sales", "Stock Adjustment", "Transfer In", "Purchase", "Sales", "Sales", "Loss of Stock", "Credit Note", "Debit Note", "Transfer Out"}, Column(screen, 1))
+        Assert.Equal({"9.000", "12.000", "16.000", "30.000", "28.000", "27.000", "25.000", "26.000", "25.000", "20.000"}, Column(screen, 6))
         Assert.Equal({"", "", "", "Total :", "18.000", "12.000", ""}, Footer(screen))
-        Assert.Contains("InStock = 6.000", Printed(screen))
+        Assert.Contains("InStock = 36.000", Printed(screen))
         screen.Close()
     End Sub
 

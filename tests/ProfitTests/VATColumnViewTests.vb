@@ -11,6 +11,9 @@ Public Class VATColumnViewTests
         Dim screen = Open(New VATColSales, March1)
         Assert.Equal({"Sales @ 5%", "Tax O/P - 5%", "Sales @ 12%", "Tax O/P - 12%"}, Headers(screen).Skip(6).Take(4).ToArray())
         Assert.Equal({"", "", "Total(Rs) :", "", "", "", "200.00", "10.00", "150.00", "18.00", "378.00", ""}, Footer(screen))
+        ' The totals row takes its room from the grid: Print and Search are clicked where they are.
+        Assert.True(Uncovered(screen.cmdprint))
+        Assert.True(Uncovered(screen.txtSearch))
         Assert.Contains("TotCol5 = 378.00", Printed(screen))
         screen.Close()
     End Sub
