@@ -93,7 +93,7 @@ Public Class AccountEntriesTests
         Assert.Contains("ATM", Row(statement, 1, "DgOther"))
         Shut(statement)
         Dim book = Open(New CashBook, Today, Today)
-        Assert.Equal({"Balance B/F", "Withdrawn from Bank", "Drawing"}, Column(book, 1))
+        Assert.Equal({"Balance B/F", "Withdrawn from Bank", "Drawing"}, Column(book, 2))
         Shut(book)
     End Sub
 End Class
