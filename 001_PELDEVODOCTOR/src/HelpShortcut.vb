@@ -12,6 +12,10 @@ Public Class HelpShortcut
         If e.KeyChar() = Chr(Keys.Escape) Then Me.Close()
 
     End Sub
+    Public Sub New()
+        ' Mono: an MDI child before its window is made; set only in Load (run while Mono makes the window), it left that first window behind, painted after the screen closed, which ended the program. With the main window not shown (tests) Mono would keep the screen hidden: Load sets it then.
+        InitializeComponent() : If MDIMain.Visible Then MdiParent = MDIMain
+    End Sub
     Private Sub about_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         MdiParent = MDIMain
         ' This must run before Loader, which reads DocType to decide whether to add the speciality

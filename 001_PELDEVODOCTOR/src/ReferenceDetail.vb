@@ -23,6 +23,10 @@ Public Class ReferenceDetail
         ' avoid my font changed when open in next time.
         Me.WindowState = FormWindowState.Normal
     End Sub
+    Public Sub New()
+        ' Mono: an MDI child before its window is made; set only in Load (run while Mono makes the window), it left that first window behind, painted after the screen closed, which ended the program. With the main window not shown (tests) Mono would keep the screen hidden: Load sets it then.
+        InitializeComponent() : If MDIMain.Visible Then MdiParent = MDIMain
+    End Sub
     Private Sub Reference_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         MdiParent = MDIMain
         loader("AllRefList...")

@@ -15,6 +15,8 @@ Partial Public Class Estimate
     ''' </summary>
     Public Sub New()
         InitializeComponent()
+        ' Mono: an MDI child before its window is made; set only in Load (run while Mono makes the window), it left that first window behind, painted after the screen closed, which ended the program. With the main window not shown (tests) Mono would keep the screen hidden: Load sets it then.
+        If MDIMain.Visible Then MdiParent = MDIMain
     End Sub
 
     'Form overrides dispose to clean up the component list.

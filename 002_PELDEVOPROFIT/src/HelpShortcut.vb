@@ -13,6 +13,10 @@ Public Class HelpShortcut
         If Asc(e.KeyChar) = 27 Then Close()
     End Sub
 
+    Public Sub New()
+        ' Mono: an MDI child before its window is made; set only in Load (run while Mono makes the window), it left that first window behind, painted after the screen closed, which ended the program. With the main window not shown (tests) Mono would keep the screen hidden: Load sets it then.
+        InitializeComponent() : If MDIMain.Visible Then MdiParent = MDIMain
+    End Sub
     'Event when the form is loading
     Private Sub about_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
         MdiParent = MDIMain

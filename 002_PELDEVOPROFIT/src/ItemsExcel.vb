@@ -33,6 +33,10 @@ Public Class ItemsExcel
         Me.WindowState = FormWindowState.Normal
     End Sub
 
+    Public Sub New()
+        ' Mono: an MDI child before its window is made; set only in Load (run while Mono makes the window), it left that first window behind, painted after the screen closed, which ended the program. With the main window not shown (tests) Mono would keep the screen hidden: Load sets it then.
+        InitializeComponent() : If MDIMain.Visible Then MdiParent = MDIMain
+    End Sub
     Private Sub fees_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Me.MdiParent = MDIMain
         Me.MinimizeBox = Minimizer

@@ -3,6 +3,10 @@ Public Class MainStock
 
     Dim j As Integer
 
+    Public Sub New()
+        ' Mono: an MDI child before its window is made; set only in Load (run while Mono makes the window), it left that first window behind, painted after the screen closed, which ended the program. With the main window not shown (tests) Mono would keep the screen hidden: Load sets it then.
+        InitializeComponent() : If MDIMain.Visible Then MdiParent = MDIMain
+    End Sub
     Private Sub Main_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.MdiParent = MDIMain
         ' This must run before loaderMinimum, because QtyDecimal stays 0 until it is read.

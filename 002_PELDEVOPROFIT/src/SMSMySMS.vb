@@ -8,6 +8,10 @@ Public Class SMSMySMS
         If e.KeyCode = Keys.Escape Then Me.Close()
     End Sub
 
+    Public Sub New()
+        ' Mono: an MDI child before its window is made; set only in Load (run while Mono makes the window), it left that first window behind, painted after the screen closed, which ended the program. With the main window not shown (tests) Mono would keep the screen hidden: Load sets it then.
+        InitializeComponent() : If MDIMain.Visible Then MdiParent = MDIMain
+    End Sub
     Private Sub SMSBulk_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         MdiParent = MDIMain
         MinimizeBox = Minimizer

@@ -32,6 +32,10 @@ Public Class StockQtyInOut
     Private Sub about_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         Me.WindowState = FormWindowState.Normal
     End Sub
+    Public Sub New()
+        ' Mono: an MDI child before its window is made; set only in Load (run while Mono makes the window), it left that first window behind, painted after the screen closed, which ended the program. With the main window not shown (tests) Mono would keep the screen hidden: Load sets it then.
+        InitializeComponent() : If MDIMain.Visible Then MdiParent = MDIMain
+    End Sub
     ''' <summary>
     ''' QtyDecimal must be loaded before the first listing formats numbers. Setting both pickers to
     ''' Today raises their ValueChanged handlers, because the designer values carry a time of day.

@@ -17,6 +17,10 @@ Public Class TemplateEdit
         Me.WindowState = Windows.Forms.FormWindowState.Normal
     End Sub
 
+    Public Sub New()
+        ' Mono: an MDI child before its window is made; set only in Load (run while Mono makes the window), it left that first window behind, painted after the screen closed, which ended the program. With the main window not shown (tests) Mono would keep the screen hidden: Load sets it then.
+        InitializeComponent() : If MDIMain.Visible Then MdiParent = MDIMain
+    End Sub
     ''' <summary>
     ''' The form runs as an MDI child of MDIMain, and all five lists are filled before it is first
     ''' shown.

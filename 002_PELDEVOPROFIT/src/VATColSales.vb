@@ -26,6 +26,10 @@ Public Class VATColSales
         Me.WindowState = FormWindowState.Normal
     End Sub
 
+    Public Sub New()
+        ' Mono: an MDI child before its window is made; set only in Load (run while Mono makes the window), it left that first window behind, painted after the screen closed, which ended the program. With the main window not shown (tests) Mono would keep the screen hidden: Load sets it then.
+        InitializeComponent() : If MDIMain.Visible Then MdiParent = MDIMain
+    End Sub
     ''' <summary>
     ''' InitializeFooter must run before currncy, which writes the footer label. currncy must run
     ''' before IncomeDisplayer, which puts the currency in the Amount header.
