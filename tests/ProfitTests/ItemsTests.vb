@@ -10,8 +10,11 @@ Public Class ItemsTests
 
     <Fact>
     Public Sub DefinesAnItemWithASubItemAndItsDefaults()
-        Dim sub1 As New ItemsSub
-        sub1.Show()
+        Dim window = PELDEVO_PROFIT.My.MyProject.Forms.MDIMain
+        window.Show()
+        window.EditItemsMenu.PerformClick()
+        ClickCell(Application.OpenForms.OfType(Of Items)().Single().dgitem, 0, 12)
+        Dim sub1 = Application.OpenForms.OfType(Of ItemsSub)().Single()
         sub1.txtItemCode.Text = "P1"
         sub1.cmbName.Text = "Pen"
         sub1.cmbSpec.Text = "Blue"
@@ -20,6 +23,17 @@ Public Class ItemsTests
         sub1.txtOpStock.Text = "25"
         Dialogs.Press(sub1.cmdadd)
         Assert.Equal("Blue|25.0|10.0", TestDb.Scalar("PROFITSTORAGE", "SELECT ItemSpec || '|' || OStock || '|' || PurchasePrice FROM ITEMS WHERE ItemCode = 'P1'"))
+        ' Closed with Esc: under Mono a first window the screen left behind was painted after the close, which
+        ' ended the program. That exception is let out here (screens of earlier tests, whose main window was
+        ' not shown, still leave theirs).
+        Dim fault As Threading.ThreadExceptionEventHandler = Sub(sender, e) If e.Exception.Message.Contains("ItemsSub") Then Throw e.Exception
+        AddHandler Application.ThreadException, fault
+        Try
+            KeyDown(sub1, Keys.Escape)
+            For i = 1 To 20 : Application.DoEvents() : Threading.Thread.Sleep(20) : Next
+        Finally
+            RemoveHandler Application.ThreadException, fault
+        End Try
 
         Dim list As New Items
         list.Show()
@@ -31,6 +45,7 @@ Public Class ItemsTests
         Dim shown = Dialogs.Answer(DialogResult.OK, Sub() Dialogs.Press(defaults.cmdSave))
         Assert.Equal({"Updated|Updates saved successfully."}, shown)
         Assert.Equal(15.0, CDbl(TestDb.Scalar("PROFITSTORAGE", "SELECT SalesPrice FROM INVDEF WHERE Name = 'Pen'")))
+        SignOut = 1 : window.Close()
     End Sub
 
     <Fact>
