@@ -24,6 +24,10 @@ Public Class AllAppList
     End Sub
 
 
+    Public Sub New()
+        ' Mono: an MDI child before its window is made, not only in Load (README, Known limits).
+        InitializeComponent() : If MDIMain.Visible Then MdiParent = MDIMain
+    End Sub
     Private Sub acc_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.MdiParent = MDIMain
         ' The To date is set before the From date so that dtFrom_ValueChanged orders the range

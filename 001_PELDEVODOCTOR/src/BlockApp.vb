@@ -18,6 +18,10 @@ Public Class BlockApp
     End Sub
 
     Dim nowdate As Date
+    Public Sub New()
+        ' Mono: an MDI child before its window is made, not only in Load (README, Known limits).
+        InitializeComponent() : If MDIMain.Visible Then MdiParent = MDIMain
+    End Sub
     Private Sub enxpence_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.MdiParent = MDIMain
         nowdate = Now.Date

@@ -201,6 +201,10 @@ Partial Public Class Checkup
     Private Sub Checkup_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Me.WindowState = FormWindowState.Normal
     End Sub
+    Public Sub New()
+        ' Mono: an MDI child before its window is made, not only in Load (README, Known limits).
+        InitializeComponent() : If MDIMain.Visible Then MdiParent = MDIMain
+    End Sub
     Private Sub Checkup_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.MdiParent = MDIMain
         tmCTime.Value = Now

@@ -20,6 +20,10 @@ Public Class Contacts
     End Sub
 
 
+    Public Sub New()
+        ' Mono: an MDI child before its window is made, not only in Load (README, Known limits).
+        InitializeComponent() : If MDIMain.Visible Then MdiParent = MDIMain
+    End Sub
     Private Sub patient_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
 
         MdiParent = MDIMain

@@ -16,6 +16,10 @@ Partial Public Class FeesDetail
     Private Sub about_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Me.WindowState = FormWindowState.Normal
     End Sub
+    Public Sub New()
+        ' Mono: an MDI child before its window is made, not only in Load (README, Known limits).
+        InitializeComponent() : If MDIMain.Visible Then MdiParent = MDIMain
+    End Sub
     Private Sub MedicineDetail_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Me.MdiParent = MDIMain
         currncy()

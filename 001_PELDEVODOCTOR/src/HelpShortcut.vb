@@ -12,6 +12,10 @@ Public Class HelpShortcut
         If e.KeyChar() = Chr(Keys.Escape) Then Me.Close()
 
     End Sub
+    Public Sub New()
+        ' Mono: an MDI child before its window is made, not only in Load (README, Known limits).
+        InitializeComponent() : If MDIMain.Visible Then MdiParent = MDIMain
+    End Sub
     Private Sub about_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         MdiParent = MDIMain
         ' This must run before Loader, which reads DocType to decide whether to add the speciality

@@ -28,6 +28,10 @@ Public Class MedCerti
     End Sub
 
 
+    Public Sub New()
+        ' Mono: an MDI child before its window is made, not only in Load (README, Known limits).
+        InitializeComponent() : If MDIMain.Visible Then MdiParent = MDIMain
+    End Sub
     Private Sub MedicalCertificate_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         MdiParent = MDIMain
         ' Read once at load; all lookups, saves, updates and deletes for this form use this

@@ -39,6 +39,10 @@ Public Class MedicineDetail
         Me.WindowState = FormWindowState.Normal
     End Sub
 
+    Public Sub New()
+        ' Mono: an MDI child before its window is made, not only in Load (README, Known limits).
+        InitializeComponent() : If MDIMain.Visible Then MdiParent = MDIMain
+    End Sub
     Private Sub MedicineDetail_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.MdiParent = MDIMain
         Call currncy()

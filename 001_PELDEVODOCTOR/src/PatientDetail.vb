@@ -25,6 +25,10 @@ Public Class PatientDetail
     Private Sub about_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
         Me.WindowState = FormWindowState.Normal
     End Sub
+    Public Sub New()
+        ' Mono: an MDI child before its window is made, not only in Load (README, Known limits).
+        InitializeComponent() : If MDIMain.Visible Then MdiParent = MDIMain
+    End Sub
     Private Sub Patient_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Me.MdiParent = MDIMain
         Call GroupLoader()

@@ -17,6 +17,10 @@ Public Class SearchPatient
         Me.WindowState = FormWindowState.Normal
     End Sub
 
+    Public Sub New()
+        ' Mono: an MDI child before its window is made, not only in Load (README, Known limits).
+        InitializeComponent() : If MDIMain.Visible Then MdiParent = MDIMain
+    End Sub
     Private Sub SearchPatient_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.MdiParent = MDIMain
         loader("")

@@ -76,6 +76,10 @@ Public Class BarCodeGen
     Private Sub BarCodeGen_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Me.WindowState = FormWindowState.Normal
     End Sub
+    Public Sub New()
+        ' Mono: an MDI child before its window is made, not only in Load (README, Known limits).
+        InitializeComponent() : If MDIMain.Visible Then MdiParent = MDIMain
+    End Sub
     Private Sub ItemsRemoved_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         MdiParent = MDIMain
         MinimizeBox = Minimizer

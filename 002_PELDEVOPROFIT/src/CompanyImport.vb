@@ -12,6 +12,10 @@ Public Class CompanyImport
 
         If e.KeyCode = Keys.Escape Then Me.Close()
     End Sub
+    Public Sub New()
+        ' Mono: an MDI child before its window is made, not only in Load (README, Known limits).
+        InitializeComponent() : If MDIMain.Visible Then MdiParent = MDIMain
+    End Sub
     Private Sub SMSBulk_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.MdiParent = MDIMain
         Me.MinimizeBox = Minimizer

@@ -21,6 +21,10 @@ Public Class DayBook
         Me.WindowState = FormWindowState.Normal
     End Sub
 
+    Public Sub New()
+        ' Mono: an MDI child before its window is made, not only in Load (README, Known limits).
+        InitializeComponent() : If MDIMain.Visible Then MdiParent = MDIMain
+    End Sub
     Private Sub acc_Load(sender As Object, e As EventArgs) Handles Me.Load
         Me.MdiParent = MDIMain
         MinimizeBox = Minimizer

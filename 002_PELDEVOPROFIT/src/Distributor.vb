@@ -12,6 +12,10 @@ Public Class Distributor
         WindowState = FormWindowState.Normal
     End Sub
 
+    Public Sub New()
+        ' Mono: an MDI child before its window is made, not only in Load (README, Known limits).
+        InitializeComponent() : If MDIMain.Visible Then MdiParent = MDIMain
+    End Sub
     Private Sub Distributor_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         MdiParent = MDIMain
         MinimizeBox = Minimizer

@@ -15,6 +15,8 @@ Partial Public Class Estimate
     ''' </summary>
     Public Sub New()
         InitializeComponent()
+        ' Mono: an MDI child before its window is made, not only in Load (README, Known limits).
+        If MDIMain.Visible Then MdiParent = MDIMain
     End Sub
 
     'Form overrides dispose to clean up the component list.

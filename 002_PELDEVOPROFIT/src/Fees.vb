@@ -21,6 +21,10 @@ Public Class Fees
     Private Sub about_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         Me.WindowState = FormWindowState.Normal
     End Sub
+    Public Sub New()
+        ' Mono: an MDI child before its window is made, not only in Load (README, Known limits).
+        InitializeComponent() : If MDIMain.Visible Then MdiParent = MDIMain
+    End Sub
     Private Sub FEES_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         MdiParent = MDIMain
         MinimizeBox = Minimizer

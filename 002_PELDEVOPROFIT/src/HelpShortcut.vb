@@ -13,6 +13,10 @@ Public Class HelpShortcut
         If Asc(e.KeyChar) = 27 Then Close()
     End Sub
 
+    Public Sub New()
+        ' Mono: an MDI child before its window is made, not only in Load (README, Known limits).
+        InitializeComponent() : If MDIMain.Visible Then MdiParent = MDIMain
+    End Sub
     'Event when the form is loading
     Private Sub about_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
         MdiParent = MDIMain

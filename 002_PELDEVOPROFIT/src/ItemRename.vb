@@ -21,6 +21,10 @@ Public Class ItemRename
             Exit Sub
         End If
     End Sub
+    Public Sub New()
+        ' Mono: an MDI child before its window is made, not only in Load (README, Known limits).
+        InitializeComponent() : If MDIMain.Visible Then MdiParent = MDIMain
+    End Sub
     Private Sub Main_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.MdiParent = MDIMain
         ' Setting MdiParent can raise Load a second time (Mono); the code was taken (and cleared) by the first.

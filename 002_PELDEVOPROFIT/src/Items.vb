@@ -8,6 +8,10 @@ Public Class Items
         ' The window state is reset to Normal before the form closes.
         Me.WindowState = FormWindowState.Normal
     End Sub
+    Public Sub New()
+        ' Mono: an MDI child before its window is made, not only in Load (README, Known limits).
+        InitializeComponent() : If MDIMain.Visible Then MdiParent = MDIMain
+    End Sub
     Private Sub fees_Load(sender As Object, e As EventArgs) Handles Me.Load
         Me.MdiParent = MDIMain
         Me.MinimizeBox = Minimizer

@@ -33,6 +33,10 @@ Public Class ItemsExcel
         Me.WindowState = FormWindowState.Normal
     End Sub
 
+    Public Sub New()
+        ' Mono: an MDI child before its window is made, not only in Load (README, Known limits).
+        InitializeComponent() : If MDIMain.Visible Then MdiParent = MDIMain
+    End Sub
     Private Sub fees_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Me.MdiParent = MDIMain
         Me.MinimizeBox = Minimizer

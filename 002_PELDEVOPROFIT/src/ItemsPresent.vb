@@ -23,6 +23,10 @@ Public Class ItemsPresent
         Me.WindowState = FormWindowState.Normal
     End Sub
 
+    Public Sub New()
+        ' Mono: an MDI child before its window is made, not only in Load (README, Known limits).
+        InitializeComponent() : If MDIMain.Visible Then MdiParent = MDIMain
+    End Sub
     ''' <summary>
     ''' Attaches the form to the main window and picks the search mode from the shared item values.
     ''' </summary>

@@ -3,6 +3,10 @@ Public Class MainStock
 
     Dim j As Integer
 
+    Public Sub New()
+        ' Mono: an MDI child before its window is made, not only in Load (README, Known limits).
+        InitializeComponent() : If MDIMain.Visible Then MdiParent = MDIMain
+    End Sub
     Private Sub Main_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.MdiParent = MDIMain
         ' This must run before loaderMinimum, because QtyDecimal stays 0 until it is read.

@@ -3,6 +3,10 @@ Public Class MainSub
 
     Dim QtyDecimal As Integer
 
+    Public Sub New()
+        ' Mono: an MDI child before its window is made, not only in Load (README, Known limits).
+        InitializeComponent() : If MDIMain.Visible Then MdiParent = MDIMain
+    End Sub
     Private Sub MainSub_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.MdiParent = MDIMain
         ' Main sets ItemNameSub to the item whose Specifications button was clicked.

@@ -33,6 +33,8 @@ Partial Class OrderSales
 
     Public Sub New()
         InitializeComponent()
+        ' Mono: an MDI child before its window is made, not only in Load (README, Known limits).
+        If MDIMain.Visible Then MdiParent = MDIMain
     End Sub
 
     'Form overrides dispose to clean up the component list.

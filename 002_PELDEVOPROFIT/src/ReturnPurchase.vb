@@ -215,5 +215,7 @@ Partial Public Class ReturnPurchase
     ''' </summary>
     Public Sub New()
         InitializeComponent()
+        ' Mono: an MDI child before its window is made, not only in Load (README, Known limits).
+        If MDIMain.Visible Then MdiParent = MDIMain
     End Sub
 End Class

@@ -227,6 +227,8 @@ Partial Public Class ReturnSales
     ''' </summary>
     Public Sub New()
         InitializeComponent()
+        ' Mono: an MDI child before its window is made, not only in Load (README, Known limits).
+        If MDIMain.Visible Then MdiParent = MDIMain
     End Sub
 
 End Class

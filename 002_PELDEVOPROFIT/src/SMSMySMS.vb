@@ -8,6 +8,10 @@ Public Class SMSMySMS
         If e.KeyCode = Keys.Escape Then Me.Close()
     End Sub
 
+    Public Sub New()
+        ' Mono: an MDI child before its window is made, not only in Load (README, Known limits).
+        InitializeComponent() : If MDIMain.Visible Then MdiParent = MDIMain
+    End Sub
     Private Sub SMSBulk_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         MdiParent = MDIMain
         MinimizeBox = Minimizer

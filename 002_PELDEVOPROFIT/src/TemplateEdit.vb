@@ -17,6 +17,10 @@ Public Class TemplateEdit
         Me.WindowState = Windows.Forms.FormWindowState.Normal
     End Sub
 
+    Public Sub New()
+        ' Mono: an MDI child before its window is made, not only in Load (README, Known limits).
+        InitializeComponent() : If MDIMain.Visible Then MdiParent = MDIMain
+    End Sub
     ''' <summary>
     ''' The form runs as an MDI child of MDIMain, and all five lists are filled before it is first
     ''' shown.

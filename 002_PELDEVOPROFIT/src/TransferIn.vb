@@ -146,5 +146,7 @@ Partial Public Class TransferIn
     ''' </summary>
     Public Sub New()
         InitializeComponent()
+        ' Mono: an MDI child before its window is made, not only in Load (README, Known limits).
+        If MDIMain.Visible Then MdiParent = MDIMain
     End Sub
 End Class

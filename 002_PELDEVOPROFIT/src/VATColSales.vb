@@ -26,6 +26,10 @@ Public Class VATColSales
         Me.WindowState = FormWindowState.Normal
     End Sub
 
+    Public Sub New()
+        ' Mono: an MDI child before its window is made, not only in Load (README, Known limits).
+        InitializeComponent() : If MDIMain.Visible Then MdiParent = MDIMain
+    End Sub
     ''' <summary>
     ''' InitializeFooter must run before currncy, which writes the footer label. currncy must run
     ''' before IncomeDisplayer, which puts the currency in the Amount header.

@@ -15,6 +15,10 @@ Public Class VATSales
     Private Sub about_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Me.WindowState = FormWindowState.Normal
     End Sub
+    Public Sub New()
+        ' Mono: an MDI child before its window is made, not only in Load (README, Known limits).
+        InitializeComponent() : If MDIMain.Visible Then MdiParent = MDIMain
+    End Sub
     ''' <summary>
     ''' fromDate and toDate are set only by the pickers' ValueChanged handlers, so the picker values
     ''' must be assigned before IncomeDisplayer runs.

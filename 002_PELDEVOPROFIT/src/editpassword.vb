@@ -68,6 +68,10 @@ Public Class editpassword
         WindowState = FormWindowState.Normal
     End Sub
 
+    Public Sub New()
+        ' Mono: an MDI child before its window is made, not only in Load (README, Known limits).
+        InitializeComponent() : If MDIMain.Visible Then MdiParent = MDIMain
+    End Sub
     Private Sub edit_Load(sender As Object, e As EventArgs) Handles Me.Load
         MdiParent = MDIMain
         MinimizeBox = Minimizer

@@ -22,6 +22,10 @@ Public Class restore
         WindowState = FormWindowState.Normal
     End Sub
 
+    Public Sub New()
+        ' Mono: an MDI child before its window is made, not only in Load (README, Known limits).
+        InitializeComponent() : If MDIMain.Visible Then MdiParent = MDIMain
+    End Sub
     ''' <summary>
     ''' cmbBillType is a DropDownList, so setting its text selects the matching item. That raises
     ''' SelectedIndexChanged, which fills the grid with deleted tax invoices on opening.

@@ -17,6 +17,8 @@ Partial Public Class Purchase
         MyBase.New()
         'This method is required by the Windows Form Designer.
         InitializeComponent()
+        ' Mono: an MDI child before its window is made, not only in Load (README, Known limits).
+        If MDIMain.Visible Then MdiParent = MDIMain
     End Sub
 
 End Class
