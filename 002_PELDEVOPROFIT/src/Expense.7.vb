@@ -21,14 +21,14 @@ Partial Public Class Expense
         Dim dgBill_Discount As String
         Dim dgBill_P_Descount As Integer
         ' The header text and the cell index are chosen together. "Roll Max" puts strGstVat &
-        ' "(%)" over cell 13; any other value puts the discount heading over cell 11. Changing one
+        ' "(%)" over cell 10; any other value puts the discount heading over cell 8. Changing one
         ' without the other prints a column under the wrong heading.
         If BillAtt = "Roll Max" Then
             dgBill_Discount = strGstVat & "(%)"
-            dgBill_P_Descount = 13
+            dgBill_P_Descount = 10
         Else
             dgBill_Discount = "Discount(" & cur & ")"
-            dgBill_P_Descount = 11
+            dgBill_P_Descount = 8
         End If
         ' "S", "M" and "L" select the three roll layouts; any other value falls through to the
         ' full-page layout.
@@ -81,14 +81,14 @@ Partial Public Class Expense
                     ' On this roll the Qty column shows cell 4 and cell 5 joined by a space; the
                     ' other layouts show cell 4 alone here.
                     e.Graphics.DrawString(dgbill.Rows(RI).Cells(4).Value.ToString + " " + dgbill.Rows(RI).Cells(5).Value.ToString, New Font("Calibri", 8, FontStyle.Regular), Brushes.Black, 135 - e.Graphics.MeasureString(dgbill.Rows(RI).Cells(4).Value.ToString + " " + dgbill.Rows(RI).Cells(5).Value.ToString, New Font("Calibri", 8, FontStyle.Regular)).Width, 165 + (RI * 15))
-                    ' Rate is derived, not read from the grid: (cell 12 + cell 8) / cell 4. In the
-                    ' footer row, index 12 is printed as Taxable Value and index 8 as Discount.
+                    ' Rate is derived, not read from the grid: (cell 12 + cell 8) / cell 4, the
+                    ' line's Amount with its Discount added back.
                     ' Commas are stripped first because Val stops at the first character it cannot
                     ' parse, so "1,250.00" would read as 1. Example: 900 + 100 over a quantity of
                     ' 4 prints 250.00. A zero or non-numeric quantity makes Val return 0, and
                     ' Double division by zero gives Infinity or NaN rather than an exception.
                     e.Graphics.DrawString(FormatNumber(((Val(dgbill.Rows(RI).Cells(12).Value.ToString.Replace(",", "")) + Val(dgbill.Rows(RI).Cells(8).Value.ToString.Replace(",", ""))) / (Val(dgbill.Rows(RI).Cells(4).Value.ToString.Replace(",", "")))), 2), New Font("Calibri", 8, FontStyle.Regular), Brushes.Black, 185 - e.Graphics.MeasureString(FormatNumber(((Val(dgbill.Rows(RI).Cells(12).Value.ToString.Replace(",", "")) + Val(dgbill.Rows(RI).Cells(8).Value.ToString.Replace(",", ""))) / (Val(dgbill.Rows(RI).Cells(4).Value.ToString.Replace(",", "")))), 2), New Font("Calibri", 8, FontStyle.Regular)).Width, 165 + (RI * 15))
-                    ' Shows either the tax percentage (cell 13) or the discount (cell 11), as
+                    ' Shows either the tax percentage (cell 10) or the discount (cell 8), as
                     ' chosen at the top of the method. The cell text is printed as is, without
                     ' number formatting.
                     e.Graphics.DrawString(dgbill.Rows(RI).Cells(dgBill_P_Descount).Value.ToString, New Font("Calibri", 8, FontStyle.Regular), Brushes.Black, 225 - e.Graphics.MeasureString(dgbill.Rows(RI).Cells(dgBill_P_Descount).Value.ToString, New Font("Calibri", 8, FontStyle.Regular)).Width, 165 + (RI * 15))
@@ -108,7 +108,7 @@ Partial Public Class Expense
             Dim Biil_Top As Integer = 175 + (RI * 15)
             Dim Bill_Sum As Integer = 0
             Dim Bill_Sum_N As Integer = 15
-            ' footer.Rows(0) must exist, and its cells 8, 12 and 14 must be non-Nothing, or the
+            ' footer.Rows(0) must exist, and its cells 8, 9 and 11 must be non-Nothing, or the
             ' print fails here. The discount line is printed only for a value above zero; a zero
             ' or negative discount prints no line.
             If Val(footer.Rows(0).Cells(8).Value.ToString.Replace(",", "")) > 0 Then
@@ -118,25 +118,25 @@ Partial Public Class Expense
             End If
             ' Taxable Value is always printed, even when it is zero.
             e.Graphics.DrawString("Taxable Value(" & cur & ") :", New Font("Calibri", 8, FontStyle.Bold), Brushes.Black, 20, Biil_Top + Bill_Sum)
-            e.Graphics.DrawString(FormatNumber(Val(footer.Rows(0).Cells(12).Value.ToString.Replace(",", "")), 2), New Font("Calibri", 8, FontStyle.Bold), Brushes.Black, 280 - e.Graphics.MeasureString(FormatNumber(Val(footer.Rows(0).Cells(12).Value.ToString.Replace(",", "")), 2), New Font("Calibri", 8, FontStyle.Bold)).Width, Biil_Top + Bill_Sum)
+            e.Graphics.DrawString(FormatNumber(Val(footer.Rows(0).Cells(9).Value.ToString.Replace(",", "")), 2), New Font("Calibri", 8, FontStyle.Bold), Brushes.Black, 280 - e.Graphics.MeasureString(FormatNumber(Val(footer.Rows(0).Cells(9).Value.ToString.Replace(",", "")), 2), New Font("Calibri", 8, FontStyle.Bold)).Width, Biil_Top + Bill_Sum)
             Bill_Sum = Bill_Sum + Bill_Sum_N
-            ' Tax lines appear only when footer cell 14 is above zero. A strGstVat of exactly
+            ' Tax lines appear only when footer cell 11 is above zero. A strGstVat of exactly
             ' "VAT" prints one line with the full amount; any other value prints the amount split
             ' evenly into CGST and SGST.
-            If Val(footer.Rows(0).Cells(14).Value.ToString.Replace(",", "")) > 0 Then
+            If Val(footer.Rows(0).Cells(11).Value.ToString.Replace(",", "")) > 0 Then
                 If strGstVat = "VAT" Then
                     e.Graphics.DrawString(strGstVat & "(" & cur & ") :", New Font("Calibri", 8, FontStyle.Bold), Brushes.Black, 20, Biil_Top + Bill_Sum)
-                    e.Graphics.DrawString(FormatNumber(Val(footer.Rows(0).Cells(14).Value.ToString.Replace(",", "")), 2), New Font("Calibri", 8, FontStyle.Bold), Brushes.Black, 280 - e.Graphics.MeasureString(FormatNumber(Val(footer.Rows(0).Cells(14).Value.ToString.Replace(",", "")), 2), New Font("Calibri", 8, FontStyle.Bold)).Width, Biil_Top + Bill_Sum)
+                    e.Graphics.DrawString(FormatNumber(Val(footer.Rows(0).Cells(11).Value.ToString.Replace(",", "")), 2), New Font("Calibri", 8, FontStyle.Bold), Brushes.Black, 280 - e.Graphics.MeasureString(FormatNumber(Val(footer.Rows(0).Cells(11).Value.ToString.Replace(",", "")), 2), New Font("Calibri", 8, FontStyle.Bold)).Width, Biil_Top + Bill_Sum)
                     Bill_Sum = Bill_Sum + Bill_Sum_N
                 Else
                     e.Graphics.DrawString("CGST" & "(" & cur & ") :", New Font("Calibri", 8, FontStyle.Bold), Brushes.Black, 20, Biil_Top + Bill_Sum)
                     ' Each half is rounded to two decimals on its own. So 180.00 prints as 90.00
                     ' and 90.00, but 10.05 splits into two 5.025 values that each round, and the
                     ' two printed halves can differ from the tax total by 0.01.
-                    e.Graphics.DrawString(FormatNumber(Val(footer.Rows(0).Cells(14).Value.ToString.Replace(",", "")) / 2, 2), New Font("Calibri", 8, FontStyle.Bold), Brushes.Black, 280 - e.Graphics.MeasureString(FormatNumber(Val(footer.Rows(0).Cells(14).Value.ToString.Replace(",", "")) / 2, 2), New Font("Calibri", 8, FontStyle.Bold)).Width, Biil_Top + Bill_Sum)
+                    e.Graphics.DrawString(FormatNumber(Val(footer.Rows(0).Cells(11).Value.ToString.Replace(",", "")) / 2, 2), New Font("Calibri", 8, FontStyle.Bold), Brushes.Black, 280 - e.Graphics.MeasureString(FormatNumber(Val(footer.Rows(0).Cells(11).Value.ToString.Replace(",", "")) / 2, 2), New Font("Calibri", 8, FontStyle.Bold)).Width, Biil_Top + Bill_Sum)
                     Bill_Sum = Bill_Sum + Bill_Sum_N
                     e.Graphics.DrawString("SGST" & "(" & cur & ") :", New Font("Calibri", 8, FontStyle.Bold), Brushes.Black, 20, Biil_Top + Bill_Sum)
-                    e.Graphics.DrawString(FormatNumber(Val(footer.Rows(0).Cells(14).Value.ToString.Replace(",", "")) / 2, 2), New Font("Calibri", 8, FontStyle.Bold), Brushes.Black, 280 - e.Graphics.MeasureString(FormatNumber(Val(footer.Rows(0).Cells(14).Value.ToString.Replace(",", "")) / 2, 2), New Font("Calibri", 8, FontStyle.Bold)).Width, Biil_Top + Bill_Sum)
+                    e.Graphics.DrawString(FormatNumber(Val(footer.Rows(0).Cells(11).Value.ToString.Replace(",", "")) / 2, 2), New Font("Calibri", 8, FontStyle.Bold), Brushes.Black, 280 - e.Graphics.MeasureString(FormatNumber(Val(footer.Rows(0).Cells(11).Value.ToString.Replace(",", "")) / 2, 2), New Font("Calibri", 8, FontStyle.Bold)).Width, Biil_Top + Bill_Sum)
                     Bill_Sum = Bill_Sum + Bill_Sum_N
                 End If
             End If
@@ -215,19 +215,19 @@ Partial Public Class Expense
                 Bill_Sum = Bill_Sum + Bill_Sum_N
             End If
             e.Graphics.DrawString("Taxable Value(" & cur & ") :", New Font("Calibri", 10, FontStyle.Bold), Brushes.Black, 20, Biil_Top + Bill_Sum)
-            e.Graphics.DrawString(FormatNumber(Val(footer.Rows(0).Cells(12).Value.ToString.Replace(",", "")), 2), New Font("Calibri", 10, FontStyle.Bold), Brushes.Black, 380 - e.Graphics.MeasureString(FormatNumber(Val(footer.Rows(0).Cells(12).Value.ToString.Replace(",", "")), 2), New Font("Calibri", 10, FontStyle.Bold)).Width, Biil_Top + Bill_Sum)
+            e.Graphics.DrawString(FormatNumber(Val(footer.Rows(0).Cells(9).Value.ToString.Replace(",", "")), 2), New Font("Calibri", 10, FontStyle.Bold), Brushes.Black, 380 - e.Graphics.MeasureString(FormatNumber(Val(footer.Rows(0).Cells(9).Value.ToString.Replace(",", "")), 2), New Font("Calibri", 10, FontStyle.Bold)).Width, Biil_Top + Bill_Sum)
             Bill_Sum = Bill_Sum + Bill_Sum_N
-            If Val(footer.Rows(0).Cells(14).Value.ToString.Replace(",", "")) > 0 Then
+            If Val(footer.Rows(0).Cells(11).Value.ToString.Replace(",", "")) > 0 Then
                 If strGstVat = "VAT" Then
                     e.Graphics.DrawString(strGstVat & "(" & cur & ") :", New Font("Calibri", 10, FontStyle.Bold), Brushes.Black, 20, Biil_Top + Bill_Sum)
-                    e.Graphics.DrawString(FormatNumber(Val(footer.Rows(0).Cells(14).Value.ToString.Replace(",", "")), 2), New Font("Calibri", 10, FontStyle.Bold), Brushes.Black, 380 - e.Graphics.MeasureString(FormatNumber(Val(footer.Rows(0).Cells(14).Value.ToString.Replace(",", "")), 2), New Font("Calibri", 10, FontStyle.Bold)).Width, Biil_Top + Bill_Sum)
+                    e.Graphics.DrawString(FormatNumber(Val(footer.Rows(0).Cells(11).Value.ToString.Replace(",", "")), 2), New Font("Calibri", 10, FontStyle.Bold), Brushes.Black, 380 - e.Graphics.MeasureString(FormatNumber(Val(footer.Rows(0).Cells(11).Value.ToString.Replace(",", "")), 2), New Font("Calibri", 10, FontStyle.Bold)).Width, Biil_Top + Bill_Sum)
                     Bill_Sum = Bill_Sum + Bill_Sum_N
                 Else
                     e.Graphics.DrawString("CGST" & "(" & cur & ") :", New Font("Calibri", 10, FontStyle.Bold), Brushes.Black, 20, Biil_Top + Bill_Sum)
-                    e.Graphics.DrawString(FormatNumber(Val(footer.Rows(0).Cells(14).Value.ToString.Replace(",", "")) / 2, 2), New Font("Calibri", 10, FontStyle.Bold), Brushes.Black, 380 - e.Graphics.MeasureString(FormatNumber(Val(footer.Rows(0).Cells(14).Value.ToString.Replace(",", "")) / 2, 2), New Font("Calibri", 10, FontStyle.Bold)).Width, Biil_Top + Bill_Sum)
+                    e.Graphics.DrawString(FormatNumber(Val(footer.Rows(0).Cells(11).Value.ToString.Replace(",", "")) / 2, 2), New Font("Calibri", 10, FontStyle.Bold), Brushes.Black, 380 - e.Graphics.MeasureString(FormatNumber(Val(footer.Rows(0).Cells(11).Value.ToString.Replace(",", "")) / 2, 2), New Font("Calibri", 10, FontStyle.Bold)).Width, Biil_Top + Bill_Sum)
                     Bill_Sum = Bill_Sum + Bill_Sum_N
                     e.Graphics.DrawString("SGST" & "(" & cur & ") :", New Font("Calibri", 10, FontStyle.Bold), Brushes.Black, 20, Biil_Top + Bill_Sum)
-                    e.Graphics.DrawString(FormatNumber(Val(footer.Rows(0).Cells(14).Value.ToString.Replace(",", "")) / 2, 2), New Font("Calibri", 10, FontStyle.Bold), Brushes.Black, 380 - e.Graphics.MeasureString(FormatNumber(Val(footer.Rows(0).Cells(14).Value.ToString.Replace(",", "")) / 2, 2), New Font("Calibri", 10, FontStyle.Bold)).Width, Biil_Top + Bill_Sum)
+                    e.Graphics.DrawString(FormatNumber(Val(footer.Rows(0).Cells(11).Value.ToString.Replace(",", "")) / 2, 2), New Font("Calibri", 10, FontStyle.Bold), Brushes.Black, 380 - e.Graphics.MeasureString(FormatNumber(Val(footer.Rows(0).Cells(11).Value.ToString.Replace(",", "")) / 2, 2), New Font("Calibri", 10, FontStyle.Bold)).Width, Biil_Top + Bill_Sum)
                     Bill_Sum = Bill_Sum + Bill_Sum_N
                 End If
             End If
@@ -290,19 +290,19 @@ Partial Public Class Expense
                 Bill_Sum = Bill_Sum + Bill_Sum_N
             End If
             e.Graphics.DrawString("Taxable Value(" & cur & ") :", New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 20, Biil_Top + Bill_Sum)
-            e.Graphics.DrawString(FormatNumber(Val(footer.Rows(0).Cells(12).Value.ToString.Replace(",", "")), 2), New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 550 - e.Graphics.MeasureString(FormatNumber(Val(footer.Rows(0).Cells(12).Value.ToString.Replace(",", "")), 2), New Font("Calibri", 12, FontStyle.Bold)).Width, Biil_Top + Bill_Sum)
+            e.Graphics.DrawString(FormatNumber(Val(footer.Rows(0).Cells(9).Value.ToString.Replace(",", "")), 2), New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 550 - e.Graphics.MeasureString(FormatNumber(Val(footer.Rows(0).Cells(9).Value.ToString.Replace(",", "")), 2), New Font("Calibri", 12, FontStyle.Bold)).Width, Biil_Top + Bill_Sum)
             Bill_Sum = Bill_Sum + Bill_Sum_N
-            If Val(footer.Rows(0).Cells(14).Value.ToString.Replace(",", "")) > 0 Then
+            If Val(footer.Rows(0).Cells(11).Value.ToString.Replace(",", "")) > 0 Then
                 If strGstVat = "VAT" Then
                     e.Graphics.DrawString(strGstVat & "(" & cur & ") :", New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 20, Biil_Top + Bill_Sum)
-                    e.Graphics.DrawString(FormatNumber(Val(footer.Rows(0).Cells(14).Value.ToString.Replace(",", "")), 2), New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 550 - e.Graphics.MeasureString(FormatNumber(Val(footer.Rows(0).Cells(14).Value.ToString.Replace(",", "")), 2), New Font("Calibri", 12, FontStyle.Bold)).Width, Biil_Top + Bill_Sum)
+                    e.Graphics.DrawString(FormatNumber(Val(footer.Rows(0).Cells(11).Value.ToString.Replace(",", "")), 2), New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 550 - e.Graphics.MeasureString(FormatNumber(Val(footer.Rows(0).Cells(11).Value.ToString.Replace(",", "")), 2), New Font("Calibri", 12, FontStyle.Bold)).Width, Biil_Top + Bill_Sum)
                     Bill_Sum = Bill_Sum + Bill_Sum_N
                 Else
                     e.Graphics.DrawString("CGST" & "(" & cur & ") :", New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 20, Biil_Top + Bill_Sum)
-                    e.Graphics.DrawString(FormatNumber(Val(footer.Rows(0).Cells(14).Value.ToString.Replace(",", "")) / 2, 2), New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 550 - e.Graphics.MeasureString(FormatNumber(Val(footer.Rows(0).Cells(14).Value.ToString.Replace(",", "")) / 2, 2), New Font("Calibri", 12, FontStyle.Bold)).Width, Biil_Top + Bill_Sum)
+                    e.Graphics.DrawString(FormatNumber(Val(footer.Rows(0).Cells(11).Value.ToString.Replace(",", "")) / 2, 2), New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 550 - e.Graphics.MeasureString(FormatNumber(Val(footer.Rows(0).Cells(11).Value.ToString.Replace(",", "")) / 2, 2), New Font("Calibri", 12, FontStyle.Bold)).Width, Biil_Top + Bill_Sum)
                     Bill_Sum = Bill_Sum + Bill_Sum_N
                     e.Graphics.DrawString("SGST" & "(" & cur & ") :", New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 20, Biil_Top + Bill_Sum)
-                    e.Graphics.DrawString(FormatNumber(Val(footer.Rows(0).Cells(14).Value.ToString.Replace(",", "")) / 2, 2), New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 550 - e.Graphics.MeasureString(FormatNumber(Val(footer.Rows(0).Cells(14).Value.ToString.Replace(",", "")) / 2, 2), New Font("Calibri", 12, FontStyle.Bold)).Width, Biil_Top + Bill_Sum)
+                    e.Graphics.DrawString(FormatNumber(Val(footer.Rows(0).Cells(11).Value.ToString.Replace(",", "")) / 2, 2), New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 550 - e.Graphics.MeasureString(FormatNumber(Val(footer.Rows(0).Cells(11).Value.ToString.Replace(",", "")) / 2, 2), New Font("Calibri", 12, FontStyle.Bold)).Width, Biil_Top + Bill_Sum)
                     Bill_Sum = Bill_Sum + Bill_Sum_N
                 End If
             End If
@@ -353,7 +353,7 @@ Partial Public Class Expense
                         QCO_Name = Microsoft.VisualBasic.Left(QCO_Name, 42) & "..."
                     End If
                     e.Graphics.DrawString(QCO_Name, New Font("Calibri", 12, FontStyle.Regular), Brushes.Black, 35, 240 + (RI * 25))
-                    e.Graphics.DrawString(dgbill.Rows(RI).Cells(5).Value.ToString, New Font("Calibri", 11, FontStyle.Regular), Brushes.Black, 395, 240 + (RI * 25))
+                    e.Graphics.DrawString(dgbill.Rows(RI).Cells(3).Value.ToString, New Font("Calibri", 11, FontStyle.Regular), Brushes.Black, 395, 240 + (RI * 25))
                     e.Graphics.DrawString(dgbill.Rows(RI).Cells(4).Value.ToString, New Font("Calibri", 12, FontStyle.Regular), Brushes.Black, 525 - e.Graphics.MeasureString(dgbill.Rows(RI).Cells(4).Value.ToString, New Font("Calibri", 12, FontStyle.Regular)).Width, 240 + (RI * 25))
                     e.Graphics.DrawString(dgbill.Rows(RI).Cells(5).Value.ToString, New Font("Calibri", 12, FontStyle.Regular), Brushes.Black, 530, 240 + (RI * 25))
                     e.Graphics.DrawString(FormatNumber(((Val(dgbill.Rows(RI).Cells(12).Value.ToString.Replace(",", "")) + Val(dgbill.Rows(RI).Cells(8).Value.ToString.Replace(",", ""))) / (Val(dgbill.Rows(RI).Cells(4).Value.ToString.Replace(",", "")))), 2), New Font("Calibri", 12, FontStyle.Regular), Brushes.Black, 640 - e.Graphics.MeasureString(FormatNumber(((Val(dgbill.Rows(RI).Cells(12).Value.ToString.Replace(",", "")) + Val(dgbill.Rows(RI).Cells(8).Value.ToString.Replace(",", ""))) / (Val(dgbill.Rows(RI).Cells(4).Value.ToString.Replace(",", "")))), 2), New Font("Calibri", 12, FontStyle.Regular)).Width, 240 + (RI * 25))
@@ -372,19 +372,19 @@ Partial Public Class Expense
                 Bill_Sum = Bill_Sum + Bill_Sum_N
             End If
             e.Graphics.DrawString("Taxable Value(" & cur & ") :", New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 20, Biil_Top + Bill_Sum)
-            e.Graphics.DrawString(FormatNumber(Val(footer.Rows(0).Cells(12).Value.ToString.Replace(",", "")), 2), New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 780 - e.Graphics.MeasureString(FormatNumber(Val(footer.Rows(0).Cells(12).Value.ToString.Replace(",", "")), 2), New Font("Calibri", 12, FontStyle.Bold)).Width, Biil_Top + Bill_Sum)
+            e.Graphics.DrawString(FormatNumber(Val(footer.Rows(0).Cells(9).Value.ToString.Replace(",", "")), 2), New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 780 - e.Graphics.MeasureString(FormatNumber(Val(footer.Rows(0).Cells(9).Value.ToString.Replace(",", "")), 2), New Font("Calibri", 12, FontStyle.Bold)).Width, Biil_Top + Bill_Sum)
             Bill_Sum = Bill_Sum + Bill_Sum_N
-            If Val(footer.Rows(0).Cells(14).Value.ToString.Replace(",", "")) > 0 Then
+            If Val(footer.Rows(0).Cells(11).Value.ToString.Replace(",", "")) > 0 Then
                 If strGstVat = "VAT" Then
                     e.Graphics.DrawString(strGstVat & "(" & cur & ") :", New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 20, Biil_Top + Bill_Sum)
-                    e.Graphics.DrawString(FormatNumber(Val(footer.Rows(0).Cells(14).Value.ToString.Replace(",", "")), 2), New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 780 - e.Graphics.MeasureString(FormatNumber(Val(footer.Rows(0).Cells(14).Value.ToString.Replace(",", "")), 2), New Font("Calibri", 12, FontStyle.Bold)).Width, Biil_Top + Bill_Sum)
+                    e.Graphics.DrawString(FormatNumber(Val(footer.Rows(0).Cells(11).Value.ToString.Replace(",", "")), 2), New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 780 - e.Graphics.MeasureString(FormatNumber(Val(footer.Rows(0).Cells(11).Value.ToString.Replace(",", "")), 2), New Font("Calibri", 12, FontStyle.Bold)).Width, Biil_Top + Bill_Sum)
                     Bill_Sum = Bill_Sum + Bill_Sum_N
                 Else
                     e.Graphics.DrawString("CGST" & "(" & cur & ") :", New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 20, Biil_Top + Bill_Sum)
-                    e.Graphics.DrawString(FormatNumber(Val(footer.Rows(0).Cells(14).Value.ToString.Replace(",", "")) / 2, 2), New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 780 - e.Graphics.MeasureString(FormatNumber(Val(footer.Rows(0).Cells(14).Value.ToString.Replace(",", "")) / 2, 2), New Font("Calibri", 12, FontStyle.Bold)).Width, Biil_Top + Bill_Sum)
+                    e.Graphics.DrawString(FormatNumber(Val(footer.Rows(0).Cells(11).Value.ToString.Replace(",", "")) / 2, 2), New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 780 - e.Graphics.MeasureString(FormatNumber(Val(footer.Rows(0).Cells(11).Value.ToString.Replace(",", "")) / 2, 2), New Font("Calibri", 12, FontStyle.Bold)).Width, Biil_Top + Bill_Sum)
                     Bill_Sum = Bill_Sum + Bill_Sum_N
                     e.Graphics.DrawString("SGST" & "(" & cur & ") :", New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 20, Biil_Top + Bill_Sum)
-                    e.Graphics.DrawString(FormatNumber(Val(footer.Rows(0).Cells(14).Value.ToString.Replace(",", "")) / 2, 2), New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 780 - e.Graphics.MeasureString(FormatNumber(Val(footer.Rows(0).Cells(14).Value.ToString.Replace(",", "")) / 2, 2), New Font("Calibri", 12, FontStyle.Bold)).Width, Biil_Top + Bill_Sum)
+                    e.Graphics.DrawString(FormatNumber(Val(footer.Rows(0).Cells(11).Value.ToString.Replace(",", "")) / 2, 2), New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 780 - e.Graphics.MeasureString(FormatNumber(Val(footer.Rows(0).Cells(11).Value.ToString.Replace(",", "")) / 2, 2), New Font("Calibri", 12, FontStyle.Bold)).Width, Biil_Top + Bill_Sum)
                     Bill_Sum = Bill_Sum + Bill_Sum_N
                 End If
             End If
