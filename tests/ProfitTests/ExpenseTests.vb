@@ -24,6 +24,10 @@ Public Class ExpenseTests
         Assert.Contains("TotalDisc = 0.00", bill)
         Assert.Contains("TotalQty = 2.000", bill)
         Assert.Equal(210.0, CDbl(TestDb.Scalar("PROFITSTORAGE", "SELECT Total FROM EXPENSE")))
+        ' Invoice Attributes "Roll Max" prints through PrintDocument (to the PDF printer) from the expense grid's
+        ' own cells; the invoice grid's cells it read ended the program with ArgumentOutOfRangeException.
+        TestDb.Execute("PROFITSTORAGE", "UPDATE FORMATPRINT SET Attributes='Roll Max', BillSize='S'")
+        screen.menuPSave.PerformClick()
 
         ' New Entry leaves no party or invoice number behind.
         Dialogs.Answer(DialogResult.Yes, Sub() screen.menuRe.PerformClick())
