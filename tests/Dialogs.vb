@@ -100,20 +100,20 @@ Friend Module Dialogs
     ''' <summary>Double-clicks a grid cell as a user does: the pointer moves onto the cell and the grid's window
     ''' receives the button messages of a double-click (down, up, double-click, up).</summary>
     Friend Sub DoubleClickCell(grid As DataGridView, row As Integer, col As Integer)
+        MouseOnCell(grid, row, col, {&H201, &H202, &H203, &H202})
+    End Sub
+
+    ''' <summary>Ticks or unticks a check-box cell as a click of the mouse on it does (button down, up).</summary>
+    Friend Sub Tick(grid As DataGridView, row As Integer, col As Integer)
+        MouseOnCell(grid, row, col, {&H201, &H202})
+    End Sub
+
+    Private Sub MouseOnCell(grid As DataGridView, row As Integer, col As Integer, messages As Integer())
         Dim cell = grid.GetCellDisplayRectangle(col, row, False)
         Dim x = cell.X + cell.Width \ 2, y = cell.Y + cell.Height \ 2
         Cursor.Position = grid.PointToScreen(New Drawing.Point(x, y))
-        For Each msg In {&H201, &H202, &H203, &H202}
+        For Each msg In messages
             grid.WindowTarget.OnMessage(Message.Create(grid.Handle, msg, New IntPtr(If(msg = &H202, 0, 1)), New IntPtr(y << 16 Or x)))
-        Next
-    End Sub
-
-    ''' <summary>Ticks or unticks a check-box cell as a click of the mouse on it does.</summary>
-    Friend Sub Tick(grid As DataGridView, row As Integer, col As Integer)
-        Dim box = grid.GetCellDisplayRectangle(col, row, False)
-        Dim click As New MouseEventArgs(MouseButtons.Left, 1, box.X + box.Width \ 2, box.Y + box.Height \ 2, 0)
-        For Each raiser In {"OnMouseDown", "OnMouseUp", "OnMouseClick"}
-            Raise(grid, raiser, click)
         Next
     End Sub
 
