@@ -100,7 +100,7 @@ Partial Public Class Main
         loader("AllPatList...")
         AppChartLoader()
         lblPID.Text = "New Patient"
-        tmTime.Value = Date.Parse(Now.ToString("hh:mm tt"))
+        tmTime.Value = Today.Add(New TimeSpan(Now.Hour, Now.Minute, 0))
         txtDur.Text = ""
         cmbTrt.Text = ""
         txtname.Text = ""
@@ -238,7 +238,7 @@ Partial Public Class Main
     Private Sub ReArrange()
         txtSearch.Text = "Search..."
         lblPID.Text = "New Patient"
-        tmTime.Value = Date.Parse(Now.ToString("hh:mm tt"))
+        tmTime.Value = Today.Add(New TimeSpan(Now.Hour, Now.Minute, 0))
         txtDur.Text = ""
         cmbTrt.Text = ""
         cmdAppAdd.Text = "Appoint"

@@ -58,7 +58,7 @@ Partial Public Class Main
         dtDOB.MaxDate = Today
         txtage.Text = ""
         ' The box shows hours and minutes only, so its value keeps no seconds either.
-        tmTime.Value = Date.Parse(Now.ToString("hh:mm tt"))
+        tmTime.Value = Today.Add(New TimeSpan(Now.Hour, Now.Minute, 0))
         ReviewComplaintMailLoader()
         ' The mail and SMS controls are enabled only when AllowSMS is True and SMSPerm is 1.
         ' Otherwise they keep their state.
