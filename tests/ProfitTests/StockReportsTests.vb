@@ -44,11 +44,21 @@ Public Class StockReportsTests
 
     <Fact>
     Public Sub StockMovementRunsEachItemsBalanceFromItsStock()
+        ' A document line's ItemSpec is the item's spec, a line break and the line's description, as the screens write it.
+        For Each t In {"TAXINVOICEITEMS", "PURCHASEITEMS", "RETURNSALESITEMS", "RETURNPURCHASEITEMS", "TRANSFERINITEMS", "TRANSFEROUTITEMS"}
+            TestDb.Execute(Db, "UPDATE " & t & " SET ItemSpec=(CASE WHEN ItemCode='P1' THEN 'Blue' ELSE 'A4' END)||'" & vbCrLf & "'")
+        Next
+        TestDb.Execute(Db, "UPDATE TAXINVOICEITEMS SET ItemSpec='Blue" & vbCrLf & "Gift' WHERE BillNumber='2026000002'")
         Dim screen = Open(New StockQtyMovement, March1)
         Assert.Equal({"Sales", "Stock Adjustment", "Transfer In", "Purchase", "Sales", "Sales", "Loss of Stock", "Credit Note", "Debit Note", "Transfer Out"}, Column(screen, 1))
         Assert.Equal({"9.000", "12.000", "16.000", "30.000", "28.000", "27.000", "25.000", "26.000", "25.000", "20.000"}, Column(screen, 6))
         Assert.Equal({"", "", "", "Total :", "18.000", "12.000", ""}, Footer(screen))
         Assert.Contains("InStock = 36.000", Printed(screen))
+        ' From 11 March: Book starts at 10 - 1 = 9, Pen at 20 + 10 - 2 - 1 = 27.
+        Find(Of DateTimePicker)(screen, "dtFrom").Value = New Date(2026, 3, 11)
+        Dialogs.Press(Find(Of Control)(screen, "cmdGen"))
+        Assert.Equal({"Stock Adjustment", "Transfer In", "Loss of Stock", "Credit Note", "Debit Note", "Transfer Out"}, Column(screen, 1))
+        Assert.Equal({"12.000", "16.000", "25.000", "26.000", "25.000", "20.000"}, Column(screen, 6))
         screen.Close()
     End Sub
 
