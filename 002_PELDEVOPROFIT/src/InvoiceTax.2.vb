@@ -337,12 +337,19 @@ Partial Public Class InvoiceTax
             ' becomes 1234.50, shown in the current regional format.
             footer.Rows(0).Cells(6).Value = FormatNumber(lblQty.Text.Trim.Replace(",", ""), QtyDecimal)
             ' The totals an estimate or an order hands over, which the save and the print read
-            ' from the footer; the taxable value is the rate total less the discount.
+            ' from the footer; the taxable value is the rate total less the discount. The MRP and
+            ' cess totals are summed from the rows handed over, as adding a row sums them.
             footer.Rows(0).Cells(8).Value = FormatNumber(lblTotRate.Text.Trim.Replace(",", ""), SRD)
             footer.Rows(0).Cells(11).Value = FormatNumber(lblDiscTotal.Text.Trim.Replace(",", ""), SRD)
             footer.Rows(0).Cells(12).Value = FormatNumber(Val(lblTotRate.Text.Replace(",", "")) - Val(lblDiscTotal.Text.Replace(",", "")), SRD)
             footer.Rows(0).Cells(14).Value = FormatNumber(lblVat.Text.Trim.Replace(",", ""), SRD)
             footer.Rows(0).Cells(19).Value = FormatNumber(lblPAmount.Text.Trim.Replace(",", ""), SRD)
+            For Each rw As DataGridViewRow In dgbill.Rows
+                If Not IsNothing(rw.Cells(0).Value) Then
+                    footer.Rows(0).Cells(9).Value = FormatNumber(Val(footer.Rows(0).Cells(9).Value.ToString.Trim.Replace(",", "")) + (Val(rw.Cells(6).Value.ToString.Trim.Replace(",", "")) * Val(rw.Cells(9).Value.ToString.Trim.Replace(",", ""))), SRD)
+                    footer.Rows(0).Cells(16).Value = FormatNumber(Val(footer.Rows(0).Cells(16).Value.ToString.Trim.Replace(",", "")) + Val(rw.Cells(16).Value.ToString.Trim.Replace(",", "")), SRD)
+                End If
+            Next
             tnb = CStr(dr("DisplayPRateColumn"))
             cmbPriceMode.Text = CStr(dr("PricingMode"))
             ' With cess off, cess columns are hidden in both grids and in footer columns 15 and

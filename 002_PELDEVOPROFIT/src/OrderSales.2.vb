@@ -255,12 +255,16 @@ Partial Public Class OrderSales
             ' gives 1,250.500.
             footer.Rows(0).Cells(6).Value = FormatNumber(lblQty.Text.Trim.Replace(",", ""), QtyDecimal)
             ' The totals an estimate hands over, which the save and the print read from the
-            ' footer; the taxable value is the rate total less the discount.
+            ' footer; the taxable value is the rate total less the discount. The cess total is
+            ' summed from the rows handed over, as adding a row sums it.
             footer.Rows(0).Cells(8).Value = FormatNumber(lblTotRate.Text.Trim.Replace(",", ""), SRD)
             footer.Rows(0).Cells(11).Value = FormatNumber(lblDiscTotal.Text.Trim.Replace(",", ""), SRD)
             footer.Rows(0).Cells(12).Value = FormatNumber(Val(lblTotRate.Text.Replace(",", "")) - Val(lblDiscTotal.Text.Replace(",", "")), SRD)
             footer.Rows(0).Cells(14).Value = FormatNumber(lblVat.Text.Trim.Replace(",", ""), SRD)
             footer.Rows(0).Cells(19).Value = FormatNumber(lblPAmount.Text.Trim.Replace(",", ""), SRD)
+            For Each rw As DataGridViewRow In dgbill.Rows
+                If Not IsNothing(rw.Cells(0).Value) Then footer.Rows(0).Cells(16).Value = FormatNumber(Val(footer.Rows(0).Cells(16).Value.ToString.Trim.Replace(",", "")) + Val(rw.Cells(16).Value.ToString.Trim.Replace(",", "")), SRD)
+            Next
             cmbVATMethod.Text = dr!OutputVATMethod
             If dr!InputVATMethod = "Exclusive" Then
                 optInputVat = 0

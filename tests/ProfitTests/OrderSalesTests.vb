@@ -13,26 +13,28 @@ Public Class OrderSalesTests
 
     <Fact>
     Public Sub SavesPrintsAndMakesAnInvoice()
+        TestDb.Execute(Db, "UPDATE ITEMS SET Cess=1 WHERE ItemCode='2'")
         Dim screen As New OrderSales
         screen.Show()
         screen.cmbname.Text = "Ravi Traders"
         SalesDocs.AddItem(screen, screen.cmbSearch, screen.dgItem, "Pen", 3)
         SalesDocs.AddItem(screen, screen.cmbSearch, screen.dgItem, "Notebook", 2)
         Assert.Empty(Dialogs.Answer(DialogResult.OK, Sub() screen.menuPSave.PerformClick()))
-        Assert.Equal(147.0, CDbl(TestDb.Scalar(Db, "SELECT Total FROM SALESORDER")))
+        Assert.Equal(148.0, CDbl(TestDb.Scalar(Db, "SELECT Total FROM SALESORDER")))
         Assert.Equal(2L, CLng(TestDb.Scalar(Db, "SELECT COUNT(*) FROM SALESORDERITEMS")))
         Dim printed = SalesDocs.LastPrinted()
-        Assert.Contains("One Hundred Forty Seven Rupees", printed)
+        Assert.Contains("One Hundred Forty Eight Rupees", printed)
         Assert.Contains("billtype = SALES ORDER", printed)
         Assert.Contains("billno = SO Number : ", printed)
 
         screen.menuInvoice.PerformClick()
         Dim invoice = Application.OpenForms.OfType(Of InvoiceTax)().Last()
         Assert.Equal(screen.lblbillno.Text, invoice.txtOrderNumber.Text)
+        Assert.Equal({"146.00", "1.00"}, {Footer(invoice, "dgbill")(9), Footer(invoice, "dgbill")(16)})
         Dialogs.Answer(DialogResult.OK, Sub() invoice.menuSave.PerformClick())
         Assert.Equal(screen.lblbillno.Text, TestDb.Scalar(Db, "SELECT OrderNumber FROM TAXINVOICE"))
         Assert.Equal(17.4, CDbl(TestDb.Scalar(Db, "SELECT VAT FROM TAXINVOICE")))
-        Assert.Equal(147.0, CDbl(TestDb.Scalar(Db, "SELECT AmountPaid FROM TAXINVOICE")))
+        Assert.Equal(148.0, CDbl(TestDb.Scalar(Db, "SELECT AmountPaid FROM TAXINVOICE")))
         Assert.Equal(97.0, CDbl(TestDb.Scalar(Db, "SELECT Stock FROM ITEMS WHERE ItemCode='1'")))
         Assert.Equal(38.0, CDbl(TestDb.Scalar(Db, "SELECT Stock FROM ITEMS WHERE ItemCode='2'")))
     End Sub
