@@ -214,7 +214,7 @@ Public Class Cash
                "SELECT Amount AS Outward, 0 AS Inward FROM RECEIPT WHERE ReceiptDate<'" & dtDate.Value.AddDays(1) & "' AND Mode LIKE 'Cash' AND CrDr LIKE 'Credit' UNION ALL "
         paym = "SELECT Amount AS Outward, 0 AS Inward FROM PAYMENT WHERE PaymentDate<'" & dtDate.Value.AddDays(1) & "' AND Mode LIKE 'Cash' AND CrDr LIKE 'Credit' UNION ALL " & _
                "SELECT 0 AS Outward, Amount AS Inward FROM PAYMENT WHERE PaymentDate<'" & dtDate.Value.AddDays(1) & "' AND Mode LIKE 'Cash' AND CrDr LIKE 'Debit' UNION ALL "
-        upaid = "SELECT AmountPaid AS Outward, 0 AS Inward FROM EXPENSE WHERE BillTime<'" & dtDate.Value.AddDays(1) & "' UNION ALL "
+        upaid = "SELECT AmountPaid AS Outward, 0 AS Inward FROM EXPENSE WHERE BillTime<'" & dtDate.Value.AddDays(1) & "' AND Present=1 UNION ALL "
         bank = "SELECT Amount AS Outward, 0 AS Inward FROM BANK WHERE BankDate<'" & dtDate.Value.AddDays(1) & "' AND TransType LIKE 'Deposit' UNION ALL " & _
                "SELECT 0 AS Outward, Amount AS Inward FROM BANK WHERE BankDate<'" & dtDate.Value.AddDays(1) & "' AND TransType LIKE 'Withdrawal' UNION ALL "
         ' Drawing is counted as Outward and Capital as Inward, the same sides the day list gives
@@ -256,7 +256,7 @@ Public Class Cash
                "SELECT 'Paid to '+ClientName AS Particular, Amount AS Outward, 0 AS Outward, '' AS CashNote, 0 AS ID FROM RECEIPT WHERE ReceiptDate>='" & dtDate.Value & "' AND ReceiptDate<'" & dtDate.Value.AddDays(1) & "' AND Mode LIKE 'Cash' AND CrDr LIKE 'Credit' UNION ALL "
         paym = "SELECT 'Paid to '+DistributorName AS Particular, Amount AS Outward, 0 AS Inward, '' AS CashNote, 0 AS ID FROM PAYMENT WHERE PaymentDate>='" & dtDate.Value & "' AND PaymentDate<'" & dtDate.Value.AddDays(1) & "' AND Mode LIKE 'Cash' AND CrDr LIKE 'Credit' UNION ALL " & _
                "SELECT 'Paid to '+DistributorName AS Particular, 0 AS Outward, Amount AS Outward, '' AS CashNote, 0 AS ID FROM PAYMENT WHERE PaymentDate>='" & dtDate.Value & "' AND PaymentDate<'" & dtDate.Value.AddDays(1) & "' AND Mode LIKE 'Cash' AND CrDr LIKE 'Debit' UNION ALL "
-        upaid = "SELECT 'Paid to '+Name AS Particular, AmountPaid AS Outward, 0 AS Inward, '' AS CashNote, 0 AS ID FROM EXPENSE WHERE BillTime='" & dtDate.Value & "' UNION ALL "
+        upaid = "SELECT 'Paid to '+Name AS Particular, AmountPaid AS Outward, 0 AS Inward, '' AS CashNote, 0 AS ID FROM EXPENSE WHERE BillTime>='" & dtDate.Value & "' AND BillTime<'" & dtDate.Value.AddDays(1) & "' AND AmountPaid>0 AND Present=1 UNION ALL "
         bank = "SELECT 'Deposited to Bank' AS Particular, Amount AS Outward, 0 AS Inward, BankNote AS CashNote, 0 AS ID FROM BANK WHERE BankDate='" & dtDate.Value & "' AND TransType LIKE 'Deposit' UNION ALL " & _
                "SELECT 'Withdrawn from Bank' AS Particular, 0 AS Outward, Amount AS Inward, BankNote AS CashNote, 0 AS ID FROM BANK WHERE BankDate='" & dtDate.Value & "' AND TransType LIKE 'Withdrawal' UNION ALL "
         ' Only CASH rows carry their real ID; every other source returns ID 0.

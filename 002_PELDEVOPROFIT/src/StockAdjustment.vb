@@ -21,6 +21,8 @@ Public Class StockAdjustment
         MdiParent = MDIMain
         MinimizeBox = Minimizer
         currncy()
+        ' The day alone, as the adjustments are saved, listed and deleted by AdjustDate='...'.
+        dtDate.Value = Today
         Beginer()
         display()
     End Sub

@@ -86,20 +86,33 @@ Public Class AccountEntriesTests
         receipt.txtamt.Text = "5"
         Dialogs.Press(receipt.cmdAdd)
         Shut(receipt)
-        ' Cash in hand today: in 1,517.80 (March's 1,312.80, the withdrawal and the receipt) less out 1,072.00
-        ' (March's 1,022.00 and the drawing); an edit to 80 is read again as Refresh reads it.
+        ' Today's cash expense, saved through Expense Entry with the time of day: 100 + 5% = 105; and an 80 cash
+        ' expense that was cancelled (Present=0, as Expense's Cancel leaves it).
+        TestDb.Execute(Db, "INSERT INTO FEES VALUES('Freight', 'NOS', 100, 5, '9965')")
+        FrAcNum = ""
+        Dim expense As New Expense
+        expense.Show()
+        expense.cmbname.Text = "City Transport"
+        expense.cmbSearch.Text = "Freight"
+        Key(expense.cmbSearch, ChrW(13))
+        Key(expense.dgItem, ChrW(13))
+        Dialogs.Answer(DialogResult.OK, Sub() expense.menuSave.PerformClick())
+        Shut(expense)
+        TestDb.Execute(Db, "INSERT INTO EXPENSE VALUES('2026000009','" & Today.ToString("yyyy-MM-dd") & " 09:00:00','Power Co','','','29-Karnataka','','City','E-10',0,0,0,80,0,0,0,80,0,'',0)")
+        ' Cash in hand today: in 1,517.80 (March's 1,312.80, the withdrawal and the receipt) less out 1,177.00
+        ' (March's 1,022.00, the drawing and the expense); an edit to 80 is read again as Refresh reads it.
         Dim cash As New Cash
         cash.Show()
         cash.cmbType.Text = "Drawing"
         cash.txtamt.Text = "50"
         Dialogs.Press(cash.cmdAdd)
         Assert.Equal("Drawing|50.0|1", Q("SELECT TransType||'|'||Amount||'|'||ID FROM CASH WHERE TransType = 'Drawing'"))
-        Assert.Equal({"1,517.80", "1,072.00", "445.80"}, {cash.lblInward.Text, cash.lblOutward.Text, cash.lblBalance.Text})
-        Assert.Equal({"Received from Ravi", "Withdrawn from Bank"}, Column(cash, 1, "DgOther"))
+        Assert.Equal({"1,517.80", "1,177.00", "340.80"}, {cash.lblInward.Text, cash.lblOutward.Text, cash.lblBalance.Text})
+        Assert.Equal({"Received from Ravi", "Paid to City Transport", "Withdrawn from Bank"}, Column(cash, 1, "DgOther"))
         ClickButtonCell(cash.dgPassBook, 0, 0)
         cash.txtamt.Text = "80"
         Dialogs.Press(cash.cmdAdd)
-        Assert.Equal({"0.00", "80.00", "415.80"}, {Row(cash, 0, "dgPassBook")(3), Row(cash, 0, "dgPassBook")(4), cash.lblBalance.Text})
+        Assert.Equal({"0.00", "80.00", "310.80"}, {Row(cash, 0, "dgPassBook")(3), Row(cash, 0, "dgPassBook")(4), cash.lblBalance.Text})
         Shut(cash)
 
         Dim statement = Open(New BankReport, Today, Today)
@@ -107,7 +120,9 @@ Public Class AccountEntriesTests
         Assert.Contains("ATM", Row(statement, 1, "DgOther"))
         Shut(statement)
         Dim book = Open(New CashBook, Today, Today)
-        Assert.Equal({"Balance B/F", "Withdrawn from Bank", "Drawing", "Received from Ravi"}, Column(book, 2))
+        ' The receipt and the expense carry the time of day they were saved, often the same second.
+        Assert.Equal({"Balance B/F", "Withdrawn from Bank", "Drawing", "Paid to City Transport", "Received from Ravi"},
+                     Column(book, 2).Take(3).Concat(Column(book, 2).Skip(3).OrderBy(Function(p) p)))
         Shut(book)
     End Sub
 End Class

@@ -51,8 +51,12 @@ Public Class StockTests
         Stockroom.Cell(screen.dgItem, 9, "Count")
         Key(screen.dgItem, ChrW(13))
         Assert.Equal(6.0, Stockroom.Stock("P1"))
-        Assert.Equal("Count", TestDb.Scalar("PROFITSTORAGE", "SELECT Note FROM STOCKADJUST WHERE ItemCode = 'P1'"))
-        ' Deleting the entry gives the 4 back.
+        Assert.Equal("Count|" & Today.ToString("yyyy-MM-dd 00:00:00"), TestDb.Scalar("PROFITSTORAGE", "SELECT Note||'|'||AdjustDate FROM STOCKADJUST WHERE ItemCode = 'P1'"))
+        ' Closed and opened again, the screen lists the day's entry; deleting it gives the 4 back.
+        screen.Close()
+        screen = New StockAdjustment
+        screen.Show()
+        Assert.Equal("P1|Count", screen.dgPay.Rows(0).Cells(1).Value & "|" & screen.dgPay.Rows(0).Cells(10).Value)
         Dialogs.Answer(DialogResult.Yes, Sub() ClickCell(screen.dgPay, 0, 0))
         Assert.Equal(10.0, Stockroom.Stock("P1"))
 
