@@ -154,6 +154,19 @@ Partial Public Class GSTR1
             OldInvoiceNumber = Reader("TNumber")
         Loop
         Reader.Close()
+        ' The date of the invoice returned (the cell after RefNumber): the invoice whose number as shown, its
+        ' RefNumber or else Prefix and the last 8 of its number, is the credit note's RefNumber.
+        Dim RefCmd As SqlCommand = Con.CreateCommand
+        RefCmd.CommandText = "SELECT BillTime FROM TAXINVOICE WHERE (RefNumber<>'' AND RefNumber=@RefNumber) OR (RefNumber='' AND Prefix+RIGHT(BillNumber,8)=@RefNumber)"
+        RefCmd.Parameters.AddWithValue("@RefNumber", "")
+        For Each Row As DataGridViewRow In dgCDNR.Rows.Cast(Of DataGridViewRow).Concat(dgCDNUR.Rows.Cast(Of DataGridViewRow))
+            Dim RefCell As Integer = If(Row.DataGridView Is dgCDNR, 3, 5)
+            RefCmd.Parameters("@RefNumber").Value = Row.Cells(RefCell).Value.ToString
+            Reader = RefCmd.ExecuteReader
+            If Reader.Read Then Row.Cells(RefCell + 1).Value = Date.Parse(Reader("BillTime").ToString).ToString("dd-MMM-yyyy")
+            Reader.Close()
+        Next
+        RefCmd.Dispose()
 
         ' B2CS covers sales with an empty TIN. Intra- and inter-state sums are unioned and then
         ' regrouped, so each POS and rate pair appears once.

@@ -28,7 +28,8 @@ Public Class SMSSendingDue
         Dim id As Integer = 0
         asOnDate = DebtorPerson.dtTo.Value
         For p As Integer = 0 To DebtorPerson.dgDue.Rows.Count - 1
-            If DebtorPerson.dgDue.Rows(p).Cells(0).Value = 1 Then
+            ' A tick by mouse stores True (Mono's check-box cell), which is not = 1: read as Bulk SMS reads its ticks.
+            If CBool(DebtorPerson.dgDue.Rows(p).Cells(0).Value) Then
                 StrName(id) = DebtorPerson.dgDue.Rows(p).Cells(2).Value.ToString
                 StrPH(id) = DebtorPerson.dgDue.Rows(p).Cells(3).Value.ToString
                 StrDue(id) = DebtorPerson.dgDue.Rows(p).Cells(4).Value.ToString

@@ -49,23 +49,31 @@ Public Class AccountReportsTests
         Assert.Equal({"0", "1", "Ravi", "9845000001", "10.00"}, Row(screen, 0))
         Assert.Equal("10.00", Footer(screen)(4))
         Assert.Contains("BillType = DEBTORS REPORT AS ON 31 March 2026", Printed(screen))
-        ' Send SMS lies in the row of Print and Search, where a click reaches it; the SMS add-on's purchase check
-        ' stays, so the sending screen is started by the test, and it answers that it is offline.
+        ' Send SMS lies in the row of Print and Search, where a click reaches it. Without the SMS add-on it asks for
+        ' the add-on; with it on (as its activation leaves AllowSMS), the sending screen takes the debtor ticked by a
+        ' click (its timer shows 0.00% of one message) and answers that it is offline.
         Assert.Equal(screen.cmdprint.Top, screen.cmdSMS.Top)
         Assert.True(Uncovered(screen.cmdSMS))
-        screen.dgDue.Rows(0).Cells(0).Value = 1
+        Dialogs.Tick(screen.dgDue, 0, 0)
+        ' A click on Send SMS takes the focus from the grid, which ends the tick's edit.
+        Dialogs.Raise(screen.dgDue, "OnLeave", EventArgs.Empty)
         Assert.Equal({"Package activation|Packages cannot be activated unless the software is registered."}, Dialogs.Answer(DialogResult.OK, Sub() Dialogs.Press(screen.cmdSMS)))
         Dim sending As SMSSendingDue = Nothing
+        AllowSMS = True
         Dim shown = Dialogs.Answer(DialogResult.OK,
             Sub()
+                Dialogs.Press(screen.cmdSMS)
                 sending = PELDEVO_PROFIT.My.MyProject.Forms.SMSSendingDue
-                sending.Show()
+                ' One tick of its timer (here the screen is done before the first one comes).
+                Dialogs.Raise(sending.Timer, "OnTick", EventArgs.Empty)
                 Dim waited = Stopwatch.StartNew()
                 While Not sending.IsDisposed AndAlso waited.ElapsedMilliseconds < 10000
                     Application.DoEvents()
                 End While
             End Sub)
+        AllowSMS = False
         Assert.Equal({"Internet Connection Failed|Check for a proper internet connection."}, shown)
+        Assert.Equal("0.00%", sending.lblPercent.Text)
         screen.Close()
     End Sub
 

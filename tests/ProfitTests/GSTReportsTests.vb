@@ -98,16 +98,24 @@ Public Class GSTReportsTests
     Public Sub GSTR1FillsItsSheetsAndExportsThemToExcel()
         TestDb.Execute(Db, "INSERT INTO RETURNSALES VALUES('2026000002','2026-03-12 00:00:00','Cash Sale','','',0,6,0,56,1,0,'',56,0,'','','',0,1,'City','INV26000002',0,'SR','29-Karnataka','2026000002','')")
         TestDb.Execute(Db, "INSERT INTO RETURNSALESITEMS(ReturnSalesNumber,ItemCode,Category,ItemSpec,Batch,HSN,Qty,Unit,Rate,MRP,DiscountPercent,Discount,VATPercent,VAT,CessPercent,Cess,Amount,UnitValue,ProductAmount,PStatus) VALUES('2026000002','P1','Pen','Blue','','9608',1,'Nos',50,60,0,0,12,6,0,0,56,1,40,'Priced')")
+        ' Ravi's credit note names his invoice as the credit note screen writes it when the invoice is picked; both
+        ' notes are closed (not open in a screen).
+        TestDb.Execute(Db, "UPDATE RETURNSALES SET RefNumber='INV26000001' WHERE ReturnSalesNumber='2026000001'")
+        TestDb.Execute(Db, "UPDATE RETURNSALES SET OpenFlag=0")
         Dim screen = Open(New GSTR1, March1)
         Assert.Equal({"5.00", "12.00"}, Column(screen, 10, "dgB2B"))
         Assert.Equal("1", Footer(screen, "dgB2B")(1))
-        Assert.Equal({"View", "29ABCDE1234F1Z5", "Ravi", "", "", "SR26000001", "12-Mar-2026", "C", "01-Sales Return", "29-Karnataka", "56.00", "12.00", "50.00", "0.00", "N", "2026000001"}, Row(screen, 0, "dgCDNR"))
-        Assert.Equal({"", "1", "", "0", "", "1", "", "", "", "", "56.00", "", "50.00", "0.00", "", ""}, Footer(screen, "dgCDNR"))
-        Assert.Equal({"SR26000002", "INV26000002", "56.00", "50.00"}, Row(screen, 0, "dgCDNUR").Where(Function(c, i) {2, 5, 9, 11}.Contains(i)).ToArray())
+        Assert.Equal({"View", "29ABCDE1234F1Z5", "Ravi", "INV26000001", "10-Mar-2026", "SR26000001", "12-Mar-2026", "C", "01-Sales Return", "29-Karnataka", "56.00", "12.00", "50.00", "0.00", "N", "2026000001"}, Row(screen, 0, "dgCDNR"))
+        Assert.Equal({"", "1", "", "1", "", "1", "", "", "", "", "56.00", "", "50.00", "0.00", "", ""}, Footer(screen, "dgCDNR"))
+        Assert.Equal({"SR26000002", "INV26000002", "10-Mar-2026", "56.00", "50.00"}, Row(screen, 0, "dgCDNUR").Where(Function(c, i) {2, 5, 6, 9, 11}.Contains(i)).ToArray())
         Assert.Equal({"", "", "1", "", "", "1", "", "", "", "56.00", "", "50.00", "0.00", "", ""}, Footer(screen, "dgCDNUR"))
         Assert.Equal({"OE", "29-Karnataka", "12.00", "50.00", "0.00", ""}, Row(screen, 0, "dgB2CS"))
         Assert.Equal({"4820", "9608"}, Column(screen, 0, "dgHSN"))
         Assert.Equal({"2", "", "", "", "378.00", "350.00", "0.00", "14.00", "14.00", "0.00"}, Footer(screen, "dgHSN"))
+        ' View opens each credit note.
+        Dialogs.ClickCell(screen.dgCDNR, 0, 0)
+        Dialogs.ClickCell(screen.dgCDNUR, 0, 0)
+        Assert.Equal({"SR26000001|Ravi", "SR26000002|Cash Sale"}, Application.OpenForms.OfType(Of ReturnSales)().Select(Function(f) f.lblbillno.Text & "|" & f.cmbname.Text).ToArray())
 
         Dim hsnSheet = Path.Combine(Path.GetTempPath(), "Book1 hsn.csv")
         File.Delete(hsnSheet)
