@@ -195,6 +195,8 @@ Partial Public Class ItemsSub
         ' In edit mode the old row at index j is removed, and the row is rebuilt from the fields
         ' below.
         If cmdadd.Text = "Save Edit" Then
+            ' In Stock moves by the change of opening stock (the old one is in the row's column 9).
+            txtStock.Text = FormatNumber(Val(txtStock.Text.Replace(",", "")) + Val(txtOpStock.Text.Replace(",", "")) - Val(dgitem.Rows(rowindex).Cells(9).Value.ToString.Replace(",", "")), QtyDecimal)
             dgitem.Rows.RemoveAt(rowindex)
             updater()
         Else
@@ -211,7 +213,8 @@ Partial Public Class ItemsSub
         End If
 
         ' The stock column is Stock plus opening stock, the same sum loader shows: in edit mode
-        ' txtStock already holds it, and a new item has only its opening stock.
+        ' txtStock holds it (moved above by the change of opening stock), and a new item has only
+        ' its opening stock.
         Dim currentStock As String = txtStock.Text.Trim
         If cmdadd.Text = "Add Item" Then
             currentStock = txtOpStock.Text.Trim

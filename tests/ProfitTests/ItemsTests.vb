@@ -25,6 +25,14 @@ Public Class ItemsTests
         ' A finished good (Product, 3) with its opening stock in stock once.
         Assert.Equal("Blue|25.0|10.0|3", TestDb.Scalar("PROFITSTORAGE", "SELECT ItemSpec || '|' || OStock || '|' || PurchasePrice || '|' || GoodsType FROM ITEMS WHERE ItemCode = 'P1'"))
         Assert.Equal("25.000", sub1.dgitem.Rows(0).Cells(11).Value)
+        ' 5 sold (what an invoice leaves in ITEMS), then Edit raises Op. Stock to 27: In Stock is 22 at once.
+        TestDb.Execute("PROFITSTORAGE", "UPDATE ITEMS SET Stock = -5 WHERE ItemCode = 'P1'")
+        Dialogs.Press(sub1.cmdRefresh)
+        ClickCell(sub1.dgitem, 0, 0)
+        sub1.txtOpStock.Text = "27"
+        Dialogs.Press(sub1.cmdadd)
+        Assert.Equal(22.0, CDbl(TestDb.Scalar("PROFITSTORAGE", "SELECT OStock + Stock FROM ITEMS WHERE ItemCode = 'P1'")))
+        Assert.Equal("22.000", sub1.dgitem.Rows(0).Cells(11).Value)
         ' Closed with Esc: under Mono a first window the screen left behind was painted after the close, which
         ' ended the program. That exception is let out here (screens of earlier tests, whose main window was
         ' not shown, still leave theirs).
