@@ -283,15 +283,16 @@ Partial Public Class GSTR1
             MsgBox("You don't have the privilege to view transactions.", MsgBoxStyle.Exclamation, "Alert")
             Exit Sub
         End If
-        ' Any error, such as no current cell or an empty column 10, is swallowed, so the click
+        ' Any error, such as no current cell or an empty column 9, is swallowed, so the click
         ' then simply does nothing.
         Try
             ' Only clicks in column 0 open an invoice. That column is not exported to the
             ' spreadsheet.
             If dgB2CL.CurrentCell.ColumnIndex = 0 Then
-                ' Column 10 lies outside the eight exported columns (1 to 8), so this value never
-                ' appears in the sheet. It is assigned before the form is created.
-                FrAcNum = dgB2CL.CurrentRow.Cells(10).Value.ToString
+                ' Column 9, the hidden invoice number, lies outside the eight exported columns (1 to
+                ' 8), so this value never appears in the sheet. It is assigned before the form is
+                ' created.
+                FrAcNum = dgB2CL.CurrentRow.Cells(9).Value.ToString
                 Dim frm As New InvoiceTax()
                 frm.Show()
             End If
