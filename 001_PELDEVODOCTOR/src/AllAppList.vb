@@ -61,6 +61,7 @@ Public Class AllAppList
         Dim j As Integer
         sqlcon.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=DOCTORSTORAGE;User Id=YOUR_DB_USER;Password='YOUR_DB_PASSWORD'"
         sqlcon.Open()
+        Try
         sqlcmd = sqlcon.CreateCommand
         If patname = "AllPatList..." Then
             ' The upper bound is the day after toDate and is exclusive, so every appointment on
@@ -95,8 +96,10 @@ Public Class AllAppList
             End If
             i = i + 1
         End While
-        readr.Close()
-        sqlcon.Close()
+        Finally
+            If readr IsNot Nothing Then readr.Close()
+            sqlcon.Close()
+        End Try
     End Sub
 
     Private Sub cmdRefresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRefresh.Click
@@ -193,6 +196,7 @@ Public Class AllAppList
         Dim j As Integer
         sqlcon.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=DOCTORSTORAGE;User Id=YOUR_DB_USER;Password='YOUR_DB_PASSWORD'"
         sqlcon.Open()
+        Try
         sqlcmd = sqlcon.CreateCommand
         sqlcmd.CommandText = "SELECT A.AppDate AS AppDate, A.Apptime AS AppTime, A.Dur AS Duration, A.Treatment AS Treatment, A.Status AS Status, A.ID AS ID, P.PatientID AS PID, P.Name AS Name, P.DOB AS DOB, P.Sex AS Sex, P.ContactNumber AS ContactNumber, P.Address AS Address FROM PATIENT P, APPOINTMENT A WHERE A.PatientID LIKE P.PatientID AND A.AppDate>='" & fromDate.ToString("dd MMMM yyyy") & "' AND A.AppDate<'" & toDate.AddDays(1).ToString("dd MMMM yyyy") & "' AND A.Status LIKE 'Pending' ORDER BY AppDate, AppTime ASC"
         readr = sqlcmd.ExecuteReader
@@ -204,8 +208,10 @@ Public Class AllAppList
             Next
             i = i + 1
         End While
-        readr.Close()
-        sqlcon.Close()
+        Finally
+            If readr IsNot Nothing Then readr.Close()
+            sqlcon.Close()
+        End Try
     End Sub
 
     Private Sub cmdOver_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOver.Click
@@ -217,6 +223,7 @@ Public Class AllAppList
         Dim j As Integer
         sqlcon.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=DOCTORSTORAGE;User Id=YOUR_DB_USER;Password='YOUR_DB_PASSWORD'"
         sqlcon.Open()
+        Try
         sqlcmd = sqlcon.CreateCommand
         sqlcmd.CommandText = "SELECT A.AppDate AS AppDate, A.Apptime AS AppTime, A.Dur AS Duration, A.Treatment AS Treatment, A.Status AS Status, A.ID AS ID, P.PatientID AS PID, P.Name AS Name, P.DOB AS DOB, P.Sex AS Sex, P.ContactNumber AS ContactNumber, P.Address AS Address FROM PATIENT P, APPOINTMENT A WHERE A.PatientID LIKE P.PatientID AND A.AppDate>='" & fromDate.ToString("dd MMMM yyyy") & "' AND A.AppDate<'" & toDate.AddDays(1).ToString("dd MMMM yyyy") & "' AND A.Status LIKE 'Over' ORDER BY AppDate, AppTime ASC"
         readr = sqlcmd.ExecuteReader
@@ -228,7 +235,9 @@ Public Class AllAppList
             Next
             i = i + 1
         End While
-        readr.Close()
-        sqlcon.Close()
+        Finally
+            If readr IsNot Nothing Then readr.Close()
+            sqlcon.Close()
+        End Try
     End Sub
 End Class
