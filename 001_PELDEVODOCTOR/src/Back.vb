@@ -30,6 +30,12 @@ Public Class Back
 
         Next
 
+        If String.IsNullOrEmpty(TarLoc) Then
+            MsgBox("No backup location is set.", MsgBoxStyle.Exclamation, "Backup Failed")
+            Me.Close()
+            Exit Sub
+        End If
+
         If Not (Directory.Exists(TarLoc)) Then
             Directory.CreateDirectory(TarLoc)
         Else
@@ -82,12 +88,13 @@ Public Class Back
             ' Assigning to a Long rounds the percentage to a whole number. For example, 150 of 400
             ' bytes gives 37.5, stored as 38, so the label always ends in .00.
             BuffSize = BuffSize * 100 / FrmSize
+            If BuffSize > 100 Then BuffSize = 100
             ProgressBar.Value = BuffSize
 
             lblPercent.Text = FormatNumber(BuffSize, 2) + "%"
             ' Only top-level files are counted, so this fires once the .bak file reaches the
-            ' total. End then exits the whole application.
-            If BuffSize = 100 Then
+            ' total and the backup has finished. End then exits the whole application.
+            If BuffSize = 100 AndAlso Not BackGroundDownloader.IsBusy Then
 
                 System.Threading.Thread.Sleep(1000)
 
@@ -104,10 +111,10 @@ Public Class Back
         'Backing up the database to the target location
 
         SqlClient.SqlConnection.ClearAllPools()
-        My.Computer.FileSystem.CopyDirectory(DataLocation + "\Reports", TarLoc + "\Data\Reports", True)
-        My.Computer.FileSystem.CopyDirectory(DataLocation + "\Images", TarLoc + "\Data\Images", True)
         Dim conn As New SqlConnection
         Try
+            My.Computer.FileSystem.CopyDirectory(DataLocation + "\Reports", TarLoc + "\Data\Reports", True)
+            My.Computer.FileSystem.CopyDirectory(DataLocation + "\Images", TarLoc + "\Data\Images", True)
             conn.ConnectionString = "Server=(LocalHost);Data Source=LocalHost\SQLEXPRESS;Integrated Security=SSPI"
             conn.Open()
             Dim comm As SqlCommand = conn.CreateCommand
@@ -118,6 +125,8 @@ Public Class Back
             comm.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Backup Failed")
+        Finally
+            conn.Close()
         End Try
         Me.Close()
     End Sub
