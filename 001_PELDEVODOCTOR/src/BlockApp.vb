@@ -56,6 +56,7 @@ Public Class BlockApp
                                    "User Id=UserPeldevoDoctor;" & _
                                    "Password='<PASSWORD>'"
         connect.Open()
+        Try
         Dim cmd1 As SqlCommand
         Dim rd As SqlDataReader
         cmd1 = connect.CreateCommand
@@ -68,7 +69,9 @@ Public Class BlockApp
             dgexp.Rows.Add("Delete", Date.Parse(rd.Item("FromTime")).ToString("hh:mm tt"), Date.Parse(rd.Item("TillTime")).ToString("hh:mm tt"), rd.Item("Reason"), rd.Item("ID"))
         End While
         rd.Close()
-        connect.Close()
+        Finally
+            connect.Close()
+        End Try
     End Sub
     Private Sub saver()
         Dim connect As New SqlConnection
@@ -78,6 +81,7 @@ Public Class BlockApp
                                    "User Id=UserPeldevoDoctor;" & _
                                    "Password='<PASSWORD>'"
         connect.Open()
+        Try
         Dim cmd1 As SqlCommand
         Dim rd As SqlDataReader
         cmd1 = connect.CreateCommand
@@ -108,7 +112,9 @@ Public Class BlockApp
         cmd1.Parameters.AddWithValue("@ID", idu)
         cmd1.ExecuteNonQuery()
         cmd1.Dispose()
-        connect.Close()
+        Finally
+            connect.Close()
+        End Try
     End Sub
     Private Sub deleter()
         Dim connect As New SqlConnection
@@ -118,6 +124,7 @@ Public Class BlockApp
                                    "User Id=UserPeldevoDoctor;" & _
                                    "Password='<PASSWORD>'"
         connect.Open()
+        Try
         Dim cmd1 As SqlCommand
 
         cmd1 = connect.CreateCommand
@@ -126,7 +133,9 @@ Public Class BlockApp
         cmd1.Parameters.AddWithValue("@AppDate", dtDate.Value.ToString)
         cmd1.Parameters.AddWithValue("@ID", idu)
         cmd1.ExecuteNonQuery()
-        connect.Close()
+        Finally
+            connect.Close()
+        End Try
     End Sub
     Dim j As Integer
     Private Sub dgexp_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgexp.CellContentClick
