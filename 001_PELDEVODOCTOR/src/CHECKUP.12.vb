@@ -63,11 +63,12 @@ Partial Public Class Checkup
 
 
     Private Sub PatUpdater()
-        Dim MySqlConnection As New SqlConnection
+        Using MySqlConnection As New SqlConnection
         Dim MySqlCmd As SqlCommand
         MySqlConnection.ConnectionString = "Server=(" + ServerName + ");Data Source=" + ServerName + "\SQLEXPRESS;Database=DOCTORSTORAGE;User Id=UserPeldevoDoctor;Password='<password>'"
         MySqlConnection.Open()
         MySqlCmd = MySqlConnection.CreateCommand
+        Using MySqlCmd
         MySqlCmd.CommandText = "UPDATE PATIENT SET Name=@Name, " & _
                                                  "PGroup=@PGroup, " & _
                                                 "DOB=@DOB, " & _
@@ -89,7 +90,9 @@ Partial Public Class Checkup
         MySqlCmd.Parameters.AddWithValue("@Note", txtNote.Text.Trim)
         MySqlCmd.Parameters.AddWithValue("@PatientID", lblpid.Text.Trim)
         MySqlCmd.ExecuteNonQuery()
+        End Using
         MySqlConnection.Close()
+        End Using
 
         ' The picture is written only after a new one has been taken. PicClick is cleared
         ' afterwards so that later saves skip the file.
@@ -106,8 +109,9 @@ Partial Public Class Checkup
             Using stream As New IO.MemoryStream
                 ' FileMode.Create truncates any existing file with this name.
                 Using filestream = New IO.FileStream(filePath, IO.FileMode.Create, IO.FileAccess.ReadWrite, IO.FileShare.ReadWrite, 8, IO.FileOptions.None)
-                    Dim bitmapSave As New Bitmap(picPat.Image)
-                    bitmapSave.Save(stream, System.Drawing.Imaging.ImageFormat.Jpeg)
+                    Using bitmapSave As New Bitmap(picPat.Image)
+                        bitmapSave.Save(stream, System.Drawing.Imaging.ImageFormat.Jpeg)
+                    End Using
                     Dim byteImage As Byte() = stream.ToArray()
                     filestream.Write(byteImage, 0, byteImage.Length)
                 End Using
@@ -120,14 +124,16 @@ Partial Public Class Checkup
     End Sub
 
     Private Sub ImageResizer()
-        Dim img As Image = picPat.Image.Clone
-        Dim bmp As New Bitmap(img)
         Dim thumb As New Bitmap(110, 110)
-        Using gr As Graphics = Graphics.FromImage(thumb)
-            gr.InterpolationMode = InterpolationMode.High
-            gr.DrawImage(bmp, 0, 0, 110, 110)
+        Using img As Image = picPat.Image.Clone, bmp As New Bitmap(img)
+            Using gr As Graphics = Graphics.FromImage(thumb)
+                gr.InterpolationMode = InterpolationMode.High
+                gr.DrawImage(bmp, 0, 0, 110, 110)
+            End Using
         End Using
+        Dim oldImage As Image = picPat.Image
         picPat.Image = thumb
+        If oldImage IsNot Nothing Then oldImage.Dispose()
     End Sub
 
     Private Sub txtMedRate_GotFocus(sender As Object, e As EventArgs) Handles txtMedRate.GotFocus
@@ -313,7 +319,7 @@ Partial Public Class Checkup
 
     Private Sub cmbRef_LostFocus(sender As Object, e As EventArgs) Handles cmbRef.LostFocus
 
-        cmbRef.Text.Trim.Replace("'", "`")
+        cmbRef.Text = cmbRef.Text.Trim.Replace("'", "`")
 
     End Sub
 
@@ -429,10 +435,10 @@ Partial Public Class Checkup
         If (TxttrtData1.Text.Trim <> TrtData1 And TxttrtData1.Text.Trim <> "") Or (TxttrtData2.Text.Trim <> TrtData2 And TxttrtData2.Text.Trim <> "") Or (TxttrtData3.Text.Trim <> TrtData3 And TxttrtData3.Text.Trim <> "") Or (TxttrtData4.Text.Trim <> TrtData4 And TxttrtData4.Text.Trim <> "") Then
 
 
-            TxttrtData1.Text.Trim.Replace("'", "`")
-            TxttrtData2.Text.Trim.Replace("'", "`")
-            TxttrtData3.Text.Trim.Replace("'", "`")
-            TxttrtData4.Text.Trim.Replace("'", "`")
+            TxttrtData1.Text = TxttrtData1.Text.Trim.Replace("'", "`")
+            TxttrtData2.Text = TxttrtData2.Text.Trim.Replace("'", "`")
+            TxttrtData3.Text = TxttrtData3.Text.Trim.Replace("'", "`")
+            TxttrtData4.Text = TxttrtData4.Text.Trim.Replace("'", "`")
             ' Fields still showing their placeholder are blanked so the grid stores empty strings
             ' rather than the prompts.
             If TxttrtData1.Text.Trim = TrtData1 Then TxttrtData1.Text = ""

@@ -6,6 +6,7 @@ Imports Mono.Data.Sqlite
 Namespace Global.System.Data.SqlClient
 
     Public Class SqlConnection
+        Implements IDisposable
 
         Public Property ConnectionString As String = ""
         Friend Sqlite As SqliteConnection
@@ -37,12 +38,17 @@ Namespace Global.System.Data.SqlClient
             Return New SqlCommand With {.Connection = Me}
         End Function
 
+        Public Sub Dispose() Implements IDisposable.Dispose
+            Close()
+        End Sub
+
         ''' <summary>No pool is kept: every Close releases the file at once.</summary>
         Public Shared Sub ClearAllPools()
         End Sub
     End Class
 
     Public Class SqlCommand
+        Implements IDisposable
 
         Public Property CommandText As String = ""
         Friend Connection As SqlConnection
@@ -64,7 +70,7 @@ Namespace Global.System.Data.SqlClient
             Return Nothing
         End Function
 
-        Public Sub Dispose()
+        Public Sub Dispose() Implements IDisposable.Dispose
         End Sub
     End Class
 
