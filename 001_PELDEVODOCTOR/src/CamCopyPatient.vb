@@ -42,8 +42,19 @@ Public Class CamCopyPatient
 
     Private Sub FinalFrame_NewFrame(sender As Object, EventArgs As NewFrameEventArgs)
         ' The frame is copied because the library reuses that bitmap after the handler returns.
-        imgPatPic.Image = CType(EventArgs.Frame.Clone(), Bitmap)
+        Dim frame As Bitmap = CType(EventArgs.Frame.Clone(), Bitmap)
+        Me.Invoke(Sub()
+                      Dim old As Image = imgPatPic.Image
+                      imgPatPic.Image = frame
+                      If old IsNot Nothing Then old.Dispose()
+                  End Sub)
     End Sub
+
+    Private Function LoadUnlocked(fileName As String) As Image
+        Using img As Image = Image.FromFile(fileName)
+            Return New Bitmap(img)
+        End Using
+    End Function
 
     Private Sub cmdCams_Click(sender As Object, e As EventArgs) Handles cmdCams.Click
         PicClick = 1
@@ -90,9 +101,9 @@ Public Class CamCopyPatient
             If .ShowDialog() = Windows.Forms.DialogResult.OK Then
                 PicClick = 1
                 If PicForm = "Pat" Then
-                    PatientDetail.picPat.Image = Image.FromFile(.FileName)
+                    PatientDetail.picPat.Image = LoadUnlocked(.FileName)
                 ElseIf PicForm = "Main" Then
-                    Main.picPat.Image = Image.FromFile(.FileName)
+                    Main.picPat.Image = LoadUnlocked(.FileName)
                 End If
                 FinalFrame.SignalToStop()
                 Me.Close()
