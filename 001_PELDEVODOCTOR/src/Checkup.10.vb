@@ -30,9 +30,12 @@ Partial Public Class Checkup
         Dim Terms As String
         SQLConFees.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=DOCTORSTORAGE;User Id=YOUR_DB_USER;Password='YOUR_DB_PASSWORD'"
         SQLConFees.Open()
+        Try
+        Dim tran As SqlTransaction = SQLConFees.BeginTransaction()
 
         'Insert Header
         cmd = SQLConFees.CreateCommand
+        cmd.Transaction = tran
         cmd.CommandText = "UPDATE INVOICE SET Total=@Total WHERE CheckupNumber LIKE @CheckupNumber"
         ' Commas are stripped before Val, which stops at the first non-numeric character. So
         ' "1,250.00" saves as 1250 and an empty label saves as 0.
@@ -44,6 +47,7 @@ Partial Public Class Checkup
         'Filling Table
 
         cmd = SQLConFees.CreateCommand
+        cmd.Transaction = tran
         ' Existing items are deleted first, so saving the same checkup again replaces its lines
         ' rather than doubling them.
         cmd.CommandText = "DELETE FROM INVOICEITEMS WHERE CheckupNumber LIKE @CheckupNumber"
@@ -61,6 +65,8 @@ Partial Public Class Checkup
             cmd.Dispose()
 
         Next
+        tran.Commit()
+        cmd.Transaction = Nothing
         cmd.Parameters.Clear()
         cmd.CommandText = "SELECT * FROM FORMATPRINT"
         FeesRead = cmd.ExecuteReader
@@ -88,7 +94,9 @@ Partial Public Class Checkup
         ' All settings are copied to locals before closing, because the report is built after the
         ' connection is gone.
         FeesRead.Close()
+        Finally
         SQLConFees.Close()
+        End Try
 
         'Loading data
 
@@ -233,7 +241,7 @@ Partial Public Class Checkup
 
     Private Sub cmdReviewAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdReviewAdd.Click
         If cmbReview.Text.Trim <> "Systemic Review" And cmbReview.Text.Trim <> "" Then
-            cmbReview.Text.Trim.Replace("'", "`")
+            cmbReview.Text = cmbReview.Text.Trim.Replace("'", "`")
             ' Column 0 shows "Delete"; clicking it removes the row after confirmation.
             dgReview.Rows.Add("Delete", cmbReview.Text.Trim)
             cmbReview.Text = "Systemic Review"
@@ -252,8 +260,11 @@ Partial Public Class Checkup
 
         con.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=DOCTORSTORAGE;User Id=YOUR_DB_USER;Password='YOUR_DB_PASSWORD'"
         con.Open()
+        Try
+        Dim tran As SqlTransaction = con.BeginTransaction()
 
         cmd = con.CreateCommand
+        cmd.Transaction = tran
         ' The grid is the whole list: the patient's stored findings are removed and every grid row
         ' is written back.
         cmd.CommandText = "DELETE FROM PATIENTREVIEW WHERE PatientID LIKE @PatientID"
@@ -270,10 +281,13 @@ Partial Public Class Checkup
                 cmd.ExecuteNonQuery()
                 cmd.Dispose()
             Next
+            tran.Commit()
         Catch ex As SqlException
-
+            Throw
         End Try
+        Finally
         con.Close()
+        End Try
     End Sub
 
     Private Sub dgReview_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgReview.CellContentClick
@@ -338,7 +352,7 @@ Partial Public Class Checkup
 
     Private Sub cmdInstructAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdInstructAdd.Click
         If cmbInstruct.Text.Trim <> "Instruction" And cmbInstruct.Text.Trim <> "" Then
-            cmbInstruct.Text.Trim.Replace("'", "`")
+            cmbInstruct.Text = cmbInstruct.Text.Trim.Replace("'", "`")
             dgInstruct.Rows.Add("Delete", cmbInstruct.Text.Trim)
             cmbInstruct.Text = "Instruction"
             cmbInstruct.Focus()

@@ -11,6 +11,7 @@ Namespace Global.System.Data.SqlClient
         Public Property ConnectionString As String = ""
         Friend Sqlite As SqliteConnection
         Friend DatabaseName As String = "master"
+        Friend Pending As SqlTransaction
 
         Public Sub New()
         End Sub
@@ -27,6 +28,7 @@ Namespace Global.System.Data.SqlClient
         End Sub
 
         Public Sub Close()
+            Pending = Nothing
             If Sqlite IsNot Nothing Then
                 Sqlite.Close()
                 Sqlite.Dispose()
@@ -36,6 +38,12 @@ Namespace Global.System.Data.SqlClient
 
         Public Function CreateCommand() As SqlCommand
             Return New SqlCommand With {.Connection = Me}
+        End Function
+
+        Public Function BeginTransaction() As SqlTransaction
+            If Pending IsNot Nothing Then Throw New InvalidOperationException("SqlConnection does not support parallel transactions.")
+            Pending = New SqlTransaction(Me)
+            Return Pending
         End Function
 
         Public Sub Dispose() Implements IDisposable.Dispose
@@ -52,6 +60,8 @@ Namespace Global.System.Data.SqlClient
 
         Public Property CommandText As String = ""
         Friend Connection As SqlConnection
+        ''' <summary>A connection with a pending transaction runs only commands that carry it.</summary>
+        Public Property Transaction As SqlTransaction
         Public Property CommandType As CommandType = CommandType.Text
         Public Property CommandTimeout As Integer = 30
         Public ReadOnly Property Parameters As New SqlParameterCollection
@@ -71,6 +81,30 @@ Namespace Global.System.Data.SqlClient
         End Function
 
         Public Sub Dispose() Implements IDisposable.Dispose
+        End Sub
+    End Class
+
+    ''' <summary>BEGIN on the connection's SQLite file; Commit or Rollback ends it, and closing the connection rolls it back.</summary>
+    Public Class SqlTransaction
+        Private ReadOnly Connection As SqlConnection
+
+        Friend Sub New(connection As SqlConnection)
+            Me.Connection = connection
+            SqlServerEngine.Exec(connection.Sqlite, "BEGIN")
+        End Sub
+
+        Public Sub Commit()
+            [End]("COMMIT")
+        End Sub
+
+        Public Sub Rollback()
+            [End]("ROLLBACK")
+        End Sub
+
+        Private Sub [End](statement As String)
+            If Connection.Pending IsNot Me Then Throw New InvalidOperationException("This SqlTransaction has completed; it is no longer usable.")
+            Connection.Pending = Nothing
+            SqlServerEngine.Exec(Connection.Sqlite, statement)
         End Sub
     End Class
 

@@ -177,6 +177,9 @@ Namespace Global.System.Data.SqlClient
             If conn Is Nothing OrElse conn.Sqlite Is Nothing Then
                 Throw New InvalidOperationException(If(rows, "ExecuteReader", "ExecuteNonQuery") & " requires an open and available Connection. The connection's current state is closed.")
             End If
+            If conn.Pending IsNot Nothing AndAlso cmd.Transaction IsNot conn.Pending Then
+                Throw New InvalidOperationException(If(rows, "ExecuteReader", "ExecuteNonQuery") & " requires the command to have a transaction when the connection assigned to the command is in a pending local transaction.")
+            End If
             Dim prm As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
             For Each p In cmd.Parameters.Items
                 Dim n = If(p.ParameterName.StartsWith("@"), "", "@") & p.ParameterName
