@@ -240,7 +240,9 @@ Partial Public Class Checkup
         DBLog.Open()
 
         Dim comLog As SqlCommand
+        Dim tx As SqlTransaction = DBLog.BeginTransaction()
         comLog = DBLog.CreateCommand()
+        comLog.Transaction = tx
         comLog.CommandText = "DELETE FROM CHIEFCOMPLAINT WHERE CaseNumber LIKE @CaseNumber"
         comLog.Parameters.AddWithValue("@CaseNumber", If(CaseNumber, ""))
         comLog.ExecuteNonQuery()
@@ -248,6 +250,8 @@ Partial Public Class Checkup
 
         Dim rsLog As SqlDataReader
         Dim rsLen As Integer
+        ' A case number made below goes back with the rollback, as its BASECASE row does.
+        Dim OldCaseNumber As String = CaseNumber
         Try
             ' A new case number is the current year followed by a 6-digit sequence. Only this
             ' year's cases are searched, so the sequence starts again at 000001 each year.
@@ -303,8 +307,13 @@ Partial Public Class Checkup
                 comLog.ExecuteNonQuery()
                 comLog.Dispose()
             Next
+            tx.Commit()
 
         Catch ex As SqlException
+            tx.Rollback()
+            DBLog.Close()
+            CaseNumber = OldCaseNumber
+            Throw
         End Try
         DBLog.Close()
 
@@ -411,11 +420,21 @@ Partial Public Class Checkup
     ''' Each frame is cloned because AForge disposes the event's frame after the handlers return.
     ''' </summary>
     Private Sub FinalFrame_NewFrame(ByVal sender As System.Object, ByVal EventArgs As AForge.Video.NewFrameEventArgs) Handles FinalFrame.NewFrame
+        ' The camera's thread waits while the screen's thread swaps the picture, so no frame is
+        ' disposed while it is being painted, and the event's frame stays valid meanwhile.
+        If InvokeRequired Then
+            Invoke(Sub() FinalFrame_NewFrame(sender, EventArgs))
+            Exit Sub
+        End If
+        Dim OldImage As Image
         If CamUse = 0 Then
+            OldImage = imgPatPic.Image
             imgPatPic.Image = DirectCast(EventArgs.Frame.Clone(), Bitmap)
         Else
+            OldImage = imgChkPic.Image
             imgChkPic.Image = DirectCast(EventArgs.Frame.Clone(), Bitmap)
         End If
+        If OldImage IsNot Nothing Then OldImage.Dispose()
     End Sub
 
     ''' <summary>
@@ -433,7 +452,7 @@ Partial Public Class Checkup
 
             Using ms As New MemoryStream()
                 Using f As New FileStream(RepLink, FileMode.Create, FileAccess.ReadWrite, FileShare.ReadWrite, 8, FileOptions.None)
-                    Dim bm As New Bitmap(picPat.Image)
+                    Dim bm As New Bitmap(imgChkPic.Image)
                     bm.Save(ms, System.Drawing.Imaging.ImageFormat.Jpeg)
                     Dim bytes As Byte() = ms.ToArray()
                     f.Write(bytes, 0, bytes.Length)
