@@ -293,12 +293,15 @@ Partial Public Class Checkup
         Dim SQLscon As New SqlConnection
         SQLscon.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=DOCTORSTORAGE;User Id=UserPeldevoDoctor;Password='YOUR_DB_PASSWORD'"
         SQLscon.Open()
-        Dim SQLscom As SqlCommand = SQLscon.CreateCommand
-        SQLscom.CommandText = "DELETE FROM BASECASE WHERE CaseNumber LIKE @CsNum"
-        SQLscom.Parameters.AddWithValue("@CsNum", CsNum)
-        SQLscom.ExecuteNonQuery()
-        SQLscom.Dispose()
-        SQLscon.Close()
+        Try
+            Dim SQLscom As SqlCommand = SQLscon.CreateCommand
+            SQLscom.CommandText = "DELETE FROM BASECASE WHERE CaseNumber LIKE @CsNum"
+            SQLscom.Parameters.AddWithValue("@CsNum", CsNum)
+            SQLscom.ExecuteNonQuery()
+            SQLscom.Dispose()
+        Finally
+            SQLscon.Close()
+        End Try
         MsgBox("Case " & CsNum & " deleted successfully.", vbOKOnly + vbInformation, "Deleted")
         ' This clears the selected case, reloads the case list and redraws the checkup panels with
         ' no case.
@@ -379,9 +382,9 @@ Partial Public Class Checkup
             If e.KeyChar = Chr(13) Then
                 With dgCaseList
                     If dgCaseList.CurrentCell.ColumnIndex = 0 Then
-                        If dgCaseList.CurrentCell.RowIndex <> 0 Then
-                            If MsgBox("The case you are about to delete has " & dgCaseList.CurrentRow.Cells(3).Value & " visits. If you continue all the checkups in this case will be deleted. Are you sure want to continue anyway?", vbYesNo, "Delete") = vbYes Then
-                                CaseNumber = dgCaseList.CurrentRow.Cells(1).Value.ToString
+                        If j <> 0 Then
+                            If MsgBox("The case you are about to delete has " & dgCaseList.Rows(j).Cells(3).Value & " visits. If you continue all the checkups in this case will be deleted. Are you sure want to continue anyway?", vbYesNo, "Delete") = vbYes Then
+                                CaseNumber = dgCaseList.Rows(j).Cells(1).Value.ToString
                                 CaseDeleter(CaseNumber)
                             End If
 
@@ -400,6 +403,7 @@ Partial Public Class Checkup
                 e.Handled = True
             End If
         Catch ex As Exception
+            MsgBox(ex.Message, vbOKOnly + vbCritical, "Error")
         End Try
     End Sub
 
@@ -460,16 +464,22 @@ Partial Public Class Checkup
 
     Private Sub dtDOB_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtDOB.ValueChanged
         If dtDOB.Enabled = True Then
-            ' DateDiff by year counts calendar-year boundaries, not birthdays. A DOB of 31
-            ' December 2000 gives 1 on 1 January 2001. This only runs while dtDOB is enabled,
+            ' The age counts birthdays that have passed. A DOB of 31 December 2000 gives 0 on
+            ' 1 January 2001. This only runs while dtDOB is enabled,
             ' which is not while txtage has focus.
-            txtage.Text = DateDiff(DateInterval.Year, dtDOB.Value, Date.Today)
+            Dim ageYears As Integer = Date.Today.Year - dtDOB.Value.Year
+            If dtDOB.Value.Date.AddYears(ageYears) > Date.Today Then ageYears -= 1
+            txtage.Text = ageYears
         End If
     End Sub
 
     Private Sub cmdAllergySave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAllergySave.Click
-        AllergySaver()
-        MsgBox("Hisory of Allergy updated successfully.", vbOKOnly + MsgBoxStyle.Information, "Updated")
+        Try
+            AllergySaver()
+            MsgBox("Hisory of Allergy updated successfully.", vbOKOnly + MsgBoxStyle.Information, "Updated")
+        Catch ex As Exception
+            MsgBox(ex.Message, vbOKOnly + MsgBoxStyle.Critical, "Error")
+        End Try
     End Sub
 
     ''' <summary>
@@ -480,12 +490,14 @@ Partial Public Class Checkup
         Dim SQLscon As New SqlConnection
         SQLscon.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=DOCTORSTORAGE;User Id=UserPeldevoDoctor;Password='YOUR_DB_PASSWORD'"
         SQLscon.Open()
+        Dim SQLtran As SqlTransaction = SQLscon.BeginTransaction()
         Dim SQLscom As SqlCommand = SQLscon.CreateCommand
+        SQLscom.Transaction = SQLtran
         SQLscom.CommandText = "DELETE FROM PATIENTALLERGY WHERE PatientID LIKE @PatientID"
         SQLscom.Parameters.AddWithValue("@PatientID", lblpid.Text)
         SQLscom.ExecuteNonQuery()
         SQLscom.Dispose()
-        ' An SqlException stops the loop at that row. Rows inserted before it remain.
+        ' An SqlException stops the loop at that row and undoes the whole update, delete included.
         Try
             For ia As Integer = 0 To dgAllergy.Rows.Count - 1
                 SQLscom.CommandText = "INSERT INTO PATIENTALLERGY VALUES(@PatientID, @Allergy)"
@@ -497,9 +509,13 @@ Partial Public Class Checkup
                 SQLscom.ExecuteNonQuery()
                 SQLscom.Dispose()
             Next
+            SQLtran.Commit()
         Catch ex As SqlException
+            SQLtran.Rollback()
+            Throw
+        Finally
+            SQLscon.Close()
         End Try
-        SQLscon.Close()
     End Sub
 
     ''' <summary>
