@@ -65,6 +65,7 @@ Partial Public Class Checkup
         Dim conn As New SqlConnection
         conn.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=DOCTORSTORAGE;User Id=UserPeldevoDoctor;Password='<password>'"
         conn.Open()
+        Try
         Dim com As SqlCommand = conn.CreateCommand
         ' LIKE lets wildcard characters in the short name match several rows. Only the first
         ' address read is used.
@@ -79,7 +80,9 @@ Partial Public Class Checkup
             txtadd.Text = CStr(reader.Item("Address"))
         End If
         reader.Close()
-        conn.Close()
+        Finally
+            conn.Close()
+        End Try
 
     End Sub
 #End Region
@@ -105,6 +108,7 @@ Partial Public Class Checkup
 
         con.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=DOCTORSTORAGE;User Id=UserPeldevoDoctor;Password='<password>'"
         con.Open()
+        Try
         com = con.CreateCommand
         com.CommandText = "SELECT * FROM INVOICEITEMS WHERE CheckupNumber LIKE @CheckupNumber"
         com.Parameters.AddWithValue("@CheckupNumber", att)
@@ -122,7 +126,9 @@ Partial Public Class Checkup
             amount = amount + reader.Item("Amount")
         Loop
         reader.Close()
-        con.Close()
+        Finally
+            con.Close()
+        End Try
     End Sub
 
 #End Region
