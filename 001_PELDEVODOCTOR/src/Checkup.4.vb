@@ -54,7 +54,9 @@ Partial Public Class Checkup
                 'Read field and load image into memory and display in picturebox control
                 Dim strm As System.IO.Stream = System.IO.File.OpenRead(DataLocation & "\Images\" & reader.Item("PatientID").ToString & ".jpg")
                 Try
-                    img = Image.FromStream(strm)
+                    Using tmp As Image = Image.FromStream(strm)
+                        img = New Bitmap(tmp)
+                    End Using
                 Finally
                     If Not strm Is Nothing Then
 
@@ -352,9 +354,9 @@ Partial Public Class Checkup
             ' A blank or "-" duration leaves out the days part. For example, per "1-0-1", "After
             ' Food" and 5 give "1-0-1 After Food x 5 Days".
             If txtPcrbDur.Text.Trim <> "" And txtPcrbDur.Text.Trim <> "-" Then
-                dgPrescribe.Rows.Add("Delete", cmbMed.Text.Trim, per & " " & aft & " x " & txtPcrbDur.Text.Trim & " Days", Val(txtMedQty.Text.Trim), rte)
+                dgPrescribe.Rows.Add("Delete", cmbMed.Text.Trim, per & " " & aft & " x " & txtPcrbDur.Text.Trim & " Days", Val(txtMedQty.Text.Trim.Replace(",", "")), rte)
             Else
-                dgPrescribe.Rows.Add("Delete", cmbMed.Text.Trim, per & " " & aft, Val(txtMedQty.Text.Trim), rte)
+                dgPrescribe.Rows.Add("Delete", cmbMed.Text.Trim, per & " " & aft, Val(txtMedQty.Text.Trim.Replace(",", "")), rte)
             End If
             ' Every prescribed line is also logged here with its quantity, so dgAdd pairs with
             ' dgDeduct on removal.
