@@ -14,7 +14,7 @@ Partial Public Class Checkup
 
     Private Sub cmdTrtDoneAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTrtDoneAdd.Click
         If cmbTrtDone.Text.Trim <> "Treatment Done" And cmbTrtDone.Text.Trim <> "" Then
-            cmbTrtDone.Text.Trim.Replace("'", "`")
+            cmbTrtDone.Text = cmbTrtDone.Text.Trim.Replace("'", "`")
             dgTrtDone.Rows.Add("Delete", cmbTrtDone.Text.Trim)
             ' The treatment row is added before the fee prompt, so answering No still keeps the
             ' treatment.
@@ -201,10 +201,10 @@ Partial Public Class Checkup
             e.KeyChar = "`"
         End If
     End Sub
-    Private Sub cmbMedPrd_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbMed.GotFocus
+    Private Sub cmbMedPrd_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbMedPrd.GotFocus
         If cmbMedPrd.Text.Trim = "Period" Then cmbMedPrd.Text = ""
     End Sub
-    Private Sub cmbMedPrd_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbMed.LostFocus
+    Private Sub cmbMedPrd_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbMedPrd.LostFocus
         If cmbMedPrd.Text.Trim = "" Then cmbMedPrd.Text = "Period"
     End Sub
     Private Sub cmbFeesParticulars_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbFeesParticulars.GotFocus
@@ -326,8 +326,8 @@ Partial Public Class Checkup
         If txtInvestNote.Text.Trim = "" Then txtInvestNote.Text = "Note"
     End Sub
     Private Sub cmdInvestAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdInvestAdd.Click
-        cmbInvest.Text.Trim.Replace("'", "`")
-        txtInvestNote.Text.Trim.Replace("'", "`")
+        cmbInvest.Text = cmbInvest.Text.Trim.Replace("'", "`")
+        txtInvestNote.Text = txtInvestNote.Text.Trim.Replace("'", "`")
         ' A blank note, or one still showing its prompt, is stored as "-" so the cell is never
         ' empty.
         If txtInvestNote.Text.Trim = "Note" Or txtInvestNote.Text.Trim = "" Then txtInvestNote.Text = "-"
@@ -387,14 +387,18 @@ Partial Public Class Checkup
                     dgDateTime.Sort(ColumnDateTime, System.ComponentModel.ListSortDirection.Descending)
                     dgOldPresc.Sort(ColumnOldPresc, System.ComponentModel.ListSortDirection.Descending)
                     ColourChanger()
+                Else
+                    Exit Sub
                 End If
             Else
                 If MsgBox("Are you sure want to update this checkup?", MsgBoxStyle.YesNo, Title:="Update") = MsgBoxResult.Yes Then
                     AdderDeleter()
+                Else
+                    Exit Sub
                 End If
             End If
-            ' These steps run after either branch, including when the confirmation was answered
-            ' No.
+            ' These steps run after either branch, once the confirmation was answered
+            ' Yes.
             PatUpdater()
             stockCalculator()
             ReviewSaver()
