@@ -4,7 +4,7 @@ Partial Public Class Checkup
     Inherits System.Windows.Forms.Form
 
     Private Sub stockCalculator()
-        Dim con As New SqlConnection
+        Using con As New SqlConnection
         con.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=DOCTORSTORAGE;User Id=UserPeldevoDoctor;Password='YOUR_DB_PASSWORD'"
         con.Open()
         Dim command As SqlCommand = con.CreateCommand
@@ -13,9 +13,9 @@ Partial Public Class Checkup
         ' back.
         For i = 0 To dgAdd.Rows.Count - 1
             command.Parameters.Clear()
-            ' LIKE treats % and _ in a medicine name as wildcards, so such a name can change the
-            ' stock of several rows.
-            command.CommandText = "UPDATE MEDICINE SET Stock=Stock-@Qty WHERE Name LIKE @Name"
+            ' The medicine name is matched exactly, so only that medicine's stock
+            ' changes.
+            command.CommandText = "UPDATE MEDICINE SET Stock=Stock-@Qty WHERE Name = @Name"
             command.Parameters.AddWithValue("@Qty", dgAdd.Rows.Item(i).Cells(1).Value)
             command.Parameters.AddWithValue("@Name", dgAdd.Rows.Item(i).Cells(0).Value.ToString)
             command.ExecuteNonQuery()
@@ -24,7 +24,7 @@ Partial Public Class Checkup
         Dim j As Integer
         For j = 0 To dgDeduct.Rows.Count - 1
             command.Parameters.Clear()
-            command.CommandText = "UPDATE MEDICINE SET Stock=Stock+@Qty WHERE Name LIKE @Name"
+            command.CommandText = "UPDATE MEDICINE SET Stock=Stock+@Qty WHERE Name = @Name"
             command.Parameters.AddWithValue("@Qty", dgDeduct.Rows.Item(j).Cells(1).Value)
             command.Parameters.AddWithValue("@Name", dgDeduct.Rows.Item(j).Cells(0).Value.ToString)
             command.ExecuteNonQuery()
@@ -34,13 +34,14 @@ Partial Public Class Checkup
         ' The grids are cleared so a later call does not apply the same quantities again.
         dgAdd.Rows.Clear()
         dgDeduct.Rows.Clear()
+        End Using
     End Sub
     ''' <summary>
     ''' Saves the whole checkup. No transaction is used, so an exception partway through leaves the
     ''' rows already written in place.
     ''' </summary>
     Private Sub Saver()
-        Dim con As New SqlConnection
+        Using con As New SqlConnection
         con.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=DOCTORSTORAGE;User Id=UserPeldevoDoctor;Password='YOUR_DB_PASSWORD'"
         con.Open()
         Dim command As SqlCommand = con.CreateCommand
@@ -260,6 +261,7 @@ Partial Public Class Checkup
         command.ExecuteNonQuery()
         command.Dispose()
         con.Close()
+        End Using
     End Sub
 
 End Class
