@@ -12,6 +12,7 @@ Partial Public Class Checkup
         ' as an empty string.
         conn.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=DOCTORSTORAGE;User Id=UserPeldevoDoctor;Password=" & "'" & "YOUR_PASSWORD" & "'"
         conn.Open()
+        Try
 
         Dim cmd As SqlClient.SqlCommand = conn.CreateCommand()
         Dim i, j, k, l, m, n, q, r, p As Integer
@@ -145,7 +146,7 @@ Partial Public Class Checkup
             ' Quantity and rate are built into the SQL text as numbers. Commas are stripped first
             ' because Val stops at the first character it cannot read: "1,250.50" gives 1250.5,
             ' while without stripping it would give 1. Empty text gives 0.
-            cmd.CommandText = ("INSERT INTO PRESCRIPTION VALUES(@ChkNum,@Value1,@Value2," & Val(dgPrescribe.Rows(q).Cells(3).Value.ToString().Replace(",", "")) & "," & Val(dgPrescribe.Rows(q).Cells(4).Value.ToString().Replace(",", "")) & ")")
+            cmd.CommandText = ("INSERT INTO PRESCRIPTION VALUES(@ChkNum,@Value1,@Value2," & Val(dgPrescribe.Rows(q).Cells(3).Value.ToString().Replace(",", "")).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & Val(dgPrescribe.Rows(q).Cells(4).Value.ToString().Replace(",", "")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")")
             cmd.ExecuteNonQuery()
             cmd.Dispose()
         Next
@@ -176,7 +177,7 @@ Partial Public Class Checkup
         cmd.Parameters.AddWithValue("@Value3", cmbRef.Text.Trim())
         ' The invoice total is read from the label text, so it must already be up to date when
         ' this runs.
-        cmd.CommandText = ("INSERT INTO INVOICE VALUES(@ChkNum,@Value1,@Value2,@Value3," & Val(lblFeesTotal.Text.Trim.Replace(",", "")) & ")")
+        cmd.CommandText = ("INSERT INTO INVOICE VALUES(@ChkNum,@Value1,@Value2,@Value3," & Val(lblFeesTotal.Text.Trim.Replace(",", "")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")")
         cmd.ExecuteNonQuery()
         cmd.Dispose()
 
@@ -186,7 +187,7 @@ Partial Public Class Checkup
             cmd.Parameters.AddWithValue("@Value1", dgFees.Rows(p).Cells(1).Value.ToString())
             ' The fee amount gets the same comma stripping and Val conversion as the prescription
             ' columns.
-            cmd.CommandText = ("INSERT INTO INVOICEITEMS VALUES(@ChkNum,@Value1," & Val(dgFees.Rows(p).Cells(2).Value.ToString().Replace(",", "")) & ")")
+            cmd.CommandText = ("INSERT INTO INVOICEITEMS VALUES(@ChkNum,@Value1," & Val(dgFees.Rows(p).Cells(2).Value.ToString().Replace(",", "")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")")
             cmd.ExecuteNonQuery()
             cmd.Dispose()
         Next
@@ -205,7 +206,9 @@ Partial Public Class Checkup
         cmd.ExecuteNonQuery()
         cmd.Dispose()
 
-        conn.Close()
+        Finally
+            conn.Close()
+        End Try
     End Sub
 
     ''' <summary>
