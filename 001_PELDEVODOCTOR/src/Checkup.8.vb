@@ -40,6 +40,7 @@ Partial Public Class Checkup
         ' the SQLEXPRESS instance on ServerName.
         ConCases.ConnectionString = "Server=" & "(" & ServerName & ")" & ";" & "Data Source=" & ServerName & "\SQLEXPRESS" & ";Database=DOCTORSTORAGE;User Id=<DB_USER>;Password='<DB_PASSWORD>'"
         ConCases.Open()
+        Try
 
         Dim cmdCase As SqlCommand
         Dim cmdReader As SqlDataReader
@@ -209,7 +210,9 @@ Partial Public Class Checkup
         End If
         cmdReader.Close()
 
-        ConCases.Close()
+        Finally
+            ConCases.Close()
+        End Try
         ' updt becomes 1 only after every section has loaded, so an exception earlier leaves it
         ' unchanged.
         updt = 1
