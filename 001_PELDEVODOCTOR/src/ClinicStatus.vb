@@ -25,9 +25,10 @@ Public Class ClinicStatus
     Private Sub Loader()
         Dim conn As New SqlClient.SqlConnection
         Dim cmd As New SqlClient.SqlCommand
-        Dim rsData As SqlClient.SqlDataReader
+        Dim rsData As SqlClient.SqlDataReader = Nothing
 
         conn.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=DOCTORSTORAGE;User Id=UserPeldevoDoctor;Password='YOUR_PASSWORD'"
+        Try
         conn.Open()
         cmd = conn.CreateCommand
         ' COUNT without GROUP BY always returns exactly one row, so Read succeeds and an empty
@@ -70,7 +71,7 @@ Public Class ClinicStatus
         ' Counts appointments still Pending that are dated today or earlier. An appointment dated
         ' yesterday counts, one dated tomorrow does not.
         cmd.CommandText = "SELECT ISNULL(COUNT(ID),0) AS AppCount FROM APPOINTMENT WHERE AppDate<=@Today AND Status LIKE 'Pending'"
-        cmd.Parameters.AddWithValue("@Today", CStr(Today))
+        cmd.Parameters.AddWithValue("@Today", Today)
         rsData = cmd.ExecuteReader
 
         cmd.Dispose()
@@ -89,7 +90,10 @@ Public Class ClinicStatus
         End If
         rsData.Close()
 
-        conn.Close()
+        Finally
+            If rsData IsNot Nothing AndAlso Not rsData.IsClosed Then rsData.Close()
+            conn.Close()
+        End Try
     End Sub
     Private Sub dgDoc_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgDoc.CellContentClick
         Try
@@ -145,6 +149,7 @@ Public Class ClinicStatus
                 End If
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 End Class
