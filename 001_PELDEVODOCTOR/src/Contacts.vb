@@ -34,6 +34,7 @@ Public Class Contacts
     End Sub
 
     Dim j As Integer
+    Dim editName, editNumber, editGroup As String
 
 
     Private Sub groupAdder()
@@ -70,7 +71,7 @@ Public Class Contacts
 
         ' Finds the contact by all three columns together. Every row with the same name, number
         ' and group is removed, so exact duplicates go in one call.
-        cmd.CommandText = "DELETE FROM CONTACTLIST WHERE Name LIKE @Name AND ContactNumber LIKE @ContactNumber AND  ConGroup LIKE @ConGroup"
+        cmd.CommandText = "DELETE FROM CONTACTLIST WHERE Name = @Name AND ContactNumber = @ContactNumber AND  ConGroup = @ConGroup"
         cmd.Parameters.AddWithValue("@Name", att)
         cmd.Parameters.AddWithValue("@ContactNumber", att1)
         cmd.Parameters.AddWithValue("@ConGroup", att2)
@@ -161,10 +162,12 @@ Public Class Contacts
                 Exit Sub
             End If
 
-            ' The old values come from the grid's current row. This relies on that row still being
-            ' the one picked with Edit.
-            delete(dgpat.CurrentRow.Cells(2).Value.ToString(), dgpat.CurrentRow.Cells(3).Value.ToString(), dgpat.CurrentRow.Cells(4).Value.ToString())
-            dgpat.Rows.RemoveAt(dgpat.CurrentCell.RowIndex)
+            ' The old values were kept when Edit was clicked, so a later selection or search does
+            ' not change which contact is replaced.
+            delete(editName, editNumber, editGroup)
+            For r As Integer = dgpat.Rows.Count - 1 To 0 Step -1
+                If Convert.ToString(dgpat.Rows(r).Cells(2).Value) = editName AndAlso Convert.ToString(dgpat.Rows(r).Cells(3).Value) = editNumber AndAlso Convert.ToString(dgpat.Rows(r).Cells(4).Value) = editGroup Then dgpat.Rows.RemoveAt(r)
+            Next
             saver()
         Else
             i = ExistingCheck()
@@ -195,7 +198,7 @@ Public Class Contacts
         cn.Open()
         Dim cmd1 As SqlCommand = cn.CreateCommand()
 
-        cmd1.CommandText = "SELECT Name FROM CONTACTLIST  WHERE Name LIKE @Name AND ContactNumber LIKE @ContactNumber AND ConGroup LIKE @ConGroup"
+        cmd1.CommandText = "SELECT Name FROM CONTACTLIST  WHERE Name = @Name AND ContactNumber = @ContactNumber AND ConGroup = @ConGroup"
         cmd1.Parameters.AddWithValue("@Name", txtname.Text.Trim())
         cmd1.Parameters.AddWithValue("@ContactNumber", txtcontact.Text.Trim)
         cmd1.Parameters.AddWithValue("@ConGroup", cmbGroup.Text.Trim())
@@ -267,6 +270,9 @@ Public Class Contacts
                         Me.txtname.Text = .Cells(2).Value.ToString()
                         Me.txtcontact.Text = .Cells(3).Value.ToString()
                         Me.cmbGroup.Text = .Cells(4).Value.ToString()
+                        editName = .Cells(2).Value.ToString()
+                        editNumber = .Cells(3).Value.ToString()
+                        editGroup = .Cells(4).Value.ToString()
                         txtname.Focus()
 
 
