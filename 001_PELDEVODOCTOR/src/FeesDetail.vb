@@ -9,7 +9,7 @@ Partial Public Class FeesDetail
         ElseIf e.KeyCode = Keys.Enter And e.Modifiers = Keys.Control Then
             ' Tells cmbCat_KeyPress to swallow the Enter keypress that follows this KeyDown, so
             ' saving with Ctrl+Enter doesn't also move focus to the rate box.
-            EnAlt = 1
+            If cmbCat.ContainsFocus Then EnAlt = 1
             cmdadd_Click(sender, e)
         End If
     End Sub
@@ -87,7 +87,7 @@ Partial Public Class FeesDetail
         con.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=DOCTORSTORAGE;User Id=UserPeldevoDoctor;Password='YOUR_DB_PASSWORD'"
         con.Open()
         Dim cmd = con.CreateCommand
-        cmd.CommandText = "DELETE FROM FEES WHERE Name LIKE @Name"
+        cmd.CommandText = "DELETE FROM FEES WHERE Name = @Name"
         cmd.Parameters.AddWithValue("@Name", att)
         cmd.ExecuteNonQuery()
         con.Close()
@@ -97,7 +97,7 @@ Partial Public Class FeesDetail
         con.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=DOCTORSTORAGE;User Id=UserPeldevoDoctor;Password='YOUR_DB_PASSWORD'"
         con.Open()
         Dim cmd As SqlClient.SqlCommand = con.CreateCommand
-        cmd.CommandText = "SELECT Name FROM FEES WHERE Name LIKE @Name"
+        cmd.CommandText = "SELECT Name FROM FEES WHERE Name = @Name"
         cmd.Parameters.AddWithValue("@Name", cmbCat.Text.Trim)
         Dim rdr As SqlClient.SqlDataReader = cmd.ExecuteReader()
         cmd.Dispose()
@@ -140,9 +140,11 @@ Partial Public Class FeesDetail
         Else
             Dim Abs As String = cmbCat.Text.Trim.Replace("'", "`")
             If cmdadd.Text = "Save Edit" Then
-                ' j must still be the index of the row picked by Edit. The row is dropped here and
-                ' added again below with the new rate.
-                Me.dgdoc.Rows.RemoveAt(j)
+                ' The edited row is found by its name, which is locked during an edit. The row is
+                ' dropped here and added again below with the new rate.
+                For r As Integer = Me.dgdoc.Rows.Count - 1 To 0 Step -1
+                    If Convert.ToString(Me.dgdoc.Rows(r).Cells(2).Value) = cmbCat.Text.Trim Then Me.dgdoc.Rows.RemoveAt(r)
+                Next
                 updater()
             Else
                 ' A result of 0 means the name already exists, so the grid is left untouched.
