@@ -28,21 +28,26 @@ Public Class HelpShortcut
         Dim mysqlconn As SqlConnection
         mysqlconn = New SqlConnection
         mysqlconn.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS" & ";Database=DOCTORSTORAGE;User Id=UserPeldevoDoctor;Password='YOUR_DB_PASSWORD'"
-        mysqlconn.Open()
-        Dim command As SqlCommand
+        Dim DR As SqlDataReader = Nothing
+        Try
+            mysqlconn.Open()
+            Dim command As SqlCommand
 
-        command = mysqlconn.CreateCommand
-        command.CommandText = "SELECT * FROM FORMAT"
-        Dim DR As SqlDataReader
-        DR = command.ExecuteReader
-        ' Only the first row of FORMAT is used. If the table is empty, Read returns False and
-        ' reading DoctorType below throws.
-        DR.Read()
-        command.Dispose()
-        ' A null DoctorType matches neither speciality, so no extra row is added.
-        DocType = DR("DoctorType").ToString
-        DR.Close()
-        mysqlconn.Close()
+            command = mysqlconn.CreateCommand
+            command.CommandText = "SELECT * FROM FORMAT"
+            DR = command.ExecuteReader
+            ' Only the first row of FORMAT is used. If the table is empty, Read returns False and
+            ' DocType is left unset.
+            Dim hasRow As Boolean = DR.Read()
+            command.Dispose()
+            ' A null DoctorType matches neither speciality, so no extra row is added.
+            If hasRow Then DocType = DR("DoctorType").ToString
+        Catch ex As SqlException
+            ' A query error leaves DocType unset, so no speciality row is added.
+        Finally
+            If DR IsNot Nothing Then DR.Close()
+            mysqlconn.Close()
+        End Try
 
     End Sub
     Private Sub Loader()
