@@ -59,6 +59,7 @@ Public Class MDIMain
                     BackupCmd.Parameters.AddWithValue("@BackupFile", .SelectedPath & "\BACKUP PELDEVO DOCTOR\" & Now.Date.ToString("dd MMMM yyyy") & "\Data\DoctorStorage.bak")
                     BackupCmd.ExecuteNonQuery()
                     BackupCmd.Dispose()
+                    BackupConn.Close()
                     MsgBox("Back up taken successfully.", MsgBoxStyle.Information, "Backup Taken")
                 End If
             End If
@@ -398,9 +399,9 @@ Public Class MDIMain
         ConnDoc.Open()
         Dim CmdDoc As SqlClient.SqlCommand
         CmdDoc = ConnDoc.CreateCommand
-        ' LIKE applies pattern matching, so wildcard characters in UserName can match other rows.
+        ' UserName is compared for equality, so wildcard characters in it match only themselves.
         ' Only the first row returned is read, and a null UserName is sent as an empty string.
-        CmdDoc.CommandText = "SELECT * FROM USERMASTER WHERE UserName LIKE @UserName"
+        CmdDoc.CommandText = "SELECT * FROM USERMASTER WHERE UserName = @UserName"
         CmdDoc.Parameters.AddWithValue("@UserName", If(UserName, ""))
         Dim ReadDoc As SqlClient.SqlDataReader
         ReadDoc = CmdDoc.ExecuteReader
