@@ -30,29 +30,36 @@ Public Class MainNext
         tmpConnection.Open()
 
         Dim tmpcmd As SqlCommand
-        tmpcmd = tmpConnection.CreateCommand()
+        Try
+            tmpcmd = tmpConnection.CreateCommand()
+        Catch
+            tmpConnection.Close()
+            Throw
+        End Try
         tmpcmd.CommandText = "SELECT P.Name AS Name FROM PATIENT P, APPOINTMENT A WHERE A.PatientID LIKE P.PatientID AND A.AppDate=@AppDate AND A.Status LIKE 'NextIn'"
         tmpcmd.Parameters.AddWithValue("@AppDate", CStr(Today))
 
-        Dim rdr3 As SqlDataReader
-        rdr3 = tmpcmd.ExecuteReader()
-        If rdr3.Read Then
-            ' Only the first matching row is shown. With no ORDER BY, which of several NextIn rows
-            ' appears is not fixed.
-            lblNextPatient.Text = rdr3.Item("Name")
-        Else
-            lblNextPatient.Text = "-"
-            System.Media.SystemSounds.Exclamation.Play()
-            ' These sleeps run on the UI thread, so the form neither repaints nor reacts to Escape
-            ' for about 1.5 seconds.
-            System.Threading.Thread.Sleep(750)
-            System.Media.SystemSounds.Exclamation.Play()
-            System.Threading.Thread.Sleep(750)
-            System.Media.SystemSounds.Exclamation.Play()
-        End If
-
-        rdr3.Close()
-        tmpConnection.Close()
+        Dim rdr3 As SqlDataReader = Nothing
+        Try
+            rdr3 = tmpcmd.ExecuteReader()
+            If rdr3.Read Then
+                ' Only the first matching row is shown. With no ORDER BY, which of several NextIn rows
+                ' appears is not fixed.
+                lblNextPatient.Text = rdr3.Item("Name")
+            Else
+                lblNextPatient.Text = "-"
+                System.Media.SystemSounds.Exclamation.Play()
+                ' These sleeps run on the UI thread, so the form neither repaints nor reacts to Escape
+                ' for about 1.5 seconds.
+                System.Threading.Thread.Sleep(750)
+                System.Media.SystemSounds.Exclamation.Play()
+                System.Threading.Thread.Sleep(750)
+                System.Media.SystemSounds.Exclamation.Play()
+            End If
+        Finally
+            If rdr3 IsNot Nothing Then rdr3.Close()
+            tmpConnection.Close()
+        End Try
 
     End Sub
     Private Sub MainNextlll_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
@@ -65,6 +72,12 @@ Public Class MainNext
     Private Sub TimerNext_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerNext.Tick
         ' The first tick fires one second after the form opens (designer interval 1000). NextIn
         ' then raises the interval to 20 seconds for every later refresh.
-        NextIn()
+        Try
+            NextIn()
+        Catch ex As SqlException
+            lblNextPatient.Text = "-"
+        Catch ex As InvalidOperationException
+            lblNextPatient.Text = "-"
+        End Try
     End Sub
 End Class
