@@ -29,10 +29,12 @@ Partial Public Class Main
             MyMessage.From = New System.Net.Mail.MailAddress("alert@alerts-portal.example", "PELDEVO DOCTOR")
             MyMessage.To.Add(DocMail)
 
+            Dim body As String = ""
+            Me.Invoke(New System.Windows.Forms.MethodInvoker(Sub()
             MyMessage.Subject = ("APPOINTMENTS ON " & UCase(DtDate.Value.ToString("dd MMMM yyyy - dddd")))
             MyMessage.IsBodyHtml = True
 
-            Dim body As String = "<TABLE border=1 style=""border-color:white;"" CellPadding=0 CellSpacing=0>"
+            body = "<TABLE border=1 style=""border-color:white;"" CellPadding=0 CellSpacing=0>"
             body += "<Caption style=""color:red;""><B>APPOINTMENTS ON " & UCase(DtDate.Value.ToString("dd MMMM yyyy - dddd")) & "</B></Caption>"
             body += "<TR BgColor=black style=""color:white;""><TH style=""height:30px;"">#</TH><TH>Time</TH><TH>Duration</TH><TH>Patient ID</TH><TH>Name</TH><TH>Contact Number</TH><TH>Age</TH><TH>Sex</TH><TH>Treatment</TH></TR>"
 
@@ -45,6 +47,7 @@ Partial Public Class Main
                 body += "<TD align=""right"" style=""width:30px; height:30px;"">" & i + 1 & "</TD><TD align=""center"" style=""width:100px;"">" & dgdoc.Rows(i).Cells(13).Value.ToString & "</TD><TD align=""left"" style=""width:75px;"">" & dgdoc.Rows(i).Cells(14).Value.ToString & "</TD><TD align=""left"" style=""width:100px;"">" & dgdoc.Rows(i).Cells(5).Value.ToString & "</TD><TD align=""left"" style=""width:125px;"">" & dgdoc.Rows(i).Cells(6).Value.ToString & "</TD><TD align=""left"" style=""width:125px;"">" & dgdoc.Rows(i).Cells(11).Value.ToString & "</TD><TD align=""left"" style=""width:30px;"">" & dgdoc.Rows(i).Cells(9).Value.ToString & "</TD><TD align=""left"" style=""width:75px;"">" & dgdoc.Rows(i).Cells(10).Value.ToString & vbTab & vbTab & "</TD><TD align=""left"" style=""width:125px;"">" & dgdoc.Rows(i).Cells(15).Value.ToString & "</TD>"
                 body += "</TR>"
             Next i
+            End Sub))
 
             body += "</TABLE>"
             body += "<br /> <TABLE border=0><TR BgColor=NavajoWhite><TD style=""height:30px; width:150px;"">Appointment Pending</TD></TR><TR BgColor=PaleGreen><TD style=""height:30px; width:150px;"">Appointment Over</TD></TR></TABLE>"
@@ -67,7 +70,7 @@ Partial Public Class Main
 
         End Try
 
-        cmdMail.Enabled = True
+        Me.Invoke(New System.Windows.Forms.MethodInvoker(Sub() cmdMail.Enabled = True))
     End Sub
 
     Private Sub cmdSMS_Click(sender As Object, e As EventArgs) Handles cmdSMS.Click
@@ -236,7 +239,9 @@ Partial Public Class Main
     Private Sub dtDOB_ValueChanged(sender As Object, e As EventArgs) Handles dtDOB.ValueChanged
 
         If dtDOB.Enabled = True Then
-            txtage.Text = CStr(DateDiff(DateInterval.Year, dtDOB.Value, Today))
+            Dim age As Integer = Today.Year - dtDOB.Value.Year
+            If dtDOB.Value.Date > Today.AddYears(-age) Then age -= 1
+            txtage.Text = CStr(age)
         End If
 
     End Sub
@@ -250,7 +255,7 @@ Partial Public Class Main
         End If
 
         If Result = 0 Then
-            Me.Close()
+            Me.BeginInvoke(New System.Windows.Forms.MethodInvoker(AddressOf Me.Close))
 
 
         Else
@@ -267,14 +272,14 @@ Partial Public Class Main
                     My.Computer.Network.Ping("www.alerts-portal.example")
 
 
-                    Dim add As String = "http://bhashsms.com/api/sendmsg.php?user=<SMS_USER>&pass=<SMS_PASSWORD>&sender=" & SenderID & "&phone=" + mainAppSendingMob.Replace("+91", "") + "&text=Dear " + mainAppSendingName + "," & vbNewLine & "You have an appointment with " & DocName & " on " + mainAppSendingDate + " at " + mainAppSendingTime + "." & vbNewLine & "Please be in time." + vbNewLine + "Call Back No : " & DocPh & "&priority=ndnd&stype=normal"
+                    Dim add As String = "http://bhashsms.com/api/sendmsg.php?user=<SMS_USER>&pass=<SMS_PASSWORD>&sender=" & Uri.EscapeDataString(SenderID) & "&phone=" + Uri.EscapeDataString(mainAppSendingMob.Replace("+91", "")) + "&text=" & Uri.EscapeDataString("Dear " + mainAppSendingName + "," & vbNewLine & "You have an appointment with " & DocName & " on " + mainAppSendingDate + " at " + mainAppSendingTime + "." & vbNewLine & "Please be in time." + vbNewLine + "Call Back No : " & DocPh) & "&priority=ndnd&stype=normal"
 
 
-                    Dim data As System.IO.Stream = myWebClient.OpenRead(add)
-                    Dim reader As System.IO.StreamReader = New System.IO.StreamReader(data)
-                    Dim s As String = reader.ReadToEnd()
-                    data.Close()
-                    reader.Close()
+                    Using data As System.IO.Stream = myWebClient.OpenRead(add)
+                        Using reader As System.IO.StreamReader = New System.IO.StreamReader(data)
+                            Dim s As String = reader.ReadToEnd()
+                        End Using
+                    End Using
 
                     SMSCount = SMSCount - 1
 
@@ -282,6 +287,8 @@ Partial Public Class Main
 
                 Catch ex As Exception
                     MsgBox("Check for a proper internet connection.", MsgBoxStyle.Exclamation, "Internet Connection Failed")
+                Finally
+                    myWebClient.Dispose()
                 End Try
 
                 If SuccessCount > 0 Then
@@ -315,7 +322,7 @@ Partial Public Class Main
             Return 1
         Catch ex As Exception
             MsgBox("Check for a proper internet connection.", MsgBoxStyle.Exclamation, "Internet Connection Failed")
-            Me.Close()
+            Me.BeginInvoke(New System.Windows.Forms.MethodInvoker(AddressOf Me.Close))
             Return 0
         End Try
     End Function
