@@ -250,12 +250,10 @@ Public Class MedCerti
         ' Printer reads only the form controls and the print settings, not the saved row, so the
         ' certificate prints before it is inserted or updated.
         Printer()
-        ' updt 0 inserts; setting it to 1 afterwards makes the next Save & Print update this
-        ' checkup's row instead of inserting a second one.
+        ' updt 0 inserts; Saver sets it to 1 once the row is stored, so the next Save & Print
+        ' updates this checkup's row instead of inserting a second one.
         If updt = 0 Then
             Saver()
-            updt = 1
-            cmdDelete.Enabled = True
         Else
             Updater()
         End If
@@ -371,7 +369,10 @@ Public Class MedCerti
             cmd.Parameters.AddWithValue("@content", txtCertiContent.Text)
             cmd.ExecuteNonQuery()
             cmd.Dispose()
+            updt = 1
+            cmdDelete.Enabled = True
         Catch ex As SqlException
+            MsgBox("Medical Certificate could not be saved." & vbCrLf & ex.Message, MsgBoxStyle.Critical, "Save")
         End Try
         conn.Close()
     End Sub
@@ -380,6 +381,7 @@ Public Class MedCerti
         Dim conn As New SqlConnection
         conn.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=DOCTORSTORAGE;User Id=UserPeldevoDoctor;Password='YOUR_DB_PASSWORD'"
         conn.Open()
+        Try
         Dim cmd As SqlCommand = conn.CreateCommand
         cmd.CommandText = "UPDATE MEDCERTIFICATE SET DocName=@docname, RegNo=@regno, PatName=@patname, Sex=@sex, TrtDisease=@trt, TrtDate=@trtdate, FromDate=@fromdate, ToDate=@todate, SugRest=@rest, NowDate=@nowdate, Place=@place, MedCertiContent=@content WHERE CheckupNumber LIKE @chk"
         cmd.Parameters.AddWithValue("@docname", txtDocName.Text.Trim)
@@ -398,7 +400,9 @@ Public Class MedCerti
         cmd.Parameters.AddWithValue("@chk", If(MedChkNum, ""))
         cmd.ExecuteNonQuery()
         cmd.Dispose()
+        Finally
         conn.Close()
+        End Try
     End Sub
 
     ''' <summary>
