@@ -178,6 +178,8 @@ Public Class MedCertiReport
             PrintBill.ShowDialog()
             PrintBill.Dispose()
         End If
+        doc.Close()
+        doc.Dispose()
     End Sub
     Private Sub cmdprint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdprint.Click
         printer()

@@ -34,6 +34,11 @@ Namespace Global.CrystalDecisions.CrystalReports.Engine
             End Get
         End Property
 
+        ''' <summary>Releases the report's table; the report is not used after this.</summary>
+        Public Sub Close()
+            _table = Nothing
+        End Sub
+
         Public Sub SetDataSource(ByVal dataTable As DataTable)
             _table = dataTable.Copy()
         End Sub
