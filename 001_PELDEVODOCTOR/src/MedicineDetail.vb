@@ -4,9 +4,8 @@ Public Class MedicineDetail
 
     Dim j As Integer
     ''' <summary>
-    ''' Ctrl+Enter sets this to 1. The next key press that reaches cmbCat, cmbGen or cmbMedPrd is
-    ''' dropped and the flag cleared, so the character from that same Ctrl+Enter is not typed into
-    ''' the field focused after the save.
+    ''' Ctrl+Enter in cmbCat, cmbGen or cmbMedPrd sets this to 1. The key press of that same
+    ''' Ctrl+Enter, which reaches the box it was pressed in, is dropped there and the flag cleared.
     ''' </summary>
     Dim EnAlt As Integer
     Dim id As Integer
@@ -30,7 +29,7 @@ Public Class MedicineDetail
         ElseIf e.KeyCode = Keys.F5 Then
             Call cmdRefresh_Click(sender, e)
         ElseIf e.KeyCode = Keys.Enter And e.Modifiers = Keys.Control Then
-            EnAlt = 1
+            If cmbCat.ContainsFocus Or cmbGen.ContainsFocus Or cmbMedPrd.ContainsFocus Then EnAlt = 1
             Call cmdadd_Click(sender, e)
         End If
     End Sub
@@ -148,8 +147,11 @@ Public Class MedicineDetail
         SqlComm.CommandText = "DELETE FROM MEDICINE WHERE ID=@ID"
         ' Val returns 0 for text that does not start with a number.
         SqlComm.Parameters.AddWithValue("@ID", Val(att))
-        SqlComm.ExecuteNonQuery()
-        Sqlconn.Close()
+        Try
+            SqlComm.ExecuteNonQuery()
+        Finally
+            Sqlconn.Close()
+        End Try
     End Sub
 
     Public Function saver()
@@ -167,6 +169,7 @@ Public Class MedicineDetail
             SqlComm2.Close()
             MsgBox("This medicine detail is existing.", MsgBoxStyle.Exclamation, "Existing Medicine Detail")
             Me.txtname.Focus()
+            Sqlconn.Close()
             Return 0
         End If
         SqlComm2.Close()
@@ -186,6 +189,7 @@ Public Class MedicineDetail
         SqlComm.Parameters.AddWithValue("@Rate", Val(Me.txtRate.Text.Trim.Replace(",", "")))
         SqlComm.Parameters.AddWithValue("@FixedRate", Val(Me.btnYes.Checked))
         SqlComm.ExecuteNonQuery()
+        Sqlconn.Close()
         Return 1
     End Function
 
@@ -204,6 +208,7 @@ Public Class MedicineDetail
             SqlComm2.Close()
             MsgBox("This medicine detail is existing.", MsgBoxStyle.Exclamation, "Existing Medicine Detail")
             Me.txtname.Focus()
+            Sqlconn.Close()
             Return 0
         End If
         SqlComm2.Close()
@@ -220,6 +225,7 @@ Public Class MedicineDetail
         SqlComm.Parameters.AddWithValue("@FixedRate", Val(Me.btnYes.Checked))
         SqlComm.ExecuteNonQuery()
         SqlComm.Dispose()
+        Sqlconn.Close()
         Return 1
     End Function
 
@@ -258,9 +264,14 @@ Public Class MedicineDetail
         ' restores "Add Medicine".
         If Me.cmdadd.Text = "Save Edit" Then
             If Me.updater() = 1 Then
-                ' j must still index the row chosen for editing. The updated values are added
+                ' The row holding the edited ID is removed. The updated values are added
                 ' again below as a new row.
-                Me.dgdoc.Rows.RemoveAt(j)
+                For Each r As DataGridViewRow In Me.dgdoc.Rows
+                    If Val(Convert.ToString(r.Cells(11).Value)) = id Then
+                        Me.dgdoc.Rows.Remove(r)
+                        Exit For
+                    End If
+                Next
             Else
                 Exit Sub
             End If
@@ -478,6 +489,7 @@ Public Class MedicineDetail
         If e.KeyChar = vbCr Then
             Call cmdadd_Click(sender, e)
             e.Handled = True
+            Exit Sub
         End If
         ' Only typed keys are filtered here; pasted text is not.
         If (Asc(e.KeyChar) < 48 Or Asc(e.KeyChar) > 57) Then
