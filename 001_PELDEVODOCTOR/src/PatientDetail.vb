@@ -247,10 +247,15 @@ Public Class PatientDetail
                 txtadd.Text = "-"
             End If
 
-            ' j is the row of the last grid click. The old row is removed here, re-added below
-            ' with the edited values, and put back in place by the sort.
+            ' The row of the patient being edited is removed here, re-added below with the
+            ' edited values, and put back in place by the sort.
             If cmdadd.Text = "Save Edit" Then
-                dgdoc.Rows.RemoveAt(j)
+                For Each row As DataGridViewRow In dgdoc.Rows
+                    If row.Cells(2).Value IsNot Nothing AndAlso row.Cells(2).Value.ToString = PatientID Then
+                        dgdoc.Rows.Remove(row)
+                        Exit For
+                    End If
+                Next
                 Call updater()
             Else
                 ' Cleared so that saver always issues a fresh ID.
@@ -277,6 +282,7 @@ Public Class PatientDetail
                     Using fs = New FileStream(filenamex, FileMode.Create, FileAccess.ReadWrite, FileShare.ReadWrite, 8, FileOptions.None)
                         Dim Drawing2DBitmap = New System.Drawing.Bitmap(picPat.Image)
                         Drawing2DBitmap.Save(stream, System.Drawing.Imaging.ImageFormat.Jpeg)
+                        Drawing2DBitmap.Dispose()
 
                         Dim bitmapData() As Byte = stream.ToArray()
                         fs.Write(bitmapData, 0, bitmapData.Length)
@@ -299,6 +305,8 @@ Public Class PatientDetail
             gr.InterpolationMode = Drawing2D.InterpolationMode.High
             gr.DrawImage(bmpSource, 0, 0, 110, 110)
         End Using
+        bmpSource.Dispose()
+        myImage.Dispose()
 
         picPat.Image = bmpDest
     End Sub
@@ -424,7 +432,7 @@ Public Class PatientDetail
         ' Every grid click goes through this Try, so an error here is dropped without a message.
         ' Any open camera form is closed first.
         Try
-            CamCopyPatient.Close()
+            Try : CamCopyPatient.Close() : Catch exClose As Exception : End Try
 
             With dgdoc
                 j = .CurrentCell.RowIndex
@@ -452,7 +460,9 @@ Public Class PatientDetail
                         If My.Computer.FileSystem.FileExists((DataLocation & "\Images\" & PatientID & ".jpg").Replace("\", "/")) Then
                             Dim imgx As Image
                             Using stream As Stream = File.OpenRead(DataLocation & "\Images\" & PatientID & ".jpg")
-                                imgx = Image.FromStream(stream)
+                                Using tmpImg As Image = Image.FromStream(stream)
+                                    imgx = New Bitmap(tmpImg)
+                                End Using
                             End Using
                             picPat.Image = imgx
                         Else
