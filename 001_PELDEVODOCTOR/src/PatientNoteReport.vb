@@ -59,7 +59,8 @@ Public Class PatientNoteReport
         conn.Open()
         Dim sql As String
         Dim cmd As SqlCommand
-        Dim dr As SqlDataReader
+        Dim dr As SqlDataReader = Nothing
+        Try
         cmd = conn.CreateCommand
         If txtSearch.Text.Trim <> "" Then
             sql = "SELECT * FROM PATIENT WHERE Note LIKE @note"
@@ -87,8 +88,10 @@ Public Class PatientNoteReport
             S_No = S_No + 1
 
         Loop
-        dr.Close()
+        Finally
+        If dr IsNot Nothing Then dr.Close()
         conn.Close()
+        End Try
     End Sub
 
     Private Sub printer()
