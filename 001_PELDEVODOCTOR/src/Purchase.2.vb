@@ -67,6 +67,7 @@ Partial Public Class Purchase
         Dim y As Integer
         conn.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=DOCTORSTORAGE;User Id=UserPeldevoDoctor;Password='YOUR_DB_PASSWORD'"
         conn.Open()
+        Try
         command = conn.CreateCommand()
         ' Each dgAdd row raises stock by its quantity. A row that was billed and later removed
         ' also has a dgDeduct entry below, so the two cancel out.
@@ -95,6 +96,9 @@ Partial Public Class Purchase
         ' same changes twice.
         dgAdd.Rows.Clear()
         dgDeduct.Rows.Clear()
+        Finally
+            conn.Close()
+        End Try
     End Sub
     Private Sub dgBill_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgBill.CellClick
         Dim iRowDel As Integer
