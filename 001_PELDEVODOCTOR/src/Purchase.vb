@@ -55,6 +55,7 @@ Partial Public Class Purchase
     End Sub
     Private Sub Beginner()
         Dim myCon As New SqlConnection
+        Try
         myCon.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=DOCTORSTORAGE;User Id=YOUR_DB_USER;Password='YOUR_DB_PASSWORD'"
         myCon.Open()
         Dim myCmd As SqlCommand = myCon.CreateCommand
@@ -67,6 +68,9 @@ Partial Public Class Purchase
         End While
         myRead.Close()
         myCon.Close()
+        Finally
+            myCon.Dispose()
+        End Try
     End Sub
     Private Sub Loader(ByVal strItem As String)
         Dim myCon As New SqlConnection
@@ -75,6 +79,7 @@ Partial Public Class Purchase
         Dim Price As Double = 0.0
         Dim myCmd As SqlCommand
         Dim myRead As SqlDataReader
+        Try
         myCon.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=DOCTORSTORAGE;User Id=YOUR_DB_USER;Password='YOUR_DB_PASSWORD'"
         myCon.Open()
         myCmd = myCon.CreateCommand
@@ -107,6 +112,9 @@ Partial Public Class Purchase
         ' Row 0 always exists here, and focus goes to its quantity cell.
         dgItem.CurrentCell = dgItem.Rows.Item(0).Cells(2)
         myCon.Close()
+        Finally
+            myCon.Dispose()
+        End Try
     End Sub
     Private Sub dgItem_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgItem.CellValueChanged
         Dim Y As Integer
@@ -184,6 +192,7 @@ Partial Public Class Purchase
         Dim TotalGross As Double = 0.0
         Dim TotalTax As Double = 0.0
         Dim TotalAmount As Double = 0.0
+        Try
         myCon.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=DOCTORSTORAGE;User Id=YOUR_DB_USER;Password='YOUR_DB_PASSWORD'"
         myCon.Open()
         myCmd = myCon.CreateCommand
@@ -229,6 +238,9 @@ Partial Public Class Purchase
         lblTax.Text = FormatNumber(TotalTax, 2)
         lblTotal.Text = FormatNumber(TotalAmount, 2)
         myCon.Close()
+        Finally
+            myCon.Dispose()
+        End Try
     End Sub
     Private Sub cmdSaveInvoice_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSaveInvoice.Click
         If cmbname.Text.Trim = "" Then
