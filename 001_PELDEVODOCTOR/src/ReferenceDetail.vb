@@ -1,8 +1,7 @@
 Imports System.Data.SqlClient
 Public Class ReferenceDetail
     ''' <summary>
-    ''' Index of the grid row picked for editing; set on an Edit click and removed from the grid
-    ''' when the edit is saved.
+    ''' Index of the grid row last clicked; set on each cell click and used by the Delete button.
     ''' </summary>
     Private j As Integer
     ''' <summary>
@@ -69,7 +68,7 @@ Public Class ReferenceDetail
                                 "DOCTORSTORAGE;User Id=<db user>;Password='<db password>'")
         con.Open()
         Dim cmd As SqlCommand = con.CreateCommand
-        cmd.CommandText = "DELETE FROM REFERENCE WHERE Name LIKE @Name"
+        cmd.CommandText = "DELETE FROM REFERENCE WHERE Name = @Name"
         cmd.Parameters.AddWithValue("@Name", att)
         cmd.ExecuteNonQuery()
         con.Close()
@@ -93,6 +92,7 @@ Public Class ReferenceDetail
         ' same name is refused.
         If dr.Read Then
             dr.Close()
+            con.Close()
             MsgBox("This reference detail is existing.", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Existing Reference Detail")
             txtname.Focus()
             Return 0
@@ -109,6 +109,7 @@ Public Class ReferenceDetail
             cmd.Parameters.AddWithValue("@Address", txtadd.Text.Trim)
             cmd.ExecuteNonQuery()
             cmd.Dispose()
+            con.Close()
             Return 1
         End If
     End Function
@@ -151,7 +152,12 @@ Public Class ReferenceDetail
             If cmdadd.Text = "Save Edit" Then
                 ' The old grid row is dropped and added again below with the new values, then
                 ' re-sorted.
-                dgdoc.Rows.RemoveAt(j)
+                For i As Integer = 0 To dgdoc.Rows.Count - 1
+                    If Convert.ToString(dgdoc.Rows(i).Cells(2).Value) = txtname.Text.Trim Then
+                        dgdoc.Rows.RemoveAt(i)
+                        Exit For
+                    End If
+                Next
                 updater()
             Else
                 ' On a duplicate the fields keep their text so the name can be corrected.
