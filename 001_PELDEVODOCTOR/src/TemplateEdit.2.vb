@@ -112,14 +112,14 @@ Partial Public Class TemplateEdit
         ' disabled.
         If txtObs.Text.Trim <> "" And txtObs.Text.Trim <> Obs2 Then
             Dim formatform As String = txtObs.Text.Trim
-            formatform.Replace("'", "`")
+            formatform = formatform.Replace("'", "`")
             ' Only a result of 1 counts as saved. Any other result is reported as an existing
             ' entry, and the grid row is added only on 1, so the grid shows only accepted entries.
             ' The value is trimmed, so "  Cough " is stored and shown as "Cough".
-            If saver("EDITOBSVALUE", "Obs", txtObs.Text.Trim) = 1 Then
+            If saver("EDITOBSVALUE", "Obs", formatform) = 1 Then
                 ' Column 0 holds the literal "Delete" that the CellContentClick handler tests by
                 ' index 0. Column 1 holds the value later passed to delete.
-                dgObs.Rows.Add("Delete", txtObs.Text.Trim)
+                dgObs.Rows.Add("Delete", formatform)
                 ' Clearing disables the button through TextChanged and leaves the box ready for
                 ' the next entry.
                 txtObs.Text = ""
@@ -133,10 +133,10 @@ Partial Public Class TemplateEdit
     Private Sub cmdDia_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdDia.Click
         If txtDia.Text.Trim <> "" And txtDia.Text.Trim <> Dia2 Then
             Dim formatform As String = txtDia.Text.Trim
-            formatform.Replace("'", "`")
+            formatform = formatform.Replace("'", "`")
             ' Same flow as observations. Only a result of 1 adds the grid row.
-            If saver("EDITDIAVALUE", "Dia", txtDia.Text.Trim) = 1 Then
-                dgDia.Rows.Add("Delete", txtDia.Text.Trim)
+            If saver("EDITDIAVALUE", "Dia", formatform) = 1 Then
+                dgDia.Rows.Add("Delete", formatform)
                 txtDia.Text = ""
                 txtDia.Focus()
             Else
@@ -192,11 +192,11 @@ Partial Public Class TemplateEdit
     Private Sub cmdDiaReg_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdDiaReg.Click
         If txtDiaReg.Text.Trim <> "" And txtDiaReg.Text.Trim <> Dia1 Then
             Dim formatform As String = txtDiaReg.Text.Trim
-            formatform.Replace("'", "`")
+            formatform = formatform.Replace("'", "`")
             ' Diagnosis regions pass the same second argument as diagnosis values and differ only
             ' in the first. Keep the pair distinct or the two lists will mix.
-            If saver("EDITDIAREG", "Dia", txtDiaReg.Text.Trim) = 1 Then
-                dgDiaReg.Rows.Add("Delete", txtDiaReg.Text.Trim)
+            If saver("EDITDIAREG", "Dia", formatform) = 1 Then
+                dgDiaReg.Rows.Add("Delete", formatform)
                 txtDiaReg.Text = ""
                 txtDiaReg.Focus()
             Else
@@ -240,11 +240,11 @@ Partial Public Class TemplateEdit
     Private Sub cmdObsReg_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdObsReg.Click
         If txtObsReg.Text.Trim <> "" And txtObsReg.Text.Trim <> Obs1 Then
             Dim formatform As String = txtObsReg.Text.Trim
-            formatform.Replace("'", "`")
+            formatform = formatform.Replace("'", "`")
             ' Observation regions share the second argument "Obs" with observation values. The
             ' first argument is what separates them.
-            If saver("EDITOBSREG", "Obs", txtObsReg.Text.Trim) = 1 Then
-                dgObsReg.Rows.Add("Delete", txtObsReg.Text.Trim)
+            If saver("EDITOBSREG", "Obs", formatform) = 1 Then
+                dgObsReg.Rows.Add("Delete", formatform)
                 txtObsReg.Text = ""
                 txtObsReg.Focus()
             Else
@@ -259,9 +259,9 @@ Partial Public Class TemplateEdit
         ' an entry.
         If txtInstruct.Text.Trim <> "" And txtInstruct.Text.Trim <> "Instruction" Then
             Dim formatform As String = txtInstruct.Text.Trim
-            formatform.Replace("'", "`")
-            If saver("EDITINSTRUCT", "Instruct", txtInstruct.Text.Trim) = 1 Then
-                dgInstruct.Rows.Add("Delete", txtInstruct.Text.Trim)
+            formatform = formatform.Replace("'", "`")
+            If saver("EDITINSTRUCT", "Instruct", formatform) = 1 Then
+                dgInstruct.Rows.Add("Delete", formatform)
                 txtInstruct.Text = ""
                 txtInstruct.Focus()
             Else
@@ -304,9 +304,9 @@ Partial Public Class TemplateEdit
         ' identical in all of them.
         If txtInvest.Text.Trim <> "" And txtInvest.Text.Trim <> "Investigation" Then
             Dim formatform As String = txtInvest.Text.Trim
-            formatform.Replace("'", "`")
-            If saver("EDITINVEST", "Invest", txtInvest.Text.Trim) = 1 Then
-                dgInvest.Rows.Add("Delete", txtInvest.Text.Trim)
+            formatform = formatform.Replace("'", "`")
+            If saver("EDITINVEST", "Invest", formatform) = 1 Then
+                dgInvest.Rows.Add("Delete", formatform)
                 txtInvest.Text = ""
                 txtInvest.Focus()
             Else
@@ -420,10 +420,10 @@ Partial Public Class TemplateEdit
         ' in all of them.
         If txtReview.Text.Trim <> "" And txtReview.Text.Trim <> "Review" Then
             Dim formatform As String = txtReview.Text.Trim
-            formatform.Replace("'", "`")
+            formatform = formatform.Replace("'", "`")
             ' As with the other lists, any result other than 1 is shown as a duplicate.
-            If saver("EDITREVIEW", "Review", txtReview.Text.Trim) = 1 Then
-                dgReview.Rows.Add("Delete", txtReview.Text.Trim)
+            If saver("EDITREVIEW", "Review", formatform) = 1 Then
+                dgReview.Rows.Add("Delete", formatform)
                 txtReview.Text = ""
                 txtReview.Focus()
             Else
@@ -484,11 +484,11 @@ Partial Public Class TemplateEdit
         ' identical there.
         If txtComplaint.Text.Trim <> "" And txtComplaint.Text.Trim <> "Complaint" Then
             Dim formatform As String = txtComplaint.Text.Trim
-            formatform.Replace("'", "`")
+            formatform = formatform.Replace("'", "`")
             ' Only a result of 1 adds the grid row and clears the box. Any other result is
             ' reported as an existing complaint.
-            If saver("EDITCOMPLAINT", "Complaint", txtComplaint.Text.Trim) = 1 Then
-                dgComplaint.Rows.Add("Delete", txtComplaint.Text.Trim)
+            If saver("EDITCOMPLAINT", "Complaint", formatform) = 1 Then
+                dgComplaint.Rows.Add("Delete", formatform)
                 txtComplaint.Text = ""
                 txtComplaint.Focus()
             Else
