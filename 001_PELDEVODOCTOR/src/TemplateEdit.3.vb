@@ -118,7 +118,7 @@ Partial Public Class TemplateEdit
     ''' </summary>
     Private Sub cmdCase_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCase.Click
         If Me.txtCase.Text.Trim <> "" And Me.txtCase.Text.Trim <> "Case" Then
-            Me.txtCase.Text.Trim.Replace("'", "`")
+            Me.txtCase.Text = Me.txtCase.Text.Trim.Replace("'", "`")
             ' The same trimmed text is saved and shown in the grid, so a later delete by grid
             ' value matches the stored entry.
             If saver("EDITCASETOPIC", "CaseTopic", (Me.txtCase.Text).Trim) = 1 Then
@@ -257,8 +257,9 @@ Partial Public Class TemplateEdit
 
     Private Sub cmdAddress_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAddress.Click
         If Me.txtShortName.Text.Trim <> "" And Me.txtShortName.Text.Trim <> "Short Name" Then
-            Me.txtShortName.Text.Trim.Replace("'", "`")
-            Me.txtAddress.Text.Trim.Replace("'", "`")
+            Me.txtShortName.Text = Me.txtShortName.Text.Trim.Replace("'", "`")
+            If Me.txtAddress.Text.Trim = "Address" Then Me.txtAddress.Text = ""
+            Me.txtAddress.Text = Me.txtAddress.Text.Trim.Replace("'", "`")
             ' The duplicate check is keyed on the ShortName column. Two entries with the same
             ' short name but different addresses count as the same.
             If SaverAddress("EDITADDRESS", "ShortName", (Me.txtShortName.Text).Trim, (Me.txtAddress.Text).Trim) = 1 Then
