@@ -194,13 +194,15 @@ Partial Public Class TemplateEdit
         sqlCon.ConnectionString = "Server=(" + ServerName + ");Data Source=" + ServerName + "\SQLEXPRESS;Database=DOCTORSTORAGE;User Id=UserPeldevoDoctor;Password='YOUR_DB_PASSWORD'"
         sqlCon.Open()
 
-        ' LIKE with no added wildcards matches the whole value, but any % or _ in the value acts
-        ' as a wildcard. The key handlers block [ and ], which LIKE would read as a character set.
-        sqlCmd = sqlCon.CreateCommand : sqlCmd.CommandText = "DELETE FROM " & Tb & " WHERE " & Att & " LIKE @Col"
+        Try
+        ' The value is compared with =, so only rows holding exactly this value are deleted.
+        sqlCmd = sqlCon.CreateCommand : sqlCmd.CommandText = "DELETE FROM " & Tb & " WHERE " & Att & " = @Col"
         sqlCmd.Parameters.AddWithValue("@Col", Col)
         sqlCmd.ExecuteNonQuery()
 
+        Finally
         sqlCon.Close()
+        End Try
     End Sub
 
     'Saver
@@ -212,7 +214,7 @@ Partial Public Class TemplateEdit
         sqlCon.Open()
 
         sqlCmd = sqlCon.CreateCommand
-        sqlCmd.CommandText = "SELECT " & Att & " FROM " & Tb & " WHERE " & Att & " LIKE @Col"
+        sqlCmd.CommandText = "SELECT " & Att & " FROM " & Tb & " WHERE " & Att & " = @Col"
         sqlCmd.Parameters.AddWithValue("@Col", Col)
 
         sqlReader = sqlCmd.ExecuteReader : sqlCmd.Dispose()
@@ -246,13 +248,14 @@ Partial Public Class TemplateEdit
         sqlCon.ConnectionString = "Server=(" + ServerName + ");Data Source=" + ServerName + "\SQLEXPRESS;Database=DOCTORSTORAGE;User Id=UserPeldevoDoctor;Password='YOUR_DB_PASSWORD'"
         sqlCon.Open()
 
+        Try
         ' The old row is deleted before the insert. Re-adding an existing treatment therefore
         ' replaces its limit instead of being refused, which is unlike saver.
         sqlCmd = sqlCon.CreateCommand : sqlCmd.CommandText = "DELETE FROM " & Tb & " WHERE " & Att & " LIKE @Col" : sqlCmd.Parameters.AddWithValue("@Col", Col) : sqlCmd.ExecuteNonQuery() : sqlCmd.Dispose()
         ' The "Limit" placeholder means no limit was typed, so it is stored as -1, which the grid
         ' shows as "Unlimited". For example, a box left at "Limit" saves -1, and a box holding "3"
         ' saves 3.
-        If col1 = "Limit" Then : col1 = -1 : End If
+        If col1 = "Limit" Or col1 = "Unlimited" Then : col1 = -1 : End If
         sqlCmd.CommandText = "INSERT INTO " & Tb & " VALUES(@Col,@col1)" : sqlCmd.Parameters.AddWithValue("@col1", col1) : sqlCmd.ExecuteNonQuery() : sqlCmd.Dispose()
 
         ' The whole grid is reloaded from the table rather than appending one row, because the
@@ -266,7 +269,9 @@ Partial Public Class TemplateEdit
         End While
         sqlReader.Close()
 
+        Finally
         sqlCon.Close()
+        End Try
     End Sub
 
     'Saver Address
