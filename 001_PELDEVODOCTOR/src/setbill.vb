@@ -491,11 +491,11 @@ Partial Public Class setbill
             .Description = "Browse the Target location and press OK to save Backup Location"
 
             If .ShowDialog = Windows.Forms.DialogResult.OK Then
-                ' A fixed subfolder name is added to the chosen folder. The Replace collapses the
-                ' doubled separator that occurs when SelectedPath already ends in a backslash:
+                ' A fixed subfolder name is added to the chosen folder. Trimming a trailing backslash
+                ' avoids the doubled separator that occurs when SelectedPath already ends in one:
                 ' picking the drive root "D:\" gives "D:\Backup of PELDEVO DOCTOR", not "D:\\Backup
                 ' of PELDEVO DOCTOR".
-                lblBackupLoc.Text = (.SelectedPath & "\" & "Backup of PELDEVO DOCTOR").Replace("\\", "\")
+                lblBackupLoc.Text = .SelectedPath.TrimEnd("\"c) & "\" & "Backup of PELDEVO DOCTOR"
             End If
         End With
     End Sub
