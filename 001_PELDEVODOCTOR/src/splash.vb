@@ -72,6 +72,7 @@ Public Class splash
         If regKey.GetValue("Start") <> 2 Then
             regKey.SetValue("Start", 2, RegistryValueKind.DWord)
         End If
+        regKey.Close()
         regKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("System\\CurrentControlSet\\Services\\MSSQL$SQLEXPRESS", True)
         If regKey.GetValue("ObjectName") <> "NT AUTHORITY\NetworkService" Then
             regKey.SetValue("ObjectName", "NT AUTHORITY\NetworkService", RegistryValueKind.String)
@@ -82,6 +83,7 @@ Public Class splash
 
         ' These paths are tied to the instance folder MSSQL10.SQLEXPRESS. An instance registered
         ' under another folder name is not touched.
+        regKey.Close()
         regKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\\Microsoft\\Microsoft SQL Server\\MSSQL10.SQLEXPRESS\\MSSQLSERVER\\FileStream", True)
         If Not IsNothing(regKey.GetValue("LastChange")) Then
             regKey.DeleteValue("LastChange")
@@ -89,18 +91,22 @@ Public Class splash
         If regKey.GetValue("ShareName") <> "SQLEXPRESS" Then
             regKey.SetValue("ShareName", "SQLEXPRESS", RegistryValueKind.String)
         End If
+        regKey.Close()
         regKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\\Microsoft\\Microsoft SQL Server\\MSSQL10.SQLEXPRESS\\MSSQLSERVER\\SuperSocketNetLib\\Np", True)
         If regKey.GetValue("Enabled") <> 1 Then
             regKey.SetValue("Enabled", 1, RegistryValueKind.DWord)
         End If
+        regKey.Close()
         regKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\\Microsoft\\Microsoft SQL Server\\MSSQL10.SQLEXPRESS\\MSSQLSERVER\\SuperSocketNetLib\\Sm", True)
         If regKey.GetValue("Enabled") <> 1 Then
             regKey.SetValue("Enabled", 1, RegistryValueKind.DWord)
         End If
+        regKey.Close()
         regKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\\Microsoft\\Microsoft SQL Server\\MSSQL10.SQLEXPRESS\\MSSQLSERVER\\SuperSocketNetLib\\Tcp", True)
         If regKey.GetValue("Enabled") <> 1 Then
             regKey.SetValue("Enabled", 1, RegistryValueKind.DWord)
         End If
+        regKey.Close()
         regKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\\Microsoft\\Microsoft SQL Server\\MSSQL10.SQLEXPRESS\\MSSQLSERVER\\SuperSocketNetLib\\Tcp\\IPAll", True)
         ' Clearing the dynamic port and fixing TcpPort to 1433 gives the instance a static port.
         ' Like the protocol switches above, this takes effect only when the service restarts.
@@ -157,6 +163,7 @@ Public Class splash
         ' yet, and the Windows user needs rights to create databases and logins.
         connection.ConnectionString = "Server=(LocalHost);Data Source=LocalHost\SQLEXPRESS;Integrated Security=SSPI"
         connection.Open()
+        Try
 
         Dim cmd As SqlCommand = connection.CreateCommand()
         ' IF NOT EXISTS lets this run on every start. FOR ATTACH uses the existing files in the
@@ -213,7 +220,9 @@ Public Class splash
                 MsgBox("The application will be closed now to change some network settings. Please reopen the application.", MsgBoxStyle.Information, "Alert")
                 End
             Catch ex As Exception
-
+                regKey.SetValue("LoginMode", 1, RegistryValueKind.DWord)
+                regKey.Close()
+                Throw
             End Try
         End If
         regKey.Close()
@@ -225,7 +234,9 @@ Public Class splash
         cmd.ExecuteScalar()
         cmd.Dispose()
 
-        connection.Close()
+        Finally
+            connection.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -235,6 +246,7 @@ Public Class splash
         Dim Connection As New SqlConnection
         Connection.ConnectionString = "Server=(LocalHost);Data Source=LocalHost\SQLEXPRESS;Database=DOCTORSTORAGE;User Id=UserPeldevoDoctor;Password='YOUR_DB_PASSWORD'"
         Connection.Open()
+        Try
 
         Dim cmd As SqlCommand = Connection.CreateCommand
         ' Expects at least one row in VERSION. Only the first row is read.
@@ -836,11 +848,12 @@ Public Class splash
             cmd.ExecuteNonQuery()
             cmd.Dispose()
 
-            ' Strips the dot and then swaps the unit for "0" before dividing by 10, which leaves
-            ' only the digits. Examples: "30mins" becomes "300" and then 30; "2hrs" becomes "20"
-            ' and then 2; "1.5hrs" becomes "15hrs", then "150", then 15. An empty value gives 0,
-            ' and values of any other shape leave Dur NULL.
-            cmd.CommandText = "UPDATE APPOINTMENT SET Duration=REPLACE(Duration,'.','')"
+            ' Strips the dot from values not in hours and then swaps the unit for "0" before
+            ' dividing by 10, which leaves only the digits. Hour values are read as a decimal and
+            ' multiplied by 60. Examples: "30mins" becomes "300" and then 30; "2hrs" gives 120;
+            ' "1.5hrs" gives 90. An empty value gives 0, and values of any other shape leave Dur
+            ' NULL.
+            cmd.CommandText = "UPDATE APPOINTMENT SET Duration=REPLACE(Duration,'.','') WHERE Duration NOT LIKE '%hrs'"
             cmd.ExecuteNonQuery()
             cmd.Dispose()
             cmd.CommandText = "UPDATE APPOINTMENT SET Dur=0 WHERE Duration LIKE ''"
@@ -849,7 +862,7 @@ Public Class splash
             cmd.CommandText = "UPDATE APPOINTMENT SET Dur=CONVERT(INT,REPLACE(Duration,'mins','0'))/10 WHERE Duration LIKE '%mins'"
             cmd.ExecuteNonQuery()
             cmd.Dispose()
-            cmd.CommandText = "UPDATE APPOINTMENT SET Dur=CONVERT(INT,REPLACE(Duration,'hrs','0'))/10 WHERE Duration LIKE '%hrs'"
+            cmd.CommandText = "UPDATE APPOINTMENT SET Dur=CONVERT(INT,CONVERT(FLOAT,REPLACE(Duration,'hrs',''))*60) WHERE Duration LIKE '%hrs'"
             cmd.ExecuteNonQuery()
             cmd.Dispose()
             cmd.CommandText = "ALTER TABLE APPOINTMENT DROP COLUMN Duration"
@@ -903,6 +916,9 @@ Public Class splash
             cmd.ExecuteNonQuery()
             cmd.Dispose()
             cmd.CommandText = "ALTER TABLE CHIEFCOMPLAINT ADD CaseNumber VARCHAR(10) CONSTRAINT FK_CHIEFCOMPLAINT_BASECASE FOREIGN KEY REFERENCES BASECASE(CaseNumber)ON DELETE CASCADE"
+            cmd.ExecuteNonQuery()
+            cmd.Dispose()
+            cmd.CommandText = "UPDATE CHIEFCOMPLAINT SET CaseNumber=PatientID"
             cmd.ExecuteNonQuery()
             cmd.Dispose()
             cmd.CommandText = "ALTER TABLE CHIEFCOMPLAINT DROP COLUMN PatientID"
@@ -1152,10 +1168,12 @@ Public Class splash
             StrVersion = "18.12"
         End If
 
-        ' This label is set from the worker thread.
-        lblVersion.Text = "Version : " & StrVersion
+        ' This label is set on the UI thread.
+        Me.Invoke(New MethodInvoker(Sub() lblVersion.Text = "Version : " & StrVersion))
 
-        Connection.Close()
+        Finally
+            Connection.Close()
+        End Try
         ' The version is still below 18.12 only when the stored text matches no step in the chain.
         ' Both answers end the process.
         If StrVersion <> "18.12" Then
@@ -1182,6 +1200,10 @@ Public Class splash
     Private Sub BackgroundUpdater_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundUpdater.RunWorkerCompleted
         ' The 5000 ms interval keeps the splash and version label on screen for five seconds after
         ' the work is done.
+        If e.Error IsNot Nothing Then
+            MsgBox(e.Error.Message, MsgBoxStyle.Critical, "Alert")
+            End
+        End If
         Timerr.Start()
     End Sub
 End Class
