@@ -5,7 +5,8 @@ Public Class AAllAdjust
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Dim registerdb As New SqlConnection
         Dim credata As New SqlConnection
-        Dim credatarow As SqlDataReader
+        Dim credatarow As SqlDataReader = Nothing
+        Try
         registerdb.ConnectionString = "Data Source=" & My.Settings.VendorServer & "; Initial Catalog=registeration; User ID=appuser; Password='<password>'"
         registerdb.Open()
         Dim registercmd As SqlCommand = registerdb.CreateCommand
@@ -34,8 +35,11 @@ Public Class AAllAdjust
             credatacmd.ExecuteNonQuery()
             credatacmd.Dispose()
         End While
-        credatarow.Close()
-        registerdb.Close()
+        Finally
+            If credatarow IsNot Nothing Then credatarow.Close()
+            credata.Close()
+            registerdb.Close()
+        End Try
 
     End Sub
 
