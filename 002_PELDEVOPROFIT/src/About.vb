@@ -35,6 +35,7 @@ Public Class about
         ' Nothing here catches a failed Open or query, so the error surfaces from the Load
         ' handler.
         cn.Open()
+        Try
         cmd = cn.CreateCommand
         cmd.CommandText = "SELECT * FROM VERSION"
         dr = cmd.ExecuteReader
@@ -45,7 +46,9 @@ Public Class about
             lbl0.Text = "Product : " + If(DBName = "DOCTORSTORAGE", "PELDEVO DOCTOR", "PELDEVO PROFIT") + vbNewLine + "Version : " + dr("VersionCount").ToString
         End If
         dr.Close()
+        Finally
         cn.Close()
+        End Try
     End Sub
 
     Private Sub CDKeyLoader()
@@ -55,6 +58,7 @@ Public Class about
 
         cn.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='YOUR_PASSWORD'"
         cn.Open()
+        Try
         cmd = cn.CreateCommand
         cmd.CommandText = "SELECT * FROM MASTER"
         dr = cmd.ExecuteReader
@@ -66,7 +70,9 @@ Public Class about
         End If
 
         dr.Close()
+        Finally
         cn.Close()
+        End Try
     End Sub
 
     Private Sub lblfb_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblfb.Click
