@@ -74,7 +74,7 @@ Public Class Back
             ProgressBar.Value = TarSize
             lblPercent.Text = FormatNumber(TarSize, 2) & "%"
             ' Only an exact 100 ends the process, after a one-second pause.
-            If TarSize = 100 Then
+            If TarSize = 100 AndAlso Not BackGroundDownloader.IsBusy Then
                 Thread.Sleep(1000)
                 End
             End If
@@ -82,8 +82,9 @@ Public Class Back
     End Sub
     Private Sub BackGroundDownloader_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BackGroundDownloader.DoWork
         Dim cn As New SqlConnection
-        ' Holds indices 0 to 100, so at most 101 company names.
+        ' Starts with indices 0 to 100 and grows when more company names are read.
         Dim GetCompList(100) As String
+        Dim xmw As Xml.XmlTextWriter = Nothing
         Dim i As Integer = 0
         My.Computer.FileSystem.CreateDirectory(TarLoc & "\Data\Company")
         Try
@@ -94,6 +95,7 @@ Public Class Back
             Dim r As SqlDataReader = co.ExecuteReader()
             co.Dispose()
             While r.Read
+                If i > GetCompList.Length - 1 Then ReDim Preserve GetCompList(i)
                 GetCompList(i) = r.Item("CompName")
                 i = i + 1
             End While
@@ -110,7 +112,7 @@ Public Class Back
             co.Parameters.AddWithValue("@BackupPath", TarLoc & "\Data\PROFITSTORAGE.bak")
             co.ExecuteNonQuery()
             co.Dispose()
-            Dim xmw As New Xml.XmlTextWriter(TarLoc & "\Data\List.xml", System.Text.Encoding.UTF8)
+            xmw = New Xml.XmlTextWriter(TarLoc & "\Data\List.xml", System.Text.Encoding.UTF8)
             With xmw
                 .WriteProcessingInstruction("xml", "version='1.0'")
                 .WriteStartElement("CompDetails")
@@ -141,7 +143,8 @@ Public Class Back
             End
 
         Catch ex As Exception
-
+            If xmw IsNot Nothing Then xmw.Close()
+            cn.Close()
 
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Backup Failed")
             Exit Sub
