@@ -48,6 +48,7 @@ Public Class BankReport
             cr = myReader.Item("Currency").ToString
         End If
         myReader.Close()
+        myConnection.Close()
         Me.lblTotBar.Text = "Total(" + cr + ") :"
         ' Indices 3 and 4 are the Debit and Credit columns, set by the column order in the
         ' designer.
@@ -104,10 +105,10 @@ Public Class BankReport
         ' A net overdrawn opening is shown as a positive amount in the Credit column. Example:
         ' 800.00 in and 1,000.00 out before the range shows 200.00 as Credit.
         If withdrawal > deposit Then
-            Me.DgOther.Rows.Add(i, dtFrom.Value.ToString("dd-MMM-yyyy"), "Opening Balance", "0.00", FormatNumber(withdrawal - deposit, 2), "", "")
+            Me.DgOther.Rows.Add(i, fromDate.ToString("dd-MMM-yyyy"), "Opening Balance", "0.00", FormatNumber(withdrawal - deposit, 2), "", "")
             wtot = wtot + (withdrawal - deposit)
         Else
-            Me.DgOther.Rows.Add(i, dtFrom.Value.ToString("dd-MMM-yyyy"), "Opening Balance", FormatNumber(deposit - withdrawal, 2), "0.00", "", "")
+            Me.DgOther.Rows.Add(i, fromDate.ToString("dd-MMM-yyyy"), "Opening Balance", FormatNumber(deposit - withdrawal, 2), "0.00", "", "")
             dtot = dtot + (deposit - withdrawal)
         End If
         i = i + 1
