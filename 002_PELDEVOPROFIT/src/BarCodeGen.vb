@@ -4,11 +4,12 @@ Imports System.Data.SqlClient
 Public Class BarCodeGen
     Dim cr, compName As String
     Dim ZeroStock As Boolean
+    Dim rollNext As Integer
     Private Sub Me_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then Me.Close()
     End Sub
     Private Sub loader(ByVal ItemName As String)
-        Dim concon As New SqlConnection
+        Using concon As New SqlConnection
         concon.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='<password>'"
         concon.Open()
         Dim comCon As SqlCommand
@@ -34,6 +35,7 @@ Public Class BarCodeGen
         End While
         RowCon.Close()
         concon.Close()
+        End Using
     End Sub
     Private Sub txtSearch_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSearch.GotFocus
         If txtSearch.Text.Trim = "Search..." Then txtSearch.Text = ""
@@ -66,7 +68,7 @@ Public Class BarCodeGen
                 If .CurrentCell.ColumnIndex = 0 Then
                     ' dgPrint has the Delete button at column 0, so Quantity is Cells(5). The
                     ' running total drops by that row's count.
-                    lblTotCount.Text = Val(lblTotCount.Text) - dgPrint.CurrentRow.Cells(5).Value
+                    lblTotCount.Text = Val(lblTotCount.Text) - Val(Convert.ToString(dgPrint.CurrentRow.Cells(5).Value))
                     .Rows.RemoveAt(.CurrentCell.RowIndex)
                 End If
             Catch ex As Exception
@@ -122,11 +124,12 @@ Public Class BarCodeGen
         ' Roll draws straight through PrintDocumentBill. Sheet first recounts quantities, because
         ' edits to the Quantity cell do not update lblTotCount.
         If cmbMedia.Text = "Roll" Then
+            rollNext = 0
             PrintDocumentBill.Print()
         Else
             Dim total, x As Integer
             For x = 0 To dgPrint.Rows.Count - 1
-                total += Val(dgPrint.Rows(x).Cells(5).Value)
+                total += Val(Convert.ToString(dgPrint.Rows(x).Cells(5).Value))
             Next
             lblTotCount.Text = total
             printer()
@@ -175,7 +178,7 @@ Public Class BarCodeGen
             temp += 3
         Next
         For Each row As DataGridViewRow In dgPrint.Rows
-            For y As Integer = 0 To row.Cells(5).Value - 1
+            For y As Integer = 0 To Val(Convert.ToString(row.Cells(5).Value)) - 1
                 ' tot comes from lblTotCount, which cmdprint_Click recomputes first, so this only
                 ' trims quantities that don't match that total.
                 If temp >= tot Then Exit For
@@ -219,6 +222,8 @@ Public Class BarCodeGen
         PrintBill.crvbill.ReportSource = report
         PrintBill.ShowDialog()
         PrintBill.Dispose()
+        report.Close()
+        report.Dispose()
     End Sub
 
     Private Sub dgOld_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgOld.CellContentClick
@@ -243,6 +248,7 @@ Public Class BarCodeGen
         lblTotCount.Text = "0"
     End Sub
     Private Sub Dgprint_EditingControlShowing(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles dgPrint.EditingControlShowing
+        RemoveHandler CType(e.Control, TextBox).KeyPress, AddressOf TextBox_keyPress
         AddHandler CType(e.Control, TextBox).KeyPress, AddressOf TextBox_keyPress
     End Sub
     Private Sub TextBox_keyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
@@ -291,28 +297,39 @@ Public Class BarCodeGen
             barCoRe = 3
         End If
         cnt = 1 'For X co-ordinate data
+        Dim lblNo As Integer = 0
+        Using txtFont As New Font("Calibri", 10, FontStyle.Regular), barFont As New Font("IDAutomationHC39M", 8, FontStyle.Regular)
         For index As Integer = 0 To dgPrint.Rows.Count - 1
             itemName = dgPrint.Rows(index).Cells(1).Value
             ' Item names are cut to 20 characters to fit the label column.
             If Len(itemName) > 20 Then itemName = Strings.Left(itemName, 20)
             For y As Integer = 0 To dgPrint.Rows(index).Cells(5).Value - 1
                 ' Roll labels go two across, odd counts at x = 5 and even at x = 225, with a row
-                ' pitch of 90. Example: cnt 3 and cnt 4 both sit at y = 90 + offset. Every label
-                ' is drawn on this one page.
+                ' pitch of 90. Example: cnt 3 and cnt 4 both sit at y = 90 + offset. Labels past
+                ' the page bottom continue on the next page.
+                lblNo += 1
+                If lblNo <= rollNext Then Continue For
+                If cnt > 1 And (cnt - 1) \ 2 * 90 + 90 > e.PageBounds.Height Then
+                    rollNext = lblNo - 1
+                    e.HasMorePages = True
+                    Exit Sub
+                End If
                 If cnt Mod 2 = 1 Then
-                    e.Graphics.DrawString(compName, New Font("Calibri", 10, FontStyle.Regular), Brushes.Black, 5.0, cnt \ 2 * 90 + 2) 'Company & Item
-                    e.Graphics.DrawString(itemName, New Font("Calibri", 10, FontStyle.Regular), Brushes.Black, 5.0, cnt \ 2 * 90 + 17) 'Company & Item
+                    e.Graphics.DrawString(compName, txtFont, Brushes.Black, 5.0, cnt \ 2 * 90 + 2) 'Company & Item
+                    e.Graphics.DrawString(itemName, txtFont, Brushes.Black, 5.0, cnt \ 2 * 90 + 17) 'Company & Item
                     ' Code 39 needs '*' as its start and stop characters for this barcode font.
-                    e.Graphics.DrawString("*" & dgPrint.Rows(index).Cells(2).Value & "*", New Font("IDAutomationHC39M", 8, FontStyle.Regular), Brushes.Black, 5.0, cnt \ 2 * 90 + 32) 'barcode
-                    e.Graphics.DrawString(mrp & dgPrint.Rows(index).Cells(barCoRe).Value, New Font("Calibri", 10, FontStyle.Regular), Brushes.Black, 5.0, cnt \ 2 * 90 + 72) 'Rate  
+                    e.Graphics.DrawString("*" & dgPrint.Rows(index).Cells(2).Value & "*", barFont, Brushes.Black, 5.0, cnt \ 2 * 90 + 32) 'barcode
+                    e.Graphics.DrawString(mrp & dgPrint.Rows(index).Cells(barCoRe).Value, txtFont, Brushes.Black, 5.0, cnt \ 2 * 90 + 72) 'Rate  
                 Else
-                    e.Graphics.DrawString(compName, New Font("Calibri", 10, FontStyle.Regular), Brushes.Black, 225.0, (cnt - 1) \ 2 * 90 + 2) 'Company & Item
-                    e.Graphics.DrawString(itemName, New Font("Calibri", 10, FontStyle.Regular), Brushes.Black, 225.0, (cnt - 1) \ 2 * 90 + 18) 'Company & Item
-                    e.Graphics.DrawString("*" & dgPrint.Rows(index).Cells(2).Value & "*", New Font("IDAutomationHC39M", 8, FontStyle.Regular), Brushes.Black, 225.0, (cnt - 1) \ 2 * 90 + 32) 'barcode
-                    e.Graphics.DrawString(mrp & dgPrint.Rows(index).Cells(barCoRe).Value, New Font("Calibri", 10, FontStyle.Regular), Brushes.Black, 225.0, (cnt - 1) \ 2 * 90 + 72) 'Rate    
+                    e.Graphics.DrawString(compName, txtFont, Brushes.Black, 225.0, (cnt - 1) \ 2 * 90 + 2) 'Company & Item
+                    e.Graphics.DrawString(itemName, txtFont, Brushes.Black, 225.0, (cnt - 1) \ 2 * 90 + 18) 'Company & Item
+                    e.Graphics.DrawString("*" & dgPrint.Rows(index).Cells(2).Value & "*", barFont, Brushes.Black, 225.0, (cnt - 1) \ 2 * 90 + 32) 'barcode
+                    e.Graphics.DrawString(mrp & dgPrint.Rows(index).Cells(barCoRe).Value, txtFont, Brushes.Black, 225.0, (cnt - 1) \ 2 * 90 + 72) 'Rate    
                 End If
                 cnt += 1
             Next
         Next
+        End Using
+        rollNext = 0
     End Sub
 End Class
