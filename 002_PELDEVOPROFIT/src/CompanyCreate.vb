@@ -46,10 +46,11 @@ Public Class CompanyCreate
 
             Conn.ConnectionString = "Server=(LocalHost);Data Source=LocalHost\SQLEXPRESS;Database=PROFITSTORAGE;User Id=UserPeldevoProfit;Password='<password>'"
             Conn.Open()
+            Try
 
             Command = Conn.CreateCommand
 
-            Command.CommandText = "SELECT CompName FROM COMPANY WHERE CompName LIKE @CompName"
+            Command.CommandText = "SELECT CompName FROM COMPANY WHERE CompName = @CompName"
             Command.Parameters.AddWithValue("@CompName", txtCompanyName.Text.Trim)
             Reader = Command.ExecuteReader : Command.Dispose()
 
@@ -59,6 +60,8 @@ Public Class CompanyCreate
 
                 'ADD COMPANY LIST
                 Reader.Close()
+                Dim Trans As SqlTransaction = Conn.BeginTransaction()
+                Command.Transaction = Trans
                 ' ISNULL returns 0 on an empty table, so the first company gets ID 1; if the
                 ' highest ID is 4, the new one is 5.
                 Command.CommandText = "SELECT ISNULL(MAX(CompID),0) AS CompID FROM COMPANY"
@@ -75,12 +78,13 @@ Public Class CompanyCreate
 
                 'CREATE DATABASE
                 CompanyCreation()
+                Trans.Commit()
 
                 ' End stops the whole application, so the closes below run only on the refusal
                 ' paths.
                 MsgBox("Company created successfully. Please login again.", MsgBoxStyle.OkOnly, "Company Created") : End
 
-            ElseIf txtCompanyName.Text.Trim = "PROFITSTORAGE" Then
+            ElseIf UCase(txtCompanyName.Text.Trim) = "PROFITSTORAGE" Then
                 MsgBox("This company name is invalid. Therefore the company cannot be created.", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "Invalid Company")
 
             Else
@@ -89,6 +93,9 @@ Public Class CompanyCreate
 
             Reader.Close()
             Conn.Close()
+            Finally
+                Conn.Close()
+            End Try
 
         End If
 
@@ -107,6 +114,7 @@ Public Class CompanyCreate
         'RESTORE DATABASE BACKUP
         Conn.ConnectionString = "Server=(LocalHost);Data Source=LocalHost\SQLEXPRESS;Integrated Security=SSPI"
         Conn.Open()
+        Try
         Command = Conn.CreateCommand
         ' 'Storage' and 'Storage_log' must match the logical file names inside CreateCompany.bak.
         Command.CommandText = "RESTORE DATABASE [" & txtCompanyName.Text.Trim.Replace(" ", "_").Replace("]", "]]") & "] FROM " & _
@@ -138,6 +146,9 @@ Public Class CompanyCreate
         Command.CommandText = "ALTER LOGIN UserPeldevoProfit ENABLE" : Command.CommandType = CommandType.Text : Command.ExecuteNonQuery() : Command.Dispose()
 
         Conn.Close()
+        Finally
+            Conn.Close()
+        End Try
 
     End Sub
     Private Sub txtCompanyName_TextChanged(sender As Object, e As EventArgs) Handles txtCompanyName.TextChanged
