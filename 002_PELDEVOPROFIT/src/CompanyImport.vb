@@ -59,10 +59,13 @@ Public Class CompanyImport
     Private Sub ImportCompany(ByVal FPath As String, ByVal FName As String, ByVal CreateRow As Boolean)
         Dim ConnSC As SqlConnection = New SqlConnection
         Dim CommSC As SqlCommand
+        Dim StorageConn As String = ""
+        Dim NewCompID As Integer = 0
         ' When the company already exists, its COMPANY row is kept and only the database is
         ' restored.
         If CreateRow Then
             ConnSC.ConnectionString = "Server=(LocalHost);Data Source=LocalHost\SQLEXPRESS;Database=PROFITSTORAGE;User Id=UserPeldevoProfit;Password='YOUR_DB_PASSWORD'"
+            StorageConn = ConnSC.ConnectionString
 
             ConnSC.Open()
             CommSC = ConnSC.CreateCommand
@@ -84,11 +87,13 @@ Public Class CompanyImport
             CommSC.Parameters.AddWithValue("@CompID", MaxID)
             CommSC.Parameters.AddWithValue("@CompName", txtCompanyName.Text.Trim)
             CommSC.ExecuteNonQuery()
+            NewCompID = MaxID
             CommSC.Dispose()
 
             ConnSC.Close()
         End If
 
+        Try
         ' The folder must exist before RESTORE writes the data and log files into it.
         My.Computer.FileSystem.CreateDirectory(My.Application.Info.DirectoryPath & "\Data\Company\" & txtCompanyName.Text.Trim.Replace(" ", "_"))
 
@@ -100,6 +105,7 @@ Public Class CompanyImport
         ' The backup's logical files must be named Storage and Storage_log. They are moved into
         ' the company's own folder, for example Data\Company\ACME_TRADERS\ACME_TRADERS.mdf.
         CommSC.CommandText = "RESTORE DATABASE @DbName FROM DISK=@Disk WITH MOVE 'Storage' TO @MdfFile, MOVE 'Storage_log' TO @LdfFile"
+        If Not CreateRow Then CommSC.CommandText &= ", REPLACE"
         CommSC.Parameters.AddWithValue("@DbName", txtCompanyName.Text.Trim.Replace(" ", "_"))
         CommSC.Parameters.AddWithValue("@Disk", lblFileLoc.Text)
         CommSC.Parameters.AddWithValue("@MdfFile", My.Application.Info.DirectoryPath & "\Data\Company\" & txtCompanyName.Text.Trim.Replace(" ", "_") & "\" & txtCompanyName.Text.Trim.Replace(" ", "_") & ".mdf")
@@ -107,8 +113,22 @@ Public Class CompanyImport
         CommSC.ExecuteNonQuery()
         CommSC.Dispose()
         ConnSC.Close()
+        Catch
+            ' A COMPANY row added above is taken out again when the restore does not complete.
+            If CreateRow AndAlso NewCompID > 0 Then
+                Dim ConnDel As New SqlConnection(StorageConn)
+                ConnDel.Open()
+                Dim CommDel As SqlCommand = ConnDel.CreateCommand
+                CommDel.CommandText = "DELETE FROM COMPANY WHERE CompID=@CompID"
+                CommDel.Parameters.AddWithValue("@CompID", NewCompID)
+                CommDel.ExecuteNonQuery()
+                CommDel.Dispose()
+                ConnDel.Close()
+            End If
+            Throw
+        End Try
 
-        ConnSC.ConnectionString = "Server=(LocalHost);Data Source=LocalHost\SQLEXPRESS;Database=" & txtCompanyName.Text.Trim.Replace(" ", "_") & ";Integrated Security=SSPI"
+        ConnSC.ConnectionString = "Server=(LocalHost);Data Source=LocalHost\SQLEXPRESS;Database='" & txtCompanyName.Text.Trim.Replace(" ", "_").Replace("'", "''") & "';Integrated Security=SSPI"
         ConnSC.Open()
         CommSC = ConnSC.CreateCommand
         ' The restored database still holds a user mapped to a login from the server that made the
@@ -143,6 +163,10 @@ Public Class CompanyImport
             MsgBox("This company name is invalid. Therefore the company cannot be created.", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Invalid Company")
             Exit Sub
         End If
+        If txtCompanyName.Text.Trim = "" Or Not File.Exists(lblFileLoc.Text) Then
+            MsgBox("Choose a backup file to import.", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Import Company")
+            Exit Sub
+        End If
         Dim ConnSC As New SqlConnection
         Dim CommSC As SqlCommand
 
@@ -160,6 +184,8 @@ Public Class CompanyImport
             If MsgBox("This company is already existing. Are you sure want to replace it?", MsgBoxStyle.YesNo, "Replace Company") = MsgBoxResult.Yes Then
 
                 ImportCompany(lblFileLoc.Text, Path.GetFileName(lblFileLoc.Text), False)
+            Else
+                Exit Sub
             End If
         Else
             ImportCompany(lblFileLoc.Text, Path.GetFileName(lblFileLoc.Text), True)
