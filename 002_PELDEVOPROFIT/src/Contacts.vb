@@ -2,6 +2,7 @@ Imports System.Data.SqlClient
 
 Public Class Contacts
     Dim j As Integer
+    Dim editName, editNumber, editGroup As String
     Private Sub client_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.Close()
@@ -29,6 +30,7 @@ Public Class Contacts
         Dim SqlCon As New SqlConnection()
         SqlCon.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=AppUser;Password='YOUR_DB_PASSWORD'"
         SqlCon.Open()
+        Try
         Dim SqlCmd As SqlCommand = SqlCon.CreateCommand
         SqlCmd.CommandText = "SELECT DISTINCT(ConGroup) FROM CONTACTLIST"
         Dim SqlDR As SqlDataReader = SqlCmd.ExecuteReader
@@ -40,26 +42,32 @@ Public Class Contacts
             cmbGroup.Items.Add(SqlDR.Item("ConGroup"))
         End While
         SqlDR.Close()
-        SqlCon.Close()
+        Finally
+            SqlCon.Close()
+        End Try
     End Sub
     Private Sub delete(ByVal att As String, ByVal att1 As String, ByVal att2 As String)
         Dim SqlCon As New SqlConnection()
         SqlCon.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=AppUser;Password='YOUR_DB_PASSWORD'"
         SqlCon.Open()
+        Try
         Dim SqlCmd As SqlCommand = SqlCon.CreateCommand
         ' Every row whose name, number and group all match is removed, so duplicate entries go
-        ' together. The values are matched with LIKE, so % or _ inside them act as patterns.
-        SqlCmd.CommandText = "DELETE FROM CONTACTLIST WHERE Name LIKE @Name AND ContactNumber LIKE @ContactNumber AND  ConGroup LIKE @ConGroup"
+        ' together. The values are compared exactly, so % or _ inside them are plain characters.
+        SqlCmd.CommandText = "DELETE FROM CONTACTLIST WHERE Name = @Name AND ContactNumber = @ContactNumber AND  ConGroup = @ConGroup"
         SqlCmd.Parameters.AddWithValue("@Name", att)
         SqlCmd.Parameters.AddWithValue("@ContactNumber", att1)
         SqlCmd.Parameters.AddWithValue("@ConGroup", att2)
         SqlCmd.ExecuteNonQuery()
-        SqlCon.Close()
+        Finally
+            SqlCon.Close()
+        End Try
     End Sub
     Private Sub loader(ByVal ClientName As String)
         Dim SqlCon As New SqlConnection()
         SqlCon.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=AppUser;Password='YOUR_DB_PASSWORD'"
         SqlCon.Open()
+        Try
         Dim SqlCmd As SqlCommand = SqlCon.CreateCommand
         ' "AllClientsList..." is a marker that means list everything, so searching for that exact
         ' text also lists every contact.
@@ -81,19 +89,24 @@ Public Class Contacts
             dgpat.Rows.Add("Edit", "Delete", SqlDR.Item("Name").ToString, SqlDR.Item("ContactNumber").ToString, SqlDR.Item("ConGroup").ToString)
         End While
         SqlDR.Close()
-        SqlCon.Close()
+        Finally
+            SqlCon.Close()
+        End Try
     End Sub
     Private Sub saver()
         Dim SqlCon As New SqlConnection()
         SqlCon.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=AppUser;Password='YOUR_DB_PASSWORD'"
         SqlCon.Open()
+        Try
         Dim SqlCmd As SqlCommand = SqlCon.CreateCommand
         SqlCmd.CommandText = "INSERT INTO CONTACTLIST(Name,ContactNumber,ConGroup) VALUES(@Name,@ContactNumber,@ConGroup)"
         SqlCmd.Parameters.AddWithValue("@Name", txtname.Text.Trim)
         SqlCmd.Parameters.AddWithValue("@ContactNumber", txtcontact.Text.Trim)
         SqlCmd.Parameters.AddWithValue("@ConGroup", cmbGroup.Text.Trim)
         SqlCmd.ExecuteNonQuery()
-        SqlCon.Close()
+        Finally
+            SqlCon.Close()
+        End Try
     End Sub
     Private Sub dgpat_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgpat.CellClick
 
@@ -118,10 +131,15 @@ Public Class Contacts
                     Exit Sub
                 End If
                 'If edit is checked
-                delete(dgpat.CurrentRow.Cells(2).Value.ToString, dgpat.CurrentRow.Cells(3).Value.ToString, dgpat.CurrentRow.Cells(4).Value.ToString)
+                delete(editName, editNumber, editGroup)
                 ' The grid is updated in place instead of reloaded. The new row is added below and
                 ' then sorted.
-                dgpat.Rows.RemoveAt(dgpat.CurrentCell.RowIndex)
+                For Each row As DataGridViewRow In dgpat.Rows
+                    If Not row.IsNewRow AndAlso row.Cells(2).Value.ToString = editName AndAlso row.Cells(3).Value.ToString = editNumber AndAlso row.Cells(4).Value.ToString = editGroup Then
+                        dgpat.Rows.Remove(row)
+                        Exit For
+                    End If
+                Next
                 saver()
             Else
                 Dim ifExists As Integer = ExistingCheck()
@@ -145,6 +163,7 @@ Public Class Contacts
         Dim SqlCon As New SqlConnection()
         SqlCon.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=AppUser;Password='YOUR_DB_PASSWORD'"
         SqlCon.Open()
+        Try
         Dim SqlCmd As SqlCommand = SqlCon.CreateCommand
         SqlCmd.CommandText = "SELECT Name FROM CONTACTLIST  WHERE Name LIKE @Name AND ContactNumber LIKE @ContactNumber AND ConGroup LIKE @ConGroup"
         SqlCmd.Parameters.AddWithValue("@Name", txtname.Text.Trim)
@@ -161,6 +180,9 @@ Public Class Contacts
             SqlCon.Close()
             Return 0
         End If
+        Finally
+            SqlCon.Close()
+        End Try
     End Function
     Private Sub ReArrange()
         txtname.Text = ""
@@ -204,6 +226,9 @@ Public Class Contacts
                         txtname.Text = .Cells(2).Value.ToString
                         txtcontact.Text = .Cells(3).Value.ToString
                         cmbGroup.Text = .Cells(4).Value.ToString
+                        editName = .Cells(2).Value.ToString
+                        editNumber = .Cells(3).Value.ToString
+                        editGroup = .Cells(4).Value.ToString
                         txtname.Focus()
                     End With
                     cmdadd.Text = "Save Edit"
