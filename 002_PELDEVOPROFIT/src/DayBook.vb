@@ -52,6 +52,7 @@ Public Class DayBook
             cr = reader("Currency").ToString
         End If
         reader.Close()
+        con.Close()
         lbltotbar.Text = "Total(" & cr & ") :"
         ' Indexes 6 and 7 follow the AddRange order in the designer, which makes them Column10 and
         ' Column11, the Debit and Credit columns.
@@ -90,7 +91,7 @@ Public Class DayBook
         query3 = "SELECT 0 AS Debit, ISNULL(SUM(Amount),0) AS Credit FROM PAYMENT WHERE PaymentDate <@FromDate AND CrDr LIKE 'Credit' UNION ALL SELECT ISNULL(SUM(Amount),0) AS Debit, 0 AS Credit FROM PAYMENT WHERE PaymentDate <@FromDate AND CrDr LIKE 'Debit' UNION ALL "
         query4 = "SELECT 0 AS Debit, ISNULL(SUM(Amount),0) AS Credit FROM STOCKLOSS WHERE LossDate <@FromDate UNION ALL "
         query5 = "SELECT ISNULL(SUM(Amount),0) AS Debit, 0 AS Credit FROM BANK WHERE BankDate <@FromDate AND TransType LIKE 'Withdrawal' UNION ALL SELECT 0 AS Debit, ISNULL(SUM(Amount),0) AS Credit FROM BANK WHERE BankDate <@FromDate AND TransType NOT LIKE 'Withdrawal' UNION ALL "
-        query6 = "SELECT ISNULL(SUM(Amount),0) AS Debit, 0 AS Credit FROM CASH WHERE CashDate <@FromDate AND TransType LIKE 'Capital' UNION ALL SELECT 0 AS Debit, ISNULL(SUM(Amount),0) AS Credit FROM CASH WHERE CashDate <@FromDate AND TransType NOT LIKE 'Drawing'"
+        query6 = "SELECT ISNULL(SUM(Amount),0) AS Debit, 0 AS Credit FROM CASH WHERE CashDate <@FromDate AND TransType LIKE 'Capital' UNION ALL SELECT 0 AS Debit, ISNULL(SUM(Amount),0) AS Credit FROM CASH WHERE CashDate <@FromDate AND TransType LIKE 'Drawing'"
         query12 = ")X"
 
         ' Each piece ends in "UNION ALL " except query6, so query6 must stay last before query12.
