@@ -28,6 +28,7 @@ Partial Public Class Estimate
         End If
         cnn.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='<DB_PASSWORD>'"
         cnn.Open()
+        Try
 
         Dim cmdItemInfo As SqlCommand
         Dim readerItem As SqlDataReader
@@ -89,7 +90,7 @@ Partial Public Class Estimate
                 SNoLoader()
                 ' The rate column holds NetRate plus DiscountAmt, which is the pre-discount rate.
                 ' In Inclusive mode it is already net of VAT. Quantity always starts at 1.
-                dgbill.Rows.Add(rwCnt + 1, readerItem("ItemCode").ToString, readerItem("Name").ToString, readerItem("ItemSpec").ToString & vbCrLf & txtDesc.Text.Trim, readerItem("Batch").ToString, readerItem("HSN").ToString, FormatNumber(1, QtyDecimal), readerItem("Unit"), FormatNumber(NetRate + DiscountAmt, SRD), FormatNumber(readerItem("MRP"), SRD), FormatNumber(readerItem("DiscountPercent"), 2), FormatNumber(DiscountAmt, SRD), FormatNumber(Amount - VATAmt, SRD), FormatNumber(VATPercent, SRD), FormatNumber(VATAmt, SRD), FormatNumber(CessPercent, SRD), FormatNumber(CessAmt, SRD), FormatNumber(Amount, SRD), "1", FormatNumber(PurchPrice, SRD), "Priced")
+                dgbill.Rows.Add(rwCnt + 1, readerItem("ItemCode").ToString, readerItem("Name").ToString, readerItem("ItemSpec").ToString & vbCrLf & txtDesc.Text.Trim, readerItem("Batch").ToString, readerItem("HSN").ToString, FormatNumber(1, QtyDecimal), readerItem("Unit"), FormatNumber(NetRate + DiscountAmt, SRD), FormatNumber(readerItem("MRP"), SRD), FormatNumber(readerItem("DiscountPercent"), 2), FormatNumber(DiscountAmt, SRD), FormatNumber(Amount - VATAmt - CessAmt, SRD), FormatNumber(VATPercent, SRD), FormatNumber(VATAmt, SRD), FormatNumber(CessPercent, SRD), FormatNumber(CessAmt, SRD), FormatNumber(Amount, SRD), "1", FormatNumber(PurchPrice, SRD), "Priced")
                 'Footer
                 footer.Rows(0).Cells(6).Value = FormatNumber(Val(footer.Rows(0).Cells(6).Value.ToString.Trim.Replace(",", "")) + 1, QtyDecimal)
                 ' Footer cells hold FormatNumber text with group separators, so commas are removed
@@ -119,7 +120,9 @@ Partial Public Class Estimate
             Call loader(ItemName, False)
         End If
         readerItem.Close()
-        cnn.Close()
+        Finally
+            cnn.Close()
+        End Try
         cmbSearch.Text = ""
     End Sub
     Public Function RateInclusive() As Double
