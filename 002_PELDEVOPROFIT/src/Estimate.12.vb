@@ -244,7 +244,7 @@ Partial Public Class Estimate
                                 ' 9% + 9% with scheme 11.8 gives a base of 100, a scaled scheme of
                                 ' 10, a net base of 90, taxes of 8.1 each and a total of 106.2.
                                 AmountD = AmountD - dScheme
-                                dScheme = (dScheme * AmountF) / (AmountD + dScheme)
+                                If AmountD + dScheme <> 0 Then dScheme = (dScheme * AmountF) / (AmountD + dScheme)
                                 AmountF = AmountF - dScheme
 
 
