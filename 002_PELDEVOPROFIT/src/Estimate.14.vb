@@ -8,7 +8,7 @@ Partial Public Class Estimate
         If dgItem.CurrentRow IsNot Nothing AndAlso Not IsNothing(dgItem.CurrentRow.Cells(1).Value) Then
 
             Dim Expr1, Expr2 As String
-            Dim cn As New SqlConnection
+            Using cn As New SqlConnection
             cn.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='YOUR_DB_PASSWORD'"
             cn.Open()
             Dim cmd As SqlCommand = cn.CreateCommand
@@ -30,6 +30,7 @@ Partial Public Class Estimate
                 End If
             End If
             rd.Close() : cn.Close()
+            End Using
         End If
     End Sub
 
