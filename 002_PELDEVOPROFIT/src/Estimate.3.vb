@@ -251,7 +251,7 @@ Partial Public Class Estimate
         ' P.Amount columns, footer column 19 and the profit button are hidden together.
         If TransPerm <> 0 Or strInclu = "No" Then
             colBillPAmount.Visible = False
-            footer.Columns(19).Visible = False
+            If footer IsNot Nothing Then footer.Columns(19).Visible = False
             cmdProfit.Visible = False
             colItemPAmount.Visible = False
         End If
