@@ -11,6 +11,7 @@ Partial Public Class Estimate
     Private Sub patsaver()
         '--------Existing pat saver-----------------
         Dim conn As New SqlConnection
+        Try
         conn.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='YOUR_DB_PASSWORD'"
         conn.Open()
         Dim cmd = conn.CreateCommand
@@ -35,6 +36,9 @@ Partial Public Class Estimate
             ' The connection is closed on both paths, whether a row was inserted or not.
             conn.Close()
         End If
+        Finally
+            conn.Dispose()
+        End Try
     End Sub
     Private Sub menuRe_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuRe.Click
         If MsgBox("The current data on the fields will be cleared. Are you sure want to make a new entry?", MsgBoxStyle.YesNo, "Alert") = MsgBoxResult.Yes Then
@@ -68,6 +72,7 @@ Partial Public Class Estimate
         footer.Rows(0).Cells(11).Value = "0.00"
         footer.Rows(0).Cells(12).Value = "0.00"
         footer.Rows(0).Cells(14).Value = "0.00"
+        footer.Rows(0).Cells(16).Value = "0.00"
         footer.Rows(0).Cells(17).Value = "0.00"
         ' Resetting lblTotal fires lbltotal_TextChanged, which clears the grand total through the
         ' same formula.
@@ -178,17 +183,17 @@ Partial Public Class Estimate
                             ' Each footer total drops by the deleted row's value. Cell 8 is
                             ' reduced by quantity times rate, not by a stored amount: quantity 2
                             ' at rate 50 takes 100 off.
-                            footer.Rows(0).Cells(6).Value = FormatNumber(Val(footer.Rows(0).Cells(6).Value.Replace(",", "")) - Val(.Cells(6).Value.ToString().Replace(",", "")), QtyDecimal)
-                            footer.Rows(0).Cells(8).Value = FormatNumber(Val(footer.Rows(0).Cells(8).Value.Replace(",", "")) - (Val(.Cells(6).Value.ToString().Replace(",", "")) * Val(.Cells(8).Value.ToString().Replace(",", ""))), SRD)
-                            footer.Rows(0).Cells(11).Value = FormatNumber(Val(footer.Rows(0).Cells(11).Value.Replace(",", "")) - Val(.Cells(11).Value.ToString().Replace(",", "")), SRD)
-                            footer.Rows(0).Cells(12).Value = FormatNumber(Val(footer.Rows(0).Cells(12).Value.Replace(",", "")) - Val(.Cells(12).Value.ToString().Replace(",", "")), SRD)
-                            footer.Rows(0).Cells(14).Value = FormatNumber(Val(footer.Rows(0).Cells(14).Value.Replace(",", "")) - Val(.Cells(14).Value.ToString().Replace(",", "")), SRD)
-                            footer.Rows(0).Cells(16).Value = FormatNumber(Val(footer.Rows(0).Cells(16).Value.Replace(",", "")) - Val(.Cells(16).Value.ToString().Replace(",", "")), SRD)
-                            footer.Rows(0).Cells(17).Value = FormatNumber(Val(footer.Rows(0).Cells(17).Value.Replace(",", "")) - Val(.Cells(17).Value.ToString().Replace(",", "")), SRD)
+                            footer.Rows(0).Cells(6).Value = FormatNumber(Val(footer.Rows(0).Cells(6).Value.Replace(",", "")) - Val(Convert.ToString(.Cells(6).Value).Replace(",", "")), QtyDecimal)
+                            footer.Rows(0).Cells(8).Value = FormatNumber(Val(footer.Rows(0).Cells(8).Value.Replace(",", "")) - (Val(Convert.ToString(.Cells(6).Value).Replace(",", "")) * Val(Convert.ToString(.Cells(8).Value).Replace(",", ""))), SRD)
+                            footer.Rows(0).Cells(11).Value = FormatNumber(Val(footer.Rows(0).Cells(11).Value.Replace(",", "")) - Val(Convert.ToString(.Cells(11).Value).Replace(",", "")), SRD)
+                            footer.Rows(0).Cells(12).Value = FormatNumber(Val(footer.Rows(0).Cells(12).Value.Replace(",", "")) - Val(Convert.ToString(.Cells(12).Value).Replace(",", "")), SRD)
+                            footer.Rows(0).Cells(14).Value = FormatNumber(Val(footer.Rows(0).Cells(14).Value.Replace(",", "")) - Val(Convert.ToString(.Cells(14).Value).Replace(",", "")), SRD)
+                            footer.Rows(0).Cells(16).Value = FormatNumber(Val(footer.Rows(0).Cells(16).Value.Replace(",", "")) - Val(Convert.ToString(.Cells(16).Value).Replace(",", "")), SRD)
+                            footer.Rows(0).Cells(17).Value = FormatNumber(Val(footer.Rows(0).Cells(17).Value.Replace(",", "")) - Val(Convert.ToString(.Cells(17).Value).Replace(",", "")), SRD)
                             ' Lowering lblTotal fires lbltotal_TextChanged, which recalculates any
                             ' percentage discount and the grand total.
-                            lblTotal.Text = FormatNumber(Val(lblTotal.Text.Replace(",", "")) - Val(.Cells(17).Value.ToString().Replace(",", "")), SRD)
-                            footer.Rows(0).Cells(19).Value = FormatNumber(Val(footer.Rows(0).Cells(19).Value.Replace(",", "")) - Val(.Cells(19).Value.ToString().Replace(",", "")), SRD)
+                            lblTotal.Text = FormatNumber(Val(lblTotal.Text.Replace(",", "")) - Val(Convert.ToString(.Cells(17).Value).Replace(",", "")), SRD)
+                            footer.Rows(0).Cells(19).Value = FormatNumber(Val(footer.Rows(0).Cells(19).Value.Replace(",", "")) - Val(Convert.ToString(.Cells(19).Value).Replace(",", "")), SRD)
                         End With
                         ' The row is removed only after the footer is updated, because CurrentRow
                         ' points to a different row once this one is gone.
