@@ -258,6 +258,7 @@ Partial Public Class Estimate
         Dim zz As String = ""
         Dim dd As Date = dtDate.Value
         db.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='DB_PASSWORD'"
+        Try
         db.Open()
         Dim qur As SqlClient.SqlCommand
         qur = db.CreateCommand
@@ -351,7 +352,9 @@ Partial Public Class Estimate
             End If
         Next
 
-        db.Close()
+        Finally
+            db.Close()
+        End Try
         menuDelete.Enabled = True
 
         dtDate.Checked = False
