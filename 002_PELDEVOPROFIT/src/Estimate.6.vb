@@ -37,6 +37,9 @@ Partial Public Class Estimate
         ' Parameters are cleared before @EstNum is added again, since a command cannot hold two
         ' parameters with the same name.
         cmd.Parameters.Clear()
+        Dim tr As SqlTransaction = cn.BeginTransaction()
+        cmd.Transaction = tr
+        Try
         cmd.CommandText = "DELETE FROM ESTIMATEITEMS WHERE EstNumber LIKE @EstNum"
         cmd.Parameters.AddWithValue("@EstNum", If(EstNum, ""))
         cmd.ExecuteNonQuery()
@@ -74,6 +77,12 @@ Partial Public Class Estimate
                 End With
             End If
         Next
+        tr.Commit()
+        Catch
+            tr.Rollback()
+            cn.Close()
+            Throw
+        End Try
         cn.Close()
     End Sub
     ''' <summary>
@@ -97,6 +106,8 @@ Partial Public Class Estimate
             If dr("OpenFlag") = True Then
                 MsgBox("The Entry is already open in another Intance or System.", MsgBoxStyle.Information, "Open entry")
                 EstNum = ""
+                dr.Close()
+                cn.Close()
                 Me.Close()
                 Exit Sub
             End If
@@ -110,6 +121,7 @@ Partial Public Class Estimate
             cmd2.Parameters.AddWithValue("@EstNum", If(EstNum, ""))
             cmd2.ExecuteNonQuery()
             cmd2.Dispose()
+            cn2.Close()
             updt = 1
             menuDelete.Enabled = True
             strPrefix = dr("Prefix").ToString
