@@ -53,9 +53,10 @@ Partial Public Class Estimate
             ' come from the grid index. A skipped row therefore leaves a blank 15-unit gap and the
             ' numbering jumps. Only cell 0 is tested. Cells 2, 3, 6, 7, 11, 17 and dc must hold
             ' values, since ToString on Nothing throws.
+            Using rowFont As New Font("Calibri", 8, FontStyle.Regular)
             For incr = 0 To dgbill.Rows.Count - 1
                 If IsNothing(dgbill.Rows(incr).Cells(0).Value) = False Then
-                    e.Graphics.DrawString(incr + 1, New Font("Calibri", 8, FontStyle.Regular), Brushes.Black, 15 - (e.Graphics.MeasureString((incr + 1).ToString, New Font("Calibri", 8, FontStyle.Regular)).Width), 165 + (incr * 15))
+                    e.Graphics.DrawString(incr + 1, rowFont, Brushes.Black, 15 - (e.Graphics.MeasureString((incr + 1).ToString, rowFont).Width), 165 + (incr * 15))
                     ' The name is cell 2 and cell 3 joined by a space. Over 12 characters it is
                     ' cut to the first 10 plus "..", so a 16-character name prints as 12. Keep the
                     ' cut length 2 below the limit, or the text grows past the column.
@@ -63,24 +64,25 @@ Partial Public Class Estimate
                     If Len(prodp) > 12 Then
                         prodp = Microsoft.VisualBasic.Left(prodp, 10) & ".."
                     End If
-                    e.Graphics.DrawString(prodp, New Font("Calibri", 8, FontStyle.Regular), Brushes.Black, 20, 165 + (incr * 15))
+                    e.Graphics.DrawString(prodp, rowFont, Brushes.Black, 20, 165 + (incr * 15))
                     ' The small layout has no unit column, so quantity (cell 6) and unit (cell 7)
                     ' share the Qty column here.
-                    e.Graphics.DrawString(dgbill.Rows(incr).Cells(6).Value.ToString & " " & dgbill.Rows(incr).Cells(7).Value.ToString, New Font("Calibri", 8, FontStyle.Regular), Brushes.Black, 135 - (e.Graphics.MeasureString(dgbill.Rows(incr).Cells(6).Value.ToString & " " & dgbill.Rows(incr).Cells(7).Value.ToString, New Font("Calibri", 8, FontStyle.Regular)).Width), 165 + (incr * 15))
+                    e.Graphics.DrawString(dgbill.Rows(incr).Cells(6).Value.ToString & " " & dgbill.Rows(incr).Cells(7).Value.ToString, rowFont, Brushes.Black, 135 - (e.Graphics.MeasureString(dgbill.Rows(incr).Cells(6).Value.ToString & " " & dgbill.Rows(incr).Cells(7).Value.ToString, rowFont).Width), 165 + (incr * 15))
                     ' Rate is (cell 17 + cell 11) / quantity, rounded to SRD places. Commas are
                     ' stripped first because Val stops at the first character it cannot read, so
                     ' "1,250.00" would give 1, not 1250. For example, cell 17 = 900, cell 11 = 100
                     ' and quantity 4 give 250 per unit. Val returns Double, so a quantity of 0
                     ' yields Infinity or NaN rather than an exception.
-                    e.Graphics.DrawString(FormatNumber(((Val(dgbill.Rows(incr).Cells(17).Value.ToString.Replace(",", "")) + Val(dgbill.Rows(incr).Cells(11).Value.ToString.Replace(",", ""))) / Val(dgbill.Rows(incr).Cells(6).Value.ToString.Replace(",", ""))), SRD), New Font("Calibri", 8, FontStyle.Regular), Brushes.Black, 185 - (e.Graphics.MeasureString(FormatNumber(((Val(dgbill.Rows(incr).Cells(17).Value.ToString.Replace(",", "")) + Val(dgbill.Rows(incr).Cells(11).Value.ToString.Replace(",", ""))) / Val(dgbill.Rows(incr).Cells(6).Value.ToString.Replace(",", ""))), SRD), New Font("Calibri", 8, FontStyle.Regular)).Width), 165 + (incr * 15))
+                    e.Graphics.DrawString(FormatNumber(((Val(dgbill.Rows(incr).Cells(17).Value.ToString.Replace(",", "")) + Val(dgbill.Rows(incr).Cells(11).Value.ToString.Replace(",", ""))) / Val(dgbill.Rows(incr).Cells(6).Value.ToString.Replace(",", ""))), SRD), rowFont, Brushes.Black, 185 - (e.Graphics.MeasureString(FormatNumber(((Val(dgbill.Rows(incr).Cells(17).Value.ToString.Replace(",", "")) + Val(dgbill.Rows(incr).Cells(11).Value.ToString.Replace(",", ""))) / Val(dgbill.Rows(incr).Cells(6).Value.ToString.Replace(",", ""))), SRD), rowFont).Width), 165 + (incr * 15))
                     ' The fifth column prints cell dc as stored, without SRD formatting, so its
                     ' decimals follow whatever the grid holds.
-                    e.Graphics.DrawString(dgbill.Rows(incr).Cells(dc).Value.ToString, New Font("Calibri", 8, FontStyle.Regular), Brushes.Black, 225 - (e.Graphics.MeasureString(dgbill.Rows(incr).Cells(dc).Value.ToString, New Font("Calibri", 8, FontStyle.Regular)).Width), 165 + (incr * 15))
+                    e.Graphics.DrawString(dgbill.Rows(incr).Cells(dc).Value.ToString, rowFont, Brushes.Black, 225 - (e.Graphics.MeasureString(dgbill.Rows(incr).Cells(dc).Value.ToString, rowFont).Width), 165 + (incr * 15))
                     ' Amount is the same cell 17 + cell 11 sum used as the rate's numerator, so
                     ' Rate × Qty equals Amount before rounding.
-                    e.Graphics.DrawString(FormatNumber((Val(dgbill.Rows(incr).Cells(17).Value.ToString.Replace(",", "")) + Val(dgbill.Rows(incr).Cells(11).Value.ToString.Replace(",", ""))), SRD), New Font("Calibri", 8, FontStyle.Regular), Brushes.Black, 280 - (e.Graphics.MeasureString(FormatNumber((Val(dgbill.Rows(incr).Cells(17).Value.ToString.Replace(",", "")) + Val(dgbill.Rows(incr).Cells(11).Value.ToString.Replace(",", ""))), SRD), New Font("Calibri", 8, FontStyle.Regular)).Width), 165 + (incr * 15))
+                    e.Graphics.DrawString(FormatNumber((Val(dgbill.Rows(incr).Cells(17).Value.ToString.Replace(",", "")) + Val(dgbill.Rows(incr).Cells(11).Value.ToString.Replace(",", ""))), SRD), rowFont, Brushes.Black, 280 - (e.Graphics.MeasureString(FormatNumber((Val(dgbill.Rows(incr).Cells(17).Value.ToString.Replace(",", "")) + Val(dgbill.Rows(incr).Cells(11).Value.ToString.Replace(",", ""))), SRD), rowFont).Width), 165 + (incr * 15))
                 End If
             Next
+            End Using
             ' After For...Next ends, incr equals Rows.Count. The closing rule therefore sits one
             ' 15-unit step below the slot of the last grid row, whether or not that row was drawn.
             e.Graphics.DrawString("_________________________________________________", New Font("Calibri", 8, FontStyle.Regular), Brushes.Black, 5, 175 + (incr * 15))
