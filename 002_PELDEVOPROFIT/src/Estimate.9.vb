@@ -312,7 +312,7 @@ Partial Public Class Estimate
                             "0.00",
                             "0.00",
                             "0.00",
-                            FormatNumber(Rate, -1),
+                            FormatNumber(Rate, SRD),
                             FormatNumber(VatPercent, SRD),
                             FormatNumber(VatAmt, SRD),
                             "0.00",
