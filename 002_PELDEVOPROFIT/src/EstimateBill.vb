@@ -32,6 +32,7 @@ Partial Public Class Estimate
         ";User Id=UserPeldevoProfit;Password='YOUR_DB_PASSWORD'"
 
         conMain.Open()
+        Try
         cmdDB = conMain.CreateCommand
         cmdDB.CommandText = "SELECT * FROM FORMATPRINT"
         drMain = cmdDB.ExecuteReader
@@ -470,7 +471,7 @@ Partial Public Class Estimate
                         End If
                     Next
                 End If
-                If VATBifur = True Then
+                If VATBifur = True And BillAtt <> "Detailed Max" Then
                     ' A blank row separates the item lines from the per-rate summary, whose text
                     ' goes in Field1, the description column.
                     dtDummy.Rows.Add()
@@ -616,6 +617,9 @@ Partial Public Class Estimate
                 End If
             End If
         End If
+        Finally
+            conMain.Close()
+        End Try
     End Sub
 
 End Class
