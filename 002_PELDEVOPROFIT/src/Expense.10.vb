@@ -136,7 +136,7 @@ Partial Public Class Expense
                         ' Column 11 is column 9 times the percentage in column 10. For example,
                         ' 200 at 5 gives 10.00.
                         .Cells(11).Value = FormatNumber(Val(.Cells(9).Value.ToString.Trim.Replace(",", "")) * Val(.Cells(10).Value.ToString.Trim.Replace(",", "")) / 100, 2)
-                        .Cells(12).Value = FormatNumber(Val(.Cells(9).Value.ToString.Trim.Replace(",", "")) * Val(.Cells(12).Value.ToString.Trim.Replace(",", "")) / 100, 2)
+                        .Cells(12).Value = FormatNumber(Val(.Cells(9).Value.ToString.Trim.Replace(",", "")) + Val(.Cells(11).Value.ToString.Trim.Replace(",", "")), 2)
 
                         Discount = Discount + Val(.Cells(9).Value.ToString.Trim.Replace(",", ""))
                         TaxAmount = TaxAmount + Val(.Cells(11).Value.ToString.Trim.Replace(",", ""))
