@@ -19,6 +19,7 @@ Partial Public Class Expense
         Dim conCloseFlg As New SqlConnection
         'SERVER CONNECTION 
         conCloseFlg.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS" & ";Database=" & DBName & ";User Id=UserPeldevoProfit;Password='<db-password>'"
+        Try
         conCloseFlg.Open()
 
         'Create the Command
@@ -31,7 +32,11 @@ Partial Public Class Expense
         CmdCloseFlg.Parameters.AddWithValue("@ExpNum", ExpNum & "")
         CmdCloseFlg.ExecuteNonQuery()
         CmdCloseFlg.Dispose()
-        conCloseFlg.Close()
+        Catch ex As SqlException
+            ' The form still closes when the flag cannot be cleared.
+        Finally
+            conCloseFlg.Close()
+        End Try
 
     End Sub
 #End Region
@@ -159,6 +164,7 @@ Partial Public Class Expense
         cmdCurr.Dispose()
         ' Only the first FORMAT row is used. With no row, cur, QtyDecimal and the other settings
         ' keep their existing values and the headers stay unchanged.
+        Try
         If readerCurr.Read Then
             cur = CStr(readerCurr("Currency"))
             InitializeFooter()
@@ -196,8 +202,10 @@ Partial Public Class Expense
             chkRoundOff.Checked = CBool(readerCurr("AutoRoundOff"))
             VATBifur = CBool(readerCurr("VATBifur"))
         End If
-        readerCurr.Close()
-        connCurr.Close()
+        Finally
+            readerCurr.Close()
+            connCurr.Close()
+        End Try
 
 
         ' A single space shows text cells as blank instead of empty, while the numeric columns
