@@ -296,6 +296,8 @@ Partial Public Class Expense
                     End If
                 End With
             End If
+            rprt.Close()
+            rprt.Dispose()
         End If
     End Sub
 
