@@ -43,13 +43,20 @@ Partial Public Class Expense
                             ' These subtractions read the row's cells before RemoveAt below, so
                             ' the footer and lblTotal must be adjusted first. Footer cell 6 drops
                             ' by row cell 6 times row cell 8, not by cell 6 alone.
-                            footer.Rows(0).Cells(4).Value = FormatNumber(Val(footer.Rows(0).Cells(4).Value.Replace(",", "")) - Val(.Cells(4).Value.ToString.Replace(",", "")), QtyDecimal)
-                            footer.Rows(0).Cells(6).Value = FormatNumber(Val(footer.Rows(0).Cells(6).Value.Replace(",", "")) - Val(.Cells(6).Value.ToString.Replace(",", "")) * Val(.Cells(8).Value.ToString.Replace(",", "")), 2)
-                            footer.Rows(0).Cells(8).Value = FormatNumber(Val(footer.Rows(0).Cells(8).Value.Replace(",", "")) - Val(.Cells(8).Value.ToString.Replace(",", "")), 2)
-                            footer.Rows(0).Cells(9).Value = FormatNumber(Val(footer.Rows(0).Cells(9).Value.Replace(",", "")) - Val(.Cells(9).Value.ToString.Replace(",", "")), 2)
-                            footer.Rows(0).Cells(11).Value = FormatNumber(Val(footer.Rows(0).Cells(11).Value.Replace(",", "")) - Val(.Cells(11).Value.ToString.Replace(",", "")), 2)
-                            footer.Rows(0).Cells(12).Value = FormatNumber(Val(footer.Rows(0).Cells(12).Value.Replace(",", "")) - Val(.Cells(12).Value.ToString.Replace(",", "")), 2)
-                            lblTotal.Text = FormatNumber(Val(lblTotal.Text.Replace(",", "")) - Val(.Cells(12).Value.ToString.Replace(",", "")), 2)
+                            Dim f4 As String = FormatNumber(Val(footer.Rows(0).Cells(4).Value.Replace(",", "")) - Val(.Cells(4).Value.ToString.Replace(",", "")), QtyDecimal)
+                            Dim f6 As String = FormatNumber(Val(footer.Rows(0).Cells(6).Value.Replace(",", "")) - Val(.Cells(6).Value.ToString.Replace(",", "")) * Val(.Cells(8).Value.ToString.Replace(",", "")), 2)
+                            Dim f8 As String = FormatNumber(Val(footer.Rows(0).Cells(8).Value.Replace(",", "")) - Val(.Cells(8).Value.ToString.Replace(",", "")), 2)
+                            Dim f9 As String = FormatNumber(Val(footer.Rows(0).Cells(9).Value.Replace(",", "")) - Val(.Cells(9).Value.ToString.Replace(",", "")), 2)
+                            Dim f11 As String = FormatNumber(Val(footer.Rows(0).Cells(11).Value.Replace(",", "")) - Val(.Cells(11).Value.ToString.Replace(",", "")), 2)
+                            Dim f12 As String = FormatNumber(Val(footer.Rows(0).Cells(12).Value.Replace(",", "")) - Val(.Cells(12).Value.ToString.Replace(",", "")), 2)
+                            Dim tot As String = FormatNumber(Val(lblTotal.Text.Replace(",", "")) - Val(.Cells(12).Value.ToString.Replace(",", "")), 2)
+                            footer.Rows(0).Cells(4).Value = f4
+                            footer.Rows(0).Cells(6).Value = f6
+                            footer.Rows(0).Cells(8).Value = f8
+                            footer.Rows(0).Cells(9).Value = f9
+                            footer.Rows(0).Cells(11).Value = f11
+                            footer.Rows(0).Cells(12).Value = f12
+                            lblTotal.Text = tot
                         End With
                         .Rows.RemoveAt(i)
                         ' rwCnt must stay equal to the grid's row count, because the renumbering
