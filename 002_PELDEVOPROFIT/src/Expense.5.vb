@@ -37,7 +37,7 @@ Partial Public Class Expense
                     ' be non-zero, or the share is not a finite number.
                     allot = Val(.Rows(ct).Cells(9).Value.ToString.Trim.Replace(",", "")) * disc / allocateDiscPercnt
                     .Rows(ct).Cells(8).Value = FormatNumber(Val(.Rows(ct).Cells(8).Value.ToString.Trim.Replace(",", "")) + allot, 2)
-                    .Rows(ct).Cells(9).Value = FormatNumber((Val(.Rows(ct).Cells(6).Value.ToString.Trim.Replace(",", "")) * Val(.Rows(ct).Cells(4).Value.ToString.Trim.Replace(",", "")) - Val(.Rows(ct).Cells(11).Value.ToString.Trim.Replace(",", ""))), 2)
+                    .Rows(ct).Cells(9).Value = FormatNumber((Val(.Rows(ct).Cells(6).Value.ToString.Trim.Replace(",", "")) * Val(.Rows(ct).Cells(4).Value.ToString.Trim.Replace(",", "")) - Val(.Rows(ct).Cells(8).Value.ToString.Trim.Replace(",", ""))), 2)
 
                     .Rows(ct).Cells(11).Value = FormatNumber(Val(.Rows(ct).Cells(9).Value.ToString.Trim.Replace(",", "")) * Val(.Rows(ct).Cells(10).Value.ToString.Trim.Replace(",", "")) / 100, 2)
                     .Rows(ct).Cells(12).Value = FormatNumber(Val(.Rows(ct).Cells(9).Value.ToString.Trim.Replace(",", "")) + Val(.Rows(ct).Cells(11).Value.ToString.Trim.Replace(",", "")), 2)
@@ -136,6 +136,7 @@ Partial Public Class Expense
         Dim dat As Date = dtDate.Value
         sqlconn.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='<password>'"
         sqlconn.Open()
+        Try
         Dim dataentry_commander As SqlCommand = sqlconn.CreateCommand
 
         'Accounting session must be broken when month shifted to next session(Can only happen in Month of April) 
@@ -232,7 +233,9 @@ Partial Public Class Expense
                 dataentry_commander.Dispose()
             End If
         Next
-        sqlconn.Close()
+        Finally
+            sqlconn.Close()
+        End Try
         menuDelete.Enabled = True
         dtDate.Checked = False
         lblBillType.Visible = True
