@@ -27,6 +27,8 @@ Partial Public Class Expense
             If PurSaleAcNumRd("OpenFlag") = True Then
                 MsgBox("The Entry is already open in another Intance or System.", MsgBoxStyle.Information, "Open entry")
                 ExpNum = ""
+                PurSaleAcNumRd.Close()
+                cnxAcNum.Close()
                 Me.Close()
                 Exit Sub
             Else
@@ -37,6 +39,7 @@ Partial Public Class Expense
                 cmd.Parameters.AddWithValue("@ExpNum", ExpNum)
                 cmd.ExecuteNonQuery()
                 cmd.Dispose()
+                cnxItemsAcNum.Close()
 
                 updt = 1
                 menuDelete.Enabled = True
