@@ -105,7 +105,7 @@ Partial Public Class Expense
             ' Biil_Top is where the summary block starts. Bill_Sum is the running offset inside it
             ' and grows by Bill_Sum_N (15 here) only after a line is actually printed, so skipped
             ' optional lines leave no gap.
-            Dim Biil_Top As Integer = 175 + (RI * 15)
+            Dim Biil_Top As Integer = 190 + (RI * 15)
             Dim Bill_Sum As Integer = 0
             Dim Bill_Sum_N As Integer = 15
             ' footer.Rows(0) must exist, and its cells 8, 9 and 11 must be non-Nothing, or the
