@@ -6,6 +6,7 @@ Partial Public Class Expense
         If cmbname.Text.Trim = "" Then
             MsgBox("*Don't leave necessory Customer detail fields blank.", MsgBoxStyle.Exclamation, "Validation")
             cmbname.Focus()
+            Exit Sub
         Else
             ' Val stops at the first comma, so separators are stripped before reformatting to two
             ' decimals.
@@ -30,7 +31,7 @@ Partial Public Class Expense
             ' Only rows with a first-cell value are copied, which skips the empty new-row line.
             For v = 0 To dgbill.RowCount - 1
                 If IsNothing(dgbill.Rows(v).Cells(0).Value) = False Then
-                    .dgbill.Rows.Add(dgbill.Rows(v).Cells(0).Value, dgbill.Rows(v).Cells(1).Value, dgbill.Rows(v).Cells(2).Value, dgbill.Rows(v).Cells(3).Value, dgbill.Rows(v).Cells(4).Value, dgbill.Rows(v).Cells(5).Value, dgbill.Rows(v).Cells(6).Value, dgbill.Rows(v).Cells(7).Value, dgbill.Rows(v).Cells(8).Value, dgbill.Rows(v).Cells(9).Value, dgbill.Rows(v).Cells(10).Value, dgbill.Rows(v).Cells(11).Value, dgbill.Rows(v).Cells(12).Value, dgbill.Rows(v).Cells(13).Value, dgbill.Rows(v).Cells(14).Value, dgbill.Rows(v).Cells(15).Value, dgbill.Rows(v).Cells(16).Value, dgbill.Rows(v).Cells(12).Value, dgbill.Rows(v).Cells(18).Value, dgbill.Rows(v).Cells(19).Value, dgbill.Rows(v).Cells(20).Value)
+                    .dgbill.Rows.Add(dgbill.Rows(v).Cells(0).Value, dgbill.Rows(v).Cells(1).Value, dgbill.Rows(v).Cells(2).Value, dgbill.Rows(v).Cells(3).Value, dgbill.Rows(v).Cells(4).Value, dgbill.Rows(v).Cells(5).Value, dgbill.Rows(v).Cells(6).Value, dgbill.Rows(v).Cells(7).Value, dgbill.Rows(v).Cells(8).Value, dgbill.Rows(v).Cells(9).Value, dgbill.Rows(v).Cells(10).Value, dgbill.Rows(v).Cells(11).Value, dgbill.Rows(v).Cells(12).Value, dgbill.Rows(v).Cells(13).Value, dgbill.Rows(v).Cells(14).Value, dgbill.Rows(v).Cells(15).Value, dgbill.Rows(v).Cells(16).Value, dgbill.Rows(v).Cells(17).Value, dgbill.Rows(v).Cells(18).Value, dgbill.Rows(v).Cells(19).Value, dgbill.Rows(v).Cells(20).Value)
                 End If
             Next v
             .txtDiscAll.Text = txtDiscAll.Text
