@@ -146,11 +146,11 @@ Partial Public Class Expense
                         ' 10.50 scales to 10.50 * 100 / 105 = 10, so the taxable value is 90, VAT
                         ' is 4.50 and the total is 94.50.
                         VatCnt = 100 * headERate / (100 + Val(row.Cells(10).Value.ToString.Trim.Replace(",", "")))
-                        If iCol = 10 Then
+                        If iCol = 10 Or iCol = 7 Then
                             ExRate = headERate * Val(row.Cells(7).Value.ToString.Trim.Replace(",", "")) / 100
                         End If
                         headERate = headERate - ExRate
-                        ExRate = ExRate * VatCnt / (headERate + ExRate)
+                        If headERate + ExRate <> 0 Then ExRate = ExRate * VatCnt / (headERate + ExRate) Else ExRate = 0
                         VatCnt = VatCnt - ExRate
                     Else
                         VatCnt = Val(row.Cells(4).Value.ToString.Trim.Replace(",", "")) * Val(row.Cells(6).Value.ToString.Trim.Replace(",", "")) - ExRate
