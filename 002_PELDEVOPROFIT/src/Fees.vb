@@ -1,7 +1,7 @@
 Public Class Fees
     Dim j As Integer
     ''' <summary>
-    ''' Set to 1 by Ctrl+Enter. The next key press in a combo box clears it.
+    ''' Set to 1 by Ctrl+Enter. The next key press in an entry box clears it.
     ''' </summary>
     Dim EnAlt As Integer
     Private Sub Fees_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
@@ -11,7 +11,7 @@ Public Class Fees
         End If
 
         If e.KeyCode = Keys.Enter AndAlso e.Modifiers = Keys.Control Then
-            ' KeyPreview is on, so the form sees the key first. This flag makes the combo box
+            ' KeyPreview is on, so the form sees the key first. This flag makes the entry box
             ' KeyPress handlers swallow the character from the same Ctrl+Enter keystroke after the
             ' add has already run.
             EnAlt = 1
@@ -63,7 +63,7 @@ Public Class Fees
         DBConn.Open()
 
         Dim DBCmd As SqlClient.SqlCommand = DBConn.CreateCommand
-        DBCmd.CommandText = "DELETE FROM FEES WHERE Name LIKE @Name"
+        DBCmd.CommandText = "DELETE FROM FEES WHERE Name = @Name"
         DBCmd.Parameters.AddWithValue("@Name", att)
         DBCmd.ExecuteNonQuery()
         DBCmd.Dispose()
@@ -77,7 +77,7 @@ Public Class Fees
         DBConn.Open()
 
         Dim DBCmd As SqlClient.SqlCommand = DBConn.CreateCommand
-        DBCmd.CommandText = "UPDATE FEES SET Rate=@Rate, HSN=@HSN, Unit=@Unit, VAT=@VAT WHERE Name LIKE @Name"
+        DBCmd.CommandText = "UPDATE FEES SET Rate=@Rate, HSN=@HSN, Unit=@Unit, VAT=@VAT WHERE Name = @Name"
         ' Commas are stripped because the grid shows rates through FormatNumber and an edit copies
         ' that text back, e.g. "1,250.50". Val stops at the comma and would give 1, while
         ' "1250.50" gives 1250.5.
@@ -125,7 +125,7 @@ Public Class Fees
 
         Dim DBCmd As SqlClient.SqlCommand = DBConn.CreateCommand
 
-        DBCmd.CommandText = "SELECT Name FROM FEES WHERE Name LIKE @Name"
+        DBCmd.CommandText = "SELECT Name FROM FEES WHERE Name = @Name"
         DBCmd.Parameters.AddWithValue("@Name", CmbParticular.Text.Trim)
         Dim DBReader As SqlClient.SqlDataReader = DBCmd.ExecuteReader
         DBCmd.Dispose()
@@ -136,6 +136,7 @@ Public Class Fees
 
             MsgBox("This fees detail is existing.", MsgBoxStyle.Exclamation, "Existing fees Detail")
             CmbParticular.Focus()
+            DBConn.Close()
             Return 0
         End If
         DBReader.Close()
@@ -151,6 +152,7 @@ Public Class Fees
         DBCmd.Parameters.AddWithValue("@HSN", txtHSN.Text.Trim)
         DBCmd.ExecuteNonQuery()
         DBCmd.Dispose()
+        DBConn.Close()
 
         Return 1
     End Function
@@ -170,9 +172,16 @@ Public Class Fees
         If cmbVat.Text.Trim = "" Then cmbVat.Text = "0"
 
         If cmdadd.Text = "Save Edit" Then
-            ' j is the row index stored by the last Edit click. That row is dropped, a new one
+            ' The grid row holding the edited name is dropped, a new one
             ' with the edited values is added below, and then the grid is re-sorted.
-            dgitem.Rows.RemoveAt(j)
+            Dim k As Integer = -1
+            For Each r As DataGridViewRow In dgitem.Rows
+                If r.Cells(2).Value IsNot Nothing AndAlso r.Cells(2).Value.ToString = CmbParticular.Text.Trim Then
+                    k = r.Index
+                    Exit For
+                End If
+            Next
+            If k >= 0 Then dgitem.Rows.RemoveAt(k)
             Call updater(CmbParticular.Text.Trim)
         Else
             If saver() = 0 Then
@@ -230,6 +239,12 @@ Public Class Fees
         End If
     End Sub
     Private Sub txtrate_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtrate.KeyPress
+        If EnAlt = 1 Then
+            EnAlt = 0
+            e.Handled = True
+            Exit Sub
+        End If
+
         If e.KeyChar = ChrW(Keys.Enter) Then
             cmbVat.Focus()
             e.Handled = True
@@ -362,6 +377,12 @@ Public Class Fees
     Private Sub CmbParticular_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmbParticular.SelectedIndexChanged
     End Sub
     Private Sub txtHSN_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtHSN.KeyPress
+        If EnAlt = 1 Then
+            EnAlt = 0
+            e.Handled = True
+            Exit Sub
+        End If
+
         If e.KeyChar = ChrW(Keys.Enter) Then
             If CmbParticular.Text.Trim <> "" Then
                 cmbUnit.Focus()
