@@ -79,8 +79,9 @@ Partial Public Class GSTR1
         Cmd.Parameters.AddWithValue("@ToDate", toDate.AddDays(1))
         Cmd.CommandText = "SELECT T.BillNumber AS TNumber, T.Name AS Name, T.Prefix AS Prefix, T.RefNumber AS RefNumber, T.InterState AS InterState, T.POS AS POS, T.BillTime AS BillTime, T.Name AS Name, T.TIN AS TIN, I.VATPercent AS TaxPercent, ISNULL(SUM(I.Amount-I.Cess-I.VAT),0) AS Gross, ISNULL(SUM(I.Cess),0) AS CessAmount, T.Total AS Amount " &
                            "FROM TAXINVOICEITEMS I INNER JOIN TAXINVOICE T ON T.BillNumber=I.BillNumber " &
-                           "WHERE T.BillTime >=@FromDate AND T.BillTime <@ToDate AND T.TIN<>'' AND I.VATPercent<>0 AND T.Present=1 " &
-                           "GROUP BY T.BillNumber, I.VATPercent, T.Prefix, T.RefNumber, T.InterState, T.POS, T.BillTime, T.Name, T.TIN, T.Total, I.Cess"
+                           "WHERE T.BillTime >=@FromDate AND T.BillTime <@ToDate AND (T.TIN<>'' OR (T.InterState=1 AND T.Total>250000)) AND I.VATPercent<>0 AND T.Present=1 " &
+                           "GROUP BY T.BillNumber, I.VATPercent, T.Prefix, T.RefNumber, T.InterState, T.POS, T.BillTime, T.Name, T.TIN, T.Total, I.Cess " &
+                           "ORDER BY T.BillNumber"
         ' Each reader is closed before the next ExecuteReader, because the single connection holds
         ' only one open reader at a time.
         Reader = Cmd.ExecuteReader
@@ -95,9 +96,9 @@ Partial Public Class GSTR1
             ' non-empty RefNumber replaces it.
             InvoiceNumber = Reader("Prefix") & Microsoft.VisualBasic.Right(Reader("TNumber"), 8)
             If Reader("RefNumber") <> "" Then InvoiceNumber = Reader("RefNumber")
-            ' An inter-state row whose invoice Total exceeds 250000 goes to the B2CL grid. Every
-            ' other row from this query, all with a non-empty TIN, goes to B2B.
-            If Reader("InterState") = True And Reader("Amount") > 250000 Then
+            ' An inter-state row with an empty TIN whose invoice Total exceeds 250000 goes to the
+            ' B2CL grid. Every other row from this query, all with a non-empty TIN, goes to B2B.
+            If Reader("TIN").ToString = "" And Reader("InterState") = True And Reader("Amount") > 250000 Then
                 ' Cell order must follow the grid's column order. The raw TNumber goes last, next
                 ' to the displayed number.
                 dgB2CL.Rows.Add("View", InvoiceNumber, Date.Parse(Reader("BillTime").ToString).ToString("dd-MMM-yyyy"), FormatNumber(Reader("Amount"), 2, , , TriState.False), Reader("POS").ToString, FormatNumber(Reader("TaxPercent"), 2, , , TriState.False), FormatNumber(Gross, 2), FormatNumber(Reader("CessAmount"), 2, , , TriState.False), "", Reader("TNumber"))
@@ -168,7 +169,8 @@ Partial Public Class GSTR1
         Next
         RefCmd.Dispose()
 
-        ' B2CS covers sales with an empty TIN. Intra- and inter-state sums are unioned and then
+        ' B2CS covers sales with an empty TIN, except taxed inter-state invoices over 250000, which
+        ' go to B2CL. Intra- and inter-state sums are unioned and then
         ' regrouped, so each POS and rate pair appears once.
         Cmd.CommandText = "SELECT POS, TaxPercent, ISNULL(SUM(Gross),0) AS Gross, ISNULL(SUM(CessAmount),0) AS CessAmount FROM " &
                           "(SELECT T.POS AS POS, I.VATPercent AS TaxPercent, ISNULL(SUM(I.Amount-I.Cess-I.VAT),0) AS Gross, ISNULL(SUM(I.Cess),0) AS CessAmount " &
@@ -178,7 +180,7 @@ Partial Public Class GSTR1
                           "UNION ALL " &
                           "SELECT T.POS AS POS, I.VATPercent AS TaxPercent, ISNULL(SUM(I.Amount-I.Cess-I.VAT),0) AS Gross, ISNULL(SUM(I.Cess),0) AS CessAmount " &
                           "FROM TAXINVOICEITEMS I INNER JOIN TAXINVOICE T ON T.BillNumber=I.BillNumber " &
-                          "WHERE T.BillTime >=@FromDate AND T.BillTime <@ToDate AND T.TIN='' AND T.InterState=1 AND T.Present=1 " &
+                          "WHERE T.BillTime >=@FromDate AND T.BillTime <@ToDate AND T.TIN='' AND T.InterState=1 AND T.Present=1 AND (T.Total<=250000 OR I.VATPercent=0) " &
                           "GROUP BY T.POS, I.VATPercent)X " &
                           "GROUP BY POS, TaxPercent"
         Reader = Cmd.ExecuteReader
