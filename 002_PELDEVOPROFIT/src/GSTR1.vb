@@ -351,19 +351,22 @@ Partial Public Class GSTR1
         ' is always SQLEXPRESS on that server.
         cn1.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=YOUR_DB_USER;Password='YOUR_DB_PASSWORD'"
         cn1.Open()
-        Dim cmd1 As SqlCommand = cn1.CreateCommand
-        cmd1.CommandText = "SELECT * FROM FORMAT"
-        Dim rd1 As SqlDataReader = cmd1.ExecuteReader
-        cmd1.Dispose()
-        If rd1.Read Then
-            ' ToString turns a NULL Currency into an empty string instead of failing.
-            cr = rd1("Currency").ToString
-            ' TIN is assigned without ToString, so a NULL value in that column fails the
-            ' conversion to String.
-            strGSTIN = rd1("TIN")
-        End If
-        ' The reader is closed before its connection.
-        rd1.Close()
-        cn1.Close()
+        Dim rd1 As SqlDataReader = Nothing
+        Try
+            Dim cmd1 As SqlCommand = cn1.CreateCommand
+            cmd1.CommandText = "SELECT * FROM FORMAT"
+            rd1 = cmd1.ExecuteReader
+            cmd1.Dispose()
+            If rd1.Read Then
+                ' ToString turns a NULL Currency into an empty string instead of failing.
+                cr = rd1("Currency").ToString
+                ' ToString likewise turns a NULL TIN into an empty string.
+                strGSTIN = rd1("TIN").ToString
+            End If
+        Finally
+            ' The reader is closed before its connection.
+            If rd1 IsNot Nothing Then rd1.Close()
+            cn1.Close()
+        End Try
     End Sub
 End Class
