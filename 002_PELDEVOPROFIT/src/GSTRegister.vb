@@ -89,6 +89,7 @@ Public Class GSTRegister
             cr = dr1.Item("Currency").ToString
         End If
         dr1.Close()
+        con.Close()
         lblTotBar2.Text = "Input && Output Total(" & cr & ") :"
         lblTotBar3.Text = "GST Payable(" & cr & ") :"
         ' These column indexes must follow the column order set in the designer.
@@ -357,6 +358,8 @@ Public Class GSTRegister
         ' ShowDialog blocks until the viewer closes, and only then is the viewer disposed.
         PrintBill.ShowDialog()
         PrintBill.Dispose()
+        report.Close()
+        report.Dispose()
 
     End Sub
     Private Sub cmdprint_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdprint.Click
