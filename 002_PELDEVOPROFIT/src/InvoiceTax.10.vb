@@ -174,6 +174,8 @@ Partial Public Class InvoiceTax
             Dim conn1 As New SqlConnection
             'connecting to the SQL Server database.
             conn1.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=<db-user>;Password='<db-password>'"
+            Dim rdr1 As SqlDataReader = Nothing
+            Try
             conn1.Open()
             Dim cmd1 As SqlCommand = conn1.CreateCommand
             ' LIKE takes the typed number as a pattern, so % or _ in it act as wildcards. Only the
@@ -181,7 +183,7 @@ Partial Public Class InvoiceTax
             ' TAXINVOICE row comes first.
             cmd1.CommandText = "SELECT Name, TIN, Address, Area FROM (SELECT Name, TIN, Address, Area FROM CLIENTS WHERE ContactNumber LIKE @Contact UNION ALL SELECT Name, TIN, Address, Area FROM TAXINVOICE WHERE ContactNumber LIKE @Contact)X"
             cmd1.Parameters.AddWithValue("@Contact", txtcontact.Text.Trim)
-            Dim rdr1 As SqlDataReader = cmd1.ExecuteReader 'initiates the execution of query and containds the matched data.
+            rdr1 = cmd1.ExecuteReader 'initiates the execution of query and containds the matched data.
             cmd1.Dispose()
             ' The fields are cleared before reading so that a number with no match leaves no
             ' details from the previous customer.
@@ -197,9 +199,11 @@ Partial Public Class InvoiceTax
                 cmbArea.Text = rdr1.Item("Area").ToString
                 grpExisting.Visible = True
             End If
-            rdr1.Close()
-            conn1.Close()
-            ContactGen = False
+            Finally
+                If rdr1 IsNot Nothing Then rdr1.Close()
+                conn1.Close()
+                ContactGen = False
+            End Try
         End If
     End Sub
 #End Region
