@@ -153,9 +153,9 @@ Partial Public Class InvoiceTax
                 cntbill = cntbill + AddSpace
             End If
 
-            ' Only a positive round-off is listed. A negative adjustment adds no line, although it
-            ' is still part of the grand total shown below.
-            If Val(txtRoundOff.Text.Trim.Replace(",", "")) > 0 Then
+            ' Any nonzero round-off is listed, positive or negative, since it is part of the
+            ' grand total shown below.
+            If Val(txtRoundOff.Text.Trim.Replace(",", "")) <> 0 Then
                 e.Graphics.DrawString("Round Off(" & cur & ") :", (New Font("Calibri", 8, FontStyle.Bold)), Brushes.Black, 20, StartBill + cntbill)
                 e.Graphics.DrawString(FormatNumber(Val(txtRoundOff.Text.Trim.Replace(",", "")), SRD), (New Font("Calibri", 8, FontStyle.Bold)), Brushes.Black, 280 - e.Graphics.MeasureString(FormatNumber(Val(txtRoundOff.Text.Trim.Replace(",", "")), SRD), (New Font("Calibri", 8, FontStyle.Bold))).Width, (StartBill + cntbill))
                 cntbill = cntbill + AddSpace
@@ -287,7 +287,7 @@ Partial Public Class InvoiceTax
                 cntbill = cntbill + AddSpace
             End If
 
-            If Val(txtRoundOff.Text.Trim.Replace(",", "")) > 0 Then
+            If Val(txtRoundOff.Text.Trim.Replace(",", "")) <> 0 Then
                 e.Graphics.DrawString("Round Off(" & cur & ") :", (New Font("Calibri", 10, FontStyle.Bold)), Brushes.Black, 20, StartBill + cntbill)
                 e.Graphics.DrawString(FormatNumber(Val(txtRoundOff.Text.Trim.Replace(",", "")), SRD), (New Font("Calibri", 10, FontStyle.Bold)), Brushes.Black, 380 - e.Graphics.MeasureString(FormatNumber(Val(txtRoundOff.Text.Trim.Replace(",", "")), SRD), (New Font("Calibri", 10, FontStyle.Bold))).Width, (StartBill + cntbill))
                 cntbill = cntbill + AddSpace
@@ -409,7 +409,7 @@ Partial Public Class InvoiceTax
                 cntbill = cntbill + AddSpace
             End If
 
-            If Val(txtRoundOff.Text.Trim.Replace(",", "")) > 0 Then
+            If Val(txtRoundOff.Text.Trim.Replace(",", "")) <> 0 Then
                 e.Graphics.DrawString("Round Off(" & cur & ") :", (New Font("Calibri", 12, FontStyle.Bold)), Brushes.Black, 20, StartBill + cntbill)
                 e.Graphics.DrawString(FormatNumber(Val(txtRoundOff.Text.Trim.Replace(",", "")), SRD), (New Font("Calibri", 12, FontStyle.Bold)), Brushes.Black, 550 - e.Graphics.MeasureString(FormatNumber(Val(txtRoundOff.Text.Trim.Replace(",", "")), SRD), (New Font("Calibri", 12, FontStyle.Bold))).Width, (StartBill + cntbill))
                 cntbill = cntbill + AddSpace
@@ -538,7 +538,7 @@ Partial Public Class InvoiceTax
                 cntbill = cntbill + AddSpace
             End If
 
-            If Val(txtRoundOff.Text.Trim.Replace(",", "")) > 0 Then
+            If Val(txtRoundOff.Text.Trim.Replace(",", "")) <> 0 Then
                 e.Graphics.DrawString("Round Off(" & cur & ") :", (New Font("Calibri", 12, FontStyle.Bold)), Brushes.Black, 20, StartBill + cntbill)
                 e.Graphics.DrawString(FormatNumber(Val(txtRoundOff.Text.Trim.Replace(",", "")), SRD), (New Font("Calibri", 12, FontStyle.Bold)), Brushes.Black, 780 - e.Graphics.MeasureString(FormatNumber(Val(txtRoundOff.Text.Trim.Replace(",", "")), SRD), (New Font("Calibri", 12, FontStyle.Bold))).Width, (StartBill + cntbill))
                 cntbill = cntbill + AddSpace
