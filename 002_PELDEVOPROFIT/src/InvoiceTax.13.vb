@@ -9,6 +9,7 @@ Partial Public Class InvoiceTax
 
     Private Sub dgbill_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgbill.CellDoubleClick
         ' Any exception stops the rest of the move without a message, leaving the row in dgbill.
+        Dim con As SqlConnection = Nothing
         Try
             With dgbill
                 Dim Ro As Integer = .CurrentCell.RowIndex
@@ -32,7 +33,7 @@ Partial Public Class InvoiceTax
                         itemname = fullSplit(0)
                     End If
                     Dim GIFT As Integer = 0
-                    Dim con As New SqlConnection("Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='YOUR_DB_PASSWORD'")
+                    con = New SqlConnection("Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='YOUR_DB_PASSWORD'")
                     con.Open()
                     Dim cmd As SqlCommand = con.CreateCommand
                     cmd.CommandText = "SELECT ItemGroup, PurchasePrice, Stock, OStock, Unit, VAT FROM ITEMS WHERE ItemCode LIKE @ItemCode AND Batch LIKE @Batch"
@@ -53,7 +54,7 @@ Partial Public Class InvoiceTax
                         VAT = dr("VAT")
                     End If
                     dr.Close()
-                    cmd.CommandText = "SELECT MAX(I.BillNumber), I.Qty AS Qty, I.Rate AS Rate, I.Amount AS Amount FROM TAXINVOICEITEMS I INNER JOIN TAXINVOICE T ON T.BillNumber=I.BillNumber WHERE I.ItemCode LIKE @ItemCode AND I.Batch LIKE @Batch AND T.Name LIKE @Name GROUP BY I.Qty, I.Rate, I.Amount"
+                    cmd.CommandText = "SELECT MAX(I.BillNumber), I.Qty AS Qty, I.Rate AS Rate, I.Amount AS Amount FROM TAXINVOICEITEMS I INNER JOIN TAXINVOICE T ON T.BillNumber=I.BillNumber WHERE I.ItemCode LIKE @ItemCode AND I.Batch LIKE @Batch AND T.Name LIKE @Name GROUP BY I.Qty, I.Rate, I.Amount ORDER BY MAX(I.BillNumber) DESC"
                     ' @ItemCode and @Batch are still attached to the command, so only @Name is
                     ' added for the second query.
                     cmd.Parameters.AddWithValue("@Name", cmbname.Text.Trim)
@@ -132,6 +133,10 @@ Partial Public Class InvoiceTax
                 dgbill.Rows.RemoveAt(Ro)
             End With
         Catch ex As Exception
+        Finally
+            If con IsNot Nothing Then
+                con.Close()
+            End If
         End Try
     End Sub
 
