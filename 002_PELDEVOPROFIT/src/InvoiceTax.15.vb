@@ -36,6 +36,7 @@ Partial Public Class InvoiceTax
 
         Con1.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='<password>'"
         Con1.Open()
+        Try
         Dim cmd1 As SqlCommand = Con1.CreateCommand
         cmd1.CommandText = "SELECT * FROM ITEMS WHERE (ItemCode LIKE @ItemName OR BarCode LIKE @ItemName) AND Present=1"
         cmd1.Parameters.AddWithValue("@ItemName", If(ItemName, ""))
@@ -108,6 +109,7 @@ Partial Public Class InvoiceTax
                     footer.Rows(0).Cells(11).Value = FormatNumber(Val(footer.Rows(0).Cells(11).Value.ToString.Trim.Replace(",", "")) + Discount, SRD)
                     footer.Rows(0).Cells(12).Value = FormatNumber(Val(footer.Rows(0).Cells(12).Value.ToString.Trim.Replace(",", "")) + (TotalAmount - VATAmount - CessAmount), SRD)
                     footer.Rows(0).Cells(14).Value = FormatNumber(Val(footer.Rows(0).Cells(14).Value.ToString.Trim.Replace(",", "")) + VATAmount, SRD)
+                    footer.Rows(0).Cells(16).Value = FormatNumber(Val(footer.Rows(0).Cells(16).Value.ToString.Trim.Replace(",", "")) + CessAmount, SRD)
                     footer.Rows(0).Cells(17).Value = FormatNumber(Val(footer.Rows(0).Cells(17).Value.ToString.Trim.Replace(",", "")) + TotalAmount, SRD)
 
                     lblTotal.Text = FormatNumber(Val(lblTotal.Text.Trim.Replace(",", "")) + TotalAmount, SRD)
@@ -133,7 +135,9 @@ Partial Public Class InvoiceTax
         End If
         R1.Close()
 
-        Con1.Close()
+        Finally
+            Con1.Close()
+        End Try
         cmbSearch.Text = ""
     End Sub
 
