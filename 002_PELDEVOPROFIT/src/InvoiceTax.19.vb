@@ -205,6 +205,8 @@ Partial Public Class InvoiceTax
             ' otherwise it would clear and refill the contact being searched.
             ShipContactGen = True
             Dim scon As New SqlClient.SqlConnection
+            Dim sdr As SqlClient.SqlDataReader = Nothing
+            Try
             scon.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='YOUR_PASSWORD'"
             scon.Open()
             Dim scmd As SqlClient.SqlCommand = scon.CreateCommand
@@ -212,7 +214,7 @@ Partial Public Class InvoiceTax
             ' LIKE matches the whole contact number exactly.
             scmd.CommandText = "SELECT Name, TIN, Address, Area FROM (SELECT Name, TIN, Address, Area FROM CLIENTS WHERE ContactNumber LIKE @Contact UNION ALL SELECT Name, TIN, Address, Area FROM TAXINVOICE WHERE ContactNumber LIKE @Contact)X"
             scmd.Parameters.AddWithValue("@Contact", txtShipContact.Text.Trim())
-            Dim sdr As SqlClient.SqlDataReader = scmd.ExecuteReader
+            sdr = scmd.ExecuteReader
             scmd.Dispose()
             ' Fields are cleared first so a number with no match leaves them blank, not showing
             ' the previous client.
@@ -228,9 +230,11 @@ Partial Public Class InvoiceTax
                 txtShipAddress.Text = sdr("Address").ToString
                 cmbShipArea.Text = sdr("Area").ToString
             End If
-            sdr.Close()
+            Finally
+            If sdr IsNot Nothing Then sdr.Close()
             scon.Close()
             ShipContactGen = False
+            End Try
         End If
     End Sub
 
@@ -241,6 +245,8 @@ Partial Public Class InvoiceTax
 
 
             Dim scon As New SqlClient.SqlConnection
+            Dim sdr As SqlClient.SqlDataReader = Nothing
+            Try
             scon.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='YOUR_PASSWORD'"
             scon.Open()
             Dim scmd As SqlClient.SqlCommand = scon.CreateCommand
@@ -248,7 +254,7 @@ Partial Public Class InvoiceTax
             ' PriceMode.
             scmd.CommandText = "SELECT Name, TIN, ContactNumber, Address, Area, PriceMode FROM (SELECT Name, TIN, ContactNumber, Address, Area, PriceMode FROM CLIENTS WHERE Name LIKE @Name UNION ALL SELECT Name, TIN, ContactNumber, Address, Area, '' AS PriceMode FROM TAXINVOICE WHERE Name LIKE @Name)X"
             scmd.Parameters.AddWithValue("@Name", cmbShipName.Text.Trim())
-            Dim sdr As SqlClient.SqlDataReader = scmd.ExecuteReader
+            sdr = scmd.ExecuteReader
             scmd.Dispose()
 
             txtShipContact.Text = ""
@@ -262,8 +268,10 @@ Partial Public Class InvoiceTax
                 txtShipAddress.Text = sdr("Address").ToString
                 cmbShipArea.Text = sdr("Area").ToString
             End If
-            sdr.Close()
+            Finally
+            If sdr IsNot Nothing Then sdr.Close()
             scon.Close()
+            End Try
         End If
 
     End Sub
