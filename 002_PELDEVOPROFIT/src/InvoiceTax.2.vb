@@ -31,9 +31,8 @@ Partial Public Class InvoiceTax
             SQLcon.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=<db-user>;Password='<db-password>'"
             SQLcon.Open()
             Dim com As SqlCommand = SQLcon.CreateCommand
-            ' LIKE acts as an exact match only while billnum holds no % or _. Those characters
-            ' would act as wildcards and clear more bills.
-            com.CommandText = "UPDATE TAXINVOICE SET OpenFlag=0 WHERE BillNumber LIKE @BillNumber"
+            ' The = comparison matches billnum exactly, so only this bill's flag is cleared.
+            com.CommandText = "UPDATE TAXINVOICE SET OpenFlag=0 WHERE BillNumber = @BillNumber"
             com.Parameters.AddWithValue("@BillNumber", billnum)
             com.ExecuteNonQuery()
             com.Dispose()
@@ -401,7 +400,9 @@ Partial Public Class InvoiceTax
         ' is not "No". tnb starts as "Yes", so without a FORMAT row only TransPerm decides.
         If Not TransPerm = 0 Or tnb = "No" Then
             colBillPAmount.Visible = False
-            footer.Columns(19).Visible = False
+            If footer IsNot Nothing Then
+                footer.Columns(19).Visible = False
+            End If
             cmdProfit.Visible = False
             colItemPAmount.Visible = False
         End If
