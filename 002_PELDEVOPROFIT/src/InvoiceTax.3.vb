@@ -74,6 +74,8 @@ Partial Public Class InvoiceTax
                 End If
             Next
         End If
+        dtr9.Close()
+        conn9.Close()
         ' If no matching item row is found, PStock stays 0 and no warning is shown.
         If PStock < 0 Then
             ' The amount shown is the stock left before this line, in cmbunt units. Example:
