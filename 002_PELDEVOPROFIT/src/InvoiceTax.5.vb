@@ -43,7 +43,10 @@ Partial Public Class InvoiceTax
         cn.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=YOUR_DB_USER;Password='YOUR_DB_PASSWORD'"
 
         cn.Open()
+        Dim tr As SqlTransaction = cn.BeginTransaction()
+        Try
         Dim cmd As SqlCommand = cn.CreateCommand()
+        cmd.Transaction = tr
         ' The financial year starts in April, so January to March dates count toward the previous
         ' year.
         If Month(newDate) < 4 Then
@@ -179,7 +182,7 @@ Partial Public Class InvoiceTax
         For z = 0 To dgAdd.Rows.Count - 1
             If dgAdd.Rows(z).Cells(0).Value.ToString.Trim <> "" Then
                 cmd.Parameters.Clear()
-                cmd.CommandText = "UPDATE ITEMS SET Stock=Stock-@Qty WHERE ItemCode LIKE @ItemCode AND Batch LIKE @Batch"
+                cmd.CommandText = "UPDATE ITEMS SET Stock=Stock-@Qty WHERE ItemCode = @ItemCode AND Batch = @Batch"
                 cmd.Parameters.AddWithValue("@Qty", Val(dgAdd.Rows(z).Cells(2).Value.ToString.Trim.Replace(",", "")))
                 cmd.Parameters.AddWithValue("@ItemCode", dgAdd.Rows(z).Cells(0).Value.ToString)
                 cmd.Parameters.AddWithValue("@Batch", dgAdd.Rows(z).Cells(1).Value.ToString)
@@ -191,7 +194,7 @@ Partial Public Class InvoiceTax
         For z = 0 To dgDeduct.Rows.Count - 1
             If dgDeduct.Rows(z).Cells(0).Value.ToString.Trim <> "" Then
                 cmd.Parameters.Clear()
-                cmd.CommandText = "UPDATE ITEMS SET Stock=Stock+@Qty WHERE ItemCode LIKE @ItemCode AND Batch LIKE @Batch"
+                cmd.CommandText = "UPDATE ITEMS SET Stock=Stock+@Qty WHERE ItemCode = @ItemCode AND Batch = @Batch"
                 cmd.Parameters.AddWithValue("@Qty", Val(dgDeduct.Rows(z).Cells(2).Value.ToString.Replace(",", "")))
                 cmd.Parameters.AddWithValue("@ItemCode", dgDeduct.Rows(z).Cells(0).Value.ToString)
                 cmd.Parameters.AddWithValue("@Batch", dgDeduct.Rows(z).Cells(1).Value.ToString)
@@ -199,7 +202,13 @@ Partial Public Class InvoiceTax
                 cmd.Dispose()
             End If
         Next
-        cn.Close()
+        tr.Commit()
+        Catch
+            tr.Rollback()
+            Throw
+        Finally
+            cn.Close()
+        End Try
         menuDelete.Enabled = True
         dtDate.Checked = False
         lblBillType.Visible = True
