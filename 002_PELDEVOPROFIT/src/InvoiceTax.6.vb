@@ -63,6 +63,7 @@ Partial Public Class InvoiceTax
         With sqlcon
             .ConnectionString = "Server=(" + ServerName + ");Data Source=" + ServerName + "\SQLEXPRESS;Database=" + DBName + ";User Id=YOUR_DB_USER;Password='YOUR_DB_PASSWORD'"
             .Open()
+            Try
             sqlcmd = .CreateCommand
             sqlcmd.CommandText = "UPDATE TAXINVOICE SET BillTime=@BillTime, Name=@Name, ContactNumber=@ContactNumber, TIN=@TIN, Address=@Address, Area=@Area, Reference=@Reference, DiscountTotal=" & Val(footer.Rows(0).Cells(11).Value.Trim.Replace(",", "")) & ", VAT=" & Val(footer.Rows(0).Cells(14).Value.Replace(",", "")) & ", Discount=" & Val(txtDiscAll.Text.Trim.Replace(",", "")) & _
         ", Total=" & Val(lblGrdTotal.Text.Replace(",", "")) & ", RoundOff=" & Val(txtRoundOff.Text.Trim.Replace(",", "")) & ", AmountPaid=" & Val(txtAmountPaid.Text.Replace(",", "")) & ", BankPaid=" & Val(txtBankPaid.Text.Trim.Replace(",", "")) & ", BankNote=@BankNote, Note=@Note, RefNumber=@RefNumber" & _
@@ -167,7 +168,9 @@ Partial Public Class InvoiceTax
                     End If
                 Next
             End If
+            Finally
             .Close()
+            End Try
         End With
     End Sub
     Private Sub menuRe_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuRe.Click
@@ -192,7 +195,7 @@ Partial Public Class InvoiceTax
         ' The footer is reset cell by cell, so its quantity keeps QtyDecimal places while the
         ' amounts show two.
         footer.Rows(0).Cells(6).Value = FormatNumber(0, QtyDecimal) : footer.Rows(0).Cells(8).Value = "0.00" : footer.Rows(0).Cells(9).Value = "0.00"
-        footer.Rows(0).Cells(11).Value = "0.00" : footer.Rows(0).Cells(12).Value = "0.00" : footer.Rows(0).Cells(14).Value = "0.00"
+        footer.Rows(0).Cells(11).Value = "0.00" : footer.Rows(0).Cells(12).Value = "0.00" : footer.Rows(0).Cells(14).Value = "0.00" : footer.Rows(0).Cells(16).Value = "0.00"
         footer.Rows(0).Cells(17).Value = "0.00" : footer.Rows(0).Cells(19).Value = "0.00" : lblTotal.Text = "0.00"
         lblGrdTotal.Text = "0.00" : txtAmountPaid.Text = "0.00" : txtBankPaid.Text = "0.00"
         ' Clearing dgAdd and dgDeduct drops any pending stock changes of the previous invoice.
