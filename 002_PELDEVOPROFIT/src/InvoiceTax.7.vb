@@ -41,6 +41,8 @@ Partial Public Class InvoiceTax
                 MsgBox("The Invoice is already open in another Intance or System.", MsgBoxStyle.Information, "Open invoice")
                 billnum = ""
                 Me.Close()
+                da.Close()
+                cn.Close()
                 Exit Sub
             Else
 
@@ -54,6 +56,7 @@ Partial Public Class InvoiceTax
                 cmd6.Parameters.AddWithValue("@BillNumber", If(billnum, ""))
                 cmd6.ExecuteNonQuery()
                 cmd6.Dispose()
+                cn3.Close()
                 dgAdd.Rows.Clear()
                 dgDeduct.Rows.Clear()
 
