@@ -14,6 +14,8 @@ Partial Public Class InvoiceTax
         Bal = 0
 
         Con9.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=YOUR_DB_USER;Password='YOUR_DB_PASSWORD'"
+        Dim SQLredr9 As SqlDataReader = Nothing
+        Try
         Con9.Open()
         Dim SQLCmd9 As SqlCommand = Con9.CreateCommand
         Dim Select8 As String
@@ -21,26 +23,29 @@ Partial Public Class InvoiceTax
         Dim Select1 As String
         ' On invoices the billed total is Credit and the payment is Debit. If AmountPaid or
         ' BankPaid is NULL, their sum is NULL and the whole payment counts as 0.
-        Select1 = "SELECT Name AS Name, ISNULL(AmountPaid+BankPaid,0) AS Debit, ISNULL(Total,0) AS Credit FROM TAXINVOICE WHERE Name LIKE @Name AND Present=1 AND BillTime<'" & dtDate.Value & "' UNION ALL "
+        Select1 = "SELECT Name AS Name, ISNULL(AmountPaid+BankPaid,0) AS Debit, ISNULL(Total,0) AS Credit FROM TAXINVOICE WHERE Name LIKE @Name AND Present=1 AND BillTime<@BalDate UNION ALL "
         Dim Select11 As String
         ' Returns are mirrored against invoices: the returned total lowers the balance and any
         ' amount paid back raises it.
-        Select11 = "SELECT Name AS Name, ISNULL(Total,0) AS Debit, ISNULL(AmountPaid+BankPaid,0) AS Credit FROM RETURNSALES WHERE Name LIKE @Name AND Present=1 AND BillTime<'" & dtDate.Value & "' UNION ALL "
+        Select11 = "SELECT Name AS Name, ISNULL(Total,0) AS Debit, ISNULL(AmountPaid+BankPaid,0) AS Credit FROM RETURNSALES WHERE Name LIKE @Name AND Present=1 AND BillTime<@BalDate UNION ALL "
         Dim Select10 As String
         ' Receipts are split by CrDr into two halves so each amount lands in one column only.
         ' Receipts dated on dtDate itself count, while sales and returns must be strictly before
         ' it.
-        Select10 = "SELECT ClientName AS Name, Amount AS Debit, 0 AS Credit FROM RECEIPT WHERE ClientName LIKE @Name AND ReceiptDate<='" & dtDate.Value & "' AND CrDr LIKE 'Debit' UNION ALL SELECT ClientName AS Name, 0 AS Debit, Amount AS Credit FROM RECEIPT WHERE ClientName LIKE @Name AND ReceiptDate<='" & dtDate.Value & "' AND CrDr LIKE 'Credit')X GROUP BY Name"
+        Select10 = "SELECT ClientName AS Name, Amount AS Debit, 0 AS Credit FROM RECEIPT WHERE ClientName LIKE @Name AND ReceiptDate<=@BalDate AND CrDr LIKE 'Debit' UNION ALL SELECT ClientName AS Name, 0 AS Debit, Amount AS Credit FROM RECEIPT WHERE ClientName LIKE @Name AND ReceiptDate<=@BalDate AND CrDr LIKE 'Credit')X GROUP BY Name"
         SQLCmd9.CommandText = Select8 & Select1 & Select11 & Select10
         ' The name goes through LIKE, so % or _ in the typed name can match several customers.
         ' GROUP BY then gives one row per name and only the first row is read.
         SQLCmd9.Parameters.AddWithValue("@Name", cmbname.Text.Trim)
-        Dim SQLredr9 As SqlDataReader = SQLCmd9.ExecuteReader
+        SQLCmd9.Parameters.AddWithValue("@BalDate", dtDate.Value)
+        SQLredr9 = SQLCmd9.ExecuteReader
         SQLCmd9.Dispose()
         ' When no row matches, Bal stays at 0.
         If SQLredr9.Read = True Then Bal = CDbl(SQLredr9("CreditTotal") - SQLredr9("DebitTotal"))
-        SQLredr9.Close()
-        Con9.Close()
+        Finally
+            If SQLredr9 IsNot Nothing Then SQLredr9.Close()
+            Con9.Close()
+        End Try
         MsgBox("Balance (" + cur + ") : " + FormatNumber(CDbl(Bal), SRD) + " /-", MsgBoxStyle.Information, "Balance [" & cmbname.Text.Trim & "]")
     End Sub
 
@@ -100,9 +105,12 @@ Partial Public Class InvoiceTax
                 ' reply text is read but never checked.
                 Dim Stream As IO.Stream = wc.OpenRead(msg)
                 Dim Reader As New IO.StreamReader(Stream)
-                Dim response As String = Reader.ReadToEnd
-                Stream.Close()
-                Reader.Close()
+                Try
+                    Dim response As String = Reader.ReadToEnd
+                Finally
+                    Stream.Close()
+                    Reader.Close()
+                End Try
                 SMSCount = SMSCount - 1 'To reduce SMSCount by 1.
                 sent = 1
             Else
@@ -150,11 +158,15 @@ Partial Public Class InvoiceTax
                     Con.Close()
                 Catch ex As Exception
 
+                Finally
+                    Con.Close()
                 End Try
             End If
 
         Catch ex As Exception
             MsgBox("Message sending failed. Check for a proper internet connection.", MsgBoxStyle.Exclamation, "Message Sending Failed")
+        Finally
+            wc.Dispose()
         End Try
     End Sub
 
