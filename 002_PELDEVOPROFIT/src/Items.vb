@@ -33,6 +33,7 @@ Public Class Items
         End If
         con.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS" & ";Database=" & DBName & ";User Id=UserPeldevoProfit;Password='<DB_PASSWORD>'"
         con.Open()
+        Try
         Dim cmd As SqlClient.SqlCommand = con.CreateCommand()
         ' "AllItemsList..." is a marker that means no name filter. Typing that exact text as a
         ' search would also list every item.
@@ -89,7 +90,9 @@ Public Class Items
         ' row.
         If j > 1 Then dgitem.CurrentCell = dgitem.Rows(1).Cells(0)
         reader.Close()
+        Finally
         con.Close()
+        End Try
     End Sub
     Private Sub currncy()
         Dim con As New SqlClient.SqlConnection
