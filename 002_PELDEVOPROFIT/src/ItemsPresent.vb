@@ -70,7 +70,8 @@ Public Class ItemsPresent
         ' throughout. LIKE gets no wildcards added, so it matches the whole name, except that any
         ' % or _ inside the name acts as a wildcard.
         cmd.Parameters.AddWithValue("@Item", If(itemName, ""))
-        Dim dr As SqlClient.SqlDataReader
+        Dim dr As SqlClient.SqlDataReader = Nothing
+        Try
         ' The join yields one row per item line, so a document that lists the item on several
         ' lines appears several times. Rows come newest first by BillTime.
         cmd.CommandText = "SELECT I.BillNumber AS BillNumber, T.Prefix AS Prefix, T.Name AS Name, T.Present AS Present, T.BillTime AS BillTime, I.Category AS ItemName FROM TAXINVOICEITEMS I INNER JOIN TAXINVOICE T ON T.BillNumber=I.BillNumber WHERE I.Category LIKE @Item ORDER BY T.BillTime DESC"
@@ -230,7 +231,10 @@ Public Class ItemsPresent
             dgAdjust.Rows.Add(DateTime.Parse(CStr(dr("AdjustDate"))).ToString("dd MMMM yyyy"), dr("Quantity"), dr("Unit"))
         Loop
         dr.Close()
-        con.Close()
+        Finally
+            If dr IsNot Nothing Then dr.Close()
+            con.Close()
+        End Try
     End Sub
 #End Region
 
@@ -247,7 +251,8 @@ Public Class ItemsPresent
         Dim cmd As SqlCommand = con.CreateCommand
         ' The same LIKE rule applies: the code matches whole unless it contains % or _.
         cmd.Parameters.AddWithValue("@Code", If(itemCode, ""))
-        Dim dr As SqlClient.SqlDataReader
+        Dim dr As SqlClient.SqlDataReader = Nothing
+        Try
         cmd.CommandText = "SELECT I.BillNumber AS BillNumber, T.Prefix AS Prefix, T.Name AS Name, T.Present AS Present, T.BillTime AS BillTime, I.ItemCode AS ItemCode FROM TAXINVOICEITEMS I INNER JOIN TAXINVOICE T ON T.BillNumber=I.BillNumber WHERE I.ItemCode LIKE @Code ORDER BY T.BillTime DESC"
         dr = cmd.ExecuteReader
         cmd.Dispose()
@@ -395,7 +400,10 @@ Public Class ItemsPresent
             dgAdjust.Rows.Add(DateTime.Parse(CStr(dr("AdjustDate"))).ToString("dd MMMM yyyy"), dr("Quantity"), dr("Unit"))
         Loop
         dr.Close()
-        con.Close()
+        Finally
+            If dr IsNot Nothing Then dr.Close()
+            con.Close()
+        End Try
     End Sub
 #End Region
 
