@@ -8,6 +8,8 @@ Public Class ItemsRemoved
         Dim Conn As New SqlConnection
         Conn.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='YOUR_PASSWORD'"
 
+        Dim Acess As SqlDataReader = Nothing
+        Try
         Conn.Open()
         Dim command As SqlCommand
         command = Conn.CreateCommand
@@ -19,7 +21,6 @@ Public Class ItemsRemoved
             command.CommandText = "SELECT * FROM INVDLT WHERE (Name LIKE '%' + @Name + '%') ORDER BY Name ASC"
             command.Parameters.AddWithValue("@Name", ItemName)
         End If
-        Dim Acess As SqlDataReader
         Acess = command.ExecuteReader
         ' The grid is cleared only after the query has run, so a failed query leaves the previous
         ' list on screen.
@@ -27,8 +28,12 @@ Public Class ItemsRemoved
         While Acess.Read
             dgOld.Rows.Add("Restore", Acess.Item("Name").ToString)
         End While
-        Acess.Close()
-        Conn.Close()
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        Finally
+            If Acess IsNot Nothing Then Acess.Close()
+            Conn.Close()
+        End Try
 
     End Sub
 
@@ -102,9 +107,9 @@ Public Class ItemsRemoved
         Conn.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='YOUR_PASSWORD'"
         Conn.Open()
         Dim comm As SqlCommand = Conn.CreateCommand
-        ' Name is compared with LIKE, so every matching row is deleted, including duplicates of
+        ' Name is compared exactly, so every row with that name is deleted, including duplicates of
         ' one name.
-        comm.CommandText = "DELETE FROM INVDLT WHERE Name LIKE @Name"
+        comm.CommandText = "DELETE FROM INVDLT WHERE Name = @Name"
         comm.Parameters.AddWithValue("@Name", attName)
         comm.ExecuteNonQuery()
         comm.Dispose()
