@@ -78,9 +78,8 @@ Public Class AllAppList
         ' rows on screen.
         dgdoc.Rows.Clear()
         While readr.Read
-            ' Age is DateDiff in years, which counts calendar year boundaries, not birthdays:
-            ' someone born on the last day of a year shows age 1 on the next day.
-            dgdoc.Rows.Add(i, Date.Parse(readr("AppDate")).ToString("dd-MMM-yyyy"), readr("PId"), readr("Name"), Date.Parse(readr("DOB")).ToString("dd-MMM-yyyy"), DateDiff(DateInterval.Year, Date.Parse(readr("DOB")), Today), readr("Sex"), readr("ContactNumber"), readr("Address"), Date.Parse(readr("AppTime")).ToString("hh:mm tt"), readr("Duration").ToString & " minutes", readr("Treatment").ToString)
+            ' Age counts the birthdays that have passed.
+            dgdoc.Rows.Add(i, Date.Parse(readr("AppDate")).ToString("dd-MMM-yyyy"), readr("PId"), readr("Name"), Date.Parse(readr("DOB")).ToString("dd-MMM-yyyy"), AgeInYears(Date.Parse(readr("DOB"))), readr("Sex"), readr("ContactNumber"), readr("Address"), Date.Parse(readr("AppTime")).ToString("hh:mm tt"), readr("Duration").ToString & " minutes", readr("Treatment").ToString)
             ' Only a status of exactly "Over" is shown in green; any other value, including an
             ' empty one, gets the pending colour.
             If readr("Status").ToString = "Over" Then
@@ -202,7 +201,7 @@ Public Class AllAppList
         readr = sqlcmd.ExecuteReader
         dgdoc.Rows.Clear()
         While readr.Read
-            dgdoc.Rows.Add(i, Date.Parse(readr("AppDate")).ToString("dd-MMM-yyyy"), readr("PId"), readr("Name"), Date.Parse(readr("DOB")).ToString("dd-MMM-yyyy"), DateDiff(DateInterval.Year, Date.Parse(readr("DOB")), Today), readr("Sex"), readr("ContactNumber"), readr("Address"), Date.Parse(readr("AppTime")).ToString("hh:mm tt"), readr("Duration").ToString & " minutes", readr("Treatment").ToString)
+            dgdoc.Rows.Add(i, Date.Parse(readr("AppDate")).ToString("dd-MMM-yyyy"), readr("PId"), readr("Name"), Date.Parse(readr("DOB")).ToString("dd-MMM-yyyy"), AgeInYears(Date.Parse(readr("DOB"))), readr("Sex"), readr("ContactNumber"), readr("Address"), Date.Parse(readr("AppTime")).ToString("hh:mm tt"), readr("Duration").ToString & " minutes", readr("Treatment").ToString)
             For j = 0 To 11
                 dgdoc.Rows(dgdoc.Rows.Count - 1).Cells(j).Style.BackColor = Color.NavajoWhite
             Next
@@ -229,7 +228,7 @@ Public Class AllAppList
         readr = sqlcmd.ExecuteReader
         dgdoc.Rows.Clear()
         While readr.Read
-            dgdoc.Rows.Add(i, Date.Parse(readr("AppDate")).ToString("dd-MMM-yyyy"), readr("PId"), readr("Name"), Date.Parse(readr("DOB")).ToString("dd-MMM-yyyy"), DateDiff(DateInterval.Year, Date.Parse(readr("DOB")), Today), readr("Sex"), readr("ContactNumber"), readr("Address"), Date.Parse(readr("AppTime")).ToString("hh:mm tt"), readr("Duration").ToString & " minutes", readr("Treatment").ToString)
+            dgdoc.Rows.Add(i, Date.Parse(readr("AppDate")).ToString("dd-MMM-yyyy"), readr("PId"), readr("Name"), Date.Parse(readr("DOB")).ToString("dd-MMM-yyyy"), AgeInYears(Date.Parse(readr("DOB"))), readr("Sex"), readr("ContactNumber"), readr("Address"), Date.Parse(readr("AppTime")).ToString("hh:mm tt"), readr("Duration").ToString & " minutes", readr("Treatment").ToString)
             For j = 0 To 11
                 dgdoc.Rows(dgdoc.Rows.Count - 1).Cells(j).Style.BackColor = Color.PaleGreen
             Next
