@@ -61,9 +61,9 @@ Partial Public Class Main
         End Try
         txtname.Text = ""
         cmbPGroup.Text = ""
-        ' DateDiff by year counts calendar-year boundaries, not birthdays. Someone born in
-        ' December and checked in January of the next year shows an age of 1.
-        txtage.Text = DateDiff(DateInterval.Year, dtDOB.Value, Today)
+        ' The age counts birthdays passed. Someone born in December and checked in January of
+        ' the next year shows an age of 0.
+        txtage.Text = AgeInYears(dtDOB.Value)
         cmbsex.Text = ""
         txtPrimaryContactNumber.Text = ""
         txtph.Text = ""
@@ -324,7 +324,7 @@ Partial Public Class Main
             ' the name, 13 the time as "hh:mm tt", 14 the duration as "N minutes", 15 the
             ' treatment, 16 the appointment ID and 17 the status. The key handlers read cells by
             ' these indexes.
-            dgdoc.Rows.Add("Edit", "Delete", "Next In", "Checkup", aStart, readerSub("PId"), readerSub("Name"), readerSub("PGroup"), readerSub("DOB"), DateDiff(DateInterval.Year, Date.Parse(readerSub("DOB")), Today), readerSub("Sex"), readerSub("PrimaryContact") & ", " & readerSub("ContactNumber"), readerSub("Address"), Date.Parse(readerSub("AppTime")).ToString("hh:mm tt"), readerSub("Duration").ToString & " minutes", readerSub("Treatment").ToString, readerSub("ID"), readerSub("Status"), readerSub("PrimaryContact"))
+            dgdoc.Rows.Add("Edit", "Delete", "Next In", "Checkup", aStart, readerSub("PId"), readerSub("Name"), readerSub("PGroup"), readerSub("DOB"), AgeInYears(Date.Parse(readerSub("DOB"))), readerSub("Sex"), readerSub("PrimaryContact") & ", " & readerSub("ContactNumber"), readerSub("Address"), Date.Parse(readerSub("AppTime")).ToString("hh:mm tt"), readerSub("Duration").ToString & " minutes", readerSub("Treatment").ToString, readerSub("ID"), readerSub("Status"), readerSub("PrimaryContact"))
             Dim ck As Integer = 4
             ' Colours cells 4 through 15. The hidden ID and status cells are left unstyled.
             Do Until ck = 16
@@ -350,7 +350,7 @@ Partial Public Class Main
         Dim readerSub As SqlDataReader = cmdSub.ExecuteReader
         dgdoc.Rows.Clear()
         Do While readerSub.Read
-            dgdoc.Rows.Add("Edit", "Delete", "Next In", "Checkup", aStart, readerSub("PId"), readerSub("Name"), readerSub("PGroup"), readerSub("DOB"), DateDiff(DateInterval.Year, Date.Parse(readerSub("DOB")), Today), readerSub("Sex"), readerSub("PrimaryContact") & ", " & readerSub("ContactNumber"), readerSub("Address"), Date.Parse(readerSub("AppTime")).ToString("hh:mm tt"), readerSub("Duration").ToString & " minutes", readerSub("Treatment").ToString, readerSub("ID"), readerSub("Status"), readerSub("PrimaryContact"))
+            dgdoc.Rows.Add("Edit", "Delete", "Next In", "Checkup", aStart, readerSub("PId"), readerSub("Name"), readerSub("PGroup"), readerSub("DOB"), AgeInYears(Date.Parse(readerSub("DOB"))), readerSub("Sex"), readerSub("PrimaryContact") & ", " & readerSub("ContactNumber"), readerSub("Address"), Date.Parse(readerSub("AppTime")).ToString("hh:mm tt"), readerSub("Duration").ToString & " minutes", readerSub("Treatment").ToString, readerSub("ID"), readerSub("Status"), readerSub("PrimaryContact"))
             Dim ck As Integer = 4
             Do Until ck = 16
                 dgdoc.Rows(dgdoc.Rows.Count - 1).Cells(ck).Style.BackColor = Color.PaleGreen

@@ -149,9 +149,8 @@ Partial Public Class Main
         Dim j As Integer
         Dim k As Integer
         While objDataReader.Read
-            ' Age is DateDiff in years, which counts calendar-year boundaries crossed rather than
-            ' birthdays passed. A DOB of 31 Dec 2000 gives 1 on 1 Jan 2001.
-            dgdoc.Rows.Add("Edit", "Delete", "Next In", "Checkup", attendancecount, objDataReader("PId"), objDataReader("Name"), objDataReader("PGroup"), DateTime.Parse(objDataReader("DOB")).ToString("dd-MMM-yyy"), DateDiff(DateInterval.Year, DateTime.Parse(objDataReader("DOB")), Today), objDataReader("Sex"), objDataReader("PrimaryContact") & ", " & objDataReader("ContactNumber"), objDataReader("Address"), DateTime.Parse(objDataReader("AppTime")).ToString("hh:mm tt"), objDataReader("Duration").ToString + " minutes", objDataReader("Treatment").ToString, objDataReader("ID"), objDataReader("Status"), objDataReader("PrimaryContact"))
+            ' Age counts the birthdays passed. A DOB of 31 Dec 2000 gives 0 on 1 Jan 2001.
+            dgdoc.Rows.Add("Edit", "Delete", "Next In", "Checkup", attendancecount, objDataReader("PId"), objDataReader("Name"), objDataReader("PGroup"), DateTime.Parse(objDataReader("DOB")).ToString("dd-MMM-yyy"), AgeInYears(DateTime.Parse(objDataReader("DOB"))), objDataReader("Sex"), objDataReader("PrimaryContact") & ", " & objDataReader("ContactNumber"), objDataReader("Address"), DateTime.Parse(objDataReader("AppTime")).ToString("hh:mm tt"), objDataReader("Duration").ToString + " minutes", objDataReader("Treatment").ToString, objDataReader("ID"), objDataReader("Status"), objDataReader("PrimaryContact"))
 
             If objDataReader("Status").ToString = "Over" Then
                 ' Only cells 4 to 15 (serial number through treatment) take the status colour. The
