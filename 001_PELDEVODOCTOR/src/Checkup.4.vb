@@ -487,7 +487,9 @@ Partial Public Class Checkup
         Dim cmd As SqlCommand = conn.CreateCommand
         Dim reader As SqlDataReader
 
-        cmd.CommandText = "SELECT * FROM MEDICINE WHERE Name LIKE @Name"
+        ' The name is matched exactly, as the stock update matches it, so a % or _ in it picks no
+        ' other medicine's rate.
+        cmd.CommandText = "SELECT * FROM MEDICINE WHERE Name = @Name"
         cmd.Parameters.AddWithValue("@Name", cmbMed.Text.Trim)
         reader = cmd.ExecuteReader
         cmd.Dispose()
