@@ -74,4 +74,59 @@ Public Class CheckupTests
         Assert.Equal("Consultation", c.dgFees.Rows.Cast(Of DataGridViewRow).Single().Cells(1).Value)
         Assert.Equal("Crocin", c.dgPrescribe.Rows(0).Cells(1).Value)
     End Sub
+
+    <Fact>
+    Public Sub AnsweringNoToTheSaveQuestionSavesNothing()
+        Clinic.PatientWithAppointment()
+        Dim c = Clinic.CheckupFromAppointment()
+        c.tbCheckup.SelectTab(c.TabComplaint) : c.cmbComplaint.Text = "Fever" : c.cmdComplaintAdd.PerformClick()
+        c.tbCheckup.SelectTab(c.TabPresc) : c.cmbMed.Text = "Crocin" : c.cmdMedAdd.PerformClick()
+        Assert.Equal({"Save|Are you sure want to save this checkup?"}, Dialogs.Answer(DialogResult.No, Sub() c.cmdSave.PerformClick()))
+        Assert.Equal(100.0, TestDb.Scalar(Clinic.Db, "SELECT Stock FROM MEDICINE"))
+        Assert.Equal("0|0|0", TestDb.Scalar(Clinic.Db, "SELECT (SELECT COUNT(*) FROM CHECKUP)||'|'||(SELECT COUNT(*) FROM BASECASE)||'|'||(SELECT COUNT(*) FROM CHIEFCOMPLAINT)"))
+    End Sub
+
+    <Fact>
+    Public Sub APrescribedMedicineTakesItsOwnRateAndStockOnly()
+        Clinic.PatientWithAppointment()
+        TestDb.Execute(Clinic.Db, "INSERT INTO MEDICINE VALUES('Tablet','Cyanocobalamin','BX12','1-0-1','AF','5',9,NULL,0,50)")
+        TestDb.Execute(Clinic.Db, "INSERT INTO MEDICINE VALUES('Tablet','Cyanocobalamin','B_12','1-0-1','AF','5',4,NULL,0,50)")
+        Dim c = Clinic.CheckupFromAppointment()
+        c.tbCheckup.SelectTab(c.TabPresc) : c.cmbMed.Text = "B_12" : c.cmdMedAdd.PerformClick()
+        Dialogs.Answer(DialogResult.Yes, Sub() c.cmdSave.PerformClick())
+        Assert.Equal("B_12|10.0|40.0", TestDb.Scalar(Clinic.Db, "SELECT Medicine||'|'||Qty||'|'||Rate FROM PRESCRIPTION"))
+        Assert.Equal("B_12 40.0,BX12 50.0,Crocin 100.0", TestDb.Scalar(Clinic.Db, "SELECT group_concat(Name||' '||Stock) FROM (SELECT Name, Stock FROM MEDICINE ORDER BY Name)"))
+    End Sub
+
+    <Fact>
+    Public Sub TheAgeCountsTheBirthdaysPassed()
+        Clinic.PatientWithAppointment()
+        ' The 30th birthday is tomorrow.
+        TestDb.Execute(Clinic.Db, "UPDATE PATIENT SET DOB='" & Today.AddDays(1).AddYears(-30).ToString("yyyy-MM-dd") & " 00:00:00'")
+        Dim c = Clinic.CheckupFromAppointment()
+        Assert.Equal("29", c.txtage.Text)
+
+        PatientStatus = "App"
+        Dim list = Clinic.Open(New AllAppList)
+        Assert.Equal("29", CStr(list.dgdoc.Rows(0).Cells(5).Value))
+    End Sub
+
+    <Fact>
+    Public Sub EnterOnACaseDeleteCellDeletesThatCase()
+        Clinic.PatientWithAppointment()
+        TestDb.Execute(Clinic.Db, "INSERT INTO BASECASE VALUES('" & Year(Now) & "000001','" & Clinic.Pid & "','Fever','','Admin')")
+        TestDb.Execute(Clinic.Db, "INSERT INTO BASECASE VALUES('" & Year(Now) & "000002','" & Clinic.Pid & "','Cough','','Admin')")
+        Dim c = Clinic.CheckupFromAppointment()
+        Dim grid = c.dgCaseList
+        Assert.Equal({"", "Fever", "Cough"}, grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(2).Value)))
+        ' Enter on the Delete cell of the Fever case: the grid moves down to the next row as the key goes down.
+        grid.CurrentCell = grid.Rows(1).Cells(0)
+        Dim shown = Dialogs.Answer(DialogResult.Yes,
+                                   Sub()
+                                       Dialogs.KeyDown(grid, Keys.Enter)
+                                       Dialogs.Key(grid, ChrW(13))
+                                   End Sub)
+        Assert.Equal("Case " & Year(Now) & "000001 deleted successfully.", shown.Last().Split("|"c)(1))
+        Assert.Equal("Cough", TestDb.Scalar(Clinic.Db, "SELECT group_concat(CaseTopic) FROM BASECASE"))
+    End Sub
 End Class
