@@ -1,4 +1,4 @@
-Imports System.IO
+﻿Imports System.IO
 Imports PELDEVO_PROFIT
 
 ' Reports › GST: the overall and complete GST views, the VAT register, the GST register and GSTR-1 with its
@@ -122,12 +122,15 @@ Public Class GSTReportsTests
         Dialogs.Press(screen.cmdExcel)
         Assert.Contains("9608", File.ReadAllText(hsnSheet))
         Assert.Contains("300.00", File.ReadAllText(Path.Combine(Path.GetTempPath(), "Book1 b2b.csv")))
-        ' Ravi's invoice made inter-state and over 2,50,000 moves to B2CL, whose View opens it.
-        TestDb.Execute(Db, "UPDATE TAXINVOICE SET InterState=1, Total=354000, OpenFlag=0 WHERE BillNumber='2026000001'")
+        ' Both invoices made inter-state and over 2,50,000: Ravi's stays in B2B (he has a GSTIN), the cash sale (none)
+        ' moves from B2CS to B2CL, whose View opens it.
+        TestDb.Execute(Db, "UPDATE TAXINVOICE SET InterState=1, Total=354000, OpenFlag=0")
         Dialogs.Press(screen.cmdGen)
-        Assert.Equal({"View", "INV26000001", "354000.00"}, Row(screen, 0, "dgB2CL").Where(Function(c, i) {0, 1, 3}.Contains(i)).ToArray())
+        Assert.Equal({"INV26000001", "INV26000001"}, Column(screen, 3, "dgB2B"))
+        Assert.Equal({"View", "INV26000002", "354000.00"}, Row(screen, 0, "dgB2CL").Where(Function(c, i) {0, 1, 3}.Contains(i)).ToArray())
+        Assert.Empty(Column(screen, 1, "dgB2CS"))
         Dialogs.ClickCell(screen.dgB2CL, 0, 0)
-        Assert.Equal({"INV26000001|Ravi"}, Application.OpenForms.OfType(Of InvoiceTax)().Select(Function(f) f.lblbillno.Text & "|" & f.cmbname.Text).ToArray())
+        Assert.Equal({"INV26000002|Cash Sale"}, Application.OpenForms.OfType(Of InvoiceTax)().Select(Function(f) f.lblbillno.Text & "|" & f.cmbname.Text).ToArray())
         screen.Close()
     End Sub
 End Class
