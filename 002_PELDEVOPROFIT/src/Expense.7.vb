@@ -140,9 +140,9 @@ Partial Public Class Expense
                     Bill_Sum = Bill_Sum + Bill_Sum_N
                 End If
             End If
-            ' Round-off prints only when it is positive; a zero or negative value in txtRoundOff
-            ' produces no line.
-            If Val(txtRoundOff.Text.Trim.Replace(",", "")) > 0 Then
+            ' Any nonzero round-off is listed, positive or negative, since it is part of the grand
+            ' total printed below.
+            If Val(txtRoundOff.Text.Trim.Replace(",", "")) <> 0 Then
                 e.Graphics.DrawString("Round Off(" & cur & ") :", New Font("Calibri", 8, FontStyle.Bold), Brushes.Black, 20, Biil_Top + Bill_Sum)
                 e.Graphics.DrawString(FormatNumber(Val(txtRoundOff.Text.Trim.Replace(",", "")), 2), New Font("Calibri", 8, FontStyle.Bold), Brushes.Black, 280 - e.Graphics.MeasureString(FormatNumber(Val(txtRoundOff.Text.Trim.Replace(",", "")), 2), New Font("Calibri", 8, FontStyle.Bold)).Width, Biil_Top + Bill_Sum)
                 Bill_Sum = Bill_Sum + Bill_Sum_N
@@ -231,7 +231,7 @@ Partial Public Class Expense
                     Bill_Sum = Bill_Sum + Bill_Sum_N
                 End If
             End If
-            If Val(txtRoundOff.Text.Trim.Replace(",", "")) > 0 Then
+            If Val(txtRoundOff.Text.Trim.Replace(",", "")) <> 0 Then
                 e.Graphics.DrawString("Round Off(" & cur & ") :", New Font("Calibri", 10, FontStyle.Bold), Brushes.Black, 20, Biil_Top + Bill_Sum)
                 e.Graphics.DrawString(FormatNumber(Val(txtRoundOff.Text.Trim.Replace(",", "")), 2), New Font("Calibri", 10, FontStyle.Bold), Brushes.Black, 380 - e.Graphics.MeasureString(FormatNumber(Val(txtRoundOff.Text.Trim.Replace(",", "")), 2), New Font("Calibri", 10, FontStyle.Bold)).Width, Biil_Top + Bill_Sum)
                 Bill_Sum = Bill_Sum + Bill_Sum_N
@@ -306,7 +306,7 @@ Partial Public Class Expense
                     Bill_Sum = Bill_Sum + Bill_Sum_N
                 End If
             End If
-            If Val(txtRoundOff.Text.Trim.Replace(",", "")) > 0 Then
+            If Val(txtRoundOff.Text.Trim.Replace(",", "")) <> 0 Then
                 e.Graphics.DrawString("Round Off(" & cur & ") :", New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 20, Biil_Top + Bill_Sum)
                 e.Graphics.DrawString(FormatNumber(Val(txtRoundOff.Text.Trim.Replace(",", "")), 2), New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 550 - e.Graphics.MeasureString(FormatNumber(Val(txtRoundOff.Text.Trim.Replace(",", "")), 2), New Font("Calibri", 12, FontStyle.Bold)).Width, Biil_Top + Bill_Sum)
                 Bill_Sum = Bill_Sum + Bill_Sum_N
@@ -388,7 +388,7 @@ Partial Public Class Expense
                     Bill_Sum = Bill_Sum + Bill_Sum_N
                 End If
             End If
-            If Val(txtRoundOff.Text.Trim.Replace(",", "")) > 0 Then
+            If Val(txtRoundOff.Text.Trim.Replace(",", "")) <> 0 Then
                 e.Graphics.DrawString("Round Off(" & cur & ") :", New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 20, Biil_Top + Bill_Sum)
                 e.Graphics.DrawString(FormatNumber(Val(txtRoundOff.Text.Trim.Replace(",", "")), 2), New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 780 - e.Graphics.MeasureString(FormatNumber(Val(txtRoundOff.Text.Trim.Replace(",", "")), 2), New Font("Calibri", 12, FontStyle.Bold)).Width, Biil_Top + Bill_Sum)
                 Bill_Sum = Bill_Sum + Bill_Sum_N
