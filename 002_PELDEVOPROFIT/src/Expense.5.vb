@@ -260,6 +260,7 @@ Partial Public Class Expense
         Dim dataentry_commander As SqlCommand
         sqlconn.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='<password>'"
         sqlconn.Open()
+        Try
         dataentry_commander = sqlconn.CreateCommand
 
         dataentry_commander.CommandText = "UPDATE EXPENSE SET BillTime=@BillTime, Name=@Name, ContactNumber=@ContactNumber, TIN=@TIN, POS=@POS, RefNumber=@RefNumber, Address=@Address, Area=@Area, DiscountTotal=@DiscountTotal, VAT=@VAT, Total=@Total, RoundOff=@RoundOff, InterState=@InterState, AmountPaid=@AmountPaid, BankPaid=@BankPaid, BankNote=@BankNote, URD=@URD WHERE ExpNumber LIKE @ExpNumber"
@@ -316,7 +317,9 @@ Partial Public Class Expense
             End If
         Next
 
-        sqlconn.Close()
+        Finally
+            sqlconn.Close()
+        End Try
 
     End Sub
 
