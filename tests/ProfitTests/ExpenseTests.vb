@@ -47,4 +47,33 @@ Public Class ExpenseTests
         Dim shown = Dialogs.Answer(DialogResult.Yes, Sub() screen.menuSave.PerformClick())
         Assert.Equal({"Empty List|The entry contains no particulars in the list. Are you still want to continue?", "Validation|*Don't leave necessory Customer detail fields blank."}, shown)
     End Sub
+
+    <Fact>
+    Public Sub SpreadsTheBillDiscountOverTheRows()
+        Dim screen As New Expense
+        screen.Show()
+        screen.cmbname.Text = "City Transport"
+        screen.cmbSearch.Text = "Freight"
+        Key(screen.cmbSearch, ChrW(13))
+        Stockroom.Cell(screen.dgItem, 4, 2)
+        Key(screen.dgItem, ChrW(13))
+        ' 21 off the 210 bill (2 x 100 + 5% GST): the row takes 20 off its 200, so 180 taxable, 9 GST and 189 in all.
+        screen.txtDiscAll.Text = "21"
+        Dialogs.Answer(DialogResult.OK, Sub() screen.menuSave.PerformClick())
+        Assert.Equal({20.0, 9.0, 189.0}, {CDbl(TestDb.Scalar("PROFITSTORAGE", "SELECT Discount FROM EXPENSEITEMS")), CDbl(TestDb.Scalar("PROFITSTORAGE", "SELECT VAT FROM EXPENSEITEMS")), CDbl(TestDb.Scalar("PROFITSTORAGE", "SELECT Amount FROM EXPENSEITEMS"))})
+        Assert.Equal(189.0, CDbl(TestDb.Scalar("PROFITSTORAGE", "SELECT Total FROM EXPENSE")))
+    End Sub
+
+    <Fact>
+    Public Sub TakesADiscountPercentOffAnInclusiveRate()
+        Dim screen As New Expense
+        screen.Show()
+        screen.cmbVATMethod.Text = "Inclusive"
+        screen.cmbSearch.Text = "Freight"
+        Key(screen.cmbSearch, ChrW(13))
+        Stockroom.Cell(screen.dgItem, 4, 2)
+        ' 10% off 2 x 100 with GST included leaves 180: 19.05 off the 190.48 taxable value, 171.43 and 8.57 GST.
+        Stockroom.Cell(screen.dgItem, 7, 10)
+        Assert.Equal({"19.05", "171.43", "8.57", "180.00"}, {8, 9, 11, 12}.Select(Function(c) CStr(screen.dgItem.Rows(0).Cells(c).Value)).ToArray())
+    End Sub
 End Class
