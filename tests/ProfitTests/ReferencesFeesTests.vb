@@ -50,4 +50,19 @@ Public Class ReferencesFeesTests
         Assert.Equal(0L, CLng(TestDb.Scalar(Db, "SELECT COUNT(*) FROM FEES")))
         Shut(screen)
     End Sub
+
+    <Fact>
+    Public Sub KeepsAFeeWhoseNameOnlyLooksAlike()
+        TestDb.Execute(Db, "INSERT INTO FEES VALUES('Visit Fee', 'Nos', 300, 18, '9983')")
+        Dim screen As New Fees
+        screen.Show()
+        ' "Visit_Fee" is a fee of its own: adding it is not refused as existing, and deleting it leaves "Visit Fee".
+        screen.CmbParticular.Text = "Visit_Fee"
+        screen.txtrate.Text = "500"
+        Assert.Empty(Dialogs.Answer(DialogResult.OK, Sub() Dialogs.Press(screen.cmdadd)))
+        Dim added = screen.dgitem.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(2).Value) = "Visit_Fee").Index
+        Dialogs.Answer(DialogResult.Yes, Sub() ClickButtonCell(screen.dgitem, added, 1))
+        Assert.Equal("Visit Fee|300.0", TestDb.Scalar(Db, "SELECT group_concat(Name||'|'||Rate) FROM FEES"))
+        Shut(screen)
+    End Sub
 End Class
