@@ -187,4 +187,22 @@ Public Class InvoiceTaxTests
         Assert.Equal({"Validation|*Don't leave necessory Customer detail fields blank."}, shown)
         Assert.Equal(0L, CLng(TestDb.Scalar(Db, "SELECT COUNT(*) FROM TAXINVOICE")))
     End Sub
+
+    <Fact>
+    Public Sub ATakenBackLineShowsTheCustomersLatestPrice()
+        ' Ravi Traders bought 1 pen at 9, then 2 at 11.
+        For Each bill In {"'2025000001','2025-06-10 10:00:00','1','9','10.62'", "'2025000002','2025-07-10 10:00:00','2','11','25.96'"}
+            Dim v = bill.Split(","c)
+            TestDb.Execute(Db, "INSERT INTO TAXINVOICE VALUES(" & v(0) & "," & v(1) & ",'Ravi Traders','9845012345','MG Road','',0,0,0," & v(4) & ",1,0,'29ABCDE1234F1Z5',0,0,'','','','','',0,1,'City',0,'INV','29-Karnataka','')")
+            TestDb.Execute(Db, "INSERT INTO TAXINVOICEITEMS(BillNumber,ItemCode,Category,ItemSpec,Batch,HSN,Qty,Unit,Rate,MRP,DiscountPercent,Discount,VATPercent,VAT,CessPercent,Cess,Amount,UnitValue,ProductAmount,PStatus) VALUES(" & v(0) & ",'1','Pen','','','9608'," & v(2) & ",'Nos'," & v(3) & ",12,0,0,18,0,0,0," & v(4) & ",1,8,'Priced')")
+        Next
+        Dim screen As New InvoiceTax
+        screen.Show()
+        screen.cmbname.Text = "Ravi Traders"
+        SalesDocs.AddItem(screen, screen.cmbSearch, screen.dgItem, "Pen", 3)
+        screen.dgbill.CurrentCell = screen.dgbill.Rows(0).Cells(3)
+        Raise(screen.dgbill, "OnCellDoubleClick", New DataGridViewCellEventArgs(3, 0))
+        Assert.Equal(0, screen.dgbill.Rows.Count)
+        Assert.EndsWith("| Recent Price : 11", screen.lblStock.Text)
+    End Sub
 End Class
