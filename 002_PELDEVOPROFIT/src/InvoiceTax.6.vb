@@ -150,7 +150,7 @@ Partial Public Class InvoiceTax
                 For x = 0 To dgAdd.Rows.Count - 1
                     If dgAdd.Rows(x).Cells(0).Value.ToString.Trim <> "" Then
                         sqlcmd.Parameters.Clear()
-                        sqlcmd.CommandText = "UPDATE ITEMS SET Stock=Stock-" & Val(dgAdd.Rows(x).Cells(2).Value.ToString.Trim.Replace(",", "")) & " WHERE ItemCode LIKE @ItemCode AND Batch LIKE @Batch"
+                        sqlcmd.CommandText = "UPDATE ITEMS SET Stock=Stock-" & Val(dgAdd.Rows(x).Cells(2).Value.ToString.Trim.Replace(",", "")) & " WHERE ItemCode = @ItemCode AND Batch = @Batch"
                         sqlcmd.Parameters.AddWithValue("@ItemCode", dgAdd.Rows(x).Cells(0).Value.ToString)
                         sqlcmd.Parameters.AddWithValue("@Batch", dgAdd.Rows(x).Cells(1).Value.ToString)
                         sqlcmd.ExecuteNonQuery() : sqlcmd.Dispose()
@@ -161,7 +161,7 @@ Partial Public Class InvoiceTax
                 For x = 0 To dgDeduct.Rows.Count - 1
                     If dgDeduct.Rows(x).Cells(0).Value.ToString.Trim <> "" Then
                         sqlcmd.Parameters.Clear()
-                        sqlcmd.CommandText = "UPDATE ITEMS SET Stock=Stock+" & Val(dgDeduct.Rows(x).Cells(2).Value.ToString.Replace(",", "")) & " WHERE ItemCode LIKE @ItemCode AND Batch LIKE @Batch"
+                        sqlcmd.CommandText = "UPDATE ITEMS SET Stock=Stock+" & Val(dgDeduct.Rows(x).Cells(2).Value.ToString.Replace(",", "")) & " WHERE ItemCode = @ItemCode AND Batch = @Batch"
                         sqlcmd.Parameters.AddWithValue("@ItemCode", dgDeduct.Rows(x).Cells(0).Value.ToString)
                         sqlcmd.Parameters.AddWithValue("@Batch", dgDeduct.Rows(x).Cells(1).Value.ToString)
                         sqlcmd.ExecuteNonQuery() : sqlcmd.Dispose()
