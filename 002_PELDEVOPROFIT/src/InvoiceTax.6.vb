@@ -53,7 +53,7 @@ Partial Public Class InvoiceTax
     ''' <summary>
     ''' Writes the edited invoice back under billnum. The header is updated, and the shipping and
     ''' item rows are deleted and reinserted. Stock changes only when the stored invoice has Present
-    ''' set. Each statement commits on its own, with no enclosing transaction.
+    ''' set. All of it is one transaction, so a failure leaves the stored invoice as it was.
     ''' </summary>
     Private Sub updater()
 
@@ -63,8 +63,10 @@ Partial Public Class InvoiceTax
         With sqlcon
             .ConnectionString = "Server=(" + ServerName + ");Data Source=" + ServerName + "\SQLEXPRESS;Database=" + DBName + ";User Id=YOUR_DB_USER;Password='YOUR_DB_PASSWORD'"
             .Open()
+            Dim tr As SqlClient.SqlTransaction = .BeginTransaction()
             Try
             sqlcmd = .CreateCommand
+            sqlcmd.Transaction = tr
             sqlcmd.CommandText = "UPDATE TAXINVOICE SET BillTime=@BillTime, Name=@Name, ContactNumber=@ContactNumber, TIN=@TIN, Address=@Address, Area=@Area, Reference=@Reference, DiscountTotal=" & Val(footer.Rows(0).Cells(11).Value.Trim.Replace(",", "")) & ", VAT=" & Val(footer.Rows(0).Cells(14).Value.Replace(",", "")) & ", Discount=" & Val(txtDiscAll.Text.Trim.Replace(",", "")) & _
         ", Total=" & Val(lblGrdTotal.Text.Replace(",", "")) & ", RoundOff=" & Val(txtRoundOff.Text.Trim.Replace(",", "")) & ", AmountPaid=" & Val(txtAmountPaid.Text.Replace(",", "")) & ", BankPaid=" & Val(txtBankPaid.Text.Trim.Replace(",", "")) & ", BankNote=@BankNote, Note=@Note, RefNumber=@RefNumber" & _
         ", Topic=@Topic, CardNumber=@CardNumber, Redeem=" & Val(lblRedeem.Text.Trim.Replace(",", "")) & ", InterState=" & Val(chkInterState.Checked) & ", POS=@POS, OrderNumber=@OrderNumber WHERE BillNumber LIKE @BillNumber"
@@ -168,6 +170,10 @@ Partial Public Class InvoiceTax
                     End If
                 Next
             End If
+            tr.Commit()
+            Catch
+            tr.Rollback()
+            Throw
             Finally
             .Close()
             End Try
