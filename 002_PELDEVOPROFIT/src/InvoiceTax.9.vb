@@ -128,9 +128,12 @@ Partial Public Class InvoiceTax
                 End If
                 Dim qtream As IO.Stream = wc.OpenRead(msg)
                 Dim qeader As New IO.StreamReader(qtream)
-                Dim qesponse As String = qeader.ReadToEnd
-                qtream.Close()
-                qeader.Close()
+                Try
+                    Dim qesponse As String = qeader.ReadToEnd
+                Finally
+                    qtream.Close()
+                    qeader.Close()
+                End Try
                 SMSCount = SMSCount - 1 'To reduce SMSCount by 1.
                 sent = sent + 1
             Else
@@ -197,9 +200,12 @@ Partial Public Class InvoiceTax
                 End If
                 Dim Stream As IO.Stream = wc.OpenRead(msg)
                 Dim Reader As New IO.StreamReader(Stream)
-                Dim response As String = Reader.ReadToEnd
-                Stream.Close()
-                Reader.Close()
+                Try
+                    Dim response As String = Reader.ReadToEnd
+                Finally
+                    Stream.Close()
+                    Reader.Close()
+                End Try
                 SMSCount = SMSCount - 1 'To reduce SMSCount by 1.
                 sent = 1
             Else
@@ -215,9 +221,12 @@ Partial Public Class InvoiceTax
                 End If
                 Dim qtream As IO.Stream = wc.OpenRead(msg)
                 Dim qeader As New IO.StreamReader(qtream)
-                Dim qesponse As String = qeader.ReadToEnd
-                qtream.Close()
-                qeader.Close()
+                Try
+                    Dim qesponse As String = qeader.ReadToEnd
+                Finally
+                    qtream.Close()
+                    qeader.Close()
+                End Try
                 SMSCount = SMSCount - 1 'To reduce SMSCount by 1.
                 sent = sent + 1
             Else
@@ -242,11 +251,15 @@ Partial Public Class InvoiceTax
                     Con.Close()
                 Catch ex As Exception
 
+                Finally
+                    Con.Close()
                 End Try
             End If
 
         Catch ex As Exception
             MsgBox("Message sending failed. Check for a proper internet connection.", MsgBoxStyle.Exclamation, "Message Sending Failed")
+        Finally
+            wc.Dispose()
         End Try
     End Sub
 
@@ -277,9 +290,12 @@ Partial Public Class InvoiceTax
                 End If
                 Dim Stream As IO.Stream = wc.OpenRead(msg)
                 Dim Reader As New IO.StreamReader(Stream)
-                Dim response As String = Reader.ReadToEnd
-                Stream.Close()
-                Reader.Close()
+                Try
+                    Dim response As String = Reader.ReadToEnd
+                Finally
+                    Stream.Close()
+                    Reader.Close()
+                End Try
                 SMSCount = SMSCount - 1 'To reduce SMSCount by 1.
                 sent = 1
             Else
@@ -295,9 +311,12 @@ Partial Public Class InvoiceTax
                 End If
                 Dim qtream As IO.Stream = wc.OpenRead(msg)
                 Dim qeader As New IO.StreamReader(qtream)
-                Dim qesponse As String = qeader.ReadToEnd
-                qtream.Close()
-                qeader.Close()
+                Try
+                    Dim qesponse As String = qeader.ReadToEnd
+                Finally
+                    qtream.Close()
+                    qeader.Close()
+                End Try
                 SMSCount = SMSCount - 1 'To reduce SMSCount by 1.
                 sent = sent + 1
             Else
@@ -322,11 +341,15 @@ Partial Public Class InvoiceTax
                     Con.Close()
                 Catch ex As Exception
 
+                Finally
+                    Con.Close()
                 End Try
             End If
 
         Catch ex As Exception
             MsgBox("Message sending failed. Check for a proper internet connection.", MsgBoxStyle.Exclamation, "Message Sending Failed")
+        Finally
+            wc.Dispose()
         End Try
     End Sub
 End Class
