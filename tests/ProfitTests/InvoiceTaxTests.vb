@@ -84,6 +84,29 @@ Public Class InvoiceTaxTests
         CloseScreen(screen)
     End Sub
 
+    <Fact>
+    Public Sub SavingAndEditingABillMoveTheStockOfItsOwnItemCodeOnly()
+        ' Two items whose codes differ in one character, the first with an underscore.
+        TestDb.Execute(Db, "INSERT INTO ITEMS(ItemCode,Name,ItemSpec,ItemGroup,HSN,Unit,VAT,Cess,PurchasePrice,SalesPrice,MRP,DiscountPercent,Stock,OStock,ORate,MOQ,Present,Batch,BarCode,WSPrice,GoodsType,Note) VALUES('P_20','Pipe 20mm','','','3917','Nos',18,0,40,50,55,0,50,0,40,0,1,'','',45,0,''),('P-20','Pipe Bend 20mm','','','3917','Nos',18,0,10,15,16,0,20,0,10,0,1,'','',14,0,'')")
+        Dim screen As New InvoiceTax
+        screen.Show()
+        SalesDocs.AddItem(screen, screen.cmbSearch, screen.dgItem, "Pipe 20mm", 5)
+        Dialogs.Answer(DialogResult.OK, Sub() screen.menuSave.PerformClick())
+        Assert.Equal(45.0, CDbl(TestDb.Scalar(Db, "SELECT Stock FROM ITEMS WHERE ItemCode='P_20'")))
+        Assert.Equal(20.0, CDbl(TestDb.Scalar(Db, "SELECT Stock FROM ITEMS WHERE ItemCode='P-20'")))
+        Dim number = CStr(TestDb.Scalar(Db, "SELECT BillNumber FROM TAXINVOICE"))
+        CloseScreen(screen)
+
+        FrAcNum = number
+        screen = New InvoiceTax
+        screen.Show()
+        SalesDocs.AddItem(screen, screen.cmbSearch, screen.dgItem, "Pipe 20mm", 1)
+        Dialogs.Answer(DialogResult.OK, Sub() screen.menuSave.PerformClick())
+        Assert.Equal(44.0, CDbl(TestDb.Scalar(Db, "SELECT Stock FROM ITEMS WHERE ItemCode='P_20'")))
+        Assert.Equal(20.0, CDbl(TestDb.Scalar(Db, "SELECT Stock FROM ITEMS WHERE ItemCode='P-20'")))
+        CloseScreen(screen)
+    End Sub
+
     ' Rules the bills rest on: tax split, bill discount, stock alert, numbering, refusals.
 
     <Fact>
@@ -146,6 +169,21 @@ Public Class InvoiceTaxTests
         Assert.Equal("56.00", screen.lblTotal.Text)
         Dialogs.Answer(DialogResult.OK, Sub() screen.menuSave.PerformClick())
         Assert.Equal(39.0, CDbl(TestDb.Scalar(Db, "SELECT Stock FROM ITEMS WHERE ItemCode='2'")))
+    End Sub
+
+    <Fact>
+    Public Sub AScannedItemAddsItsCessToTheFooterAndANewEntryClearsIt()
+        TestDb.Execute(Db, "INSERT INTO ITEMS(ItemCode,Name,ItemSpec,ItemGroup,HSN,Unit,VAT,Cess,PurchasePrice,SalesPrice,MRP,DiscountPercent,Stock,OStock,ORate,MOQ,Present,Batch,BarCode,WSPrice,GoodsType,Note) VALUES('3','Soda','','','2202','Nos',12,12,60,100,110,0,30,0,60,0,1,'','3',90,0,'')")
+        Dim screen As New InvoiceTax
+        screen.Show()
+        screen.cmbBillMode.Text = "Fast"
+        screen.cmbSearch.Text = "3"
+        Key(screen.cmbSearch, ChrW(13))
+        ' 100 + 12% tax + 12% cess = 124.00, of which 12.00 is cess.
+        Assert.Equal("124.00", screen.lblTotal.Text)
+        Assert.Equal("12.00", Footer(screen, "dgbill")(16))
+        Dialogs.Answer(DialogResult.Yes, Sub() screen.menuRe.PerformClick())
+        Assert.Equal("0.00", Footer(screen, "dgbill")(16))
     End Sub
 
     <Fact>
