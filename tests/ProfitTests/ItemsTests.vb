@@ -75,6 +75,16 @@ Public Class ItemsTests
     End Sub
 
     <Fact>
+    Public Sub RestoringAnItemLeavesAnotherRemovedItemRemoved()
+        TestDb.Execute("PROFITSTORAGE", "INSERT INTO INVDLT VALUES('Pipe_20mm'),('Pipe-20mm')")
+        Dim removed As New ItemsRemoved
+        removed.Show()
+        Dim row = removed.dgOld.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells(1).Value) = "Pipe_20mm").Index
+        Dialogs.Answer(DialogResult.Yes, Sub() ClickCell(removed.dgOld, row, 0))
+        Assert.Equal("Pipe-20mm", TestDb.Scalar("PROFITSTORAGE", "SELECT Name FROM INVDLT"))
+    End Sub
+
+    <Fact>
     Public Sub RetiresASubItemInUseAndRestoresIt()
         Stockroom.Item("P1", "Pen", 10, 18, 0)
         TestDb.Execute("PROFITSTORAGE", "INSERT INTO STOCKLOSS VALUES('2026-12-01 00:00:00','Pen','Damaged',1,'NOS',10,1,1,'P1','Blue','')")
