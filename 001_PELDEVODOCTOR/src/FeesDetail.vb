@@ -127,7 +127,7 @@ Partial Public Class FeesDetail
         con.Open()
         Dim cmd = con.CreateCommand
         ' Every row whose name matches gets the new rate.
-        cmd.CommandText = "UPDATE FEES SET Rate=@Rate WHERE Name LIKE @Name"
+        cmd.CommandText = "UPDATE FEES SET Rate=@Rate WHERE Name = @Name"
         cmd.Parameters.AddWithValue("@Rate", Val(txtRate.Text.Trim.Replace(",", "")))
         cmd.Parameters.AddWithValue("@Name", cmbCat.Text.Trim)
         cmd.ExecuteNonQuery()
