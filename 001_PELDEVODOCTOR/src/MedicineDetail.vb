@@ -159,9 +159,8 @@ Public Class MedicineDetail
         Sqlconn.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=DOCTORSTORAGE;User Id=<DB_USER>;Password='<DB_PASSWORD>'"
         Sqlconn.Open()
         Dim SqlComm As SqlCommand = Sqlconn.CreateCommand
-        ' No wildcards are added, so this works as a name match except for % or _ typed in the
-        ' name. [ and ] are blocked at entry.
-        SqlComm.CommandText = "SELECT Name FROM MEDICINE WHERE Name LIKE @Name"
+        ' The name is compared for equality, so % or _ typed in it match only themselves.
+        SqlComm.CommandText = "SELECT Name FROM MEDICINE WHERE Name = @Name"
         SqlComm.Parameters.AddWithValue("@Name", Me.txtname.Text.Trim)
         Dim SqlComm2 As SqlDataReader = SqlComm.ExecuteReader
         SqlComm.Dispose()
@@ -200,7 +199,7 @@ Public Class MedicineDetail
         Dim SqlComm As SqlCommand = Sqlconn.CreateCommand
         ' The record being edited is excluded, so keeping its own name is not reported as a
         ' duplicate.
-        SqlComm.CommandText = "SELECT Name FROM MEDICINE WHERE Name LIKE @Name AND ID!=" & id
+        SqlComm.CommandText = "SELECT Name FROM MEDICINE WHERE Name = @Name AND ID!=" & id
         SqlComm.Parameters.AddWithValue("@Name", Me.txtname.Text.Trim)
         Dim SqlComm2 As SqlDataReader = SqlComm.ExecuteReader
         SqlComm.Dispose()
