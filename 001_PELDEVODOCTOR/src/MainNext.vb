@@ -37,7 +37,7 @@ Public Class MainNext
             Throw
         End Try
         tmpcmd.CommandText = "SELECT P.Name AS Name FROM PATIENT P, APPOINTMENT A WHERE A.PatientID LIKE P.PatientID AND A.AppDate=@AppDate AND A.Status LIKE 'NextIn'"
-        tmpcmd.Parameters.AddWithValue("@AppDate", CStr(Today))
+        tmpcmd.Parameters.AddWithValue("@AppDate", Today)
 
         Dim rdr3 As SqlDataReader = Nothing
         Try
