@@ -338,6 +338,8 @@ Public Class MedCerti
             PrintBill.ShowDialog()
             PrintBill.Dispose()
         End If
+        repo.Close()
+        repo.Dispose()
     End Sub
 
 
