@@ -179,6 +179,8 @@ Public Class PatientNoteReport
             ' PrintBill; its next use creates a new one.
             PrintBill.Dispose()
         End If
+        myrpt.Close()
+        myrpt.Dispose()
     End Sub
 
     Private Sub cmdprint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdprint.Click
