@@ -17,7 +17,7 @@ Public Class PatientDetail
         End If
 
         If e.KeyCode = Keys.Enter And e.Modifiers = Keys.Control Then
-            EnAlt = 1
+            If cmbPGroup.ContainsFocus Then EnAlt = 1
             cmdadd_Click(sender, e)
             Exit Sub
         End If
