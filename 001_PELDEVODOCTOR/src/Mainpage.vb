@@ -154,7 +154,7 @@ Partial Public Class Main
 
         dgdoc.Rows.Clear()
         While dr.Read()
-            dgdoc.Rows.Add("Edit", "Delete", "Next In", "Checkup", i, dr.Item("PId"), dr.Item("Name"), dr.Item("PGroup"), dr.Item("DOB"), DateDiff(DateInterval.Year, Date.Parse(dr.Item("DOB")), Today), dr.Item("Sex"), dr.Item("PrimaryContact") & ", " & dr.Item("ContactNumber"), dr.Item("Address"), Date.Parse(dr.Item("AppTime")).ToString("hh:mm tt"), dr.Item("Duration").ToString & " minutes", dr.Item("Treatment").ToString, dr.Item("ID"), dr.Item("Status"), dr.Item("PrimaryContact"))
+            dgdoc.Rows.Add("Edit", "Delete", "Next In", "Checkup", i, dr.Item("PId"), dr.Item("Name"), dr.Item("PGroup"), dr.Item("DOB"), AgeInYears(Date.Parse(dr.Item("DOB"))), dr.Item("Sex"), dr.Item("PrimaryContact") & ", " & dr.Item("ContactNumber"), dr.Item("Address"), Date.Parse(dr.Item("AppTime")).ToString("hh:mm tt"), dr.Item("Duration").ToString & " minutes", dr.Item("Treatment").ToString, dr.Item("ID"), dr.Item("Status"), dr.Item("PrimaryContact"))
 
 
             For j = 4 To 15
