@@ -84,7 +84,7 @@ Public Class PatientDetail
             ' Cell order must match the grid columns. dgdoc_CellContentClick reads them by index:
             ' 2 ID, 3 name, 4 group, 5 DOB, 7 sex, 8 mobile, 9 contact, 10 address, 11 Appoint, 12
             ' Checkup. Age is worked out here from DOB and is not read from the table.
-            dgdoc.Rows.Add("Edit", "Delete", redex("PatientId"), redex("Name"), redex("PGroup"), Date.Parse(redex("DOB")).ToString("dd-MMM-yyyy"), DateDiff(DateInterval.Year, Date.Parse(redex("DOB")), Today), redex("Sex"), redex("PrimaryContact"), redex("ContactNumber"), redex("Address"), "Appoint", "Checkup")
+            dgdoc.Rows.Add("Edit", "Delete", redex("PatientId"), redex("Name"), redex("PGroup"), Date.Parse(redex("DOB")).ToString("dd-MMM-yyyy"), AgeInYears(Date.Parse(redex("DOB"))), redex("Sex"), redex("PrimaryContact"), redex("ContactNumber"), redex("Address"), "Appoint", "Checkup")
         End While
         redex.Close()
         connex.Close()
@@ -575,9 +575,7 @@ Public Class PatientDetail
     End Sub
     Private Sub dtDOB_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtDOB.ValueChanged
         If dtDOB.Enabled = True Then
-            ' DateDiff counts year boundaries crossed, not birthdays passed. A DOB of 31 Dec gives
-            ' age 1 on the next 1 Jan.
-            txtage.Text = DateDiff(DateInterval.Year, dtDOB.Value, Today)
+            txtage.Text = AgeInYears(dtDOB.Value)
         End If
     End Sub
     Private Sub txtname_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtname.LostFocus
