@@ -81,9 +81,7 @@ Public Class PatientNoteReport
         ' Each search refills the grid, and S.No starts again at 1.
         dgacc.Rows.Clear()
         Do While dr.Read
-            ' DateDiff by year counts calendar-year changes, not birthdays: born on 31 December,
-            ' the age shows 1 the next day.
-            dgacc.Rows.Add("View", S_No, dr.Item("PatientID"), dr.Item("Name"), dr.Item("PGroup"), DateTime.Parse(CType(dr.Item("DOB"), String)).ToString("dd-MMM-yyy"), DateDiff(DateInterval.Year, DateTime.Parse(CType(dr.Item("DOB"), String)), Today), dr.Item("Sex"), dr.Item("PrimaryContact") & ", " & dr.Item("ContactNumber"), dr.Item("Address"), dr.Item("Note"))
+            dgacc.Rows.Add("View", S_No, dr.Item("PatientID"), dr.Item("Name"), dr.Item("PGroup"), DateTime.Parse(CType(dr.Item("DOB"), String)).ToString("dd-MMM-yyy"), AgeInYears(DateTime.Parse(CType(dr.Item("DOB"), String))), dr.Item("Sex"), dr.Item("PrimaryContact") & ", " & dr.Item("ContactNumber"), dr.Item("Address"), dr.Item("Note"))
 
             S_No = S_No + 1
 
