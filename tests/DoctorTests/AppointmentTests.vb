@@ -45,6 +45,27 @@ Public Class AppointmentTests
 
 
     <Fact>
+    Public Sub TheAgeFromADateOfBirthCountsTheBirthdaysPassed()
+        ' Born on 31 December thirty years back: the thirtieth birthday is still to come (but on 31 December).
+        Dim age = If(Today.Month = 12 AndAlso Today.Day = 31, "30", "29")
+        Book.lblPID.Text = "New Patient"
+        Book.txtname.Text = "Ravi Kumar"
+        ' The date picked in its box, which holds the age box still while it has the focus.
+        Dialogs.Raise(Book.dtDOB, "OnGotFocus", EventArgs.Empty)
+        Book.dtDOB.Value = New Date(Today.Year - 30, 12, 31)
+        Dialogs.Raise(Book.dtDOB, "OnLostFocus", EventArgs.Empty)
+        Assert.Equal(age, Book.txtage.Text)
+
+        Book.cmbsex.SelectedItem = "Male"
+        Book.txtPrimaryContactNumber.Text = "9845012345"
+        Book.tmTime.Value = Day.AddHours(10).AddSeconds(Book.tmTime.Value.Second)
+        Book.txtDur.Text = "30"
+        Book.cmbTrt.Text = "Cleaning"
+        Assert.Empty(Dialogs.Answer(DialogResult.Yes, Sub() Dialogs.Press(Book.cmdAppAdd)))
+        Assert.Equal(age, CStr(Book.dgdoc.Rows(0).Cells(9).Value))
+    End Sub
+
+    <Fact>
     Public Sub BooksANewPatientAndShowsTheDayInTheListAndTheChart()
         Assert.Empty(Appoint("Ravi Kumar", 10, "30", "Cleaning"))
         Assert.Equal("Pending", TestDb.Scalar("DOCTORSTORAGE", "SELECT A.Status FROM APPOINTMENT A JOIN PATIENT P ON P.PatientID = A.PatientID WHERE P.Name = 'Ravi Kumar' AND A.Dur = 30 AND A.Treatment = 'Cleaning'"))
