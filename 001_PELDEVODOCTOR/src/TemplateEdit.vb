@@ -251,7 +251,7 @@ Partial Public Class TemplateEdit
         Try
         ' The old row is deleted before the insert. Re-adding an existing treatment therefore
         ' replaces its limit instead of being refused, which is unlike saver.
-        sqlCmd = sqlCon.CreateCommand : sqlCmd.CommandText = "DELETE FROM " & Tb & " WHERE " & Att & " LIKE @Col" : sqlCmd.Parameters.AddWithValue("@Col", Col) : sqlCmd.ExecuteNonQuery() : sqlCmd.Dispose()
+        sqlCmd = sqlCon.CreateCommand : sqlCmd.CommandText = "DELETE FROM " & Tb & " WHERE " & Att & " = @Col" : sqlCmd.Parameters.AddWithValue("@Col", Col) : sqlCmd.ExecuteNonQuery() : sqlCmd.Dispose()
         ' The "Limit" placeholder means no limit was typed, so it is stored as -1, which the grid
         ' shows as "Unlimited". For example, a box left at "Limit" saves -1, and a box holding "3"
         ' saves 3.
@@ -283,7 +283,7 @@ Partial Public Class TemplateEdit
         sqlCon.Open()
 
         sqlCmd = sqlCon.CreateCommand
-        sqlCmd.CommandText = "SELECT " & Att & " FROM " & Tb & " WHERE " & Att & " LIKE @Col"
+        sqlCmd.CommandText = "SELECT " & Att & " FROM " & Tb & " WHERE " & Att & " = @Col"
         sqlCmd.Parameters.AddWithValue("@Col", Col)
 
         sqlReader = sqlCmd.ExecuteReader : sqlCmd.Dispose()
@@ -402,7 +402,7 @@ Partial Public Class TemplateEdit
     'Treatment Appointment
     Private Sub cmdTrtApp_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdTrtApp.Click
         If txtTrtApp.Text.Trim <> "" And txtTrtApp.Text.Trim <> "Treatment" Then
-            txtTrtApp.Text.Trim.Replace("'", "`")
+            txtTrtApp.Text = txtTrtApp.Text.Trim.Replace("'", "`")
             Me.SaverTrtApp("EDITAPPTRT", "Treatment", txtTrtApp.Text.Trim, txtTrtAppLimit.Text.Trim)
             ' The limit box is reset to its placeholder, which SaverTrtApp stores as -1.
             txtTrtApp.Text = "" : txtTrtAppLimit.Text = "Limit" : txtTrtApp.Focus()
@@ -413,7 +413,7 @@ Partial Public Class TemplateEdit
         ' This guard is needed because the KeyPress handler can call this method when the button
         ' is disabled.
         If txtTrtPlan.Text.Trim <> "" And txtTrtPlan.Text.Trim <> "Treatment" Then
-            txtTrtPlan.Text.Trim.Replace("'", "`")
+            txtTrtPlan.Text = txtTrtPlan.Text.Trim.Replace("'", "`")
             If Me.saver("EDITPLANTRT", "Treatment", txtTrtPlan.Text.Trim) = 1 Then
                 ' The new row is added at the end of the grid. Alphabetical order returns only
                 ' when loader runs again.
@@ -425,7 +425,7 @@ Partial Public Class TemplateEdit
     'Treatment Done
     Private Sub cmdtrtDone_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdTrtDone.Click
         If txtTrtDone.Text.Trim <> "" And txtTrtDone.Text.Trim <> "Treatment" Then
-            txtTrtDone.Text.Trim.Replace("'", "`")
+            txtTrtDone.Text = txtTrtDone.Text.Trim.Replace("'", "`")
             If Me.saver("EDITDONETRT", "Treatment", txtTrtDone.Text.Trim) = 1 Then
                 Me.dgTrtDone.Rows.Add("Delete", txtTrtDone.Text.Trim) : txtTrtDone.Text = "" : txtTrtDone.Focus()
             Else : MsgBox("Treatment already exists.", MsgBoxStyle.Exclamation, "Existing Treatment")
