@@ -137,7 +137,7 @@ Partial Public Class TemplateEdit
 
     Private Sub cmdFrequency_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdFrequency.Click
         If Me.txtFrequency.Text.Trim <> "" And Me.txtFrequency.Text.Trim <> "Frequency" Then
-            Me.txtFrequency.Text.Trim.Replace("'", "`")
+            Me.txtFrequency.Text = Me.txtFrequency.Text.Trim.Replace("'", "`")
             ' Same rule as for cases: a result of 1 is a new entry, and anything else is shown as
             ' already existing.
             If saver("EDITFREQUENCY", "Frequency", (Me.txtFrequency.Text).Trim) = 1 Then
