@@ -84,7 +84,7 @@ Public Class ReferenceDetail
         con.Open()
         Dim cmd As SqlCommand = con.CreateCommand
         Dim dr As SqlDataReader
-        cmd.CommandText = "SELECT Name FROM REFERENCE WHERE Name LIKE @Name"
+        cmd.CommandText = "SELECT Name FROM REFERENCE WHERE Name = @Name"
         cmd.Parameters.AddWithValue("@Name", txtname.Text.Trim)
         dr = cmd.ExecuteReader()
         cmd.Dispose()
@@ -126,7 +126,7 @@ Public Class ReferenceDetail
         Dim cmd As SqlCommand = con.CreateCommand
         cmd.CommandText = "UPDATE REFERENCE SET Specialist=@Specialist" & _
                             ", ContactNumber=@ContactNumber" & _
-                            ", Address=@Address WHERE Name LIKE @Name"
+                            ", Address=@Address WHERE Name = @Name"
         cmd.Parameters.AddWithValue("@Specialist", txtspcl.Text.Trim)
         cmd.Parameters.AddWithValue("@ContactNumber", txtph.Text.Trim)
         cmd.Parameters.AddWithValue("@Address", txtadd.Text.Trim)
