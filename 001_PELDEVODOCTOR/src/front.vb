@@ -96,7 +96,7 @@ Public Class front
         conn.ConnectionString = "Server=(" + ServerName + ");Data Source=" + ServerName + "\SQLEXPRESS;Database=DOCTORSTORAGE;User Id=UserPeldevoDoctor;Password='DB_PASSWORD_PLACEHOLDER'"
         conn.Open()
         Dim cmd As SqlCommand = conn.CreateCommand
-        cmd.CommandText = "SELECT * FROM USERMASTER WHERE UserName LIKE @UserName"
+        cmd.CommandText = "SELECT * FROM USERMASTER WHERE UserName = @UserName"
         cmd.Parameters.AddWithValue("@UserName", cmbuser.Text)
         Dim rd As SqlDataReader
         rd = cmd.ExecuteReader
