@@ -303,7 +303,7 @@ Public Class BarCodeGen
             itemName = dgPrint.Rows(index).Cells(1).Value
             ' Item names are cut to 20 characters to fit the label column.
             If Len(itemName) > 20 Then itemName = Strings.Left(itemName, 20)
-            For y As Integer = 0 To dgPrint.Rows(index).Cells(5).Value - 1
+            For y As Integer = 0 To Val(Convert.ToString(dgPrint.Rows(index).Cells(5).Value)) - 1
                 ' Roll labels go two across, odd counts at x = 5 and even at x = 225, with a row
                 ' pitch of 90. Example: cnt 3 and cnt 4 both sit at y = 90 + offset. Labels past
                 ' the page bottom continue on the next page.
