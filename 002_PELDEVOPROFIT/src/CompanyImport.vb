@@ -173,7 +173,7 @@ Public Class CompanyImport
         ConnSC.ConnectionString = "Server=(LocalHost);Data Source=LocalHost\SQLEXPRESS;Database=PROFITSTORAGE;User Id=UserPeldevoProfit;Password='YOUR_DB_PASSWORD'"
         ConnSC.Open()
         CommSC = ConnSC.CreateCommand
-        CommSC.CommandText = "SELECT CompName FROM COMPANY WHERE CompName LIKE @CompName"
+        CommSC.CommandText = "SELECT CompName FROM COMPANY WHERE CompName = @CompName"
         CommSC.Parameters.AddWithValue("@CompName", txtCompanyName.Text.Trim)
         Dim ReaderSC As SqlDataReader
         ReaderSC = CommSC.ExecuteReader
