@@ -30,6 +30,7 @@ Partial Public Class Purchase
         Constr.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=DOCTORSTORAGE;User Id=UserCdrariRex;Password='<password>'"
 
         Constr.Open()
+        Try
 
         Command = Constr.CreateCommand
         ' ISNULL gives '000000' when the year has no purchases yet, so the first number of a year
@@ -94,7 +95,9 @@ Partial Public Class Purchase
             oItem = Nothing
         Next
 
-        Constr.Close()
+        Finally
+            Constr.Close()
+        End Try
     End Sub
 
     Private Sub Updater()
@@ -110,6 +113,7 @@ Partial Public Class Purchase
         Constr.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=DOCTORSTORAGE;User Id=UserCdrariRex;Password='<password>'"
 
         Constr.Open()
+        Try
 
         Command = Constr.CreateCommand
 
@@ -150,7 +154,9 @@ Partial Public Class Purchase
             oItem = Nothing
         Next
 
-        Constr.Close()
+        Finally
+            Constr.Close()
+        End Try
     End Sub
 
     Private Sub cmdPrintInvoice_Click(sender As Object, e As EventArgs) Handles cmdPrintInvoice.Click
