@@ -24,4 +24,22 @@ Public Class ReferenceDetailTests
         Assert.Equal(1L, CLng(TestDb.Scalar("DOCTORSTORAGE", "SELECT COUNT(*) FROM REFERENCE")))
         screen.Close()
     End Sub
+
+    <Fact>
+    Public Sub SaveEditReplacesTheEditedRowAfterAnotherRowWasClicked()
+        Dim screen As New ReferenceDetail
+        screen.Show()
+        For Each name In {"Dr. Rao", "Dr. Shah"}
+            screen.txtname.Text = name
+            screen.txtspcl.Text = "Cardiology"
+            Dialogs.Press(screen.cmdadd)
+        Next
+        Dialogs.ClickCell(screen.dgdoc, 0, 0)
+        Dialogs.ClickCell(screen.dgdoc, 1, 2)
+        screen.txtspcl.Text = "Neurology"
+        Dialogs.Press(screen.cmdadd)
+        Dim rows = screen.dgdoc.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(2).Value & "|" & r.Cells(3).Value)
+        Assert.Equal({"Dr. Rao|Neurology", "Dr. Shah|Cardiology"}, rows)
+        screen.Close()
+    End Sub
 End Class
