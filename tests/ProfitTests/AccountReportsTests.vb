@@ -119,4 +119,11 @@ Public Class AccountReportsTests
         Assert.Contains("DebitTotal = 600.00", Printed(screen, "cmdPrint"))
         screen.Close()
     End Sub
+
+    <Fact>
+    Public Sub BankStatementDatesItsOpeningOnTheEarlierDateWhenFromIsAfterTo()
+        Dim screen = Open(New BankReport, March31, March1)
+        Assert.Equal({"01-Mar-2026", "Opening Balance"}, Row(screen, 0, "DgOther").Skip(1).Take(2))
+        screen.Close()
+    End Sub
 End Class
