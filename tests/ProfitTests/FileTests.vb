@@ -90,6 +90,29 @@ Public Class FileTests
         Directory.Delete(folder, True)
     End Sub
 
+    ' A company whose database cannot be made (here the program folder lacks the template CreateCompany.bak) is
+    ' not left in the company list, so it can be created once the cause is put right.
+    <Fact>
+    Public Sub ACompanyWhoseDatabaseCannotBeMadeIsNotListed()
+        Dim template = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "CreateCompany.bak")
+        If File.Exists(template) Then File.Delete(template)
+        Window.CreateCompanyMenu.PerformClick()
+        Dim create = Application.OpenForms.OfType(Of CompanyCreate)().Single()
+        create.txtCompanyName.Text = "NEW SHOP"
+        Dim failed As Exception = Nothing
+        Dialogs.Answer(DialogResult.Yes, Sub()
+                                             Try
+                                                 Dialogs.Press(create.cmdCreate)
+                                             Catch ex As Exception
+                                                 failed = ex
+                                             End Try
+                                         End Sub)
+        Assert.NotNull(failed)
+        Assert.Equal(0L, CLng(TestDb.Scalar("PROFITSTORAGE", "SELECT COUNT(*) FROM COMPANY")))
+        CloseWindow()
+        Directory.Delete(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Data", "Company", "NEW_SHOP"), True)
+    End Sub
+
     ' Export writes the open company's backup; Import restores such a backup as a company (the import ends the
     ' program with End after its message, so its restore step is run directly).
     <Fact>
