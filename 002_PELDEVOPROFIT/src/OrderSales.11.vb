@@ -71,7 +71,7 @@ Partial Public Class OrderSales
                     rate = dr("PurchasePrice")
                 End If
                 SNoLoader()
-                dgbill.Rows.Add(rwCnt + 1, dr("ItemCode").ToString, dr("Name").ToString, dr("ItemSpec").ToString & vbCrLf & txtDesc.Text.Trim, dr("Batch").ToString, dr("HSN").ToString, FormatNumber(1, QtyDecimal), dr("Unit"), FormatNumber(grs + j, SRD), FormatNumber(dr("MRP"), SRD), FormatNumber(dr("DiscountPercent"), 2), FormatNumber(j, SRD), FormatNumber(RowTotal - tax, SRD), FormatNumber(ItemTax1, SRD), FormatNumber(tax, SRD), FormatNumber(Cess, SRD), FormatNumber(CessItem, SRD),
+                dgbill.Rows.Add(rwCnt + 1, dr("ItemCode").ToString, dr("Name").ToString, dr("ItemSpec").ToString & vbCrLf & txtDesc.Text.Trim, dr("Batch").ToString, dr("HSN").ToString, FormatNumber(1, QtyDecimal), dr("Unit"), FormatNumber(grs + j, SRD), FormatNumber(dr("MRP"), SRD), FormatNumber(dr("DiscountPercent"), 2), FormatNumber(j, SRD), FormatNumber(RowTotal - tax - CessItem, SRD), FormatNumber(ItemTax1, SRD), FormatNumber(tax, SRD), FormatNumber(Cess, SRD), FormatNumber(CessItem, SRD),
                 FormatNumber(RowTotal, SRD), "1", FormatNumber(rate, SRD), "Priced")
                 ' Footer totals are held as formatted text, so commas are stripped before Val and
                 ' the sum is formatted again. Each scan adds a quantity of 1.
