@@ -421,7 +421,7 @@ Partial Public Class OrderSales
                     Next
                 End If
                 ' The first empty row separates the items from the rate-wise summary lines.
-                If VATBifur = True Then
+                If VATBifur = True And BillAtt <> "Detailed Max" Then
                     dtBill.Rows.Add()
                     For index As Integer = 0 To count
                         dtBill.Rows.Add("", VATPercent(index), "", "", "", "", "", "", "")
