@@ -371,7 +371,7 @@ Partial Public Class ReturnSales
                         End If
                     Next
                 End If
-                If VATBifur Then
+                If VATBifur And BillAtt <> "Detailed Max" Then
                     ' An empty row separates the item lines from the rate-wise summary.
                     dt.Rows.Add()
                     For i As Integer = 0 To h
