@@ -210,7 +210,7 @@ Partial Public Class PurchaseEntry
 
         ' Tax lines follow one blank separator row, with the text in Field1. The stock form never
         ' gets them.
-        If (VATBifur = True And billType <> "Stock") Then
+        If (VATBifur = True And billType <> "Stock" And billType <> "Detailed Max") Then
             dt.Rows.Add()
             For strTaxRowCount As Integer = 0 To strTaxCount
                 dt.Rows.Add("", strTax(strTaxRowCount), "", "", "", "", "", "", "")
