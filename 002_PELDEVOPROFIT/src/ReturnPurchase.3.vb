@@ -184,7 +184,7 @@ Partial Public Class ReturnPurchase
                 End If
             Next
         End If
-        If VATBifur = True Then
+        If VATBifur = True And fp <> "Detailed Max" Then
             dt.Rows.Add()
             ' The loop includes VATIncr, so its last pass reads the slot after the final line,
             ' which was never filled.
