@@ -163,6 +163,7 @@ Partial Public Class ReturnSales
         footer.Rows(0).Cells(11).Value = "0.00"
         footer.Rows(0).Cells(12).Value = "0.00"
         footer.Rows(0).Cells(14).Value = "0.00"
+        footer.Rows(0).Cells(16).Value = "0.00"
         footer.Rows(0).Cells(17).Value = "0.00"
         lblTotal.Text = "0.00"
         footer.Rows(0).Cells(19).Value = "0.00"
