@@ -61,6 +61,7 @@ Partial Public Class OrderSales
         footer.Rows(0).Cells(11).Value = "0.00"
         footer.Rows(0).Cells(13).Value = "0.00"
         footer.Rows(0).Cells(14).Value = "0.00"
+        footer.Rows(0).Cells(16).Value = "0.00"
         lblTotal.Text = "0.00"
         footer.Rows(0).Cells(18).Value = "0.00"
         lblGrdTotal.Text = "0.00"
