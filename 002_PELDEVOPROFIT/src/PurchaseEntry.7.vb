@@ -181,6 +181,7 @@ Partial Public Class PurchaseEntry
         footer.Rows(0).Cells(12).Value = "0.00"
         footer.Rows(0).Cells(13).Value = "0.00"
         footer.Rows(0).Cells(15).Value = "0.00"
+        footer.Rows(0).Cells(17).Value = "0.00"
         footer.Rows(0).Cells(18).Value = "0.00"
         footer.Rows(0).Cells(20).Value = "0.00"
         lblTotal.Text = "0.00"
