@@ -87,6 +87,7 @@ Partial Public Class OrderPurchase
         footer.Rows(0).Cells(12).Value = "0.00"
         footer.Rows(0).Cells(13).Value = "0.00"
         footer.Rows(0).Cells(15).Value = "0.00"
+        footer.Rows(0).Cells(17).Value = "0.00"
         footer.Rows(0).Cells(18).Value = "0.00"
         lblTotal.Text = "0.00"
         footer.Rows(0).Cells(19).Value = "0.00"
