@@ -109,6 +109,15 @@ Public Class AccountReportsTests
     End Sub
 
     <Fact>
+    Public Sub DayBookBringsEarlierCapitalForwardOnTheDebitSide()
+        ' Capital put in before the period opens it as cash received (a debit), as the day's listing shows it.
+        TestDb.Execute(Db, "INSERT INTO CASH VALUES('2026-02-20 00:00:00','Capital',500,1,'Opening')")
+        Dim screen = Open(New DayBook, March1)
+        Assert.Equal({"1", "01-Mar-2026", "Balance B/F", "", "", "", "500.00", "0.00"}, Row(screen, 0))
+        screen.Close()
+    End Sub
+
+    <Fact>
     Public Sub BankStatementListsWhatWentThroughTheBank()
         ' Power Co's expense was paid in cash; a cancelled expense paid by bank before March leaves the opening at 0.
         TestDb.Execute(Db, "INSERT INTO EXPENSE VALUES('2026000002','2026-02-15 00:00:00','Power Co','','','29-Karnataka','','City','E-8',0,0,0,70,0,0,0,0,70,'',0)")
