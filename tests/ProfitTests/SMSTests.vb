@@ -54,6 +54,27 @@ Public Class SMSTests
     End Sub
 
     <Fact>
+    Public Sub OnlyTheContactDeletedOrEditedIsTouched()
+        ' A name with _ in it is a name like any other, and Edit saves over the contact it was pressed on.
+        For Each name In {"Ravi_K", "RaviAK", "Asha"}
+            TestDb.Execute(Db, "INSERT INTO CONTACTLIST(Name,ContactNumber,ConGroup) VALUES('" & name & "','9845000001','Gold')")
+        Next
+        Dim screen As New Contacts
+        screen.Show()
+        Dim rowOf = Function(name As String) screen.dgpat.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(2).Value) = name).Index
+        Dialogs.Answer(DialogResult.Yes, Sub() ClickButtonCell(screen.dgpat, rowOf("Ravi_K"), 1))
+        Assert.Equal(1L, CLng(TestDb.Scalar(Db, "SELECT COUNT(*) FROM CONTACTLIST WHERE Name = 'RaviAK'")))
+
+        ' Edit on Asha; a look at RaviAK's row before saving.
+        ClickButtonCell(screen.dgpat, rowOf("Asha"), 0)
+        ClickButtonCell(screen.dgpat, rowOf("RaviAK"), 2)
+        screen.txtname.Text = "Asha M"
+        Dialogs.Press(screen.cmdadd)
+        Assert.Equal("Asha M,RaviAK", TestDb.Scalar(Db, "SELECT GROUP_CONCAT(Name) FROM (SELECT Name FROM CONTACTLIST ORDER BY Name)"))
+        Shut(screen)
+    End Sub
+
+    <Fact>
     Public Sub BulkSMSTakesContactsAndAGroupAndReportsThatSendingFailed()
         TestDb.Execute(Db, "INSERT INTO CONTACTLIST(Name,ContactNumber,ConGroup) VALUES('Asha','9845011111','Gold')")
         TestDb.Execute(Db, "INSERT INTO CONTACTLIST(Name,ContactNumber,ConGroup) VALUES('Ravi','9845000001','Gold')")
