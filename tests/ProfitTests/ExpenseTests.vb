@@ -41,6 +41,23 @@ Public Class ExpenseTests
     End Sub
 
     <Fact>
+    Public Sub DiscountResetGivesEachRowItsAmountBeforeDiscountPlusTax()
+        Dim screen As New Expense
+        screen.Show()
+        screen.cmbname.Text = "City Transport"
+        screen.cmbSearch.Text = "Freight"
+        Key(screen.cmbSearch, ChrW(13))
+        Stockroom.Cell(screen.dgItem, 4, 2)
+        Key(screen.dgItem, ChrW(13))
+        ' A discount of 10 spread on save, then taken back: 2 x 100 + 5% GST again.
+        screen.txtDiscAll.Text = "10"
+        Dialogs.Answer(DialogResult.OK, Sub() screen.menuSave.PerformClick())
+        Dialogs.Press(screen.cmdDiscountReset)
+        Assert.Equal("210.00", CStr(screen.dgbill.Rows(0).Cells(12).Value))
+        Assert.Equal("210.00", Footer(screen, "dgbill")(12))
+    End Sub
+
+    <Fact>
     Public Sub RefusesAnExpenseWithNoParty()
         Dim screen As New Expense
         screen.Show()
