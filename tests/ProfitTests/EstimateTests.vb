@@ -42,6 +42,17 @@ Public Class EstimateTests
     End Sub
 
     <Fact>
+    Public Sub NewEntryStartsTheCessTotalAtZero()
+        TestDb.Execute(Db, "UPDATE ITEMS SET Cess=1 WHERE ItemCode='2'")
+        Dim screen As New Estimate
+        screen.Show()
+        SalesDocs.AddItem(screen, screen.cmbSearch, screen.dgItem, "Notebook", 2)
+        Assert.Equal("1.00", Footer(screen, "dgbill")(16))
+        Dialogs.Answer(DialogResult.Yes, Sub() screen.menuRe.PerformClick())
+        Assert.Equal("0.00", Footer(screen, "dgbill")(16))
+    End Sub
+
+    <Fact>
     Public Sub MakesASalesOrder()
         Dim screen As New Estimate
         screen.Show()
