@@ -73,7 +73,7 @@ Partial Public Class Purchase
         ' also has a dgDeduct entry below, so the two cancel out.
         With dgAdd
             For x = 0 To dgAdd.Rows.Count - 1
-                command.CommandText = "UPDATE MEDICINE SET Stock=Stock+@Qty WHERE Name LIKE @Name"
+                command.CommandText = "UPDATE MEDICINE SET Stock=Stock+@Qty WHERE Name = @Name"
                 command.Parameters.Clear()
                 command.Parameters.AddWithValue("@Qty", Val(.Rows(x).Cells(1).Value))
                 command.Parameters.AddWithValue("@Name", .Rows(x).Cells(0).Value.ToString)
@@ -84,7 +84,7 @@ Partial Public Class Purchase
 
         With dgDeduct
             For y = 0 To .Rows.Count - 1
-                command.CommandText = "UPDATE MEDICINE SET Stock=Stock-@Qty WHERE Name LIKE @Name"
+                command.CommandText = "UPDATE MEDICINE SET Stock=Stock-@Qty WHERE Name = @Name"
                 command.Parameters.Clear()
                 command.Parameters.AddWithValue("@Qty", Val(.Rows(y).Cells(1).Value))
                 command.Parameters.AddWithValue("@Name", .Rows(y).Cells(0).Value.ToString)
