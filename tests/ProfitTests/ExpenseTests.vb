@@ -41,23 +41,6 @@ Public Class ExpenseTests
     End Sub
 
     <Fact>
-    Public Sub DiscountResetGivesEachRowItsAmountBeforeDiscountPlusTax()
-        Dim screen As New Expense
-        screen.Show()
-        screen.cmbname.Text = "City Transport"
-        screen.cmbSearch.Text = "Freight"
-        Key(screen.cmbSearch, ChrW(13))
-        Stockroom.Cell(screen.dgItem, 4, 2)
-        Key(screen.dgItem, ChrW(13))
-        ' A discount of 10 spread on save, then taken back: 2 x 100 + 5% GST again.
-        screen.txtDiscAll.Text = "10"
-        Dialogs.Answer(DialogResult.OK, Sub() screen.menuSave.PerformClick())
-        Dialogs.Press(screen.cmdDiscountReset)
-        Assert.Equal("210.00", CStr(screen.dgbill.Rows(0).Cells(12).Value))
-        Assert.Equal("210.00", Footer(screen, "dgbill")(12))
-    End Sub
-
-    <Fact>
     Public Sub RefusesAnExpenseWithNoParty()
         Dim screen As New Expense
         screen.Show()
@@ -66,7 +49,7 @@ Public Class ExpenseTests
     End Sub
 
     <Fact>
-    Public Sub SpreadsTheBillDiscountOverTheRows()
+    Public Sub SpreadsTheBillDiscountOverTheRowsAndDiscountResetTakesItBack()
         Dim screen As New Expense
         screen.Show()
         screen.cmbname.Text = "City Transport"
@@ -79,6 +62,10 @@ Public Class ExpenseTests
         Dialogs.Answer(DialogResult.OK, Sub() screen.menuSave.PerformClick())
         Assert.Equal({20.0, 9.0, 189.0}, {CDbl(TestDb.Scalar("PROFITSTORAGE", "SELECT Discount FROM EXPENSEITEMS")), CDbl(TestDb.Scalar("PROFITSTORAGE", "SELECT VAT FROM EXPENSEITEMS")), CDbl(TestDb.Scalar("PROFITSTORAGE", "SELECT Amount FROM EXPENSEITEMS"))})
         Assert.Equal(189.0, CDbl(TestDb.Scalar("PROFITSTORAGE", "SELECT Total FROM EXPENSE")))
+        ' Discount Reset gives the row its amount before the discount plus its tax again.
+        Dialogs.Press(screen.cmdDiscountReset)
+        Assert.Equal("210.00", CStr(screen.dgbill.Rows(0).Cells(12).Value))
+        Assert.Equal("210.00", Footer(screen, "dgbill")(12))
     End Sub
 
     <Fact>
