@@ -467,9 +467,7 @@ Partial Public Class Checkup
             ' The age counts birthdays that have passed. A DOB of 31 December 2000 gives 0 on
             ' 1 January 2001. This only runs while dtDOB is enabled,
             ' which is not while txtage has focus.
-            Dim ageYears As Integer = Date.Today.Year - dtDOB.Value.Year
-            If dtDOB.Value.Date.AddYears(ageYears) > Date.Today Then ageYears -= 1
-            txtage.Text = ageYears
+            txtage.Text = AgeInYears(dtDOB.Value)
         End If
     End Sub
 

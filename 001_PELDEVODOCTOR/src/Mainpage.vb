@@ -239,9 +239,7 @@ Partial Public Class Main
     Private Sub dtDOB_ValueChanged(sender As Object, e As EventArgs) Handles dtDOB.ValueChanged
 
         If dtDOB.Enabled = True Then
-            Dim age As Integer = Today.Year - dtDOB.Value.Year
-            If dtDOB.Value.Date > Today.AddYears(-age) Then age -= 1
-            txtage.Text = CStr(age)
+            txtage.Text = CStr(AgeInYears(dtDOB.Value))
         End If
 
     End Sub
