@@ -76,19 +76,21 @@ Partial Public Class ItemsSub
         If dr.Read = True Then
             dr.Close()
             MsgBox("This Item Name is in the removed list. Hence cannot be created.", MsgBoxStyle.Exclamation, "Non Exisitng Name")
+            cn.Close()
             Return 0
         Else
             dr.Close()
             cmd.Parameters.Clear()
             cmd.CommandText = "SELECT ItemCode FROM ITEMS WHERE ItemCode LIKE @ItemCode AND Batch LIKE @Batch"
             cmd.Parameters.AddWithValue("@ItemCode", txtItemCode.Text.Trim)
-            cmd.Parameters.AddWithValue("@Batch", txtBatch.Text)
+            cmd.Parameters.AddWithValue("@Batch", txtBatch.Text.Trim)
             dr = cmd.ExecuteReader
             cmd.Dispose()
             If dr.Read = True Then
                 dr.Close()
                 MsgBox("This Item detail is existing.", MsgBoxStyle.Exclamation, "Existing Item")
                 txtItemCode.Focus()
+                cn.Close()
                 Return 0
             End If
             dr.Close()
@@ -103,6 +105,7 @@ Partial Public Class ItemsSub
                 If UCase(dr("Name").ToString) <> UCase(cmbName.Text.Trim) Or UCase(dr("ItemSpec").ToString) <> UCase(cmbSpec.Text.Trim) Then
                     MsgBox("Item Name, ItemCode and Specifications are not matching.", MsgBoxStyle.Exclamation, "Item Mismatch")
                     txtItemCode.Focus()
+                    cn.Close()
                     Return 0
                 End If
                 dr.Close()
@@ -155,6 +158,7 @@ Partial Public Class ItemsSub
             cmd.Parameters.AddWithValue("@DiscountPercent", Val(txtDiscPercent.Text.Trim.Replace(",", "")))
             cmd.ExecuteNonQuery()
             cmd.Dispose()
+            cn.Close()
             Return 1
         End If
     End Function
