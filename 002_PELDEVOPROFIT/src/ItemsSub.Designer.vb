@@ -682,7 +682,7 @@ Partial Class ItemsSub
         Me.txtWSPrice.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.txtWSPrice.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtWSPrice.Location = New System.Drawing.Point(828, 13)
-        Me.txtWSPrice.MaxLength = 5
+        Me.txtWSPrice.MaxLength = 12
         Me.txtWSPrice.Name = "txtWSPrice"
         Me.txtWSPrice.Size = New System.Drawing.Size(89, 27)
         Me.txtWSPrice.TabIndex = 16
