@@ -8,7 +8,7 @@ Public Class ItemsSubRemoved
     Private Sub loader(ByVal ItemName As String)
         Dim oSqlConnection As New SqlConnection
         Dim oSqlCommand As SqlCommand
-        Dim oSqlDataReader As SqlDataReader
+        Dim oSqlDataReader As SqlDataReader = Nothing
         Dim i As Integer = 1
         oSqlConnection.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='YOUR_PASSWORD'"
         oSqlConnection.Open()
@@ -22,17 +22,20 @@ Public Class ItemsSubRemoved
             oSqlCommand.CommandText = "SELECT * FROM ITEMS WHERE Present=0 AND (Name LIKE '%' + @ItemName + '%' OR ItemSpec LIKE '%' + @ItemName + '%' OR ItemCode LIKE '%' + @ItemName + '%') ORDER BY Name ASC"
             oSqlCommand.Parameters.AddWithValue("@ItemName", ItemName)
         End If
-        oSqlDataReader = oSqlCommand.ExecuteReader
-        ' The grid is rebuilt from scratch on every load, with row numbers starting at 1.
-        dgOld.Rows.Clear()
-        While oSqlDataReader.Read
-            ' Cell order must follow the column order, because the restore handler reads the code
-            ' and name by index 2 and 3.
-            dgOld.Rows.Add("Restore", i, oSqlDataReader.Item("ItemCode").ToString, oSqlDataReader.Item("Name").ToString, oSqlDataReader.Item("ItemSpec").ToString)
-            i = i + 1
-        End While
-        oSqlDataReader.Close()
-        oSqlConnection.Close()
+        Try
+            oSqlDataReader = oSqlCommand.ExecuteReader
+            ' The grid is rebuilt from scratch on every load, with row numbers starting at 1.
+            dgOld.Rows.Clear()
+            While oSqlDataReader.Read
+                ' Cell order must follow the column order, because the restore handler reads the code
+                ' and name by index 2 and 3.
+                dgOld.Rows.Add("Restore", i, oSqlDataReader.Item("ItemCode").ToString, oSqlDataReader.Item("Name").ToString, oSqlDataReader.Item("ItemSpec").ToString)
+                i = i + 1
+            End While
+        Finally
+            If oSqlDataReader IsNot Nothing Then oSqlDataReader.Close()
+            oSqlConnection.Close()
+        End Try
     End Sub
     Private Sub txtSearch_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtSearch.GotFocus
         If txtSearch.Text.Trim = "Search..." Then
@@ -74,6 +77,7 @@ Public Class ItemsSubRemoved
                     End If
                 End If
             Catch ex As Exception
+                If e.RowIndex >= 0 Then MsgBox(ex.Message, MsgBoxStyle.Critical, "Restore Item")
             End Try
         End With
     End Sub
@@ -86,11 +90,14 @@ Public Class ItemsSubRemoved
         oSqlConnection.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='YOUR_PASSWORD'"
         oSqlConnection.Open()
         oSqlCommand = oSqlConnection.CreateCommand
-        oSqlCommand.CommandText = "UPDATE ITEMS SET Present=1" & " WHERE ItemCode LIKE @ItemCode"
+        oSqlCommand.CommandText = "UPDATE ITEMS SET Present=1" & " WHERE ItemCode = @ItemCode"
         oSqlCommand.Parameters.AddWithValue("@ItemCode", attItemCode)
-        oSqlCommand.ExecuteNonQuery()
-        oSqlCommand.Dispose()
-        oSqlConnection.Close()
+        Try
+            oSqlCommand.ExecuteNonQuery()
+        Finally
+            oSqlCommand.Dispose()
+            oSqlConnection.Close()
+        End Try
     End Sub
     Private Sub ItemsRemoved_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         Me.WindowState = FormWindowState.Normal
