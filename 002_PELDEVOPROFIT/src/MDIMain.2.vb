@@ -60,16 +60,17 @@ Partial Public Class MDIMain
     ''' returned as the Minimize column and is compared with "No".
     ''' </summary>
     Public Function Minimize() As String
-        Dim Con As New SqlConnection
-        Con.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=AppDbUser;Password='DB_PASSWORD_PLACEHOLDER'"
-        Con.Open()
-        Dim Cmd As SqlCommand = Con.CreateCommand
-        Dim Dr As SqlDataReader
-        Cmd.CommandText = "SELECT * FROM FORMAT"
-        Dr = Cmd.ExecuteReader
-        Dr.Read()
-        CloseAutoBackup = Dr.Item("AutoBackup")
-        Return Dr.Item("Minimize")
+        Using Con As New SqlConnection
+            Con.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=AppDbUser;Password='DB_PASSWORD_PLACEHOLDER'"
+            Con.Open()
+            Dim Cmd As SqlCommand = Con.CreateCommand
+            Cmd.CommandText = "SELECT * FROM FORMAT"
+            Using Dr As SqlDataReader = Cmd.ExecuteReader
+                Dr.Read()
+                CloseAutoBackup = Dr.Item("AutoBackup")
+                Return Dr.Item("Minimize")
+            End Using
+        End Using
     End Function
     Private Sub Loader()
         ' Each feature is on only when its stored key equals the value derived from CDKey. Any
