@@ -18,7 +18,7 @@ Partial Public Class MDIMain
         Conn.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='YOUR_DB_PASSWORD'"
         Conn.Open()
         Comm = Conn.CreateCommand
-        Comm.CommandText = "SELECT * FROM BILLUSER WHERE UserName LIKE @UserName"
+        Comm.CommandText = "SELECT * FROM BILLUSER WHERE UserName = @UserName"
         Comm.Parameters.AddWithValue("@UserName", UserName)
         DReader = Comm.ExecuteReader
         ' Disposing the command leaves the reader open. It is read through below and closed before
@@ -507,7 +507,7 @@ Partial Public Class MDIMain
                 ' North_Shop is read from SelPath\Company\North_Shop.bak and its files go to the
                 ' program folder\Data\Company\North_Shop\North_Shop.mdf and North_Shop_log.ldf.
                 ' "]" is doubled inside the brackets and "'" inside the string literals.
-                Comm.CommandText = "RESTORE DATABASE [" & Comp.InnerText.Trim.Replace(" ", "_").Replace("]", "]]") & "] FROM DISK='" & SelPath.Replace("'", "''") & "\Company\" & Comp.InnerText.Trim.Replace(" ", "_").Replace("'", "''") & ".bak' WITH MOVE 'Storage' TO '" & My.Application.Info.DirectoryPath.Replace("'", "''") & "\Data\Company\" & Comp.InnerText.Trim.Replace(" ", "_").Replace("'", "''") & "\" & Comp.InnerText.Trim.Replace(" ", "_").Replace("'", "''") & ".mdf', MOVE 'Storage_log' TO '" & My.Application.Info.DirectoryPath.Replace("'", "''") & "\Data\Company\" & Comp.InnerText.Trim.Replace(" ", "_").Replace("'", "''") & "\" & Comp.InnerText.Trim.Replace(" ", "_").Replace("'", "''") & "_log.ldf'"
+                Comm.CommandText = "RESTORE DATABASE [" & Comp.InnerText.Trim.Replace(" ", "_").Replace("]", "]]") & "] FROM DISK='" & SelPath.Replace("'", "''") & "\Company\" & Comp.InnerText.Trim.Replace(" ", "_").Replace("'", "''") & ".bak' WITH REPLACE, MOVE 'Storage' TO '" & My.Application.Info.DirectoryPath.Replace("'", "''") & "\Data\Company\" & Comp.InnerText.Trim.Replace(" ", "_").Replace("'", "''") & "\" & Comp.InnerText.Trim.Replace(" ", "_").Replace("'", "''") & ".mdf', MOVE 'Storage_log' TO '" & My.Application.Info.DirectoryPath.Replace("'", "''") & "\Data\Company\" & Comp.InnerText.Trim.Replace(" ", "_").Replace("'", "''") & "\" & Comp.InnerText.Trim.Replace(" ", "_").Replace("'", "''") & "_log.ldf'"
                 Comm.ExecuteNonQuery()
                 Comm.Dispose()
 
