@@ -10,8 +10,7 @@ Partial Public Class MDIMain
     ''' </summary>
     Private Sub Backup(ByVal SelPath As String)
         Dim Con As New SqlConnection
-        ' Holds at most 101 names (indices 0 to 100); a 102nd row in COMPANY throws
-        ' IndexOutOfRangeException.
+        ' Starts with room for 101 names (indices 0 to 100) and grows as more rows are read.
         Dim CompArr(100) As String
         Dim n As Integer = 0
 
@@ -27,6 +26,7 @@ Partial Public Class MDIMain
         ' With no rows n stays 0, the company loop is skipped and List.xml holds an empty
         ' CompDetails element.
         While MyRead.Read
+            If n > CompArr.GetUpperBound(0) Then ReDim Preserve CompArr(n * 2)
             CompArr(n) = MyRead.Item("CompName")
             n += 1
         End While
@@ -54,6 +54,7 @@ Partial Public Class MDIMain
         Dim Writer As XmlTextWriter = New XmlTextWriter(SelPath & "\BACKUP PELDEVO PROFIT\" & _
                                 Now.Date.ToString("dd MMMM yyyy") & "\Data\List.xml", System.Text.Encoding.UTF8)
 
+        Try
         With Writer
             ' Write down the Processing instruction.
             .WriteProcessingInstruction("xml", "version='1.0'")
@@ -84,8 +85,10 @@ Partial Public Class MDIMain
             ' Closing the writer flushes the list to disk and closes the file.
             .Close() ' Finally Close
         End With
-
-        Con.Close()
+        Finally
+            Writer.Close()
+            Con.Close()
+        End Try
     End Sub
     Private Sub receiptsMenu_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles receiptsMenu.Click
         FrPayName = ""
