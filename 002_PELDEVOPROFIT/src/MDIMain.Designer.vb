@@ -957,7 +957,7 @@ Partial Class MDIMain
         Me.TransferInOverAllViewMenu.Enabled = False
         Me.TransferInOverAllViewMenu.Name = "TransferInOverAllViewMenu"
         Me.TransferInOverAllViewMenu.ShortcutKeys = CType(((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Shift) _
-            Or System.Windows.Forms.Keys.F7), System.Windows.Forms.Keys)
+            Or System.Windows.Forms.Keys.D4), System.Windows.Forms.Keys)
         Me.TransferInOverAllViewMenu.Size = New System.Drawing.Size(268, 24)
         Me.TransferInOverAllViewMenu.Text = "Overall View"
         '
@@ -966,7 +966,7 @@ Partial Class MDIMain
         Me.TransferInCompleteViewMenu.Enabled = False
         Me.TransferInCompleteViewMenu.Name = "TransferInCompleteViewMenu"
         Me.TransferInCompleteViewMenu.ShortcutKeys = CType(((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Shift) _
-            Or System.Windows.Forms.Keys.F8), System.Windows.Forms.Keys)
+            Or System.Windows.Forms.Keys.D5), System.Windows.Forms.Keys)
         Me.TransferInCompleteViewMenu.Size = New System.Drawing.Size(268, 24)
         Me.TransferInCompleteViewMenu.Text = "Complete View"
         '
@@ -982,7 +982,7 @@ Partial Class MDIMain
         Me.TransferOutOverAllViewMenu.Enabled = False
         Me.TransferOutOverAllViewMenu.Name = "TransferOutOverAllViewMenu"
         Me.TransferOutOverAllViewMenu.ShortcutKeys = CType(((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Shift) _
-            Or System.Windows.Forms.Keys.F9), System.Windows.Forms.Keys)
+            Or System.Windows.Forms.Keys.D6), System.Windows.Forms.Keys)
         Me.TransferOutOverAllViewMenu.Size = New System.Drawing.Size(276, 24)
         Me.TransferOutOverAllViewMenu.Text = "Overall View"
         '
@@ -992,7 +992,7 @@ Partial Class MDIMain
         Me.TransferOutCompleteViewMenu.Name = "TransferOutCompleteViewMenu"
         Me.TransferOutCompleteViewMenu.ShortcutKeyDisplayString = ""
         Me.TransferOutCompleteViewMenu.ShortcutKeys = CType(((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Shift) _
-            Or System.Windows.Forms.Keys.F10), System.Windows.Forms.Keys)
+            Or System.Windows.Forms.Keys.D7), System.Windows.Forms.Keys)
         Me.TransferOutCompleteViewMenu.Size = New System.Drawing.Size(276, 24)
         Me.TransferOutCompleteViewMenu.Text = "Complete View"
         '
@@ -1019,7 +1019,7 @@ Partial Class MDIMain
         Me.ExpenseOverAllViewMenu.Enabled = False
         Me.ExpenseOverAllViewMenu.Name = "ExpenseOverAllViewMenu"
         Me.ExpenseOverAllViewMenu.ShortcutKeys = CType(((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Shift) _
-            Or System.Windows.Forms.Keys.F11), System.Windows.Forms.Keys)
+            Or System.Windows.Forms.Keys.D8), System.Windows.Forms.Keys)
         Me.ExpenseOverAllViewMenu.Size = New System.Drawing.Size(276, 24)
         Me.ExpenseOverAllViewMenu.Text = "Overall View"
         '
@@ -1029,7 +1029,7 @@ Partial Class MDIMain
         Me.ExpenseCompleteViewMenu.Name = "ExpenseCompleteViewMenu"
         Me.ExpenseCompleteViewMenu.ShortcutKeyDisplayString = ""
         Me.ExpenseCompleteViewMenu.ShortcutKeys = CType(((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Shift) _
-            Or System.Windows.Forms.Keys.F12), System.Windows.Forms.Keys)
+            Or System.Windows.Forms.Keys.D9), System.Windows.Forms.Keys)
         Me.ExpenseCompleteViewMenu.Size = New System.Drawing.Size(276, 24)
         Me.ExpenseCompleteViewMenu.Text = "Complete View"
         '
@@ -1043,7 +1043,7 @@ Partial Class MDIMain
         Me.ReceiptReportMenu.Enabled = False
         Me.ReceiptReportMenu.Name = "ReceiptReportMenu"
         Me.ReceiptReportMenu.ShortcutKeys = CType(((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Alt) _
-            Or System.Windows.Forms.Keys.F1), System.Windows.Forms.Keys)
+            Or System.Windows.Forms.Keys.F4), System.Windows.Forms.Keys)
         Me.ReceiptReportMenu.Size = New System.Drawing.Size(277, 24)
         Me.ReceiptReportMenu.Text = "Receipts Report"
         '
@@ -1052,7 +1052,7 @@ Partial Class MDIMain
         Me.PaymentReportMenu.Enabled = False
         Me.PaymentReportMenu.Name = "PaymentReportMenu"
         Me.PaymentReportMenu.ShortcutKeys = CType(((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Alt) _
-            Or System.Windows.Forms.Keys.F2), System.Windows.Forms.Keys)
+            Or System.Windows.Forms.Keys.F5), System.Windows.Forms.Keys)
         Me.PaymentReportMenu.Size = New System.Drawing.Size(277, 24)
         Me.PaymentReportMenu.Text = "Payments Report"
         '
