@@ -34,6 +34,7 @@ Partial Public Class MDIMain
                     ' file is written by the SQL Server service, not by this process, so that
                     ' service's account needs write access to the chosen folder.
                     sqlConn.ConnectionString = "Server=(LocalHost);Data Source=LocalHost\SQLEXPRESS;Integrated Security=SSPI"
+                    Try
                     sqlConn.Open()
                     Dim sqlCmd As SqlClient.SqlCommand = sqlConn.CreateCommand
                     ' The database name and target file are passed as parameters, not joined into
@@ -44,6 +45,9 @@ Partial Public Class MDIMain
                     sqlCmd.Parameters.AddWithValue("@BackupFile", FolderName & "\" & DBName & ".bak ")
                     sqlCmd.ExecuteNonQuery()
                     sqlCmd.Dispose()
+                    Finally
+                        sqlConn.Dispose()
+                    End Try
                     MsgBox("Company exported successfully.", MsgBoxStyle.Information, "Export Successfull")
                 End If
             End If
