@@ -29,6 +29,7 @@ Public Class Main
                                 "User Id=<db-user>;" & _
                                 "Password='<db-password>'"
         Bcon.Open()
+        Try
         Bcmd = Bcon.CreateCommand
         ' "AllItemsList..." means no name filter, so searching for that exact text lists every
         ' item.
@@ -62,7 +63,9 @@ Public Class Main
             j += 1
         End While
         Bdr.Close()
-        Bcon.Close()
+        Finally
+            Bcon.Close()
+        End Try
     End Sub
     Private Sub currncy()
         Dim Bcon As New SqlConnection
@@ -118,7 +121,9 @@ Public Class Main
             ' designer.
             If dgitem.CurrentCell.ColumnIndex = 11 Then
                 Try
-                    MainSub.Close()
+                    For Each f As MainSub In Application.OpenForms.OfType(Of MainSub)().ToList()
+                        f.Close()
+                    Next
                 Catch ex As Exception
 
                 End Try
