@@ -22,8 +22,9 @@ Public Class MainStock
             ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & _
             ";User Id=UserPeldevoProfit;Password='<password>'"
         Dim st As SqlClient.SqlCommand
-        Dim RScode As SqlClient.SqlDataReader
+        Dim RScode As SqlClient.SqlDataReader = Nothing
 
+        Try
         con.Open()
         st = con.CreateCommand
         ' "AllItemsList..." means no filter, so a search typed as exactly that text also lists
@@ -44,8 +45,10 @@ Public Class MainStock
             dgMinimumStock.Rows.Add(j, RScode.Item("ItemCode").ToString, RScode.Item("Name").ToString, RScode.Item("ItemSpec").ToString, FormatNumber(RScode.Item("Stock") + RScode.Item("OStock"), QtyDecimal))
             j += 1
         Loop
-        RScode.Close()
-        con.Close()
+        Finally
+            If RScode IsNot Nothing Then RScode.Close()
+            con.Close()
+        End Try
     End Sub
 
     Dim QtyDecimal As Integer
@@ -55,7 +58,8 @@ Public Class MainStock
             ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & _
             ";User Id=UserPeldevoProfit;Password='<password>'"
         Dim st As SqlClient.SqlCommand
-        Dim RScode As SqlClient.SqlDataReader
+        Dim RScode As SqlClient.SqlDataReader = Nothing
+        Try
         con.Open()
         st = con.CreateCommand
 
@@ -64,8 +68,10 @@ Public Class MainStock
         ' Only the first FORMAT row is used; with no rows, the next line throws.
         RScode.Read()
         QtyDecimal = RScode.Item("QtyDecimal")
-        RScode.Close()
-        con.Close()
+        Finally
+            If RScode IsNot Nothing Then RScode.Close()
+            con.Close()
+        End Try
     End Sub
 
     Private Sub txtSearchMinimum_GotFocus(sender As Object, e As EventArgs) Handles txtSearchMinimum.GotFocus
