@@ -84,7 +84,8 @@ Partial Public Class OrderPurchase
                 End If
             End With
         Catch ex As Exception
-
+            ' A header click (row -1) on the empty list also lands here; it is no error.
+            If e.RowIndex >= 0 Then MsgBox(ex.Message)
         End Try
 
 
@@ -149,9 +150,9 @@ Partial Public Class OrderPurchase
                         End If
 
                         If cmbVATMethod.Text = "Inclusive" Then
-                            If colIndex = 17 And BoolQtyOnRate = True Then
+                            If colIndex = 18 And BoolQtyOnRate = True Then
                                 rowITEM.Cells(6).Value = FormatNumber(Val(rowITEM.Cells(18).Value.ToString.Trim.Replace(",", "")) / Val(rowITEM.Cells(8).Value.ToString.Trim.Replace(",", "")), QtyDecimal)
-                            ElseIf colIndex = 17 And BoolQtyOnRate = False Then
+                            ElseIf colIndex = 18 And BoolQtyOnRate = False Then
                                 rowITEM.Cells(8).Value = FormatNumber(Val(rowITEM.Cells(18).Value.ToString.Trim.Replace(",", "")) / Val(rowITEM.Cells(6).Value.ToString.Trim.Replace(",", "")), PRD)
                                 colIndex = 8
                             End If
@@ -185,7 +186,7 @@ Partial Public Class OrderPurchase
 
 
                         Else
-                            If colIndex = 17 And BoolQtyOnRate = True Then
+                            If colIndex = 18 And BoolQtyOnRate = True Then
                                 rowITEM.Cells(6).Value = FormatNumber(Val(rowITEM.Cells(18).Value.ToString.Trim.Replace(",", "")) / Val(rowITEM.Cells(8).Value.ToString.Trim.Replace(",", "")), QtyDecimal)
 
                             End If
