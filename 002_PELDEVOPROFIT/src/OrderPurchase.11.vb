@@ -68,6 +68,8 @@ Partial Public Class OrderPurchase
     Private Sub dgItem_EditingControlShowing(ByVal sender As Object, ByVal e As DataGridViewEditingControlShowingEventArgs) Handles dgItem.EditingControlShowing
         ' Column 7 is the unit combo box, so its editing control is not cast to TextBox.
         If Not dgItem.CurrentCell.ColumnIndex = 7 Then
+            RemoveHandler CType(e.Control, TextBox).KeyDown, AddressOf TextBox_KeyDown
+            RemoveHandler CType(e.Control, TextBox).KeyPress, AddressOf TextBox_KeyPress
             AddHandler CType(e.Control, TextBox).KeyDown, AddressOf TextBox_KeyDown
             AddHandler CType(e.Control, TextBox).KeyPress, AddressOf TextBox_KeyPress
         End If
