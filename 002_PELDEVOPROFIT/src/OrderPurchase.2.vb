@@ -115,6 +115,7 @@ Partial Public Class OrderPurchase
 
 
             QtyDecimal = dr("QtyDecimal")
+            footer.Rows(0).Cells(6).Value = FormatNumber("0", QtyDecimal)
 
             'CESS VISIBILITY
             If dr("CessOption") = False Then
