@@ -26,6 +26,7 @@ Partial Public Class OrderPurchase
 
 
         Con.ConnectionString = "Server=(" + ServerName + ");Data Source=" + ServerName + "\SQLEXPRESS;Database=" + DBName + ";User Id=UserPeldevoProfit;Password='<password>'"
+        Try
         Con.Open()
         '--------------------------Taking Last Bill Form---------------------------------
 
@@ -102,7 +103,10 @@ Partial Public Class OrderPurchase
 
         ' The connection is closed before any dialog or printing, so it is not held open while the
         ' user waits.
-        Con.Close()
+        Finally
+            If dtr IsNot Nothing AndAlso Not dtr.IsClosed Then dtr.Close()
+            Con.Close()
+        End Try
 
 
         ' Roll Max does not use a report template. The values go into shared fields that the
@@ -340,6 +344,8 @@ Partial Public Class OrderPurchase
                 End If
             End With
         End If
+        rptDocument.Close()
+        rptDocument.Dispose()
     End Sub
 
 End Class
