@@ -13,8 +13,8 @@ Partial Public Class OrderPurchase
         Dim cmd As SqlClient.SqlCommand
         cmd = cn.CreateCommand
 
-        ' LIKE treats the typed name as a pattern, so % or _ in the name match other characters.
-        cmd.CommandText = "SELECT * FROM DISTRIBUTOR WHERE Name LIKE @Name"
+        ' The typed name is compared exactly, so % or _ in the name match only themselves.
+        cmd.CommandText = "SELECT * FROM DISTRIBUTOR WHERE Name = @Name"
         cmd.Parameters.AddWithValue("@Name", cmbname.Text.Trim)
     Dim rd As SqlClient.SqlDataReader
         rd = cmd.ExecuteReader()
@@ -55,6 +55,7 @@ Partial Public Class OrderPurchase
 
     cn.ConnectionString = "Server=(" + ServerName + ");Data Source=" + ServerName + "\SQLEXPRESS;Database=" + DBName + ";User Id=YOUR_DB_USER;Password='YOUR_DB_PASSWORD'"
     cn.Open()
+    Try
         Dim cmd As SqlClient.SqlCommand = cn.CreateCommand
 
         ' Months January to March belong to the financial year that began the previous April, so
@@ -174,7 +175,9 @@ Partial Public Class OrderPurchase
       dtDate.MinDate = "01 April " & dtDate.Value.Year
     End If
 
-    cn.Close()
+    Finally
+      cn.Close()
+    End Try
   End Sub
 
   ''' <summary>
@@ -284,6 +287,7 @@ Partial Public Class OrderPurchase
     Dim cn As New SqlClient.SqlConnection
     cn.ConnectionString = "Server=(" + ServerName + ");Data Source=" + ServerName + "\SQLEXPRESS;Database=" + DBName + ";User Id=YOUR_DB_USER;Password='YOUR_DB_PASSWORD'"
     cn.Open()
+    Try
         Dim cmd As SqlClient.SqlCommand = cn.CreateCommand
 
     ' PONum contains no wildcards, so LIKE matches only this order.
@@ -343,7 +347,9 @@ Partial Public Class OrderPurchase
                 End With
             End If
         Next
-    cn.Close()
+    Finally
+      cn.Close()
+    End Try
   End Sub
 
 End Class
