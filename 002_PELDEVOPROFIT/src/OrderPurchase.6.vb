@@ -14,17 +14,17 @@ Partial Public Class OrderPurchase
                                 ' CurrentRow is still the row being deleted. Commas are stripped
                                 ' because Val stops at the first comma: "1,234.50" would read as
                                 ' 1.
-                                footer.Rows(0).Cells(6).Value = FormatNumber(Val(footer.Rows(0).Cells(6).Value.Replace(",", "")) - Val(.Cells(6).Value.ToString.Replace(",", "")), QtyDecimal)
+                                footer.Rows(0).Cells(6).Value = FormatNumber(Val(footer.Rows(0).Cells(6).Value.Replace(",", "")) - Val(Convert.ToString(.Cells(6).Value).Replace(",", "")), QtyDecimal)
                                 ' Footer column 8 is the sum of column 6 times column 8 over all
                                 ' rows. For example, a row with 3 in column 6 and 12.50 in column
                                 ' 8 takes 37.50 off it.
-                                footer.Rows(0).Cells(8).Value = FormatNumber(Val(footer.Rows(0).Cells(8).Value.Replace(",", "")) - Val(.Cells(6).Value.ToString.Replace(",", "")) * Val(.Cells(8).Value.ToString.Replace(",", "")), PRD)
-                                footer.Rows(0).Cells(12).Value = FormatNumber(Val(footer.Rows(0).Cells(12).Value.Replace(",", "")) - Val(.Cells(12).Value.ToString.Replace(",", "")), PRD)
-                                footer.Rows(0).Cells(13).Value = FormatNumber(Val(footer.Rows(0).Cells(13).Value.Replace(",", "")) - Val(.Cells(13).Value.ToString.Replace(",", "")), PRD)
-                                footer.Rows(0).Cells(15).Value = FormatNumber(Val(footer.Rows(0).Cells(15).Value.Replace(",", "")) - Val(.Cells(15).Value.ToString.Replace(",", "")), PRD)
-                                footer.Rows(0).Cells(17).Value = FormatNumber(Val(footer.Rows(0).Cells(17).Value.Replace(",", "")) - Val(.Cells(17).Value.ToString.Replace(",", "")), PRD)
-                                footer.Rows(0).Cells(18).Value = FormatNumber(Val(footer.Rows(0).Cells(18).Value.Replace(",", "")) - Val(.Cells(18).Value.ToString.Replace(",", "")), PRD)
-                                lblTotal.Text = FormatNumber(Val(lblTotal.Text.Replace(",", "")) - Val(.Cells(18).Value.ToString.Replace(",", "")), PRD)
+                                footer.Rows(0).Cells(8).Value = FormatNumber(Val(footer.Rows(0).Cells(8).Value.Replace(",", "")) - Val(Convert.ToString(.Cells(6).Value).Replace(",", "")) * Val(Convert.ToString(.Cells(8).Value).Replace(",", "")), PRD)
+                                footer.Rows(0).Cells(12).Value = FormatNumber(Val(footer.Rows(0).Cells(12).Value.Replace(",", "")) - Val(Convert.ToString(.Cells(12).Value).Replace(",", "")), PRD)
+                                footer.Rows(0).Cells(13).Value = FormatNumber(Val(footer.Rows(0).Cells(13).Value.Replace(",", "")) - Val(Convert.ToString(.Cells(13).Value).Replace(",", "")), PRD)
+                                footer.Rows(0).Cells(15).Value = FormatNumber(Val(footer.Rows(0).Cells(15).Value.Replace(",", "")) - Val(Convert.ToString(.Cells(15).Value).Replace(",", "")), PRD)
+                                footer.Rows(0).Cells(17).Value = FormatNumber(Val(footer.Rows(0).Cells(17).Value.Replace(",", "")) - Val(Convert.ToString(.Cells(17).Value).Replace(",", "")), PRD)
+                                footer.Rows(0).Cells(18).Value = FormatNumber(Val(footer.Rows(0).Cells(18).Value.Replace(",", "")) - Val(Convert.ToString(.Cells(18).Value).Replace(",", "")), PRD)
+                                lblTotal.Text = FormatNumber(Val(lblTotal.Text.Replace(",", "")) - Val(Convert.ToString(.Cells(18).Value).Replace(",", "")), PRD)
                             End With
                             .Rows.RemoveAt(row)
                             rwCnt = rwCnt - 1
@@ -61,7 +61,7 @@ Partial Public Class OrderPurchase
         End If
     End Sub
     Private Sub MoveToRestoreBin()
-        Dim conSales As New SqlConnection
+        Using conSales As New SqlConnection
         conSales.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='DB_PASSWORD'"
         conSales.Open()
         Dim cmdSales As SqlCommand = conSales.CreateCommand
@@ -73,6 +73,7 @@ Partial Public Class OrderPurchase
         cmdSales.ExecuteNonQuery()
         cmdSales.Dispose()
         conSales.Close()
+        End Using
     End Sub
 
     Private Sub txtDiscAll_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDiscAll.KeyPress
@@ -151,10 +152,10 @@ Partial Public Class OrderPurchase
     End Sub
 
     Private Sub lbltotal_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblTotal.TextChanged
-        ' A percentage above 0 recomputes the discount from footer column 13 whenever the total
+        ' A percentage above 0 recomputes the discount through DiscPercentCalc whenever the total
         ' changes. With 0 or an empty box, a typed discount amount is kept.
         If Val(txtDiscAllPercent.Text.Trim.Replace(",", "")) > 0 Then
-            txtDiscAll.Text = FormatNumber(Val(footer.Rows(0).Cells(13).Value.ToString.Trim.Replace(",", "")) * Val(txtDiscAllPercent.Text.Trim.Replace(",", "")) / 100, PRD)
+            DiscPercentCalc()
         End If
         lblGrdTotal.Text = FormatNumber(Val(lblTotal.Text.Trim().Replace(",", "")) - Val(txtDiscAll.Text.Trim.Replace(",", "")) + Val(txtRoundOff.Text.Trim().Replace(",", "")).ToString(), PRD)
     End Sub
@@ -163,9 +164,10 @@ Partial Public Class OrderPurchase
         Dim conBalance As New SqlClient.SqlConnection
         Dim Debit As Double = 0
         Dim cmdGetInfo As SqlClient.SqlCommand
-        Dim drRead As SqlClient.SqlDataReader
+        Dim drRead As SqlClient.SqlDataReader = Nothing
         conBalance.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='DB_PASSWORD'"
         conBalance.Open()
+        Try
         cmdGetInfo = conBalance.CreateCommand
 
         ' Balance = all debits - all credits for the name. Only orders and returns with Present=1
@@ -184,7 +186,10 @@ Partial Public Class OrderPurchase
         If drRead.Read Then
             Debit = drRead("DebitTotal") - drRead("CreditTotal")
         End If
-        drRead.Close() : conBalance.Close()
+        Finally
+            If drRead IsNot Nothing Then drRead.Close()
+            conBalance.Close()
+        End Try
 
         MsgBox("Balance (" & cr & ") : " & FormatNumber(Debit, PRD) & " /-", MsgBoxStyle.Information, "Balance [" & cmbname.Text.Trim() & "]")
     End Sub
@@ -192,7 +197,7 @@ Partial Public Class OrderPurchase
     Private Sub menuBarCode_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles menuBarCode.Click
         Dim conBarCode As New SqlClient.SqlConnection
         Dim cmdBarCode As SqlClient.SqlCommand
-        Dim drRead As SqlClient.SqlDataReader
+        Dim drRead As SqlClient.SqlDataReader = Nothing
         Try
             ' BarCodeGen is closed and shown again before any rows are added. Errors from Close
             ' are ignored.
@@ -203,6 +208,7 @@ Partial Public Class OrderPurchase
 
         conBarCode.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='DB_PASSWORD'"
         conBarCode.Open()
+        Try
         cmdBarCode = conBarCode.CreateCommand
 
         With dgbill
@@ -222,7 +228,10 @@ Partial Public Class OrderPurchase
                 End If
             Next
         End With
-        conBarCode.Close()
+        Finally
+            If drRead IsNot Nothing Then drRead.Close()
+            conBarCode.Close()
+        End Try
     End Sub
 
     Private Sub cmdLoadContact_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdLoadContact.Click
