@@ -50,7 +50,7 @@ Partial Public Class OrderPurchase
             ' same way, so each value lines up under its heading.
             e.Graphics.DrawString("Qty", New Font("Calibri", 8, FontStyle.Bold), Brushes.Black, 135 - e.Graphics.MeasureString("Qty", New Font("Calibri", 8, FontStyle.Bold)).Width, 150)
             e.Graphics.DrawString("Rate", New Font("Calibri", 8, FontStyle.Bold), Brushes.Black, 185 - e.Graphics.MeasureString("Rate", New Font("Calibri", 8, FontStyle.Bold)).Width, 150)
-            e.Graphics.DrawString(strGstVat & "(%)", New Font("Calibri", 8, FontStyle.Bold), Brushes.Black, 225 - e.Graphics.MeasureString("Tax(%)", New Font("Calibri", 8, FontStyle.Bold)).Width, 150)
+            e.Graphics.DrawString(strGstVat & "(%)", New Font("Calibri", 8, FontStyle.Bold), Brushes.Black, 225 - e.Graphics.MeasureString(strGstVat & "(%)", New Font("Calibri", 8, FontStyle.Bold)).Width, 150)
             e.Graphics.DrawString("Amount", New Font("Calibri", 8, FontStyle.Bold), Brushes.Black, 280 - e.Graphics.MeasureString("Amount", New Font("Calibri", 8, FontStyle.Bold)).Width, 150)
 
             '*******************************************************
@@ -99,7 +99,7 @@ Partial Public Class OrderPurchase
 
             ' yy grows 15 per grid row, skipped rows included, so the summary moves down with the
             ' size of the grid.
-            Dim yy As Integer = 175 + (i * 15)
+            Dim yy As Integer = 190 + (i * 15)
 
             '****************************************************
             '   DISCOUNT.TOTAL.GST SUMMARY
@@ -146,9 +146,9 @@ Partial Public Class OrderPurchase
                 End If
             End If
 
-            ' Round-off is printed only when it is above zero, so a negative or zero value in
+            ' Round-off is printed only when it is not zero, so a zero value in
             ' txtRoundOff is not shown.
-            If Val(txtRoundOff.Text.Trim.Replace(",", "")) > 0 Then
+            If Val(txtRoundOff.Text.Trim.Replace(",", "")) <> 0 Then
                 e.Graphics.DrawString("Round Off(" & cur & ") :", New Font("Calibri", 8, FontStyle.Bold), Brushes.Black, 20, yy + cntA)
                 e.Graphics.DrawString(FormatNumber(Val(txtRoundOff.Text.Trim.Replace(",", "")), PRD), New Font("Calibri", 8, FontStyle.Bold), Brushes.Black, 280 - e.Graphics.MeasureString(FormatNumber(Val(txtRoundOff.Text.Trim.Replace(",", "")), PRD), New Font("Calibri", 8, FontStyle.Bold)).Width, yy + cntA)
                 cntA = cntA + cnt
@@ -309,8 +309,8 @@ Partial Public Class OrderPurchase
 
             For i = 0 To dgbill.Rows.Count - 1
                 If Not IsNothing(dgbill.Rows(i).Cells(0).Value) Then
-                    ' Rows in the L layout step by 20 from y = 225, while the summary below still
-                    ' steps by 15.
+                    ' Rows in the L layout step by 20 from y = 225, and the summary below also
+                    ' steps by 20.
                     e.Graphics.DrawString(i + 1, New Font("Calibri", 12, FontStyle.Regular), Brushes.Black, 20 - e.Graphics.MeasureString((i + 1).ToString, New Font("Calibri", 12, FontStyle.Regular)).Width, 225 + (i * 20))
 
                     Dim PName As String = dgbill.Rows(i).Cells(2).Value.ToString & " " & dgbill.Rows(i).Cells(3).Value.ToString
@@ -336,7 +336,7 @@ Partial Public Class OrderPurchase
             '   DISCOUNT.TOTAL.GST SUMMARY
             '****************************************************
             Dim cntA As Integer = 0
-            Dim cnt As Integer = 15
+            Dim cnt As Integer = 20
 
             If Val(footer.Rows(0).Cells(10).Value.ToString.Replace(",", "")) > 0 Then
                 e.Graphics.DrawString("Discount(" & cur & ") :", New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 20, yy + cntA)
@@ -389,11 +389,11 @@ Partial Public Class OrderPurchase
         Else
 
             e.Graphics.DrawString(strBillH1, New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, (800 - e.Graphics.MeasureString(strBillH1, New Font("Calibri", 12, FontStyle.Bold)).Width) / 2, 10)
-            e.Graphics.DrawString(strBillH2, New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, (800 - e.Graphics.MeasureString(strBillH2, New Font("Calibri", 12, FontStyle.Bold)).Width) / 2, 25)
-            e.Graphics.DrawString(strBillH3, New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, (800 - e.Graphics.MeasureString(strBillH3, New Font("Calibri", 12, FontStyle.Bold)).Width) / 2, 40)
-            e.Graphics.DrawString(strBillH4, New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, (800 - e.Graphics.MeasureString(strBillH4, New Font("Calibri", 12, FontStyle.Bold)).Width) / 2, 55)
-            e.Graphics.DrawString(strBillH5, New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, (800 - e.Graphics.MeasureString(strBillH5, New Font("Calibri", 12, FontStyle.Bold)).Width) / 2, 70)
-            e.Graphics.DrawString(strBillH6, New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, (800 - e.Graphics.MeasureString(strBillH6, New Font("Calibri", 12, FontStyle.Bold)).Width) / 2, 90)
+            e.Graphics.DrawString(strBillH2, New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, (800 - e.Graphics.MeasureString(strBillH2, New Font("Calibri", 12, FontStyle.Bold)).Width) / 2, 30)
+            e.Graphics.DrawString(strBillH3, New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, (800 - e.Graphics.MeasureString(strBillH3, New Font("Calibri", 12, FontStyle.Bold)).Width) / 2, 50)
+            e.Graphics.DrawString(strBillH4, New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, (800 - e.Graphics.MeasureString(strBillH4, New Font("Calibri", 12, FontStyle.Bold)).Width) / 2, 70)
+            e.Graphics.DrawString(strBillH5, New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, (800 - e.Graphics.MeasureString(strBillH5, New Font("Calibri", 12, FontStyle.Bold)).Width) / 2, 90)
+            e.Graphics.DrawString(strBillH6, New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, (800 - e.Graphics.MeasureString(strBillH6, New Font("Calibri", 12, FontStyle.Bold)).Width) / 2, 120)
             e.Graphics.DrawString("Date & time   : " & dtDate.Value.ToString("dd MMMM yyyy hh:mm:ss tt") & vbCrLf & "In. Number   : " & lblbillno.Text.Trim & vbCrLf & "Name : " & cmbname.Text.Trim & "  GSTIN : " & txtTIN.Text.Trim, New Font("Calibri", 12, FontStyle.Regular), Brushes.Black, 5, 160)
 
             e.Graphics.DrawString("_______________________________________________________________________________________", New Font("Calibri", 12, FontStyle.Regular), Brushes.Black, 5, 205)
