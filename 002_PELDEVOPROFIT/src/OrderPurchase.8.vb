@@ -171,7 +171,7 @@ Partial Public Class OrderPurchase
             FullTot = TotalRate + VatAmt
 
             ' Fee rows carry no item code, discount or cess.
-            dgItem.Rows.Add("Add", "", r.Item("Name").ToString, "", "", r.Item("HSN").ToString, FormatNumber(1, QtyDecimal), r.Item("Unit"), FormatNumber(Price, PRD), "0.00", "0.00", "0.00", FormatNumber(TotalRate, -1), FormatNumber(Vat, PRD), FormatNumber(VatAmt, PRD), "0.00", "0.00", FormatNumber(FullTot, PRD), "0", 0, "0.00", r.Item("Rate"), "0")
+            dgItem.Rows.Add("Add", "", r.Item("Name").ToString, "", "", r.Item("HSN").ToString, FormatNumber(1, QtyDecimal), r.Item("Unit"), FormatNumber(Price, PRD), "0.00", "0.00", "0.00", "0.00", FormatNumber(TotalRate, -1), FormatNumber(Vat, PRD), FormatNumber(VatAmt, PRD), "0.00", "0.00", FormatNumber(FullTot, PRD), "0", 0, "0.00", r.Item("Rate"), "0")
 
             Dim UnitCell As New DataGridViewComboBoxCell
             UnitCell = dgItem.Rows(dgItem.Rows.Count() - 1).Cells(7)
