@@ -28,13 +28,15 @@ Partial Public Class OrderPurchase
             Dim DExclusive As Double 'D for Discount
             Dim VATAmt As Double
             Dim cmd As SqlCommand
+            Dim reader1 As SqlDataReader = Nothing
             sqlConnection1.Open()
+            Try
             cmd = sqlConnection1.CreateCommand
             cmd.CommandText = "SELECT * FROM ITEMS WHERE (ItemCode LIKE @ItemName OR BarCode LIKE @ItemName) AND Present=1"
             ' A Nothing ItemName is sent as an empty string. Any % or _ in the input acts as a
             ' LIKE wildcard.
             cmd.Parameters.AddWithValue("@ItemName", If(ItemName, ""))
-            Dim reader1 As SqlDataReader = cmd.ExecuteReader
+            reader1 = cmd.ExecuteReader
             dtSrch.Load(reader1) : reader1.Close()
             ' Only an exact single match is priced here. With zero or several matches, the item
             ' goes to loader instead.
@@ -88,7 +90,11 @@ Partial Public Class OrderPurchase
                 dtSrch.Rows.Clear()
                 loader(ItemName, False)
             End If
-            reader1.Close() : sqlConnection1.Close() : cmbSearch.Text = ""
+            Finally
+                If reader1 IsNot Nothing Then reader1.Close()
+                sqlConnection1.Close()
+            End Try
+            cmbSearch.Text = ""
         End If
     End Sub
 #End Region
