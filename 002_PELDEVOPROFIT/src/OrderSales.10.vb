@@ -32,7 +32,9 @@ Partial Public Class OrderSales
         End If
 
         Conn.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='YOUR_PASSWORD_HERE'"
+        Dim RET As SqlDataReader = Nothing
         Conn.Open()
+        Try
         Dim COM As SqlCommand = Conn.CreateCommand
         SNoLoader()
         dgItem.Rows.Clear()
@@ -45,7 +47,7 @@ Partial Public Class OrderSales
         COM.CommandText = "SELECT * FROM ITEMS WHERE Name NOT IN (SELECT Name FROM INVDLT) AND ((Name + ' ' + ItemSpec) LIKE '%' + @Item + '%' OR ItemCode LIKE @Item OR BarCode LIKE @Item)" & StrEx & " AND Present=1 ORDER BY CASE WHEN (Name+ItemSpec) like @Item + '%' THEN 1 ELSE 2 END, (Name+ItemSpec) ASC"
         ' A null name becomes an empty string, so '%' + '' + '%' matches every name.
         COM.Parameters.AddWithValue("@Item", If(ItemName, ""))
-        Dim RET As SqlDataReader = COM.ExecuteReader
+        RET = COM.ExecuteReader
         COM.Dispose()
 
         Do While RET.Read
@@ -133,6 +135,10 @@ Partial Public Class OrderSales
             RET.Close()
             Conn.Close()
         End With
+        Finally
+            If RET IsNot Nothing Then RET.Close()
+            Conn.Close()
+        End Try
 
         ' When nothing matches, one placeholder row shows the typed text between dashes with unit
         ' "-".
