@@ -100,6 +100,7 @@ Partial Public Class OrderSales
             ' calls return without recalculating.
             If boolItemEdit = False Then
                 boolItemEdit = True
+                Try
                 Dim colIndex As Integer = e.ColumnIndex
                 Select Case colIndex
                     Case 6, 7, 8, 10, 11, 13, 15, 17
@@ -161,7 +162,11 @@ Partial Public Class OrderSales
                             ' the GST-free base. E.g. rt 118, vat 11.8: vat becomes 10, gst 90,
                             ' Cgst and Sgst 8.1 each, and the total 106.2.
                             a = rt - vat
-                            vat = vat * gstWithPriceCalc / (a + vat)
+                            If (a + vat) <> 0 Then
+                                vat = vat * gstWithPriceCalc / (a + vat)
+                            Else
+                                vat = 0
+                            End If
                             gst = gstWithPriceCalc - vat
                         Else
                             ' If BoolQtyOnRate is off, an edited total is replaced below by
@@ -193,7 +198,9 @@ Partial Public Class OrderSales
                             rw.Cells(19).Value = FormatNumber(Val(rw.Cells(22).Value.ToString.Trim.Replace(",", "")) * Val(rw.Cells(6).Value.ToString.Trim.Replace(",", "")), SRD)
                         End If
                 End Select
-                boolItemEdit = False
+                Finally
+                    boolItemEdit = False
+                End Try
             End If
         End If
 
