@@ -21,13 +21,16 @@ Partial Public Class OrderSales
         Dim cnt As New SqlClient.SqlConnection
         cnt.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" + DBName + ";User Id=UserPeldevoProfit;Password='<password>'"
         cnt.Open()
+        Try
         Dim cmd1 As SqlClient.SqlCommand = cnt.CreateCommand
         cmd1.CommandText = "UPDATE SALESORDER SET OpenFlag=0 WHERE SONumber LIKE @SONum"
         cmd1.Parameters.AddWithValue("@SONum", If(SONum, ""))
         cmd1.ExecuteNonQuery()
         cmd1.Dispose()
 
+        Finally
         cnt.Close()
+        End Try
     End Sub
 
     Private Sub OrderSales_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Me.KeyDown
@@ -210,6 +213,7 @@ Partial Public Class OrderSales
         Dim strAc As String = "Yes"
         cnt.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" + DBName + ";User Id=UserPeldevoProfit;Password='<password>'"
         cnt.Open()
+        Try
         Dim cmd As SqlClient.SqlCommand = cnt.CreateCommand
         Dim dr As SqlClient.SqlDataReader
         cmd.CommandText = "SELECT * FROM FORMATPREFIX"
@@ -313,6 +317,8 @@ Partial Public Class OrderSales
             End If
 
             TypeAndSearch = dr!TypeAndSearch
+        Else
+            InitializeFooter()
         End If
         dr.Close()
 
@@ -325,7 +331,9 @@ Partial Public Class OrderSales
         End If
         dr.Close()
 
+        Finally
         cnt.Close()
+        End Try
 
         ' P.Amount in both grids, footer cell 19 and the profit button are hidden together when
         ' TransPerm is nonzero or DisplayPRateColumn is "No".
