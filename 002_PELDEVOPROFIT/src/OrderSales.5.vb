@@ -269,7 +269,10 @@ Partial Public Class OrderSales
             .ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=DB_USER;Password='DB_PASSWORD'"
             .Open()
         End With
+        Try
+        Dim tr As SqlClient.SqlTransaction = cn.BeginTransaction
         Dim cmd As SqlClient.SqlCommand = cn.CreateCommand
+        cmd.Transaction = tr
         ' The financial year starts in April. A January to March date counts toward the previous
         ' year, so 15 February 2024 is numbered under 2023.
         If Month(billdt) < 4 Then
@@ -305,12 +308,13 @@ Partial Public Class OrderSales
         With cmd
             ' VALUES has no column list, so the values must stay in the column order of
             ' SALESORDER.
-            .CommandText = "INSERT INTO SALESORDER VALUES('" & SONum & "','" & dtDate.Value & "',@name,@tin,@contact,@address," & _
+            .CommandText = "INSERT INTO SALESORDER VALUES('" & SONum & "',@date,@name,@tin,@contact,@address," & _
                 Val(footer.Rows(0).Cells(11).Value.Trim.Replace(",", "")) & "," & _
                 Val(footer.Rows(0).Cells(14).Value.Replace(",", "")) & "," & _
                 Val(txtDiscAll.Text.Trim.Replace(",", "")) & "," & Val(lblGrdTotal.Text.Replace(",", "")) & "," & _
                 "1," & Val(txtRoundOff.Text.Trim.Replace(",", "")) & ",@dc," & _
             " 1,@area, " & Val(chkInterState.Checked) & ", @prefix,@pos)"
+            .Parameters.AddWithValue("@date", dtDate.Value)
             .Parameters.AddWithValue("@name", cmbname.Text.Trim)
             .Parameters.AddWithValue("@tin", txtTIN.Text.Trim)
             .Parameters.AddWithValue("@contact", txtcontact.Text.Trim)
@@ -348,7 +352,10 @@ Partial Public Class OrderSales
                 End With
             End If
         Next
+        tr.Commit()
+        Finally
         cn.Close()
+        End Try
         menuDelete.Enabled = True
         dtDate.Checked = False
         lblBillType.Visible = True
