@@ -9,7 +9,11 @@ Partial Public Class OrderSales
 
         cnAdd = New SqlConnection("Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='YOUR_PASSWORD'")
         cnAdd.Open()
+        Dim tx As SqlTransaction = Nothing
+        Try
+        tx = cnAdd.BeginTransaction()
         cmd = cnAdd.CreateCommand
+        cmd.Transaction = tx
 
         ' Val stops at the first character it cannot read, so commas are stripped first:
         ' "1,234.50" becomes "1234.50" and gives 1234.5 rather than 1. An empty box gives 0.
@@ -71,7 +75,13 @@ Partial Public Class OrderSales
             cmd.Dispose()
         Next
 
-        cnAdd.Close()
+        tx.Commit()
+        Catch
+            If tx IsNot Nothing Then tx.Rollback()
+            Throw
+        Finally
+            cnAdd.Close()
+        End Try
     End Sub
 
     Private Sub FrAcNumDisplayer()
@@ -99,6 +109,8 @@ Partial Public Class OrderSales
             If RDR("OpenFlag") = True Then
                 MsgBox("The Entry is already open in another Intance or System.", MsgBoxStyle.Information, "Open entry")
                 SONum = ""
+                RDR.Close()
+                FrCn.Close()
                 Me.Close()
                 Exit Sub
             End If
@@ -111,6 +123,7 @@ Partial Public Class OrderSales
             cmd.Parameters.AddWithValue("@SONum", SONum)
             cmd.ExecuteNonQuery()
             cmd.Dispose()
+            cn.Close()
             updt = 1
             menuDelete.Enabled = True
 
