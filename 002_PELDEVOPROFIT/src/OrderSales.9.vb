@@ -78,7 +78,7 @@ Partial Public Class OrderSales
 
                     UnitAdder(.Cells(1).Value.ToString, 0)
 
-                    Dim connection As SqlConnection = New SqlConnection()
+                    Using connection As SqlConnection = New SqlConnection()
                     connection.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & _
                         DBName & ";User Id=UserPeldevoProfit;Password='<password>'"
                     connection.Open()
@@ -112,6 +112,7 @@ Partial Public Class OrderSales
                     End If
                     reader.Close()
                     connection.Close()
+                    End Using
 
                     ' The footer totals drop by this line's amounts while its cells can still be
                     ' read, so the row is removed last.
