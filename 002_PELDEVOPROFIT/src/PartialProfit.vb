@@ -71,6 +71,7 @@ Public Class PartialProfit
         profittotal = 0.0
         conndis.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='<db-password>'"
         conndis.Open()
+        Try
         Dim cmd3 As SqlClient.SqlCommand
         cmd3 = conndis.CreateCommand
         If ItemName = "AllItemsList..." Then
@@ -131,7 +132,9 @@ Public Class PartialProfit
         lblPurchaseTotal.Text = FormatNumber(purchasetotal, 2)
         lblProfitTotal.Text = FormatNumber(profittotal, 2)
         dr.Close()
-        conndis.Close()
+        Finally
+            conndis.Close()
+        End Try
     End Sub
     Private Sub cmdRefresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRefresh.Click
         txtSearch.Text = "Search..."
