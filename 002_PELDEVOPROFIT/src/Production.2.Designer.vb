@@ -1062,7 +1062,7 @@ Partial Class Production
         Me.menuCompleteProduction.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.menuCompleteProduction.ForeColor = System.Drawing.Color.Black
         Me.menuCompleteProduction.Name = "menuCompleteProduction"
-        Me.menuCompleteProduction.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.S), System.Windows.Forms.Keys)
+        Me.menuCompleteProduction.ShortcutKeys = CType(((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Shift) Or System.Windows.Forms.Keys.S), System.Windows.Forms.Keys)
         Me.menuCompleteProduction.Size = New System.Drawing.Size(156, 23)
         Me.menuCompleteProduction.Text = "Complete Production"
         '
