@@ -223,6 +223,8 @@ Partial Public Class Production
                 If UCase(dgDeduct.Rows(i).Cells(0).Value.ToString) = UCase(ICode) And UCase(dgDeduct.Rows(i).Cells(1).Value.ToString) = UCase(IBatch) Then New_Stock = New_Stock + Val(dgDeduct.Rows(i).Cells(2).Value.ToString.Replace(",", ""))
             Next
         End If
+        da.Close()
+        cn.Close()
 
         ' If no ITEMS row matches, New_Stock stays 0 and no warning is shown.
         If New_Stock < 0 Then
