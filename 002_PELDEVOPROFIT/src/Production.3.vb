@@ -155,6 +155,8 @@ Partial Public Class Production
                 End If
             End With
         End If
+        BillReport.Close()
+        BillReport.Dispose()
     End Sub
     Private Sub saver(ByVal Completion As Integer)
         Dim billtype As String = ""
@@ -166,7 +168,10 @@ Partial Public Class Production
 
         BillConnection.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='<db-password>'"
         BillConnection.Open()
+        Dim BillTransaction As SqlTransaction = BillConnection.BeginTransaction
+        Try
         BillCommand = BillConnection.CreateCommand
+        BillCommand.Transaction = BillTransaction
         '/generating the billno
         If Month(dtDateNow) < 4 Then dtDateNow = dtDateNow.AddYears(-1)
         ' The number has the form year plus a six-digit serial, where the year is the one in which
@@ -200,7 +205,7 @@ Partial Public Class Production
         BillCommand.CommandText = "INSERT INTO PRODUCTION VALUES(@ProNum,@BillTime,@ItemCode,@Name,@ItemSpec,@Batch,@Qty,@Unit,@UnitValue,@Prefix,1,1,@ProductionStatus,0)"
         BillCommand.Parameters.Clear()
         BillCommand.Parameters.AddWithValue("@ProNum", ProNum)
-        BillCommand.Parameters.AddWithValue("@BillTime", CStr(dtDate.Value))
+        BillCommand.Parameters.AddWithValue("@BillTime", dtDate.Value.ToString("dd MMMM yyyy hh:mm:ss tt"))
         BillCommand.Parameters.AddWithValue("@ItemCode", txtBarCode.Text.Trim)
         BillCommand.Parameters.AddWithValue("@Name", cmbcat.Text.Trim)
         BillCommand.Parameters.AddWithValue("@ItemSpec", cmbItemSpec.Text.Trim)
@@ -288,7 +293,10 @@ Partial Public Class Production
             End If
         Next
 
-        BillConnection.Close()
+        BillTransaction.Commit()
+        Finally
+            BillConnection.Close()
+        End Try
         menuDelete.Enabled = True
 
         dtDate.Checked = False
@@ -355,8 +363,8 @@ Partial Public Class Production
 
         BillCommand.CommandText = "UPDATE PRODUCTION SET BillTime=@BillTime, ItemCode=@ItemCode, Name=@Name, ItemSpec=@ItemSpec, Batch=@Batch, Qty=@Qty, Unit=@Unit, UnitValue=@UnitValue, ProductionStatus=@ProductionStatus WHERE ProNumber LIKE '" & ProNum & "'"
         BillCommand.Parameters.Clear()
-        ' On update the time is stored as text in this fixed pattern, and the insert stores it
-        ' with CStr in the current culture's format.
+        ' On update the time is stored as text in this fixed pattern, the same one the insert
+        ' uses.
         BillCommand.Parameters.AddWithValue("@BillTime", dtDate.Value.ToString("dd MMMM yyyy hh:mm:ss tt"))
         BillCommand.Parameters.AddWithValue("@ItemCode", txtBarCode.Text.Trim)
         BillCommand.Parameters.AddWithValue("@Name", cmbcat.Text.Trim)
