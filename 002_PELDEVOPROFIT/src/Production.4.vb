@@ -63,6 +63,8 @@ Partial Public Class Production
             If reader.Item("OpenFlag") = True Then
                 MsgBox("The Entry is already open in another Intance or System.", MsgBoxStyle.Information, "Open invoice")
                 ProNum = ""
+                reader.Close()
+                conn.Close()
                 Close()
                 Exit Sub
             End If
@@ -76,6 +78,7 @@ Partial Public Class Production
             cmd2.Parameters.AddWithValue("@ProNum", ProNum)
             cmd2.ExecuteNonQuery()
             cmd2.Dispose()
+            conn2.Close()
 
 
             dgAdd.Rows.Clear()
@@ -175,7 +178,7 @@ Partial Public Class Production
                         footer.Rows(0).Cells(6).Value = FormatNumber(Val(footer.Rows(0).Cells(6).Value.Replace(",", "")) - Val(row.Cells(6).Value.ToString.Replace(",", "")), QtyDecimal)
                         ' Code, batch and value of the removed line are queued in dgDeduct. Lines
                         ' with an empty value are not queued.
-                        If row.Cells(8).Value.ToString.Trim <> "" Then dgDeduct.Rows.Add(row.Cells(1).Value.ToString, row.Cells(4).Value.ToString, row.Cells(8).Value.ToString.Trim.Replace(",", ""))
+                        If Convert.ToString(row.Cells(8).Value).Trim <> "" Then dgDeduct.Rows.Add(row.Cells(1).Value.ToString, row.Cells(4).Value.ToString, row.Cells(8).Value.ToString.Trim.Replace(",", ""))
                         row = Nothing
 
                         .Rows.RemoveAt(irw)
@@ -183,7 +186,7 @@ Partial Public Class Production
                         rwCnt = rwCnt - 1
                         ' After removal the serial numbers from the removed position onward are
                         ' rewritten, so they stay 1..n.
-                        For crwCount = irw To (rwCnt - 1)
+                        For crwCount = irw To (Math.Min(rwCnt, .Rows.Count) - 1)
                             .Rows(crwCount).Cells(0).Value = crwCount + 1
                         Next
 
@@ -302,7 +305,7 @@ Partial Public Class Production
                 folder = .SelectedPath
                 ' The file is written as Production_<prefix><last 8 of the shown number>.xml in
                 ' the chosen folder. An existing file of that name is replaced.
-                Dim XMLtextwriter = New XmlTextWriter(folder & "\Production_" & strPrefix & Strings.Right(lblbillno.Text.Trim, 8) & ".xml", System.Text.Encoding.UTF8)
+                Using XMLtextwriter As New XmlTextWriter(folder & "\Production_" & strPrefix & Strings.Right(lblbillno.Text.Trim, 8) & ".xml", System.Text.Encoding.UTF8)
 
                 With XMLtextwriter
                     .WriteProcessingInstruction("xml", "version='1.0'")
@@ -318,8 +321,9 @@ Partial Public Class Production
 
                     .WriteEndElement()
 
-                    ' Each grid row becomes one Items element. Every row must have cells up to
-                    ' index 13, because each Value is read with ToString.
+                    ' Each grid row becomes one Items element. The grid has cells up to index 8
+                    ' only, so SRate to UnitValue (cells 9 to 13) are written as empty strings.
+                    Dim CellText = Function(r As Integer, c As Integer) If(c < dgbill.ColumnCount, Convert.ToString(dgbill.Rows(r).Cells(c).Value), "")
                     For i = 0 To dgbill.Rows.Count - 1
 
                         .WriteStartElement("Items")
@@ -353,23 +357,23 @@ Partial Public Class Production
                         .WriteEndElement()
 
                         .WriteStartElement("SRate")
-                        .WriteString(dgbill.Rows(i).Cells(9).Value.ToString)
+                        .WriteString(CellText(i, 9))
                         .WriteEndElement()
 
                         .WriteStartElement("MRP")
-                        .WriteString(dgbill.Rows(i).Cells(10).Value.ToString)
+                        .WriteString(CellText(i, 10))
                         .WriteEndElement()
 
                         .WriteStartElement("Tax")
-                        .WriteString(dgbill.Rows(i).Cells(11).Value.ToString)
+                        .WriteString(CellText(i, 11))
                         .WriteEndElement()
 
                         .WriteStartElement("Cess")
-                        .WriteString(dgbill.Rows(i).Cells(12).Value.ToString)
+                        .WriteString(CellText(i, 12))
                         .WriteEndElement()
 
                         .WriteStartElement("UnitValue")
-                        .WriteString(dgbill.Rows(i).Cells(13).Value.ToString)
+                        .WriteString(CellText(i, 13))
                         .WriteEndElement()
 
                         .WriteEndElement()
@@ -378,6 +382,7 @@ Partial Public Class Production
                     .Close()
 
                 End With
+                End Using
 
                 MsgBox("Production entry exported successfully.", vbInformation, "Exported")
             End If
@@ -425,7 +430,15 @@ Partial Public Class Production
 
                 UnitAdder(row.Cells(1).Value.ToString, 0)
                 footer.Rows(0).Cells(6).Value = FormatNumber(Val(footer.Rows(0).Cells(6).Value.Replace(",", "")) - Val(row.Cells(6).Value.ToString.Replace(",", "")), QtyDecimal)
-                Dim conn As New SqlConnection
+
+                ' The line is queued in dgDeduct before it leaves dgbill, because its values are
+                ' read from the row being removed.
+                If Convert.ToString(row.Cells(8).Value).Trim <> "" Then dgDeduct.Rows.Add(row.Cells(1).Value.ToString, row.Cells(4).Value.ToString, row.Cells(8).Value.ToString.Trim.Replace(",", ""))
+
+                row = Nothing
+                .Rows.RemoveAt(irw)
+
+                Using conn As New SqlConnection
                 Dim cmd As SqlCommand
                 Dim reader As SqlDataReader
 
@@ -453,13 +466,7 @@ Partial Public Class Production
 
                 reader.Close()
                 conn.Close()
-
-                ' The line is queued in dgDeduct before it leaves dgbill, because its values are
-                ' read from the row being removed.
-                If row.Cells(8).Value.ToString.Trim <> "" Then dgDeduct.Rows.Add(row.Cells(1).Value.ToString, row.Cells(4).Value.ToString, row.Cells(8).Value.ToString.Trim.Replace(",", ""))
-
-                row = Nothing
-                .Rows.RemoveAt(irw)
+                End Using
             End With
         Catch ex As Exception
         End Try
