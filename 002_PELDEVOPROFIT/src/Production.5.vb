@@ -75,7 +75,7 @@ Partial Public Class Production
             Beep()
         ElseIf e.KeyChar = "'" Then
             e.KeyChar = Chr(96)
-            e.Handled = True
+            e.Handled = False
         End If
     End Sub
 
@@ -153,7 +153,7 @@ Partial Public Class Production
                 ' cell of the first row.
                 If TypeAndSearch = True Then
                     dgItem.Focus()
-                    dgItem.CurrentCell = dgItem.Rows(0).Cells(6)
+                    If dgItem.Rows.Count > 0 Then dgItem.CurrentCell = dgItem.Rows(0).Cells(6)
                 Else
                     If cmbSearch.Text.Trim <> "Search..." And cmbSearch.Text.Trim <> "" Then
                         loader(cmbSearch.Text.Trim, False)
