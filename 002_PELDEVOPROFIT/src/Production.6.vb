@@ -103,7 +103,8 @@ Partial Public Class Production
                 End If
             End With
         Catch ex As Exception
-
+            ' A click on a header (row -1) of an empty grid also ends here; it shows nothing.
+            If e.RowIndex >= 0 Then MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Alert")
         End Try
 
     End Sub
@@ -167,6 +168,10 @@ Partial Public Class Production
     Private Sub dgItem_EditingControlShowing(sender As Object, e As DataGridViewEditingControlShowingEventArgs) Handles dgItem.EditingControlShowing
         ' The unit column is left out so it accepts any text. Other columns get the Enter and
         ' character filters.
+        If TypeOf e.Control Is TextBox Then
+            RemoveHandler CType(e.Control, TextBox).KeyDown, AddressOf TextBox_KeyDown
+            RemoveHandler CType(e.Control, TextBox).KeyPress, AddressOf TextBox_KeyPress
+        End If
         If dgItem.CurrentCell.ColumnIndex <> 7 Then
             AddHandler CType(e.Control, TextBox).KeyDown, AddressOf TextBox_KeyDown
             AddHandler CType(e.Control, TextBox).KeyPress, AddressOf TextBox_KeyPress
@@ -339,13 +344,14 @@ Partial Public Class Production
         If e.KeyChar = ChrW(13) Then
             txtQty.Focus()
             listSpec.Visible = False
+            e.Handled = True
         End If
         If e.KeyChar = "[" Or e.KeyChar = "]" Then
+            e.Handled = True
             Beep()
         ElseIf e.KeyChar = "'" Then
             e.KeyChar = "`"
         End If
-        e.Handled = True
     End Sub
     Private Sub DropDownSpec()
         If listSpec.Visible = True Then
