@@ -60,7 +60,7 @@ Partial Public Class Production
             Beep()
         ElseIf e.KeyChar = "'" Then
             e.KeyChar = Char.Parse("`")
-            e.Handled = True
+            e.Handled = False
         End If
     End Sub
 
