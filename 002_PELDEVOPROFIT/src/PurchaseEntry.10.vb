@@ -6,7 +6,7 @@ Partial Public Class PurchaseEntry
     Private Sub menuBarCode_Click(sender As Object, e As EventArgs) Handles menuBarCode.Click
         Dim Gcon As New SqlConnection()
         Dim Gcmd As SqlCommand
-        Dim rd As SqlDataReader
+        Dim rd As SqlDataReader = Nothing
         Try
             ' Any failure while closing is ignored so the print list is still shown.
             BarCodeGen.Close()
@@ -14,6 +14,7 @@ Partial Public Class PurchaseEntry
         End Try
         BarCodeGen.Show()
         Gcon.ConnectionString = "Server=(" + ServerName + ");Data Source=" + ServerName + "\SQLEXPRESS;Database=" + DBName + ";User Id=YOUR_DB_USER;Password='YOUR_DB_PASSWORD'"
+        Try
         Gcon.Open()
         Gcmd = Gcon.CreateCommand
         With dgbill
@@ -41,7 +42,10 @@ Partial Public Class PurchaseEntry
                 End If
             Next
         End With
-        Gcon.Close()
+        Finally
+            If rd IsNot Nothing AndAlso Not rd.IsClosed Then rd.Close()
+            Gcon.Close()
+        End Try
 
     End Sub
 
@@ -179,8 +183,9 @@ Partial Public Class PurchaseEntry
     Private Sub cmdBulkSpec_Click(sender As Object, e As EventArgs) Handles cmdBulkSpec.Click
         Dim Gcon As New SqlConnection()
         Dim Gcmd As SqlCommand
-        Dim rd As SqlDataReader
+        Dim rd As SqlDataReader = Nothing
         Gcon.ConnectionString = "Server=(" + ServerName + ");Data Source=" + ServerName + "\SQLEXPRESS;Database=" + DBName + ";User Id=YOUR_DB_USER;Password='YOUR_DB_PASSWORD'"
+        Try
         Gcon.Open()
         Gcmd = Gcon.CreateCommand
         Gcmd.CommandText = "SELECT * FROM INVDEF WHERE Name LIKE @Name"
@@ -207,8 +212,13 @@ Partial Public Class PurchaseEntry
             txtBulkUnit.Focus()
             txtBulkVAT.Text = "0.00" : txtBulkCess.Text = "0.00" : txtBulkPurchaseRate.Text = "0.00" : txtBulkSalesRate.Text = "0.00" : txtBulkMRP.Text = "0.00"
         End If
-        rd.Close()
-        Gcon.Close()
+        Catch
+            grpBulkSpec.Visible = False : panMain.Enabled = True
+            Throw
+        Finally
+            If rd IsNot Nothing AndAlso Not rd.IsClosed Then rd.Close()
+            Gcon.Close()
+        End Try
     End Sub
 
     Private Sub cmdCloseBulkSpec_Click(sender As Object, e As EventArgs)
