@@ -106,11 +106,13 @@ Partial Public Class PurchaseEntry
             Cess = 0
         Else
             colItemTax.ReadOnly = False
+            colItemCess.ReadOnly = False
         End If
 
         Dim cnAmma As New SqlConnection
         cnAmma.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName + ";User Id=DB_USER;Password='DB_PASSWORD'"
         cnAmma.Open()
+        Try
         Dim cmAmma As SqlCommand
         cmAmma = cnAmma.CreateCommand
         SNoLoader()
@@ -222,7 +224,9 @@ Partial Public Class PurchaseEntry
             End With
         End While
         drAmma.Close()
-        cnAmma.Close()
+        Finally
+            cnAmma.Close()
+        End Try
 
         ' With no match, the typed name becomes a single placeholder row. With New Item checked it
         ' gets a code of six date digits plus four random characters, and a 1 in cell 19.
