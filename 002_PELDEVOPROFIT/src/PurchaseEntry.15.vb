@@ -24,11 +24,13 @@ Partial Public Class PurchaseEntry
             End If
             cnnAuto.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & _
                 ";User Id=<db-user>;Password='<db-password>'"
+            Dim drAuto As SqlDataReader = Nothing
+            Try
             cnnAuto.Open()
             Dim cmdauto As SqlCommand = cnnAuto.CreateCommand()
             cmdauto.CommandText = "SELECT * FROM ITEMS WHERE (ItemCode LIKE @ItemName OR BarCode LIKE @ItemName) AND Present=1"
             cmdauto.Parameters.AddWithValue("@ItemName", If(ItemName, ""))
-            Dim drAuto As SqlDataReader = cmdauto.ExecuteReader()
+            drAuto = cmdauto.ExecuteReader()
             dtAuto.Load(drAuto)
             drAuto.Close()
 
@@ -76,7 +78,7 @@ Partial Public Class PurchaseEntry
                                     FormatNumber(1, QtyDecimal), drAuto.Item("Unit"), FormatNumber(Amount + MRP, PRD), _
                                     FormatNumber(drAuto.Item("SalesPrice"), PRD), FormatNumber(drAuto.Item("MRP"), PRD), _
                                     FormatNumber(drAuto.Item("DiscountPercent"), 2), FormatNumber(MRP, PRD), _
-                                    FormatNumber(TotalAmount - Tax - Cess, PRD), FormatNumber(TaxPercent, 2), FormatNumber(Tax, PRD), _
+                                    FormatNumber(Amount, PRD), FormatNumber(TaxPercent, 2), FormatNumber(Tax, PRD), _
                                     FormatNumber(CessPercent, 2), FormatNumber(Cess, PRD), FormatNumber(TotalAmount, PRD), "1", _
                                     FormatNumber(OutVat, 2), "Priced", cmbItemGroup.Text.Trim())
                     ' The totals are kept as formatted text, so the commas are stripped first
@@ -84,7 +86,7 @@ Partial Public Class PurchaseEntry
                     footer.Rows(0).Cells(6).Value = FormatNumber(Val(footer.Rows(0).Cells(6).Value.ToString.Trim.Replace(",", "")) + 1, QtyDecimal)
                     footer.Rows(0).Cells(8).Value = FormatNumber(Val(footer.Rows(0).Cells(8).Value.ToString.Trim.Replace(",", "")) + Amount + MRP, PRD)
                     footer.Rows(0).Cells(12).Value = FormatNumber(Val(footer.Rows(0).Cells(12).Value.ToString.Trim.Replace(",", "")) + MRP, PRD)
-                    footer.Rows(0).Cells(13).Value = FormatNumber(Val(footer.Rows(0).Cells(13).Value.ToString.Trim.Replace(",", "")) + (TotalAmount - Tax - Cess), PRD)
+                    footer.Rows(0).Cells(13).Value = FormatNumber(Val(footer.Rows(0).Cells(13).Value.ToString.Trim.Replace(",", "")) + Amount, PRD)
                     footer.Rows(0).Cells(15).Value = FormatNumber(Val(footer.Rows(0).Cells(15).Value.ToString.Trim.Replace(",", "")) + Tax, PRD)
                     footer.Rows(0).Cells(17).Value = FormatNumber(Val(footer.Rows(0).Cells(17).Value.ToString.Trim.Replace(",", "")) + Cess, PRD)
                     footer.Rows(0).Cells(18).Value = FormatNumber(Val(footer.Rows(0).Cells(18).Value.ToString.Trim.Replace(",", "")) + TotalAmount, PRD)
@@ -102,8 +104,10 @@ Partial Public Class PurchaseEntry
                 dtAuto.Rows.Clear()
                 loader(ItemName, False)
             End If
-            drAuto.Close()
-            cnnAuto.Close()
+            Finally
+                If drAuto IsNot Nothing Then drAuto.Close()
+                cnnAuto.Close()
+            End Try
             ' Clearing the search box leaves it ready for the next scan.
             cmbSearch.Text = ""
         End If
