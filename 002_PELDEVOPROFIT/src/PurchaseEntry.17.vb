@@ -44,10 +44,8 @@ Partial Public Class PurchaseEntry
 
                         If rtnVal1 = 1 Then  ' Add Stock Cases
                             dgAdd.Rows.Add(.Cells(1).Value.ToString, .Cells(4).Value.ToString, (Val(.Cells(19).Value.ToString.Replace(",", "")) * Val(.Cells(6).Value.ToString.Replace(",", ""))))
-                            ' Cell 19 is reset to 1 before the bill row is built, so the bill row
-                            ' gets cell 6 alone while dgAdd got cell 19 times cell 6. With 12 and
-                            ' 5, dgAdd shows 60 and the bill shows 5.
-                            .Cells(19).Value = 1
+                            ' Cell 19 is reset to 1 after the bill row is built, so the bill row
+                            ' and dgAdd both get cell 19 times cell 6.
                         ElseIf rtnVal1 = 3 Then
                             dgAdd.Rows.Add(.Cells(1).Value.ToString, .Cells(4).Value.ToString, (Val(.Cells(19).Value.ToString.Replace(",", "")) * Val(.Cells(6).Value.ToString.Replace(",", ""))))
                         Else
@@ -112,6 +110,9 @@ Partial Public Class PurchaseEntry
                                                                ItemGR, cmbItemGroup.Text.Trim)
 
                         End If
+                        If rtnVal1 = 1 Then
+                            .Cells(19).Value = 1
+                        End If
 
                         footer.Rows(0).Cells(6).Value = FormatNumber(Val(footer.Rows(0).Cells(6).Value.ToString.Trim.Replace(",", "")) + Val(.Cells(6).Value.ToString.Trim.Replace(",", "")), QtyDecimal)
                         ' Footer cell 8 uses ItemRate, so in Inclusive mode it follows
@@ -175,8 +176,10 @@ Partial Public Class PurchaseEntry
             End With
 
         Catch ex As Exception
-            ' Any exception ends the handler silently, so the later steps are skipped. Stock and
-            ' dgAdd changes made before the failing line stay in place.
+            ' Any exception on a row is shown and ends the handler, so the later steps are skipped.
+            ' Stock and dgAdd changes made before the failing line stay in place. A header click
+            ' (row -1, no current cell on an empty grid) ends it silently.
+            If e.RowIndex >= 0 Then MsgBox(ex.Message)
             Exit Sub
         End Try
     End Sub
