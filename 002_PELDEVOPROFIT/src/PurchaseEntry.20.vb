@@ -108,9 +108,9 @@ Partial Public Class PurchaseEntry
             cn.Open()
 
             Dim cmd As SqlClient.SqlCommand = cn.CreateCommand
-            ' The code is matched with LIKE, so wildcard characters in the typed code also match
-            ' other codes.
-            cmd.CommandText = "SELECT Name, ItemSpec FROM ITEMS WHERE ItemCode LIKE @ItemCode AND Present=1"
+            ' The code is matched with =, so characters in the typed code match only
+            ' themselves.
+            cmd.CommandText = "SELECT Name, ItemSpec FROM ITEMS WHERE ItemCode = @ItemCode AND Present=1"
             cmd.Parameters.AddWithValue("@ItemCode", txtBulkItemCode.Text.Trim)
             Dim dr As SqlClient.SqlDataReader = cmd.ExecuteReader
             cmd.Dispose()
@@ -127,7 +127,7 @@ Partial Public Class PurchaseEntry
                     End If
                     dr.Close()
 
-                    cmd.CommandText = "SELECT Batch FROM ITEMS WHERE ItemCode LIKE @ItemCode AND Present=1"
+                    cmd.CommandText = "SELECT Batch FROM ITEMS WHERE ItemCode = @ItemCode AND Present=1"
                     cmd.Parameters("@ItemCode").Value = txtBulkItemCode.Text.Trim
                     dr = cmd.ExecuteReader
                     cmd.Dispose()
@@ -153,7 +153,6 @@ Partial Public Class PurchaseEntry
             Beep()
         ElseIf e.KeyChar = "'" Then
             e.KeyChar = Chr(Asc("`"))
-            e.Handled = True
         End If
     End Sub
     Private Sub menuStockControlForm_Click(sender As System.Object, e As System.EventArgs) Handles menuStockControlForm.Click
