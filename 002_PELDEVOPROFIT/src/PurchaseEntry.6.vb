@@ -103,7 +103,7 @@ Partial Public Class PurchaseEntry
         ' column order of PURCHASE.
         sqlcmd.Parameters.AddWithValue("@PurchaseNumber", purchasenum)
         sqlcmd.Parameters.AddWithValue("@BillNumber", txtBillNumber.Text)
-        sqlcmd.Parameters.AddWithValue("@BillDate", CStr(dtDate.Value))
+        sqlcmd.Parameters.AddWithValue("@BillDate", dtDate.Value)
         sqlcmd.Parameters.AddWithValue("@Name", cmbname.Text.Trim)
         sqlcmd.Parameters.AddWithValue("@TIN", txtTIN.Text.Trim)
         sqlcmd.Parameters.AddWithValue("@Contact", txtcontact.Text.Trim)
@@ -174,6 +174,7 @@ Partial Public Class PurchaseEntry
                 sqlcmd.Dispose()
             End If
         Next
+        sqlcon.Close()
 
 
         menuDelete.Enabled = True
