@@ -14,7 +14,7 @@ Partial Public Class PurchaseEntry
     ''' <summary>
     ''' Saves the open bill in Modify mode. The header is updated, every item line is deleted and
     ''' rewritten from dgbill, and stock changes are applied only when the bill is already in stock.
-    ''' None of this runs in a transaction, so a failure partway leaves the earlier steps saved.
+    ''' All of this runs in one transaction, so a failure partway leaves none of the steps saved.
     ''' </summary>
     Private Sub updater()
         Dim myConnect As New SqlConnection
@@ -22,7 +22,10 @@ Partial Public Class PurchaseEntry
 
         Dim cashflaag As Boolean = False
         myConnect.Open()
+        Try
         Dim myCommand As SqlCommand = myConnect.CreateCommand
+        Dim myTrans As SqlTransaction = myConnect.BeginTransaction
+        myCommand.Transaction = myTrans
 
         myCommand.CommandText = "UPDATE PURCHASE SET BillNumber=@BillNumber, BillTime=@BillTime, Name=@Name, TIN=@TIN, ContactNumber=@ContactNumber, Address=@Address, Area=@Area, DiscountTotal=@DiscountTotal, VAT=@VAT, Discount=@Discount, Total=@Total, RoundOff=@RoundOff, AmountPaid=@AmountPaid, BankPaid=@BankPaid, BankNote=@BankNote, Topic=@Topic, InterState=@InterState, URD=@URD, POS=@POS, ResaleValue=@ResaleValue, RefNum=@RefNum WHERE PurchaseNumber LIKE @PurchaseNumber"
         myCommand.Parameters.Clear()
@@ -120,7 +123,7 @@ Partial Public Class PurchaseEntry
                 ' item code are skipped.
                 If Not dgAdd.Rows(count).Cells(0).Value.ToString.Trim = "" Then
                     ' Adds the quantity to the stock of the matching item code and batch.
-                    myCommand.CommandText = "UPDATE ITEMS SET Stock=Stock+@Qty WHERE ItemCode LIKE @ItemCode AND Batch LIKE @Batch"
+                    myCommand.CommandText = "UPDATE ITEMS SET Stock=Stock+@Qty WHERE ItemCode = @ItemCode AND Batch = @Batch"
                     myCommand.Parameters.Clear()
                     myCommand.Parameters.AddWithValue("@Qty", Val(dgAdd.Rows(count).Cells(2).Value.ToString.Trim.Replace(",", "")))
                     myCommand.Parameters.AddWithValue("@ItemCode", dgAdd.Rows(count).Cells(0).Value.ToString)
@@ -133,7 +136,7 @@ Partial Public Class PurchaseEntry
                 If Not dgDeduct.Rows(count).Cells(0).Value.ToString.Trim = "" Then
                     ' Removes the quantity from the matching item and batch. Nothing here stops
                     ' stock from going below zero.
-                    myCommand.CommandText = "UPDATE ITEMS SET Stock=Stock-@Qty WHERE ItemCode LIKE @ItemCode AND Batch LIKE @Batch"
+                    myCommand.CommandText = "UPDATE ITEMS SET Stock=Stock-@Qty WHERE ItemCode = @ItemCode AND Batch = @Batch"
                     myCommand.Parameters.Clear()
                     myCommand.Parameters.AddWithValue("@Qty", Val(dgDeduct.Rows(count).Cells(2).Value.ToString.Trim.Replace(",", "")))
                     myCommand.Parameters.AddWithValue("@ItemCode", dgDeduct.Rows(count).Cells(0).Value.ToString)
@@ -144,7 +147,10 @@ Partial Public Class PurchaseEntry
             Next
         End If
 
+        myTrans.Commit()
+        Finally
         myConnect.Close()
+        End Try
     End Sub
 #End Region
 
