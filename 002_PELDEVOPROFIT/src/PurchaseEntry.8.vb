@@ -49,6 +49,7 @@ Partial Public Class PurchaseEntry
             ' Dates are limited to the April–March financial year that holds the bill. For a bill
             ' dated 15 Feb 2020, the range is 01 April 2019 to 31 March 2020. For 10 May 2020, it
             ' is 01 April 2020 to 31 March 2021.
+            dtDate.MaxDate = DateTimePicker.MaximumDateTime
             If Date.Parse(sqlrd("BillTime")).Month < 4 Then
                 dtDate.MinDate = "01 April " & Date.Parse(sqlrd("BillTime")).AddYears(-1).Year
             Else
@@ -101,6 +102,7 @@ Partial Public Class PurchaseEntry
             mcmd.Dispose()
             Dim MM, fds As Double
             dgbill.Rows.Clear()
+            rwCnt = 0
             While sqlrd.Read
                 ' This is the line value at SRate. When OutVatMethod is 0, VAT and cess are added.
                 ' For example, 2 × 50 = 100, and at 5% VAT and 1% cess it becomes 106.
