@@ -14,20 +14,20 @@ Partial Public Class PurchaseEntry
                 If .CurrentCell.ColumnIndex = 0 Then
                     If MsgBox("Are you sure want to delete this record?", MsgBoxStyle.YesNo, "Delete Record") = MsgBoxResult.Yes Then
                         Dim row As DataGridViewRow = .CurrentRow
-                        CType(footer, DataGridView).Rows(0).Cells(6).Value = FormatNumber(Val(CType(footer, DataGridView).Rows(0).Cells(6).Value.Replace(",", "")) - Val(row.Cells(6).Value.ToString.Replace(",", "")), QtyDecimal)
+                        CType(footer, DataGridView).Rows(0).Cells(6).Value = FormatNumber(Val(CType(footer, DataGridView).Rows(0).Cells(6).Value.Replace(",", "")) - Val(Convert.ToString(row.Cells(6).Value).Replace(",", "")), QtyDecimal)
                         ' Footer cell 8 drops by the row's cell 6 times its cell 8. Example: 3 ×
                         ' 12.50 removes 37.50.
-                        CType(footer, DataGridView).Rows(0).Cells(8).Value = FormatNumber(Val(CType(footer, DataGridView).Rows(0).Cells(8).Value.Replace(",", "")) - Val(row.Cells(6).Value.ToString.Replace(",", "")) * Val(row.Cells(8).Value.ToString.Replace(",", "")), PRD)
-                        CType(footer, DataGridView).Rows(0).Cells(12).Value = FormatNumber(Val(CType(footer, DataGridView).Rows(0).Cells(12).Value.Replace(",", "")) - Val(row.Cells(12).Value.ToString.Replace(",", "")), PRD)
-                        CType(footer, DataGridView).Rows(0).Cells(13).Value = FormatNumber(Val(CType(footer, DataGridView).Rows(0).Cells(13).Value.Replace(",", "")) - Val(row.Cells(13).Value.ToString.Replace(",", "")), PRD)
-                        CType(footer, DataGridView).Rows(0).Cells(15).Value = FormatNumber(Val(CType(footer, DataGridView).Rows(0).Cells(15).Value.Replace(",", "")) - Val(row.Cells(15).Value.ToString.Replace(",", "")), PRD)
-                        CType(footer, DataGridView).Rows(0).Cells(17).Value = FormatNumber(Val(CType(footer, DataGridView).Rows(0).Cells(17).Value.Replace(",", "")) - Val(row.Cells(17).Value.ToString.Replace(",", "")), PRD)
-                        CType(footer, DataGridView).Rows(0).Cells(18).Value = FormatNumber(Val(CType(footer, DataGridView).Rows(0).Cells(18).Value.Replace(",", "")) - Val(row.Cells(18).Value.ToString.Replace(",", "")), PRD)
-                        CType(footer, DataGridView).Rows(0).Cells(20).Value = FormatNumber(Val(CType(footer, DataGridView).Rows(0).Cells(20).Value.Replace(",", "")) - Val(row.Cells(20).Value.ToString.Replace(",", "")), PRD)
-                        lblTotal.Text = FormatNumber(Val(lblTotal.Text.Replace(",", "")) - Val(row.Cells(18).Value.ToString.Replace(",", "")), PRD)
+                        CType(footer, DataGridView).Rows(0).Cells(8).Value = FormatNumber(Val(CType(footer, DataGridView).Rows(0).Cells(8).Value.Replace(",", "")) - Val(Convert.ToString(row.Cells(6).Value).Replace(",", "")) * Val(Convert.ToString(row.Cells(8).Value).Replace(",", "")), PRD)
+                        CType(footer, DataGridView).Rows(0).Cells(12).Value = FormatNumber(Val(CType(footer, DataGridView).Rows(0).Cells(12).Value.Replace(",", "")) - Val(Convert.ToString(row.Cells(12).Value).Replace(",", "")), PRD)
+                        CType(footer, DataGridView).Rows(0).Cells(13).Value = FormatNumber(Val(CType(footer, DataGridView).Rows(0).Cells(13).Value.Replace(",", "")) - Val(Convert.ToString(row.Cells(13).Value).Replace(",", "")), PRD)
+                        CType(footer, DataGridView).Rows(0).Cells(15).Value = FormatNumber(Val(CType(footer, DataGridView).Rows(0).Cells(15).Value.Replace(",", "")) - Val(Convert.ToString(row.Cells(15).Value).Replace(",", "")), PRD)
+                        CType(footer, DataGridView).Rows(0).Cells(17).Value = FormatNumber(Val(CType(footer, DataGridView).Rows(0).Cells(17).Value.Replace(",", "")) - Val(Convert.ToString(row.Cells(17).Value).Replace(",", "")), PRD)
+                        CType(footer, DataGridView).Rows(0).Cells(18).Value = FormatNumber(Val(CType(footer, DataGridView).Rows(0).Cells(18).Value.Replace(",", "")) - Val(Convert.ToString(row.Cells(18).Value).Replace(",", "")), PRD)
+                        CType(footer, DataGridView).Rows(0).Cells(20).Value = FormatNumber(Val(CType(footer, DataGridView).Rows(0).Cells(20).Value.Replace(",", "")) - Val(Convert.ToString(row.Cells(20).Value).Replace(",", "")), PRD)
+                        lblTotal.Text = FormatNumber(Val(lblTotal.Text.Replace(",", "")) - Val(Convert.ToString(row.Cells(18).Value).Replace(",", "")), PRD)
                         ' A non-blank cell 19 is copied into dgDeduct with cells 1 and 4, so the
                         ' deduction survives the row's removal.
-                        If row.Cells(19).Value.ToString.Trim <> "" Then dgDeduct.Rows.Add(row.Cells(1).Value.ToString, row.Cells(4).Value.ToString, row.Cells(19).Value.ToString.Trim.Replace(",", ""))
+                        If Convert.ToString(row.Cells(19).Value).Trim <> "" Then dgDeduct.Rows.Add(Convert.ToString(row.Cells(1).Value), Convert.ToString(row.Cells(4).Value), Convert.ToString(row.Cells(19).Value).Trim.Replace(",", ""))
                         row = Nothing
                         .Rows.RemoveAt(currentRowIndex)
                         ' rwCnt must drop with each removal. The loop renumbers from the removed
@@ -252,11 +252,11 @@ Partial Public Class PurchaseEntry
         ' two, and PAYMENT rows follow CrDr. Example: a purchase of 1,000 with 400 paid, a return
         ' of 100, and a 200 Credit payment give debit 1,000, credit 700 and a balance of 300.
         cmd.CommandText = "SELECT Name, ISNULL(SUM(Debit),0) DebitTotal, ISNULL(SUM(Credit),0) AS CreditTotal FROM(" & _
-                            "SELECT Name AS Name, Total AS Debit, AmountPaid+BankPaid AS Credit FROM PURCHASE WHERE Name LIKE @Name AND Present=1 UNION ALL " & _
-                            "SELECT Name AS Name, AmountPaid+BankPaid AS Debit, Total AS Credit FROM RETURNPURCHASE WHERE Name LIKE @Name AND Present=1 UNION ALL " & _
-                            "SELECT DistributorName AS Name, 0 AS Debit, Amount AS Credit FROM PAYMENT WHERE DistributorName LIKE @Name AND CrDr LIKE 'Credit' UNION ALL " & _
-                            "SELECT DistributorName AS Name, Amount AS Debit, 0 AS Credit FROM PAYMENT WHERE DistributorName LIKE @Name AND CrDr LIKE 'Debit')X GROUP BY Name"
-        ' The name goes to LIKE, so wildcard characters in the combo text widen the match.
+                            "SELECT Name AS Name, Total AS Debit, AmountPaid+BankPaid AS Credit FROM PURCHASE WHERE Name = @Name AND Present=1 UNION ALL " & _
+                            "SELECT Name AS Name, AmountPaid+BankPaid AS Debit, Total AS Credit FROM RETURNPURCHASE WHERE Name = @Name AND Present=1 UNION ALL " & _
+                            "SELECT DistributorName AS Name, 0 AS Debit, Amount AS Credit FROM PAYMENT WHERE DistributorName = @Name AND CrDr LIKE 'Credit' UNION ALL " & _
+                            "SELECT DistributorName AS Name, Amount AS Debit, 0 AS Credit FROM PAYMENT WHERE DistributorName = @Name AND CrDr LIKE 'Debit')X GROUP BY Name"
+        ' The name is matched with =, so characters in the combo text match only themselves.
         cmd.Parameters.AddWithValue("@Name", cmbname.Text.Trim)
         DR = cmd.ExecuteReader : cmd.Dispose()
         ' Only the first grouped row is read. If no row matches, Balance stays 0.
