@@ -65,6 +65,7 @@ Partial Public Class PurchaseEntry
             c.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='DB_PASSWORD'"
 
             c.Open()
+            Try
 
             Dim str As String
 
@@ -80,7 +81,9 @@ Partial Public Class PurchaseEntry
 
             cmd.Dispose()
 
-            c.Close()
+            Finally
+                c.Close()
+            End Try
         End If
     End Sub
     '------------------------
@@ -130,11 +133,12 @@ Partial Public Class PurchaseEntry
     Private Sub Beginer()
         Dim connect As New SqlConnection
         Dim sc As SqlCommand
-        Dim sdr As SqlDataReader
+        Dim sdr As SqlDataReader = Nothing
         Dim str As String = ""
 
         connect.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='DB_PASSWORD'"
         connect.Open()
+        Try
 
         ' All these queries share one connection. Each reader must be closed before the next
         ' ExecuteReader, because a connection allows only one open reader unless MARS is enabled.
@@ -209,7 +213,10 @@ Partial Public Class PurchaseEntry
         sdr.Close()
         ' This leaves no item group chosen after the list is filled.
         cmbItemGroup.Text = ""
-        connect.Close()
+        Finally
+            If sdr IsNot Nothing Then sdr.Close()
+            connect.Close()
+        End Try
 
     End Sub
     '------------------------------- 
