@@ -18,6 +18,9 @@ Partial Public Class ReturnPurchase
         consl.Open()
         Dim cmd As SqlCommand
         cmd = consl.CreateCommand
+        Dim trans As SqlTransaction = consl.BeginTransaction()
+        cmd.Transaction = trans
+        Try
 
         cmd.CommandText = "UPDATE RETURNPURCHASE SET " & _
             "BillTime=@BillTime, " & _
@@ -133,7 +136,13 @@ Partial Public Class ReturnPurchase
             Next
         End If
 
-        consl.Close()
+            trans.Commit()
+        Catch
+            trans.Rollback()
+            Throw
+        Finally
+            consl.Close()
+        End Try
 
     End Sub
     Private Sub menuRe_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuRe.Click
@@ -175,6 +184,7 @@ Partial Public Class ReturnPurchase
         footer.Rows(0).Cells(10).Value = "0.00"
         footer.Rows(0).Cells(11).Value = "0.00"
         footer.Rows(0).Cells(13).Value = "0.00"
+        footer.Rows(0).Cells(15).Value = "0.00"
         footer.Rows(0).Cells(16).Value = "0.00"
         lblTotal.Text = "0.00"
         lblGrdTotal.Text = "0.00"
@@ -235,6 +245,8 @@ Partial Public Class ReturnPurchase
             'A check to find the entry is already open in another instace
             If Reader.Item("OpenFlag") = True Then
                 MsgBox("The Entry is already open in another Intance or System.", vbInformation, "Open entry")
+                Reader.Close()
+                consl.Close()
                 PRNum = ""
                 Me.Close()
                 Exit Sub
@@ -250,6 +262,7 @@ Partial Public Class ReturnPurchase
             cmd2.Parameters.AddWithValue("@PRNum", PRNum)
             cmd2.ExecuteNonQuery()
             cmd2.Dispose()
+            consl2.Close()
             'END OF THE CHANGE
 
             'Clearing the data in the datagridviews which maintain number of stocks for each item 
