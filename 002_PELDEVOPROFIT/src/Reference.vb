@@ -2,7 +2,7 @@ Imports System.Data.SqlClient
 Imports System.ComponentModel
 Public Class Reference
     ''' <summary>
-    ''' Row index of the last clicked grid cell. In "Save Edit" mode cmdadd_Click removes row j, so
+    ''' Row index of the row last opened with Edit. In "Save Edit" mode cmdadd_Click removes row j, so
     ''' j must still point at the row being edited.
     ''' </summary>
     Dim j As Integer
@@ -40,6 +40,7 @@ Public Class Reference
         ' it before returning.
         onn.ConnectionString = "Server=" & "(" & ServerName & ")" & ";" & "Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=" & "UserPeldevoProfit" & ";Password=" & "'" & "<password>" & "'"
         onn.Open()
+        Try
         Dim cmd As SqlCommand = onn.CreateCommand
         ' "AllRefList..." is a marker meaning no filter; any other text is a name search.
         If RefName = "AllRefList..." Then
@@ -56,7 +57,9 @@ Public Class Reference
             dgdoc.Rows.Add("Edit", "Delete", odr.Item("Name"), odr.Item("Specialist"), odr.Item("ContactNumber"), odr.Item("Address")) ' add records from the record table
         End While
         odr.Close()
+        Finally
         onn.Close()
+        End Try
 
         ' Keeps the grid in the same name order that cmdadd_Click restores after adding.
         dgdoc.Sort(Column3, System.ComponentModel.ListSortDirection.Ascending)
@@ -65,12 +68,15 @@ Public Class Reference
         Dim onn As New SqlConnection
         onn.ConnectionString = "Server=" & "(" & ServerName & ")" & ";" & "Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=" & "UserPeldevoProfit" & ";Password=" & "'" & "<password>" & "'"
         onn.Open()
+        Try
         Dim cmd As SqlCommand = onn.CreateCommand
-        ' With no % around the value, the pattern must match the whole name.
-        cmd.CommandText = "DELETE FROM REFERENCE WHERE Name LIKE @name" 'delete specific record
+        ' The name must match exactly.
+        cmd.CommandText = "DELETE FROM REFERENCE WHERE Name = @name" 'delete specific record
         cmd.Parameters.AddWithValue("@name", att)
         cmd.ExecuteNonQuery()
+        Finally
         onn.Close()
+        End Try
     End Sub
     ''' <summary>
     ''' Returns 0 if a matching name exists, after a warning and with nothing inserted. Returns 1
@@ -80,6 +86,7 @@ Public Class Reference
         Dim onn As New SqlConnection
         onn.ConnectionString = "Server=" & "(" & ServerName & ")" & ";" & "Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=" & "UserPeldevoProfit" & ";Password=" & "'" & "<password>" & "'"
         onn.Open()
+        Try
         Dim cmd As SqlCommand = onn.CreateCommand
         cmd.CommandText = "SELECT Name FROM REFERENCE WHERE Name LIKE @name" 'check if reference already exist
         cmd.Parameters.AddWithValue("@name", txtname.Text.Trim)
@@ -107,14 +114,18 @@ Public Class Reference
             onn.Close()
             Return 1
         End If
+        Finally
+        onn.Close()
+        End Try
     End Function
 
     Private Sub updater(ByVal att As String)
         Dim onn As New SqlConnection
         onn.ConnectionString = "Server=" & "(" & ServerName & ")" & ";" & "Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=" & "UserPeldevoProfit" & ";Password=" & "'" & "<password>" & "'"
         onn.Open()
+        Try
         Dim cmd As SqlCommand = onn.CreateCommand
-        cmd.CommandText = "UPDATE REFERENCE SET Specialist=@spcl, ContactNumber=@ph, Address=@add WHERE Name LIKE @name" 'update reference records
+        cmd.CommandText = "UPDATE REFERENCE SET Specialist=@spcl, ContactNumber=@ph, Address=@add WHERE Name = @name" 'update reference records
         cmd.Parameters.AddWithValue("@spcl", txtspcl.Text.Trim)
         cmd.Parameters.AddWithValue("@ph", txtph.Text.Trim)
         cmd.Parameters.AddWithValue("@add", txtadd.Text.Trim)
@@ -122,7 +133,9 @@ Public Class Reference
         ' loaded.
         cmd.Parameters.AddWithValue("@name", txtname.Text.Trim)
         cmd.ExecuteNonQuery()
+        Finally
         onn.Close()
+        End Try
     End Sub
     Private Sub dgdoc_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgdoc.CellClick
 
@@ -199,11 +212,12 @@ Public Class Reference
     Private Sub dgdoc_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgdoc.CellContentClick
         Try
             With dgdoc
-                j = .CurrentCell.RowIndex 'get current cell index
+                Dim r As Integer = .CurrentCell.RowIndex 'get current cell index
 
                 ' Column 0 is Edit and column 1 is Delete; cells 2 to 5 hold Name, Specialist,
                 ' Contact number and Address.
                 If .CurrentCell.ColumnIndex = 0 Then  'if user click the edit records
+                    j = r
                     Dim t As DataGridViewRow = .Rows(j) 'declare datarow
                     txtname.Text = t.Cells(2).Value.ToString 'show the reference name cell value in the datagrid
                     ' The name is the key that updater matches on, so it stays locked while
@@ -220,8 +234,8 @@ Public Class Reference
                     ' 4 shows Yes and No buttons; only Yes deletes.
                     If MsgBox("Are you sure want to delete this record?", 4, "Delete Record") = MsgBoxResult.Yes Then 'if yes
                         ' The database row is deleted by its name before the grid row is removed.
-                        delete(.Rows(j).Cells(2).Value.ToString) ' delete the reference detail in the table
-                        .Rows.RemoveAt(j) 'remove the table in the datagrid
+                        delete(.Rows(r).Cells(2).Value.ToString) ' delete the reference detail in the table
+                        .Rows.RemoveAt(r) 'remove the table in the datagrid
                         ' Clears the form and returns the button to add mode, so a pending edit
                         ' cannot remove a row by a stale index.
                         ReArrange() 'call rearrange procedure
@@ -230,7 +244,7 @@ Public Class Reference
                 End If
             End With
         Catch ex As Exception
-
+            If e.RowIndex >= 0 Then MsgBox(ex.Message, 16, "Error")
         End Try
     End Sub
 
