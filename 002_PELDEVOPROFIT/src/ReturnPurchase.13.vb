@@ -1,6 +1,8 @@
 Partial Public Class ReturnPurchase
     Inherits System.Windows.Forms.Form
 
+    Private mURDReverting As Boolean = False
+
     Private Sub TextBox_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
         If e.KeyCode = Keys.Enter Then
             ' The row is captured before dgItemKeyPress runs, so that routine can read jItemRow.
@@ -44,7 +46,7 @@ Partial Public Class ReturnPurchase
 
     Private Sub dgItem_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgItem.SelectionChanged
         If Not IsNothing(dgItem.CurrentRow.Cells(1).Value) Then
-            Dim Con As New SqlClient.SqlConnection
+            Using Con As New SqlClient.SqlConnection
             Con.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=<db-user>;Password='<db-password>'"
             Con.Open()
             Dim cmd As SqlClient.SqlCommand = Con.CreateCommand
@@ -59,6 +61,7 @@ Partial Public Class ReturnPurchase
             ' The shown stock is Stock plus OStock, rounded to QtyDecimal places.
             If oRead.Read Then lblStock.Text = "Group : " & oRead("ItemGroup").ToString & " | Stock : " & FormatNumber(Val(oRead("Stock")) + Val(oRead("OStock")), QtyDecimal) & " " & oRead("Unit").ToString
             oRead.Close() : Con.Close()
+            End Using
         End If
     End Sub
 
@@ -176,9 +179,12 @@ Partial Public Class ReturnPurchase
     End Sub
 
     Private Sub chkURD_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkURD.CheckedChanged
+        If mURDReverting Then Exit Sub
         If dgbill.Rows.Count > 0 Then
             MsgBox("The list contains some Particulars." & vbNewLine & "Remove all to change URD.", MsgBoxStyle.Exclamation, "Alert")
+            mURDReverting = True
             chkURD.Checked = Not chkURD.Checked
+            mURDReverting = False
         End If
         If chkURD.Checked = True Then cmbVATMethod.Text = "Exclusive" : cmbVATMethod.Enabled = False Else cmbVATMethod.Enabled = True
     End Sub
