@@ -87,24 +87,24 @@ Partial Public Class ReturnPurchase
                         ' Footer totals are kept in step by subtracting the removed line, not by
                         ' summing again. Commas are stripped first because Val stops at the first
                         ' comma, so "1,250.00" would read as 1.
-                        footer.Rows(0).Cells(6).Value = FormatNumber(Val(footer.Rows(0).Cells(6).Value.Replace(",", "")) - Val(dgroww.Cells(6).Value.ToString.Replace(",", "")), QtyDecimal, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
+                        footer.Rows(0).Cells(6).Value = FormatNumber(Val(Convert.ToString(footer.Rows(0).Cells(6).Value).Replace(",", "")) - Val(Convert.ToString(dgroww.Cells(6).Value).Replace(",", "")), QtyDecimal, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
                         ' Footer cell 8 holds quantity times rate, so the line's share is cell 6
                         ' times cell 8. For example, qty 3 at 12.50 takes 37.50 off.
-                        footer.Rows(0).Cells(8).Value = FormatNumber(Val(footer.Rows(0).Cells(8).Value.Replace(",", "")) - (Val(dgroww.Cells(6).Value.ToString.Replace(",", "")) * Val(dgroww.Cells(8).Value.ToString.Replace(",", ""))), PRD, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
-                        footer.Rows(0).Cells(10).Value = FormatNumber(Val(footer.Rows(0).Cells(10).Value.Replace(",", "")) - Val(dgroww.Cells(10).Value.ToString.Replace(",", "")), PRD, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
-                        footer.Rows(0).Cells(11).Value = FormatNumber(Val(footer.Rows(0).Cells(11).Value.Replace(",", "")) - Val(dgroww.Cells(11).Value.ToString.Replace(",", "")), PRD, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
-                        footer.Rows(0).Cells(13).Value = FormatNumber(Val(footer.Rows(0).Cells(13).Value.Replace(",", "")) - Val(dgroww.Cells(13).Value.ToString.Replace(",", "")), PRD, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
-                        footer.Rows(0).Cells(15).Value = FormatNumber(Val(footer.Rows(0).Cells(15).Value.Replace(",", "")) - Val(dgroww.Cells(15).Value.ToString.Replace(",", "")), PRD, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
+                        footer.Rows(0).Cells(8).Value = FormatNumber(Val(Convert.ToString(footer.Rows(0).Cells(8).Value).Replace(",", "")) - (Val(Convert.ToString(dgroww.Cells(6).Value).Replace(",", "")) * Val(Convert.ToString(dgroww.Cells(8).Value).Replace(",", ""))), PRD, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
+                        footer.Rows(0).Cells(10).Value = FormatNumber(Val(Convert.ToString(footer.Rows(0).Cells(10).Value).Replace(",", "")) - Val(Convert.ToString(dgroww.Cells(10).Value).Replace(",", "")), PRD, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
+                        footer.Rows(0).Cells(11).Value = FormatNumber(Val(Convert.ToString(footer.Rows(0).Cells(11).Value).Replace(",", "")) - Val(Convert.ToString(dgroww.Cells(11).Value).Replace(",", "")), PRD, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
+                        footer.Rows(0).Cells(13).Value = FormatNumber(Val(Convert.ToString(footer.Rows(0).Cells(13).Value).Replace(",", "")) - Val(Convert.ToString(dgroww.Cells(13).Value).Replace(",", "")), PRD, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
+                        footer.Rows(0).Cells(15).Value = FormatNumber(Val(Convert.ToString(footer.Rows(0).Cells(15).Value).Replace(",", "")) - Val(Convert.ToString(dgroww.Cells(15).Value).Replace(",", "")), PRD, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
 
-                        footer.Rows(0).Cells(16).Value = FormatNumber(Val(footer.Rows(0).Cells(16).Value.Replace(",", "")) - Val(dgroww.Cells(16).Value.ToString.Replace(",", "")), PRD, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
+                        footer.Rows(0).Cells(16).Value = FormatNumber(Val(Convert.ToString(footer.Rows(0).Cells(16).Value).Replace(",", "")) - Val(Convert.ToString(dgroww.Cells(16).Value).Replace(",", "")), PRD, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
 
                         ' lblTotal drops by the same line amount (cell 16) as footer cell 16, so
                         ' the two stay equal.
-                        lblTotal.Text = FormatNumber(Val(lblTotal.Text.Replace(",", "")) - Val(dgroww.Cells(16).Value.ToString.Replace(",", "")), PRD, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
+                        lblTotal.Text = FormatNumber(Val(lblTotal.Text.Replace(",", "")) - Val(Convert.ToString(dgroww.Cells(16).Value).Replace(",", "")), PRD, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
                         ' A line with a value in cell 17 is moved to dgDeduct as item (cell 1),
                         ' cell 4 and the comma-free cell 17 value. A blank cell 17 moves nothing.
-                        If Not dgroww.Cells(17).Value.ToString.Trim = "" Then
-                            dgDeduct.Rows.Add(dgroww.Cells(1).Value.ToString, dgroww.Cells(4).Value.ToString, dgroww.Cells(17).Value.ToString.Trim.Replace(",", ""))
+                        If Not Convert.ToString(dgroww.Cells(17).Value).Trim = "" Then
+                            dgDeduct.Rows.Add(Convert.ToString(dgroww.Cells(1).Value), Convert.ToString(dgroww.Cells(4).Value), Convert.ToString(dgroww.Cells(17).Value).Trim.Replace(",", ""))
                         End If
                         dgroww = Nothing
                         ' rwCnt must equal the row count, because only rows from the removed index
