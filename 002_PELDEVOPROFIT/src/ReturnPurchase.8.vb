@@ -43,7 +43,7 @@ Partial Public Class ReturnPurchase
             e.Graphics.DrawString("Qty", New Font("Calibri", 8, FontStyle.Bold), Drawing.Brushes.Black, 135 - e.Graphics.MeasureString("Qty", New Font("Calibri", 8, FontStyle.Bold)).Width, 150)
 
             e.Graphics.DrawString("Rate", New Font("Calibri", 8, FontStyle.Bold), Drawing.Brushes.Black, 185 - e.Graphics.MeasureString("Rate", New Font("Calibri", 8, FontStyle.Bold)).Width, 150)
-            e.Graphics.DrawString(strGstVat + "(%)", New Font("Calibri", 8, FontStyle.Bold), Drawing.Brushes.Black, 225 - e.Graphics.MeasureString("Tax(%)", New Font("Calibri", 8, FontStyle.Bold)).Width, 150)
+            e.Graphics.DrawString(strGstVat + "(%)", New Font("Calibri", 8, FontStyle.Bold), Drawing.Brushes.Black, 225 - e.Graphics.MeasureString(strGstVat + "(%)", New Font("Calibri", 8, FontStyle.Bold)).Width, 150)
             e.Graphics.DrawString("Amount", New Font("Calibri", 8, FontStyle.Bold), Drawing.Brushes.Black, 280 - e.Graphics.MeasureString("Amount", New Font("Calibri", 8, FontStyle.Bold)).Width, 150)
             Dim i As Integer
             ' A row whose cell 0 is Nothing is skipped. The printed row number and the y position
@@ -89,7 +89,7 @@ Partial Public Class ReturnPurchase
             e.Graphics.DrawString("_________________________________________________", New Font("Calibri", 8, FontStyle.Regular), Drawing.Brushes.Black, 5, 175 + i * 15)
 
             'Footer
-            Dim j As Integer = 175 + i * 15
+            Dim j As Integer = 190 + i * 15
             ' Footer lines are placed at j + TotalAmt. TotalAmt grows by TotalInc only after a
             ' line is drawn, so an optional line that is not printed leaves no gap.
             Dim TotalAmt As Integer = 0
@@ -126,10 +126,10 @@ Partial Public Class ReturnPurchase
 
                 End If
             End If
-            ' Only a positive round-off gets a line. Zero, negative or unreadable text in
+            ' Only a non-zero round-off gets a line. Zero or unreadable text in
             ' txtRoundOff prints nothing here, and the grand total below is still printed as it
             ' stands.
-            If Val(txtRoundOff.Text.Trim.Replace(",", "")) > 0 Then
+            If Val(txtRoundOff.Text.Trim.Replace(",", "")) <> 0 Then
                 e.Graphics.DrawString("Round Off(" + cur + ") :", New Font("Calibri", 8, FontStyle.Bold), Drawing.Brushes.Black, 20, j + TotalAmt)
                 e.Graphics.DrawString(FormatNumber(Val(txtRoundOff.Text.Trim.Replace(",", "")), PRD), New Font("Calibri", 8, FontStyle.Bold), Drawing.Brushes.Black, 280 - e.Graphics.MeasureString(FormatNumber(Val(txtRoundOff.Text.Trim.Replace(",", "")), PRD), New Font("Calibri", 8, FontStyle.Bold)).Width, j + TotalAmt)
                 TotalAmt += TotalInc
@@ -432,8 +432,8 @@ Partial Public Class ReturnPurchase
                     ' The tax percentage here comes from cell 12, where the other layouts read
                     ' cell 13.
                     e.Graphics.DrawString(dgbill.Rows(i).Cells(12).Value.ToString, New Font("Calibri", 12, FontStyle.Regular), Drawing.Brushes.Black, 690 - e.Graphics.MeasureString(dgbill.Rows(i).Cells(12).Value.ToString, New Font("Calibri", 12, FontStyle.Regular)).Width, 240 + i * 25)
-                    ' The amount here is cell 16 + cell 11.
-                    e.Graphics.DrawString(FormatNumber(Val(dgbill.Rows(i).Cells(16).Value.ToString.Replace(",", "")) + Val(dgbill.Rows(i).Cells(11).Value.ToString.Replace(",", "")), PRD), New Font("Calibri", 12, FontStyle.Regular), Drawing.Brushes.Black, 780 - e.Graphics.MeasureString(FormatNumber(Val(dgbill.Rows(i).Cells(16).Value.ToString.Replace(",", "")) + Val(dgbill.Rows(i).Cells(11).Value.ToString.Replace(",", "")), PRD), New Font("Calibri", 12, FontStyle.Regular)).Width, 240 + i * 25)
+                    ' The amount here is cell 16 + cell 10, the rate's numerator.
+                    e.Graphics.DrawString(FormatNumber(Val(dgbill.Rows(i).Cells(16).Value.ToString.Replace(",", "")) + Val(dgbill.Rows(i).Cells(10).Value.ToString.Replace(",", "")), PRD), New Font("Calibri", 12, FontStyle.Regular), Drawing.Brushes.Black, 780 - e.Graphics.MeasureString(FormatNumber(Val(dgbill.Rows(i).Cells(16).Value.ToString.Replace(",", "")) + Val(dgbill.Rows(i).Cells(10).Value.ToString.Replace(",", "")), PRD), New Font("Calibri", 12, FontStyle.Regular)).Width, 240 + i * 25)
 
                 End If
             Next
