@@ -8,6 +8,9 @@ Imports System.Data.SqlClient
 Partial Public Class ReturnSales
     Inherits Form
 
+    ' Next sheet-layout item row to print when a bill runs over onto another page.
+    Private intSheetRow As Integer = 0
+
     Private Sub PrintDocumentBill_PrintPage(sender As Object, e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocumentBill.PrintPage
         Dim Vat As String
         Dim VatIndex As Integer
@@ -124,10 +127,9 @@ Partial Public Class ReturnSales
                 End If
             End If
 
-            ' Round-off prints only when it is above zero. A negative adjustment, such as -0.40
-            ' from Val, is left off the bill, although the grand total still includes whatever the
-            ' form computed.
-            If Val(txtRoundOff.Text.Trim.Replace(",", "")) > 0 Then
+            ' Round-off prints whenever it is not zero, so a negative adjustment, such as -0.40
+            ' from Val, is shown as well, matching what the grand total includes.
+            If Val(txtRoundOff.Text.Trim.Replace(",", "")) <> 0 Then
                 e.Graphics.DrawString("Round Off(" & cur & ") :", New Font("Calibri", 8, FontStyle.Bold), Brushes.Black, 20, Sy + d)
                 e.Graphics.DrawString(FormatNumber(Val(txtRoundOff.Text.Trim.Replace(",", "")), SRD), New Font("Calibri", 8, FontStyle.Bold), Brushes.Black, 280 - e.Graphics.MeasureString(FormatNumber(Val(txtRoundOff.Text.Trim.Replace(",", "")), SRD), New Font("Calibri", 8, FontStyle.Bold)).Width, Sy + d)
                 d += f
@@ -216,7 +218,7 @@ Partial Public Class ReturnSales
                 End If
             End If
 
-            If Val(txtRoundOff.Text.Trim.Replace(",", "")) > 0 Then
+            If Val(txtRoundOff.Text.Trim.Replace(",", "")) <> 0 Then
                 e.Graphics.DrawString("Round Off(" & cur & ") :", New Font("Calibri", 10, FontStyle.Bold), Brushes.Black, 20, Sy + d)
                 e.Graphics.DrawString(FormatNumber(Val(txtRoundOff.Text.Trim.Replace(",", "")), SRD), New Font("Calibri", 10, FontStyle.Bold), Brushes.Black, 380 - e.Graphics.MeasureString(FormatNumber(Val(txtRoundOff.Text.Trim.Replace(",", "")), SRD), New Font("Calibri", 10, FontStyle.Bold)).Width, Sy + d)
                 d += f
@@ -300,7 +302,7 @@ Partial Public Class ReturnSales
                 End If
             End If
 
-            If Val(txtRoundOff.Text.Trim.Replace(",", "")) > 0 Then
+            If Val(txtRoundOff.Text.Trim.Replace(",", "")) <> 0 Then
                 e.Graphics.DrawString("Round Off(" & cur & ") :", New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 20, Sy + d)
                 e.Graphics.DrawString(FormatNumber(Val(txtRoundOff.Text.Trim.Replace(",", "")), SRD), New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 550 - e.Graphics.MeasureString(FormatNumber(Val(txtRoundOff.Text.Trim.Replace(",", "")), SRD), New Font("Calibri", 12, FontStyle.Bold)).Width, Sy + d)
                 d += f
@@ -342,7 +344,13 @@ Partial Public Class ReturnSales
             e.Graphics.DrawString("Amount", New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 780 - e.Graphics.MeasureString("Amount", New Font("Calibri", 12, FontStyle.Regular)).Width, 220)
 
             Dim j As Integer
-            For j = 0 To dgbill.Rows.Count - 1
+            Dim intFirst As Integer = intSheetRow
+            Dim gsRows = e.Graphics.Save()
+            e.Graphics.TranslateTransform(0, -(intFirst * 25))
+            For j = intFirst To dgbill.Rows.Count - 1
+                If j > intFirst AndAlso 240 + ((j - intFirst + 1) * 25) > e.MarginBounds.Bottom Then
+                    intSheetRow = j : e.HasMorePages = True : Exit Sub
+                End If
                 If Not IsNothing(dgbill.Rows(j).Cells(0).Value) Then
                     e.Graphics.DrawString(j + 1, New Font("Calibri", 12, FontStyle.Regular), Brushes.Black, 30 - e.Graphics.MeasureString((j + 1).ToString, New Font("Calibri", 12, FontStyle.Regular)).Width, 240 + (j * 25))
                     Dim BProduct = dgbill.Rows(j).Cells(2).Value.ToString & " " & dgbill.Rows(j).Cells(3).Value.ToString
@@ -360,12 +368,16 @@ Partial Public Class ReturnSales
                 End If
             Next
             ' The closing rule sits one 25-unit row pitch below the last item slot.
-            e.Graphics.DrawString("____________________________________________________________________________________________", New Font("Calibri", 12, FontStyle.Regular), Brushes.Black, 5, 240 + (j * 25))
+            e.Graphics.Restore(gsRows)
+            e.Graphics.DrawString("____________________________________________________________________________________________", New Font("Calibri", 12, FontStyle.Regular), Brushes.Black, 5, 240 + ((j - intFirst) * 25))
 
             ' Footer lines step by f = 20 here, so the signature gap becomes 60.
-            Dim Sy = 260 + (j * 25)
+            Dim Sy = 260 + ((j - intFirst) * 25)
             Dim d = 0
             Dim f = 20
+            If j > intFirst AndAlso Sy + (10 * f) + e.Graphics.MeasureString(strBillFooter, New Font("Calibri", 11, FontStyle.Regular)).Height > e.MarginBounds.Bottom Then
+                intSheetRow = j : e.HasMorePages = True : Exit Sub
+            End If
             If Val(footer.Rows(0).Cells(11).Value.ToString.Replace(",", "")) > 0 Then
                 e.Graphics.DrawString("Discount(" & cur & ") :", New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 20, Sy + d)
                 e.Graphics.DrawString(FormatNumber(Val(footer.Rows(0).Cells(11).Value.ToString.Replace(",", "")), SRD), New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 780 - e.Graphics.MeasureString(FormatNumber(Val(footer.Rows(0).Cells(11).Value.ToString.Replace(",", "")), SRD), New Font("Calibri", 12, FontStyle.Bold)).Width, Sy + d)
@@ -392,7 +404,7 @@ Partial Public Class ReturnSales
                 End If
             End If
 
-            If Val(txtRoundOff.Text.Trim.Replace(",", "")) > 0 Then
+            If Val(txtRoundOff.Text.Trim.Replace(",", "")) <> 0 Then
                 e.Graphics.DrawString("Round Off(" & cur & ") :", New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 20, Sy + d)
                 e.Graphics.DrawString(FormatNumber(Val(txtRoundOff.Text.Trim.Replace(",", "")), SRD), New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 780 - e.Graphics.MeasureString(FormatNumber(Val(txtRoundOff.Text.Trim.Replace(",", "")), SRD), New Font("Calibri", 12, FontStyle.Bold)).Width, Sy + d)
                 d += f
@@ -407,6 +419,7 @@ Partial Public Class ReturnSales
             d += f
             ' The footer is drawn in 11 pt.
             e.Graphics.DrawString(strBillFooter, New Font("Calibri", 11, FontStyle.Regular), Brushes.Black, 20, Sy + d)
+            intSheetRow = 0
         End If
     End Sub
 
