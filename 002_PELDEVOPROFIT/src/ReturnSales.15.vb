@@ -116,6 +116,8 @@ Partial Public Class ReturnSales
             End With
 
         Catch ex As Exception
+            ' A header click (row -1) on an empty grid has no current cell: only row clicks are told.
+            If e.RowIndex >= 0 Then MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
     End Sub
     Private Sub dgItem_CellValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles dgItem.CellValidating
