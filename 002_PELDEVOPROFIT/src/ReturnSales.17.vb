@@ -6,6 +6,7 @@ Partial Public Class ReturnSales
         Dim con As New SqlConnection("Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=<db-user>;Password='<db-password>'")
         Dim i As Integer = 1
         con.Open()
+        Try
         Dim cmd As SqlCommand = con.CreateCommand
         Dim rddgacc As SqlDataReader
         cmd.CommandText = "SELECT * FROM TAXINVOICE WHERE BillTime >=@FromDate AND BillTime <@ToDate AND Name LIKE @Name AND Present=1 ORDER BY Name ASC"
@@ -32,7 +33,9 @@ Partial Public Class ReturnSales
             i += 1
         End While
         rddgacc.Close()
+        Finally
         con.Close()
+        End Try
     End Sub
 
     Private Sub txtParty_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtParty.KeyPress
