@@ -30,7 +30,7 @@ Partial Public Class ReturnSales
     ''' </summary>
     Private Sub CloseFlag()
         If updt = 1 Then
-            Dim con As New SqlConnection
+            Using con As New SqlConnection
             con.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=<db-user>;Password='<db-password>'" & ""
             con.Open()
             Dim Com As SqlCommand
@@ -40,6 +40,7 @@ Partial Public Class ReturnSales
             Com.ExecuteNonQuery()
             Com.Dispose()
             con.Close()
+            End Using
         End If
     End Sub
     Private Sub about_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
@@ -92,7 +93,7 @@ Partial Public Class ReturnSales
     ''' before the next query because the connection runs only one reader at a time.
     ''' </summary>
     Private Sub Beginer()
-        Dim con As New SqlConnection
+        Using con As New SqlConnection
         Dim com As SqlCommand
         Dim read As SqlDataReader
         Dim filter As String = ""
@@ -152,6 +153,7 @@ Partial Public Class ReturnSales
         Loop
         read.Close()
         con.Close()
+        End Using
     End Sub
 
 End Class
