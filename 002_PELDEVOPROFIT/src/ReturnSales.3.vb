@@ -316,7 +316,7 @@ Partial Public Class ReturnSales
             ' Rows with a blank item code are skipped.
             If Not dgAdd.Rows(cntadd).Cells(0).Value.ToString.Trim = "" Then
                 command.Parameters.Clear()
-                command.CommandText = "UPDATE ITEMS SET Stock=Stock+" & Val(dgAdd.Rows(cntadd).Cells(2).Value.ToString.Trim.Replace(",", "")) & " WHERE ItemCode LIKE @ItemCode AND Batch LIKE @Batch"
+                command.CommandText = "UPDATE ITEMS SET Stock=Stock+" & Val(dgAdd.Rows(cntadd).Cells(2).Value.ToString.Trim.Replace(",", "")) & " WHERE ItemCode = @ItemCode AND Batch = @Batch"
                 command.Parameters.AddWithValue("@ItemCode", dgAdd.Rows(cntadd).Cells(0).Value.ToString)
                 command.Parameters.AddWithValue("@Batch", dgAdd.Rows(cntadd).Cells(1).Value.ToString)
                 command.ExecuteNonQuery()
@@ -326,7 +326,7 @@ Partial Public Class ReturnSales
         For cntded As Integer = 0 To dgDeduct.Rows.Count - 1
             If Not dgDeduct.Rows(cntded).Cells(0).Value.ToString.Trim = "" Then
                 command.Parameters.Clear()
-                command.CommandText = "UPDATE ITEMS SET Stock=Stock-" & Val(dgDeduct.Rows(cntded).Cells(2).Value.ToString.Trim.Replace(",", "")) & " WHERE ItemCode LIKE @ItemCode AND Batch LIKE @Batch"
+                command.CommandText = "UPDATE ITEMS SET Stock=Stock-" & Val(dgDeduct.Rows(cntded).Cells(2).Value.ToString.Trim.Replace(",", "")) & " WHERE ItemCode = @ItemCode AND Batch = @Batch"
                 command.Parameters.AddWithValue("@ItemCode", dgDeduct.Rows(cntded).Cells(0).Value.ToString)
                 command.Parameters.AddWithValue("@Batch", dgDeduct.Rows(cntded).Cells(1).Value.ToString)
                 command.ExecuteNonQuery()
