@@ -69,6 +69,8 @@ Partial Public Class ReturnSales
         conn.ConnectionString = "Server=(" & ServerName & ");Data Source=" & _
                        ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='<db-password>'"
         conn.Open()
+        Dim rd As SqlDataReader = Nothing
+        Try
 
         Dim cmd As SqlCommand
         cmd = conn.CreateCommand
@@ -76,7 +78,7 @@ Partial Public Class ReturnSales
         ' previous year. For example, 15 Feb 2024 gives the year prefix 2023.
         If Month(dd) < 4 Then dd = dd.AddYears(-1)
         cmd.CommandText = "SELECT MAX(ReturnSalesNumber) AS ReturnSalesNumber FROM RETURNSALES WHERE ReturnSalesNumber LIKE '" & Year(dd).ToString() & "%' ORDER BY ReturnSalesNumber DESC"
-        Dim rd As SqlDataReader = cmd.ExecuteReader
+        rd = cmd.ExecuteReader
         cmd.Dispose()
         ' MAX returns a single NULL row when the year has no returns yet, so numbering then starts
         ' at 000001.
@@ -185,7 +187,10 @@ Partial Public Class ReturnSales
                 cmd.Dispose()
             End If
         Next
-        conn.Close()
+        Finally
+            If rd IsNot Nothing Then rd.Close()
+            conn.Close()
+        End Try
         menuDelete.Enabled = True
         lblBillType.Visible = True
         lblbillno.Visible = True
