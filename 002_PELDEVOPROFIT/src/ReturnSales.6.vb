@@ -12,8 +12,11 @@ Partial Public Class ReturnSales
         Dim i As Integer
         Dim present As Boolean = False
         cn.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='<password>'"
+        Try
         cn.Open()
+        Dim tr As SqlTransaction = cn.BeginTransaction
         Dim cmd As SqlCommand = cn.CreateCommand
+        cmd.Transaction = tr
         ' The header row is selected by SRNum, and the invoice number is written from invNum. Both
         ' are sent as empty strings when they are Nothing.
         cmd.CommandText = "UPDATE RETURNSALES SET BillTime=@BillTime, Name=@Name, ContactNumber=@ContactNumber, TIN=@TIN, Address=@Address, Area=@Area, DiscountTotal=@DiscountTotal, VAT=@VAT, Discount=@Discount, Total=@Total, RoundOff=@RoundOff, AmountPaid=@AmountPaid, BankPaid=@BankPaid, BankNote=@BankNote, Topic=@Topic, CardNumber=@CardNumber, Redeem=@Redeem, RefNumber=@RefNumber, InterState=@InterState, POS=@POS, InvoiceNumber=@InvoiceNumber WHERE ReturnSalesNumber LIKE @ReturnSalesNumber"
@@ -101,7 +104,7 @@ Partial Public Class ReturnSales
                 ' Rows whose item code is blank are skipped.
                 If dgAdd.Rows(i).Cells(0).Value.ToString.Trim <> "" Then
                     cmd.Parameters.Clear()
-                    cmd.CommandText = "UPDATE ITEMS SET Stock=Stock+@Qty WHERE ItemCode LIKE @ItemCode AND Batch LIKE @Batch"
+                    cmd.CommandText = "UPDATE ITEMS SET Stock=Stock+@Qty WHERE ItemCode = @ItemCode AND Batch = @Batch"
                     cmd.Parameters.AddWithValue("@Qty", Val(dgAdd.Rows(i).Cells(2).Value.ToString.Trim.Replace(",", "")))
                     cmd.Parameters.AddWithValue("@ItemCode", dgAdd.Rows(i).Cells(0).Value.ToString)
                     cmd.Parameters.AddWithValue("@Batch", dgAdd.Rows(i).Cells(1).Value.ToString)
@@ -112,7 +115,7 @@ Partial Public Class ReturnSales
             For i = 0 To dgDeduct.Rows.Count - 1
                 If dgDeduct.Rows(i).Cells(0).Value.ToString.Trim <> "" Then
                     cmd.Parameters.Clear()
-                    cmd.CommandText = "UPDATE ITEMS SET Stock=Stock-@Qty WHERE ItemCode LIKE @ItemCode AND Batch LIKE @Batch"
+                    cmd.CommandText = "UPDATE ITEMS SET Stock=Stock-@Qty WHERE ItemCode = @ItemCode AND Batch = @Batch"
                     cmd.Parameters.AddWithValue("@Qty", Val(dgDeduct.Rows(i).Cells(2).Value.ToString.Trim.Replace(",", "")))
                     cmd.Parameters.AddWithValue("@ItemCode", dgDeduct.Rows(i).Cells(0).Value.ToString)
                     cmd.Parameters.AddWithValue("@Batch", dgDeduct.Rows(i).Cells(1).Value.ToString)
@@ -121,7 +124,10 @@ Partial Public Class ReturnSales
                 End If
             Next
         End If
+        tr.Commit()
+        Finally
         cn.Close()
+        End Try
     End Sub
 #End Region
 
