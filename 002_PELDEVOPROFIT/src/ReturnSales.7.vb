@@ -20,6 +20,8 @@ Partial Public Class ReturnSales
 
             If reader.Item("OpenFlag") = True Then
                 MsgBox("The Entry is already open in another Intance or System.", MsgBoxStyle.Information, "Open entry")
+                reader.Close()
+                con.Close()
                 SRNum = ""
                 Me.Close()
                 Exit Sub
@@ -36,6 +38,7 @@ Partial Public Class ReturnSales
                 cmd3.Parameters.AddWithValue("@SRNum", If(SRNum, ""))
                 cmd3.ExecuteNonQuery()
                 cmd3.Dispose()
+                con4678.Close()
             End If
 
             dgAdd.Rows.Clear()
@@ -59,8 +62,9 @@ Partial Public Class ReturnSales
                 dtDate.MaxDate = "31 March " & DateTime.Parse(reader.Item("BillTime")).Year
             End If
             ' The upper bound is also capped at today, so a return can never be dated in the
-            ' future.
+            ' future. It ends at 23:59:59, so a bill time later on that last day fits.
             If dtDate.MaxDate > Today Then dtDate.MaxDate = Today
+            dtDate.MaxDate = dtDate.MaxDate.ToString("dd MMMM yyyy 23:59:59")
 
             dtDate.Value = DateTime.Parse(reader.Item("BillTime"))
             dtDate.Checked = False
