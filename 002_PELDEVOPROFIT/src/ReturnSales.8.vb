@@ -29,7 +29,7 @@ Partial Public Class ReturnSales
 
                         ' A row with a value in column 18 is copied to dgDeduct, with its column
                         ' 1, column 4 and comma-free amount, before the row is removed.
-                        If .Cells(18).Value.ToString().Trim() <> "" Then
+                        If .Cells(18).Value IsNot Nothing AndAlso .Cells(18).Value.ToString().Trim() <> "" Then
                             Me.dgDeduct.Rows.Add(.Cells(1).Value.ToString(), .Cells(4).Value.ToString(), .Cells(18).Value.ToString().Trim().Replace(",", ""))
                         End If
                     End With
@@ -77,6 +77,7 @@ Partial Public Class ReturnSales
         Dim CN As New SqlClient.SqlConnection
         CN.ConnectionString = "Server=" & "(" & ServerName & ")" & ";" & "Data Source=" & ServerName & "\" & "SQLEXPRESS;Database=" & DBName & ";" & "User Id=YOUR_DB_USER;Password='YOUR_DB_PASSWORD'"
         CN.Open()
+        Try
         Dim CMD As SqlClient.SqlCommand = CN.CreateCommand
 
         ' Stock goes down by the summed UnitValue of this note's lines for each ItemCode+Batch.
@@ -90,12 +91,15 @@ Partial Public Class ReturnSales
         CMD.ExecuteNonQuery()
 
         CMD.Dispose()
+        Finally
         CN.Close()
+        End Try
     End Sub
     Private Sub MoveToRestoreBin()
         Dim CN As New SqlClient.SqlConnection
         CN.ConnectionString = "Server=" & "(" & ServerName & ")" & ";" & "Data Source=" & ServerName & "\" & "SQLEXPRESS;Database=" & DBName & ";" & "User Id=YOUR_DB_USER;Password='YOUR_DB_PASSWORD'"
         CN.Open()
+        Try
         Dim CMD As SqlClient.SqlCommand = CN.CreateCommand
         ' Present=0 keeps the row but drops the note from the balance query in cmdDue_Click, which
         ' counts only Present=1.
@@ -103,7 +107,9 @@ Partial Public Class ReturnSales
         CMD.Parameters.AddWithValue("@SRNum", If(SRNum, ""))
         CMD.ExecuteNonQuery()
         CMD.Dispose()
+        Finally
         CN.Close()
+        End Try
     End Sub
     Private Sub txtDiscAll_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDiscAll.TextChanged
         lblGrdTotal.Text = FormatNumber(Val(lblTotal.Text.Trim().Replace(",", "")) - Val(txtDiscAll.Text.Trim().Replace(",", "")) - Val(lblRedeem.Text.Trim().Replace(",", "")) + CDbl(Val(txtRoundOff.Text.Trim().Replace(",", "")).ToString()), SRD)
@@ -269,7 +275,8 @@ Partial Public Class ReturnSales
         CN.ConnectionString = "Server=" & "(" & ServerName & ")" & ";" & "Data Source=" & ServerName & "\" & "SQLEXPRESS;Database=" & DBName & ";" & "User Id=YOUR_DB_USER;Password='YOUR_DB_PASSWORD'"
         CN.Open()
         Dim CMD As SqlClient.SqlCommand = CN.CreateCommand
-        Dim DReader As SqlClient.SqlDataReader
+        Dim DReader As SqlClient.SqlDataReader = Nothing
+        Try
         ' Invoice totals and refunds paid on returns are credit; invoice payments and return
         ' totals are debit. A 1,000.00 invoice with 600.00 paid shows 400.00.
         Dim SQl As String = "SELECT Name, ISNULL(SUM(Debit),0) DebitTotal, ISNULL(SUM(Credit),0) AS CreditTotal FROM(" _
@@ -288,8 +295,10 @@ Partial Public Class ReturnSales
             ' ISNULL in the query keeps both totals numeric. When no row matches, Bal stays 0.
             Bal = DReader("CreditTotal") - DReader("DebitTotal")
         End If
-        DReader.Close()
+        Finally
+        If DReader IsNot Nothing Then DReader.Close()
         CN.Close()
+        End Try
         MsgBox("Balance (" & cur & ") : " & FormatNumber(Bal, SRD) & " /-", MsgBoxStyle.Information, "Balance [" & cmbname.Text.Trim() & "]")
     End Sub
     ''' <summary>
