@@ -158,14 +158,18 @@ Public Class SMSMySMS
             demCMD.Dispose()
 
             If demRead.Read() Then
-                SenderID = demRead!SenderID.ToString
-                SMSCount = demRead!Count
-                lblCount.Text = SMSCount
+                Dim netSenderID As String = demRead!SenderID.ToString
+                Dim netCount As Long = demRead!Count
+                Me.Invoke(Sub()
+                              SenderID = netSenderID
+                              SMSCount = netCount
+                              lblCount.Text = SMSCount
+                          End Sub)
             End If
             demRead.Close()
             Conn.Close()
         Catch ex As Exception
-            lblCount.Text = "Error connecting to the Internet"
+            Me.BeginInvoke(Sub() lblCount.Text = "Error connecting to the Internet")
         End Try
     End Sub
 
@@ -222,6 +226,7 @@ Public Class SMSMySMS
         cmd.Dispose()
         If rdr.Read = True Then
             rdr.Close()
+            Conn.Close()
             MsgBox("This Template Name is existing.", MsgBoxStyle.Exclamation, "Existing Template Name")
             txtSMSName.Focus()
             Return 0
@@ -233,6 +238,7 @@ Public Class SMSMySMS
             cmd.Parameters.AddWithValue("@Pss", txtVerification.Text.Trim)
             cmd.ExecuteNonQuery()
             cmd.Dispose()
+            Conn.Close()
             Return 1
         End If
     End Function
@@ -300,7 +306,7 @@ Public Class SMSMySMS
         Dim rdr As DataGridViewRow
 
         Try
-            j = att.CurrentCell.RowIndex
+            If att.CurrentCell.ColumnIndex <= 1 Then j = att.CurrentCell.RowIndex
             If att.CurrentCell.ColumnIndex = 0 Then
                 rdr = att.Rows.Item(j)
                 txtSMSName.Text = rdr.Cells(2).Value.ToString
