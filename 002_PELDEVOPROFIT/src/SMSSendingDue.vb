@@ -75,14 +75,19 @@ Public Class SMSSendingDue
     Private Sub BackGroundDownloader_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackGroundDownloader.DoWork
         ' Run from Server
         If FromServer() = 0 Then ' No Internet connection
-            Close()
             Exit Sub
         End If
-        Text = "SENDING MESSAGES"
-        lblStatus.Text = "Sending Messages... Please wait..."
+        Invoke(New MethodInvoker(Sub()
+                                     Text = "SENDING MESSAGES"
+                                     lblStatus.Text = "Sending Messages... Please wait..."
+                                 End Sub))
         Dim wb As New WebClient
         Dim urlString As String
         For i As Integer = 0 To totSms - 1
+            If BackGroundDownloader.CancellationPending Then
+                e.Cancel = True
+                Exit For
+            End If
             If SMSCount <= 0 Then
                 MsgBox("Your message pack is over. Please purchase a new message pack.", MsgBoxStyle.Exclamation, "Message Pack")
                 Exit For
@@ -104,12 +109,17 @@ Public Class SMSSendingDue
                 End Try
             End If
         Next
-        lblStatus.Text = "Just few seconds left... Please wait..."
+        ' A close during the last message is caught here too, so the messages sent are still counted below.
+        If BackGroundDownloader.CancellationPending Then e.Cancel = True Else Invoke(New MethodInvoker(Sub() lblStatus.Text = "Just few seconds left... Please wait..."))
         If CountSMS > 0 Then
             SMSReportCreator()
         End If
+        If e.Cancel Then Exit Sub
         MsgBox("Messages are sent to " & CountSMS & " numbers.", MsgBoxStyle.Information, "Messages Sent")
-        Close()
+    End Sub
+
+    Private Sub BackGroundDownloader_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles BackGroundDownloader.RunWorkerCompleted
+        If Not IsDisposed Then Close()
     End Sub
 
     Public Function FromServer() As Integer
@@ -132,6 +142,7 @@ Public Class SMSSendingDue
             conn.Close()
             Return 1
         Catch ex As Exception
+            conn.Close()
             MsgBox("Check for a proper internet connection.", MsgBoxStyle.Exclamation, "Internet Connection Failed")
             Return 0
         End Try
@@ -149,7 +160,7 @@ Public Class SMSSendingDue
             cmd.Dispose()
             conn.Close()
         Catch ex As Exception
-            Close()
+            ' The form closes when the worker ends (RunWorkerCompleted).
         End Try
     End Sub
 
