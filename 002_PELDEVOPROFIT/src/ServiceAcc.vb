@@ -166,6 +166,7 @@ Public Class ServiceAcc
                     Frm.Show()
                 End If
             Catch ex As Exception
+                If e.RowIndex >= 0 Then MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Alert")
             End Try
         End If
     End Sub
