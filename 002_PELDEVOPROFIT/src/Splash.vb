@@ -146,28 +146,36 @@ Partial Public Class splash
         ' If any key opened in this method is missing, OpenSubKey returns Nothing and the next
         ' GetValue throws, which ends the worker. Opening HKLM keys for writing requires
         ' administrator rights.
+        If Not My.User.IsInRole(BuiltInRole.Administrator) Then Exit Sub
         Dim Registry1 As RegistryKey = Registry.LocalMachine.OpenSubKey("System\\CurrentControlSet\\Services\\SQLBrowser", True)
         If Registry1.GetValue("ObjectName") <> "NT AUTHORITY\NetworkService" Then Registry1.SetValue("ObjectName", "NT AUTHORITY\NetworkService", RegistryValueKind.[String])
         ' Start = 2 sets the service to start automatically.
         If Registry1.GetValue("Start") <> 2 Then Registry1.SetValue("Start", 2, RegistryValueKind.DWord)
+        Registry1.Close()
         Registry1 = Registry.LocalMachine.OpenSubKey("System\\CurrentControlSet\\Services\\MSSQL$SQLEXPRESS", True)
         If Registry1.GetValue("ObjectName") <> "NT AUTHORITY\NetworkService" Then Registry1.SetValue("ObjectName", "NT AUTHORITY\NetworkService", RegistryValueKind.[String])
         If Registry1.GetValue("Start") <> 2 Then Registry1.SetValue("Start", 2, RegistryValueKind.DWord)
+        Registry1.Close()
         Registry1 = Registry.LocalMachine.OpenSubKey("Software\\Microsoft\\Microsoft SQL Server\\MSSQL10.SQLEXPRESS\\MSSQLSERVER\\FileStream", True)
         If Not IsNothing(Registry1.GetValue("LastChange")) Then Registry1.DeleteValue("LastChange")
         If Registry1.GetValue("ShareName") <> "SQLEXPRESS" Then Registry1.SetValue("ShareName", "SQLEXPRESS", RegistryValueKind.[String])
         ' Named pipes, shared memory and TCP only take effect after the SQL Server service
         ' restarts.
+        Registry1.Close()
         Registry1 = Registry.LocalMachine.OpenSubKey("Software\\Microsoft\\Microsoft SQL Server\\MSSQL10.SQLEXPRESS\\MSSQLSERVER\\SuperSocketNetLib\\Np", True)
         If Registry1.GetValue("Enabled") <> 1 Then Registry1.SetValue("Enabled", 1, RegistryValueKind.DWord)
+        Registry1.Close()
         Registry1 = Registry.LocalMachine.OpenSubKey("Software\\Microsoft\\Microsoft SQL Server\\MSSQL10.SQLEXPRESS\\MSSQLSERVER\\SuperSocketNetLib\\Sm", True)
         If Registry1.GetValue("Enabled") <> 1 Then Registry1.SetValue("Enabled", 1, RegistryValueKind.DWord)
+        Registry1.Close()
         Registry1 = Registry.LocalMachine.OpenSubKey("Software\\Microsoft\\Microsoft SQL Server\\MSSQL10.SQLEXPRESS\\MSSQLSERVER\\SuperSocketNetLib\\Tcp", True)
         If Registry1.GetValue("Enabled") <> 1 Then Registry1.SetValue("Enabled", 1, RegistryValueKind.DWord)
+        Registry1.Close()
         Registry1 = Registry.LocalMachine.OpenSubKey("Software\\Microsoft\\Microsoft SQL Server\\MSSQL10.SQLEXPRESS\\MSSQLSERVER\\SuperSocketNetLib\\Tcp\\IPAll", True)
         ' Clearing the dynamic port and setting TcpPort pins the instance to static port 1433.
         If Registry1.GetValue("TCPDynamicPorts") <> "" Then Registry1.SetValue("TCPDynamicPorts", "", RegistryValueKind.[String])
         If Registry1.GetValue("TcpPort") <> "1433" Then Registry1.SetValue("TcpPort", "1433", RegistryValueKind.[String])
+        Registry1.Close()
         Registry1 = Registry.LocalMachine.OpenSubKey("Software\\Microsoft\\Windows NT\\CurrentVersion\\Fonts", True)
         ' The font is installed only when no registry value with this name exists yet.
         If Registry1.GetValue("IDAutomationHC39M (TrueType)") Is Nothing Then
@@ -178,7 +186,7 @@ Partial Public Class splash
             Dim recp As Integer = SendMessage(&HFFFF, &H1D, 0, 0)
             ' AddFontResource lasts only for the session, so this writes a lasting entry to the
             ' fonts section.
-            ret = WriteProfileString("fonts", "IDAutomationHC39M (TrueType)", "IDAutomationHC39M.ttf")
+            ret = WriteProfileString("fonts", "IDAutomationHC39M (TrueType)", path)
         End If
         Registry1.Close()
         ' Non-administrators skip starting both services.
@@ -216,6 +224,7 @@ Partial Public Class splash
     End Sub
     Private Sub DBAttacher() 'Effettua operazioni sul database
         Dim sqlStorage As New SqlConnection
+        Try
         sqlStorage.ConnectionString = "Server=(LocalHost);Data Source=LocalHost\SQLEXPRESS;Integrated Security=TRUE"
         sqlStorage.Open()
         Dim Cmd As SqlCommand = sqlStorage.CreateCommand
@@ -261,6 +270,7 @@ Partial Public Class splash
                 MsgBox("The application will be closed now to change some network settings. Please reopen the application.", MsgBoxStyle.Information, "Alert")
                 End
             Catch ex As Exception
+                sqlStorage.Open()
 
             End Try
         End If
@@ -272,6 +282,9 @@ Partial Public Class splash
         Cmd.ExecuteNonQuery()
         Cmd.Dispose()
         sqlStorage.Close()
+        Finally
+            sqlStorage.Dispose()
+        End Try
     End Sub
 
 End Class
