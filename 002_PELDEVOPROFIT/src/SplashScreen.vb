@@ -15,11 +15,12 @@ Partial Public Class splash
     ''' </summary>
     Private Sub UpDater()
 
-        ' The connection is closed by hand: before switching servers above and after the last step
-        ' here.
+        ' The connection is closed by hand before switching servers below, and in the Finally block
+        ' after the last step or after a step that throws.
         Dim Sqlcon As New SqlConnection
         Dim SqlRd As SqlDataReader
 
+        Try
         Sqlcon.ConnectionString = "Server=(LocalHost);Data Source=LocalHost\SQLEXPRESS;Database=PROFITSTORAGE;User Id=UserPeldevoProfit;Password='YOUR_DB_PASSWORD'"
         Sqlcon.Open()
 
@@ -1945,8 +1946,9 @@ Partial Public Class splash
         End If
 
         If StrVersion = "16.30" Then
-            ' Existing A4 and 'Default' sizes become 'A4', and every other size becomes 'A5'.
-            CmdUpd.CommandText = "UPDATE FORMATPRINT SET BillSize=CASE(BillSize) WHEN 'A4' THEN 'A4' WHEN 'Default' THEN 'A4' ELSE 'A5' END"
+            ' Existing A4 and 'Default' sizes become 'A4'. 'A6' on a roll printer is kept for the
+            ' roll mapping below, and every other size becomes 'A5'.
+            CmdUpd.CommandText = "UPDATE FORMATPRINT SET BillSize=CASE(BillSize) WHEN 'A4' THEN 'A4' WHEN 'Default' THEN 'A4' WHEN 'A6' THEN CASE WHEN Attributes LIKE 'Roll%' THEN 'A6' ELSE 'A5' END ELSE 'A5' END"
             CmdUpd.ExecuteNonQuery()
             CmdUpd.Dispose()
             ' For roll printers, Attributes becomes 'Roll Max'. BillSize is rewritten from the
@@ -3969,8 +3971,11 @@ Partial Public Class splash
             StrVersion = "18.31"
         End If
 
-        ' Every step has run, so the connection is closed before the label and the prompt below.
-        Sqlcon.Close()
+        Finally
+            ' The connection is closed whether every step ran or one threw, before the label and
+            ' the prompt below.
+            Sqlcon.Close()
+        End Try
 
         lblVersion.Text = "Version : " + StrVersion
 
