@@ -50,6 +50,8 @@ Public Class StockAdjustmentAcc
             QtyDecimal = CInt(reader1("QtyDecimal"))
         End If
         reader1.Close()
+        condb.Close()
+        condb.Dispose()
 
     End Sub
     Private Sub StockAdjustDisplayer(ByVal ItemName As String)
