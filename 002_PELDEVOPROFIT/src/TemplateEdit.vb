@@ -35,6 +35,7 @@ Public Class TemplateEdit
         ' The same connection string is built in loader, delete and saver from the shared
         ' ServerName and DBName, so any change must be made in all three.
         con.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=DB_USER;Password='DB_PASSWORD'"
+        Try
         con.Open()
         Dim cmd As SqlClient.SqlCommand
         cmd = con.CreateCommand
@@ -91,30 +92,35 @@ Public Class TemplateEdit
         End While
         dr.Close()
 
-        con.Close()
+        Finally
+            con.Close()
+        End Try
     End Sub
 
     ''' <summary>
     ''' Tb and Att are pasted into the SQL text, so only the fixed table and column names from the
-    ''' handlers belong there, while Col is bound as a parameter. Because LIKE is used, % and _ in
-    ''' Col act as wildcards and every matching row is deleted. Case matching follows the column's
+    ''' handlers belong there, while Col is bound as a parameter. Because = is used, % and _ in
+    ''' Col match only themselves and only equal rows are deleted. Case matching follows the column's
     ''' collation.
     ''' </summary>
     Private Sub delete(ByVal Tb As String, ByVal Att As String, ByVal Col As String)
         Dim con As New SqlClient.SqlConnection
         con.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=DB_USER;Password='DB_PASSWORD'"
+        Try
         con.Open()
         Dim cmd As SqlClient.SqlCommand
         cmd = con.CreateCommand
-        cmd.CommandText = "DELETE FROM " & Tb & " WHERE " & Att & " LIKE @Col"
+        cmd.CommandText = "DELETE FROM " & Tb & " WHERE " & Att & " = @Col"
         cmd.Parameters.AddWithValue("@Col", Col)
         cmd.ExecuteNonQuery()
         cmd.Dispose()
-        con.Close()
+        Finally
+            con.Close()
+        End Try
     End Sub
 
     ''' <summary>
-    ''' Returns 1 after inserting Col, or 0 when a row already matches it under LIKE, in which case
+    ''' Returns 1 after inserting Col, or 0 when a row already equals it, in which case
     ''' nothing is written. Callers treat only 1 as success.
     ''' </summary>
     Public Function saver(ByVal Tb As String, ByVal Att As String, ByVal Col As String) As Integer
@@ -123,7 +129,7 @@ Public Class TemplateEdit
         con.Open()
         Dim cmd As SqlClient.SqlCommand
         cmd = con.CreateCommand
-        cmd.CommandText = "SELECT " & Att & " FROM " & Tb & " WHERE " & Att & " LIKE @Col"
+        cmd.CommandText = "SELECT " & Att & " FROM " & Tb & " WHERE " & Att & " = @Col"
         cmd.Parameters.AddWithValue("@Col", Col)
         Dim dr As SqlClient.SqlDataReader
         dr = cmd.ExecuteReader()
@@ -150,7 +156,7 @@ Public Class TemplateEdit
     Private Sub cmdTopic_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTopic.Click
         ' The placeholder counts as empty, so an entry spelled exactly "Topic" cannot be added.
         If Not txtTopic.Text.Trim = "" And Not txtTopic.Text.Trim = "Topic" Then
-            txtTopic.Text.Trim.Replace("'", "`")
+            txtTopic.Text = txtTopic.Text.Trim.Replace("'", "`")
             If saver("EDITTOPIC", "Topic", txtTopic.Text.Trim) = 1 Then
                 ' The new row is appended at the end rather than in sorted position. Refresh
                 ' restores the alphabetical order.
@@ -241,7 +247,7 @@ Public Class TemplateEdit
     ''' </summary>
     Private Sub cmdExp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExp.Click
         If Not txtExp.Text.Trim = "" And Not txtExp.Text.Trim = "Expense" Then
-            txtExp.Text.Trim.Replace("'", "`")
+            txtExp.Text = txtExp.Text.Trim.Replace("'", "`")
             If saver("EDITEXP", "Exp", txtExp.Text.Trim) = 1 Then
                 dgExp.Rows.Add(New String() {"Delete", txtExp.Text.Trim})
                 txtExp.Text = ""
@@ -317,7 +323,7 @@ Public Class TemplateEdit
     ''' </summary>
     Private Sub cmdSrvItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSrvItem.Click
         If Not txtSrvItem.Text.Trim = "" And Not txtSrvItem.Text.Trim = "Item" Then
-            txtSrvItem.Text.Trim.Replace("'", "`")
+            txtSrvItem.Text = txtSrvItem.Text.Trim.Replace("'", "`")
             If saver("EDITSRVITEM", "Item", txtSrvItem.Text.Trim) = 1 Then
                 dgSrvItem.Rows.Add(New String() {"Delete", txtSrvItem.Text.Trim})
                 txtSrvItem.Text = ""
@@ -385,7 +391,7 @@ Public Class TemplateEdit
     ''' </summary>
     Private Sub cmdSrvCOMPLAINT_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSrvComplaint.Click
         If Not txtSrvComplaint.Text.Trim = "" And Not txtSrvComplaint.Text.Trim = "Complaint" Then
-            txtSrvComplaint.Text.Trim.Replace("'", "`")
+            txtSrvComplaint.Text = txtSrvComplaint.Text.Trim.Replace("'", "`")
             If saver("EDITSRVCOMPLAINT", "Complaint", txtSrvComplaint.Text.Trim) = 1 Then
                 dgSrvComplaint.Rows.Add(New String() {"Delete", txtSrvComplaint.Text.Trim})
                 txtSrvComplaint.Text = ""
@@ -454,7 +460,7 @@ Public Class TemplateEdit
     ''' </summary>
     Private Sub cmdProductionStatus_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdProductionStatus.Click
         If Not txtProductionStatus.Text.Trim = "" And Not txtProductionStatus.Text.Trim = "Status" Then
-            txtProductionStatus.Text.Trim.Replace("'", "`")
+            txtProductionStatus.Text = txtProductionStatus.Text.Trim.Replace("'", "`")
             If saver("EDITPRODUCTIONSTATUS", "Status", txtProductionStatus.Text.Trim) = 1 Then
                 dgProductionStatus.Rows.Add(New String() {"Delete", txtProductionStatus.Text.Trim})
                 txtProductionStatus.Text = ""
