@@ -41,6 +41,8 @@ Public Class TransactionChart
 
         MyConn.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName &
             ";User Id=YOUR_DB_USER;Password='YOUR_DB_PASSWORD'"
+        Dim MyReader As SqlDataReader = Nothing
+        Try
         MyConn.Open()
         Dim command As SqlCommand = MyConn.CreateCommand
         Dim sql As String
@@ -57,21 +59,24 @@ Public Class TransactionChart
         Sancursive = "SELECT 'Sales' AS Particular, Month(BillTime) AS MonthYear, Total " & _
                      "FROM TAXINVOICE WHERE Present=1 AND Year(BillTime)=@Year UNION ALL "
         SaRticursive = "SELECT 'Sales Return' AS Particular, Month(BillTime) AS MonthYear, Total " & _
-                       "FROM RETURNSALES WHERE Present=1 AND Year(BillTime)=@Year)X GROUP BY Particular, MonthYear"
+                       "FROM RETURNSALES WHERE Present=1 AND Year(BillTime)=@Year)X GROUP BY Particular, MonthYear ORDER BY MonthYear"
         command.CommandText = sql & Puncursive & PuRticursive & Sancursive & SaRticursive
         ' Only the year of the picker value is used.
         command.Parameters.AddWithValue("@Year", dtDate.Value.Year)
-        Dim MyReader As SqlDataReader = command.ExecuteReader
+        MyReader = command.ExecuteReader
         command.Dispose()
 
         While MyReader.Read
             ' Each Particular literal in the query must match a designer series name exactly, or
-            ' the lookup fails. MonthName turns month 3 into "March". A month with no rows gets no
-            ' point, and points follow reader order because the query has no ORDER BY.
-            ChartView.Series.Item(MyReader("Particular")).Points.AddXY(MonthName(MyReader("MonthYear")), MyReader("Total"))
+            ' the lookup fails. The month number is the X value and MonthName turns month 3 into
+            ' the "March" axis label. A month with no rows gets no point, and rows arrive ordered by month.
+            Dim PointIndex As Integer = ChartView.Series.Item(MyReader("Particular")).Points.AddXY(MyReader("MonthYear"), MyReader("Total"))
+            ChartView.Series.Item(MyReader("Particular")).Points(PointIndex).AxisLabel = MonthName(MyReader("MonthYear"))
         End While
-        MyReader.Close()
-        MyConn.Close()
+        Finally
+            If MyReader IsNot Nothing Then MyReader.Close()
+            MyConn.Close()
+        End Try
     End Sub
 
 
