@@ -12,6 +12,7 @@ Partial Public Class TransferIn
         Dim dtr As SqlDataReader
         Dim Num As Long = 0
         Dim tmp As String = ""
+        Dim tran As SqlTransaction
 
         ' Receipts are numbered per financial year starting in April, so a January to March date
         ' counts under the previous year's series. A date of 15 Feb 2024 gives prefix 2023.
@@ -21,8 +22,11 @@ Partial Public Class TransferIn
         End If
 
         con.ConnectionString = "Server=(" & PublicModule.ServerName & ");Data Source=" & PublicModule.ServerName & "\SQLEXPRESS;Database=" & PublicModule.DBName & ";User Id=UserPeldevoProfit;Password='<password>'"
+        Try
         con.Open()
         cmd = con.CreateCommand
+        tran = con.BeginTransaction()
+        cmd.Transaction = tran
 
         ' The number is the four-digit year followed by a six-digit zero-padded sequence. MAX over
         ' that string finds the latest receipt of the year. MAX always returns one row, which is
@@ -120,9 +124,12 @@ Partial Public Class TransferIn
             End If
         Next
 
-        ' No transaction is used, so each statement commits on its own. An error partway through
-        ' leaves the earlier inserts and stock changes in place.
-        con.Close()
+        ' All statements run in one transaction, committed here. An error partway through leaves
+        ' it uncommitted, so closing the connection rolls back the earlier inserts and stock changes.
+        tran.Commit()
+        Finally
+            con.Close()
+        End Try
 
         menuDelete.Enabled = True
         dtDate.Checked = False
@@ -173,6 +180,7 @@ Partial Public Class TransferIn
         Dim Present As Boolean = False
 
         con.ConnectionString = "Server=(" & PublicModule.ServerName & ");Data Source=" & PublicModule.ServerName & "\SQLEXPRESS;Database=" & PublicModule.DBName & ";User Id=UserPeldevoProfit;Password='<password>'"
+        Try
         con.Open()
         cmd = con.CreateCommand
 
@@ -254,7 +262,9 @@ Partial Public Class TransferIn
 
         End If
 
-        con.Close()
+        Finally
+            con.Close()
+        End Try
 
     End Sub
     '-----------------------------------------------------------------------------------'
