@@ -24,6 +24,7 @@ Partial Public Class TransferIn
             If sqlRead("OpenFlag") = True Then
                 MsgBox("The Entry is already open in another Intance or System.", MsgBoxStyle.Information, "Open Entry")
                 TfrNum = ""
+                sqlRead.Close() : conn.Close()
                 Me.Close()
                 Exit Sub
             End If
@@ -37,6 +38,7 @@ Partial Public Class TransferIn
             SQL.CommandText = "UPDATE TRANSFERIN SET OpenFlag=1 WHERE TfrNumber LIKE @TfrNum"
             SQL.Parameters.AddWithValue("@TfrNum", If(TfrNum, ""))
             SQL.ExecuteNonQuery() : SQL.Dispose()
+            OpenFlagCnn.Close()
             dgAdd.Rows.Clear() : dgDeduct.Rows.Clear()
             updt = 1
             menuDelete.Enabled = True
