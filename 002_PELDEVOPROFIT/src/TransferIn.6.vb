@@ -20,9 +20,6 @@ Partial Public Class TransferIn
                         ' The dgAdd quantity is in base units: UnitValue (cell 13) times quantity
                         ' (cell 6). For example, a unit value of 12 and a quantity of 3 gives 36.
                         dgAdd.Rows.Add(.Cells(1).Value.ToString, .Cells(4).Value.ToString, Val(.Cells(13).Value.ToString.Replace(",", "")) * Val(.Cells(6).Value.ToString.Replace(",", "")))
-                        ' Cell 13 goes back to 1 so the next use of this row starts from the base
-                        ' unit.
-                        .Cells(13).Value = 1 'UnitValue
 
                         ' "Add" in column 0 appends a new bill line. Any other value is read as
                         ' the 1-based bill line number to place this row at.
@@ -34,15 +31,18 @@ Partial Public Class TransferIn
                         Else
                             ' Line numbers are 1-based and row indexes are 0-based, so "3" inserts
                             ' at index 2.
-                            dgbill.Rows.Insert(Val(.Cells(0).Value) - 1, .Cells(0).Value.ToString, .Cells(1).Value.ToString, .Cells(2).Value.ToString, .Cells(3).Value.ToString & vbNewLine & txtDesc.Text.Trim, .Cells(4).Value.ToString, .Cells(5).Value.ToString, FormatNumber(Val(.Cells(6).Value.ToString.Trim.Replace(",", "")), QtyDecimal), .Cells(7).Value.ToString, FormatNumber(Val(.Cells(8).Value.ToString.Trim.Replace(",", "")), 2), FormatNumber(Val(.Cells(9).Value.ToString.Trim.Replace(",", "")), 2), FormatNumber(Val(.Cells(10).Value.ToString.Trim.Replace(",", "")), 2), FormatNumber(Val(.Cells(11).Value.ToString.Trim.Replace(",", "")), 2), FormatNumber(Val(.Cells(12).Value.ToString.Trim.Replace(",", "")), 2), (Val(.Cells(13).Value.ToString.Replace(",", "")) * Val(.Cells(6).Value.ToString.Replace(",", ""))), FormatNumber(Val(.Cells(14).Value.ToString.Trim.Replace(",", "")), 2), FormatNumber(Val(.Cells(15).Value.ToString.Trim.Replace(",", "")), 2), cmbBillMode.Text.Trim)
+                            dgbill.Rows.Insert(Val(.Cells(0).Value) - 1, .Cells(0).Value.ToString, .Cells(1).Value.ToString, .Cells(2).Value.ToString, .Cells(3).Value.ToString & vbNewLine & txtDesc.Text.Trim, .Cells(4).Value.ToString, .Cells(5).Value.ToString, FormatNumber(Val(.Cells(6).Value.ToString.Trim.Replace(",", "")), QtyDecimal), .Cells(7).Value.ToString, FormatNumber(Val(.Cells(8).Value.ToString.Trim.Replace(",", "")), 2), FormatNumber(Val(.Cells(9).Value.ToString.Trim.Replace(",", "")), 2), FormatNumber(Val(.Cells(10).Value.ToString.Trim.Replace(",", "")), 2), FormatNumber(Val(.Cells(11).Value.ToString.Trim.Replace(",", "")), 2), FormatNumber(Val(.Cells(12).Value.ToString.Trim.Replace(",", "")), 2), (Val(.Cells(13).Value.ToString.Replace(",", "")) * Val(.Cells(6).Value.ToString.Replace(",", ""))), FormatNumber(Val(.Cells(14).Value.ToString.Trim.Replace(",", "")), 2), FormatNumber(Val(.Cells(15).Value.ToString.Trim.Replace(",", "")), 2), cmbItemGroup.Text.Trim)
                         End If
+                        ' Cell 13 goes back to 1 so the next use of this row starts from the base
+                        ' unit.
+                        .Cells(13).Value = 1 'UnitValue
 
                         ' Commas are stripped before Val because Val stops at the first comma:
                         ' "1,234.50" would read as 1. The footer adds this row's quantity and
                         ' cells 14 and 15 to its running totals.
                         CType(footer, DataGridView).Rows(0).Cells(6).Value = FormatNumber(Val(CType(footer, DataGridView).Rows(0).Cells(6).Value.ToString.Replace(",", "")) + Val(.Cells(6).Value.ToString.Replace(",", "")), QtyDecimal)
-                        CType(footer, DataGridView).Rows(0).Cells(14).Value = FormatNumber(Val(CType(footer, DataGridView).Rows(0).Cells(14).Value.ToString.Replace(",", "")) + Val(.Cells(14).Value.ToString.Replace(",", "")), QtyDecimal)
-                        CType(footer, DataGridView).Rows(0).Cells(15).Value = FormatNumber(Val(CType(footer, DataGridView).Rows(0).Cells(15).Value.ToString.Replace(",", "")) + Val(.Cells(15).Value.ToString.Replace(",", "")), QtyDecimal)
+                        CType(footer, DataGridView).Rows(0).Cells(14).Value = FormatNumber(Val(CType(footer, DataGridView).Rows(0).Cells(14).Value.ToString.Replace(",", "")) + Val(.Cells(14).Value.ToString.Replace(",", "")), 2)
+                        CType(footer, DataGridView).Rows(0).Cells(15).Value = FormatNumber(Val(CType(footer, DataGridView).Rows(0).Cells(15).Value.ToString.Replace(",", "")) + Val(.Cells(15).Value.ToString.Replace(",", "")), 2)
                     End With
                     ' Normal and Fast send focus back to the search box. Normal2 and Fast2 send it
                     ' to the description and clear the group unless chkItemGroup holds it. Any
@@ -64,7 +64,8 @@ Partial Public Class TransferIn
                 End If
             End With
         Catch ex As Exception
-
+            ' A click on a header (row -1) of an empty grid also ends here; it shows nothing.
+            If e.RowIndex >= 0 Then MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Alert")
         End Try
     End Sub
     ''' <summary>
@@ -77,7 +78,7 @@ Partial Public Class TransferIn
             Exit Sub
         ElseIf e.KeyChar = "'" Then
             e.KeyChar = "`"
-            e.Handled = True
+            e.Handled = False
         End If
     End Sub
     Private Sub dgItem_CellValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles dgItem.CellValidating
@@ -105,6 +106,7 @@ Partial Public Class TransferIn
         Dim cn As New SqlConnection
         cn.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='YOUR_PASSWORD'"
         cn.Open()
+        Try
         Dim cmd As SqlCommand
         cmd = cn.CreateCommand
         With dgItem.CurrentRow
@@ -154,10 +156,17 @@ Partial Public Class TransferIn
             rsUnt.Close()
             cn.Close()
         End With
+        Finally
+            cn.Close()
+        End Try
     End Function
 
     Private Sub dgItem_EditingControlShowing(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles dgItem.EditingControlShowing
         With dgItem
+            If TypeOf e.Control Is TextBox Then
+                RemoveHandler CType(e.Control, TextBox).KeyDown, AddressOf TextBox_KeyDown
+                RemoveHandler CType(e.Control, TextBox).KeyPress, AddressOf TextBox_KeyPress
+            End If
             If Not .CurrentCell.ColumnIndex = 7 Then
                 ' Every column except the unit column gets key filtering and Enter handling.
                 AddHandler CType(e.Control, TextBox).KeyDown, AddressOf TextBox_KeyDown
@@ -217,12 +226,13 @@ Partial Public Class TransferIn
     End Sub
     Private Sub dgItem_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgItem.SelectionChanged
         ' Rows with no item code are skipped, such as the blank new row.
-        If Not IsNothing(dgItem.CurrentRow.Cells(1).Value) Then
+        If Not IsNothing(dgItem.CurrentRow) AndAlso Not IsNothing(dgItem.CurrentRow.Cells(1).Value) Then
             Dim strItem As String
             Dim strBatch As String
             Dim cn As New SqlConnection
             cn.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='YOUR_PASSWORD'"
             cn.Open()
+            Try
             Dim cmd As SqlCommand
             cmd = cn.CreateCommand
             strItem = dgItem.CurrentRow.Cells(1).Value.ToString.Trim
@@ -243,6 +253,9 @@ Partial Public Class TransferIn
             End If
             rs.Close()
             cn.Close()
+            Finally
+                cn.Close()
+            End Try
         End If
     End Sub
     Private Sub cmbBillMode_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbBillMode.SelectedIndexChanged
