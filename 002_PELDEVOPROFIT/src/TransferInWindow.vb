@@ -46,14 +46,7 @@ Partial Public Class TransferIn
                     dgC.Value = .Cells(7).Value.ToString
                     UnitAdder(.Cells(1).Value.ToString, 0)
 
-                    'qty
-                    footer(6, 0).Value = FormatNumber(Val(footer(6, 0).Value.Replace(",", "")) - Val(.Cells(6).Value.ToString.Replace(",", "")), QtyDecimal)
-                    'dis
-                    footer(14, 0).Value = FormatNumber(Val(footer(14, 0).Value.Replace(",", "")) - Val(.Cells(14).Value.ToString.Replace(",", "")), QtyDecimal)
-                    'total
-                    footer(15, 0).Value = FormatNumber(Val(footer(15, 0).Value.Replace(",", "")) - Val(.Cells(15).Value.ToString.Replace(",", "")), QtyDecimal)
-
-                    Dim dCon As New SqlClient.SqlConnection
+                    Using dCon As New SqlClient.SqlConnection
                     dCon.ConnectionString = "Server=(" + ServerName + ");Data Source=" + ServerName + "\SQLEXPRESS;Database=" + DBName + ";User Id=UserPeldevoProfit;Password='<db-password>'"
                     dCon.Open()
 
@@ -79,6 +72,14 @@ Partial Public Class TransferIn
                     End If
                     dReader.Close()
                     dCon.Close()
+                    End Using
+
+                    'qty
+                    footer(6, 0).Value = FormatNumber(Val(footer(6, 0).Value.Replace(",", "")) - Val(.Cells(6).Value.ToString.Replace(",", "")), QtyDecimal)
+                    'dis
+                    footer(14, 0).Value = FormatNumber(Val(footer(14, 0).Value.Replace(",", "")) - Val(.Cells(14).Value.ToString.Replace(",", "")), QtyDecimal)
+                    'total
+                    footer(15, 0).Value = FormatNumber(Val(footer(15, 0).Value.Replace(",", "")) - Val(.Cells(15).Value.ToString.Replace(",", "")), QtyDecimal)
 
                     ' A deduction row is only added when column 13 is not blank.
                     If Not .Cells(13).Value.ToString.Trim = "" Then
@@ -91,7 +92,8 @@ Partial Public Class TransferIn
             End With
 
         Catch ex As Exception
-
+            ' A click on a header (row -1) of an empty grid also ends here; it shows nothing.
+            If e.RowIndex >= 0 Then MsgBox(ex.Message)
         End Try
 
     End Sub
@@ -146,7 +148,7 @@ Partial Public Class TransferIn
     End Sub
     Private Sub loader(ByVal ItemName As String, ByVal Typed As Boolean)
 
-        Dim mainCon As New SqlClient.SqlConnection
+        Using mainCon As New SqlClient.SqlConnection
         mainCon.ConnectionString = "Server=(" + ServerName + ");Data Source=" + ServerName + "\SQLEXPRESS;Database=" + DBName + ";User Id=UserPeldevoProfit;Password='<db-password>'"
         mainCon.Open()
 
@@ -197,6 +199,7 @@ Partial Public Class TransferIn
             UnitAdder(dgItem.Rows(i).Cells(1).Value.ToString, i)
         Next
         mainCon.Close()
+        End Using
 
         If dgItem.RowCount = 0 Then
             ' When nothing matches, a green placeholder row echoes the search text. This keeps a
