@@ -274,7 +274,7 @@ Partial Public Class TransferOut
                 If .ShowDialog = Windows.Forms.DialogResult.OK Then
                     ' Commas, slashes, backslashes and dots are removed from the name before it is
                     ' used in the file name.
-                    report.ExportToDisk(CrystalDecisions.Shared.ExportFormatType.PortableDocFormat, .SelectedPath & "\TransferIn_" & lblbillno.Text.Trim & "_" & cmbname.Text.Trim.Replace(",", "").Replace("/", "").Replace("\", "").Replace(".", "") & ".pdf")
+                    report.ExportToDisk(CrystalDecisions.Shared.ExportFormatType.PortableDocFormat, .SelectedPath & "\TransferOut_" & lblbillno.Text.Trim & "_" & cmbname.Text.Trim.Replace(",", "").Replace("/", "").Replace("\", "").Replace(".", "") & ".pdf")
                 End If
             End With
 
@@ -314,8 +314,9 @@ Partial Public Class TransferOut
         ' The displayed entry number is the prefix plus the last eight characters of the stored
         ' number. For example, "2023000042" shows as prefix + "23000042".
         lblbillno.Text = strPrefix & Microsoft.VisualBasic.Right(TfrNum, 8)
-        cmd.CommandText = "INSERT INTO TRANSFEROUT VALUES('" & TfrNum & "','" & dtDate.Value & "',@Name,@Contact,@Address,@Area, '" & strPrefix & "',1,1)"
+        cmd.CommandText = "INSERT INTO TRANSFEROUT VALUES('" & TfrNum & "',@Date,@Name,@Contact,@Address,@Area, '" & strPrefix & "',1,1)"
         cmd.Parameters.Clear()
+        cmd.Parameters.AddWithValue("@Date", dtDate.Value)
         cmd.Parameters.AddWithValue("@Name", cmbname.Text.Trim)
         cmd.Parameters.AddWithValue("@Contact", txtcontact.Text.Trim)
         cmd.Parameters.AddWithValue("@Address", txtadd.Text.Trim)
@@ -381,7 +382,7 @@ Partial Public Class TransferOut
         ' the same two lists StockCheck counts as pending.
         For i = 0 To dgAdd.Rows.Count - 1
             If dgAdd.Rows(i).Cells(0).Value.ToString.Trim <> "" Then
-                cmd.CommandText = "UPDATE ITEMS SET Stock=Stock-" & Val(dgAdd.Rows(i).Cells(2).Value.ToString.Trim.Replace(",", "")) & " WHERE ItemCode LIKE @ItemCode AND Batch LIKE @Batch"
+                cmd.CommandText = "UPDATE ITEMS SET Stock=Stock-" & Val(dgAdd.Rows(i).Cells(2).Value.ToString.Trim.Replace(",", "")) & " WHERE ItemCode = @ItemCode AND Batch = @Batch"
                 cmd.Parameters.Clear()
                 cmd.Parameters.AddWithValue("@ItemCode", dgAdd.Rows(i).Cells(0).Value.ToString)
                 cmd.Parameters.AddWithValue("@Batch", dgAdd.Rows(i).Cells(1).Value.ToString)
@@ -391,7 +392,7 @@ Partial Public Class TransferOut
         Next
         For i = 0 To dgDeduct.Rows.Count - 1
             If dgDeduct.Rows(i).Cells(0).Value.ToString.Trim <> "" Then
-                cmd.CommandText = "UPDATE ITEMS SET Stock=Stock+" & Val(dgDeduct.Rows(i).Cells(2).Value.ToString.Replace(",", "")) & " WHERE ItemCode LIKE @ItemCode AND Batch LIKE @Batch"
+                cmd.CommandText = "UPDATE ITEMS SET Stock=Stock+" & Val(dgDeduct.Rows(i).Cells(2).Value.ToString.Replace(",", "")) & " WHERE ItemCode = @ItemCode AND Batch = @Batch"
                 cmd.Parameters.Clear()
                 cmd.Parameters.AddWithValue("@ItemCode", dgDeduct.Rows(i).Cells(0).Value.ToString)
                 cmd.Parameters.AddWithValue("@Batch", dgDeduct.Rows(i).Cells(1).Value.ToString)
