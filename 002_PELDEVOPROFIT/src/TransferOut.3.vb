@@ -46,7 +46,10 @@ Partial Public Class TransferOut
         Dim openflag As Boolean = False
         cn.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='YOUR_DB_PASSWORD'"
         cn.Open()
+        Try
+        Dim tx As SqlTransaction = cn.BeginTransaction()
         Dim cmd As SqlCommand = cn.CreateCommand
+        cmd.Transaction = tx
         cmd.CommandText = "UPDATE TRANSFEROUT SET BillTime=@BillTime, Name=@Name, ContactNumber=@ContactNumber, Address=@Address, Area=@Area WHERE TfrNumber LIKE @TfrNum"
         cmd.Parameters.AddWithValue("@BillTime", CStr(Me.dtDate.Value))
         cmd.Parameters.AddWithValue("@Name", Me.cmbname.Text.Trim)
@@ -160,8 +163,11 @@ Partial Public Class TransferOut
             Next
         End If
 
+        tx.Commit()
+        Finally
         'CLOSING CONNECTION
         cn.Close()
+        End Try
     End Sub
 
     Private Sub menuRe_Click(sender As Object, e As EventArgs) Handles menuRe.Click
@@ -191,8 +197,10 @@ Partial Public Class TransferOut
         lblBillType.Visible = False
         lblbillno.Visible = False
         dtDate.Checked = False
-        ' Only the quantity total in the footer is reset here.
+        ' The quantity and tax totals in the footer are reset here.
         footer.Rows(0).Cells(6).Value = FormatNumber(0, QtyDecimal)
+        footer.Rows(0).Cells(14).Value = FormatNumber(0, 2)
+        footer.Rows(0).Cells(15).Value = FormatNumber(0, 2)
         updt = 0
         dgbill.Rows.Clear()
         dgAdd.Rows.Clear()
@@ -236,6 +244,8 @@ Partial Public Class TransferOut
                 MsgBox("The Entry is already open in another Intance or System.", MsgBoxStyle.Information, "Open invoice")
                 TfrNum = ""
                 Me.Close()
+                rdr.Close()
+                cn.Close()
                 Exit Sub
             End If
             cnn.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='YOUR_DB_PASSWORD'"
@@ -247,6 +257,7 @@ Partial Public Class TransferOut
             cmmd.Parameters.AddWithValue("@TfrNum", If(TfrNum, ""))
             cmmd.ExecuteNonQuery()
             cmmd.Dispose()
+            cnn.Close()
 
             dgAdd.Rows.Clear()
             dgDeduct.Rows.Clear()
