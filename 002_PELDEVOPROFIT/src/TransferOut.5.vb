@@ -17,6 +17,7 @@ Partial Public Class TransferOut
         Dim sPrice, pPrice As Double
         Dim Condition As String
 
+        Try
         SNoLoader()
 
         dgItem.Rows.Clear()
@@ -61,7 +62,10 @@ Partial Public Class TransferOut
             UnitAdder(dgItem.Rows(i).Cells(1).Value.ToString, i)
         Next
 
-        con.Close()
+        Finally
+            If dr IsNot Nothing Then dr.Close()
+            con.Close()
+        End Try
 
         If dgItem.RowCount = 0 Then
             ' Placeholder row: the typed text between dashes, zero prices and multiplier 0, shown
