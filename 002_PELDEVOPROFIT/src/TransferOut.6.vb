@@ -32,8 +32,8 @@ Partial Public Class TransferOut
                             ' grid.
                             footer.Rows(0).Cells(6).Value = FormatNumber(Val(footer.Rows(0).Cells(6).Value.ToString.Replace(",", "")) + Val(.Cells(6).Value.ToString.Replace(",", "")), QtyDecimal)
 
-                            footer.Rows(0).Cells(14).Value = FormatNumber(Val(footer.Rows(0).Cells(14).Value.ToString.Replace(",", "")) + Val(.Cells(14).Value.ToString.Replace(",", "")), QtyDecimal)
-                            footer.Rows(0).Cells(15).Value = FormatNumber(Val(footer.Rows(0).Cells(15).Value.ToString.Replace(",", "")) + Val(.Cells(15).Value.ToString.Replace(",", "")), QtyDecimal)
+                            footer.Rows(0).Cells(14).Value = FormatNumber(Val(footer.Rows(0).Cells(14).Value.ToString.Replace(",", "")) + Val(.Cells(14).Value.ToString.Replace(",", "")), 2)
+                            footer.Rows(0).Cells(15).Value = FormatNumber(Val(footer.Rows(0).Cells(15).Value.ToString.Replace(",", "")) + Val(.Cells(15).Value.ToString.Replace(",", "")), 2)
                         End If
 
                         ' The item grid resets after every click on column 0, even when StockCheck
@@ -56,7 +56,8 @@ Partial Public Class TransferOut
                 End If
             End With
         Catch ex As Exception
-
+            ' A click on a header (row -1) of an empty grid also ends here; it shows nothing.
+            If e.RowIndex >= 0 Then MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Alert")
         End Try
     End Sub
 
@@ -84,6 +85,7 @@ Partial Public Class TransferOut
                 .ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='YOUR_PASSWORD'"
                 .Open()
             End With
+            Try
             Dim cmdAdmin As SqlCommand
             cmdAdmin = cnAdmin.CreateCommand
             With dgItem.CurrentRow
@@ -133,11 +135,18 @@ Partial Public Class TransferOut
                 readAdmin.Close()
                 cnAdmin.Close()
             End With
+            Finally
+                cnAdmin.Close()
+            End Try
         End If
     End Function
 
     Private Sub dgItem_EditingControlShowing(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles dgItem.EditingControlShowing
         ' The unit column is left out, so it keeps free text and is checked only on validation.
+        If TypeOf e.Control Is TextBox Then
+            RemoveHandler CType(e.Control, TextBox).KeyDown, AddressOf TextBox_KeyDown
+            RemoveHandler CType(e.Control, TextBox).KeyPress, AddressOf TextBox_KeyPress
+        End If
         If dgItem.CurrentCell.ColumnIndex <> 7 Then
             AddHandler CType(e.Control, TextBox).KeyDown, AddressOf TextBox_KeyDown
             AddHandler CType(e.Control, TextBox).KeyPress, AddressOf TextBox_KeyPress
@@ -195,7 +204,7 @@ Partial Public Class TransferOut
         End If
     End Sub
     Private Sub dgItem_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgItem.SelectionChanged
-        If Not IsNothing(dgItem.CurrentRow.Cells(1).Value) Then
+        If Not IsNothing(dgItem.CurrentRow) AndAlso Not IsNothing(dgItem.CurrentRow.Cells(1).Value) Then
             Dim cnAdmin As New SqlConnection
             With cnAdmin
                 .ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='YOUR_PASSWORD'"
