@@ -35,6 +35,7 @@ Partial Public Class TransferOut
             .ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='" & "<password>" & "'"
         End With
 
+        Try
         cn1.Open()
         cmd1 = cn1.CreateCommand
         With cmd1
@@ -60,10 +61,12 @@ Partial Public Class TransferOut
             cmbShipArea.Text = dr1.Item("Area").ToString
         End If
 
-        dr1.Close()
+        Finally
+        If dr1 IsNot Nothing Then dr1.Close()
         cn1.Close()
 
         ShipContactGen = False
+        End Try
 
     End Sub
 
@@ -79,6 +82,7 @@ Partial Public Class TransferOut
             .ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='" & "<password>" & "'"
         End With
 
+        Try
         cn1.Open()
         cmd1 = cn1.CreateCommand
         With cmd1
@@ -100,8 +104,11 @@ Partial Public Class TransferOut
             cmbShipArea.Text = dr1.Item("Area").ToString
         End If
 
-        dr1.Close()
+        Finally
+        If dr1 IsNot Nothing Then dr1.Close()
         cn1.Close()
+        cn1.Dispose()
+        End Try
     End Sub
 
     Private Sub dgItem_CellValueChanged(sender As Object, e As DataGridViewCellEventArgs) Handles dgItem.CellValueChanged
@@ -113,6 +120,7 @@ Partial Public Class TransferOut
             ' call skip, so the totals are worked out only once per edit.
             If boolItemEdit = False Then
                 boolItemEdit = True
+                Try
                 Dim dblNetDue As Double
                 Dim dblGross As Double
                 Dim dblVatZero As Double
@@ -120,21 +128,23 @@ Partial Public Class TransferOut
                 ' Commas are stripped because Val stops reading at the first comma, so "1,200"
                 ' would count as 1. Text that is not numeric gives 0, which makes the line total
                 ' 0.
-                dblVatZero = Val(rowItems.Cells(8).Value.ToString.Replace(",", "")) * Val(rowItems.Cells(6).Value.ToString.Replace(",", ""))
-                dblGross = Val(rowItems.Cells(9).Value.ToString.Replace(",", "")) * Val(rowItems.Cells(6).Value.ToString.Replace(",", ""))
+                dblVatZero = Val(Convert.ToString(rowItems.Cells(8).Value).Replace(",", "")) * Val(Convert.ToString(rowItems.Cells(6).Value).Replace(",", ""))
+                dblGross = Val(Convert.ToString(rowItems.Cells(9).Value).Replace(",", "")) * Val(Convert.ToString(rowItems.Cells(6).Value).Replace(",", ""))
 
                 ' When tax is added on top, the cell 11 percent is applied. For example, 2 × 100 =
                 ' 200 becomes 200 × (100 + 12) / 100 = 224.
                 If (InputTaxMethod = "Exclusive") Then
-                    dblVatZero = dblVatZero * (100 + Val(rowItems.Cells(11).Value.ToString.Replace(",", ""))) / 100
+                    dblVatZero = dblVatZero * (100 + Val(Convert.ToString(rowItems.Cells(11).Value).Replace(",", ""))) / 100
                 End If
                 If (OutputTaxMethod = "Exclusive") Then
-                    dblGross = dblGross * (100 + Val(rowItems.Cells(11).Value.ToString.Replace(",", ""))) / 100
+                    dblGross = dblGross * (100 + Val(Convert.ToString(rowItems.Cells(11).Value).Replace(",", ""))) / 100
                 End If
 
                 rowItems.Cells(14).Value = FormatNumber(dblVatZero, 2)
                 rowItems.Cells(15).Value = FormatNumber(dblGross, 2)
+                Finally
                 boolItemEdit = False
+                End Try
             End If
         End If
         rowItems = Nothing
