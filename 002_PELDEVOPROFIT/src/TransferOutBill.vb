@@ -35,11 +35,14 @@ Partial Public Class TransferOut
             End With
             Dim cmd As SqlCommand
             cmd = cn.CreateCommand
-            cmd.CommandText = "UPDATE TRANSFEROUT SET OpenFlag=0 WHERE TfrNumber LIKE @TfrNum"
-            cmd.Parameters.AddWithValue("@TfrNum", TfrNum)
-            cmd.ExecuteNonQuery()
-            cmd.Dispose()
-            cn.Close()
+            Try
+                cmd.CommandText = "UPDATE TRANSFEROUT SET OpenFlag=0 WHERE TfrNumber LIKE @TfrNum"
+                cmd.Parameters.AddWithValue("@TfrNum", TfrNum)
+                cmd.ExecuteNonQuery()
+            Finally
+                cmd.Dispose()
+                cn.Close()
+            End Try
         End If
     End Sub
 
@@ -91,13 +94,14 @@ Partial Public Class TransferOut
     Private Sub Beginer()
         Dim cn As New SqlConnection
         Dim cmdItems As SqlCommand
-        Dim dr As SqlDataReader
+        Dim dr As SqlDataReader = Nothing
         Dim stk As String = ""
         With cn
             .ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=<db-user>;Password='<db-password>'"
             .Open()
         End With
         cmdItems = cn.CreateCommand
+        Try
         ' When zero stock is hidden, only items with nonzero stock are listed.
         If Not chkShowZeroStock.Checked Then
             stk = " AND Stock<>0"
@@ -118,8 +122,10 @@ Partial Public Class TransferOut
         While dr.Read = True
             cmbSearch.Items.Add(dr.Item("Name"))
         End While
-        dr.Close()
-        cn.Close()
+        Finally
+            If dr IsNot Nothing Then dr.Close()
+            cn.Close()
+        End Try
     End Sub
 
     ''' <summary>
