@@ -160,7 +160,7 @@ Public Class user
 
         selectionquery.Dispose()
         Dim i As Integer
-        For i = 10 To 0
+        For i = listpermission.Items.Count - 1 To 0 Step -1
             listpermission.SetItemChecked(i, False)
         Next
 
