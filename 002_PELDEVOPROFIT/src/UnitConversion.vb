@@ -51,15 +51,18 @@ Public Class UnitConversion
         Dim MainCon As New SqlConnection
         MainCon.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='YOUR_PASSWORD'"
         MainCon.Open()
-        Dim MainCmd As SqlCommand = MainCon.CreateCommand
-        MainCmd.CommandText = "DELETE FROM UNITS WHERE ItemCode LIKE @ItemCode AND Unit LIKE @Unit"
-        ' LIKE with a parameter matches literally except for % and _ in the value, which act as
-        ' wildcards.
-        MainCmd.Parameters.AddWithValue("@ItemCode", dgItem.Rows(0).Cells(0).Value.ToString)
-        MainCmd.Parameters.AddWithValue("@Unit", dgUnit.CurrentRow.Cells(2).Value.ToString)
-        MainCmd.ExecuteNonQuery()
-        MainCmd.Dispose()
-        MainCon.Close()
+        Try
+            Dim MainCmd As SqlCommand = MainCon.CreateCommand
+            MainCmd.CommandText = "DELETE FROM UNITS WHERE ItemCode = @ItemCode AND Unit = @Unit"
+            ' Equality matches the parameter values literally, including any % and _ in the
+            ' value.
+            MainCmd.Parameters.AddWithValue("@ItemCode", dgItem.Rows(0).Cells(0).Value.ToString)
+            MainCmd.Parameters.AddWithValue("@Unit", dgUnit.CurrentRow.Cells(2).Value.ToString)
+            MainCmd.ExecuteNonQuery()
+            MainCmd.Dispose()
+        Finally
+            MainCon.Close()
+        End Try
     End Sub
     Private Sub updater()
         Dim MainCon As New SqlConnection
@@ -252,7 +255,7 @@ Public Class UnitConversion
         Try
             With dgUnit
                 ' j is kept for Save Edit, which removes this row.
-                j = .CurrentCell.RowIndex
+                If .CurrentCell.ColumnIndex <= 1 Then j = .CurrentCell.RowIndex
                 If .CurrentCell.ColumnIndex = 0 Then
                     With .Rows(j)
                         cmbUnit.Text = .Cells(2).Value.ToString
