@@ -51,6 +51,7 @@ Public Class VATColPurchase
             cr = dr("Currency").ToString
         End If
         dr.Close()
+        cn.Close()
         ' If FORMAT has no rows, cr stays empty and the label reads "Total() :".
         footer.Rows(0).Cells(2).Value = "Total(" & cr & ") :"
     End Sub
@@ -95,10 +96,10 @@ Public Class VATColPurchase
         cc = cn.CreateCommand
         ' These parameters stay on cc and serve every query below; the commands differ only in
         ' CommandText.
-        cc.Parameters.AddWithValue("@FromDate", fromDate)
+        cc.Parameters.AddWithValue("@FromDate", fromDate.Date)
         ' The upper bound is exclusive and one day past toDate, so bills on the To date itself are
         ' included.
-        cc.Parameters.AddWithValue("@ToDate", toDate.AddDays(1))
+        cc.Parameters.AddWithValue("@ToDate", toDate.Date.AddDays(1))
         cc.CommandText = "SELECT I.VATPercent AS VATPercent FROM PURCHASEITEMS I INNER JOIN PURCHASE T ON T.PurchaseNumber=I.PurchaseNumber WHERE I.VATPercent=0 AND I.UnitValue=0 AND T.BillTime >=@FromDate AND T.BillTime <@ToDate AND T.Present=1 GROUP BY I.VATPercent ORDER BY I.VATPercent"
         dr = cc.ExecuteReader
         cc.Dispose()
