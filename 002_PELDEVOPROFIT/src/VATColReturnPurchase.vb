@@ -57,6 +57,8 @@ Public Class VATColReturnPurchase
         End If
         M.Close()
 
+        connection.Close()
+
         footer.Rows(0).Cells(2).Value = "Total(" & cr & ") :"
     End Sub
 
@@ -92,10 +94,10 @@ Public Class VATColReturnPurchase
 
         connection.Open()
         command = connection.CreateCommand()
-        command.Parameters.AddWithValue("@FromDate", fromDate)
-        ' The upper bound is exclusive, so it is moved one day past toDate with the same time of
-        ' day. For example, 14 Sep 15:08 becomes a bound of 15 Sep 15:08.
-        command.Parameters.AddWithValue("@ToDate", toDate.AddDays(1))
+        command.Parameters.AddWithValue("@FromDate", fromDate.Date)
+        ' The upper bound is exclusive, so it is moved to midnight one day past toDate. For
+        ' example, 14 Sep 15:08 becomes a bound of 15 Sep 00:00.
+        command.Parameters.AddWithValue("@ToDate", toDate.Date.AddDays(1))
 
         command.CommandText = "SELECT I.VATPercent AS VATPercent FROM RETURNPURCHASEITEMS I INNER JOIN RETURNPURCHASE T ON T.ReturnPurchaseNumber=I.ReturnPurchaseNumber WHERE I.VATPercent=0 AND I.UnitValue=0 AND T.BillTime >=@FromDate AND T.BillTime <@ToDate AND T.Present=1 GROUP BY I.VATPercent ORDER BY I.VATPercent"
         M = command.ExecuteReader()
