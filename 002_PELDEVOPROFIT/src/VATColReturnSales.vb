@@ -102,7 +102,8 @@ Public Class VATColReturnSales
         Dim rowno As Integer = 1
         Dim command As SqlCommand
         Dim reader As SqlDataReader
-        ' Running totals indexed by grid column index, so it holds columns 0 to 20 only.
+        ' Running totals indexed by grid column index; resized to cover every column once the
+        ' columns are built.
         Dim allTotal(20) As Double
         Dim curColCount As Integer
         Dim pronoteComp As String
@@ -112,6 +113,7 @@ Public Class VATColReturnSales
         curColCount = 6
 
         connection.ConnectionString = "Server=(" + ServerName + ");Data Source=" + ServerName + "\SQLEXPRESS;Database=" + DBName + ";User Id=<user id>;Password='<password>'"
+        Try
         connection.Open()
         command = connection.CreateCommand
         command.Parameters.AddWithValue("@FromDate", fromDate)
@@ -160,7 +162,7 @@ Public Class VATColReturnSales
         ' Each non-zero rate adds a pair: the taxable value, then the tax. For example, rates r1
         ' and r2 with no zero-rate items give columns 7 to 10, Amount at 11 and the hidden note
         ' number at 12.
-        command.CommandText = "SELECT VATPercent FROM (SELECT I.VATPercent AS VATPercent FROM RETURNSALESITEMS I INNER JOIN RETURNSALES T ON T.ReturnSalesNumber=I.ReturnSalesNumber WHERE I.VATPercent!=0 AND I.UnitValue!=0 AND T.BillTime >=@FromDate AND T.BillTime <@ToDate AND T.Present=1 GROUP BY I.VATPercent)X GROUP BY VATPercent ORDER BY VATPercent"
+        command.CommandText = "SELECT VATPercent FROM (SELECT I.VATPercent AS VATPercent FROM RETURNSALESITEMS I INNER JOIN RETURNSALES T ON T.ReturnSalesNumber=I.ReturnSalesNumber WHERE I.VATPercent!=0 AND T.BillTime >=@FromDate AND T.BillTime <@ToDate AND T.Present=1 GROUP BY I.VATPercent)X GROUP BY VATPercent ORDER BY VATPercent"
         reader = command.ExecuteReader
         command.Dispose()
 
@@ -197,6 +199,7 @@ Public Class VATColReturnSales
         dgacc.Columns(curColCount).Visible = False
         footer.Columns(curColCount).Visible = False
         InvNo = curColCount
+        ReDim allTotal(InvNo)
 
 
         ' Grouped mode makes TNumber the bill date, so all notes of one day collapse into one row
@@ -330,6 +333,10 @@ Public Class VATColReturnSales
 
         reader.Close()
         connection.Close()
+        Finally
+            If reader IsNot Nothing Then reader.Close()
+            connection.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -591,6 +598,7 @@ Public Class VATColReturnSales
                 End If
             End If
         Catch ex As Exception
+            If e.RowIndex >= 0 Then MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Alert")
 
         End Try
     End Sub
