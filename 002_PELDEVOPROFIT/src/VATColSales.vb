@@ -56,6 +56,7 @@ Public Class VATColSales
             cr = rd.Item("Currency").ToString
         End If
         rd.Close()
+        conn.Close()
         footer.Rows(0).Cells(2).Value = "Total(" + cr + ") :"
     End Sub
     Private Sub InitializeFooter()
@@ -74,7 +75,7 @@ Public Class VATColSales
     End Sub
     Private Sub IncomeDisplayer(ByVal ItemName As String)
         Dim conn As New SqlClient.SqlConnection
-        ' Tot is indexed by grid column index, so it holds totals only for column indices 0 to 20.
+        ' Tot is indexed by grid column index and is resized once every column has been added.
         Dim Tot(20) As Double
         ' i is the 1-based number of the next grid row. The last added row is at i - 2 and a new
         ' row lands at i - 1.
@@ -159,6 +160,7 @@ Public Class VATColSales
         dgacc.Columns.Item(colnum).Visible = False
         footer.Columns.Item(colnum).Visible = False
         InvNo = colnum
+        ReDim Tot(InvNo)
 
         If chkGroup.Checked = True Then
             ' In group mode TNumber is the bill date, so every bill of one day merges into a
@@ -419,10 +421,12 @@ Public Class VATColSales
         PrintBill.crvbill.Zoom(75)
         PrintBill.ShowDialog()
         PrintBill.Dispose()
+        rptDoc.Close()
+        rptDoc.Dispose()
     End Sub
     Private Sub cmdprint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdprint.Click
-        ' Printing is allowed only when the grid has at most 15 columns.
-        If dgacc.Columns.Count <= 15 Then
+        ' Printing is allowed only when the grid has at most 16 columns.
+        If dgacc.Columns.Count <= 16 Then
             printer()
         Else
             MsgBox("Report cannot be printed as it exceeds the column counts.", MsgBoxStyle.Exclamation, "Alert")
@@ -506,7 +510,7 @@ Public Class VATColSales
             MsgBox("You don't have the privilege to view Invoice.", MsgBoxStyle.Exclamation, "Alert")
         Else
             Try
-                ' Any exception here is swallowed, so a click that fails does nothing.
+                ' An exception on a row is shown in a message box; a header click (RowIndex -1) stays silent.
                 If dgacc.CurrentCell.ColumnIndex = 0 And Not IsNothing(dgacc.CurrentRow.Cells(0).Value) Then
                     If dgacc.CurrentRow.Cells(2).Value.ToString <> "-" Then
                         ' FrAcNum is set before the InvoiceTax form is created and shown.
@@ -519,6 +523,7 @@ Public Class VATColSales
                     End If
                 End If
             Catch ex As Exception
+                If e.RowIndex >= 0 Then MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Alert")
             End Try
         End If
     End Sub
