@@ -48,6 +48,7 @@ Public Class VATPurchase
             cr = rider("Currency").ToString
         End If
         rider.Close()
+        cn.Close()
         lbltotbar.Text = "Total(" & cr & ") :"
         dgacc.Columns(7).HeaderText = "Rate(" & cr & ")"
         dgacc.Columns(8).HeaderText = "VAT(" & cr & ")"
