@@ -46,7 +46,7 @@ Public Class VATReturnSales
         If reader.Read Then
             cr = reader("Currency").ToString
         End If
-        reader.Close()
+        reader.Close() : cn.Close()
         lbltotbar.Text = "Total(" & cr & ") :"
         ' Indexes 7, 8 and 9 are Rate, VAT and Amount in the designer column order.
         dgacc.Columns.Item(7).HeaderText = "Rate(" & cr & ")"
