@@ -48,6 +48,7 @@ Public Class VATSales
             cr = accdr("Currency").ToString
         End If
         accdr.Close()
+        acccon.Close()
         lbltotbar.Text = "Total(" & cr & ") :"
         ' Indices 7, 8 and 9 are the Rate, VAT and Amount columns in their designer order.
         ' Reordering the columns means changing these indices.
@@ -190,6 +191,8 @@ Public Class VATSales
         PrintBill.crvbill.Zoom(75)
         PrintBill.ShowDialog()
         PrintBill.Dispose()
+        cpt.Close()
+        cpt.Dispose()
     End Sub
     Private Sub cmdprint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdprint.Click
         printer()
@@ -291,7 +294,7 @@ Public Class VATSales
                 irsd.Show()
             End If
         Catch ex As Exception
-
+            If e.RowIndex >= 0 Then MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Alert")
         End Try
     End Sub
     Private Sub txtSearch_TextChanged(sender As Object, e As EventArgs) Handles txtSearch.TextChanged
