@@ -168,7 +168,7 @@ Partial Public Class ReturnSales
         For i = 0 To dgAdd.Rows.Count - 1
             If Not dgAdd.Rows(i).Cells(0).Value.ToString.Trim = "" Then
                 cmd.Parameters.Clear()
-                cmd.CommandText = "UPDATE ITEMS SET Stock=Stock+" & CDbl(Val(dgAdd.Rows(i).Cells(2).Value.ToString.Trim.Replace(",", ""))) & " WHERE ItemCode LIKE @ItemCode AND Batch LIKE @Batch"
+                cmd.CommandText = "UPDATE ITEMS SET Stock=Stock+" & CDbl(Val(dgAdd.Rows(i).Cells(2).Value.ToString.Trim.Replace(",", ""))) & " WHERE ItemCode = @ItemCode AND Batch = @Batch"
                 cmd.Parameters.AddWithValue("@ItemCode", dgAdd.Rows(i).Cells(0).Value.ToString)
                 cmd.Parameters.AddWithValue("@Batch", dgAdd.Rows(i).Cells(1).Value.ToString)
                 cmd.ExecuteNonQuery()
@@ -180,7 +180,7 @@ Partial Public Class ReturnSales
         For i = 0 To dgDeduct.Rows.Count - 1
             If Not dgDeduct.Rows(i).Cells(0).Value.ToString.Trim = "" Then
                 cmd.Parameters.Clear()
-                cmd.CommandText = "UPDATE ITEMS SET Stock=Stock-" & CDbl(Val(dgDeduct.Rows(i).Cells(2).Value.ToString.Trim.Replace(",", ""))) & " WHERE ItemCode LIKE @ItemCode AND Batch LIKE @Batch"
+                cmd.CommandText = "UPDATE ITEMS SET Stock=Stock-" & CDbl(Val(dgDeduct.Rows(i).Cells(2).Value.ToString.Trim.Replace(",", ""))) & " WHERE ItemCode = @ItemCode AND Batch = @Batch"
                 cmd.Parameters.AddWithValue("@ItemCode", dgDeduct.Rows(i).Cells(0).Value.ToString)
                 cmd.Parameters.AddWithValue("@Batch", dgDeduct.Rows(i).Cells(1).Value.ToString)
                 cmd.ExecuteNonQuery()
