@@ -21,13 +21,14 @@ Partial Public Class ReturnSales
         Dim s As Integer = 1
         Dim Val6, Val8 As String
         Dim cmd4 As SqlCommand
-        Dim crpt As ReportDocument
+        Dim crpt As ReportDocument = Nothing
         Dim rs3 As SqlDataReader
         Dim Str(100) As String, h As Integer = 0
         Dim headerline1, headerline2, headerline3, headerline4, headerline5, psize As String
         RedeemAmt = 0
         BCon.ConnectionString = "Server=(" & ServerName & ");Data Source=" + ServerName + "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='<db-password>'"
         BCon.Open()
+        Try
         cmd4 = BCon.CreateCommand
         cmd4.CommandText = "SELECT * FROM FORMATPRINT"
         rs3 = cmd4.ExecuteReader
@@ -501,5 +502,12 @@ Partial Public Class ReturnSales
                 End If
             End If
         End If
+        Finally
+            If crpt IsNot Nothing Then
+                crpt.Close()
+                crpt.Dispose()
+            End If
+            BCon.Close()
+        End Try
     End Sub
 End Class
