@@ -24,6 +24,7 @@ Partial Public Class ReturnSales
                 ItemCessPercent = 0
             End If
             cnItems.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='<password>'"
+            Try
             cnItems.Open()
             Dim cmdItems As SqlCommand = cnItems.CreateCommand
             cmdItems.CommandText = "SELECT * FROM ITEMS WHERE (ItemCode LIKE @ItemName OR BarCode LIKE @ItemName) AND Present=1"
@@ -101,7 +102,9 @@ Partial Public Class ReturnSales
                 loader(ItemName, False)
             End If
             drItems.Close()
-            cnItems.Close()
+            Finally
+                cnItems.Close()
+            End Try
             cmbSearch.Text = ""
         End If
     End Sub
