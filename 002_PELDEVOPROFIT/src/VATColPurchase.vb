@@ -83,8 +83,7 @@ Public Class VATColPurchase
         Dim cnst As Integer = 1
         Dim cc As SqlClient.SqlCommand
         Dim dr As SqlClient.SqlDataReader
-        ' Totals are indexed by grid column index, so the Amount column's index must stay at or
-        ' below 20.
+        ' Totals are indexed by grid column index; resized once every column has been added.
         Dim TotAmount(0 To 20) As Double
         ' colIndex is incremented before each Add, so it always equals the index of the column
         ' just added. With services and a single rate the layout is 6 Services, 7 and 8 base and
@@ -173,6 +172,7 @@ Public Class VATColPurchase
         ' InvNo marks the hidden column holding the purchase number, or the date when grouped.
         ' InvNo - 1 is always the Amount column.
         InvNo = colIndex
+        ReDim TotAmount(InvNo)
 
         Dim tempInvNum As String
 
@@ -431,11 +431,13 @@ Public Class VATColPurchase
         PrintBill.crvbill.Zoom(75)
         PrintBill.ShowDialog()
         PrintBill.Dispose()
+        rd.Close()
+        rd.Dispose()
 
     End Sub
     Private Sub cmdprint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdprint.Click
-        ' Only grids of up to 15 columns are sent to print.
-        If dgacc.Columns.Count <= 15 Then
+        ' Only grids of up to 16 columns, as many as printer fills, are sent to print.
+        If dgacc.Columns.Count <= 16 Then
             printer()
         Else
             MsgBox("Report cannot be printed as it exceeds the column counts.", MsgBoxStyle.Exclamation, "Alert")
@@ -546,6 +548,7 @@ Public Class VATColPurchase
                 End If
             End If
         Catch ex As Exception
+            If e.RowIndex >= 0 Then MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Alert")
         End Try
     End Sub
 
