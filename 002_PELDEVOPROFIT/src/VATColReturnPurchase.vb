@@ -84,8 +84,8 @@ Public Class VATColReturnPurchase
         Dim sno As Integer = 1
         Dim command As SqlCommand
         Dim M As SqlDataReader
-        ' Totals are indexed by grid column index, which gives 21 slots (0 to 20). Slots 0 to 5
-        ' belong to the fixed columns and stay unused.
+        ' Totals are indexed by grid column index, resized to every column once they are added.
+        ' Slots 0 to 5 belong to the fixed columns and stay unused.
         Dim mul(20) As Double
         ' Starts at 5, the TIN column and the last designer column. Every add increments it first,
         ' so it always equals the index of the column just added.
@@ -173,6 +173,7 @@ Public Class VATColReturnPurchase
         ' The hidden column's index is kept here. Amount is always InvNo - 1, and the rate columns
         ' span 6 to InvNo - 2.
         InvNo = VatColNo
+        ReDim mul(InvNo)
         If chkGroup.Checked = True Then
             ' In grouped mode the search text is ignored. TNumber is the bill date, so all notes
             ' of one day merge into one row. Ordering only by date keeps same-day rows adjacent.
@@ -444,11 +445,13 @@ Public Class VATColReturnPurchase
         PrintBill.crvbill.Zoom(75)
         PrintBill.ShowDialog()
         PrintBill.Dispose()
+        rptStockDetail.Close()
+        rptStockDetail.Dispose()
     End Sub
 
     Private Sub cmdprint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdprint.Click
-        ' Grids wider than 15 columns are refused. At 15 columns, 13 values reach the report.
-        If dgacc.Columns.Count <= 15 Then
+        ' Grids wider than 16 columns are refused. At 16 columns, 14 values reach the report.
+        If dgacc.Columns.Count <= 16 Then
             printer()
         Else
             MsgBox("Report cannot be printed as it exceeds the column counts.", 48 + 0, "Alert")
@@ -552,7 +555,7 @@ Public Class VATColReturnPurchase
                     End If
                 End If
             Catch ex As Exception
-
+                If e.RowIndex >= 0 Then MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Alert")
             End Try
         Else
             MsgBox("You don't have the privilege to view Debit note.", 48 + 0, "Alert")
