@@ -116,10 +116,10 @@ Public Class VATColReturnSales
         Try
         connection.Open()
         command = connection.CreateCommand
-        command.Parameters.AddWithValue("@FromDate", fromDate)
-        ' The upper bound is compared with <, so one day is added to keep notes billed later on
-        ' the to-date.
-        command.Parameters.AddWithValue("@ToDate", toDate.AddDays(1))
+        command.Parameters.AddWithValue("@FromDate", fromDate.Date)
+        ' The upper bound is compared with <, so it is midnight one day past the to-date, to keep
+        ' notes billed later on the to-date.
+        command.Parameters.AddWithValue("@ToDate", toDate.Date.AddDays(1))
 
         ' These column-building queries use the same date range and Present=1 filter as the row
         ' queries below. Any rate the rows carry must have a column built here, or the lookup by
@@ -467,13 +467,15 @@ Public Class VATColReturnSales
         PrintBill.crvbill.Zoom(75)
         PrintBill.ShowDialog()
         PrintBill.Dispose()
+        rpt.Close()
+        rpt.Dispose()
 
     End Sub
 
 
     Private Sub cmdprint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdprint.Click
-        ' The limit is 15 columns. That is 6 dynamic value columns besides Amount.
-        If dgacc.Columns.Count <= 15 Then
+        ' The limit is 17 columns, as many as printer fills. That is 8 dynamic value columns besides Amount.
+        If dgacc.Columns.Count <= 17 Then
             printer()
 
         Else
