@@ -86,9 +86,9 @@ Public Class VATColSales
         conn.Open()
         Dim cmd = conn.CreateCommand
         Dim rd As SqlClient.SqlDataReader
-        cmd.Parameters.AddWithValue("@FromDate", fromDate)
-        ' Bills are taken when BillTime >= fromDate and BillTime < toDate plus one day.
-        cmd.Parameters.AddWithValue("@ToDate", toDate.AddDays(1))
+        cmd.Parameters.AddWithValue("@FromDate", fromDate.Date)
+        ' Bills are taken when BillTime >= the From day and BillTime < the day after the To day.
+        cmd.Parameters.AddWithValue("@ToDate", toDate.Date.AddDays(1))
         'Add Column
         cmd.CommandText = "SELECT I.VATPercent AS VATPercent FROM TAXINVOICEITEMS I INNER JOIN TAXINVOICE T ON T.BillNumber=I.BillNumber WHERE I.VATPercent=0 AND I.UnitValue=0 AND T.BillTime >=@FromDate AND T.BillTime <@ToDate AND T.Present=1 GROUP BY I.VATPercent ORDER BY I.VATPercent"
         rd = cmd.ExecuteReader
