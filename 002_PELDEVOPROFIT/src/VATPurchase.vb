@@ -193,6 +193,8 @@ Public Class VATPurchase
         ' PrintBill.
         PrintBill.ShowDialog()
         PrintBill.Dispose()
+        cryRpt.Close()
+        cryRpt.Dispose()
     End Sub
 
     Private Sub cmdprint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdprint.Click
@@ -289,6 +291,7 @@ Public Class VATPurchase
                 newbill.Show()
             End If
         Catch ex As Exception
+            If e.RowIndex >= 0 Then MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Alert")
         End Try
     End Sub
 
