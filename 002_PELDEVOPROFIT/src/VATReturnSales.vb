@@ -181,6 +181,8 @@ Public Class VATReturnSales
         PrintBill.crvbill.Zoom(75)
         PrintBill.ShowDialog()
         PrintBill.Dispose()
+        objrpt.Close()
+        objrpt.Dispose()
 
     End Sub
 
@@ -282,6 +284,7 @@ Public Class VATReturnSales
                     acc.Show()
                 End If
             Catch ex As Exception
+                If e.RowIndex >= 0 Then MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Alert")
             End Try
         End If
     End Sub
