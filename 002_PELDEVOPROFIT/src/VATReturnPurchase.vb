@@ -222,6 +222,8 @@ Public Class VATReturnPurchase
         PrintBill.ShowDialog()
         ' Disposing the default instance means the next print gets a fresh PrintBill form.
         PrintBill.Dispose()
+        CReport.Close()
+        CReport.Dispose()
     End Sub
 
     Private Sub cmdprint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdprint.Click
@@ -325,6 +327,7 @@ Public Class VATReturnPurchase
                     inv.Show()
                 End If
             Catch ex As Exception
+                If e.RowIndex >= 0 Then MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Alert")
             End Try
         End If
     End Sub
