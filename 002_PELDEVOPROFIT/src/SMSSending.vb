@@ -49,13 +49,19 @@ Public Class SMSSending
         Dim SmsLink As String
         Dim clients As System.Net.WebClient
         If FromServer() = 0 Then
-            Me.Close()
+            ' No connection: the form is closed on its own thread when the worker ends (RunWorkerCompleted).
         Else
-            Me.Text = "SENDING MESSAGES"
-            lblStatus.Text = "Sending Messages... Please wait..."
+            Invoke(New MethodInvoker(Sub()
+                                         Me.Text = "SENDING MESSAGES"
+                                         lblStatus.Text = "Sending Messages... Please wait..."
+                                     End Sub))
             clients = New System.Net.WebClient()
             If SendTogether = 0 Or isTrans Then
                 For i As Integer = 0 To totSms - 1
+                    If BackGroundDownloader.CancellationPending Then
+                        e.Cancel = True
+                        Exit For
+                    End If
                     If SMSCount <= 0 Then
                         MsgBox("Your message pack is over. Please purchase a new message pack.", MsgBoxStyle.Exclamation, "Message Pack")
                         Exit For
@@ -81,16 +87,14 @@ Public Class SMSSending
                         Exit For
                     End Try
                 Next
-                lblStatus.Text = "Just few seconds left... Please wait..."
+                If BackGroundDownloader.CancellationPending Then e.Cancel = True Else Invoke(New MethodInvoker(Sub() lblStatus.Text = "Just few seconds left... Please wait..."))
                 If CountSMS > 0 Then
                     SMSReportCreator()
                 End If
-                MsgBox("Messages are sent to " & CountSMS & " numbers.", MsgBoxStyle.Information, "Messages Sent")
-                Me.Close()
+                If Not e.Cancel Then MsgBox("Messages are sent to " & CountSMS & " numbers.", MsgBoxStyle.Information, "Messages Sent")
             Else
                 If SMSCount < SendTogether Then
                     MsgBox("Messages are not enough to send SMS to " & SendTogether & "Numbers.", MsgBoxStyle.Exclamation, "Message Pack")
-                    Me.Close()
                 Else
                     Try
                         My.Computer.Network.Ping("www.smsportal.example")
@@ -106,18 +110,20 @@ Public Class SMSSending
 
                     Catch ex As Exception
                         MsgBox(ex.Message, MsgBoxStyle.Exclamation, "SMS Sending Failed")
-                        Me.Close()
                         Exit Sub
                     End Try
-                    lblStatus.Text = "Just few seconds left... Please wait..."
+                    If Not BackGroundDownloader.CancellationPending Then Invoke(New MethodInvoker(Sub() lblStatus.Text = "Just few seconds left... Please wait..."))
                     If CountSMS > 0 Then
                         SMSReportCreator()
                     End If
                     MsgBox("Messages are sent to " & CountSMS & " numbers.", MsgBoxStyle.Information, "Messages Sent")
-                    Me.Close()
                 End If
             End If
         End If
+    End Sub
+
+    Private Sub BackGroundDownloader_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackGroundDownloader.RunWorkerCompleted
+        If Not IsDisposed Then Close()
     End Sub
 
     Function FromServer() As Int32
@@ -143,8 +149,8 @@ Public Class SMSSending
 
             FromServer = 1
         Catch ex As Exception
+            cnn.Close()
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, "SMS Sending Failed")
-            Me.Close()
             FromServer = 0
         End Try
     End Function
@@ -164,7 +170,6 @@ Public Class SMSSending
             cmd.Dispose()
             cnn.Close()
         Catch ex As Exception
-            Me.Close()
         End Try
     End Sub
 
