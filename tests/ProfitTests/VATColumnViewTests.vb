@@ -19,6 +19,23 @@ Public Class VATColumnViewTests
     End Sub
 
     <Fact>
+    Public Sub SalesColumnViewPrintsSixteenColumnsAndTakesSevenRates()
+        Dim line = Sub(rate As Integer, unitValue As Integer) TestDb.Execute(Db, String.Format("INSERT INTO TAXINVOICEITEMS(BillNumber,ItemCode,Category,ItemSpec,Batch,HSN,Qty,Unit,Rate,MRP,DiscountPercent,Discount,VATPercent,VAT,CessPercent,Cess,Amount,UnitValue,ProductAmount,PStatus) VALUES('2026000002','S{0}','Service','','','',1,'Nos',100,0,0,0,{0},{0},0,0,{1},{2},0,'Priced')", rate, 100 + rate, unitValue))
+        ' Three rates, a service and an exempt line: 16 columns, all that the report takes.
+        line(18, 1) : line(0, 0) : line(0, 1)
+        Dim screen = Open(New VATColSales, March1)
+        Assert.Equal(16, Headers(screen).Length)
+        Dim report As String = Nothing
+        Assert.Empty(Dialogs.Answer(DialogResult.OK, Sub() report = Printed(screen)))
+        Assert.Contains("TotCol9 = 696.00", report)
+        ' Four rates more put the Amount column at index 22.
+        line(1, 1) : line(2, 1) : line(3, 1) : line(4, 1)
+        Dialogs.Press(screen.cmdGen)
+        Assert.Equal("1,106.00", Footer(screen)(22))
+        screen.Close()
+    End Sub
+
+    <Fact>
     Public Sub PurchaseColumnView()
         Dim screen = Open(New VATColPurchase, March1)
         Assert.Equal({"Purchase @ 12%", "Tax I/P - 12%"}, Headers(screen).Skip(6).Take(2).ToArray())
