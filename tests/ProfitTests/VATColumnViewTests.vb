@@ -54,6 +54,16 @@ Public Class VATColumnViewTests
     End Sub
 
     <Fact>
+    Public Sub CreditNoteColumnViewTakesATaxedLineWithNoStockUnit()
+        ' A returned repair at 18% (UnitValue 0, no stock), a rate no other line has.
+        TestDb.Execute(Db, "INSERT INTO RETURNSALESITEMS(ReturnSalesNumber,ItemCode,Category,ItemSpec,Batch,HSN,Qty,Unit,Rate,MRP,DiscountPercent,Discount,VATPercent,VAT,CessPercent,Cess,Amount,UnitValue,ProductAmount,PStatus) VALUES('2026000001','','Repair','','','',1,'Nos',100,0,0,0,18,18,0,0,118,0,0,'Priced')")
+        Dim screen = Open(New VATColReturnSales, March1)
+        Assert.Equal({"S/R @ 12%", "Tax O/P - 12%", "S/R @ 18%", "Tax O/P - 18%"}, Headers(screen).Skip(7).Take(4).ToArray())
+        Assert.Equal({"50.00", "6.00", "100.00", "18.00", "174.00"}, Footer(screen).Skip(7).Take(5).ToArray())
+        screen.Close()
+    End Sub
+
+    <Fact>
     Public Sub DebitNoteColumnView()
         Dim screen = Open(New VATColReturnPurchase, March1)
         Assert.Equal({"", "", "Total(Rs) :", "", "", "", "40.00", "4.80", "44.80", ""}, Footer(screen))
