@@ -88,7 +88,7 @@ Public Class Reference
         onn.Open()
         Try
         Dim cmd As SqlCommand = onn.CreateCommand
-        cmd.CommandText = "SELECT Name FROM REFERENCE WHERE Name LIKE @name" 'check if reference already exist
+        cmd.CommandText = "SELECT Name FROM REFERENCE WHERE Name = @name" 'check if reference already exist
         cmd.Parameters.AddWithValue("@name", txtname.Text.Trim)
         Dim odr As SqlDataReader = cmd.ExecuteReader 'retrieve result
 
