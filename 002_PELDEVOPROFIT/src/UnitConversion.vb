@@ -69,7 +69,7 @@ Public Class UnitConversion
         MainCon.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='YOUR_PASSWORD'"
         MainCon.Open()
         Dim MainCmd As SqlCommand = MainCon.CreateCommand
-        MainCmd.CommandText = "UPDATE UNITS SET UnitValue=@UnitValue, PurchasePrice=@PurchasePrice, SalesPrice=@SalesPrice, MRP=@MRP, WSPrice=@WSPrice WHERE ItemCode LIKE @ItemCode AND Unit LIKE @Unit"
+        MainCmd.CommandText = "UPDATE UNITS SET UnitValue=@UnitValue, PurchasePrice=@PurchasePrice, SalesPrice=@SalesPrice, MRP=@MRP, WSPrice=@WSPrice WHERE ItemCode = @ItemCode AND Unit = @Unit"
         ' Commas are stripped first because grid text loaded for editing carries group separators
         ' from FormatNumber. For example "1,250.00" becomes 1250, while Val("1,250.00") would give
         ' 1. Val returns 0 for empty text.
@@ -90,7 +90,7 @@ Public Class UnitConversion
         MainCon.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='YOUR_PASSWORD'"
         MainCon.Open()
         Dim MainCmd As SqlCommand = MainCon.CreateCommand
-        MainCmd.CommandText = "SELECT * FROM UNITS WHERE ItemCode LIKE @ItemCode"
+        MainCmd.CommandText = "SELECT * FROM UNITS WHERE ItemCode = @ItemCode"
         MainCmd.Parameters.AddWithValue("@ItemCode", dgItem.Rows(0).Cells(0).Value.ToString)
         Dim MainSDR As SqlDataReader
         MainSDR = MainCmd.ExecuteReader
@@ -116,7 +116,7 @@ Public Class UnitConversion
         MainCon.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='YOUR_PASSWORD'"
         MainCon.Open()
         Dim MainCmd As SqlCommand = MainCon.CreateCommand
-        MainCmd.CommandText = "SELECT Unit FROM UNITS WHERE ItemCode LIKE @ItemCode AND Unit LIKE @Unit"
+        MainCmd.CommandText = "SELECT Unit FROM UNITS WHERE ItemCode = @ItemCode AND Unit = @Unit"
         MainCmd.Parameters.AddWithValue("@ItemCode", dgItem.Rows(0).Cells(0).Value.ToString)
         MainCmd.Parameters.AddWithValue("@Unit", cmbUnit.Text.Trim)
         Dim MainSDR As SqlDataReader
