@@ -154,7 +154,7 @@ Public Class user
         connection.Open()
 
         selectionquery = connection.CreateCommand
-        selectionquery.CommandText = "SELECT * FROM " & UserTable() & " WHERE UserName LIKE @UserName"
+        selectionquery.CommandText = "SELECT * FROM " & UserTable() & " WHERE UserName = @UserName"
         selectionquery.Parameters.AddWithValue("@UserName", listuser.SelectedItem.ToString)
         reading = selectionquery.ExecuteReader
 
@@ -248,7 +248,7 @@ Public Class user
         connection.Open()
 
         deletionquery = connection.CreateCommand
-        deletionquery.CommandText = "DELETE FROM " & UserTable() & " WHERE UserName LIKE @UserName"
+        deletionquery.CommandText = "DELETE FROM " & UserTable() & " WHERE UserName = @UserName"
         ' The name box was filled from the selected row by UserDisplayer, so it names the user
         ' shown in the list.
         deletionquery.Parameters.AddWithValue("@UserName", txtuser.Text.Trim)
@@ -271,7 +271,7 @@ Public Class user
         connection.Open()
 
         insertionquery = connection.CreateCommand
-        insertionquery.CommandText = "SELECT UserName FROM " & UserTable() & " WHERE UserName LIKE @UserName"
+        insertionquery.CommandText = "SELECT UserName FROM " & UserTable() & " WHERE UserName = @UserName"
         insertionquery.Parameters.AddWithValue("@UserName", txtuser.Text.Trim)
         reading = insertionquery.ExecuteReader
         insertionquery.Dispose()
@@ -317,10 +317,10 @@ Public Class user
 
         updateionquery = connection.CreateCommand
         If UserTable() = "USERMASTER" Then
-            updateionquery.CommandText = "UPDATE USERMASTER SET Type=@Type, Editing=@Editing, Appointment=@Appointment, Checkup=@Checkup, Reports=@Reports, Trans=@Trans, Msg=@Msg WHERE UserName LIKE @UserName"
+            updateionquery.CommandText = "UPDATE USERMASTER SET Type=@Type, Editing=@Editing, Appointment=@Appointment, Checkup=@Checkup, Reports=@Reports, Trans=@Trans, Msg=@Msg WHERE UserName = @UserName"
             AddDoctorRights(updateionquery)
         Else
-            updateionquery.CommandText = "UPDATE BILLUSER SET Type=@Type, Billing=" & per(0) & ", EstMaking=" & per(1) & ", Purchase=" & per(2) & ", OtherTrans=" & per(3) & ", Editing=" & per(4) & ", TransReport=" & per(5) & ", Accounts=" & per(6) & ", Msg=" & per(7) & ", Membership=" & per(8) & ", ChangeDate=" & per(9) & ", ServiceIntake=" & per(10) & " WHERE UserName LIKE @UserName"
+            updateionquery.CommandText = "UPDATE BILLUSER SET Type=@Type, Billing=" & per(0) & ", EstMaking=" & per(1) & ", Purchase=" & per(2) & ", OtherTrans=" & per(3) & ", Editing=" & per(4) & ", TransReport=" & per(5) & ", Accounts=" & per(6) & ", Msg=" & per(7) & ", Membership=" & per(8) & ", ChangeDate=" & per(9) & ", ServiceIntake=" & per(10) & " WHERE UserName = @UserName"
         End If
         updateionquery.Parameters.AddWithValue("@Type", cmbtype.Text)
         ' The name box is disabled while editing, so it still holds the loaded name. An account
