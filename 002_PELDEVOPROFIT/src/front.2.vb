@@ -41,7 +41,7 @@ Partial Public Class front
         Cn.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='YOUR_DB_PASSWORD'"
         Cn.Open()
         cmd = Cn.CreateCommand
-        cmd.CommandText = "SELECT * FROM BILLUSER WHERE UserName LIKE @UserName"
+        cmd.CommandText = "SELECT * FROM BILLUSER WHERE UserName = @UserName"
         cmd.Parameters.AddWithValue("@UserName", cmbuser.Text)
         i = cmd.ExecuteReader
         ' Only the first matching row's hint is shown.
@@ -113,7 +113,7 @@ Partial Public Class front
         Cn.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='YOUR_DB_PASSWORD'"
         Cn.Open()
         cmd = Cn.CreateCommand
-        cmd.CommandText = "SELECT * FROM BILLUSER WHERE UserName LIKE @UserName"
+        cmd.CommandText = "SELECT * FROM BILLUSER WHERE UserName = @UserName"
         cmd.Parameters.AddWithValue("@UserName", cmbuser.Text.Trim)
         i = cmd.ExecuteReader
         If i.Read Then
