@@ -147,7 +147,7 @@ Partial Public Class ItemsSub
             ' since an open reader blocks further commands on it.
             MyDataReader.Close()
             If MsgBox("Are you sure want to remove this Item permanently?", MsgBoxStyle.YesNo, "Remove Item") = MsgBoxResult.Yes Then
-                com.CommandText = "DELETE FROM ITEMS WHERE ItemCode LIKE @att"
+                com.CommandText = "DELETE FROM ITEMS WHERE ItemCode = @att"
                 com.ExecuteNonQuery() : com.Dispose()
                 Hider = 1
             End If
@@ -156,7 +156,7 @@ Partial Public Class ItemsSub
             If MsgBox("This Item Code is present in some transactions. Are you sure want to move this Item to removed list?", MsgBoxStyle.YesNo, "Remove Item") = MsgBoxResult.Yes Then
                 ' An item that transactions still refer to is kept and flagged Present=0, so those
                 ' transactions can still find it.
-                com.CommandText = "UPDATE ITEMS SET Present=0 WHERE ItemCode LIKE @att"
+                com.CommandText = "UPDATE ITEMS SET Present=0 WHERE ItemCode = @att"
                 com.ExecuteNonQuery() : com.Dispose()
                 Hider = 1
             End If
