@@ -103,6 +103,27 @@ Public Class ItemsTests
     End Sub
 
     <Fact>
+    Public Sub RemovingOrRestoringASubItemLeavesALookAlikeCodeAlone()
+        Stockroom.Item("P_1", "Pen", 10, 18, 0)
+        Stockroom.Item("PX1", "Pen", 10, 18, 0)
+        ItemNameSub = "Pen"
+        Dim subItems As New ItemsSub
+        subItems.Show()
+        ' P_1 is in no entry, so Remove deletes it for good.
+        Dim row = subItems.dgitem.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells(2).Value) = "P_1").Index
+        Dialogs.Answer(DialogResult.Yes, Sub() ClickCell(subItems.dgitem, row, 1))
+        Assert.Equal("PX1", TestDb.Scalar("PROFITSTORAGE", "SELECT group_concat(ItemCode) FROM ITEMS"))
+
+        Stockroom.Item("P_1", "Pen", 10, 18, 0)
+        TestDb.Execute("PROFITSTORAGE", "UPDATE ITEMS SET Present = 0")
+        Dim removed As New ItemsSubRemoved
+        removed.Show()
+        row = removed.dgOld.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells(2).Value) = "P_1").Index
+        Dialogs.Answer(DialogResult.Yes, Sub() ClickCell(removed.dgOld, row, 0))
+        Assert.Equal("PX1", TestDb.Scalar("PROFITSTORAGE", "SELECT group_concat(ItemCode) FROM ITEMS WHERE Present = 0"))
+    End Sub
+
+    <Fact>
     Public Sub RenamesAnItemAndAddsAUnitConversion()
         Stockroom.Item("P1", "Pen", 10, 18, 0)
         ' As the sub-items list opens them (ItemsSub.3.vb): the code handed over, the item row given.
@@ -123,6 +144,21 @@ Public Class ItemsTests
         units.txtPPrice.Text = "95"
         Dialogs.Press(units.cmdadd)
         Assert.Equal("10.0|95.0", TestDb.Scalar("PROFITSTORAGE", "SELECT UnitValue || '|' || PurchasePrice FROM UNITS WHERE ItemCode = 'P1' AND Unit = 'BOX'"))
+    End Sub
+
+    <Fact>
+    Public Sub EditingOrDeletingAUnitLeavesALookAlikeUnitAlone()
+        Stockroom.Item("P1", "Pen", 10, 18, 0)
+        TestDb.Execute("PROFITSTORAGE", "INSERT INTO UNITS VALUES('P1','BOX',12,100,120,130,110),('P1','B_X',6,50,60,65,55)")
+        Dim units As New UnitConversion
+        units.dgItem.Rows.Add("P1", "Pen", "Blue", "NOS")
+        units.Show()
+        Dim row = Function() units.dgUnit.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells(2).Value) = "B_X").Index
+        ClickCell(units.dgUnit, row(), 0)
+        units.txtValue.Text = "5"
+        Dialogs.Press(units.cmdadd)
+        Dialogs.Answer(DialogResult.Yes, Sub() ClickCell(units.dgUnit, row(), 1))
+        Assert.Equal("BOX|12.0", TestDb.Scalar("PROFITSTORAGE", "SELECT group_concat(Unit || '|' || UnitValue) FROM UNITS"))
     End Sub
 
     <Fact>
@@ -152,6 +188,13 @@ Public Class ItemsTests
         Assert.Equal({"Non Exisitng Name|This Item Name is in the removed list. Hence cannot be created."}, shown)
 
         sub1.txtItemCode.Text = "P1" : sub1.cmbName.Text = "Pen"
+        shown = Dialogs.Answer(DialogResult.OK, Sub() Dialogs.Press(sub1.cmdadd))
+        Assert.Equal({"Existing Item|This Item detail is existing."}, shown)
+        Assert.Equal(1L, CLng(TestDb.Scalar("PROFITSTORAGE", "SELECT COUNT(*) FROM ITEMS")))
+
+        ' The same batch typed with a space after it (the space is not saved) is the existing batch too.
+        TestDb.Execute("PROFITSTORAGE", "UPDATE ITEMS SET Batch = 'B1'")
+        sub1.txtBatch.Text = "B1 "
         shown = Dialogs.Answer(DialogResult.OK, Sub() Dialogs.Press(sub1.cmdadd))
         Assert.Equal({"Existing Item|This Item detail is existing."}, shown)
         Assert.Equal(1L, CLng(TestDb.Scalar("PROFITSTORAGE", "SELECT COUNT(*) FROM ITEMS")))
