@@ -28,6 +28,24 @@ Public Class ReferencesFeesTests
     End Sub
 
     <Fact>
+    Public Sub KeepsAReferenceWhoseNameOnlyLooksAlike()
+        TestDb.Execute(Db, "INSERT INTO REFERENCE VALUES('Dr Rao', 'Dealer', '9845012345', '-')")
+        Dim screen As New Reference
+        screen.Show()
+        ' "Dr_Rao" is a reference of its own: adding it is not refused as existing, and editing and deleting it
+        ' leave "Dr Rao" as it was.
+        screen.txtname.Text = "Dr_Rao"
+        Assert.Empty(Dialogs.Answer(DialogResult.OK, Sub() Dialogs.Press(screen.cmdadd)))
+        Dim added = Function() screen.dgdoc.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(2).Value) = "Dr_Rao").Index
+        ClickButtonCell(screen.dgdoc, added(), 0)
+        screen.txtph.Text = "9000000000"
+        Dialogs.Press(screen.cmdadd)
+        Dialogs.Answer(DialogResult.Yes, Sub() ClickButtonCell(screen.dgdoc, added(), 1))
+        Assert.Equal("Dr Rao|9845012345", TestDb.Scalar(Db, "SELECT group_concat(Name||'|'||ContactNumber) FROM REFERENCE"))
+        Shut(screen)
+    End Sub
+
+    <Fact>
     Public Sub AddsEditsAndDeletesAServiceFee()
         Dim screen As New Fees
         screen.Show()
