@@ -1596,8 +1596,9 @@ Partial Public Class front
         End If
 
         If VersionNumber = "16.30" Then
-            ' Every BillSize other than 'A4' and 'Default', including NULL, becomes 'A5'.
-            Command.CommandText = "UPDATE FORMATPRINT SET BillSize=CASE(BillSize) WHEN 'A4' THEN 'A4' WHEN 'Default' THEN 'A4' ELSE 'A5' END"
+            ' Every BillSize other than 'A4' and 'Default', including NULL, becomes 'A5', except 'A6'
+            ' on a roll printer, which is kept for the roll mapping below.
+            Command.CommandText = "UPDATE FORMATPRINT SET BillSize=CASE(BillSize) WHEN 'A4' THEN 'A4' WHEN 'Default' THEN 'A4' WHEN 'A6' THEN CASE WHEN Attributes LIKE 'Roll%' THEN 'A6' ELSE 'A5' END ELSE 'A5' END"
             Command.ExecuteNonQuery()
             Command.Dispose()
 
