@@ -17,6 +17,7 @@ Partial Public Class PurchaseEntry
             ' as zero.
             If cmbVATMethod.Text <> "COT" Then
                 colItemTax.ReadOnly = False
+                colItemCess.ReadOnly = False
             Else : colItemTax.ReadOnly = True
                 colItemCess.ReadOnly = True
                 TaxPercent = 0
