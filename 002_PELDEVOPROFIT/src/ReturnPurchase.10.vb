@@ -12,6 +12,7 @@ Partial Public Class ReturnPurchase
             Tax = 0
         Else
             colItemTax.ReadOnly = False
+            colItemCess.ReadOnly = False
         End If
         Dim cnInvItems As New SqlConnection("Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='YOUR_DB_PASSWORD'") 'Connection
         cnInvItems.Open()
@@ -212,6 +213,7 @@ Partial Public Class ReturnPurchase
             Dim Row As DataGridViewRow
             If cmbVATMethod.Text <> "COT" Then
                 colItemTax.ReadOnly = False
+                colItemCess.ReadOnly = False
             Else
                 colItemTax.ReadOnly = True
                 colItemCess.ReadOnly = True
