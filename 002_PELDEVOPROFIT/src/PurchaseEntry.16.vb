@@ -42,10 +42,6 @@ Partial Public Class PurchaseEntry
             ' The third value is cell 19 times the quantity, e.g. 12 per unit times 3 units gives
             ' 36.
             dgAdd.Rows.Add(jrw.Cells(1).Value.ToString, jrw.Cells(4).Value.ToString, Val(jrw.Cells(19).Value.ToString.Replace(",", "")) * Val(jrw.Cells(6).Value.ToString.Replace(",", "")))
-
-            ' This runs after the dgAdd row is built, so the bill line below multiplies by 1
-            ' instead of the original cell 19 value.
-            jrw.Cells(19).Value = 1
         ElseIf NewAdd = 3 Then
             dgAdd.Rows.Add(jrw.Cells(1).Value.ToString, jrw.Cells(4).Value.ToString, Val(jrw.Cells(19).Value.ToString.Replace(",", "")) * Val(jrw.Cells(6).Value.ToString.Replace(",", "")))
         Else
@@ -68,6 +64,9 @@ Partial Public Class PurchaseEntry
         Else
             dgbill.Rows.Insert(CInt(Val(jrw.Cells(0).Value) - 1), jrw.Cells(0).Value.ToString, jrw.Cells(1).Value.ToString, jrw.Cells(2).Value.ToString, jrw.Cells(3).Value.ToString & vbNewLine & txtDesc.Text.Trim, jrw.Cells(4).Value.ToString, jrw.Cells(5).Value.ToString, FormatNumber(Val(jrw.Cells(6).Value.ToString.Trim.Replace(",", "")), QtyDecimal), jrw.Cells(7).Value.ToString, FormatNumber(P, PRD), FormatNumber(Val(jrw.Cells(9).Value.ToString.Trim.Replace(",", "")), PRD), FormatNumber(Val(jrw.Cells(10).Value.ToString.Trim.Replace(",", "")), PRD), FormatNumber(Val(jrw.Cells(11).Value.ToString.Trim.Replace(",", "")), PRD), FormatNumber(Val(jrw.Cells(12).Value.ToString.Trim.Replace(",", "")), PRD), FormatNumber(Val(jrw.Cells(13).Value.ToString.Trim.Replace(",", "")), PRD), FormatNumber(Val(jrw.Cells(14).Value.ToString.Trim.Replace(",", "")), PRD), FormatNumber(Val(jrw.Cells(15).Value.ToString.Trim.Replace(",", "")), PRD), FormatNumber(Val(jrw.Cells(16).Value.ToString.Trim.Replace(",", "")), PRD), FormatNumber(Val(jrw.Cells(17).Value.ToString.Trim.Replace(",", "")), PRD), FormatNumber(Val(jrw.Cells(18).Value.ToString.Trim.Replace(",", "")), PRD), Val(jrw.Cells(19).Value.ToString.Replace(",", "")) * Val(jrw.Cells(6).Value.ToString.Replace(",", "")), FormatNumber(Amt, 2), BillType, cmbItemGroup.Text.Trim)
         End If
+        ' Cell 19 is reset only after the bill line is built, so the line keeps the same cell 19
+        ' times the quantity that dgAdd got.
+        If NewAdd = 1 Then jrw.Cells(19).Value = 1
 
 
         ' Each footer cell is read back from its formatted text, stripped of commas, increased by
