@@ -30,9 +30,8 @@ Partial Public Class PurchaseEntry
         myCommand.CommandText = "UPDATE PURCHASE SET BillNumber=@BillNumber, BillTime=@BillTime, Name=@Name, TIN=@TIN, ContactNumber=@ContactNumber, Address=@Address, Area=@Area, DiscountTotal=@DiscountTotal, VAT=@VAT, Discount=@Discount, Total=@Total, RoundOff=@RoundOff, AmountPaid=@AmountPaid, BankPaid=@BankPaid, BankNote=@BankNote, Topic=@Topic, InterState=@InterState, URD=@URD, POS=@POS, ResaleValue=@ResaleValue, RefNum=@RefNum WHERE PurchaseNumber LIKE @PurchaseNumber"
         myCommand.Parameters.Clear()
         myCommand.Parameters.AddWithValue("@BillNumber", txtBillNumber.Text.Trim)
-        ' CStr formats the date with the current culture's date and time settings, so the stored
-        ' text follows the machine's locale.
-        myCommand.Parameters.AddWithValue("@BillTime", CStr(dtDate.Value))
+        ' The date goes as a date, not as text in the machine's locale.
+        myCommand.Parameters.AddWithValue("@BillTime", dtDate.Value)
         myCommand.Parameters.AddWithValue("@Name", cmbname.Text.Trim)
         myCommand.Parameters.AddWithValue("@TIN", txtTIN.Text.Trim)
         myCommand.Parameters.AddWithValue("@ContactNumber", txtcontact.Text.Trim)
