@@ -44,7 +44,7 @@ Partial Public Class ReturnPurchase
             "POS=@POS " & _
             "WHERE ReturnPurchaseNumber LIKE @PRNum"
         cmd.Parameters.Clear()
-        cmd.Parameters.AddWithValue("@BillTime", CStr(dtDate.Value))
+        cmd.Parameters.AddWithValue("@BillTime", dtDate.Value)
         cmd.Parameters.AddWithValue("@Name", cmbname.Text.Trim)
         cmd.Parameters.AddWithValue("@TIN", txtTIN.Text.Trim)
         cmd.Parameters.AddWithValue("@ContactNumber", txtcontact.Text.Trim)
