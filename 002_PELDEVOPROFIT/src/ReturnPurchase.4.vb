@@ -76,7 +76,8 @@ Partial Public Class ReturnPurchase
         ' The label shows the last eight characters, the two-digit year plus the sequence. For
         ' example, 2023000042 shows as 23000042.
         lblbillno.Text = Microsoft.VisualBasic.Right(PRNum, 8)
-        cmd.CommandText = "INSERT INTO RETURNPURCHASE VALUES('" & PRNum & "','" & dtDate.Value & "',@Name,@TIN,@Contact,@Address," & Val(footer.Rows(0).Cells(10).Value.Trim.Replace(",", "")) & "," & Val(footer.Rows(0).Cells(13).Value.Replace(",", "")) & "," & Val(txtDiscAll.Text.Trim.Replace(",", "")) & "," & Val(lblGrdTotal.Text.Replace(",", "")) & ",1," & Val(txtRoundOff.Text.Trim.Replace(",", "")) & "," & Val(txtAmountPaid.Text.Trim.Replace(",", "")) & "," & Val(txtBankPaid.Text.Trim.Replace(",", "")) & ",@Nr,@Topic, 1,@Area,@BillNumber, " & Val(chkInterState.Checked) & ", " & Val(chkURD.Checked) & ",@POS)"
+        cmd.CommandText = "INSERT INTO RETURNPURCHASE VALUES('" & PRNum & "',@BillTime,@Name,@TIN,@Contact,@Address," & Val(footer.Rows(0).Cells(10).Value.Trim.Replace(",", "")) & "," & Val(footer.Rows(0).Cells(13).Value.Replace(",", "")) & "," & Val(txtDiscAll.Text.Trim.Replace(",", "")) & "," & Val(lblGrdTotal.Text.Replace(",", "")) & ",1," & Val(txtRoundOff.Text.Trim.Replace(",", "")) & "," & Val(txtAmountPaid.Text.Trim.Replace(",", "")) & "," & Val(txtBankPaid.Text.Trim.Replace(",", "")) & ",@Nr,@Topic, 1,@Area,@BillNumber, " & Val(chkInterState.Checked) & ", " & Val(chkURD.Checked) & ",@POS)"
+        cmd.Parameters.AddWithValue("@BillTime", dtDate.Value)
         cmd.Parameters.AddWithValue("@Name", cmbname.Text.Trim)
         cmd.Parameters.AddWithValue("@TIN", txtTIN.Text.Trim)
         cmd.Parameters.AddWithValue("@Contact", txtcontact.Text.Trim)
