@@ -154,7 +154,7 @@ Partial Public Class PurchaseEntry
             'UPDATE STOCK ITEMS
             If Not (dgAdd.Rows(d).Cells(0).Value.ToString.Trim = "") Then
                 sqlcmd.Parameters.Clear()
-                sqlcmd.CommandText = "UPDATE ITEMS SET Stock=Stock+" & Val(dgAdd.Rows(d).Cells(2).Value.ToString.Trim.Replace(",", "")) & " WHERE ItemCode LIKE @ItemCode AND Batch LIKE @Batch"
+                sqlcmd.CommandText = "UPDATE ITEMS SET Stock=Stock+" & Val(dgAdd.Rows(d).Cells(2).Value.ToString.Trim.Replace(",", "")) & " WHERE ItemCode = @ItemCode AND Batch = @Batch"
                 sqlcmd.Parameters.AddWithValue("@ItemCode", dgAdd.Rows(d).Cells(0).Value.ToString)
                 sqlcmd.Parameters.AddWithValue("@Batch", dgAdd.Rows(d).Cells(1).Value.ToString)
                 sqlcmd.ExecuteNonQuery()
@@ -167,7 +167,7 @@ Partial Public Class PurchaseEntry
             'UPDATE STOCK ITEMS
             If Not (dgDeduct.Rows(d).Cells(0).Value.ToString.Trim = "") Then
                 sqlcmd.Parameters.Clear()
-                sqlcmd.CommandText = "UPDATE ITEMS SET Stock=Stock-" & Val(dgDeduct.Rows(d).Cells(2).Value.ToString.Trim.Replace(",", "")) & " WHERE ItemCode LIKE @ItemCode AND Batch LIKE @Batch"
+                sqlcmd.CommandText = "UPDATE ITEMS SET Stock=Stock-" & Val(dgDeduct.Rows(d).Cells(2).Value.ToString.Trim.Replace(",", "")) & " WHERE ItemCode = @ItemCode AND Batch = @Batch"
                 sqlcmd.Parameters.AddWithValue("@ItemCode", dgDeduct.Rows(d).Cells(0).Value.ToString)
                 sqlcmd.Parameters.AddWithValue("@Batch", dgDeduct.Rows(d).Cells(1).Value.ToString)
                 sqlcmd.ExecuteNonQuery()
