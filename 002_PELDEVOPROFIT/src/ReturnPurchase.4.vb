@@ -121,7 +121,7 @@ Partial Public Class ReturnPurchase
         For i As Integer = 0 To dgAdd.Rows.Count - 1
             If dgAdd.Rows(i).Cells(0).Value.ToString.Trim <> "" Then
                 cmd.Parameters.Clear()
-                cmd.CommandText = "UPDATE ITEMS SET Stock=Stock-" & Val(dgAdd.Rows(i).Cells(2).Value.ToString.Trim.Replace(",", "")) & " WHERE ItemCode LIKE @ItemCode AND Batch LIKE @Batch"
+                cmd.CommandText = "UPDATE ITEMS SET Stock=Stock-" & Val(dgAdd.Rows(i).Cells(2).Value.ToString.Trim.Replace(",", "")) & " WHERE ItemCode = @ItemCode AND Batch = @Batch"
                 cmd.Parameters.AddWithValue("@ItemCode", dgAdd.Rows(i).Cells(0).Value.ToString)
                 cmd.Parameters.AddWithValue("@Batch", dgAdd.Rows(i).Cells(1).Value.ToString)
                 cmd.ExecuteNonQuery()
@@ -131,7 +131,7 @@ Partial Public Class ReturnPurchase
         For i As Integer = 0 To dgDeduct.Rows.Count - 1
             If dgDeduct.Rows(i).Cells(0).Value.ToString.Trim <> "" Then
                 cmd.Parameters.Clear()
-                cmd.CommandText = "UPDATE ITEMS SET Stock=Stock+" & Val(dgDeduct.Rows(i).Cells(2).Value.ToString.Replace(",", "")) & " WHERE ItemCode LIKE @ItemCode AND Batch LIKE @Batch"
+                cmd.CommandText = "UPDATE ITEMS SET Stock=Stock+" & Val(dgDeduct.Rows(i).Cells(2).Value.ToString.Replace(",", "")) & " WHERE ItemCode = @ItemCode AND Batch = @Batch"
                 cmd.Parameters.AddWithValue("@ItemCode", dgDeduct.Rows(i).Cells(0).Value.ToString)
                 cmd.Parameters.AddWithValue("@Batch", dgDeduct.Rows(i).Cells(1).Value.ToString)
                 cmd.ExecuteNonQuery()
