@@ -113,7 +113,7 @@ Partial Public Class ReturnPurchase
                 ' 1 the batch and cell 2 the quantity.
                 If dgAdd.Rows.Item(x).Cells(0).Value.ToString.Trim <> "" Then
                     cmd.CommandText = "UPDATE ITEMS SET Stock=Stock-" & Val(dgAdd.Rows.Item(x).Cells(2).Value.ToString.Trim.Replace(",", "")) & _
-                        " WHERE ItemCode LIKE @ItemCode AND Batch LIKE @Batch"
+                        " WHERE ItemCode = @ItemCode AND Batch = @Batch"
                     cmd.Parameters.Clear()
                     cmd.Parameters.AddWithValue("@ItemCode", dgAdd.Rows.Item(x).Cells(0).Value.ToString)
                     cmd.Parameters.AddWithValue("@Batch", dgAdd.Rows.Item(x).Cells(1).Value.ToString)
@@ -126,7 +126,7 @@ Partial Public Class ReturnPurchase
             For x = 0 To dgDeduct.Rows.Count - 1
                 If dgDeduct.Rows.Item(x).Cells(0).Value.ToString.Trim <> "" Then
                     cmd.CommandText = "UPDATE ITEMS SET Stock=Stock+" & Val(dgDeduct.Rows.Item(x).Cells(2).Value.ToString.Replace(",", "")) & _
-                        " WHERE ItemCode LIKE @ItemCode AND Batch LIKE @Batch"
+                        " WHERE ItemCode = @ItemCode AND Batch = @Batch"
                     cmd.Parameters.Clear()
                     cmd.Parameters.AddWithValue("@ItemCode", dgDeduct.Rows.Item(x).Cells(0).Value.ToString)
                     cmd.Parameters.AddWithValue("@Batch", dgDeduct.Rows.Item(x).Cells(1).Value.ToString)
