@@ -43,10 +43,15 @@ Partial Public Class PurchaseEntry
         End If
     End Sub
     Private Sub chkURD_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkURD.CheckedChanged
+        ' Setting Checked back inside CheckedChanged raises this handler again; the flag makes
+        ' that inner call return at once.
+        Static reverting As Boolean
+        If reverting Then Exit Sub
         If dgbill.Rows.Count > 0 Then
             MsgBox("The list contains some Particulars." & vbCrLf & "Remove all to change URD.", MsgBoxStyle.Exclamation, "Alert")
-            ' Setting Checked back inside CheckedChanged raises this handler again.
+            reverting = True
             chkURD.Checked = (Not chkURD.Checked)
+            reverting = False
         End If
         ' URD forces the Exclusive VAT method and locks the selector.
         If chkURD.Checked = True Then
