@@ -15,21 +15,20 @@ Partial Public Class ReturnPurchase
 
         Dim mycommand As SqlCommand = CNX.CreateCommand
         Dim SqlInner As String = "SELECT Name, ISNULL(SUM(Debit),0) DebitTotal, ISNULL(SUM(Credit),0) AS CreditTotal FROM("
-        Dim SqlIn As String = "SELECT Name AS Name, Total AS Debit, AmountPaid+BankPaid AS Credit FROM PURCHASE WHERE Name LIKE @Name AND Present=1 UNION ALL "
-        Dim SqlRet As String = "SELECT Name AS Name, AmountPaid+BankPaid AS Debit, Total AS Credit FROM RETURNPURCHASE WHERE Name LIKE @Name AND Present=1 UNION ALL "
-        Dim SqlClos As String = "SELECT DistributorName AS Name, 0 AS Debit, Amount AS Credit FROM PAYMENT WHERE DistributorName LIKE @Name AND CrDr LIKE 'Credit' UNION ALL " _
-                                & "SELECT DistributorName AS Name, Amount AS Debit, 0 AS Credit FROM PAYMENT WHERE DistributorName LIKE @Name AND CrDr LIKE 'Debit')X GROUP BY Name"
+        Dim SqlIn As String = "SELECT Name AS Name, Total AS Debit, AmountPaid+BankPaid AS Credit FROM PURCHASE WHERE Name = @Name AND Present=1 UNION ALL "
+        Dim SqlRet As String = "SELECT Name AS Name, AmountPaid+BankPaid AS Debit, Total AS Credit FROM RETURNPURCHASE WHERE Name = @Name AND Present=1 UNION ALL "
+        Dim SqlClos As String = "SELECT DistributorName AS Name, 0 AS Debit, Amount AS Credit FROM PAYMENT WHERE DistributorName = @Name AND CrDr LIKE 'Credit' UNION ALL " _
+                                & "SELECT DistributorName AS Name, Amount AS Debit, 0 AS Credit FROM PAYMENT WHERE DistributorName = @Name AND CrDr LIKE 'Debit')X GROUP BY Name"
 
         mycommand.CommandText = SqlInner & SqlIn & SqlRet & SqlClos
-        ' The name is matched with LIKE, so any % or _ typed into the name acts as a wildcard.
+        ' The name is matched with =, so characters in the name match only themselves.
         mycommand.Parameters.AddWithValue("@Name", cmbname.Text.Trim)
         Dim MyRead As SqlDataReader = mycommand.ExecuteReader()
         ' Debit counts what is owed to the supplier and credit what has been paid or returned, so
         ' the balance is DebitTotal minus CreditTotal. For example, purchases of 1,000 with 600
         ' paid give 400.
         mycommand.Dispose()
-        ' Only the first grouped row is read. If the pattern matches several names, the others are
-        ' ignored, and if nothing matches the balance stays 0.
+        ' Only the first grouped row is read. If nothing matches the balance stays 0.
         If MyRead.Read Then
             aDue = MyRead.Item("DebitTotal") - MyRead.Item("CreditTotal")
         End If
