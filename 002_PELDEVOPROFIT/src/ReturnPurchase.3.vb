@@ -315,6 +315,8 @@ Partial Public Class ReturnPurchase
             ' The preview form is disposed only after its modal dialog closes.
             PrintBill.Dispose()
         End If
+        cryRpt.Close()
+        cryRpt.Dispose()
 
     End Sub
 
