@@ -351,5 +351,7 @@ Partial Public Class PurchaseEntry
             ' The viewer is disposed only after the modal dialog closes.
             PrintBill.Dispose()
         End If
+        cryRpt.Close()
+        cryRpt.Dispose()
     End Sub
 End Class
