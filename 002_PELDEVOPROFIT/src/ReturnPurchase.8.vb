@@ -183,7 +183,7 @@ Partial Public Class ReturnPurchase
             e.Graphics.DrawString("Qty", New Font("Calibri", 10, FontStyle.Bold), Drawing.Brushes.Black, 200 - e.Graphics.MeasureString("Qty", New Font("Calibri", 10, FontStyle.Bold)).Width, 175)
 
             e.Graphics.DrawString("Rate", New Font("Calibri", 10, FontStyle.Bold), Drawing.Brushes.Black, 260 - e.Graphics.MeasureString("Rate", New Font("Calibri", 10, FontStyle.Bold)).Width, 175)
-            e.Graphics.DrawString(strGstVat + "(%)", New Font("Calibri", 10, FontStyle.Bold), Drawing.Brushes.Black, 310 - e.Graphics.MeasureString("Tax(%)", New Font("Calibri", 10, FontStyle.Regular)).Width, 175)
+            e.Graphics.DrawString(strGstVat + "(%)", New Font("Calibri", 10, FontStyle.Bold), Drawing.Brushes.Black, 310 - e.Graphics.MeasureString(strGstVat + "(%)", New Font("Calibri", 10, FontStyle.Regular)).Width, 175)
             e.Graphics.DrawString("Amount", New Font("Calibri", 10, FontStyle.Bold), Drawing.Brushes.Black, 380 - e.Graphics.MeasureString("Amount", New Font("Calibri", 10, FontStyle.Regular)).Width, 175)
 
             Dim i As Integer
@@ -249,7 +249,7 @@ Partial Public Class ReturnPurchase
 
                 End If
             End If
-            If Val(txtRoundOff.Text.Trim.Replace(",", "")) > 0 Then
+            If Val(txtRoundOff.Text.Trim.Replace(",", "")) <> 0 Then
                 e.Graphics.DrawString("Round Off(" + cur + ") :", New Font("Calibri", 10, FontStyle.Bold), Drawing.Brushes.Black, 20, j + TotalAmt)
                 e.Graphics.DrawString(FormatNumber(Val(txtRoundOff.Text.Trim.Replace(",", "")), PRD), New Font("Calibri", 10, FontStyle.Bold), Drawing.Brushes.Black, 380 - e.Graphics.MeasureString(FormatNumber(Val(txtRoundOff.Text.Trim.Replace(",", "")), PRD), New Font("Calibri", 10, FontStyle.Bold)).Width, j + TotalAmt)
                 TotalAmt += TotalInc
@@ -294,7 +294,7 @@ Partial Public Class ReturnPurchase
             e.Graphics.DrawString("Qty", New Font("Calibri", 10, FontStyle.Bold), Drawing.Brushes.Black, 335 - e.Graphics.MeasureString("Qty", New Font("Calibri", 10, FontStyle.Bold)).Width, 210)
 
             e.Graphics.DrawString("Rate", New Font("Calibri", 12, FontStyle.Bold), Drawing.Brushes.Black, 415 - e.Graphics.MeasureString("Rate", New Font("Calibri", 12, FontStyle.Bold)).Width, 210)
-            e.Graphics.DrawString(strGstVat + "(%)", New Font("Calibri", 12, FontStyle.Bold), Drawing.Brushes.Black, 475 - e.Graphics.MeasureString("Tax(%)", New Font("Calibri", 12, FontStyle.Regular)).Width, 210)
+            e.Graphics.DrawString(strGstVat + "(%)", New Font("Calibri", 12, FontStyle.Bold), Drawing.Brushes.Black, 475 - e.Graphics.MeasureString(strGstVat + "(%)", New Font("Calibri", 12, FontStyle.Regular)).Width, 210)
             e.Graphics.DrawString("Amount", New Font("Calibri", 12, FontStyle.Bold), Drawing.Brushes.Black, 550 - e.Graphics.MeasureString("Amount", New Font("Calibri", 12, FontStyle.Regular)).Width, 210)
 
             Dim i As Integer
@@ -358,7 +358,7 @@ Partial Public Class ReturnPurchase
 
                 End If
             End If
-            If Val(txtRoundOff.Text.Trim.Replace(",", "")) > 0 Then
+            If Val(txtRoundOff.Text.Trim.Replace(",", "")) <> 0 Then
                 e.Graphics.DrawString("Round Off(" + cur + ") :", New Font("Calibri", 12, FontStyle.Bold), Drawing.Brushes.Black, 20, j + TotalAmt)
                 e.Graphics.DrawString(FormatNumber(Val(txtRoundOff.Text.Trim.Replace(",", "")), PRD), New Font("Calibri", 12, FontStyle.Bold), Drawing.Brushes.Black, 550 - e.Graphics.MeasureString(FormatNumber(Val(txtRoundOff.Text.Trim.Replace(",", "")), PRD), New Font("Calibri", 12, FontStyle.Bold)).Width, j + TotalAmt)
                 TotalAmt += TotalInc
@@ -405,7 +405,7 @@ Partial Public Class ReturnPurchase
             e.Graphics.DrawString("Qty", New Font("Calibri", 12, FontStyle.Bold), Drawing.Brushes.Black, 525 - e.Graphics.MeasureString("Qty", New Font("Calibri", 12, FontStyle.Bold)).Width, 220)
             e.Graphics.DrawString("Unit", New Font("Calibri", 12, FontStyle.Bold), Drawing.Brushes.Black, 530, 220)
             e.Graphics.DrawString("Rate", New Font("Calibri", 12, FontStyle.Bold), Drawing.Brushes.Black, 640 - e.Graphics.MeasureString("Rate", New Font("Calibri", 12, FontStyle.Bold)).Width, 220)
-            e.Graphics.DrawString(strGstVat + "(%)", New Font("Calibri", 12, FontStyle.Bold), Drawing.Brushes.Black, 690 - e.Graphics.MeasureString("Tax(%)", New Font("Calibri", 12, FontStyle.Regular)).Width, 220)
+            e.Graphics.DrawString(strGstVat + "(%)", New Font("Calibri", 12, FontStyle.Bold), Drawing.Brushes.Black, 690 - e.Graphics.MeasureString(strGstVat + "(%)", New Font("Calibri", 12, FontStyle.Regular)).Width, 220)
             e.Graphics.DrawString("Amount", New Font("Calibri", 12, FontStyle.Bold), Drawing.Brushes.Black, 780 - e.Graphics.MeasureString("Amount", New Font("Calibri", 12, FontStyle.Regular)).Width, 220)
 
             Dim i As Integer
@@ -473,7 +473,7 @@ Partial Public Class ReturnPurchase
 
                 End If
             End If
-            If Val(txtRoundOff.Text.Trim.Replace(",", "")) > 0 Then
+            If Val(txtRoundOff.Text.Trim.Replace(",", "")) <> 0 Then
                 e.Graphics.DrawString("Round Off(" + cur + ") :", New Font("Calibri", 12, FontStyle.Bold), Drawing.Brushes.Black, 20, j + TotalAmt)
                 e.Graphics.DrawString(FormatNumber(Val(txtRoundOff.Text.Trim.Replace(",", "")), PRD), New Font("Calibri", 12, FontStyle.Bold), Drawing.Brushes.Black, 780 - e.Graphics.MeasureString(FormatNumber(Val(txtRoundOff.Text.Trim.Replace(",", "")), PRD), New Font("Calibri", 12, FontStyle.Bold)).Width, j + TotalAmt)
                 TotalAmt += TotalInc
