@@ -50,7 +50,7 @@ Partial Public Class PurchaseEntry
             e.Graphics.DrawString("Rate", New Font("Calibri", 8, FontStyle.Bold), Brushes.Black, 185 - e.Graphics.MeasureString("Rate", New Font("Calibri", 8, FontStyle.Bold)).Width, 150)
             ' The offset is measured on the fixed text "Tax(%)" rather than on the label drawn, so
             ' where the label starts does not depend on strGstVat.
-            e.Graphics.DrawString(strGstVat & "(%)", New Font("Calibri", 8, FontStyle.Bold), Brushes.Black, 225 - e.Graphics.MeasureString("Tax(%)", New Font("Calibri", 8, FontStyle.Bold)).Width, 150)
+            e.Graphics.DrawString(strGstVat & "(%)", New Font("Calibri", 8, FontStyle.Bold), Brushes.Black, 225 - e.Graphics.MeasureString(strGstVat & "(%)", New Font("Calibri", 8, FontStyle.Bold)).Width, 150)
             e.Graphics.DrawString("Amount", New Font("Calibri", 8, FontStyle.Bold), Brushes.Black, 280 - e.Graphics.MeasureString("Amount", New Font("Calibri", 8, FontStyle.Bold)).Width, 150)
             ' Each row's Y comes from its grid index X, not from a count of printed rows. A row
             ' whose first cell is empty is skipped but still leaves its 15-unit slot blank. A row
@@ -88,8 +88,8 @@ Partial Public Class PurchaseEntry
             e.Graphics.DrawString("_________________________________________________", New Font("Calibri", 8, FontStyle.Regular), Brushes.Black, 5, 175 + (X * 15))
             ' YS is the base of the totals block and Y is the running offset from it. Each
             ' optional line that prints adds Z, so the lines below it move down only when it
-            ' appears.
-            YS = 175 + (X * 15)
+            ' appears. The block starts one line below the rule, so the two do not overlap.
+            YS = 190 + (X * 15)
             Y = 0
             Z = 15
             ' footer.Rows(0) must exist. The discount line prints only when the value is above
@@ -121,9 +121,8 @@ Partial Public Class PurchaseEntry
                     Y = Y + Z
                 End If
             End If
-            ' Only a positive round-off gets a line. Zero or a negative amount adds none, and Y
-            ' does not move.
-            If Val(txtRoundOff.Text.Trim.Replace(",", "")) > 0 Then
+            ' Only a non-zero round-off gets a line. Zero adds none, and Y does not move.
+            If Val(txtRoundOff.Text.Trim.Replace(",", "")) <> 0 Then
                 e.Graphics.DrawString("Round Off(" & cur & ") :", New Font("Calibri", 8, FontStyle.Bold), Brushes.Black, 20, YS + Y)
                 e.Graphics.DrawString(FormatNumber(Val(txtRoundOff.Text.Trim.Replace(",", "")), PRD), New Font("Calibri", 8, FontStyle.Bold), Brushes.Black, 280 - e.Graphics.MeasureString(FormatNumber(Val(txtRoundOff.Text.Trim.Replace(",", "")), PRD), New Font("Calibri", 8, FontStyle.Bold)).Width, YS + Y)
                 Y = Y + Z
@@ -154,7 +153,7 @@ Partial Public Class PurchaseEntry
             e.Graphics.DrawString("Particulars", New Font("Calibri", 10, FontStyle.Bold), Brushes.Black, 25, 175)
             e.Graphics.DrawString("Qty", New Font("Calibri", 10, FontStyle.Bold), Brushes.Black, 200 - e.Graphics.MeasureString("Qty", New Font("Calibri", 10, FontStyle.Bold)).Width, 175)
             e.Graphics.DrawString("Rate", New Font("Calibri", 10, FontStyle.Bold), Brushes.Black, 260 - e.Graphics.MeasureString("Rate", New Font("Calibri", 10, FontStyle.Bold)).Width, 175)
-            e.Graphics.DrawString(strGstVat & "(%)", New Font("Calibri", 10, FontStyle.Bold), Brushes.Black, 310 - e.Graphics.MeasureString("Tax(%)", New Font("Calibri", 10, FontStyle.Regular)).Width, 175)
+            e.Graphics.DrawString(strGstVat & "(%)", New Font("Calibri", 10, FontStyle.Bold), Brushes.Black, 310 - e.Graphics.MeasureString(strGstVat & "(%)", New Font("Calibri", 10, FontStyle.Regular)).Width, 175)
             e.Graphics.DrawString("Amount", New Font("Calibri", 10, FontStyle.Bold), Brushes.Black, 380 - e.Graphics.MeasureString("Amount", New Font("Calibri", 10, FontStyle.Regular)).Width, 175)
             For X = 0 To dgbill.Rows.Count - 1
                 If Not IsNothing(dgbill.Rows(X).Cells(0).Value) Then
@@ -202,7 +201,7 @@ Partial Public Class PurchaseEntry
                     Y = Y + Z
                 End If
             End If
-            If Val(txtRoundOff.Text.Trim.Replace(",", "")) > 0 Then
+            If Val(txtRoundOff.Text.Trim.Replace(",", "")) <> 0 Then
                 e.Graphics.DrawString("Round Off(" & cur & ") :", New Font("Calibri", 10, FontStyle.Bold), Brushes.Black, 20, YM + Y)
                 e.Graphics.DrawString(FormatNumber(Val(txtRoundOff.Text.Trim.Replace(",", "")), PRD), New Font("Calibri", 10, FontStyle.Bold), Brushes.Black, 380 - e.Graphics.MeasureString(FormatNumber(Val(txtRoundOff.Text.Trim.Replace(",", "")), PRD), New Font("Calibri", 10, FontStyle.Bold)).Width, YM + Y)
                 Y = Y + Z
@@ -231,7 +230,7 @@ Partial Public Class PurchaseEntry
             e.Graphics.DrawString("Particulars", New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 25, 210)
             e.Graphics.DrawString("Qty", New Font("Calibri", 10, FontStyle.Bold), Brushes.Black, 335 - e.Graphics.MeasureString("Qty", New Font("Calibri", 10, FontStyle.Bold)).Width, 210)
             e.Graphics.DrawString("Rate", New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 415 - e.Graphics.MeasureString("Rate", New Font("Calibri", 12, FontStyle.Bold)).Width, 210)
-            e.Graphics.DrawString(strGstVat & "(%)", New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 475 - e.Graphics.MeasureString("Tax(%)", New Font("Calibri", 12, FontStyle.Regular)).Width, 210)
+            e.Graphics.DrawString(strGstVat & "(%)", New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 475 - e.Graphics.MeasureString(strGstVat & "(%)", New Font("Calibri", 12, FontStyle.Regular)).Width, 210)
             e.Graphics.DrawString("Amount", New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 550 - e.Graphics.MeasureString("Amount", New Font("Calibri", 12, FontStyle.Regular)).Width, 210)
             For X = 0 To dgbill.Rows.Count - 1
                 If Not IsNothing(dgbill.Rows(X).Cells(0).Value) Then
@@ -277,7 +276,7 @@ Partial Public Class PurchaseEntry
                     Y = Y + Z
                 End If
             End If
-            If Val(txtRoundOff.Text.Trim.Replace(",", "")) > 0 Then
+            If Val(txtRoundOff.Text.Trim.Replace(",", "")) <> 0 Then
                 e.Graphics.DrawString("Round Off(" & cur & ") :", New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 20, YL + Y)
                 e.Graphics.DrawString(FormatNumber(Val(txtRoundOff.Text.Trim.Replace(",", "")), PRD), New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 550 - e.Graphics.MeasureString(FormatNumber(Val(txtRoundOff.Text.Trim.Replace(",", "")), PRD), New Font("Calibri", 12, FontStyle.Bold)).Width, YL + Y)
                 Y = Y + Z
@@ -311,7 +310,7 @@ Partial Public Class PurchaseEntry
             e.Graphics.DrawString("Qty", New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 525 - e.Graphics.MeasureString("Qty", New Font("Calibri", 12, FontStyle.Bold)).Width, 220)
             e.Graphics.DrawString("Unit", New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 530, 220)
             e.Graphics.DrawString("Rate", New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 640 - e.Graphics.MeasureString("Rate", New Font("Calibri", 12, FontStyle.Bold)).Width, 220)
-            e.Graphics.DrawString(strGstVat & "(%)", New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 690 - e.Graphics.MeasureString("Tax(%)", New Font("Calibri", 12, FontStyle.Regular)).Width, 220)
+            e.Graphics.DrawString(strGstVat & "(%)", New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 690 - e.Graphics.MeasureString(strGstVat & "(%)", New Font("Calibri", 12, FontStyle.Regular)).Width, 220)
             e.Graphics.DrawString("Amount", New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 780 - e.Graphics.MeasureString("Amount", New Font("Calibri", 12, FontStyle.Regular)).Width, 220)
             For X = 0 To dgbill.Rows.Count - 1
                 If Not IsNothing(dgbill.Rows(X).Cells(0).Value) Then
@@ -370,8 +369,8 @@ Partial Public Class PurchaseEntry
                 End If
             End If
 
-            ' As elsewhere, only a positive round-off adds a line.
-            If Val(txtRoundOff.Text.Trim.Replace(",", "")) > 0 Then
+            ' As elsewhere, only a non-zero round-off adds a line.
+            If Val(txtRoundOff.Text.Trim.Replace(",", "")) <> 0 Then
                 e.Graphics.DrawString("Round Off(" & cur & ") :", New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 20, YLS + ZL)
                 e.Graphics.DrawString(FormatNumber(Val(txtRoundOff.Text.Trim.Replace(",", "")), PRD), New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 780 - e.Graphics.MeasureString(FormatNumber(Val(txtRoundOff.Text.Trim.Replace(",", "")), PRD), New Font("Calibri", 12, FontStyle.Bold)).Width, YLS + ZL)
                 ZL = ZL + XL
