@@ -24,4 +24,18 @@ Public Class ReturnPurchaseTests
         Assert.Equal({"Cancel Confirmation|Are you sure want to cancel this entry?", "Cancelled|Debit Note cancelled successfully."}, shown)
         Assert.Equal(10.0, Stockroom.Stock("P1"))
     End Sub
+
+    <Fact>
+    Public Sub AReturnLowersOnlyTheStockOfItsOwnItemCode()
+        ' An underscore in a code is a plain character: returning P_2 leaves PX2 alone.
+        Stockroom.Item("P_2", "Pencil", 5, 0, 0)
+        Stockroom.Item("PX2", "Pad", 5, 0, 0)
+        Dim screen As New ReturnPurchase
+        screen.Show()
+        screen.cmbname.Text = "Asha Traders"
+        Stockroom.Buy(screen.cmbSearch, screen.dgItem, "Pencil", 4, 0)
+        Dialogs.Answer(DialogResult.OK, Sub() screen.menuSave.PerformClick())
+        Assert.Equal(6.0, Stockroom.Stock("P_2"))
+        Assert.Equal(10.0, Stockroom.Stock("PX2"))
+    End Sub
 End Class
