@@ -131,6 +131,25 @@ Public Class PurchaseEntryTests
         Assert.Equal(15.0, Stockroom.Stock("P_2"))
         Assert.Equal(10.0, Stockroom.Stock("PX2"))
     End Sub
+
+    <Fact>
+    Public Sub AScannedItemFromAnUnregisteredDealerKeepsItsTaxableValue()
+        TestDb.Execute("PROFITSTORAGE", "UPDATE FORMAT SET OutputVATMethod = 'Inclusive'")
+        Dim screen As New PurchaseEntry
+        screen.Show()
+        screen.cmbBillMode.Text = "Fast"
+        screen.chkURD.Checked = True
+        screen.cmbSearch.Text = "P1"
+        Key(screen.cmbSearch, ChrW(13))
+        ' 10 less 5% is 9.50 taxable; URD leaves the 18% out of the amount.
+        Assert.Equal("9.50", screen.dgbill.Rows(0).Cells(13).Value)
+        Assert.Equal("9.50", screen.dgbill.Rows(0).Cells(18).Value)
+
+        ' With a line listed URD stays as it is, after one alert.
+        Dim shown = Dialogs.Answer(DialogResult.OK, Sub() screen.chkURD.Checked = False)
+        Assert.Equal({"Alert|The list contains some Particulars." & vbCrLf & "Remove all to change URD."}, shown)
+        Assert.True(screen.chkURD.Checked)
+    End Sub
 End Class
 
 ' Input steps shared by the purchase and stock screens' tests: typed keys, menu clicks, grid clicks, stock rows.

@@ -38,4 +38,14 @@ Public Class ReturnPurchaseTests
         Assert.Equal(6.0, Stockroom.Stock("P_2"))
         Assert.Equal(10.0, Stockroom.Stock("PX2"))
     End Sub
+
+    <Fact>
+    Public Sub URDStaysWhileLinesAreListed()
+        Dim screen As New ReturnPurchase
+        screen.Show()
+        Stockroom.Buy(screen.cmbSearch, screen.dgItem, "Pen", 1, 0)
+        Dim shown = Dialogs.Answer(DialogResult.OK, Sub() screen.chkURD.Checked = True)
+        Assert.Equal({"Alert|The list contains some Particulars." & vbNewLine & "Remove all to change URD."}, shown)
+        Assert.False(screen.chkURD.Checked)
+    End Sub
 End Class
