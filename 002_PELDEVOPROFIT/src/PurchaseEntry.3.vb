@@ -190,7 +190,7 @@ Partial Public Class PurchaseEntry
                                     ' it is and still returns 1.
                                     If eItemPRate <> iPRate Or eItemSPRate <> iSRate Or eItemMRP <> iMRP Or eItemVAT <> iVAT Or eItemHSN <> iHSN Or eItemCess <> iCess Or eItemGroup <> iGroup Then
                                         If MsgBox("The Prices, Group or HSN look different. Are you sure want to update it in stock?", MsgBoxStyle.YesNo, "Update Stock") = vbYes Then
-                                            sqlComm.CommandText = "UPDATE ITEMS SET ItemGroup=@ItemGroup, PurchasePrice=@PRate, SalesPrice=@SRate, MRP=@MRP, VAT=@VAT, Cess=@Cess, HSN=@HSN WHERE ItemCode LIKE @ItemCode AND Batch LIKE @Batch"
+                                            sqlComm.CommandText = "UPDATE ITEMS SET ItemGroup=@ItemGroup, PurchasePrice=@PRate, SalesPrice=@SRate, MRP=@MRP, VAT=@VAT, Cess=@Cess, HSN=@HSN WHERE ItemCode = @ItemCode AND Batch = @Batch"
                                             sqlComm.ExecuteNonQuery()
                                             sqlComm.Dispose()
                                         End If
@@ -260,7 +260,7 @@ Partial Public Class PurchaseEntry
                             sqlReader.Close()
                             If eItemPRate <> iPRate Or eItemSPRate <> iSRate Or eItemMRP <> iMRP Then
                                 If MsgBox("The Prices look different. Are you sure want to update it in stock?", MsgBoxStyle.YesNo, "Update Stock") = vbYes Then
-                                    sqlComm.CommandText = "UPDATE UNITS SET PurchasePrice=@PRate, SalesPrice=@SRate, MRP=@MRP WHERE ItemCode LIKE @ItemCode"
+                                    sqlComm.CommandText = "UPDATE UNITS SET PurchasePrice=@PRate, SalesPrice=@SRate, MRP=@MRP WHERE ItemCode = @ItemCode"
                                     sqlComm.ExecuteNonQuery()
                                     sqlComm.Dispose()
                                 End If
