@@ -2,8 +2,10 @@ Imports PELDEVO_PROFIT
 
 ' Transaction > Production: raw items go into a product; completing it adds the product to the stock.
 Public Class ProductionTests
+    Private ReadOnly Folder As String
+
     Public Sub New()
-        TestDb.Fresh(GetType(InvoiceTax), "PROFITSTORAGE")
+        Folder = TestDb.Fresh(GetType(InvoiceTax), "PROFITSTORAGE")
         ServerName = "LocalHost" : DBName = "PROFITSTORAGE" : UserName = "Admin" : FrAcNum = ""
         Stockroom.Item("P1", "Pen", 10, 18, 0)
         Stockroom.Item("K1", "Kit", 100, 18, 0)
@@ -30,6 +32,26 @@ Public Class ProductionTests
         Assert.Equal(4.0, Stockroom.Stock("P1"))
         Assert.Equal(12.0, Stockroom.Stock("K1"))
         Assert.True(CBool(TestDb.Scalar("PROFITSTORAGE", "SELECT Completion FROM PRODUCTION")))
+    End Sub
+
+    <Fact>
+    Public Sub SaveAndExportWritesTheEntryAsXml()
+        Dim screen As New Production
+        screen.Show()
+        screen.txtBarCode.Text = "K1"
+        Key(screen.txtBarCode, ChrW(13))
+        screen.txtQty.Text = "2"
+        screen.cmbUnit.Text = "NOS"
+        screen.txtValue.Text = "1"
+        screen.cmbSearch.Text = "Pen"
+        Key(screen.cmbSearch, ChrW(13))
+        Stockroom.Cell(screen.dgItem, 6, 6)
+        Key(screen.dgItem, ChrW(13))
+        screen.FolderXML.SelectedPath = Folder
+        Dim shown = Dialogs.Answer(DialogResult.OK, Sub() screen.menuExport.PerformClick())
+        Assert.Equal({"Exported|Production entry exported successfully.", "Saved and Exported|Save and Export completed."}, shown)
+        Assert.Contains("<ItemCode>P1</ItemCode>", IO.File.ReadAllText(IO.Directory.GetFiles(Folder, "Production_*.xml").Single()))
+        Assert.Equal(4.0, Stockroom.Stock("P1"))
     End Sub
 
     <Fact>
