@@ -140,7 +140,7 @@ Partial Public Class TransferOut
             For A = 0 To dgAdd.Rows.Count - 1
                 Dim b As Boolean = (dgAdd.Rows(A).Cells(0).Value.ToString.Trim <> "")
                 If b = True Then
-                    cmd.CommandText = "UPDATE ITEMS SET Stock=Stock-@Qty WHERE ItemCode LIKE @ItemCode AND Batch LIKE @Batch"
+                    cmd.CommandText = "UPDATE ITEMS SET Stock=Stock-@Qty WHERE ItemCode = @ItemCode AND Batch = @Batch"
                     cmd.Parameters.Clear()
                     cmd.Parameters.AddWithValue("@Qty", Val(dgAdd.Rows(A).Cells(2).Value.ToString.Trim.Replace(",", "")))
                     cmd.Parameters.AddWithValue("@ItemCode", dgAdd.Rows(A).Cells(0).Value.ToString)
@@ -152,7 +152,7 @@ Partial Public Class TransferOut
             For A = 0 To dgDeduct.Rows.Count - 1
                 Dim b As Boolean = (dgDeduct.Rows(A).Cells(0).Value.ToString.Trim <> "")
                 If b = True Then
-                    cmd.CommandText = "UPDATE ITEMS SET Stock=Stock+@Qty WHERE ItemCode LIKE @ItemCode AND Batch LIKE @Batch"
+                    cmd.CommandText = "UPDATE ITEMS SET Stock=Stock+@Qty WHERE ItemCode = @ItemCode AND Batch = @Batch"
                     cmd.Parameters.Clear()
                     cmd.Parameters.AddWithValue("@Qty", Val(dgDeduct.Rows(A).Cells(2).Value.ToString.Replace(",", "")))
                     cmd.Parameters.AddWithValue("@ItemCode", dgDeduct.Rows(A).Cells(0).Value.ToString)
