@@ -107,7 +107,7 @@ Partial Public Class TransferIn
                 cmd.Parameters.Clear()
                 cmd.Parameters.AddWithValue("@ItemCode", dgAdd.Rows(i).Cells(0).Value.ToString)
                 cmd.Parameters.AddWithValue("@Batch", dgAdd.Rows(i).Cells(1).Value.ToString)
-                cmd.CommandText = "UPDATE ITEMS SET Stock=Stock+" & Val(dgAdd.Rows(i).Cells(2).Value.ToString.Trim.Replace(",", "")) & " WHERE ItemCode LIKE @ItemCode AND Batch LIKE @Batch" '--> Stock Increased
+                cmd.CommandText = "UPDATE ITEMS SET Stock=Stock+" & Val(dgAdd.Rows(i).Cells(2).Value.ToString.Trim.Replace(",", "")) & " WHERE ItemCode = @ItemCode AND Batch = @Batch" '--> Stock Increased
                 cmd.ExecuteNonQuery()
                 cmd.Dispose()
             End If
@@ -118,7 +118,7 @@ Partial Public Class TransferIn
                 cmd.Parameters.Clear()
                 cmd.Parameters.AddWithValue("@ItemCode", dgDeduct.Rows(i).Cells(0).Value.ToString)
                 cmd.Parameters.AddWithValue("@Batch", dgDeduct.Rows(i).Cells(1).Value.ToString)
-                cmd.CommandText = "UPDATE ITEMS SET Stock=Stock-" & Val(dgDeduct.Rows(i).Cells(2).Value.ToString.Replace(",", "")) & " WHERE ItemCode LIKE @ItemCode AND Batch LIKE @Batch" '--> Stock Decreased
+                cmd.CommandText = "UPDATE ITEMS SET Stock=Stock-" & Val(dgDeduct.Rows(i).Cells(2).Value.ToString.Replace(",", "")) & " WHERE ItemCode = @ItemCode AND Batch = @Batch" '--> Stock Decreased
                 cmd.ExecuteNonQuery()
                 cmd.Dispose()
             End If
@@ -243,7 +243,7 @@ Partial Public Class TransferIn
                     cmd.Parameters.Clear()
                     cmd.Parameters.AddWithValue("@ItemCode", dgAdd.Rows(i).Cells(0).Value.ToString)
                     cmd.Parameters.AddWithValue("@Batch", dgAdd.Rows(i).Cells(1).Value.ToString)
-                    cmd.CommandText = "UPDATE ITEMS SET Stock=Stock+" & Val(dgAdd.Rows(i).Cells(2).Value.ToString.Trim.Replace(",", "")) & " WHERE ItemCode LIKE @ItemCode AND Batch LIKE @Batch" '--> Stock Increased
+                    cmd.CommandText = "UPDATE ITEMS SET Stock=Stock+" & Val(dgAdd.Rows(i).Cells(2).Value.ToString.Trim.Replace(",", "")) & " WHERE ItemCode = @ItemCode AND Batch = @Batch" '--> Stock Increased
                     cmd.ExecuteNonQuery()
                     cmd.Dispose()
                 End If
@@ -254,7 +254,7 @@ Partial Public Class TransferIn
                     cmd.Parameters.Clear()
                     cmd.Parameters.AddWithValue("@ItemCode", dgDeduct.Rows(i).Cells(0).Value.ToString)
                     cmd.Parameters.AddWithValue("@Batch", dgDeduct.Rows(i).Cells(1).Value.ToString)
-                    cmd.CommandText = "UPDATE ITEMS SET Stock=Stock-" & Val(dgDeduct.Rows(i).Cells(2).Value.ToString.Replace(",", "")) & " WHERE ItemCode LIKE @ItemCode AND Batch LIKE @Batch" '--> Stock Decreased
+                    cmd.CommandText = "UPDATE ITEMS SET Stock=Stock-" & Val(dgDeduct.Rows(i).Cells(2).Value.ToString.Replace(",", "")) & " WHERE ItemCode = @ItemCode AND Batch = @Batch" '--> Stock Decreased
                     cmd.ExecuteNonQuery()
                     cmd.Dispose()
                 End If
