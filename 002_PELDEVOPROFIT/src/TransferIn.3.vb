@@ -57,8 +57,8 @@ Partial Public Class TransferIn
         lblbillno.Text = Microsoft.VisualBasic.Right(TfrNum, 8)
         cmd.Parameters.Clear()
         cmd.Parameters.AddWithValue("@TfrNumber", TfrNum)
-        ' BillTime is stored as text in the current culture's date format, not as a date value.
-        cmd.Parameters.AddWithValue("@BillTime", CStr(dtDate.Value))
+        ' BillTime is passed as a date value, so no culture's date format comes into it.
+        cmd.Parameters.AddWithValue("@BillTime", dtDate.Value)
         cmd.Parameters.AddWithValue("@RefNumber", txtBillNumber.Text.Trim)
         cmd.Parameters.AddWithValue("@Name", cmbname.Text.Trim)
         cmd.Parameters.AddWithValue("@ContactNumber", txtcontact.Text.Trim)
@@ -185,7 +185,7 @@ Partial Public Class TransferIn
         cmd = con.CreateCommand
 
         cmd.Parameters.Clear()
-        cmd.Parameters.AddWithValue("@BillTime", CStr(dtDate.Value))
+        cmd.Parameters.AddWithValue("@BillTime", dtDate.Value)
         cmd.Parameters.AddWithValue("@RefNumber", txtBillNumber.Text.Trim)
         cmd.Parameters.AddWithValue("@Name", cmbname.Text.Trim)
         cmd.Parameters.AddWithValue("@ContactNumber", txtcontact.Text.Trim)
