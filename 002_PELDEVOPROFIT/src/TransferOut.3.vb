@@ -51,7 +51,7 @@ Partial Public Class TransferOut
         Dim cmd As SqlCommand = cn.CreateCommand
         cmd.Transaction = tx
         cmd.CommandText = "UPDATE TRANSFEROUT SET BillTime=@BillTime, Name=@Name, ContactNumber=@ContactNumber, Address=@Address, Area=@Area WHERE TfrNumber LIKE @TfrNum"
-        cmd.Parameters.AddWithValue("@BillTime", CStr(Me.dtDate.Value))
+        cmd.Parameters.AddWithValue("@BillTime", Me.dtDate.Value)
         cmd.Parameters.AddWithValue("@Name", Me.cmbname.Text.Trim)
         cmd.Parameters.AddWithValue("@ContactNumber", Me.txtcontact.Text.Trim)
         cmd.Parameters.AddWithValue("@Address", Me.txtadd.Text.Trim)
