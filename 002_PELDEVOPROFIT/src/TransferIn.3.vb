@@ -295,8 +295,11 @@ Partial Public Class TransferIn
         lblBillType.Visible = False
         lblbillno.Visible = False
         dtDate.Checked = False
-        ' This resets the quantity total in the footer, shown with QtyDecimal decimal places.
+        ' This resets the quantity total in the footer, shown with QtyDecimal decimal places, and
+        ' the two amount totals.
         footer.Rows(0).Cells(6).Value = FormatNumber(0, QtyDecimal)
+        footer.Rows(0).Cells(14).Value = FormatNumber(0, 2)
+        footer.Rows(0).Cells(15).Value = FormatNumber(0, 2)
 
         ' The next save inserts a new receipt with a new number.
         updt = 0
