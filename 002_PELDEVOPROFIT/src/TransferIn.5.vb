@@ -85,8 +85,6 @@ Partial Public Class TransferIn
         dgAdd.Rows.Add({dgItem.Rows(jItemRow).Cells(1).Value.ToString(),
                         dgItem.Rows(jItemRow).Cells(4).Value.ToString(),
                         Val(dgItem.Rows(jItemRow).Cells(13).Value.ToString.Replace(",", "")) * Val(dgItem.Rows(jItemRow).Cells(6).Value.ToString.Replace(",", ""))})
-        ' From here on cell 13 reads 1, including in the row values built below.
-        dgItem.Rows(jItemRow).Cells(13).Value = 1
         ' "Add" appends with the next serial number. Any other value in cell 0 is read as a
         ' 1-based position. Only the append path advances rwCnt.
         If dgItem.Rows(jItemRow).Cells(0).Value.ToString = "Add" Then
@@ -126,6 +124,8 @@ Partial Public Class TransferIn
                 FormatNumber(Val(dgItem.Rows(jItemRow).Cells(15).Value.ToString.Trim.Replace(",", "")), 2),
                 cmbItemGroup.Text.Trim})
         End If
+        ' Cell 13 goes back to 1 so the next use of this row starts from the base unit.
+        dgItem.Rows(jItemRow).Cells(13).Value = 1
         ' The footer takes quantity and columns 14 and 15 straight from the picked row, added to
         ' the running text totals.
         footer.Rows(0).Cells(6).Value = FormatNumber(Val(footer.Rows(0).Cells(6).Value.ToString.Replace(",", "")) + Val(dgItem.Rows(jItemRow).Cells(6).Value.ToString.Replace(",", "")), QtyDecimal)
