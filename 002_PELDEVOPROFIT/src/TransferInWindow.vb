@@ -77,9 +77,9 @@ Partial Public Class TransferIn
                     'qty
                     footer(6, 0).Value = FormatNumber(Val(footer(6, 0).Value.Replace(",", "")) - Val(.Cells(6).Value.ToString.Replace(",", "")), QtyDecimal)
                     'dis
-                    footer(14, 0).Value = FormatNumber(Val(footer(14, 0).Value.Replace(",", "")) - Val(.Cells(14).Value.ToString.Replace(",", "")), QtyDecimal)
+                    footer(14, 0).Value = FormatNumber(Val(footer(14, 0).Value.Replace(",", "")) - Val(.Cells(14).Value.ToString.Replace(",", "")), 2)
                     'total
-                    footer(15, 0).Value = FormatNumber(Val(footer(15, 0).Value.Replace(",", "")) - Val(.Cells(15).Value.ToString.Replace(",", "")), QtyDecimal)
+                    footer(15, 0).Value = FormatNumber(Val(footer(15, 0).Value.Replace(",", "")) - Val(.Cells(15).Value.ToString.Replace(",", "")), 2)
 
                     ' A deduction row is only added when column 13 is not blank.
                     If Not .Cells(13).Value.ToString.Trim = "" Then
