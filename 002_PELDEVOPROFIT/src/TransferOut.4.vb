@@ -16,8 +16,8 @@ Partial Public Class TransferOut
                             ' because Val stops at the first comma, so Val("1,250.00") is 1 but
                             ' Val("1250.00") is 1250.
                             footer.Rows(0).Cells(6).Value = FormatNumber(Val(footer.Rows(0).Cells(6).Value.Replace(",", "")) - Val(.Cells(6).Value.ToString.Replace(",", "")), QtyDecimal)
-                            footer.Rows(0).Cells(14).Value = FormatNumber(Val(footer.Rows(0).Cells(14).Value.Replace(",", "")) - Val(.Cells(14).Value.ToString.Replace(",", "")), QtyDecimal)
-                            footer.Rows(0).Cells(15).Value = FormatNumber(Val(footer.Rows(0).Cells(15).Value.Replace(",", "")) - Val(.Cells(15).Value.ToString.Replace(",", "")), QtyDecimal)
+                            footer.Rows(0).Cells(14).Value = FormatNumber(Val(footer.Rows(0).Cells(14).Value.Replace(",", "")) - Val(.Cells(14).Value.ToString.Replace(",", "")), 2)
+                            footer.Rows(0).Cells(15).Value = FormatNumber(Val(footer.Rows(0).Cells(15).Value.Replace(",", "")) - Val(.Cells(15).Value.ToString.Replace(",", "")), 2)
                             ' A line with a unit value is queued in dgDeduct as code, batch and
                             ' comma-free unit value.
                             If .Cells(13).Value.ToString.Trim <> "" Then
@@ -287,8 +287,8 @@ Partial Public Class TransferOut
                     UnitAdder(.Cells(1).Value.ToString, 0)
 
                     footer.Rows(0).Cells(6).Value = FormatNumber(Val(footer.Rows(0).Cells(6).Value.Replace(",", "")) - Val(.Cells(6).Value.ToString.Replace(",", "")), QtyDecimal)
-                    footer.Rows(0).Cells(14).Value = FormatNumber(Val(footer.Rows(0).Cells(14).Value.Replace(",", "")) - Val(.Cells(14).Value.ToString.Replace(",", "")), QtyDecimal)
-                    footer.Rows(0).Cells(15).Value = FormatNumber(Val(footer.Rows(0).Cells(15).Value.Replace(",", "")) - Val(.Cells(15).Value.ToString.Replace(",", "")), QtyDecimal)
+                    footer.Rows(0).Cells(14).Value = FormatNumber(Val(footer.Rows(0).Cells(14).Value.Replace(",", "")) - Val(.Cells(14).Value.ToString.Replace(",", "")), 2)
+                    footer.Rows(0).Cells(15).Value = FormatNumber(Val(footer.Rows(0).Cells(15).Value.Replace(",", "")) - Val(.Cells(15).Value.ToString.Replace(",", "")), 2)
 
                     Dim conn As New SqlConnection With {.ConnectionString = "Server=(" & PublicModule.ServerName & ");Data Source=" & PublicModule.ServerName & "\SQLEXPRESS;Database=" & PublicModule.DBName & ";User Id=UserPeldevoProfit;Password='YOUR_DB_PASSWORD'"}
                     conn.Open()
