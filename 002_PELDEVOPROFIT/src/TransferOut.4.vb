@@ -286,11 +286,7 @@ Partial Public Class TransferOut
                     unit.Value = .Cells(7).Value.ToString
                     UnitAdder(.Cells(1).Value.ToString, 0)
 
-                    footer.Rows(0).Cells(6).Value = FormatNumber(Val(footer.Rows(0).Cells(6).Value.Replace(",", "")) - Val(.Cells(6).Value.ToString.Replace(",", "")), QtyDecimal)
-                    footer.Rows(0).Cells(14).Value = FormatNumber(Val(footer.Rows(0).Cells(14).Value.Replace(",", "")) - Val(.Cells(14).Value.ToString.Replace(",", "")), 2)
-                    footer.Rows(0).Cells(15).Value = FormatNumber(Val(footer.Rows(0).Cells(15).Value.Replace(",", "")) - Val(.Cells(15).Value.ToString.Replace(",", "")), 2)
-
-                    Dim conn As New SqlConnection With {.ConnectionString = "Server=(" & PublicModule.ServerName & ");Data Source=" & PublicModule.ServerName & "\SQLEXPRESS;Database=" & PublicModule.DBName & ";User Id=UserPeldevoProfit;Password='YOUR_DB_PASSWORD'"}
+                    Using conn As New SqlConnection With {.ConnectionString = "Server=(" & PublicModule.ServerName & ");Data Source=" & PublicModule.ServerName & "\SQLEXPRESS;Database=" & PublicModule.DBName & ";User Id=UserPeldevoProfit;Password='YOUR_DB_PASSWORD'"}
                     conn.Open()
                     Dim cmd As SqlCommand = conn.CreateCommand
                     ' Code and Batch stay empty when the line has no item code.
@@ -310,6 +306,11 @@ Partial Public Class TransferOut
                     End If
                     dtr.Close()
                     conn.Close()
+                    End Using
+
+                    footer.Rows(0).Cells(6).Value = FormatNumber(Val(footer.Rows(0).Cells(6).Value.Replace(",", "")) - Val(.Cells(6).Value.ToString.Replace(",", "")), QtyDecimal)
+                    footer.Rows(0).Cells(14).Value = FormatNumber(Val(footer.Rows(0).Cells(14).Value.Replace(",", "")) - Val(.Cells(14).Value.ToString.Replace(",", "")), 2)
+                    footer.Rows(0).Cells(15).Value = FormatNumber(Val(footer.Rows(0).Cells(15).Value.Replace(",", "")) - Val(.Cells(15).Value.ToString.Replace(",", "")), 2)
 
                     ' The line's unit value is queued in dgDeduct before the row is removed.
                     If .Cells(13).Value.ToString.Trim <> "" Then
@@ -319,6 +320,8 @@ Partial Public Class TransferOut
                 .Rows.RemoveAt(RowInd)
             End With
         Catch ex As Exception
+            ' A click on a header (row -1) of an empty grid also ends here; it shows nothing.
+            If e.RowIndex >= 0 Then MsgBox(ex.Message)
         End Try
     End Sub
 
