@@ -287,7 +287,10 @@ Partial Public Class TransferOut
         conn.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName &
             ";User Id=UserPeldevoProfit;Password='YOUR_DB_PASSWORD'"
         conn.Open()
+        Dim tran As SqlClient.SqlTransaction = conn.BeginTransaction()
+        Try
         Dim cmd As SqlClient.SqlCommand = conn.CreateCommand()
+        cmd.Transaction = tran
         Dim rdr As SqlClient.SqlDataReader
 
         ' Transfer numbers run by financial year starting in April, so January to March dates
@@ -400,7 +403,12 @@ Partial Public Class TransferOut
                 cmd.Dispose()
             End If
         Next
-        conn.Close()
+        ' All statements run in one transaction, committed here. An error partway through leaves
+        ' it uncommitted, so closing the connection rolls back the earlier inserts and stock changes.
+        tran.Commit()
+        Finally
+            conn.Close()
+        End Try
         menuDelete.Enabled = True
 
         dtDate.Checked = False
