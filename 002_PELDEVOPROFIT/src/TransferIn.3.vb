@@ -183,6 +183,8 @@ Partial Public Class TransferIn
         Try
         con.Open()
         cmd = con.CreateCommand
+        Dim tran As SqlTransaction = con.BeginTransaction()
+        cmd.Transaction = tran
 
         cmd.Parameters.Clear()
         cmd.Parameters.AddWithValue("@BillTime", dtDate.Value)
@@ -262,6 +264,7 @@ Partial Public Class TransferIn
 
         End If
 
+        tran.Commit()
         Finally
             con.Close()
         End Try
