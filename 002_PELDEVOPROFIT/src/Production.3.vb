@@ -359,7 +359,10 @@ Partial Public Class Production
 
         BillConnection.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='<db-password>'"
         BillConnection.Open()
+        Dim BillTransaction As SqlTransaction = BillConnection.BeginTransaction
+        Try
         BillCommand = BillConnection.CreateCommand
+        BillCommand.Transaction = BillTransaction
 
         BillCommand.CommandText = "UPDATE PRODUCTION SET BillTime=@BillTime, ItemCode=@ItemCode, Name=@Name, ItemSpec=@ItemSpec, Batch=@Batch, Qty=@Qty, Unit=@Unit, UnitValue=@UnitValue, ProductionStatus=@ProductionStatus WHERE ProNumber LIKE '" & ProNum & "'"
         BillCommand.Parameters.Clear()
@@ -455,7 +458,10 @@ Partial Public Class Production
                 End If
             Next
         End If
-        BillConnection.Close()
+        BillTransaction.Commit()
+        Finally
+            BillConnection.Close()
+        End Try
     End Sub
     Private Sub menuRe_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuRe.Click
         If MsgBox("The current data on the fields will be cleared. Are you sure want to make a new entry?", MsgBoxStyle.YesNo, "Alert") = MsgBoxResult.Yes Then
