@@ -60,4 +60,29 @@ Public Class TransferTests
         Assert.Equal(5.0, CDbl(TestDb.Scalar("OTHERCOMPANY", "SELECT Stock FROM ITEMS WHERE ItemCode = 'P1'")))
         Assert.Equal(6.0, Stockroom.Stock("P1"))
     End Sub
+
+    <Fact>
+    Public Sub CancellingATransferInOfBoxesTakesBackEveryPieceReceived()
+        ' A box of the pen holds 10 (the screen looks a unit up only for an item with a cess).
+        TestDb.Execute("PROFITSTORAGE", "UPDATE ITEMS SET Cess = 1")
+        TestDb.Execute("PROFITSTORAGE", "INSERT INTO UNITS VALUES('P1','BOX',10,100,150,200,150)")
+        Dim screen As New TransferIn
+        screen.Show()
+        screen.cmbname.Text = "Head Office"
+        screen.cmbSearch.Text = "Pen"
+        Key(screen.cmbSearch, ChrW(13))
+        ' The unit is picked from the cell's list; leaving the cell looks it up.
+        screen.dgItem.Focus()
+        screen.dgItem.CurrentCell = screen.dgItem.Rows(0).Cells(7)
+        screen.dgItem.BeginEdit(True)
+        CType(screen.dgItem.EditingControl, ComboBox).SelectedItem = "BOX"
+        Stockroom.Cell(screen.dgItem, 6, 2)
+        screen.dgItem.CurrentCell = screen.dgItem.Rows(0).Cells(0)
+        Raise(screen.dgItem, "OnCellClick", New DataGridViewCellEventArgs(0, 0))
+        Dialogs.Answer(DialogResult.OK, Sub() screen.menuSave.PerformClick())
+        Assert.Equal(30.0, Stockroom.Stock("P1"))
+        Dim shown = Dialogs.Answer(DialogResult.Yes, Sub() screen.menuDelete.PerformClick())
+        Assert.Equal({"Cancel Confirmation|Are you sure want to cancel this Entry?", "Cancelled|Tax Entry cancelled successfully."}, shown)
+        Assert.Equal(10.0, Stockroom.Stock("P1"))
+    End Sub
 End Class
