@@ -55,6 +55,17 @@ Public Class ProductionTests
     End Sub
 
     <Fact>
+    Public Sub EnterOnASearchThatFindsNothingKeepsTheScreen()
+        ' Items Settings: search while typing.
+        TestDb.Execute("PROFITSTORAGE", "UPDATE FORMAT SET TypeAndSearch = 1")
+        Dim screen As New Production
+        screen.Show()
+        screen.cmbSearch.Text = "Ink"
+        Key(screen.cmbSearch, ChrW(13))
+        Assert.Equal(0, screen.dgItem.Rows.Count)
+    End Sub
+
+    <Fact>
     Public Sub RefusesAProductionWithNoProduct()
         Dim screen As New Production
         screen.Show()
