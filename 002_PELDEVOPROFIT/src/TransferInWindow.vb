@@ -113,7 +113,7 @@ Partial Public Class TransferIn
                 End If
             ElseIf TypeAndSearch = True Then
                 dgItem.Focus()
-                dgItem.CurrentCell = dgItem.Rows(0).Cells(6)
+                If dgItem.Rows.Count > 0 Then dgItem.CurrentCell = dgItem.Rows(0).Cells(6)
             Else
                 If Not cmbSearch.Text.Trim = "Search..." And Not cmbSearch.Text.Trim = "" Then
                     loader(cmbSearch.Text.Trim, False)
