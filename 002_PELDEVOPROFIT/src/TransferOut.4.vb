@@ -342,8 +342,8 @@ Partial Public Class TransferOut
                 End If
             ElseIf TypeAndSearch Then
                 dgItem.Focus()
-                ' Column 6 of dgItem is the quantity, and row 0 must exist.
-                dgItem.CurrentCell = dgItem.Rows(0).Cells(6)
+                ' Column 6 of dgItem is the quantity; an empty list has no row to go to.
+                If dgItem.Rows.Count > 0 Then dgItem.CurrentCell = dgItem.Rows(0).Cells(6)
             Else
                 If cmbSearch.Text.Trim <> "Search..." And cmbSearch.Text.Trim <> "" Then
                     loader(cmbSearch.Text.Trim, False)
