@@ -138,7 +138,7 @@ Partial Public Class TransferOut
                 ' The name uses the last 8 characters of the bill number. With prefix "TO" and
                 ' number "TFR-00000123" it is Transfer_TO00000123.xml. A number shorter than 8
                 ' characters is used whole.
-                Dim FileName As New System.Xml.XmlTextWriter(folder & "\Transfer_" & strPrefix & Microsoft.VisualBasic.Right(lblbillno.Text.Trim, 8) & ".xml", System.Text.Encoding.UTF8)
+                Using FileName As New System.Xml.XmlTextWriter(folder & "\Transfer_" & strPrefix & Microsoft.VisualBasic.Right(lblbillno.Text.Trim, 8) & ".xml", System.Text.Encoding.UTF8)
                 With FileName
                     .WriteProcessingInstruction("xml", "version='1.0'")
                     .WriteStartElement("StockTransfer")
@@ -216,6 +216,7 @@ Partial Public Class TransferOut
                     .WriteEndElement()
                     .Close()
                 End With
+                End Using
                 MsgBox("Transfer entry exported successfully.", MsgBoxStyle.Information, "Exported")
             End If
         End With
