@@ -116,6 +116,7 @@ Partial Public Class OrderPurchase
                 ' The guard must be set before any cell write below, or each write would re-enter
                 ' this handler.
                 boolItemEdit = True
+                Try
                 Dim colIndex As Integer = e.ColumnIndex
                 Select Case colIndex
                     Case 6, 7, 8, 11, 12, 14, 16, 18
@@ -180,7 +181,7 @@ Partial Public Class OrderPurchase
                             ' The VAT amount is scaled to the net-of-charges share. With gross 230
                             ' and VAT 30, this gives 30 × 200 / 230 ≈ 26.09, and vat1 ≈ 200 -
                             ' 26.09 = 173.91.
-                            vatAmount = vatAmount * vat / (rate + vatAmount)
+                            If (rate + vatAmount) <> 0 Then vatAmount = vatAmount * vat / (rate + vatAmount) Else vatAmount = 0
 
                             vat1 = vat - vatAmount
 
@@ -218,7 +219,9 @@ Partial Public Class OrderPurchase
                         ' Cell 10 mirrors whatever is entered in cell 9.
                         rowITEM.Cells(10).Value = rowITEM.Cells(9).Value
                 End Select
-                boolItemEdit = False
+                Finally
+                    boolItemEdit = False
+                End Try
             End If
         End If
         rowITEM = Nothing
