@@ -14,6 +14,7 @@ Partial Public Class InvoiceTax
                     ' The cell writes below raise this event again. The flag makes those nested
                     ' calls skip recalculation until it is cleared at the end.
                     boolItemEdit = True
+                    Try
                     intColumn = e.ColumnIndex
                     Select Case intColumn
                         Case 6, 7, 8, 10, 11, 13, 15, 17
@@ -78,7 +79,7 @@ Partial Public Class InvoiceTax
                                 ' tax-free. Example: gross 118, discount 11.8 and tax-free 100
                                 ' give a tax-free discount of 10 and a taxable value of 90, so the
                                 ' total comes back to 106.2.
-                                dblDiscAmount = dblDiscAmount * dblVATAmount / (dblAmount + dblDiscAmount)
+                                If (dblAmount + dblDiscAmount) <> 0 Then dblDiscAmount = dblDiscAmount * dblVATAmount / (dblAmount + dblDiscAmount) Else dblDiscAmount = 0
                                 dblVATAmount = dblVATAmount - dblDiscAmount
                             Else
                                 ' With BoolQtyOnRate the quantity is derived from the typed total.
@@ -110,7 +111,9 @@ Partial Public Class InvoiceTax
                                 .Cells(19).Value = FormatNumber(Val(.Cells(22).Value.ToString.Trim.Replace(",", "")) * Val(.Cells(6).Value.ToString.Trim.Replace(",", "")), SRD)
                             End If
                     End Select
-                    boolItemEdit = False
+                    Finally
+                        boolItemEdit = False
+                    End Try
                 End If
             End If
         End With
