@@ -169,6 +169,7 @@ Partial Public Class Estimate
                 If Not boolItemEdit Then
 
                     boolItemEdit = True
+                    Try
                     Dim gColmn As Int32 = e.ColumnIndex
                     Select Case gColmn
 
@@ -283,7 +284,9 @@ Partial Public Class Estimate
                                 .Cells(19).Value = FormatNumber(Val(.Cells(22).Value.ToString.Trim.Replace(",", "")) * Val(.Cells(6).Value.ToString.Trim.Replace(",", "")), SRD)
                             End If
                     End Select
-                    boolItemEdit = False
+                    Finally
+                        boolItemEdit = False
+                    End Try
 
                 End If
             End If
