@@ -87,6 +87,8 @@ Partial Public Class OrderSales
         ' Column 7 gets no key filtering. Every other column's editor is cast to TextBox, so a
         ' non-text editor there would throw.
         If dgItem.CurrentCell.ColumnIndex <> 7 Then
+            RemoveHandler DirectCast(e.Control, TextBox).KeyDown, AddressOf TextBox_KeyDown
+            RemoveHandler DirectCast(e.Control, TextBox).KeyPress, AddressOf TextBox_KeyPress
             AddHandler DirectCast(e.Control, TextBox).KeyDown, AddressOf TextBox_KeyDown
             AddHandler DirectCast(e.Control, TextBox).KeyPress, AddressOf TextBox_KeyPress
         End If
