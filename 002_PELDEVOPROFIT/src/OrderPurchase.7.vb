@@ -195,7 +195,7 @@ Partial Public Class OrderPurchase
             e.Graphics.DrawString("Particulars", New Font("Calibri", 10, FontStyle.Bold), Brushes.Black, 25, 175)
             e.Graphics.DrawString("Qty", New Font("Calibri", 10, FontStyle.Bold), Brushes.Black, 200 - e.Graphics.MeasureString("Qty", New Font("Calibri", 10, FontStyle.Bold)).Width, 175)
             e.Graphics.DrawString("Rate", New Font("Calibri", 10, FontStyle.Bold), Brushes.Black, 260 - e.Graphics.MeasureString("Rate", New Font("Calibri", 10, FontStyle.Bold)).Width, 175)
-            e.Graphics.DrawString(strGstVat & "(%)", New Font("Calibri", 10, FontStyle.Bold), Brushes.Black, 310 - e.Graphics.MeasureString("Tax(%)", New Font("Calibri", 10, FontStyle.Regular)).Width, 175)
+            e.Graphics.DrawString(strGstVat & "(%)", New Font("Calibri", 10, FontStyle.Bold), Brushes.Black, 310 - e.Graphics.MeasureString(strGstVat & "(%)", New Font("Calibri", 10, FontStyle.Regular)).Width, 175)
             e.Graphics.DrawString("Amount", New Font("Calibri", 10, FontStyle.Bold), Brushes.Black, 380 - e.Graphics.MeasureString("Amount", New Font("Calibri", 10, FontStyle.Regular)).Width, 175)
 
             '*******************************************************
@@ -259,7 +259,7 @@ Partial Public Class OrderPurchase
                 End If
             End If
 
-            If Val(txtRoundOff.Text.Trim.Replace(",", "")) > 0 Then
+            If Val(txtRoundOff.Text.Trim.Replace(",", "")) <> 0 Then
                 e.Graphics.DrawString("Round Off(" & cur & ") :", New Font("Calibri", 10, FontStyle.Bold), Brushes.Black, 20, yy + cntA)
                 e.Graphics.DrawString(FormatNumber(Val(txtRoundOff.Text.Trim.Replace(",", "")), PRD), New Font("Calibri", 10, FontStyle.Bold), Brushes.Black, 380 - e.Graphics.MeasureString(FormatNumber(Val(txtRoundOff.Text.Trim.Replace(",", "")), PRD), New Font("Calibri", 10, FontStyle.Bold)).Width, yy + cntA)
                 cntA = cntA + cnt
@@ -300,7 +300,7 @@ Partial Public Class OrderPurchase
             e.Graphics.DrawString("Particulars", New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 25, 210)
             e.Graphics.DrawString("Qty", New Font("Calibri", 10, FontStyle.Bold), Brushes.Black, 335 - e.Graphics.MeasureString("Qty", New Font("Calibri", 10, FontStyle.Bold)).Width, 210)
             e.Graphics.DrawString("Rate", New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 415 - e.Graphics.MeasureString("Rate", New Font("Calibri", 12, FontStyle.Bold)).Width, 210)
-            e.Graphics.DrawString(strGstVat & "(%)", New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 475 - e.Graphics.MeasureString("Tax(%)", New Font("Calibri", 12, FontStyle.Regular)).Width, 210)
+            e.Graphics.DrawString(strGstVat & "(%)", New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 475 - e.Graphics.MeasureString(strGstVat & "(%)", New Font("Calibri", 12, FontStyle.Regular)).Width, 210)
             e.Graphics.DrawString("Amount", New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 550 - e.Graphics.MeasureString("Amount", New Font("Calibri", 12, FontStyle.Regular)).Width, 210)
 
             '*******************************************************
@@ -364,7 +364,7 @@ Partial Public Class OrderPurchase
                 End If
             End If
 
-            If Val(txtRoundOff.Text.Trim.Replace(",", "")) > 0 Then
+            If Val(txtRoundOff.Text.Trim.Replace(",", "")) <> 0 Then
                 e.Graphics.DrawString("Round Off(" & cur & ") :", New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 20, yy + cntA)
                 e.Graphics.DrawString(FormatNumber(Val(txtRoundOff.Text.Trim.Replace(",", "")), PRD), New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 550 - e.Graphics.MeasureString(FormatNumber(Val(txtRoundOff.Text.Trim.Replace(",", "")), PRD), New Font("Calibri", 12, FontStyle.Bold)).Width, yy + cntA)
                 cntA = cntA + cnt
@@ -406,7 +406,7 @@ Partial Public Class OrderPurchase
             e.Graphics.DrawString("Qty", New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 525 - e.Graphics.MeasureString("Qty", New Font("Calibri", 12, FontStyle.Bold)).Width, 220)
             e.Graphics.DrawString("Unit", New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 530, 220)
             e.Graphics.DrawString("Rate", New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 640 - e.Graphics.MeasureString("Rate", New Font("Calibri", 12, FontStyle.Bold)).Width, 220)
-            e.Graphics.DrawString(strGstVat & "(%)", New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 690 - e.Graphics.MeasureString("Tax(%)", New Font("Calibri", 12, FontStyle.Regular)).Width, 220)
+            e.Graphics.DrawString(strGstVat & "(%)", New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 690 - e.Graphics.MeasureString(strGstVat & "(%)", New Font("Calibri", 12, FontStyle.Regular)).Width, 220)
             e.Graphics.DrawString("Amount", New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 780 - e.Graphics.MeasureString("Amount", New Font("Calibri", 12, FontStyle.Regular)).Width, 220)
 
             '*******************************************************
@@ -477,7 +477,7 @@ Partial Public Class OrderPurchase
                 End If
             End If
 
-            If Val(txtRoundOff.Text.Trim.Replace(",", "")) > 0 Then
+            If Val(txtRoundOff.Text.Trim.Replace(",", "")) <> 0 Then
                 e.Graphics.DrawString("Round Off(" & cur & ") :", New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 20, yy + cntA)
                 e.Graphics.DrawString(FormatNumber(Val(txtRoundOff.Text.Trim.Replace(",", "")), PRD), New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 780 - e.Graphics.MeasureString(FormatNumber(Val(txtRoundOff.Text.Trim.Replace(",", "")), PRD), New Font("Calibri", 12, FontStyle.Bold)).Width, yy + cntA)
                 cntA = cntA + cnt
