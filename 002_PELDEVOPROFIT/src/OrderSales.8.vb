@@ -86,11 +86,11 @@ Partial Public Class OrderSales
             'line
             e.Graphics.DrawString("_________________________________________________", New Font("Calibri", 8, FontStyle.Regular), Brushes.Black, 5, 175 + (i * 15))
             ' End of line
-            Gpos = 175 + (i * 15)
+            Gpos = 190 + (i * 15)
             ' After the For loop i equals dgbill.Rows.Count, one past the last index. The closing
-            ' rule and Gpos therefore fall one row step below the last slot. Example: with 3 rows
-            ' the last item is at y 195 and both the rule and Gpos are at 220. p is the running
-            ' offset below Gpos and h is the step per footer line.
+            ' rule falls one row step below the last slot and Gpos one step below the rule. Example:
+            ' with 3 rows the last item is at y 195, the rule at 220 and Gpos at 235. p is the
+            ' running offset below Gpos and h is the step per footer line.
             Dim p As Integer = 0
             Dim h As Integer = 15
 
@@ -127,8 +127,8 @@ Partial Public Class OrderSales
                 End If
             End If
 
-            ' Only a positive round-off is printed; a zero or negative value is left off the bill.
-            If Val(txtRoundOff.Text.Trim.Replace(",", "")) > 0 Then
+            ' Only a non-zero round-off is printed; a zero value is left off the bill.
+            If Val(txtRoundOff.Text.Trim.Replace(",", "")) <> 0 Then
                 e.Graphics.DrawString("Round Off(" + cur + ") :", New Font("Calibri", 8, FontStyle.Bold), Brushes.Black, 20, Gpos + p)
                 e.Graphics.DrawString(FormatNumber(Val(txtRoundOff.Text.Trim.Replace(",", "")), SRD), New Font("Calibri", 8, FontStyle.Bold), Brushes.Black, 280 - e.Graphics.MeasureString(FormatNumber(Val(txtRoundOff.Text.Trim.Replace(",", "")), SRD), New Font("Calibri", 8, FontStyle.Bold)).Width, Gpos + p)
                 p += h
@@ -220,7 +220,7 @@ Partial Public Class OrderSales
                 End If
             End If
 
-            If Val(txtRoundOff.Text.Trim.Replace(",", "")) > 0 Then
+            If Val(txtRoundOff.Text.Trim.Replace(",", "")) <> 0 Then
                 e.Graphics.DrawString("Round Off(" + cur + ") :", New Font("Calibri", 10, FontStyle.Bold), Brushes.Black, 20, Gpos + p)
                 e.Graphics.DrawString(FormatNumber(Val(txtRoundOff.Text.Trim.Replace(",", "")), SRD), New Font("Calibri", 10, FontStyle.Bold), Brushes.Black, 380 - e.Graphics.MeasureString(FormatNumber(Val(txtRoundOff.Text.Trim.Replace(",", "")), SRD), New Font("Calibri", 10, FontStyle.Bold)).Width, Gpos + p)
                 p += h
@@ -276,10 +276,10 @@ Partial Public Class OrderSales
             ' End of line
 
             Gpos = 240 + (i * 20)
-            ' Item rows step 20 here, but footer lines still step 15. Example: with 3 rows the
-            ' last item is at 265, the rule at 285 and Gpos at 300.
+            ' Item rows and footer lines step 20 here. Example: with 3 rows the last item is at
+            ' 265, the rule at 285 and Gpos at 300.
             Dim p As Integer = 0
-            Dim h As Integer = 15
+            Dim h As Integer = 20
 
             'FOOTER
             If Val(footer.Rows(0).Cells(11).Value.ToString.Replace(",", "")) > 0 Then
@@ -307,7 +307,7 @@ Partial Public Class OrderSales
                 End If
             End If
 
-            If Val(txtRoundOff.Text.Trim.Replace(",", "")) > 0 Then
+            If Val(txtRoundOff.Text.Trim.Replace(",", "")) <> 0 Then
                 e.Graphics.DrawString("Round Off(" + cur + ") :", New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 20, Gpos + p)
                 e.Graphics.DrawString(FormatNumber(Val(txtRoundOff.Text.Trim.Replace(",", "")), SRD), New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 550 - e.Graphics.MeasureString(FormatNumber(Val(txtRoundOff.Text.Trim.Replace(",", "")), SRD), New Font("Calibri", 12, FontStyle.Bold)).Width, Gpos + p)
                 p += h
@@ -326,13 +326,12 @@ Partial Public Class OrderSales
         Else
             'Header
             e.Graphics.DrawString(strBillH1, New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, (800 - e.Graphics.MeasureString(strBillH1, New Font("Calibri", 12, FontStyle.Bold)).Width) / 2, 10)
-            ' Centred on 800 with the right edge at 780. Header lines step 15 even though the font
-            ' is 12 pt.
-            e.Graphics.DrawString(strBillH2, New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, (800 - e.Graphics.MeasureString(strBillH2, New Font("Calibri", 12, FontStyle.Bold)).Width) / 2, 25)
-            e.Graphics.DrawString(strBillH3, New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, (800 - e.Graphics.MeasureString(strBillH3, New Font("Calibri", 12, FontStyle.Bold)).Width) / 2, 40)
-            e.Graphics.DrawString(strBillH4, New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, (800 - e.Graphics.MeasureString(strBillH4, New Font("Calibri", 12, FontStyle.Bold)).Width) / 2, 55)
-            e.Graphics.DrawString(strBillH5, New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, (800 - e.Graphics.MeasureString(strBillH5, New Font("Calibri", 12, FontStyle.Bold)).Width) / 2, 70)
-            e.Graphics.DrawString(strBillH6, New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, (800 - e.Graphics.MeasureString(strBillH6, New Font("Calibri", 12, FontStyle.Bold)).Width) / 2, 90)
+            ' Centred on 800 with the right edge at 780. Header lines step 20 for the 12 pt font.
+            e.Graphics.DrawString(strBillH2, New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, (800 - e.Graphics.MeasureString(strBillH2, New Font("Calibri", 12, FontStyle.Bold)).Width) / 2, 30)
+            e.Graphics.DrawString(strBillH3, New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, (800 - e.Graphics.MeasureString(strBillH3, New Font("Calibri", 12, FontStyle.Bold)).Width) / 2, 50)
+            e.Graphics.DrawString(strBillH4, New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, (800 - e.Graphics.MeasureString(strBillH4, New Font("Calibri", 12, FontStyle.Bold)).Width) / 2, 70)
+            e.Graphics.DrawString(strBillH5, New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, (800 - e.Graphics.MeasureString(strBillH5, New Font("Calibri", 12, FontStyle.Bold)).Width) / 2, 90)
+            e.Graphics.DrawString(strBillH6, New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, (800 - e.Graphics.MeasureString(strBillH6, New Font("Calibri", 12, FontStyle.Bold)).Width) / 2, 120)
             'End of Header
 
             e.Graphics.DrawString("Date & time   : " + dtDate.Value.ToString("dd MMMM yyyy hh:mm:ss tt") + vbCrLf + "Entry No. : " + lblbillno.Text.Trim() + vbCrLf + "Name : " + cmbname.Text.Trim() + "  GSTIN : " + txtTIN.Text.Trim(), New Font("Calibri", 12, FontStyle.Regular), Brushes.Black, 5, 160)
@@ -404,7 +403,7 @@ Partial Public Class OrderSales
                 End If
             End If
 
-            If Val(txtRoundOff.Text.Trim.Replace(",", "")) > 0 Then
+            If Val(txtRoundOff.Text.Trim.Replace(",", "")) <> 0 Then
                 e.Graphics.DrawString("Round Off(" + cur + ") :", New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 20, Gpos + p)
                 e.Graphics.DrawString(FormatNumber(Val(txtRoundOff.Text.Trim.Replace(",", "")), SRD), New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 780 - e.Graphics.MeasureString(FormatNumber(Val(txtRoundOff.Text.Trim.Replace(",", "")), SRD), New Font("Calibri", 12, FontStyle.Bold)).Width, Gpos + p)
                 p += h
