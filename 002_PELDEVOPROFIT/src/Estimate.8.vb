@@ -86,9 +86,10 @@ Partial Public Class Estimate
             ' After For...Next ends, incr equals Rows.Count. The closing rule therefore sits one
             ' 15-unit step below the slot of the last grid row, whether or not that row was drawn.
             e.Graphics.DrawString("_________________________________________________", New Font("Calibri", 8, FontStyle.Regular), Brushes.Black, 5, 175 + (incr * 15))
-            ' Totals start at 175 + 15 × Rows.Count. Each printed totals line adds grswidth (15)
-            ' to prwidth, and skipped lines add nothing, so later lines close up.
-            yaxis = 175 + (incr * 15)
+            ' Totals start at 190 + 15 × Rows.Count, one step below the rule. Each printed totals
+            ' line adds grswidth (15) to prwidth, and skipped lines add nothing, so later lines
+            ' close up.
+            yaxis = 190 + (incr * 15)
             prwidth = 0
             grswidth = 15
             ' The footer grid must have a row 0. Its cell 11 is the discount total, printed only
@@ -120,9 +121,8 @@ Partial Public Class Estimate
                     prwidth = prwidth + grswidth
                 End If
             End If
-            ' Only a round-off above 0 gets a line. Zero or negative values in txtRoundOff are
-            ' left out.
-            If Val(txtRoundOff.Text.Trim.Replace(",", "")) > 0 Then
+            ' Only a non-zero round-off gets a line. A zero value in txtRoundOff is left out.
+            If Val(txtRoundOff.Text.Trim.Replace(",", "")) <> 0 Then
                 e.Graphics.DrawString("Round Off(" & cur & ") :", New Font("Calibri", 8, FontStyle.Bold), Brushes.Black, 20, yaxis + prwidth)
                 e.Graphics.DrawString(FormatNumber(Val(txtRoundOff.Text.Trim.Replace(",", "")), SRD), New Font("Calibri", 8, FontStyle.Bold), Brushes.Black, 280 - (e.Graphics.MeasureString(FormatNumber(Val(txtRoundOff.Text.Trim.Replace(",", "")), SRD), New Font("Calibri", 8, FontStyle.Bold)).Width), yaxis + prwidth)
                 prwidth = prwidth + grswidth
@@ -206,7 +206,7 @@ Partial Public Class Estimate
                     prwidth = prwidth + grswidth
                 End If
             End If
-            If Val(txtRoundOff.Text.Trim.Replace(",", "")) > 0 Then
+            If Val(txtRoundOff.Text.Trim.Replace(",", "")) <> 0 Then
                 e.Graphics.DrawString("Round Off(" & cur & ") :", New Font("Calibri", 10, FontStyle.Bold), Brushes.Black, 20, yaxis + prwidth)
                 e.Graphics.DrawString(FormatNumber(Val(txtRoundOff.Text.Trim.Replace(",", "")), SRD), New Font("Calibri", 10, FontStyle.Bold), Brushes.Black, 380 - (e.Graphics.MeasureString(FormatNumber(Val(txtRoundOff.Text.Trim.Replace(",", "")), SRD), New Font("Calibri", 10, FontStyle.Bold)).Width), yaxis + prwidth)
                 prwidth = prwidth + grswidth
@@ -254,10 +254,11 @@ Partial Public Class Estimate
                 End If
             Next
             e.Graphics.DrawString("_________________________________________________________________", New Font("Calibri", 12, FontStyle.Regular), Brushes.Black, 5, 225 + (nlin * 20))
-            ' Totals start at 240 + 20 × Rows.Count, one 15-unit step below the closing rule.
+            ' Totals start at 240 + 20 × Rows.Count, one 15-unit step below the closing rule, and
+            ' step by 20 for the 12 pt font.
             ynlin = 240 + (nlin * 20)
             npnlin = 0
-            grswidth = 15
+            grswidth = 20
             If Val(footer.Rows(0).Cells(11).Value.ToString.Replace(",", "")) > 0 Then
                 e.Graphics.DrawString("Discount(" & cur & ") :", New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 20, ynlin + npnlin)
                 e.Graphics.DrawString(FormatNumber(Val(footer.Rows(0).Cells(11).Value.ToString.Replace(",", "")), SRD), New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 550 - (e.Graphics.MeasureString(FormatNumber(Val(footer.Rows(0).Cells(11).Value.ToString.Replace(",", "")), SRD), New Font("Calibri", 12, FontStyle.Bold)).Width), ynlin + npnlin)
@@ -280,7 +281,7 @@ Partial Public Class Estimate
                     npnlin = npnlin + grswidth
                 End If
             End If
-            If Val(txtRoundOff.Text.Trim.Replace(",", "")) > 0 Then
+            If Val(txtRoundOff.Text.Trim.Replace(",", "")) <> 0 Then
                 e.Graphics.DrawString("Round Off(" & cur & ") :", New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 20, ynlin + npnlin)
                 e.Graphics.DrawString(FormatNumber(Val(txtRoundOff.Text.Trim.Replace(",", "")), SRD), New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 550 - (e.Graphics.MeasureString(FormatNumber(Val(txtRoundOff.Text.Trim.Replace(",", "")), SRD), New Font("Calibri", 12, FontStyle.Bold)).Width), ynlin + npnlin)
                 npnlin = npnlin + grswidth
@@ -299,11 +300,11 @@ Partial Public Class Estimate
             ' (x1). It labels the bill number "Entry No." where the other layouts say "In.
             ' Number".
             e.Graphics.DrawString(strBillH1, New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, (800 - e.Graphics.MeasureString(strBillH1, New Font("Calibri", 12, FontStyle.Bold)).Width) / 2, 10)
-            e.Graphics.DrawString(strBillH2, New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, (800 - e.Graphics.MeasureString(strBillH2, New Font("Calibri", 12, FontStyle.Bold)).Width) / 2, 25)
-            e.Graphics.DrawString(strBillH3, New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, (800 - e.Graphics.MeasureString(strBillH3, New Font("Calibri", 12, FontStyle.Bold)).Width) / 2, 40)
-            e.Graphics.DrawString(strBillH4, New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, (800 - e.Graphics.MeasureString(strBillH4, New Font("Calibri", 12, FontStyle.Bold)).Width) / 2, 55)
-            e.Graphics.DrawString(strBillH5, New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, (800 - e.Graphics.MeasureString(strBillH5, New Font("Calibri", 12, FontStyle.Bold)).Width) / 2, 70)
-            e.Graphics.DrawString(strBillH6, New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, (800 - e.Graphics.MeasureString(strBillH6, New Font("Calibri", 12, FontStyle.Bold)).Width) / 2, 90)
+            e.Graphics.DrawString(strBillH2, New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, (800 - e.Graphics.MeasureString(strBillH2, New Font("Calibri", 12, FontStyle.Bold)).Width) / 2, 30)
+            e.Graphics.DrawString(strBillH3, New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, (800 - e.Graphics.MeasureString(strBillH3, New Font("Calibri", 12, FontStyle.Bold)).Width) / 2, 50)
+            e.Graphics.DrawString(strBillH4, New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, (800 - e.Graphics.MeasureString(strBillH4, New Font("Calibri", 12, FontStyle.Bold)).Width) / 2, 70)
+            e.Graphics.DrawString(strBillH5, New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, (800 - e.Graphics.MeasureString(strBillH5, New Font("Calibri", 12, FontStyle.Bold)).Width) / 2, 90)
+            e.Graphics.DrawString(strBillH6, New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, (800 - e.Graphics.MeasureString(strBillH6, New Font("Calibri", 12, FontStyle.Bold)).Width) / 2, 120)
             e.Graphics.DrawString("Date & time   : " + dtDate.Value.ToString("dd MMMM yyyy hh:mm:ss tt") + vbCrLf + "Entry No. : " + lblbillno.Text.Trim + vbCrLf + "Name : " + cmbname.Text.Trim + "  GSTIN : " + txtTIN.Text.Trim, New Font("Calibri", 12, FontStyle.Regular), Brushes.Black, 5, 160)
             e.Graphics.DrawString("____________________________________________________________________________________________", New Font("Calibri", 12, FontStyle.Regular), Brushes.Black, 5, 205)
             e.Graphics.DrawString("#", New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 30 - (e.Graphics.MeasureString("#", New Font("Calibri", 12, FontStyle.Regular)).Width), 220)
@@ -364,7 +365,7 @@ Partial Public Class Estimate
                     Loop1 = Loop1 + x1
                 End If
             End If
-            If Val(txtRoundOff.Text.Trim.Replace(",", "")) > 0 Then
+            If Val(txtRoundOff.Text.Trim.Replace(",", "")) <> 0 Then
                 e.Graphics.DrawString("Round Off(" & cur & ") :", New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 20, tabct + Loop1)
                 e.Graphics.DrawString(FormatNumber(Val(txtRoundOff.Text.Trim.Replace(",", "")), SRD), New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 780 - (e.Graphics.MeasureString(FormatNumber(Val(txtRoundOff.Text.Trim.Replace(",", "")), SRD), New Font("Calibri", 12, FontStyle.Bold)).Width), tabct + Loop1)
                 Loop1 = Loop1 + x1
