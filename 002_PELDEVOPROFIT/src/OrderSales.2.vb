@@ -281,6 +281,7 @@ Partial Public Class OrderSales
             DefCust = dr!DefaultCustomer.ToString
             strAc = dr!DisplayPRateColumn
             cmbPriceMode.Text = dr!PricingMode
+            DefPriceMode = cmbPriceMode.Text
 
             ' Turning off cess hides its rate and amount columns in both grids and footer cells 15
             ' and 16.

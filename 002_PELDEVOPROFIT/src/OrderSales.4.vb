@@ -59,11 +59,14 @@ Partial Public Class OrderSales
         footer.Rows(0).Cells(6).Value = FormatNumber(0, QtyDecimal)
         footer.Rows(0).Cells(8).Value = "0.00"
         footer.Rows(0).Cells(11).Value = "0.00"
+        footer.Rows(0).Cells(12).Value = "0.00"
         footer.Rows(0).Cells(13).Value = "0.00"
         footer.Rows(0).Cells(14).Value = "0.00"
         footer.Rows(0).Cells(16).Value = "0.00"
+        footer.Rows(0).Cells(17).Value = "0.00"
         lblTotal.Text = "0.00"
         footer.Rows(0).Cells(18).Value = "0.00"
+        footer.Rows(0).Cells(19).Value = "0.00"
         lblGrdTotal.Text = "0.00"
         updt = 0
         dgbill.Rows.Clear()
@@ -119,6 +122,8 @@ Partial Public Class OrderSales
             txtTIN.Text = ""
             txtadd.Text = ""
             cmbArea.Text = ""
+            ' The price mode of a customer looked up before goes back to the one set in FORMAT.
+            If grpExisting.Visible Then cmbPriceMode.Text = DefPriceMode
             grpExisting.Visible = False
             If sdr.Read Then
                 txtcontact.Text = sdr("ContactNumber").ToString

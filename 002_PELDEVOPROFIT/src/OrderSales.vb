@@ -14,7 +14,7 @@ Partial Class OrderSales
     ''' These strings start as Nothing until assigned. VB comparison with = treats Nothing as equal
     ''' to an empty string, but calling a member on one before it is set fails.
     ''' </summary>
-    Dim ItemDesc, SONum, OrgUnit, DefCust As String
+    Dim ItemDesc, SONum, OrgUnit, DefCust, DefPriceMode As String
 
     Dim strBillH1, strBillH2, strBillH3, strBillH4, strBillH5, strBillH6 As String, strBillType As String
     Dim strBillSize As String, strBillFooter As String, strGstVat As String, cur As String
