@@ -8,7 +8,7 @@ Partial Public Class OrderSales
         newcon.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=<db-user>;Password='<db-password>'"
         newcon.Open()
         Dim scmd As SqlCommand = newcon.CreateCommand
-        scmd.CommandText = "SELECT * FROM CLIENTS WHERE Name LIKE @Name"
+        scmd.CommandText = "SELECT * FROM CLIENTS WHERE Name = @Name"
         scmd.Parameters.AddWithValue("@Name", cmbname.Text.Trim)
         Dim sdr As SqlDataReader = scmd.ExecuteReader
         scmd.Dispose()
