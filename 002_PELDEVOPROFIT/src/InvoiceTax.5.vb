@@ -12,7 +12,7 @@ Partial Public Class InvoiceTax
 
         cn.Open()
         Dim cmd As SqlCommand = cn.CreateCommand()
-        cmd.CommandText = "SELECT * FROM CLIENTS WHERE Name LIKE @Name"
+        cmd.CommandText = "SELECT * FROM CLIENTS WHERE Name = @Name"
         cmd.Parameters.AddWithValue("@Name", cmbname.Text.Trim)
         Dim drd As SqlDataReader = cmd.ExecuteReader()
         cmd.Dispose()
