@@ -15,7 +15,7 @@ Partial Public Class Estimate
         conn.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='YOUR_DB_PASSWORD'"
         conn.Open()
         Dim cmd = conn.CreateCommand
-        cmd.CommandText = "SELECT * FROM CLIENTS WHERE Name LIKE @Name"
+        cmd.CommandText = "SELECT * FROM CLIENTS WHERE Name = @Name"
         cmd.Parameters.AddWithValue("@Name", cmbname.Text.Trim)
         Dim Rd As SqlDataReader = cmd.ExecuteReader
         cmd.Dispose()
