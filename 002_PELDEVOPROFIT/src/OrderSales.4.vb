@@ -304,9 +304,9 @@ Partial Public Class OrderSales
     End Sub
     Private Sub lbltotal_TextChanged(sender As System.Object, e As System.EventArgs) Handles lblTotal.TextChanged
         If Val(txtDiscAllPercent.Text.Trim.Replace(",", "")) > 0 Then
-            ' A percentage discount is recomputed from footer cell 12 whenever the total changes.
-            ' For example, 2,000.00 at 5% gives 100.00.
-            txtDiscAll.Text = FormatNumber(Val(footer.Rows(0).Cells(12).Value.ToString.Trim.Replace(",", "")) * Val(txtDiscAllPercent.Text.Trim.Replace(",", "")) / 100, SRD)
+            ' A percentage discount is recomputed through DiscPercentCalc whenever the total
+            ' changes. For example, 2,000.00 at 5% gives 100.00.
+            DiscPercentCalc()
         End If
         lblGrdTotal.Text = FormatNumber(Val(lblTotal.Text.Trim.Replace(",", "")) - Val(txtDiscAll.Text.Trim.Replace(",", "")) + Val(txtRoundOff.Text.Trim.Replace(",", "")).ToString, SRD)
 
