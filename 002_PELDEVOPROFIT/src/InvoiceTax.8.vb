@@ -254,9 +254,9 @@ Partial Public Class InvoiceTax
 
     Private Sub lbltotal_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblTotal.TextChanged
         If Val(txtDiscAllPercent.Text.Trim.Replace(",", "")) > 0 Then
-            ' A percent discount is taken from footer cell 12, not lblTotal. For example, 2,000.00
-            ' at 5% gives 100.00. With no percent, a typed discount is kept.
-            txtDiscAll.Text = FormatNumber((Val(footer.Rows(0).Cells(12).Value.ToString.Trim.Replace(",", "")) * Val(txtDiscAllPercent.Text.Trim.Replace(",", "")) / 100), SRD)
+            ' A percent discount is worked out again by DiscPercentCalc. For example, 2,000.00 at
+            ' 5% gives 100.00. With no percent, a typed discount is kept.
+            DiscPercentCalc()
         End If
         lblGrdTotal.Text = FormatNumber(((Val(lblTotal.Text.Trim.Replace(",", "")) - Val(txtDiscAll.Text.Trim.Replace(",", "")) - Val(lblRedeem.Text.Trim.Replace(",", "")) + Val(txtRoundOff.Text.Trim.Replace(",", "")))), SRD)
     End Sub
