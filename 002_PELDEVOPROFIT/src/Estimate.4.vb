@@ -308,9 +308,9 @@ Partial Public Class Estimate
     End Sub
     Private Sub lbltotal_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblTotal.TextChanged
         If Val(txtDiscAllPercent.Text.Trim.Replace(",", "")) > 0 Then
-            ' The percentage discount is taken from footer cell 12, not from the total. 10 percent
-            ' of 500 gives 50.00. Setting txtDiscAll then fires its own TextChanged.
-            txtDiscAll.Text = FormatNumber(Val(footer.Rows(0).Cells(12).Value.ToString().Trim().Replace(",", "")) * Val(txtDiscAllPercent.Text.Trim.Replace(",", "")) / 100, SRD)
+            ' The percentage discount is worked out again by DiscPercentCalc. 10 percent of 500
+            ' gives 50.00. Setting txtDiscAll then fires its own TextChanged.
+            DiscPercentCalc()
         End If
         ' Grand total is the total minus the discount plus the round-off. 1000 minus 50 plus -0.5
         ' gives 949.50.
