@@ -351,6 +351,7 @@ Partial Public Class InvoiceTax
             Next
             tnb = CStr(dr("DisplayPRateColumn"))
             cmbPriceMode.Text = CStr(dr("PricingMode"))
+            DefPriceMode = cmbPriceMode.Text
             ' With cess off, cess columns are hidden in both grids and in footer columns 15 and
             ' 16. Those footer indices must stay on the cess columns of dgbill.
             If dr("CessOption") = False Then

@@ -298,11 +298,12 @@ Partial Public Class InvoiceTax
             Dim dr2 As SqlDataReader = cmd2.ExecuteReader
             cmd2.Dispose()
             ' These fields are cleared first, so a name with no match leaves them blank.
-            ' cmbPriceMode is not cleared and keeps its previous value.
+            ' cmbPriceMode goes back to the one set in FORMAT only after a looked-up customer.
             txtcontact.Text = ""
             txtTIN.Text = ""
             txtadd.Text = ""
             cmbArea.Text = ""
+            If grpExisting.Visible Then cmbPriceMode.Text = DefPriceMode
             grpExisting.Visible = False
             If dr2.Read Then
                 txtcontact.Text = dr2("ContactNumber").ToString

@@ -105,6 +105,7 @@ Partial Public Class InvoiceTax
     ''' DefCust at the end of the list.
     ''' </summary>
     Dim CompName As String, OwnerNumber As String, SMSSign As String, ItemDesc, FootNote, DefCust As String
+    Dim DefPriceMode As String
     Dim strBillH1 As String, strBillH2 As String, strBillH3 As String, strBillH4 As String, strBillH5 As String, strBillH6 As String
     Dim strBillType As String, strBillSize As String, strBillFooter As String, strGstVat As String
     Dim cur As String, strPrefix As String
