@@ -211,6 +211,7 @@ Partial Public Class Estimate
             cmbname.Text = DefCust
             strInclu = mRead.Item("DisplayPRateColumn")
             cmbPriceMode.Text = mRead.Item("PricingMode")
+            DefPriceMode = cmbPriceMode.Text
             ' With cess off, the cess columns are hidden in both grids and in footer columns 15
             ' and 16, so the totals row stays aligned.
             If mRead.Item("CessOption") = False Then

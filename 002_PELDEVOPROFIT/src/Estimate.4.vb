@@ -132,11 +132,12 @@ Partial Public Class Estimate
             Dim rd As SqlDataReader = cmd.ExecuteReader
             cmd.Dispose()
             ' The fields are cleared first so details from an earlier match never remain.
-            ' cmbPriceMode is not cleared and keeps its last value when nothing matches.
+            ' cmbPriceMode goes back to the one set in FORMAT only after a looked-up customer.
             txtcontact.Text = ""
             txtTIN.Text = ""
             txtadd.Text = ""
             cmbArea.Text = ""
+            If grpExisting.Visible Then cmbPriceMode.Text = DefPriceMode
             grpExisting.Visible = False
             ' Only the first row returned is used, and grpExisting shows that a match was found.
             If rd.Read Then

@@ -193,6 +193,7 @@ Partial Public Class Estimate
     ''' throws.
     ''' </summary>
     Private DefCust As String
+    Private DefPriceMode As String
 
     Private strBillH1 As String
     Private strBillH2 As String
