@@ -24,6 +24,7 @@ Partial Public Class OrderSales
         End If
         cn.ConnectionString = "Server=(" + ServerName + ");Data Source=" + ServerName + "\SQLEXPRESS;Database=" + DBName + ";User Id=UserPeldevoProfit;Password='<password>'"
         cn.Open()
+        Try
         Dim cmd As SqlCommand = cn.CreateCommand()
         cmd.CommandText = "SELECT * FROM ITEMS WHERE (ItemCode LIKE @ItemName OR BarCode LIKE @ItemName) AND Present=1"
         cmd.Parameters.AddWithValue("@ItemName", ItemName)
@@ -96,8 +97,10 @@ Partial Public Class OrderSales
             Mytable.Rows.Clear()
             loader(ItemName, False)
         End If
-        dr.Close()
-        cn.Close()
+        Finally
+            If dr IsNot Nothing Then dr.Close()
+            cn.Close()
+        End Try
         ' Cleared so the next scan starts from an empty box.
         cmbSearch.Text = ""
     End Sub
