@@ -15,6 +15,7 @@ Partial Public Class OrderSales
         Dim con As New SqlConnection
         con.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=<db-user>;Password='<db-password>'"
         con.Open()
+        Try
         Dim Cmd As SqlCommand
         Dim rpt As ReportDocument
         Cmd = con.CreateCommand
@@ -60,6 +61,7 @@ Partial Public Class OrderSales
         ' Only these three layout names take the GST invoice path. Every other value, including
         ' unknown ones, goes to the general branch below.
         If BillAtt = "GST Maximum" Or BillAtt = "Cess Maximum" Or BillAtt = "GST MRP Max" Then
+            con.Close()
             Dim dtBill As New DataTable
             With dtBill
                 ' Rows.Add fills these columns by position. Every Add below must therefore keep
@@ -553,5 +555,8 @@ Partial Public Class OrderSales
                 End If
             End If
         End If
+        Finally
+            con.Close()
+        End Try
     End Sub
 End Class
