@@ -102,9 +102,7 @@ Partial Public Class OrderPurchase
     cmd.CommandText = "INSERT INTO PURCHASEORDER VALUES(@PONum, @BillTime, @Name, @TIN, @Contact, @Address, @DiscountTotal, @VAT, @Discount, @Total, 1, @RoundOff, 1, @Area, @InterState, @URD, @Prefix, @POS)"
         cmd.Parameters.Clear()
         cmd.Parameters.AddWithValue("@PONum", PONum)
-        ' CStr formats the date with the current culture, so the stored text depends on the
-        ' machine's regional settings.
-        cmd.Parameters.AddWithValue("@BillTime", CStr(dtDate.Value))
+        cmd.Parameters.AddWithValue("@BillTime", dtDate.Value)
         cmd.Parameters.AddWithValue("@Name", cmbname.Text.Trim)
         cmd.Parameters.AddWithValue("@TIN", txtTIN.Text.Trim)
         cmd.Parameters.AddWithValue("@Contact", txtcontact.Text.Trim)
@@ -292,7 +290,7 @@ Partial Public Class OrderPurchase
 
     ' PONum contains no wildcards, so LIKE matches only this order.
     cmd.CommandText = "UPDATE PURCHASEORDER SET BillTime=@BillTime, Name=@Name, TIN=@TIN, ContactNumber=@Contact, Address=@Address, Area=@Area, DiscountTotal=@DiscountTotal, VAT=@VAT, Discount=@Discount, Total=@Total, RoundOff=@RoundOff, InterState=@InterState, URD=@URD, POS=@POS WHERE PONumber LIKE @PONum"
-        cmd.Parameters.AddWithValue("@BillTime", CStr(dtDate.Value))
+        cmd.Parameters.AddWithValue("@BillTime", dtDate.Value)
         cmd.Parameters.AddWithValue("@Name", cmbname.Text.Trim)
         cmd.Parameters.AddWithValue("@TIN", txtTIN.Text.Trim)
         cmd.Parameters.AddWithValue("@Contact", txtcontact.Text.Trim)
