@@ -70,7 +70,7 @@ Partial Public Class InvoiceTax
             sqlcmd.CommandText = "UPDATE TAXINVOICE SET BillTime=@BillTime, Name=@Name, ContactNumber=@ContactNumber, TIN=@TIN, Address=@Address, Area=@Area, Reference=@Reference, DiscountTotal=" & Val(footer.Rows(0).Cells(11).Value.Trim.Replace(",", "")) & ", VAT=" & Val(footer.Rows(0).Cells(14).Value.Replace(",", "")) & ", Discount=" & Val(txtDiscAll.Text.Trim.Replace(",", "")) & _
         ", Total=" & Val(lblGrdTotal.Text.Replace(",", "")) & ", RoundOff=" & Val(txtRoundOff.Text.Trim.Replace(",", "")) & ", AmountPaid=" & Val(txtAmountPaid.Text.Replace(",", "")) & ", BankPaid=" & Val(txtBankPaid.Text.Trim.Replace(",", "")) & ", BankNote=@BankNote, Note=@Note, RefNumber=@RefNumber" & _
         ", Topic=@Topic, CardNumber=@CardNumber, Redeem=" & Val(lblRedeem.Text.Trim.Replace(",", "")) & ", InterState=" & Val(chkInterState.Checked) & ", POS=@POS, OrderNumber=@OrderNumber WHERE BillNumber LIKE @BillNumber"
-            sqlcmd.Parameters.AddWithValue("@BillTime", CStr(dtDate.Value))
+            sqlcmd.Parameters.AddWithValue("@BillTime", dtDate.Value)
             sqlcmd.Parameters.AddWithValue("@Name", cmbname.Text.Trim)
             sqlcmd.Parameters.AddWithValue("@ContactNumber", txtcontact.Text.Trim)
             sqlcmd.Parameters.AddWithValue("@TIN", txtTIN.Text.Trim)
