@@ -298,7 +298,7 @@ Partial Public Class Estimate
                             Val(txtRoundOff.Text.Trim.Replace(",", "")) & ",@DC, 1,@Area, " & _
                             Val(chkInterState.Checked) & ", @Prefix,@POS)"
         qur.Parameters.AddWithValue("@EstNumber", EstNum)
-        qur.Parameters.AddWithValue("@EstDate", CStr(dtDate.Value))
+        qur.Parameters.AddWithValue("@EstDate", dtDate.Value)
         qur.Parameters.AddWithValue("@Name", cmbname.Text.Trim)
         qur.Parameters.AddWithValue("@TIN", txtTIN.Text.Trim)
         qur.Parameters.AddWithValue("@Contact", txtcontact.Text.Trim)
