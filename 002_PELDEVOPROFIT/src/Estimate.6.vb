@@ -13,9 +13,7 @@ Partial Public Class Estimate
         cn.Open()
         Dim cmd As SqlCommand = cn.CreateCommand()
         cmd.CommandText = "UPDATE ESTIMATE SET BillTime=@BillTime, Name=@Name, ContactNumber=@ContactNumber, TIN=@TIN, Reference=@Reference, Address=@Address, Area=@Area, DiscountTotal=@DiscountTotal, VAT=@VAT, Discount=@Discount, Total=@Total, RoundOff=@RoundOff, InterState=@InterState, POS=@POS WHERE EstNumber LIKE @EstNum"
-        ' BillTime is stored as text in the current culture's format. The loader reads it back
-        ' with DateTime.Parse.
-        cmd.Parameters.AddWithValue("@BillTime", CStr(dtDate.Value))
+        cmd.Parameters.AddWithValue("@BillTime", dtDate.Value)
         cmd.Parameters.AddWithValue("@Name", cmbname.Text.Trim)
         cmd.Parameters.AddWithValue("@ContactNumber", txtcontact.Text.Trim)
         cmd.Parameters.AddWithValue("@TIN", txtTIN.Text.Trim)
