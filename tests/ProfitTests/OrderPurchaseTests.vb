@@ -34,4 +34,35 @@ Public Class OrderPurchaseTests
         Assert.Equal({"Validation|*Don't leave necessory Distributor detail fields blank."}, shown)
         Assert.Equal(0L, CLng(TestDb.Scalar("PROFITSTORAGE", "SELECT COUNT(*) FROM PURCHASEORDER")))
     End Sub
+
+    <Fact>
+    Public Sub OrdersAFeeAtItsRateAndTax()
+        TestDb.Execute("PROFITSTORAGE", "INSERT INTO FEES VALUES('Freight', 'NOS', 100, 5, '9965')")
+        Dim screen As New OrderPurchase
+        screen.Show()
+        screen.cmbname.Text = "Asha Traders"
+        screen.cmbSearch.Text = "Freight"
+        Key(screen.cmbSearch, ChrW(13))
+        Key(screen.dgItem, ChrW(13))
+        Dialogs.Answer(DialogResult.OK, Sub() screen.menuSave.PerformClick())
+        ' 100 + 5% GST = 105.00
+        Assert.Equal(5.0, CDbl(TestDb.Scalar("PROFITSTORAGE", "SELECT VAT FROM PURCHASEORDERITEMS WHERE Category = 'Freight'")))
+        Assert.Equal(105.0, CDbl(TestDb.Scalar("PROFITSTORAGE", "SELECT Amount FROM PURCHASEORDERITEMS WHERE Category = 'Freight'")))
+    End Sub
+
+    <Fact>
+    Public Sub AnAmountTypedWithQuantityOnRateGivesTheQuantity()
+        TestDb.Execute("PROFITSTORAGE", "UPDATE FORMAT SET QtyOnRate=1")
+        Dim screen As New OrderPurchase
+        screen.Show()
+        screen.cmbname.Text = "Asha Traders"
+        screen.cmbSearch.Text = "Pen"
+        Key(screen.cmbSearch, ChrW(13))
+        Stockroom.Cell(screen.dgItem, 18, 50)
+        Key(screen.dgItem, ChrW(13))
+        Dialogs.Answer(DialogResult.OK, Sub() screen.menuSave.PerformClick())
+        ' 50.00 at the tax-inclusive rate of 10.00 is 5 Pens.
+        Assert.Equal(5.0, CDbl(TestDb.Scalar("PROFITSTORAGE", "SELECT Qty FROM PURCHASEORDERITEMS WHERE ItemCode = 'P1'")))
+        Assert.Equal(50.0, CDbl(TestDb.Scalar("PROFITSTORAGE", "SELECT Amount FROM PURCHASEORDERITEMS WHERE ItemCode = 'P1'")))
+    End Sub
 End Class
