@@ -38,4 +38,19 @@ Public Class OrderSalesTests
         Assert.Equal(97.0, CDbl(TestDb.Scalar(Db, "SELECT Stock FROM ITEMS WHERE ItemCode='1'")))
         Assert.Equal(38.0, CDbl(TestDb.Scalar(Db, "SELECT Stock FROM ITEMS WHERE ItemCode='2'")))
     End Sub
+
+    <Fact>
+    Public Sub APercentDiscountAfterNewEntryCountsOnlyTheNewLines()
+        Dim screen As New OrderSales
+        screen.Show()
+        SalesDocs.AddItem(screen, screen.cmbSearch, screen.dgItem, "Pen", 3)
+        Dialogs.Answer(DialogResult.Yes, Sub() screen.menuRe.PerformClick())
+        screen.cmbname.Text = "Ravi Traders"
+        SalesDocs.AddItem(screen, screen.cmbSearch, screen.dgItem, "Notebook", 2)
+        screen.txtDiscAllPercent.Text = "10"
+        ' 10% of the taxable 100.00; the Pens dropped by New Entry no longer count.
+        Assert.Equal("10.00", screen.txtDiscAll.Text)
+        Dialogs.Answer(DialogResult.OK, Sub() screen.menuSave.PerformClick())
+        Assert.Equal(102.0, CDbl(TestDb.Scalar(Db, "SELECT Total FROM SALESORDER")))
+    End Sub
 End Class
