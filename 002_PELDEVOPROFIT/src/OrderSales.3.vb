@@ -261,6 +261,8 @@ Partial Public Class OrderSales
                     End If
                 End With
             End If
+            rptBill.Close()
+            rptBill.Dispose()
         Else
             ' Each tax rate adds three or four summary lines, ending with a blank separator, and
             ' count is advanced past them. Two rates within a state fill eight slots and leave
@@ -553,6 +555,8 @@ Partial Public Class OrderSales
                         End If
                     End With
                 End If
+                rpt.Close()
+                rpt.Dispose()
             End If
         End If
         Finally
