@@ -409,6 +409,8 @@ Partial Public Class InvoiceTax
                     _bill.ExportToDisk(CrystalDecisions.Shared.ExportFormatType.PortableDocFormat, fx.SelectedPath & "\INVOICE_" & lblbillno.Text.Trim & "_" & cmbname.Text.Trim.Replace(",", "").Replace("/", "").Replace("\", "").Replace(".", "") & ".pdf")
                 End If
             End If
+            _bill.Close()
+            _bill.Dispose()
 
         Else
 
@@ -805,6 +807,8 @@ Partial Public Class InvoiceTax
                     End If
 
                 End If
+                _bill.Close()
+                _bill.Dispose()
 
             End If
 
