@@ -314,6 +314,8 @@ Partial Public Class Estimate
                     End If
                 End With
             End If
+            rptD.Close()
+            rptD.Dispose()
         Else
             If VATBifur = True Then
                 ' One group per tax rate. Sales is the amount net of VAT and Cess, so Sales plus
@@ -615,6 +617,8 @@ Partial Public Class Estimate
                         End If
                     End With
                 End If
+                rptD.Close()
+                rptD.Dispose()
             End If
         End If
         Finally
