@@ -56,7 +56,9 @@ Partial Public Class OrderPurchase
     cn.ConnectionString = "Server=(" + ServerName + ");Data Source=" + ServerName + "\SQLEXPRESS;Database=" + DBName + ";User Id=YOUR_DB_USER;Password='YOUR_DB_PASSWORD'"
     cn.Open()
     Try
+        Dim tr As SqlClient.SqlTransaction = cn.BeginTransaction
         Dim cmd As SqlClient.SqlCommand = cn.CreateCommand
+        cmd.Transaction = tr
 
         ' Months January to March belong to the financial year that began the previous April, so
         ' the year is moved back one. For example, 15 Feb 2024 gives 2023 and 10 May 2024 gives
@@ -160,6 +162,7 @@ Partial Public Class OrderPurchase
                 End With
             End If
         Next
+        tr.Commit()
 
         menuDelete.Enabled = True
     lblBillType.Visible = True
@@ -286,7 +289,9 @@ Partial Public Class OrderPurchase
     cn.ConnectionString = "Server=(" + ServerName + ");Data Source=" + ServerName + "\SQLEXPRESS;Database=" + DBName + ";User Id=YOUR_DB_USER;Password='YOUR_DB_PASSWORD'"
     cn.Open()
     Try
+        Dim tr As SqlClient.SqlTransaction = cn.BeginTransaction
         Dim cmd As SqlClient.SqlCommand = cn.CreateCommand
+        cmd.Transaction = tr
 
     ' PONum contains no wildcards, so LIKE matches only this order.
     cmd.CommandText = "UPDATE PURCHASEORDER SET BillTime=@BillTime, Name=@Name, TIN=@TIN, ContactNumber=@Contact, Address=@Address, Area=@Area, DiscountTotal=@DiscountTotal, VAT=@VAT, Discount=@Discount, Total=@Total, RoundOff=@RoundOff, InterState=@InterState, URD=@URD, POS=@POS WHERE PONumber LIKE @PONum"
@@ -345,6 +350,7 @@ Partial Public Class OrderPurchase
                 End With
             End If
         Next
+        tr.Commit()
     Finally
       cn.Close()
     End Try
