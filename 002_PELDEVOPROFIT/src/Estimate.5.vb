@@ -260,8 +260,10 @@ Partial Public Class Estimate
         db.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='DB_PASSWORD'"
         Try
         db.Open()
+        Dim tr As SqlClient.SqlTransaction = db.BeginTransaction
         Dim qur As SqlClient.SqlCommand
         qur = db.CreateCommand
+        qur.Transaction = tr
         Dim MyRead As SqlClient.SqlDataReader
         ' Numbers run by a year that starts in April, so dates from January to March take the
         ' previous year's series. Example: 15 February 2024 numbers under 2023.
@@ -351,6 +353,7 @@ Partial Public Class Estimate
                 qur.Dispose()
             End If
         Next
+        tr.Commit()
 
         Finally
             db.Close()
