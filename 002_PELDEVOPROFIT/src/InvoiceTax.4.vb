@@ -26,6 +26,7 @@ Partial Public Class InvoiceTax
 
         a.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='YOUR_PASSWORD'"
         a.Open()
+        Try
         ' sr is the serial number printed beside each item, starting at 1.
         sr = 1
 
@@ -813,6 +814,9 @@ Partial Public Class InvoiceTax
             End If
 
         End If
+        Finally
+            a.Close()
+        End Try
 
     End Sub
 
