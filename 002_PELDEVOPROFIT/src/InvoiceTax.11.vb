@@ -7,9 +7,12 @@ Partial Public Class InvoiceTax
 
 #Region "printing"
 
+    ' Next sheet-layout item row to print when a bill runs over onto another page.
+    Private intSheetRow As Integer = 0
+
     ''' <summary>
-    ''' Draws the whole invoice on a single page for one of four layouts picked by strBillSize.
-    ''' HasMorePages is never set, so everything must fit within the printer's page length. Every x
+    ''' Draws the invoice for one of four layouts picked by strBillSize. Only the 800-wide layout
+    ''' goes on to another page; the roll layouts must fit within the printer's page length. Every x
     ''' position is a hard-coded offset in page units, so changing a column edge means changing both
     ''' the header and the row code of that layout.
     ''' </summary>
@@ -471,7 +474,13 @@ Partial Public Class InvoiceTax
 
             ' Item rows step by 25 here. Skipped rows still use up their slot because y depends on
             ' the grid index.
-            For cnt = 0 To dgbill.Rows.Count - 1
+            Dim intFirst As Integer = intSheetRow
+            Dim gsRows = e.Graphics.Save()
+            e.Graphics.TranslateTransform(0, -(intFirst * 25))
+            For cnt = intFirst To dgbill.Rows.Count - 1
+                If cnt > intFirst AndAlso 285 + ((cnt - intFirst + 1) * 25) > e.MarginBounds.Bottom Then
+                    intSheetRow = cnt : e.HasMorePages = True : Exit Sub
+                End If
                 If Not IsNothing(dgbill.Rows(cnt).Cells(0).Value) Then
                     e.Graphics.DrawString(cnt + 1, (New Font("Calibri", 12, FontStyle.Regular)), Brushes.Black, 30 - e.Graphics.MeasureString((cnt + 1).ToString, (New Font("Calibri", 12, FontStyle.Regular))).Width, 285 + (cnt * 25))
 
@@ -498,12 +507,16 @@ Partial Public Class InvoiceTax
 
             ' cnt equals Rows.Count after the loop, so the rule sits at 285 + Rows.Count * 25.
             ' With 3 rows that is 360.
-            e.Graphics.DrawString("____________________________________________________________________________________________", (New Font("Calibri", 12, FontStyle.Regular)), Brushes.Black, 5, 285 + (cnt * 25))
+            e.Graphics.Restore(gsRows)
+            e.Graphics.DrawString("____________________________________________________________________________________________", (New Font("Calibri", 12, FontStyle.Regular)), Brushes.Black, 5, 285 + ((cnt - intFirst) * 25))
             ' Totals start 20 units below that rule at 305 + cnt * 25, and each summary line steps
             ' by the 20-unit AddSpace.
-            Dim StartBill As Integer = 305 + (cnt * 25)
+            Dim StartBill As Integer = 305 + ((cnt - intFirst) * 25)
             Dim cntbill As Integer = 0
             Dim AddSpace As Integer = 20
+            If cnt > intFirst AndAlso StartBill + (13 * AddSpace) + e.Graphics.MeasureString(strBillFooter, (New Font("Calibri", 11, FontStyle.Regular))).Height > e.MarginBounds.Bottom Then
+                intSheetRow = cnt : e.HasMorePages = True : Exit Sub
+            End If
 
 
             If Val(footer.Rows(0).Cells(11).Value.ToString.Replace(",", "")) > 0 Then
@@ -570,6 +583,7 @@ Partial Public Class InvoiceTax
             cntbill = cntbill + AddSpace
             ' The footer text on A4 uses 11 pt, one size below the 12 pt body text.
             e.Graphics.DrawString(strBillFooter, (New Font("Calibri", 11, FontStyle.Regular)), Brushes.Black, 20, StartBill + cntbill)
+            intSheetRow = 0
 
         End If
         'STANDARDBILL210mm(A4) ENDS HERE/////////////////////////////////////////////////////////////////////////////////////////////////////
