@@ -1,11 +1,13 @@
 Partial Public Class OrderSales
     Inherits Form
 
+    ' Next sheet-layout item row to print when a bill runs over onto another page.
+    Private intSheetRow As Integer = 0
 
     ''' <summary>
-    ''' Draws the whole bill in one call, with the layout chosen by strBillSize. "S" centres on 280,
+    ''' Draws the bill, with the layout chosen by strBillSize. "S" centres on 280,
     ''' "M" on 400 and "L" on 580. Any other value, empty included, uses the 800-wide page layout.
-    ''' e.HasMorePages is never set, so the bill always prints as one page.
+    ''' Only that page layout goes on to another page; the others always print as one page.
     ''' </summary>
     Private Sub PrintDocumentBill_PrintPage(sender As Object, e As Printing.PrintPageEventArgs) Handles PrintDocumentBill.PrintPage
         Dim aa As String
@@ -349,7 +351,13 @@ Partial Public Class OrderSales
             e.Graphics.DrawString(aa, New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 690 - e.Graphics.MeasureString(aa, New Font("Calibri", 12, FontStyle.Regular)).Width, 220)
             e.Graphics.DrawString("Amount", New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 780 - e.Graphics.MeasureString("Amount", New Font("Calibri", 12, FontStyle.Regular)).Width, 220)
 
-            For i = 0 To dgbill.Rows.Count - 1
+            Dim intFirst As Integer = intSheetRow
+            Dim gsRows = e.Graphics.Save()
+            e.Graphics.TranslateTransform(0, -(intFirst * 25))
+            For i = intFirst To dgbill.Rows.Count - 1
+                If i > intFirst AndAlso 240 + ((i - intFirst + 1) * 25) > e.MarginBounds.Bottom Then
+                    intSheetRow = i : e.HasMorePages = True : Exit Sub
+                End If
                 If Not IsNothing(dgbill.Rows(i).Cells(0).Value) Then
                     e.Graphics.DrawString(i + 1, New Font("Calibri", 12, FontStyle.Regular), Brushes.Black, 30 - e.Graphics.MeasureString((i + 1).ToString, New Font("Calibri", 12, FontStyle.Regular)).Width, 240 + (i * 25))
                     Dim c1 As String = dgbill.Rows(i).Cells(2).Value.ToString + " " + dgbill.Rows(i).Cells(3).Value.ToString
@@ -366,14 +374,18 @@ Partial Public Class OrderSales
                 End If
             Next
             'line
-            e.Graphics.DrawString("____________________________________________________________________________________________", New Font("Calibri", 12, FontStyle.Regular), Brushes.Black, 5, 240 + (i * 25))
+            e.Graphics.Restore(gsRows)
+            e.Graphics.DrawString("____________________________________________________________________________________________", New Font("Calibri", 12, FontStyle.Regular), Brushes.Black, 5, 240 + ((i - intFirst) * 25))
             ' End of line
 
-            Gpos = 260 + (i * 25)
+            Gpos = 260 + ((i - intFirst) * 25)
             ' Rows step 25 and footer lines step 20. Example: with 3 rows the last item is at 290,
             ' the rule at 315 and Gpos at 335.
             Dim p As Integer = 0
             Dim h As Integer = 20
+            If i > intFirst AndAlso Gpos + (10 * h) + e.Graphics.MeasureString(strBillFooter, New Font("Calibri", 11, FontStyle.Regular)).Height > e.MarginBounds.Bottom Then
+                intSheetRow = i : e.HasMorePages = True : Exit Sub
+            End If
 
 
             'FOOTER
@@ -417,6 +429,7 @@ Partial Public Class OrderSales
             e.Graphics.DrawString("Signature", New Font("Calibri", 12, FontStyle.Regular), Brushes.Black, 780 - e.Graphics.MeasureString("Signature", New Font("Calibri", 12, FontStyle.Regular)).Width, Gpos + p)
             p += h
             e.Graphics.DrawString(strBillFooter, New Font("Calibri", 11, FontStyle.Regular), Brushes.Black, 20, Gpos + p)
+            intSheetRow = 0
         End If
 
     End Sub
