@@ -1,12 +1,14 @@
 Partial Public Class Estimate
     Inherits System.Windows.Forms.Form
 
+    ' Next sheet-layout item row to print when a bill runs over onto another page.
+    Private intSheetRow As Integer = 0
+
     ''' <summary>
-    ''' Draws the whole estimate on a single page in one of four layouts picked by strBillSize. "S"
+    ''' Draws the estimate in one of four layouts picked by strBillSize. "S"
     ''' centres on a 280-unit width, "M" on 400 and "L" on 580. Any other value, including an empty
-    ''' one, falls to the 800-wide layout, which adds HSN and Unit columns. e.HasMorePages is never
-    ''' set, so the print job ends after this page and rows that run past its bottom edge are not
-    ''' carried over.
+    ''' one, falls to the 800-wide layout, which adds HSN and Unit columns. Only that layout carries
+    ''' rows that run past the page's bottom margin, and the totals after them, over to another page.
     ''' </summary>
     Private Sub PrintDocumentBill_PrintPage(sender As Object, e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocumentBill.PrintPage
         Dim incr, Loop1, x1 As Integer
@@ -317,7 +319,13 @@ Partial Public Class Estimate
             e.Graphics.DrawString("Rate", New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 640 - (e.Graphics.MeasureString("Rate", New Font("Calibri", 12, FontStyle.Bold)).Width), 220)
             e.Graphics.DrawString(Discount, New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 690 - (e.Graphics.MeasureString(Discount, New Font("Calibri", 12, FontStyle.Regular)).Width), 220)
             e.Graphics.DrawString("Amount", New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 780 - (e.Graphics.MeasureString("Amount", New Font("Calibri", 12, FontStyle.Regular)).Width), 220)
-            For sizwidth = 0 To dgbill.Rows.Count - 1
+            Dim intFirst As Integer = intSheetRow
+            Dim gsRows = e.Graphics.Save()
+            e.Graphics.TranslateTransform(0, -(intFirst * 25))
+            For sizwidth = intFirst To dgbill.Rows.Count - 1
+                If sizwidth > intFirst AndAlso 240 + ((sizwidth - intFirst + 1) * 25) > e.MarginBounds.Bottom Then
+                    intSheetRow = sizwidth : e.HasMorePages = True : Exit Sub
+                End If
                 If IsNothing(dgbill.Rows(sizwidth).Cells(0).Value) = False Then
                     e.Graphics.DrawString(sizwidth + 1, New Font("Calibri", 12, FontStyle.Regular), Brushes.Black, 30 - (e.Graphics.MeasureString((sizwidth + 1).ToString, New Font("Calibri", 12, FontStyle.Regular)).Width), 240 + (sizwidth * 25))
                     Prt = dgbill.Rows(sizwidth).Cells(2).Value.ToString & " " & dgbill.Rows(sizwidth).Cells(3).Value.ToString
@@ -336,13 +344,17 @@ Partial Public Class Estimate
                     e.Graphics.DrawString(FormatNumber(Val(dgbill.Rows(sizwidth).Cells(17).Value.ToString.Replace(",", "")) + Val(dgbill.Rows(sizwidth).Cells(11).Value.ToString.Replace(",", "")), SRD), New Font("Calibri", 12, FontStyle.Regular), Brushes.Black, 780 - (e.Graphics.MeasureString(FormatNumber(Val(dgbill.Rows(sizwidth).Cells(17).Value.ToString.Replace(",", "")) + Val(dgbill.Rows(sizwidth).Cells(11).Value.ToString.Replace(",", "")), SRD), New Font("Calibri", 12, FontStyle.Regular)).Width), 240 + (sizwidth * 25))
                 End If
             Next
-            e.Graphics.DrawString("____________________________________________________________________________________________", New Font("Calibri", 12, FontStyle.Regular), Brushes.Black, 5, 240 + (sizwidth * 25))
+            e.Graphics.Restore(gsRows)
+            e.Graphics.DrawString("____________________________________________________________________________________________", New Font("Calibri", 12, FontStyle.Regular), Brushes.Black, 5, 240 + ((sizwidth - intFirst) * 25))
             ' Totals start at 260 + 25 × Rows.Count, 20 units below the closing rule.
-            tabct = 260 + (sizwidth * 25)
+            tabct = 260 + ((sizwidth - intFirst) * 25)
             ' Loop1 is reused here as the running offset below tabct. Only one branch runs per
             ' page, so no earlier value of Loop1 is carried in.
             Loop1 = 0
             x1 = 20
+            If sizwidth > intFirst AndAlso tabct + (10 * x1) + e.Graphics.MeasureString(strBillFooter, New Font("Calibri", 11, FontStyle.Regular)).Height > e.MarginBounds.Bottom Then
+                intSheetRow = sizwidth : e.HasMorePages = True : Exit Sub
+            End If
             If Val(footer.Rows(0).Cells(11).Value.ToString.Replace(",", "")) > 0 Then
                 e.Graphics.DrawString("Discount(" & cur & ") :", New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 20, tabct + Loop1)
                 e.Graphics.DrawString(FormatNumber(Val(footer.Rows(0).Cells(11).Value.ToString.Replace(",", "")), SRD), New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 780 - (e.Graphics.MeasureString(FormatNumber(Val(footer.Rows(0).Cells(11).Value.ToString.Replace(",", "")), SRD), New Font("Calibri", 12, FontStyle.Bold)).Width), tabct + Loop1)
@@ -380,6 +392,7 @@ Partial Public Class Estimate
             ' The footer is 11 pt and drawn from a point, so it does not wrap, as in the other
             ' layouts.
             e.Graphics.DrawString(strBillFooter, New Font("Calibri", 11, FontStyle.Regular), Brushes.Black, 20, tabct + Loop1)
+            intSheetRow = 0
         End If
     End Sub
 End Class
