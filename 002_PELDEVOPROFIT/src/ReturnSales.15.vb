@@ -136,6 +136,7 @@ Partial Public Class ReturnSales
                     ' Writing cells below raises CellValueChanged again; this flag makes those
                     ' nested calls do nothing until the recalculation finishes and it is cleared.
                     boolItemEdit = True
+                    Try
                     Dim cIndxx As Integer = e.ColumnIndex
                     ' Only these columns start a recalculation.
                     If cIndxx = 6 Or cIndxx = 7 Or cIndxx = 8 Or cIndxx = 10 Or cIndxx = 11 Or cIndxx = 13 Or cIndxx = 15 Or cIndxx = 17 Then
@@ -208,7 +209,7 @@ Partial Public Class ReturnSales
                             ' Scales the discount from gross to taxable terms, because LnTot +
                             ' ItmVat is the gross again. With gross 118, discount 11.8 and rValue
                             ' 100, the discount becomes 10 and rValue becomes 90.
-                            ItmVat = ItmVat * rValue / (LnTot + ItmVat)
+                            If (LnTot + ItmVat) <> 0 Then ItmVat = ItmVat * rValue / (LnTot + ItmVat) Else ItmVat = 0
 
                             rValue = rValue - ItmVat
 
@@ -242,7 +243,9 @@ Partial Public Class ReturnSales
                             .Cells(19).Value = FormatNumber(Val(.Cells(22).Value.ToString.Trim.Replace(",", "")) * Val(.Cells(6).Value.ToString.Trim.Replace(",", "")), SRD)
                         End If
                     End If
-                    boolItemEdit = False
+                    Finally
+                        boolItemEdit = False
+                    End Try
                 End If
                 ''''''''''''''''''''''
             End If
