@@ -97,6 +97,8 @@ Partial Public Class ReturnSales
     Private Sub dgItem_EditingControlShowing(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles dgItem.EditingControlShowing
         ' Edits in column 7 keep default key handling and get neither handler.
         If dgItem.CurrentCell.ColumnIndex = 7 Then Exit Sub
+        RemoveHandler CType(e.Control, TextBox).KeyDown, AddressOf TextBox_KeyDown
+        RemoveHandler CType(e.Control, TextBox).KeyPress, AddressOf TextBox_KeyPress
         AddHandler CType(e.Control, TextBox).KeyDown, AddressOf TextBox_KeyDown
         AddHandler CType(e.Control, TextBox).KeyPress, AddressOf TextBox_KeyPress
     End Sub
