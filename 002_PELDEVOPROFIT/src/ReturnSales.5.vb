@@ -25,7 +25,7 @@ Partial Public Class ReturnSales
 
         Dim cmd As SqlCommand
         cmd = conn.CreateCommand
-        cmd.CommandText = "SELECT * FROM CLIENTS WHERE Name LIKE @Name"
+        cmd.CommandText = "SELECT * FROM CLIENTS WHERE Name = @Name"
         cmd.Parameters.AddWithValue("@Name", cmbname.Text.Trim)
         Dim rd As SqlDataReader
         rd = cmd.ExecuteReader
