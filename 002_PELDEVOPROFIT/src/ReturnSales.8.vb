@@ -181,12 +181,12 @@ Partial Public Class ReturnSales
 
     
     ''' <summary>
-    ''' A percent above zero overwrites the discount amount with footer column 12 × percent / 100,
-    ''' so 2,000.00 at 5 becomes 100.00. At zero, a typed amount is kept.
+    ''' A percent above zero has DiscPercentCalc work the discount amount out again, so 2,000.00
+    ''' at 5 becomes 100.00. At zero, a typed amount is kept.
     ''' </summary>
     Private Sub lbltotal_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblTotal.TextChanged
         If Val(txtDiscAllPercent.Text.Trim().Replace(",", "")) > 0 Then
-            txtDiscAll.Text = FormatNumber(Val(footer.Rows(0).Cells(12).Value.ToString().Trim().Replace(",", "")) * Val(txtDiscAllPercent.Text.Trim().Replace(",", "")) / 100, SRD)
+            DiscPercentCalc()
         End If
 
         ' Grand total is the total less discount and redeem, plus round-off, so 1,000 − 50 − 20 +
