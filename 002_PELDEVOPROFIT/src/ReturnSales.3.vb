@@ -118,6 +118,7 @@ Partial Public Class ReturnSales
                 optInputVat = 2
             End If
             cmbPriceMode.Text = curreader.Item("PricingMode")
+            DefPriceMode = cmbPriceMode.Text
             chkShowZeroStock.Checked = curreader.Item("ShowZeroStock")
             cmbBillMode.Text = curreader.Item("BillMode")
 

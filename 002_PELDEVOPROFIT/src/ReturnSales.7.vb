@@ -190,8 +190,9 @@ Partial Public Class ReturnSales
             rdr = cmd.ExecuteReader
             cmd.Dispose()
             ' The fields are cleared first so that an unmatched name leaves them empty.
-            ' cmbPriceMode is not cleared, so it keeps its earlier value.
+            ' cmbPriceMode goes back to the one set in FORMAT only after a looked-up customer.
             txtcontact.Text = "" : txtTIN.Text = "" : txtadd.Text = "" : cmbArea.Text = ""
+            If grpExisting.Visible Then cmbPriceMode.Text = DefPriceMode
             grpExisting.Visible = False
             If rdr.Read = True Then
                 txtcontact.Text = rdr.Item("ContactNumber").ToString

@@ -174,6 +174,7 @@ Partial Public Class ReturnSales
     Dim SRNum As String   'sale Return number
     Dim invNum As String
     Dim itemDesc As String
+    Dim DefPriceMode As String
 
     ''' <summary>
     ''' Strings declared here start as Nothing, not empty. The &amp; operator treats Nothing as
