@@ -83,4 +83,18 @@ Public Class ReturnSalesTests
         Assert.Equal("Pen", screen.dgbill.Rows(0).Cells(2).Value)
         CloseScreen(screen)
     End Sub
+
+    <Fact>
+    Public Sub AnInclusiveNoteTakesItsPercentDiscountOffTheTotal()
+        Dim screen As New ReturnSales
+        screen.Show()
+        screen.cmbVATMethod.Text = "Inclusive"
+        screen.cmbname.Text = "Ravi Traders"
+        screen.txtDiscAllPercent.Text = "10"
+        SalesDocs.AddItem(screen, screen.cmbSearch, screen.dgItem, "Pen", 10)
+        ' 10% of the 100.00 the customer paid, as typing the percent after the line gives.
+        Assert.Equal("10.00", screen.txtDiscAll.Text)
+        Dialogs.Answer(DialogResult.OK, Sub() screen.menuSave.PerformClick())
+        Assert.Equal(90.0, CDbl(TestDb.Scalar(Db, "SELECT Total FROM RETURNSALES")))
+    End Sub
 End Class
