@@ -111,7 +111,7 @@ Partial Public Class ReturnPurchase
             Total = TotalP + Tax2
 
 
-            dgItem.Rows.Add("Add", "", myReaderItems.Item("Name").ToString, "", "", myReaderItems.Item("HSN").ToString, FormatNumber(1, QtyDecimal), myReaderItems.Item("Unit"), FormatNumber(PurchasePrice, PRD), "0.00", FormatNumber(Total - Tax2, -1), FormatNumber(VatP, PRD), FormatNumber(Tax2, PRD), "0.00", "0.00", FormatNumber(Total, PRD), "0", 0, "0.00", myReaderItems.Item("Rate")) 'GRID TO ABOVE
+            dgItem.Rows.Add("Add", "", myReaderItems.Item("Name").ToString, "", "", myReaderItems.Item("HSN").ToString, FormatNumber(1, QtyDecimal), myReaderItems.Item("Unit"), FormatNumber(PurchasePrice, PRD), "0.00", "0.00", FormatNumber(Total - Tax2, -1), FormatNumber(VatP, PRD), FormatNumber(Tax2, PRD), "0.00", "0.00", FormatNumber(Total, PRD), "0", 0, "0.00", myReaderItems.Item("Rate")) 'GRID TO ABOVE
             Dim cb1 As New DataGridViewComboBoxCell
             cb1 = Me.dgItem.Rows(Me.dgItem.Rows.Count - 1).Cells(7)
             cb1.Items.Add(myReaderItems.Item("Unit"))
