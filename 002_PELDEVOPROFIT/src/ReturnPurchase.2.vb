@@ -211,6 +211,7 @@ Partial Public Class ReturnPurchase
             ' Only the exact text "Cash" sets AutoAmountCash; any other payment mode clears it.
             If red("PaymentMode") = "Cash" Then AutoAmountCash = True Else AutoAmountCash = False
             QtyDecimal = red("QtyDecimal")
+            footer.Rows(0).Cells(6).Value = FormatNumber(lblQty.Text.Trim.Replace(",", ""), QtyDecimal)
             cmbVATMethod.Text = red("InputVATMethod")
             ' With cess disabled, the cess columns are hidden in both grids and in footer columns
             ' 14 and 15.
