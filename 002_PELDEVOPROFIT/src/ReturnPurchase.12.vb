@@ -253,6 +253,8 @@ Partial Public Class ReturnPurchase
     Private Sub dgItem_EditingControlShowing(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles dgItem.EditingControlShowing
         ' Key handlers go on every column's text editor except the unit column.
         If dgItem.CurrentCell.ColumnIndex <> 7 Then
+            RemoveHandler CType(e.Control, TextBox).KeyDown, AddressOf TextBox_KeyDown
+            RemoveHandler CType(e.Control, TextBox).KeyPress, AddressOf TextBox_KeyPress
             AddHandler CType(e.Control, TextBox).KeyDown, AddressOf TextBox_KeyDown
             AddHandler CType(e.Control, TextBox).KeyPress, AddressOf TextBox_KeyPress
         End If
