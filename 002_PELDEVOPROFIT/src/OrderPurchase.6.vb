@@ -175,10 +175,10 @@ Partial Public Class OrderPurchase
         ' return of 1,000 and a 2,000 credit payment, the balance is 10,000 - 9,000 = 1,000. With
         ' no matching rows, it shows 0.
         Dim SQL1 = "SELECT Name, ISNULL(SUM(Debit),0) DebitTotal, ISNULL(SUM(Credit),0) AS CreditTotal FROM("
-        Dim SQL2 = "SELECT Name AS Name, Total AS Debit, AmountPaid+BankPaid AS Credit FROM PURCHASE WHERE Name LIKE @Name AND Present=1 UNION ALL "
-        Dim SQL3 = "SELECT Name AS Name, AmountPaid+BankPaid AS Debit, Total AS Credit FROM RETURNPURCHASE WHERE Name LIKE @Name AND Present=1 UNION ALL "
-        Dim SQL7 = "SELECT DistributorName AS Name, 0 AS Debit, Amount AS Credit FROM PAYMENT WHERE DistributorName LIKE @Name AND CrDr LIKE 'Credit' UNION ALL "
-        Dim SQL8 = "SELECT DistributorName AS Name, Amount AS Debit, 0 AS Credit FROM PAYMENT WHERE DistributorName LIKE @Name AND CrDr LIKE 'Debit')X GROUP BY Name"
+        Dim SQL2 = "SELECT Name AS Name, Total AS Debit, AmountPaid+BankPaid AS Credit FROM PURCHASE WHERE Name = @Name AND Present=1 UNION ALL "
+        Dim SQL3 = "SELECT Name AS Name, AmountPaid+BankPaid AS Debit, Total AS Credit FROM RETURNPURCHASE WHERE Name = @Name AND Present=1 UNION ALL "
+        Dim SQL7 = "SELECT DistributorName AS Name, 0 AS Debit, Amount AS Credit FROM PAYMENT WHERE DistributorName = @Name AND CrDr LIKE 'Credit' UNION ALL "
+        Dim SQL8 = "SELECT DistributorName AS Name, Amount AS Debit, 0 AS Credit FROM PAYMENT WHERE DistributorName = @Name AND CrDr LIKE 'Debit')X GROUP BY Name"
 
         cmdGetInfo.CommandText = SQL1 & SQL2 & SQL3 & SQL7 & SQL8
         cmdGetInfo.Parameters.AddWithValue("@Name", cmbname.Text.Trim())
