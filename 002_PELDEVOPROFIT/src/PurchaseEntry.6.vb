@@ -17,7 +17,7 @@ Partial Public Class PurchaseEntry
 
         'CHECK IF NEW DISTRIBUTOR OR SAME DATA
         sqlcmd = sqlcon.CreateCommand
-        sqlcmd.CommandText = "SELECT * FROM DISTRIBUTOR WHERE Name LIKE @Name"
+        sqlcmd.CommandText = "SELECT * FROM DISTRIBUTOR WHERE Name = @Name"
         sqlcmd.Parameters.AddWithValue("@Name", cmbname.Text.Trim)
         sqlread = sqlcmd.ExecuteReader
         sqlcmd.Dispose()
