@@ -5,7 +5,7 @@ Partial Public Class ReturnPurchase
 
     ''' <summary>
     ''' Adds the distributor only when no row matches the name, and details of an existing
-    ''' distributor are left unchanged. Because of LIKE, % or _ in the name act as wildcards.
+    ''' distributor are left unchanged. The name is compared exactly, so % or _ match only themselves.
     ''' </summary>
     Private Sub distSaver()
         Dim connection As New SqlConnection
@@ -15,7 +15,7 @@ Partial Public Class ReturnPurchase
         Dim cmd1 As SqlCommand
         cmd1 = connection.CreateCommand
 
-        cmd1.CommandText = "SELECT * FROM DISTRIBUTOR WHERE Name LIKE @Name"
+        cmd1.CommandText = "SELECT * FROM DISTRIBUTOR WHERE Name = @Name"
         cmd1.Parameters.AddWithValue("@Name", cmbname.Text.Trim)
         Dim reader1 As SqlDataReader
         reader1 = cmd1.ExecuteReader
