@@ -178,9 +178,9 @@ Partial Public Class PurchaseEntry
     End Sub
 
     Private Sub lbltotal_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles lblTotal.TextChanged
-        ' With a percent above 0, discount = footer cell 13 × percent / 100. Example: 2,000.00 at
-        ' 5 gives 100.00. A blank or zero percent leaves a typed discount alone.
-        If Val(txtDiscAllPercent.Text.Trim.Replace(",", "")) > 0 Then txtDiscAll.Text = FormatNumber(Val(CType(footer, DataGridView).Rows(0).Cells(13).Value.ToString.Trim.Replace(",", "")) * Val(txtDiscAllPercent.Text.Trim.Replace(",", "")) / 100, PRD)
+        ' With a percent above 0, the discount is recomputed through DiscPercentCalc. A blank or
+        ' zero percent leaves a typed discount alone.
+        If Val(txtDiscAllPercent.Text.Trim.Replace(",", "")) > 0 Then DiscPercentCalc()
         lblGrdTotal.Text = FormatNumber(Val(lblTotal.Text.Trim.Replace(",", "")) - Val(txtDiscAll.Text.Trim.Replace(",", "")) + Val(txtRoundOff.Text.Trim.Replace(",", "")).ToString, PRD)
     End Sub
 
