@@ -256,9 +256,9 @@ Partial Public Class ReturnPurchase
     End Sub
     Private Sub lbltotal_TextChanged(sender As Object, e As System.EventArgs) Handles lblTotal.TextChanged
         If Val(txtDiscAllPercent.Text.Trim.Replace(",", "")) > 0 Then
-            ' The percentage discount is taken from footer cell 10, not from lblTotal. For
-            ' example, 1,000.00 at 5% gives 50.00.
-            txtDiscAll.Text = FormatNumber(Val(footer.Rows(0).Cells(10).Value.ToString.Trim.Replace(",", "")) * Val(txtDiscAllPercent.Text.Trim.Replace(",", "")) / 100, PRD, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
+            ' The percentage discount is recomputed through DiscPercentCalc, from the same footer
+            ' cell as when the percentage is typed.
+            DiscPercentCalc()
         End If
         ' The grand total is recomputed here as well, so it follows a total change even when no
         ' percentage is set.
