@@ -15,6 +15,7 @@ Partial Public Class PurchaseEntry
             ' calls skip recalculation until the reset at the end.
             If boolItemEdit = False Then
                 boolItemEdit = True
+                Try
                 Dim cellIndx As Integer
                 cellIndx = e.ColumnIndex
                 If cellIndx = 6 Or cellIndx = 7 Or cellIndx = 8 Or cellIndx = 11 Or cellIndx = 12 Or cellIndx = 14 Or cellIndx = 16 Or cellIndx = 18 Then
@@ -77,7 +78,7 @@ Partial Public Class PurchaseEntry
                         ' gross 1100 at 10% VAT gives VAT 110, gross 990, VAT 110*1000/1100 = 100
                         ' and net 900.
                         GrossAmount = GrossAmount - VATAmount
-                        VATAmount = VATAmount * VatPerAmt / (GrossAmount + VATAmount)
+                        If (GrossAmount + VATAmount) <> 0 Then VATAmount = VATAmount * VatPerAmt / (GrossAmount + VATAmount) Else VATAmount = 0
                         VatPerAmt = VatPerAmt - VATAmount
                     Else
                         If cellIndx = 17 And BoolQtyOnRate = True Then
@@ -120,7 +121,9 @@ Partial Public Class PurchaseEntry
                         gr.Cells(10).Value = gr.Cells(9).Value
                     End If
                 End If
-                boolItemEdit = False
+                Finally
+                    boolItemEdit = False
+                End Try
             End If
         End If
         gr = Nothing
