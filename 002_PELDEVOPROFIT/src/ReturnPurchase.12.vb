@@ -109,6 +109,7 @@ Partial Public Class ReturnPurchase
             ' without this flag the recalculation would recurse.
             If boolItemEdit = True Then Exit Sub
             boolItemEdit = True
+            Try
             Dim colIndex As Integer = e.ColumnIndex
             Select Case colIndex
                 Case 6, 7, 8, 9, 10, 12, 16
@@ -162,7 +163,7 @@ Partial Public Class ReturnPurchase
                         ' Converts the discount from the tax-inclusive amount to the pre-tax base
                         ' in the same ratio. With amount 118, discount 11.8 and subtotal 100, the
                         ' discount becomes 11.8*100/118 = 10, so the subtotal is 90.
-                        amt -= discOnBill : discOnBill = (discOnBill * subTot) / (amt + discOnBill)
+                        amt -= discOnBill : If (amt + discOnBill) <> 0 Then discOnBill = (discOnBill * subTot) / (amt + discOnBill) Else discOnBill = 0
                         subTot -= discOnBill
                     Else
                         If colIndex = 15 And BoolQtyOnRate = True Then
@@ -192,7 +193,9 @@ Partial Public Class ReturnPurchase
                     gItmRow.Cells(15).Value = FormatNumber(othval, PRD)
                     gItmRow.Cells(16).Value = FormatNumber(billTot, PRD)
             End Select
-            boolItemEdit = False
+            Finally
+                boolItemEdit = False
+            End Try
         End If
         gItmRow = Nothing
     End Sub
