@@ -48,4 +48,19 @@ Public Class ReturnPurchaseTests
         Assert.Equal({"Alert|The list contains some Particulars." & vbNewLine & "Remove all to change URD."}, shown)
         Assert.False(screen.chkURD.Checked)
     End Sub
+
+    <Fact>
+    Public Sub ReturnsAFeeAtItsRateAndTax()
+        TestDb.Execute("PROFITSTORAGE", "INSERT INTO FEES VALUES('Freight', 'NOS', 100, 5, '9965')")
+        Dim screen As New ReturnPurchase
+        screen.Show()
+        screen.cmbname.Text = "Asha Traders"
+        screen.cmbSearch.Text = "Freight"
+        Key(screen.cmbSearch, ChrW(13))
+        Key(screen.dgItem, ChrW(13))
+        Dialogs.Answer(DialogResult.OK, Sub() screen.menuSave.PerformClick())
+        ' 100 + 5% GST = 105.00
+        Assert.Equal(5.0, CDbl(TestDb.Scalar("PROFITSTORAGE", "SELECT VAT FROM RETURNPURCHASEITEMS WHERE Category = 'Freight'")))
+        Assert.Equal(105.0, CDbl(TestDb.Scalar("PROFITSTORAGE", "SELECT Amount FROM RETURNPURCHASEITEMS WHERE Category = 'Freight'")))
+    End Sub
 End Class
