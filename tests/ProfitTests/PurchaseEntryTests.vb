@@ -150,6 +150,19 @@ Public Class PurchaseEntryTests
         Assert.Equal({"Alert|The list contains some Particulars." & vbCrLf & "Remove all to change URD."}, shown)
         Assert.True(screen.chkURD.Checked)
     End Sub
+
+    <Fact>
+    Public Sub APercentDiscountOnTaxInclusiveRatesFollowsTheLinesAdded()
+        TestDb.Execute("PROFITSTORAGE", "UPDATE FORMAT SET InputVATMethod = 'Inclusive'")
+        Dim screen As New PurchaseEntry
+        screen.Show()
+        screen.cmbname.Text = "Asha Traders"
+        screen.txtDiscAllPercent.Text = "10"
+        Stockroom.Buy(screen.cmbSearch, screen.dgItem, "Book", 4, 0)
+        Dialogs.Answer(DialogResult.OK, Sub() screen.menuSave.PerformClick())
+        ' 200.00, tax included, less 10% of it is 180
+        Assert.Equal(180.0, CDbl(TestDb.Scalar("PROFITSTORAGE", "SELECT Total FROM PURCHASE")))
+    End Sub
 End Class
 
 ' Input steps shared by the purchase and stock screens' tests: typed keys, menu clicks, grid clicks, stock rows.

@@ -63,4 +63,19 @@ Public Class ReturnPurchaseTests
         Assert.Equal(5.0, CDbl(TestDb.Scalar("PROFITSTORAGE", "SELECT VAT FROM RETURNPURCHASEITEMS WHERE Category = 'Freight'")))
         Assert.Equal(105.0, CDbl(TestDb.Scalar("PROFITSTORAGE", "SELECT Amount FROM RETURNPURCHASEITEMS WHERE Category = 'Freight'")))
     End Sub
+
+    <Fact>
+    Public Sub APercentDiscountFollowsTheLinesAdded()
+        Dim screen As New ReturnPurchase
+        screen.Show()
+        screen.cmbname.Text = "Asha Traders"
+        screen.txtDiscAllPercent.Text = "10"
+        screen.cmbSearch.Text = "Pen"
+        Key(screen.cmbSearch, ChrW(13))
+        Stockroom.Cell(screen.dgItem, 6, 4)
+        Key(screen.dgItem, ChrW(13))
+        Dialogs.Answer(DialogResult.OK, Sub() screen.menuSave.PerformClick())
+        ' 47.20 less 10% of the 40.00 taxable value is 43.20, rounded off to 43
+        Assert.Equal(43.0, CDbl(TestDb.Scalar("PROFITSTORAGE", "SELECT Total FROM RETURNPURCHASE")))
+    End Sub
 End Class
