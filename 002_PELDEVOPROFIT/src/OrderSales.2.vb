@@ -226,12 +226,12 @@ Partial Public Class OrderSales
         cmd.CommandText = "SELECT * FROM FORMAT"
         dr = cmd.ExecuteReader
         cmd.Dispose()
+        ' The footer must exist before the caption, quantity and cess-column lines below touch
+        ' its cells, and also when FORMAT has no row.
+        InitializeFooter()
         If dr.Read Then
             cur = dr!Currency
             SRD = dr!SRateDecimal
-            ' The footer must exist before the caption, quantity and cess-column lines below touch
-            ' its cells.
-            InitializeFooter()
             cmbPOS.Text = dr!SalesPOS
             colItemRate.HeaderText = "Rate(" & cur & ")"
             colItemMRP.HeaderText = "MRP(" & cur & ")"
@@ -318,8 +318,6 @@ Partial Public Class OrderSales
             End If
 
             TypeAndSearch = dr!TypeAndSearch
-        Else
-            InitializeFooter()
         End If
         dr.Close()
 
