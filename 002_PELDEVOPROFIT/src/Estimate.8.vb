@@ -346,7 +346,7 @@ Partial Public Class Estimate
             Next
             e.Graphics.Restore(gsRows)
             e.Graphics.DrawString("____________________________________________________________________________________________", New Font("Calibri", 12, FontStyle.Regular), Brushes.Black, 5, 240 + ((sizwidth - intFirst) * 25))
-            ' Totals start at 260 + 25 × Rows.Count, 20 units below the closing rule.
+            ' Totals start at 260 + 25 × the rows printed on this page, 20 units below the closing rule.
             tabct = 260 + ((sizwidth - intFirst) * 25)
             ' Loop1 is reused here as the running offset below tabct. Only one branch runs per
             ' page, so no earlier value of Loop1 is carried in.

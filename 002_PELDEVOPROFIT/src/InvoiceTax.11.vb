@@ -505,11 +505,11 @@ Partial Public Class InvoiceTax
                 End If
             Next
 
-            ' cnt equals Rows.Count after the loop, so the rule sits at 285 + Rows.Count * 25.
-            ' With 3 rows that is 360.
+            ' cnt equals Rows.Count after the loop, so the rule sits at 285 + 25 times the rows
+            ' printed on this page (cnt - intFirst). With 3 rows that is 360.
             e.Graphics.Restore(gsRows)
             e.Graphics.DrawString("____________________________________________________________________________________________", (New Font("Calibri", 12, FontStyle.Regular)), Brushes.Black, 5, 285 + ((cnt - intFirst) * 25))
-            ' Totals start 20 units below that rule at 305 + cnt * 25, and each summary line steps
+            ' Totals start 20 units below that rule, and each summary line steps
             ' by the 20-unit AddSpace.
             Dim StartBill As Integer = 305 + ((cnt - intFirst) * 25)
             Dim cntbill As Integer = 0

@@ -379,7 +379,7 @@ Partial Public Class OrderSales
             ' End of line
 
             Gpos = 260 + ((i - intFirst) * 25)
-            ' Rows step 25 and footer lines step 20. Example: with 3 rows the last item is at 290,
+            ' Rows step 25 and footer lines step 20. Example: with 3 rows on the page the last item is at 290,
             ' the rule at 315 and Gpos at 335.
             Dim p As Integer = 0
             Dim h As Integer = 20
