@@ -48,8 +48,6 @@ Partial Public Class PurchaseEntry
             e.Graphics.DrawString("Particulars", New Font("Calibri", 8, FontStyle.Bold), Brushes.Black, 20, 150)
             e.Graphics.DrawString("Qty", New Font("Calibri", 8, FontStyle.Bold), Brushes.Black, 135 - e.Graphics.MeasureString("Qty", New Font("Calibri", 8, FontStyle.Bold)).Width, 150)
             e.Graphics.DrawString("Rate", New Font("Calibri", 8, FontStyle.Bold), Brushes.Black, 185 - e.Graphics.MeasureString("Rate", New Font("Calibri", 8, FontStyle.Bold)).Width, 150)
-            ' The offset is measured on the fixed text "Tax(%)" rather than on the label drawn, so
-            ' where the label starts does not depend on strGstVat.
             e.Graphics.DrawString(strGstVat & "(%)", New Font("Calibri", 8, FontStyle.Bold), Brushes.Black, 225 - e.Graphics.MeasureString(strGstVat & "(%)", New Font("Calibri", 8, FontStyle.Bold)).Width, 150)
             e.Graphics.DrawString("Amount", New Font("Calibri", 8, FontStyle.Bold), Brushes.Black, 280 - e.Graphics.MeasureString("Amount", New Font("Calibri", 8, FontStyle.Bold)).Width, 150)
             ' Each row's Y comes from its grid index X, not from a count of printed rows. A row

@@ -35,9 +35,9 @@ Partial Public Class PurchaseEntry
                 command.Dispose()
             End If
         Next
+        transaction.Commit()
         ' Clearing both grids afterwards stops a later call from applying the same quantities
         ' twice.
-        transaction.Commit()
         dgAdd.Rows.Clear()
         dgDeduct.Rows.Clear()
         Finally
