@@ -38,11 +38,9 @@ Partial Public Class PurchaseEntry
         If NewAdd = 2 Then
             '--- item already in bill 
             Exit Sub
-        ElseIf NewAdd = 1 Then
+        ElseIf NewAdd = 1 OrElse NewAdd = 3 Then
             ' The third value is cell 19 times the quantity, e.g. 12 per unit times 3 units gives
             ' 36.
-            dgAdd.Rows.Add(jrw.Cells(1).Value.ToString, jrw.Cells(4).Value.ToString, Val(jrw.Cells(19).Value.ToString.Replace(",", "")) * Val(jrw.Cells(6).Value.ToString.Replace(",", "")))
-        ElseIf NewAdd = 3 Then
             dgAdd.Rows.Add(jrw.Cells(1).Value.ToString, jrw.Cells(4).Value.ToString, Val(jrw.Cells(19).Value.ToString.Replace(",", "")) * Val(jrw.Cells(6).Value.ToString.Replace(",", "")))
         Else
             ' Any other result still adds the line, but with code and cell 3 blanked.

@@ -42,11 +42,7 @@ Partial Public Class PurchaseEntry
 
                         If rtnVal1 = 2 Then : Exit Sub : End If
 
-                        If rtnVal1 = 1 Then  ' Add Stock Cases
-                            dgAdd.Rows.Add(.Cells(1).Value.ToString, .Cells(4).Value.ToString, (Val(.Cells(19).Value.ToString.Replace(",", "")) * Val(.Cells(6).Value.ToString.Replace(",", ""))))
-                            ' Cell 19 is reset to 1 after the bill row is built, so the bill row
-                            ' and dgAdd both get cell 19 times cell 6.
-                        ElseIf rtnVal1 = 3 Then
+                        If rtnVal1 = 1 OrElse rtnVal1 = 3 Then  ' Add Stock Cases
                             dgAdd.Rows.Add(.Cells(1).Value.ToString, .Cells(4).Value.ToString, (Val(.Cells(19).Value.ToString.Replace(",", "")) * Val(.Cells(6).Value.ToString.Replace(",", ""))))
                         Else
                             .Cells(1).Value = ""
@@ -110,6 +106,8 @@ Partial Public Class PurchaseEntry
                                                                ItemGR, cmbItemGroup.Text.Trim)
 
                         End If
+                        ' Cell 19 is reset to 1 only after the bill row is built, so the bill row
+                        ' and dgAdd both get cell 19 times cell 6.
                         If rtnVal1 = 1 Then
                             .Cells(19).Value = 1
                         End If
