@@ -1,8 +1,6 @@
 Partial Public Class ReturnPurchase
     Inherits System.Windows.Forms.Form
 
-    Private mURDReverting As Boolean = False
-
     Private Sub TextBox_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
         If e.KeyCode = Keys.Enter Then
             ' The row is captured before dgItemKeyPress runs, so that routine can read jItemRow.
@@ -179,12 +177,14 @@ Partial Public Class ReturnPurchase
     End Sub
 
     Private Sub chkURD_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkURD.CheckedChanged
-        If mURDReverting Then Exit Sub
+        ' The Static flag keeps the programmatic toggle below from re-entering this handler.
+        Static reverting As Boolean
+        If reverting Then Exit Sub
         If dgbill.Rows.Count > 0 Then
             MsgBox("The list contains some Particulars." & vbNewLine & "Remove all to change URD.", MsgBoxStyle.Exclamation, "Alert")
-            mURDReverting = True
+            reverting = True
             chkURD.Checked = Not chkURD.Checked
-            mURDReverting = False
+            reverting = False
         End If
         If chkURD.Checked = True Then cmbVATMethod.Text = "Exclusive" : cmbVATMethod.Enabled = False Else cmbVATMethod.Enabled = True
     End Sub
