@@ -213,7 +213,7 @@ Partial Public Class PurchaseEntry
             txtBulkVAT.Text = "0.00" : txtBulkCess.Text = "0.00" : txtBulkPurchaseRate.Text = "0.00" : txtBulkSalesRate.Text = "0.00" : txtBulkMRP.Text = "0.00"
         End If
         Catch
-            grpBulkSpec.Visible = False : panMain.Enabled = True
+            cmdCloseBulkSpec_Click(sender, e)
             Throw
         Finally
             If rd IsNot Nothing AndAlso Not rd.IsClosed Then rd.Close()
