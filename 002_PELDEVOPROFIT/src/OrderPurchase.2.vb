@@ -73,8 +73,10 @@ Partial Public Class OrderPurchase
         If dr.Read Then
             cur = dr("Currency")
             PRD = dr("PRateDecimal")
-            ' The footer is built here, after PRD is read, because the lines below write into its
-            ' cells and hide its columns. Those lines would fail if the footer did not exist yet.
+            QtyDecimal = dr("QtyDecimal")
+            ' The footer is built here, after PRD and QtyDecimal are read, because the lines below
+            ' write into its cells and hide its columns. Those lines would fail if the footer did not
+            ' exist yet.
             InitializeFooter()
 
             cmbPOS.Text = dr("PurchasePOS")
@@ -114,8 +116,6 @@ Partial Public Class OrderPurchase
             End If
 
 
-            QtyDecimal = dr("QtyDecimal")
-            footer.Rows(0).Cells(6).Value = FormatNumber("0", QtyDecimal)
 
             'CESS VISIBILITY
             If dr("CessOption") = False Then

@@ -185,8 +185,9 @@ Partial Public Class ReturnPurchase
         If red.Read = True Then
             cur = red("Currency")
             PRD = red("PRateDecimal")
-            ' The footer is built here, after PRD is read. The footer lines that follow need it to
-            ' exist.
+            QtyDecimal = red("QtyDecimal")
+            ' The footer is built here, after PRD and QtyDecimal are read. The footer lines that
+            ' follow need it to exist.
             InitializeFooter()
             cmbPOS.Text = red("PurchasePOS")
             dgItem.Columns(8).HeaderText = "Rate(" & cur & ")"
@@ -210,8 +211,6 @@ Partial Public Class ReturnPurchase
             TypeAndSearch = red("TypeAndSearch")
             ' Only the exact text "Cash" sets AutoAmountCash; any other payment mode clears it.
             If red("PaymentMode") = "Cash" Then AutoAmountCash = True Else AutoAmountCash = False
-            QtyDecimal = red("QtyDecimal")
-            footer.Rows(0).Cells(6).Value = FormatNumber(lblQty.Text.Trim.Replace(",", ""), QtyDecimal)
             cmbVATMethod.Text = red("InputVATMethod")
             ' With cess disabled, the cess columns are hidden in both grids and in footer columns
             ' 14 and 15.
