@@ -323,7 +323,6 @@ Partial Public Class Production
 
                     ' Each grid row becomes one Items element. The grid has cells up to index 8
                     ' only, so SRate to UnitValue (cells 9 to 13) are written as empty strings.
-                    Dim CellText = Function(r As Integer, c As Integer) If(c < dgbill.ColumnCount, Convert.ToString(dgbill.Rows(r).Cells(c).Value), "")
                     For i = 0 To dgbill.Rows.Count - 1
 
                         .WriteStartElement("Items")
@@ -357,23 +356,23 @@ Partial Public Class Production
                         .WriteEndElement()
 
                         .WriteStartElement("SRate")
-                        .WriteString(CellText(i, 9))
+                        .WriteString("")
                         .WriteEndElement()
 
                         .WriteStartElement("MRP")
-                        .WriteString(CellText(i, 10))
+                        .WriteString("")
                         .WriteEndElement()
 
                         .WriteStartElement("Tax")
-                        .WriteString(CellText(i, 11))
+                        .WriteString("")
                         .WriteEndElement()
 
                         .WriteStartElement("Cess")
-                        .WriteString(CellText(i, 12))
+                        .WriteString("")
                         .WriteEndElement()
 
                         .WriteStartElement("UnitValue")
-                        .WriteString(CellText(i, 13))
+                        .WriteString("")
                         .WriteEndElement()
 
                         .WriteEndElement()
