@@ -205,7 +205,7 @@ Partial Public Class Production
         BillCommand.CommandText = "INSERT INTO PRODUCTION VALUES(@ProNum,@BillTime,@ItemCode,@Name,@ItemSpec,@Batch,@Qty,@Unit,@UnitValue,@Prefix,1,1,@ProductionStatus,0)"
         BillCommand.Parameters.Clear()
         BillCommand.Parameters.AddWithValue("@ProNum", ProNum)
-        BillCommand.Parameters.AddWithValue("@BillTime", dtDate.Value.ToString("dd MMMM yyyy hh:mm:ss tt"))
+        BillCommand.Parameters.AddWithValue("@BillTime", dtDate.Value)
         BillCommand.Parameters.AddWithValue("@ItemCode", txtBarCode.Text.Trim)
         BillCommand.Parameters.AddWithValue("@Name", cmbcat.Text.Trim)
         BillCommand.Parameters.AddWithValue("@ItemSpec", cmbItemSpec.Text.Trim)
@@ -366,9 +366,8 @@ Partial Public Class Production
 
         BillCommand.CommandText = "UPDATE PRODUCTION SET BillTime=@BillTime, ItemCode=@ItemCode, Name=@Name, ItemSpec=@ItemSpec, Batch=@Batch, Qty=@Qty, Unit=@Unit, UnitValue=@UnitValue, ProductionStatus=@ProductionStatus WHERE ProNumber LIKE '" & ProNum & "'"
         BillCommand.Parameters.Clear()
-        ' On update the time is stored as text in this fixed pattern, the same one the insert
-        ' uses.
-        BillCommand.Parameters.AddWithValue("@BillTime", dtDate.Value.ToString("dd MMMM yyyy hh:mm:ss tt"))
+        ' The time goes to the server as a date, as the insert sends it.
+        BillCommand.Parameters.AddWithValue("@BillTime", dtDate.Value)
         BillCommand.Parameters.AddWithValue("@ItemCode", txtBarCode.Text.Trim)
         BillCommand.Parameters.AddWithValue("@Name", cmbcat.Text.Trim)
         BillCommand.Parameters.AddWithValue("@ItemSpec", cmbItemSpec.Text.Trim)
