@@ -65,6 +65,7 @@ Partial Public Class ItemsSub
         Dim dr As SqlDataReader
         cn.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='<db-password>'"
         cn.Open()
+        Try
         cmd = cn.CreateCommand
         ' Checks run in a fixed order: a removed name blocks creation first, then an exact
         ' ItemCode and Batch duplicate, then an ItemCode already used by a different name or spec.
@@ -76,7 +77,6 @@ Partial Public Class ItemsSub
         If dr.Read = True Then
             dr.Close()
             MsgBox("This Item Name is in the removed list. Hence cannot be created.", MsgBoxStyle.Exclamation, "Non Exisitng Name")
-            cn.Close()
             Return 0
         Else
             dr.Close()
@@ -90,7 +90,6 @@ Partial Public Class ItemsSub
                 dr.Close()
                 MsgBox("This Item detail is existing.", MsgBoxStyle.Exclamation, "Existing Item")
                 txtItemCode.Focus()
-                cn.Close()
                 Return 0
             End If
             dr.Close()
@@ -105,7 +104,6 @@ Partial Public Class ItemsSub
                 If UCase(dr("Name").ToString) <> UCase(cmbName.Text.Trim) Or UCase(dr("ItemSpec").ToString) <> UCase(cmbSpec.Text.Trim) Then
                     MsgBox("Item Name, ItemCode and Specifications are not matching.", MsgBoxStyle.Exclamation, "Item Mismatch")
                     txtItemCode.Focus()
-                    cn.Close()
                     Return 0
                 End If
                 dr.Close()
@@ -158,9 +156,11 @@ Partial Public Class ItemsSub
             cmd.Parameters.AddWithValue("@DiscountPercent", Val(txtDiscPercent.Text.Trim.Replace(",", "")))
             cmd.ExecuteNonQuery()
             cmd.Dispose()
-            cn.Close()
             Return 1
         End If
+        Finally
+            cn.Close()
+        End Try
     End Function
 
     Private Sub cmdadd_Click(sender As System.Object, e As System.EventArgs) Handles cmdadd.Click
