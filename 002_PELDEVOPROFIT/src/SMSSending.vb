@@ -58,10 +58,7 @@ Public Class SMSSending
             clients = New System.Net.WebClient()
             If SendTogether = 0 Or isTrans Then
                 For i As Integer = 0 To totSms - 1
-                    If BackGroundDownloader.CancellationPending Then
-                        e.Cancel = True
-                        Exit For
-                    End If
+                    If BackGroundDownloader.CancellationPending Then Exit For
                     If SMSCount <= 0 Then
                         MsgBox("Your message pack is over. Please purchase a new message pack.", MsgBoxStyle.Exclamation, "Message Pack")
                         Exit For

@@ -84,10 +84,7 @@ Public Class SMSSendingDue
         Dim wb As New WebClient
         Dim urlString As String
         For i As Integer = 0 To totSms - 1
-            If BackGroundDownloader.CancellationPending Then
-                e.Cancel = True
-                Exit For
-            End If
+            If BackGroundDownloader.CancellationPending Then Exit For
             If SMSCount <= 0 Then
                 MsgBox("Your message pack is over. Please purchase a new message pack.", MsgBoxStyle.Exclamation, "Message Pack")
                 Exit For
