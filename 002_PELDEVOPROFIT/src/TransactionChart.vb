@@ -70,8 +70,8 @@ Public Class TransactionChart
             ' Each Particular literal in the query must match a designer series name exactly, or
             ' the lookup fails. The month number is the X value and MonthName turns month 3 into
             ' the "March" axis label. A month with no rows gets no point, and rows arrive ordered by month.
-            Dim PointIndex As Integer = ChartView.Series.Item(MyReader("Particular")).Points.AddXY(MyReader("MonthYear"), MyReader("Total"))
-            ChartView.Series.Item(MyReader("Particular")).Points(PointIndex).AxisLabel = MonthName(MyReader("MonthYear"))
+            Dim Points = ChartView.Series.Item(MyReader("Particular")).Points
+            Points(Points.AddXY(MyReader("MonthYear"), MyReader("Total"))).AxisLabel = MonthName(MyReader("MonthYear"))
         End While
         Finally
             If MyReader IsNot Nothing Then MyReader.Close()
