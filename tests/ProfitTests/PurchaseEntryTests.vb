@@ -81,11 +81,16 @@ Public Class PurchaseEntryTests
 
     <Fact>
     Public Sub LoadsEditsAndCancelsASavedPurchase()
+        ' An underscore in a code is a plain character: buying P_2 leaves PX2 alone, saved or modified.
+        Stockroom.Item("P_2", "Pencil", 5, 0, 0)
+        Stockroom.Item("PX2", "Pad", 5, 0, 0)
         Dim screen As New PurchaseEntry
         screen.Show()
         screen.cmbname.Text = "Asha Traders"
-        Stockroom.Buy(screen.cmbSearch, screen.dgItem, "Pen", 10, 0)
+        Stockroom.Buy(screen.cmbSearch, screen.dgItem, "Pencil", 10, 0)
         Dialogs.Answer(DialogResult.OK, Sub() screen.menuSave.PerformClick())
+        Assert.Equal(20.0, Stockroom.Stock("P_2"))
+        Assert.Equal(10.0, Stockroom.Stock("PX2"))
         CloseScreen(screen)
 
         FrAcNum = CStr(TestDb.Scalar("PROFITSTORAGE", "SELECT PurchaseNumber FROM PURCHASE"))
@@ -97,39 +102,13 @@ Public Class PurchaseEntryTests
         Stockroom.Cell(screen.dgItem, 6, 12)
         Key(screen.dgItem, ChrW(13))
         Dialogs.Answer(DialogResult.OK, Sub() screen.menuSave.PerformClick())
-        Assert.Equal(22.0, Stockroom.Stock("P1"))
+        Assert.Equal(22.0, Stockroom.Stock("P_2"))
+        Assert.Equal(10.0, Stockroom.Stock("PX2"))
 
         Dim shown = Dialogs.Answer(DialogResult.Yes, Sub() screen.menuDelete.PerformClick())
         Assert.Equal({"Cancel Confirmation|Are you sure want to cancel this entry?", "Cancelled|Purchase Entry cancelled successfully."}, shown)
-        Assert.Equal(10.0, Stockroom.Stock("P1"))
+        Assert.Equal(10.0, Stockroom.Stock("P_2"))
         Assert.False(CBool(TestDb.Scalar("PROFITSTORAGE", "SELECT Present FROM PURCHASE")))
-    End Sub
-
-    <Fact>
-    Public Sub ChangesOnlyTheStockOfItsOwnItemCode()
-        ' An underscore in a code is a plain character: buying P_2 leaves PX2 alone.
-        Stockroom.Item("P_2", "Pencil", 5, 0, 0)
-        Stockroom.Item("PX2", "Pad", 5, 0, 0)
-        Dim screen As New PurchaseEntry
-        screen.Show()
-        screen.cmbname.Text = "Asha Traders"
-        Stockroom.Buy(screen.cmbSearch, screen.dgItem, "Pencil", 3, 0)
-        Dialogs.Answer(DialogResult.OK, Sub() screen.menuSave.PerformClick())
-        Assert.Equal(13.0, Stockroom.Stock("P_2"))
-        Assert.Equal(10.0, Stockroom.Stock("PX2"))
-
-        ' So does modifying the saved entry.
-        CloseScreen(screen)
-        FrAcNum = CStr(TestDb.Scalar("PROFITSTORAGE", "SELECT PurchaseNumber FROM PURCHASE"))
-        screen = New PurchaseEntry
-        screen.Show()
-        screen.dgbill.CurrentCell = screen.dgbill.Rows(0).Cells(2)
-        Raise(screen.dgbill, "OnCellDoubleClick", New DataGridViewCellEventArgs(2, 0))
-        Stockroom.Cell(screen.dgItem, 6, 5)
-        Key(screen.dgItem, ChrW(13))
-        Dialogs.Answer(DialogResult.OK, Sub() screen.menuSave.PerformClick())
-        Assert.Equal(15.0, Stockroom.Stock("P_2"))
-        Assert.Equal(10.0, Stockroom.Stock("PX2"))
     End Sub
 
     <Fact>
