@@ -10,33 +10,23 @@ Public Class ReturnPurchaseTests
 
     <Fact>
     Public Sub AReturnLowersTheStock()
-        Dim screen As New ReturnPurchase
-        screen.Show()
-        screen.cmbname.Text = "Asha Traders"
-        Stockroom.Buy(screen.cmbSearch, screen.dgItem, "Pen", 4, 0)
-        Dim shown = Dialogs.Answer(DialogResult.OK, Sub() screen.menuSave.PerformClick())
-        Assert.Equal({"Saved|Entry saved successfully."}, shown)
-        Assert.Equal(6.0, Stockroom.Stock("P1"))
-        Assert.Equal(47.2, CDbl(TestDb.Scalar("PROFITSTORAGE", "SELECT Amount FROM RETURNPURCHASEITEMS WHERE ItemCode = 'P1'")), 2)
-
-        ' Cancelling the saved note puts the goods back.
-        shown = Dialogs.Answer(DialogResult.Yes, Sub() screen.menuDelete.PerformClick())
-        Assert.Equal({"Cancel Confirmation|Are you sure want to cancel this entry?", "Cancelled|Debit Note cancelled successfully."}, shown)
-        Assert.Equal(10.0, Stockroom.Stock("P1"))
-    End Sub
-
-    <Fact>
-    Public Sub AReturnLowersOnlyTheStockOfItsOwnItemCode()
         ' An underscore in a code is a plain character: returning P_2 leaves PX2 alone.
-        Stockroom.Item("P_2", "Pencil", 5, 0, 0)
+        Stockroom.Item("P_2", "Pencil", 10, 18, 0)
         Stockroom.Item("PX2", "Pad", 5, 0, 0)
         Dim screen As New ReturnPurchase
         screen.Show()
         screen.cmbname.Text = "Asha Traders"
         Stockroom.Buy(screen.cmbSearch, screen.dgItem, "Pencil", 4, 0)
-        Dialogs.Answer(DialogResult.OK, Sub() screen.menuSave.PerformClick())
+        Dim shown = Dialogs.Answer(DialogResult.OK, Sub() screen.menuSave.PerformClick())
+        Assert.Equal({"Saved|Entry saved successfully."}, shown)
         Assert.Equal(6.0, Stockroom.Stock("P_2"))
         Assert.Equal(10.0, Stockroom.Stock("PX2"))
+        Assert.Equal(47.2, CDbl(TestDb.Scalar("PROFITSTORAGE", "SELECT Amount FROM RETURNPURCHASEITEMS WHERE ItemCode = 'P_2'")), 2)
+
+        ' Cancelling the saved note puts the goods back.
+        shown = Dialogs.Answer(DialogResult.Yes, Sub() screen.menuDelete.PerformClick())
+        Assert.Equal({"Cancel Confirmation|Are you sure want to cancel this entry?", "Cancelled|Debit Note cancelled successfully."}, shown)
+        Assert.Equal(10.0, Stockroom.Stock("P_2"))
     End Sub
 
     <Fact>
