@@ -13,13 +13,12 @@ Public Class ProductionTests
         TestDb.Execute("PROFITSTORAGE", "UPDATE ITEMS SET GoodsType = CASE ItemCode WHEN 'K1' THEN 3 ELSE 0 END")
     End Sub
 
-    <Fact>
-    Public Sub CompletingAProductionConsumesTheRawItemsAndAddsTheProduct()
+    ' Opens Production and enters 2 Kits (K1, the product) made from 6 Pens (P1, the raw item).
+    Private Function TwoKitsOfSixPens() As Production
         Dim screen As New Production
         screen.Show()
         screen.txtBarCode.Text = "K1"
         Key(screen.txtBarCode, ChrW(13))
-        Assert.Equal("Kit", screen.cmbcat.Text)
         screen.txtQty.Text = "2"
         screen.cmbUnit.Text = "NOS"
         screen.txtValue.Text = "1"
@@ -27,6 +26,13 @@ Public Class ProductionTests
         Key(screen.cmbSearch, ChrW(13))
         Stockroom.Cell(screen.dgItem, 6, 6)
         Key(screen.dgItem, ChrW(13))
+        Return screen
+    End Function
+
+    <Fact>
+    Public Sub CompletingAProductionConsumesTheRawItemsAndAddsTheProduct()
+        Dim screen = TwoKitsOfSixPens()
+        Assert.Equal("Kit", screen.cmbcat.Text)
         Dim shown = Dialogs.Answer(DialogResult.OK, Sub() screen.menuCompleteProduction.PerformClick())
         Assert.Equal({"Completed|Production completed successfully."}, shown)
         Assert.Equal(4.0, Stockroom.Stock("P1"))
@@ -36,17 +42,7 @@ Public Class ProductionTests
 
     <Fact>
     Public Sub SaveAndExportWritesTheEntryAsXml()
-        Dim screen As New Production
-        screen.Show()
-        screen.txtBarCode.Text = "K1"
-        Key(screen.txtBarCode, ChrW(13))
-        screen.txtQty.Text = "2"
-        screen.cmbUnit.Text = "NOS"
-        screen.txtValue.Text = "1"
-        screen.cmbSearch.Text = "Pen"
-        Key(screen.cmbSearch, ChrW(13))
-        Stockroom.Cell(screen.dgItem, 6, 6)
-        Key(screen.dgItem, ChrW(13))
+        Dim screen = TwoKitsOfSixPens()
         screen.FolderXML.SelectedPath = Folder
         Dim shown = Dialogs.Answer(DialogResult.OK, Sub() screen.menuExport.PerformClick())
         Assert.Equal({"Exported|Production entry exported successfully.", "Saved and Exported|Save and Export completed."}, shown)
