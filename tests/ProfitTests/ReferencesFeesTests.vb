@@ -8,40 +8,26 @@ Public Class ReferencesFeesTests
 
     <Fact>
     Public Sub AddsEditsAndDeletesAReference()
-        Dim screen As New Reference
-        screen.Show()
-        screen.txtname.Text = "Dr. Rao"
-        screen.txtspcl.Text = "Dealer"
-        Dialogs.Press(screen.cmdadd)
-        Assert.Equal("Dealer|-|-", TestDb.Scalar(Db, "SELECT Specialist||'|'||ContactNumber||'|'||Address FROM REFERENCE WHERE Name = 'Dr. Rao'"))
-
-        ClickButtonCell(screen.dgdoc, 0, 0)
-        screen.txtph.Text = "9845012345"
-        Dialogs.Press(screen.cmdadd)
-        Assert.Equal("9845012345", TestDb.Scalar(Db, "SELECT ContactNumber FROM REFERENCE WHERE Name = 'Dr. Rao'"))
-        Assert.Equal("9845012345", screen.dgdoc.Rows(0).Cells(4).Value)
-
-        Dialogs.Answer(DialogResult.Yes, Sub() ClickButtonCell(screen.dgdoc, 0, 1))
-        Assert.Equal(0L, CLng(TestDb.Scalar(Db, "SELECT COUNT(*) FROM REFERENCE")))
-        Assert.Equal(0, screen.dgdoc.Rows.Count)
-        Shut(screen)
-    End Sub
-
-    <Fact>
-    Public Sub KeepsAReferenceWhoseNameOnlyLooksAlike()
         TestDb.Execute(Db, "INSERT INTO REFERENCE VALUES('Dr Rao', 'Dealer', '9845012345', '-')")
         Dim screen As New Reference
         screen.Show()
         ' "Dr_Rao" is a reference of its own: adding it is not refused as existing, and editing and deleting it
         ' leave "Dr Rao" as it was.
         screen.txtname.Text = "Dr_Rao"
+        screen.txtspcl.Text = "Dealer"
         Assert.Empty(Dialogs.Answer(DialogResult.OK, Sub() Dialogs.Press(screen.cmdadd)))
+        Assert.Equal("Dealer|-|-", TestDb.Scalar(Db, "SELECT Specialist||'|'||ContactNumber||'|'||Address FROM REFERENCE WHERE Name = 'Dr_Rao'"))
+
         Dim added = Function() screen.dgdoc.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(2).Value) = "Dr_Rao").Index
         ClickButtonCell(screen.dgdoc, added(), 0)
         screen.txtph.Text = "9000000000"
         Dialogs.Press(screen.cmdadd)
+        Assert.Equal("9000000000", TestDb.Scalar(Db, "SELECT ContactNumber FROM REFERENCE WHERE Name = 'Dr_Rao'"))
+        Assert.Equal("9000000000", screen.dgdoc.Rows(added()).Cells(4).Value)
+
         Dialogs.Answer(DialogResult.Yes, Sub() ClickButtonCell(screen.dgdoc, added(), 1))
         Assert.Equal("Dr Rao|9845012345", TestDb.Scalar(Db, "SELECT group_concat(Name||'|'||ContactNumber) FROM REFERENCE"))
+        Assert.Equal(1, screen.dgdoc.Rows.Count)
         Shut(screen)
     End Sub
 
