@@ -86,24 +86,29 @@ Public Class ItemsTests
 
     <Fact>
     Public Sub RetiresASubItemInUseAndRestoresIt()
-        Stockroom.Item("P1", "Pen", 10, 18, 0)
-        TestDb.Execute("PROFITSTORAGE", "INSERT INTO STOCKLOSS VALUES('2026-12-01 00:00:00','Pen','Damaged',1,'NOS',10,1,1,'P1','Blue','')")
+        Stockroom.Item("P_1", "Pen", 10, 18, 0)
+        Stockroom.Item("PX1", "Pen", 10, 18, 0)
+        TestDb.Execute("PROFITSTORAGE", "UPDATE ITEMS SET Present = 0 WHERE ItemCode = 'PX1'")
+        TestDb.Execute("PROFITSTORAGE", "INSERT INTO STOCKLOSS VALUES('2026-12-01 00:00:00','Pen','Damaged',1,'NOS',10,1,1,'P_1','Blue','')")
         ItemNameSub = "Pen"
         Dim subItems As New ItemsSub
         subItems.Show()
-        Assert.Equal("P1", subItems.dgitem.Rows(0).Cells(2).Value)
+        Assert.Equal("P_1", subItems.dgitem.Rows(0).Cells(2).Value)
         Dim shown = Dialogs.Answer(DialogResult.Yes, Sub() ClickCell(subItems.dgitem, 0, 1))
         Assert.Equal({"Remove Item|This Item Code is present in some transactions. Are you sure want to move this Item to removed list?"}, shown)
-        Assert.False(CBool(TestDb.Scalar("PROFITSTORAGE", "SELECT Present FROM ITEMS WHERE ItemCode = 'P1'")))
+        Assert.False(CBool(TestDb.Scalar("PROFITSTORAGE", "SELECT Present FROM ITEMS WHERE ItemCode = 'P_1'")))
 
+        ' Restoring P_1 leaves the removed look-alike PX1 removed.
         Dim removed As New ItemsSubRemoved
         removed.Show()
-        Dialogs.Answer(DialogResult.Yes, Sub() ClickCell(removed.dgOld, 0, 0))
-        Assert.True(CBool(TestDb.Scalar("PROFITSTORAGE", "SELECT Present FROM ITEMS WHERE ItemCode = 'P1'")))
+        Dim row = removed.dgOld.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells(2).Value) = "P_1").Index
+        Dialogs.Answer(DialogResult.Yes, Sub() ClickCell(removed.dgOld, row, 0))
+        Assert.True(CBool(TestDb.Scalar("PROFITSTORAGE", "SELECT Present FROM ITEMS WHERE ItemCode = 'P_1'")))
+        Assert.Equal("PX1", TestDb.Scalar("PROFITSTORAGE", "SELECT group_concat(ItemCode) FROM ITEMS WHERE Present = 0"))
     End Sub
 
     <Fact>
-    Public Sub RemovingOrRestoringASubItemLeavesALookAlikeCodeAlone()
+    Public Sub RemovingASubItemInNoEntryDeletesItAndLeavesALookAlikeCodeAlone()
         Stockroom.Item("P_1", "Pen", 10, 18, 0)
         Stockroom.Item("PX1", "Pen", 10, 18, 0)
         ItemNameSub = "Pen"
@@ -113,14 +118,6 @@ Public Class ItemsTests
         Dim row = subItems.dgitem.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells(2).Value) = "P_1").Index
         Dialogs.Answer(DialogResult.Yes, Sub() ClickCell(subItems.dgitem, row, 1))
         Assert.Equal("PX1", TestDb.Scalar("PROFITSTORAGE", "SELECT group_concat(ItemCode) FROM ITEMS"))
-
-        Stockroom.Item("P_1", "Pen", 10, 18, 0)
-        TestDb.Execute("PROFITSTORAGE", "UPDATE ITEMS SET Present = 0")
-        Dim removed As New ItemsSubRemoved
-        removed.Show()
-        row = removed.dgOld.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells(2).Value) = "P_1").Index
-        Dialogs.Answer(DialogResult.Yes, Sub() ClickCell(removed.dgOld, row, 0))
-        Assert.Equal("PX1", TestDb.Scalar("PROFITSTORAGE", "SELECT group_concat(ItemCode) FROM ITEMS WHERE Present = 0"))
     End Sub
 
     <Fact>
