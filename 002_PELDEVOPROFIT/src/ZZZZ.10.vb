@@ -134,6 +134,7 @@ Partial Public Class ZZZZ
         Dim cn As New SqlConnection
         Dim Balance As Double = 0
         cn.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=<local-db-user>;Password='<local-db-password>'"
+        Try
         cn.Open()
         Dim cmd As SqlCommand
         Dim rd As SqlDataReader
@@ -159,6 +160,11 @@ Partial Public Class ZZZZ
         rd.Close()
         cn.Close()
         MsgBox("Balance (" & cr & ") : " & FormatNumber(Balance, 2) & " /-", MsgBoxStyle.Information, "Balance [" & cmbname.Text.Trim & "]")
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Balance")
+        Finally
+            cn.Close()
+        End Try
     End Sub
 
     Private Sub ChkSendSMS_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChkSendSMS.CheckedChanged
@@ -191,16 +197,18 @@ Partial Public Class ZZZZ
                     End If
 
                     If Not Val(work.PrmCashPaid.Trim.Replace(",", "")) + Val(work.PrmBankPaid.Trim.Replace(",", "")) = Val(work.PrmGrdTotal.Trim.Replace(",", "")) Then
-                        SMS_Text = "http://bhashsms.com/api/sendmsg.php?user=<sms-user>&pass=<sms-password>&sender=" & SenderID & "&phone=" & work.PrmPH.Trim.Replace("+91", "") & "&text=Dear " & work.PrmName & Chr(13) & Chr(10) & "Thank you for choosing " & work.PrmCompany & "." & Chr(13) & Chr(10) & "Inv No : " & work.PrmInNum.Trim & Chr(13) & Chr(10) & "Total(" & work.PrmCr & ") : " & work.PrmGrdTotal & Chr(13) & Chr(10) & "Due(" & work.PrmCr & ") : " & FormatNumber((work.PrmDuePending + Val(work.PrmGrdTotal.Replace(",", ""))) - (Val(work.PrmCashPaid.Trim.Replace(",", "")) + Val(work.PrmBankPaid.Trim.Replace(",", ""))), 2) & Chr(13) & Chr(10) & work.PrmFooter & "&priority=ndnd&stype=normal"
+                        SMS_Text = "http://bhashsms.com/api/sendmsg.php?user=<sms-user>&pass=<sms-password>&sender=" & Uri.EscapeDataString(SenderID) & "&phone=" & Uri.EscapeDataString(work.PrmPH.Trim.Replace("+91", "")) & "&text=" & Uri.EscapeDataString("Dear " & work.PrmName & Chr(13) & Chr(10) & "Thank you for choosing " & work.PrmCompany & "." & Chr(13) & Chr(10) & "Inv No : " & work.PrmInNum.Trim & Chr(13) & Chr(10) & "Total(" & work.PrmCr & ") : " & work.PrmGrdTotal & Chr(13) & Chr(10) & "Due(" & work.PrmCr & ") : " & FormatNumber((work.PrmDuePending + Val(work.PrmGrdTotal.Replace(",", ""))) - (Val(work.PrmCashPaid.Trim.Replace(",", "")) + Val(work.PrmBankPaid.Trim.Replace(",", ""))), 2) & Chr(13) & Chr(10) & work.PrmFooter) & "&priority=ndnd&stype=normal"
                     Else
-                        SMS_Text = "http://bhashsms.com/api/sendmsg.php?user=<sms-user>&pass=<sms-password>&sender=" & SenderID & "&phone=" & work.PrmPH.Trim.Replace("+91", "") & "&text=Dear " & work.PrmName & Chr(13) & Chr(10) & "Thank you for choosing " & work.PrmCompany & "." & Chr(13) & Chr(10) & "Inv No : " & work.PrmInNum.Trim & Chr(13) & Chr(10) & "Total(" & work.PrmCr & ") : " & work.PrmGrdTotal.Trim & Chr(13) & Chr(10) & work.PrmFooter & "&priority=ndnd&stype=normal"
+                        SMS_Text = "http://bhashsms.com/api/sendmsg.php?user=<sms-user>&pass=<sms-password>&sender=" & Uri.EscapeDataString(SenderID) & "&phone=" & Uri.EscapeDataString(work.PrmPH.Trim.Replace("+91", "")) & "&text=" & Uri.EscapeDataString("Dear " & work.PrmName & Chr(13) & Chr(10) & "Thank you for choosing " & work.PrmCompany & "." & Chr(13) & Chr(10) & "Inv No : " & work.PrmInNum.Trim & Chr(13) & Chr(10) & "Total(" & work.PrmCr & ") : " & work.PrmGrdTotal.Trim & Chr(13) & Chr(10) & work.PrmFooter) & "&priority=ndnd&stype=normal"
                     End If
 
-                    Dim stream2 As Stream = Client.OpenRead(SMS_Text)
-                    Dim reader2 As StreamReader = New StreamReader(stream2)
+                    Using stream2 As Stream = Client.OpenRead(SMS_Text)
+                    Using reader2 As StreamReader = New StreamReader(stream2)
                     Dim str2 As String = reader2.ReadToEnd()
                     stream2.Close()
                     reader2.Close()
+                    End Using
+                    End Using
                     SMSCount -= 1
                     SMSSent = 1 'sms was sent to the customer
                 Else
@@ -211,15 +219,17 @@ Partial Public Class ZZZZ
             If work.PrmSendToOwner Then
                 If SMSCount >= 1 Then
                     If Not Val(work.PrmCashPaid.Trim.Replace(",", "")) + Val(work.PrmBankPaid.Trim.Replace(",", "")) = Val(work.PrmGrdTotal.Trim.Replace(",", "")) Then
-                        SMS_Text = "http://bhashsms.com/api/sendmsg.php?user=<sms-user>&pass=<sms-password>&sender=" & SenderID & "&phone=" & work.PrmOwnerNumber & "&text=Customer : " & work.PrmName.Trim & "," & Chr(13) & Chr(10) & "Invoice No : " & work.PrmInNum.Trim & Chr(13) & Chr(10) & "Total(" & work.PrmCr & ") : " & work.PrmGrdTotal.Trim & Chr(13) & Chr(10) & "Due(" & work.PrmCr & ") : " & FormatNumber((work.PrmDuePending + Val(work.PrmGrdTotal.Replace(",", ""))) - (Val(work.PrmCashPaid.Trim.Replace(",", "")) + Val(work.PrmBankPaid.Trim.Replace(",", ""))), 2) & "&priority=ndnd&stype=normal"
+                        SMS_Text = "http://bhashsms.com/api/sendmsg.php?user=<sms-user>&pass=<sms-password>&sender=" & Uri.EscapeDataString(SenderID) & "&phone=" & Uri.EscapeDataString(work.PrmOwnerNumber) & "&text=" & Uri.EscapeDataString("Customer : " & work.PrmName.Trim & "," & Chr(13) & Chr(10) & "Invoice No : " & work.PrmInNum.Trim & Chr(13) & Chr(10) & "Total(" & work.PrmCr & ") : " & work.PrmGrdTotal.Trim & Chr(13) & Chr(10) & "Due(" & work.PrmCr & ") : " & FormatNumber((work.PrmDuePending + Val(work.PrmGrdTotal.Replace(",", ""))) - (Val(work.PrmCashPaid.Trim.Replace(",", "")) + Val(work.PrmBankPaid.Trim.Replace(",", ""))), 2)) & "&priority=ndnd&stype=normal"
                     Else
-                        SMS_Text = "http://bhashsms.com/api/sendmsg.php?user=<sms-user>&pass=<sms-password>&sender=" & SenderID & "&phone=" & work.PrmOwnerNumber & "&text=Customer : " & work.PrmName.Trim & "," & Chr(13) & Chr(10) & "Invoice No : " & work.PrmInNum.Trim & Chr(13) & Chr(10) & "Total(" & work.PrmCr & ") : " & work.PrmGrdTotal.Trim & "&priority=ndnd&stype=normal"
+                        SMS_Text = "http://bhashsms.com/api/sendmsg.php?user=<sms-user>&pass=<sms-password>&sender=" & Uri.EscapeDataString(SenderID) & "&phone=" & Uri.EscapeDataString(work.PrmOwnerNumber) & "&text=" & Uri.EscapeDataString("Customer : " & work.PrmName.Trim & "," & Chr(13) & Chr(10) & "Invoice No : " & work.PrmInNum.Trim & Chr(13) & Chr(10) & "Total(" & work.PrmCr & ") : " & work.PrmGrdTotal.Trim) & "&priority=ndnd&stype=normal"
                     End If
-                    Dim stream3 As Stream = Client.OpenRead(SMS_Text)
-                    Dim reader3 As StreamReader = New StreamReader(stream3)
+                    Using stream3 As Stream = Client.OpenRead(SMS_Text)
+                    Using reader3 As StreamReader = New StreamReader(stream3)
                     Dim str3 As String = reader3.ReadToEnd()
                     stream3.Close()
                     reader3.Close()
+                    End Using
+                    End Using
                     SMSCount -= 1
                     SMSSent += 1
                 Else
@@ -248,6 +258,8 @@ Partial Public Class ZZZZ
 
         Catch MyEX As Exception
             MsgBox("Message sending failed. Check for a proper internet connection.", MsgBoxStyle.Exclamation, "Message Sending Failed")
+        Finally
+            Client.Dispose()
         End Try
     End Sub
 
@@ -278,16 +290,18 @@ Partial Public Class ZZZZ
                     End If
 
                     If Not Val(work.PrmCashPaid.Trim.Replace(",", "")) + Val(work.PrmBankPaid.Trim.Replace(",", "")) = Val(work.PrmGrdTotal.Trim.Replace(",", "")) Then
-                        SMS_Text = "http://bhashsms.com/api/sendmsg.php?user=<sms-user>&pass=<sms-password>&sender=" & SenderID & "&phone=" & work.PrmPH.Trim.Replace("+91", "") & "&text=Dear " & work.PrmName & Chr(13) & Chr(10) & "Thank you for choosing " & work.PrmCompany & "." & Chr(13) & Chr(10) & "Inv No : " & work.PrmInNum.Trim & Chr(13) & Chr(10) & "Total(" & work.PrmCr & ") : " & work.PrmGrdTotal & Chr(13) & Chr(10) & "Due(" & work.PrmCr & ") : " & FormatNumber((work.PrmDuePending + Val(work.PrmGrdTotal.Replace(",", ""))) - (Val(work.PrmCashPaid.Trim.Replace(",", "")) + Val(work.PrmBankPaid.Trim.Replace(",", ""))), 2) & Chr(13) & Chr(10) & work.PrmFooter & "&priority=ndnd&stype=normal"
+                        SMS_Text = "http://bhashsms.com/api/sendmsg.php?user=<sms-user>&pass=<sms-password>&sender=" & Uri.EscapeDataString(SenderID) & "&phone=" & Uri.EscapeDataString(work.PrmPH.Trim.Replace("+91", "")) & "&text=" & Uri.EscapeDataString("Dear " & work.PrmName & Chr(13) & Chr(10) & "Thank you for choosing " & work.PrmCompany & "." & Chr(13) & Chr(10) & "Inv No : " & work.PrmInNum.Trim & Chr(13) & Chr(10) & "Total(" & work.PrmCr & ") : " & work.PrmGrdTotal & Chr(13) & Chr(10) & "Due(" & work.PrmCr & ") : " & FormatNumber((work.PrmDuePending + Val(work.PrmGrdTotal.Replace(",", ""))) - (Val(work.PrmCashPaid.Trim.Replace(",", "")) + Val(work.PrmBankPaid.Trim.Replace(",", ""))), 2) & Chr(13) & Chr(10) & work.PrmFooter) & "&priority=ndnd&stype=normal"
                     Else
-                        SMS_Text = "http://bhashsms.com/api/sendmsg.php?user=<sms-user>&pass=<sms-password>&sender=" & SenderID & "&phone=" & work.PrmPH.Trim.Replace("+91", "") & "&text=Dear " & work.PrmName & Chr(13) & Chr(10) & "Thank you for choosing " & work.PrmCompany & "." & Chr(13) & Chr(10) & "Inv No : " & work.PrmInNum.Trim & Chr(13) & Chr(10) & "Total(" & work.PrmCr & ") : " & work.PrmGrdTotal.Trim & Chr(13) & Chr(10) & work.PrmFooter & "&priority=ndnd&stype=normal"
+                        SMS_Text = "http://bhashsms.com/api/sendmsg.php?user=<sms-user>&pass=<sms-password>&sender=" & Uri.EscapeDataString(SenderID) & "&phone=" & Uri.EscapeDataString(work.PrmPH.Trim.Replace("+91", "")) & "&text=" & Uri.EscapeDataString("Dear " & work.PrmName & Chr(13) & Chr(10) & "Thank you for choosing " & work.PrmCompany & "." & Chr(13) & Chr(10) & "Inv No : " & work.PrmInNum.Trim & Chr(13) & Chr(10) & "Total(" & work.PrmCr & ") : " & work.PrmGrdTotal.Trim & Chr(13) & Chr(10) & work.PrmFooter) & "&priority=ndnd&stype=normal"
                     End If
 
-                    Dim stream2 As Stream = Client.OpenRead(SMS_Text)
-                    Dim reader2 As StreamReader = New StreamReader(stream2)
+                    Using stream2 As Stream = Client.OpenRead(SMS_Text)
+                    Using reader2 As StreamReader = New StreamReader(stream2)
                     Dim str2 As String = reader2.ReadToEnd()
                     stream2.Close()
                     reader2.Close()
+                    End Using
+                    End Using
                     SMSCount -= 1
                     CheckWork = 1 'sms was sent to the customer
                 Else
@@ -297,16 +311,18 @@ Partial Public Class ZZZZ
             If work.PrmSendToOwner Then
                 If SMSCount >= 1 Then
                     If Not Val(work.PrmCashPaid.Trim.Replace(",", "")) + Val(work.PrmBankPaid.Trim.Replace(",", "")) = Val(work.PrmGrdTotal.Trim.Replace(",", "")) Then
-                        SMS_Text = "http://bhashsms.com/api/sendmsg.php?user=<sms-user>&pass=<sms-password>&sender=" & SenderID & "&phone=" & work.PrmOwnerNumber & "&text=Customer : " & work.PrmName.Trim & "," & Chr(13) & Chr(10) & "Invoice No : " & work.PrmInNum.Trim & Chr(13) & Chr(10) & "Total(" & work.PrmCr & ") : " & work.PrmGrdTotal.Trim & Chr(13) & Chr(10) & "Due(" & work.PrmCr & ") : " & FormatNumber((work.PrmDuePending + Val(work.PrmGrdTotal.Replace(",", ""))) - (Val(work.PrmCashPaid.Trim.Replace(",", "")) + Val(work.PrmBankPaid.Trim.Replace(",", ""))), 2) & "&priority=ndnd&stype=normal"
+                        SMS_Text = "http://bhashsms.com/api/sendmsg.php?user=<sms-user>&pass=<sms-password>&sender=" & Uri.EscapeDataString(SenderID) & "&phone=" & Uri.EscapeDataString(work.PrmOwnerNumber) & "&text=" & Uri.EscapeDataString("Customer : " & work.PrmName.Trim & "," & Chr(13) & Chr(10) & "Invoice No : " & work.PrmInNum.Trim & Chr(13) & Chr(10) & "Total(" & work.PrmCr & ") : " & work.PrmGrdTotal.Trim & Chr(13) & Chr(10) & "Due(" & work.PrmCr & ") : " & FormatNumber((work.PrmDuePending + Val(work.PrmGrdTotal.Replace(",", ""))) - (Val(work.PrmCashPaid.Trim.Replace(",", "")) + Val(work.PrmBankPaid.Trim.Replace(",", ""))), 2)) & "&priority=ndnd&stype=normal"
                     Else
-                        SMS_Text = "http://bhashsms.com/api/sendmsg.php?user=<sms-user>&pass=<sms-password>&sender=" & SenderID & "&phone=" & work.PrmOwnerNumber & "&text=Customer : " & work.PrmName.Trim & "," & Chr(13) & Chr(10) & "Invoice No : " & work.PrmInNum.Trim & Chr(13) & Chr(10) & "Total(" & work.PrmCr & ") : " & work.PrmGrdTotal.Trim & "&priority=ndnd&stype=normal"
+                        SMS_Text = "http://bhashsms.com/api/sendmsg.php?user=<sms-user>&pass=<sms-password>&sender=" & Uri.EscapeDataString(SenderID) & "&phone=" & Uri.EscapeDataString(work.PrmOwnerNumber) & "&text=" & Uri.EscapeDataString("Customer : " & work.PrmName.Trim & "," & Chr(13) & Chr(10) & "Invoice No : " & work.PrmInNum.Trim & Chr(13) & Chr(10) & "Total(" & work.PrmCr & ") : " & work.PrmGrdTotal.Trim) & "&priority=ndnd&stype=normal"
                     End If
 
-                    Dim stream3 As Stream = Client.OpenRead(SMS_Text)
-                    Dim reader3 As StreamReader = New StreamReader(stream3)
+                    Using stream3 As Stream = Client.OpenRead(SMS_Text)
+                    Using reader3 As StreamReader = New StreamReader(stream3)
                     Dim str3 As String = reader3.ReadToEnd()
                     stream3.Close()
                     reader3.Close()
+                    End Using
+                    End Using
                     SMSCount -= 1
                     CheckWork += 1
                 Else
@@ -335,6 +351,8 @@ Partial Public Class ZZZZ
         Catch MyEX As Exception
             'no connection
             MsgBox("Message sending failed. Check for a proper internet connection.", MsgBoxStyle.Exclamation, "Message Sending Failed")
+        Finally
+            Client.Dispose()
         End Try
     End Sub
 End Class
