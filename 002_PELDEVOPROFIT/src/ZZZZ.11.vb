@@ -21,6 +21,7 @@ Partial Public Class ZZZZ
         End If
         Dim myClient As WebClient = New WebClient
         Dim destination As String
+        Dim fullName As String = Args.PrmName
         Try
             My.Computer.Network.Ping("www.vendor.example")
             If Args.PrmSendSMS = True Then
@@ -34,17 +35,20 @@ Partial Public Class ZZZZ
                     Else
                         destination = "http://bhashsms.com/api/sendmsg.php?user=<sms-user>&pass=<sms-password>&sender=" + Uri.EscapeDataString(SenderID) + "&phone=" + Uri.EscapeDataString(Args.PrmPH.Trim.Replace("+91", "")) + "&text=" + Uri.EscapeDataString("Dear " + Args.PrmName + vbNewLine + "Thank you for choosing " + Args.PrmCompany + "." + vbNewLine + "Inv No : " + Args.PrmInNum.Trim + vbNewLine + "Total(" + Args.PrmCr + ") : " + Args.PrmGrdTotal.Trim + vbNewLine + Args.PrmFooter) + "&priority=ndnd&stype=normal"
                     End If
-                    Dim myStream As Stream = myClient.OpenRead(destination)
-                    Dim sr As StreamReader = New StreamReader(myStream)
+                    Using myStream As Stream = myClient.OpenRead(destination)
+                    Using sr As StreamReader = New StreamReader(myStream)
                     Dim msgresp As String = sr.ReadToEnd
                     myStream.Close()
                     sr.Close()
+                    End Using
+                    End Using
                     SMSCount = SMSCount - 1
                     counter = 1
                 Else
                     MsgBox("Your message pack is over. SMS was not sent to the customer. Please purchase a new message pack.", MsgBoxStyle.Exclamation, "Message Pack")
                 End If
             End If
+            Args.PrmName = fullName
             If Args.PrmSendToOwner = True Then
                 If SMSCount >= 1 Then
                     Dim cash As Double = Val(Args.PrmCashPaid.Trim.Replace(",", ""))
@@ -56,11 +60,13 @@ Partial Public Class ZZZZ
                     Else
                         destination1 = "http://bhashsms.com/api/sendmsg.php?user=<sms-user>&pass=<sms-password>&sender=" + Uri.EscapeDataString(SenderID) + "&phone=" + Uri.EscapeDataString(Args.PrmOwnerNumber) + "&text=" + Uri.EscapeDataString("Customer : " + Args.PrmName.Trim + "," + vbNewLine + "Invoice No : " + Args.PrmInNum.Trim + vbNewLine + "Total(" + Args.PrmCr + ") : " + Args.PrmGrdTotal.Trim) + "&priority=ndnd&stype=normal"
                     End If
-                    Dim myStream As Stream = myClient.OpenRead(destination1)
-                    Dim sr As StreamReader = New StreamReader(myStream)
+                    Using myStream As Stream = myClient.OpenRead(destination1)
+                    Using sr As StreamReader = New StreamReader(myStream)
                     Dim msgresp As String = sr.ReadToEnd
                     myStream.Close()
                     sr.Close()
+                    End Using
+                    End Using
                     SMSCount = SMSCount - 1
                     counter = counter + 1
                 Else
@@ -80,10 +86,14 @@ Partial Public Class ZZZZ
                     com.Dispose()
                     conn.Close()
                 Catch ex As Exception
+                Finally
+                    conn.Close()
                 End Try
             End If
         Catch ex As Exception
             MsgBox("Message sending failed. Check for a proper internet connection.", MsgBoxStyle.Exclamation, "Message Sending Failed")
+        Finally
+            myClient.Dispose()
         End Try
     End Sub
     Private Sub txtNote_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtNote.KeyPress
@@ -209,6 +219,7 @@ Partial Public Class ZZZZ
             Dim conn As New SqlConnection
             conn.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=<db-user>;Password='<db-password>'"
             conn.Open()
+            Try
             Dim com As SqlCommand = conn.CreateCommand
             com.CommandText = "SELECT Name, TIN, Address, Area FROM (SELECT Name, TIN, Address, Area FROM CLIENTS WHERE ContactNumber LIKE @Contact UNION ALL SELECT Name, TIN, Address, Area FROM TAXINVOICE WHERE ContactNumber LIKE @Contact)X"
             com.Parameters.AddWithValue("@Contact", txtcontact.Text.Trim)
@@ -225,7 +236,9 @@ Partial Public Class ZZZZ
                 grpExisting.Visible = True
             End If
             reader.Close()
+            Finally
             conn.Close()
+            End Try
             ContactGen = False
         End If
     End Sub
@@ -304,6 +317,7 @@ Partial Public Class ZZZZ
             Dim I As Integer = 0
             conn.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=<db-user>;Password='<db-password>'"
             conn.Open()
+            Try
             Dim com As SqlCommand = conn.CreateCommand
             com.CommandText = "SELECT * FROM SUBITEMS WHERE ItemName LIKE @ItemName AND ItemSpec LIKE @ItemSpec AND Present=1 ORDER BY ItemSpec ASC"
             com.Parameters.AddWithValue("@ItemName", cmbcat.Text.Trim)
@@ -318,7 +332,9 @@ Partial Public Class ZZZZ
                 I = I + 1
             End While
             reader.Close()
+            Finally
             conn.Close()
+            End Try
         End If
     End Sub
     Private Sub cmbItemSpec_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles cmbItemSpec.SelectedIndexChanged
