@@ -49,6 +49,7 @@ loopexit:
             If btnFree.Checked Then PricedType = "Free"
 
             If BtnInclusive.Checked Then 'InclusiveVATCaculator
+                If Val(txtqty.Text.Trim.Replace(",", "")) = 0 Then MsgBox("*The Quantity must not be zero.", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Validation") : txtqty.Focus() : Exit Sub
                 InclusiveVatCaluclulater()
                 If Not txtValue.Text.Trim = "" Then
                     StockValue = StockCheck(cmbcat.Text.Trim, txtBarCode.Text.Trim, cmbUnit.Text, Val(txtqty.Text.Trim.Replace(",", "")), Val(txtValue.Text.Trim.Replace(",", "")))
@@ -118,7 +119,7 @@ loopexit:
         End If
     End Sub
     Private Sub InclusiveVatCaluclulater()
-        ' The quantity must be nonzero here. cmdadd_Click only checks that it is not blank.
+        ' The quantity must be nonzero here. cmdadd_Click checks this before calling.
         RateVal = Val(txtamt.Text.Trim.Replace(",", "")) / Val(txtqty.Text.Trim.Replace(",", ""))
         ' This backs the tax out of a tax-inclusive price. For example, an amount of 118 for
         ' quantity 1 at 18 VAT gives 118 * 100 / 118 = 100.
