@@ -278,9 +278,12 @@ Partial Public Class ZZZZ
 
         con.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='YOUR_PASSWORD'"
         con.Open()
+        Dim tran As SqlTransaction = con.BeginTransaction()
+        Try
 
         ' Retrieving number of Bill Number 
         Dim cmd As SqlCommand = con.CreateCommand
+        cmd.Transaction = tran
         ' Bills dated January to March are numbered under the previous year, so the numbering year
         ' runs April to March. A bill on 15 Feb 2024 gets the prefix 2023, and one on 10 Apr 2024
         ' gets 2024.
@@ -439,7 +442,13 @@ Partial Public Class ZZZZ
 
         End With
 
-        con.Close()
+            tran.Commit()
+        Catch
+            tran.Rollback()
+            Throw
+        Finally
+            con.Close()
+        End Try
 
         ' Once the bill is saved, it can be deleted and its number is shown.
         cmdDelete.Visible = True
