@@ -80,6 +80,7 @@ Partial Public Class ZZZZ
     ''' </summary>
     Private Sub updater()
         Dim cn As New SqlClient.SqlConnection
+        Try
         Dim lck As New Boolean
         lck = False
         cn.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='YOUR_DB_PASSWORD'"
@@ -205,7 +206,9 @@ Partial Public Class ZZZZ
                 End If
             Next
         End If
-        cn.Close()
+        Finally
+            cn.Close()
+        End Try
     End Sub
 #End Region
 #Region "Clear"
@@ -271,6 +274,8 @@ Partial Public Class ZZZZ
     ''' </summary>
     Private Sub FrAcNumDisplayer()
         Dim cn As New SqlClient.SqlConnection
+        Dim reader As SqlClient.SqlDataReader = Nothing
+        Try
         billnum = FrAcNum
         cn.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='YOUR_DB_PASSWORD'"
         cn.Open()
@@ -278,7 +283,6 @@ Partial Public Class ZZZZ
         command = cn.CreateCommand
         command.CommandText = "SELECT * FROM TAXINVOICE WHERE BillNumber LIKE @BillNumber"
         command.Parameters.AddWithValue("@BillNumber", billnum & "")
-        Dim reader As SqlClient.SqlDataReader
         reader = command.ExecuteReader
         command.Dispose()
         If reader.Read Then
@@ -364,8 +368,10 @@ Partial Public Class ZZZZ
         End If
         ' This covers the path where no invoice matched. Closing a reader that is already closed
         ' has no effect.
-        reader.Close()
-        cn.Close()
+        Finally
+            If reader IsNot Nothing Then reader.Close()
+            cn.Close()
+        End Try
     End Sub
 #End Region
 End Class
