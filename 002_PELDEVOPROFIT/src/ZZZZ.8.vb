@@ -47,7 +47,8 @@ Partial Public Class ZZZZ
             Dim cn As New SqlConnection
             cn.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName _
             & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='YOUR_DB_PASSWORD'"
-            Dim dr As SqlDataReader
+            Dim dr As SqlDataReader = Nothing
+            Try
             cn.Open()
 
             Dim box As SqlCommand = cn.CreateCommand
@@ -77,8 +78,10 @@ Partial Public Class ZZZZ
                 txtadd.Text = dr("Address").ToString
                 grpExisting.Visible = True
             End If
-            dr.Close()
-            cn.Close()
+            Finally
+                If dr IsNot Nothing Then dr.Close()
+                cn.Close()
+            End Try
         End If
 
     End Sub
@@ -268,10 +271,14 @@ Partial Public Class ZZZZ
 
                 ' Stock is returned before the invoice is flagged. Both steps key on billnum, so
                 ' they stay ahead of NewEntry.
-                StockDeleter()
-                MoveToRestoreBin()
-                NewEntry()
-                MsgBox("Tax Invoice cancelled successfully.", MsgBoxStyle.Information, "Cancelled")
+                Try
+                    StockDeleter()
+                    MoveToRestoreBin()
+                    NewEntry()
+                    MsgBox("Tax Invoice cancelled successfully.", MsgBoxStyle.Information, "Cancelled")
+                Catch ex As Exception
+                    MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
+                End Try
 
             End If
         End If
@@ -281,6 +288,7 @@ Partial Public Class ZZZZ
         Dim cn As New SqlConnection
         cn.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName _
         & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='YOUR_DB_PASSWORD'"
+        Try
         cn.Open()
 
         Dim box As SqlCommand = cn.CreateCommand
@@ -316,7 +324,9 @@ Partial Public Class ZZZZ
         box.ExecuteNonQuery()
         box.Dispose()
 
-        cn.Close()
+        Finally
+            cn.Close()
+        End Try
     End Sub
 
     Private Sub MoveToRestoreBin()
