@@ -226,7 +226,7 @@ Partial Public Class ZZZZ
                         ' Only rows with a converted quantity in column 5 are copied to dgDeduct
                         ' as name, barcode and quantity without commas. Rows added without a unit
                         ' value are just removed.
-                        If .CurrentRow.Cells(5).Value.ToString.Trim <> "" Then
+                        If Convert.ToString(.CurrentRow.Cells(5).Value).Trim <> "" Then
                             With .CurrentRow
                                 dgDeduct.Rows.Add(.Cells(1).Value.ToString, .Cells(6).Value.ToString, .Cells(5).Value.ToString.Trim.Replace(",", ""))
                             End With
@@ -236,6 +236,7 @@ Partial Public Class ZZZZ
                 End If
             End With
         Catch ex As Exception
+            If e.RowIndex >= 0 Then MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Delete Record")
 
         End Try
     End Sub
