@@ -32,11 +32,11 @@ Partial Public Class receipts
             If WA.PrmSendSMS Then
                 If SMSCOunt >= 1 Then
                     If WA.PrmSendDue Then
-                        myURL = "http://bhashsms.com/api/sendmsg.php?user=YOUR_SMS_USER&pass=YOUR_SMS_PASSWORD&sender=" + SenderID + "&phone=" + WA.PrmPH.Trim.Replace("+91", "") + "&text=Dear " + WA.PrmName.Trim + ",
-Your payment of " + WA.PrmCr + " " + FormatNumber(WA.PrmGrdTotal, 2) + " is received by " + WA.PrmCompany + ".
+                        myURL = "http://bhashsms.com/api/sendmsg.php?user=YOUR_SMS_USER&pass=YOUR_SMS_PASSWORD&sender=" + SenderID + "&phone=" + WA.PrmPH.Trim.Replace("+91", "") + "&text=Dear " + Uri.EscapeDataString(WA.PrmName.Trim) + ",
+Your payment of " + WA.PrmCr + " " + FormatNumber(WA.PrmGrdTotal, 2) + " is received by " + Uri.EscapeDataString(If(WA.PrmCompany, "")) + ".
 Date : " + WA.PrmDate + "
 Balance due as on " + Now.ToString("dd-MMM-yyyy") + " : " + WA.PrmCr + " " + FormatNumber(WA.PrmDuePending, 2) + "
-" + WA.PrmFooter + " &priority=ndnd&stype=normal"
+" + Uri.EscapeDataString(If(WA.PrmFooter, "")) + " &priority=ndnd&stype=normal"
                     Else
                         myURL = "http://bhashsms.com/api/sendmsg.php?user=YOUR_SMS_USER&pass=YOUR_SMS_PASSWORD&sender=" + SenderID + "&phone=" + WA.PrmPH.Trim.Replace("+91", "") + "&text=Dear " + WA.PrmName.Trim + ",
 Your payment of " + WA.PrmCr + " " + FormatNumber(WA.PrmGrdTotal, 2) + " is received by " + WA.PrmCompany + ".
@@ -99,9 +99,9 @@ Balance due as on " + Now.ToString("dd-MMM-yyyy") + " : " + WA.PrmCr + " " + For
 
     Function FromServer() As Integer
         Dim Result As Integer = 0
-        Dim SvrCn As MySqlConnection
+        Dim SvrCn As MySqlConnection = Nothing
         Dim SvrCmd As MySqlCommand
-        Dim SvrDa As MySqlDataReader
+        Dim SvrDa As MySqlDataReader = Nothing
 
         Try
             My.Computer.Network.Ping("www.vendorsite.example")
@@ -126,6 +126,9 @@ Balance due as on " + Now.ToString("dd-MMM-yyyy") + " : " + WA.PrmCr + " " + For
             Result = 1
         Catch ex As Exception
             Result = 0
+        Finally
+            If SvrDa IsNot Nothing Then SvrDa.Close()
+            If SvrCn IsNot Nothing Then SvrCn.Close()
         End Try
 
         Return Result
