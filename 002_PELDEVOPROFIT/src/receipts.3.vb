@@ -12,12 +12,14 @@ Partial Public Class receipts
         Dim Serial As Integer = 1
         checkconn.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='<password>'"
         checkconn.Open()
+        Dim readr As SqlDataReader = Nothing
+        Try
         Dim cmd As SqlCommand = checkconn.CreateCommand
         ' Lists only invoices whose cash plus bank payments are below the total, with Present=1,
         ' newest first.
         cmd.CommandText = "SELECT T.Name AS Name, T.BillNumber AS BillNumber, T.TIN AS TIN, T.Prefix AS Prefix, T.RefNumber AS RefNumber, T.BillTime AS BillTime, T.VAT AS VAT, T.DiscountTotal AS DiscountTotal, T.Discount AS Discount, T.Total AS Total, T.AmountPaid AS AmountPaid, T.BankPaid AS BankPaid, ISNULL((SELECT R.Total FROM RETURNSALES R WHERE R.BillNumber LIKE T.BillNumber),0) AS Returns, ISNULL((SELECT SUM(C.Amount) FROM RECEIPT C WHERE C.BillNumber LIKE T.BillNumber GROUP BY C.BillNumber),0) AS Paid FROM TAXINVOICE T WHERE Name LIKE @CustName AND (T.AmountPaid+T.BankPaid)<T.Total AND Present=1 ORDER BY BillTime DESC"
         cmd.Parameters.AddWithValue("@CustName", lblCustName.Text.Trim)
-        Dim readr As SqlDataReader = cmd.ExecuteReader
+        readr = cmd.ExecuteReader
         cmd.Dispose()
         dgacc.Rows.Clear()
         Dim num As String
@@ -38,8 +40,10 @@ Partial Public Class receipts
             dgacc.Rows().Add("Select", Serial, DateTime.Parse(readr.Item("BillTime")).ToString("dd-MMM-yyyy hh:mm:ss tt"), num, FormatNumber(readr.Item("Total"), 2), FormatNumber(readr.Item("Returns"), 2), FormatNumber(readr.Item("AmountPaid"), 2), FormatNumber(readr.Item("BankPaid"), 2), FormatNumber(due, 2), FormatNumber(readr.Item("Paid"), 2), FormatNumber(due - readr.Item("Paid"), -1), readr.Item("BillNumber").ToString)
             Serial = Serial + 1
         End While
-        readr.Close()
-        checkconn.Close()
+        Finally
+            If readr IsNot Nothing Then readr.Close()
+            checkconn.Close()
+        End Try
         grpInvoice.Visible = True
     End Sub
 
