@@ -290,6 +290,8 @@ Partial Public Class receipts
                 j = .CurrentCell.RowIndex
                 If .CurrentCell.ColumnIndex = 0 Then
                     ' The date is set first because the allowed range below is worked out from it.
+                    dtDate.MinDate = DateTimePicker.MinimumDateTime
+                    dtDate.MaxDate = DateTimePicker.MaximumDateTime
                     dtDate.Value = .Rows(j).Cells(2).Value.ToString
                     ' Keeps an edited entry inside its own April-to-March year, and never later
                     ' than today.
@@ -344,6 +346,7 @@ Partial Public Class receipts
                 End If
             End With
         Catch ex As Exception
+            If e.RowIndex >= 0 Then MsgBox(ex.Message)
 
         End Try
 
@@ -430,6 +433,8 @@ Partial Public Class receipts
         ' The preview is modal, so the form is disposed only after the user closes it.
         PrintBill.ShowDialog()
         PrintBill.Dispose()
+        report.Close()
+        report.Dispose()
     End Sub
 
     Private Sub dtDate_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles dtDate.KeyPress
@@ -475,6 +480,7 @@ Partial Public Class receipts
                 GrpDistList.Visible = False
             End If
         Catch ex As Exception
+            If e.RowIndex >= 0 Then MsgBox(ex.Message)
 
         End Try
 
