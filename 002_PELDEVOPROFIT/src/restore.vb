@@ -242,7 +242,7 @@ Public Class restore
     End Sub
 
     Private Sub dgadmit_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgadmit.CellContentClick
-        ' Any exception ends the handler with no message. The RemoveAt below is then skipped, so
+        ' Any exception on a row click ends the handler with a message. The RemoveAt below is then skipped, so
         ' the row stays listed. Steps already run before the failure keep their effect, because
         ' each one opens its own connection and commits on its own.
         Try
@@ -294,6 +294,7 @@ Public Class restore
                 End If
             End With
         Catch ex As Exception
+            If e.RowIndex >= 0 Then MsgBox(ex.Message, MsgBoxStyle.Critical, "Restore Record")
         End Try
     End Sub
     ''' <summary>
@@ -311,13 +312,13 @@ Public Class restore
         ' new stock from the current one. Only the rows for this document are written back. For
         ' example, with Stock 50 and two lines of this invoice for that item and batch with
         ' UnitValue 3 and 2, InvoiceQty is 5 and Stock becomes 45. Items are matched on ItemCode
-        ' and Batch joined as strings. Items with no line on the document are left untouched. The
+        ' and Batch column by column. Items with no line on the document are left untouched. The
         ' statement does not check Present, so each run applies the quantities again.
         sqlcmd.CommandText = "UPDATE ITEMS " & _
                              "SET Stock=NewSum " & _
                              "FROM ITEMS " & _
-                             "JOIN(SELECT ITEMS.ItemCode, ITEMS.Batch, TAXINVOICEITEMS.BillNumber, ITEMS.Stock, SUM(TAXINVOICEITEMS.UnitValue) InvoiceQty, ITEMS.Stock- SUM(TAXINVOICEITEMS.UnitValue) NewSum FROM ITEMS JOIN TAXINVOICEITEMS ON TAXINVOICEITEMS.ItemCode+TAXINVOICEITEMS.Batch=ITEMS.ItemCode+ITEMS.Batch GROUP BY ITEMS.ItemCode, ITEMS.Batch, ITEMS.Stock, TAXINVOICEITEMS.BillNumber) T " & _
-                             "ON T.ItemCode+T.Batch=ITEMS.ItemCode+ITEMS.Batch " & _
+                             "JOIN(SELECT ITEMS.ItemCode, ITEMS.Batch, TAXINVOICEITEMS.BillNumber, ITEMS.Stock, SUM(TAXINVOICEITEMS.UnitValue) InvoiceQty, ITEMS.Stock- SUM(TAXINVOICEITEMS.UnitValue) NewSum FROM ITEMS JOIN TAXINVOICEITEMS ON TAXINVOICEITEMS.ItemCode=ITEMS.ItemCode AND TAXINVOICEITEMS.Batch=ITEMS.Batch GROUP BY ITEMS.ItemCode, ITEMS.Batch, ITEMS.Stock, TAXINVOICEITEMS.BillNumber) T " & _
+                             "ON T.ItemCode=ITEMS.ItemCode AND T.Batch=ITEMS.Batch " & _
                              "WHERE T.BillNumber LIKE @Invoice"
         sqlcmd.Parameters.AddWithValue("@Invoice", Invoice)
         sqlcmd.ExecuteNonQuery()
