@@ -126,10 +126,10 @@ Partial Public Class setbill
         With FolderBackup
             .Description = "Browse the Target location and press OK to save Backup Location"
             If .ShowDialog = Windows.Forms.DialogResult.OK Then
-                ' SelectedPath ends in a backslash only at a drive root. Replace collapses the
-                ' doubled separator, so "D:\" becomes "D:\Backup of …" and not "D:\\Backup of …".
+                ' SelectedPath ends in a backslash only at a drive root. TrimEnd drops that trailing
+                ' separator, so "D:\" becomes "D:\Backup of …" and not "D:\\Backup of …".
                 ' Only the label is set here; no folder is created.
-                lblBackupLoc.Text = (.SelectedPath & "\Backup of PELDEVO PROFIT").Replace("\\", "\")
+                lblBackupLoc.Text = .SelectedPath.TrimEnd("\"c) & "\Backup of PELDEVO PROFIT"
             End If
         End With
     End Sub
@@ -324,6 +324,7 @@ Partial Public Class setbill
             ' This is built the same way as in SavePreFix.
             Connection.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=YOUR_DB_USER;Password='YOUR_DB_PASSWORD'"
             Connection.Open()
+            Try
             Dim command As SqlCommand = Connection.CreateCommand
             ' Every row in each of the twelve tables has OpenFlag reset, with no filter. This
             ' releases documents that other workstations still have open, which is why the prompt
@@ -365,7 +366,9 @@ Partial Public Class setbill
             command.CommandText = "UPDATE PRODUCTION SET OpenFlag=0"
             command.ExecuteNonQuery()
             command.Dispose()
-            Connection.Close()
+            Finally
+                Connection.Close()
+            End Try
             MsgBox("Cache memory cleared successfully.", MsgBoxStyle.Information, "Successful")
         Else
         End If
@@ -445,6 +448,7 @@ Partial Public Class setbill
         Dim Connection As SqlConnection = New SqlConnection
         Connection.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=YOUR_DB_USER;Password='YOUR_DB_PASSWORD'"
         Connection.Open()
+        Try
         Dim command As SqlCommand = Connection.CreateCommand
         ' There is no WHERE clause, so every row of FORMATPREFIX gets the same prefixes. If the
         ' table has no rows, nothing is stored and no error is raised, and the caller still
@@ -465,7 +469,9 @@ Partial Public Class setbill
         command.Parameters.AddWithValue("@ServicePrefix", txtSrvPrefix.Text.Trim)
         command.ExecuteNonQuery()
         command.Dispose()
-        Connection.Close()
+        Finally
+            Connection.Close()
+        End Try
     End Sub
     Private Sub txtInvoicePrefix_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtInvoicePrefix.KeyPress
         If e.KeyChar = Chr(13) Then
