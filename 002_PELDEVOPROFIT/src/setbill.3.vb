@@ -78,7 +78,7 @@ Partial Public Class setbill
         ElseIf e.KeyChar = "'" Then
             e.KeyChar = Char.Parse("`")
         ElseIf Asc(e.KeyChar) = 13 Then
-            If txtterm.Lines.Length >= 6 Then
+            If txtSrvFooter.Lines.Length >= 6 Then
                 e.Handled = True
                 Beep()
             End If
