@@ -80,13 +80,16 @@ Partial Public Class ZZZZ
     ''' </summary>
     Private Sub updater()
         Dim cn As New SqlClient.SqlConnection
+        Dim tran As SqlClient.SqlTransaction = Nothing
         Try
         Dim lck As New Boolean
         lck = False
         cn.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='YOUR_DB_PASSWORD'"
         cn.Open()
+        tran = cn.BeginTransaction()
         Dim command As SqlClient.SqlCommand
         command = cn.CreateCommand
+        command.Transaction = tran
         command.ExecuteNonQuery()
         command.Dispose()
         Dim i As Integer
@@ -206,6 +209,10 @@ Partial Public Class ZZZZ
                 End If
             Next
         End If
+            tran.Commit()
+        Catch
+            If tran IsNot Nothing Then tran.Rollback()
+            Throw
         Finally
             cn.Close()
         End Try
