@@ -176,6 +176,7 @@ Partial Public Class ZZZZ
         Dim ConnectionResult As Integer = 1
         Dim SMSSent As Integer = 0
         Dim work As WorkArgs = CType(e.Argument, WorkArgs)
+        Dim fullName As String = work.PrmName
 
         If SMSCount = -1 Or SenderID = "" Then
             ConnectionResult = FromServer()
@@ -216,6 +217,7 @@ Partial Public Class ZZZZ
                 End If
             End If
 
+            work.PrmName = fullName
             If work.PrmSendToOwner Then
                 If SMSCount >= 1 Then
                     If Not Val(work.PrmCashPaid.Trim.Replace(",", "")) + Val(work.PrmBankPaid.Trim.Replace(",", "")) = Val(work.PrmGrdTotal.Trim.Replace(",", "")) Then
@@ -269,6 +271,7 @@ Partial Public Class ZZZZ
         Dim CheckWork As Integer = 0
 
         Dim work As WorkArgs = CType(e.Argument, WorkArgs)
+        Dim fullName As String = work.PrmName
 
         If SMSCount = -1 Or SenderID = "" Then
             ConnectionResult = FromServer()
@@ -308,6 +311,7 @@ Partial Public Class ZZZZ
                     MsgBox("Your message pack is over. SMS was not sent to the customer. Please purchase a new message pack.", MsgBoxStyle.Exclamation, "Message Pack")
                 End If
             End If
+            work.PrmName = fullName
             If work.PrmSendToOwner Then
                 If SMSCount >= 1 Then
                     If Not Val(work.PrmCashPaid.Trim.Replace(",", "")) + Val(work.PrmBankPaid.Trim.Replace(",", "")) = Val(work.PrmGrdTotal.Trim.Replace(",", "")) Then
