@@ -288,10 +288,13 @@ Partial Public Class ZZZZ
         Dim cn As New SqlConnection
         cn.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName _
         & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='YOUR_DB_PASSWORD'"
+        Dim tran As SqlTransaction = Nothing
         Try
         cn.Open()
+        tran = cn.BeginTransaction()
 
         Dim box As SqlCommand = cn.CreateCommand
+        box.Transaction = tran
         ' Appending "" turns a Nothing billnum into an empty string, so AddWithValue always gets a
         ' value.
         box.Parameters.AddWithValue("@BillNumber", billnum & "")
@@ -324,6 +327,10 @@ Partial Public Class ZZZZ
         box.ExecuteNonQuery()
         box.Dispose()
 
+            tran.Commit()
+        Catch
+            If tran IsNot Nothing Then tran.Rollback()
+            Throw
         Finally
             cn.Close()
         End Try
