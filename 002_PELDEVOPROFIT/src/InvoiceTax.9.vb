@@ -71,6 +71,7 @@ Partial Public Class InvoiceTax
         Dim wc As System.Net.WebClient
         Dim sent As Integer = 0 'To count number of sms sent.
         Dim prm As WorkArgs = CType(e.Argument, WorkArgs)
+        Dim fullName As String = prm.PrmName
         ' When FromServer returns 0, nothing is sent and neither count changes.
         If FromServer() = 0 Then
             Exit Sub
@@ -86,8 +87,8 @@ Partial Public Class InvoiceTax
             ' empty, a warning is shown instead.
             If prm.PrmSendSMS = True AndAlso SMSCount >= 1 Then
                 ' Names longer than 10 characters become their first 7 characters plus "...",
-                ' which is 10 in all. The change is made on prm itself, so the owner message below
-                ' also gets the shortened name whenever the customer branch has run.
+                ' which is 10 in all. Only the customer text is shortened: the full name is put
+                ' back on prm before the owner message below.
                 If Len(prm.PrmName) > 10 Then
                     prm.PrmName = Microsoft.VisualBasic.Left(prm.PrmName, 7) + "..."
                 End If
@@ -118,6 +119,7 @@ Partial Public Class InvoiceTax
                     MsgBox("Your message pack is over. SMS was not sent to the customer. Please purchase a new message pack.", MsgBoxStyle.Exclamation, "Message Pack")
                 End If
             End If
+            prm.PrmName = fullName
             ' This check sees the count after the customer send. With one message left, the
             ' customer gets it and the owner gets the pack-over warning instead.
             If prm.PrmSendToOwner = True AndAlso SMSCount >= 1 Then
@@ -181,6 +183,7 @@ Partial Public Class InvoiceTax
         Dim wc As System.Net.WebClient
         Dim sent As Integer = 0 'To count number of sms sent.
         Dim prm As WorkArgs = CType(e.Argument, WorkArgs)
+        Dim fullName As String = prm.PrmName
         If FromServer() = 0 Then
             Exit Sub
         End If
@@ -213,6 +216,7 @@ Partial Public Class InvoiceTax
                     MsgBox("Your message pack is over. SMS was not sent to the customer. Please purchase a new message pack.", MsgBoxStyle.Exclamation, "Message Pack")
                 End If
             End If
+            prm.PrmName = fullName
             If prm.PrmSendToOwner = True AndAlso SMSCount >= 1 Then
                 If Val(prm.PrmCashPaid.Trim.Replace(",", "")) + Val(prm.PrmBankPaid.Trim.Replace(",", "")) <> Val(prm.PrmGrdTotal.Trim.Replace(",", "")) Then
                     msg = "http://bhashsms.com/api/sendmsg.php?user=YOUR_SMS_USER&pass=YOUR_SMS_PASSWORD&sender=" & EncodeQueryValue(SenderID) & "&phone=" & EncodeQueryValue(prm.PrmOwnerNumber) & "&text=" & EncodeQueryValue("Customer : " & prm.PrmName.Trim & "," & vbCrLf & "Invoice No : " & prm.PrmInNum.Trim & vbCrLf & "Total(" & prm.PrmCr & ") : " & prm.PrmGrdTotal.Trim & vbCrLf & "Due(" & prm.PrmCr & ") : " & FormatNumber(CDbl(prm.PrmDuePending + Val(prm.PrmGrdTotal.Replace(",", "")) - (Val(prm.PrmCashPaid.Trim.Replace(",", "")) + Val(prm.PrmBankPaid.Trim.Replace(",", "")))), SRD)) & "&priority=ndnd&stype=normal"
@@ -271,6 +275,7 @@ Partial Public Class InvoiceTax
         Dim wc As System.Net.WebClient
         Dim sent As Integer = 0 'To count number of sms sent.
         Dim prm As WorkArgs = CType(e.Argument, WorkArgs)
+        Dim fullName As String = prm.PrmName
         If FromServer() = 0 Then
             Exit Sub
         End If
@@ -303,6 +308,7 @@ Partial Public Class InvoiceTax
                     MsgBox("Your message pack is over. SMS was not sent to the customer. Please purchase a new message pack.", MsgBoxStyle.Exclamation, "Message Pack")
                 End If
             End If
+            prm.PrmName = fullName
             If prm.PrmSendToOwner = True AndAlso SMSCount >= 1 Then
                 If Val(prm.PrmCashPaid.Trim.Replace(",", "")) + Val(prm.PrmBankPaid.Trim.Replace(",", "")) <> Val(prm.PrmGrdTotal.Trim.Replace(",", "")) Then
                     msg = "http://bhashsms.com/api/sendmsg.php?user=YOUR_SMS_USER&pass=YOUR_SMS_PASSWORD&sender=" & EncodeQueryValue(SenderID) & "&phone=" & EncodeQueryValue(prm.PrmOwnerNumber) & "&text=" & EncodeQueryValue("Customer : " & prm.PrmName.Trim & "," & vbCrLf & "Invoice No : " & prm.PrmInNum.Trim & vbCrLf & "Total(" & prm.PrmCr & ") : " & prm.PrmGrdTotal.Trim & vbCrLf & "Due(" & prm.PrmCr & ") : " & FormatNumber(CDbl(prm.PrmDuePending + Val(prm.PrmGrdTotal.Replace(",", "")) - (Val(prm.PrmCashPaid.Trim.Replace(",", "")) + Val(prm.PrmBankPaid.Trim.Replace(",", "")))), SRD)) & "&priority=ndnd&stype=normal"
