@@ -66,9 +66,9 @@ Public Class SMSSending
                     Try
                         My.Computer.Network.Ping("www.smsportal.example")
                         If isTrans Then
-                            SmsLink = "http://bhashsms.com/api/sendmsg.php?user=<SMS_TRANS_USER>&pass=<SMS_TRANS_PASSWORD>&sender=" & SenderID & "&phone=" & StrPH(i).Replace("+91", "") & "&text=" & StrText.Trim.Replace("@name", StrName(i)) & "&priority=ndnd&stype=normal"
+                            SmsLink = "http://bhashsms.com/api/sendmsg.php?user=<SMS_TRANS_USER>&pass=<SMS_TRANS_PASSWORD>&sender=" & SenderID & "&phone=" & StrPH(i).Replace("+91", "") & "&text=" & Uri.EscapeDataString(StrText.Trim.Replace("@name", StrName(i))) & "&priority=ndnd&stype=normal"
                         Else
-                            SmsLink = "http://bhashsms.com/api/sendmsg.php?user=<SMS_PROMO_USER>&pass=<SMS_PROMO_PASSWORD>&sender=" & SenderID & "&phone=" & StrPH(i).Replace("+91", "") & "&text=" & StrText.Trim.Replace("@name", StrName(i)) & "&priority=sdnd&stype=normal"
+                            SmsLink = "http://bhashsms.com/api/sendmsg.php?user=<SMS_PROMO_USER>&pass=<SMS_PROMO_PASSWORD>&sender=" & SenderID & "&phone=" & StrPH(i).Replace("+91", "") & "&text=" & Uri.EscapeDataString(StrText.Trim.Replace("@name", StrName(i))) & "&priority=sdnd&stype=normal"
                         End If
                         Dim strm As System.IO.Stream = clients.OpenRead(SmsLink)
                         Dim strr As New System.IO.StreamReader(strm)
@@ -95,7 +95,7 @@ Public Class SMSSending
                 Else
                     Try
                         My.Computer.Network.Ping("www.smsportal.example")
-                        SmsLink = "http://bhashsms.com/api/sendmsg.php?user=<SMS_PROMO_USER>&pass=<SMS_PROMO_PASSWORD>&sender=" & SenderID & "&phone=" & StrPH(0).Replace("+91", "") & "&text=" & StrText.Trim & "&priority=sdnd&stype=normal"
+                        SmsLink = "http://bhashsms.com/api/sendmsg.php?user=<SMS_PROMO_USER>&pass=<SMS_PROMO_PASSWORD>&sender=" & SenderID & "&phone=" & StrPH(0).Replace("+91", "") & "&text=" & Uri.EscapeDataString(StrText.Trim) & "&priority=sdnd&stype=normal"
                         Dim strm As System.IO.Stream = clients.OpenRead(SmsLink)
                         Dim strr As New System.IO.StreamReader(strm)
                         Dim ret As String = strr.ReadToEnd()
