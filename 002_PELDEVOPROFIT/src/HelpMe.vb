@@ -77,7 +77,7 @@ Public Class HelpMe
                 Try
                     My.Computer.Network.Ping("www.peldevo.example")
                     Dim sURL As String = "http://bhashsms.com/api/sendmsg.php?user=<SMS_USER>&pass=<SMS_PASSWORD>&sender=MyHelp" & _
-                     "&phone=9000000000" & "&text=Name : " & CName & Chr(13) & Chr(10) & "Product : " & If(DBName = "DOCTORSTORAGE", "PeldeVo Doctor", "PeldeVo Profit") & Chr(13) & Chr(10) & "Contact No : " & CNumber & "&priority=ndnd&stype=normal"
+                     "&phone=9000000000" & "&text=" & Uri.EscapeDataString("Name : " & CName & Chr(13) & Chr(10) & "Product : " & If(DBName = "DOCTORSTORAGE", "PeldeVo Doctor", "PeldeVo Profit") & Chr(13) & Chr(10) & "Contact No : " & CNumber) & "&priority=ndnd&stype=normal"
                     Dim objStream As IO.Stream = objClient.OpenRead(sURL)
                     Dim objStreamReader As New IO.StreamReader(objStream)
                     Dim sLine As String
