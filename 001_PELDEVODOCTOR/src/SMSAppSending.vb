@@ -35,7 +35,7 @@ Public Class SMSAppSending
                     lblSend.Text = "Sending SMS to " & .Cells(1).Value.ToString & " ..."
                     Application.DoEvents()
                     Try
-                        Dim add As String = "http://bhashsms.com/api/sendmsg.php?user=<SMS_USER>&pass=<SMS_PASSWORD>&sender=" & SenderID & "&phone=" + .Cells(2).Value.ToString.Replace("+91", "") + "&text=Dear " + .Cells(1).Value.ToString + "," & vbNewLine & "You have an appointment with " & Main.DocName & " on " + .Cells(3).Value.ToString + " at " + .Cells(4).Value.ToString + "." & vbNewLine & "Please be in time." + vbNewLine + "Call Back No : " & Main.DocPh & "&priority=ndnd&stype=normal"
+                        Dim add As String = "http://bhashsms.com/api/sendmsg.php?user=<SMS_USER>&pass=<SMS_PASSWORD>&sender=" & SenderID & "&phone=" + .Cells(2).Value.ToString.Replace("+91", "") + "&text=" & Uri.EscapeDataString("Dear " + .Cells(1).Value.ToString + "," & vbNewLine & "You have an appointment with " & Main.DocName & " on " + .Cells(3).Value.ToString + " at " + .Cells(4).Value.ToString + "." & vbNewLine & "Please be in time." + vbNewLine + "Call Back No : " & Main.DocPh) & "&priority=ndnd&stype=normal"
                         Dim data As System.IO.Stream = myWebClient.OpenRead(add)
                         data.Close()
                         SMSCount = SMSCount - 1
