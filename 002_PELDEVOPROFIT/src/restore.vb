@@ -339,8 +339,8 @@ Public Class restore
         sqlcmd.CommandText = "UPDATE ITEMS " & _
                              "SET Stock=NewSum " & _
                              "FROM ITEMS " & _
-                             "JOIN(SELECT ITEMS.ItemCode, ITEMS.Batch, PURCHASEITEMS.PurchaseNumber, ITEMS.Stock, SUM(PURCHASEITEMS.UnitValue) InvoiceQty, ITEMS.Stock+ SUM(PURCHASEITEMS.UnitValue) NewSum FROM ITEMS JOIN PURCHASEITEMS ON PURCHASEITEMS.ItemCode+PURCHASEITEMS.Batch=ITEMS.ItemCode+ITEMS.Batch GROUP BY ITEMS.ItemCode, ITEMS.Batch, ITEMS.Stock, PURCHASEITEMS.PurchaseNumber) T " & _
-                             "ON T.ItemCode+T.Batch=ITEMS.ItemCode+ITEMS.Batch " & _
+                             "JOIN(SELECT ITEMS.ItemCode, ITEMS.Batch, PURCHASEITEMS.PurchaseNumber, ITEMS.Stock, SUM(PURCHASEITEMS.UnitValue) InvoiceQty, ITEMS.Stock+ SUM(PURCHASEITEMS.UnitValue) NewSum FROM ITEMS JOIN PURCHASEITEMS ON PURCHASEITEMS.ItemCode=ITEMS.ItemCode AND PURCHASEITEMS.Batch=ITEMS.Batch GROUP BY ITEMS.ItemCode, ITEMS.Batch, ITEMS.Stock, PURCHASEITEMS.PurchaseNumber) T " & _
+                             "ON T.ItemCode=ITEMS.ItemCode AND T.Batch=ITEMS.Batch " & _
                              "WHERE T.PurchaseNumber LIKE @Invoice"
         sqlcmd.Parameters.AddWithValue("@Invoice", Invoice)
         sqlcmd.ExecuteNonQuery()
@@ -360,8 +360,8 @@ Public Class restore
         sqlcmd.CommandText = "UPDATE ITEMS " & _
                              "SET Stock=NewSum " & _
                              "FROM ITEMS " & _
-                             "JOIN(SELECT ITEMS.ItemCode, ITEMS.Batch, RETURNPURCHASEITEMS.ReturnPurchaseNumber, ITEMS.Stock, SUM(RETURNPURCHASEITEMS.UnitValue) InvoiceQty, ITEMS.Stock- SUM(RETURNPURCHASEITEMS.UnitValue) NewSum FROM ITEMS JOIN RETURNPURCHASEITEMS ON RETURNPURCHASEITEMS.ItemCode+RETURNPURCHASEITEMS.Batch=ITEMS.ItemCode+ITEMS.Batch GROUP BY ITEMS.ItemCode, ITEMS.Batch, ITEMS.Stock, RETURNPURCHASEITEMS.ReturnPurchaseNumber) T " & _
-                             "ON T.ItemCode+T.Batch=ITEMS.ItemCode+ITEMS.Batch " & _
+                             "JOIN(SELECT ITEMS.ItemCode, ITEMS.Batch, RETURNPURCHASEITEMS.ReturnPurchaseNumber, ITEMS.Stock, SUM(RETURNPURCHASEITEMS.UnitValue) InvoiceQty, ITEMS.Stock- SUM(RETURNPURCHASEITEMS.UnitValue) NewSum FROM ITEMS JOIN RETURNPURCHASEITEMS ON RETURNPURCHASEITEMS.ItemCode=ITEMS.ItemCode AND RETURNPURCHASEITEMS.Batch=ITEMS.Batch GROUP BY ITEMS.ItemCode, ITEMS.Batch, ITEMS.Stock, RETURNPURCHASEITEMS.ReturnPurchaseNumber) T " & _
+                             "ON T.ItemCode=ITEMS.ItemCode AND T.Batch=ITEMS.Batch " & _
                              "WHERE T.ReturnPurchaseNumber LIKE @Invoice"
         sqlcmd.Parameters.AddWithValue("@Invoice", Invoice)
         sqlcmd.ExecuteNonQuery()
@@ -381,8 +381,8 @@ Public Class restore
         sqlcmd.CommandText = "UPDATE ITEMS " & _
                              "SET Stock=NewSum " & _
                              "FROM ITEMS " & _
-                             "JOIN(SELECT ITEMS.ItemCode, ITEMS.Batch, RETURNSALESITEMS.ReturnSalesNumber, ITEMS.Stock, SUM(RETURNSALESITEMS.UnitValue) InvoiceQty, ITEMS.Stock+ SUM(RETURNSALESITEMS.UnitValue) NewSum FROM ITEMS JOIN RETURNSALESITEMS ON RETURNSALESITEMS.ItemCode+RETURNSALESITEMS.Batch=ITEMS.ItemCode+ITEMS.Batch GROUP BY ITEMS.ItemCode, ITEMS.Batch, ITEMS.Stock, RETURNSALESITEMS.ReturnSalesNumber) T " & _
-                             "ON T.ItemCode+T.Batch=ITEMS.ItemCode+ITEMS.Batch " & _
+                             "JOIN(SELECT ITEMS.ItemCode, ITEMS.Batch, RETURNSALESITEMS.ReturnSalesNumber, ITEMS.Stock, SUM(RETURNSALESITEMS.UnitValue) InvoiceQty, ITEMS.Stock+ SUM(RETURNSALESITEMS.UnitValue) NewSum FROM ITEMS JOIN RETURNSALESITEMS ON RETURNSALESITEMS.ItemCode=ITEMS.ItemCode AND RETURNSALESITEMS.Batch=ITEMS.Batch GROUP BY ITEMS.ItemCode, ITEMS.Batch, ITEMS.Stock, RETURNSALESITEMS.ReturnSalesNumber) T " & _
+                             "ON T.ItemCode=ITEMS.ItemCode AND T.Batch=ITEMS.Batch " & _
                              "WHERE T.ReturnSalesNumber LIKE @Invoice"
         sqlcmd.Parameters.AddWithValue("@Invoice", Invoice)
         sqlcmd.ExecuteNonQuery()
@@ -400,7 +400,7 @@ Public Class restore
         con.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='<password>'"
         con.Open()
         Dim sqlcmd As SqlCommand = con.CreateCommand
-        sqlcmd.CommandText = "UPDATE ITEMS SET Stock=NewSum FROM ITEMS JOIN(SELECT ITEMS.ItemCode, ITEMS.Batch, TRANSFERINITEMS.TfrNumber, ITEMS.Stock, SUM(TRANSFERINITEMS.UnitValue) InvoiceQty, ITEMS.Stock+ SUM(TRANSFERINITEMS.UnitValue) NewSum FROM ITEMS JOIN TRANSFERINITEMS ON TRANSFERINITEMS.ItemCode+TRANSFERINITEMS.Batch=ITEMS.ItemCode+ITEMS.Batch GROUP BY ITEMS.ItemCode, ITEMS.Batch, ITEMS.Stock, TRANSFERINITEMS.TfrNumber) T ON T.ItemCode+T.Batch=ITEMS.ItemCode+ITEMS.Batch WHERE T.TfrNumber LIKE @Invoice"
+        sqlcmd.CommandText = "UPDATE ITEMS SET Stock=NewSum FROM ITEMS JOIN(SELECT ITEMS.ItemCode, ITEMS.Batch, TRANSFERINITEMS.TfrNumber, ITEMS.Stock, SUM(TRANSFERINITEMS.UnitValue) InvoiceQty, ITEMS.Stock+ SUM(TRANSFERINITEMS.UnitValue) NewSum FROM ITEMS JOIN TRANSFERINITEMS ON TRANSFERINITEMS.ItemCode=ITEMS.ItemCode AND TRANSFERINITEMS.Batch=ITEMS.Batch GROUP BY ITEMS.ItemCode, ITEMS.Batch, ITEMS.Stock, TRANSFERINITEMS.TfrNumber) T ON T.ItemCode=ITEMS.ItemCode AND T.Batch=ITEMS.Batch WHERE T.TfrNumber LIKE @Invoice"
         sqlcmd.Parameters.AddWithValue("@Invoice", Invoice)
         sqlcmd.ExecuteNonQuery()
         sqlcmd.Dispose()
@@ -420,8 +420,8 @@ Public Class restore
         sqlcmd.CommandText = "UPDATE ITEMS " & _
                             "SET Stock=NewSum " & _
                             "FROM ITEMS " & _
-                            "JOIN(SELECT ITEMS.ItemCode, ITEMS.Batch, TRANSFEROUTITEMS.TfrNumber, ITEMS.Stock, SUM(TRANSFEROUTITEMS.UnitValue) InvoiceQty, ITEMS.Stock- SUM(TRANSFEROUTITEMS.UnitValue) NewSum FROM ITEMS JOIN TRANSFEROUTITEMS ON TRANSFEROUTITEMS.ItemCode+TRANSFEROUTITEMS.Batch=ITEMS.ItemCode+ITEMS.Batch GROUP BY ITEMS.ItemCode, ITEMS.Batch, ITEMS.Stock, TRANSFEROUTITEMS.TfrNumber) T " & _
-                            "ON T.ItemCode+T.Batch=ITEMS.ItemCode+ITEMS.Batch " & _
+                            "JOIN(SELECT ITEMS.ItemCode, ITEMS.Batch, TRANSFEROUTITEMS.TfrNumber, ITEMS.Stock, SUM(TRANSFEROUTITEMS.UnitValue) InvoiceQty, ITEMS.Stock- SUM(TRANSFEROUTITEMS.UnitValue) NewSum FROM ITEMS JOIN TRANSFEROUTITEMS ON TRANSFEROUTITEMS.ItemCode=ITEMS.ItemCode AND TRANSFEROUTITEMS.Batch=ITEMS.Batch GROUP BY ITEMS.ItemCode, ITEMS.Batch, ITEMS.Stock, TRANSFEROUTITEMS.TfrNumber) T " & _
+                            "ON T.ItemCode=ITEMS.ItemCode AND T.Batch=ITEMS.Batch " & _
                             "WHERE T.TfrNumber LIKE @Invoice"
         sqlcmd.Parameters.AddWithValue("@Invoice", Invoice)
         sqlcmd.ExecuteNonQuery()
