@@ -41,8 +41,10 @@ Public Class FileTests
     <Fact>
     Public Sub RestoreBinPutsADeletedInvoiceBackAndTakesItsStockAgain()
         TestDb.Execute("PROFITSTORAGE", "INSERT INTO ITEMS(ItemCode,Name,ItemSpec,Stock,OStock,MOQ,Present,Batch) VALUES('1','SOAP','100 G',10,0,0,1,'')")
+        TestDb.Execute("PROFITSTORAGE", "INSERT INTO ITEMS(ItemCode,Name,ItemSpec,Stock,OStock,MOQ,Present,Batch) VALUES('1','SOAP','100 G',10,0,0,1,'1'),('11','OIL','1 L',10,0,0,1,'')")
         TestDb.Execute("PROFITSTORAGE", "INSERT INTO TAXINVOICE(BillNumber,BillTime,Name,Prefix,Present) VALUES('0000000007','2026-12-01 10:00:00','Ravi','INV',0)")
         TestDb.Execute("PROFITSTORAGE", "INSERT INTO TAXINVOICEITEMS(BillNumber,ItemCode,Batch,Qty,UnitValue) VALUES('0000000007','1','',3,3)")
+        TestDb.Execute("PROFITSTORAGE", "INSERT INTO TAXINVOICEITEMS(BillNumber,ItemCode,Batch,Qty,UnitValue) VALUES('0000000007','1','1',2,2)")
         Window.RestoreBinMenu.PerformClick()
         Dim bin = Application.OpenForms.OfType(Of restore)().Single()
         Assert.Equal("INV00000007", bin.dgadmit.Rows(0).Cells(1).Value)
@@ -51,7 +53,10 @@ Public Class FileTests
         Assert.Equal({"Restore Record|Are you sure want to restore this record?"}, shown)
         Assert.True(CBool(TestDb.Scalar("PROFITSTORAGE", "SELECT Present FROM TAXINVOICE")))
         Assert.Equal(7.0, CDbl(TestDb.Scalar("PROFITSTORAGE", "SELECT Stock FROM ITEMS")))
+        ' Item 1 batch 1 and item 11 with no batch join to the same text "11"; only the first is on the invoice.
+        Assert.Equal("8,10", TestDb.Scalar("PROFITSTORAGE", "SELECT CAST(MIN(Stock) AS INT) || ',' || CAST(MAX(Stock) AS INT) FROM ITEMS WHERE ItemCode+Batch='11'"))
         Assert.Equal(0, bin.dgadmit.Rows.Count)
+        Assert.Empty(Dialogs.Answer(DialogResult.OK, Sub() Run(bin, "dgadmit_CellContentClick", bin.dgadmit, New DataGridViewCellEventArgs(0, -1))))
         CloseWindow()
     End Sub
 
