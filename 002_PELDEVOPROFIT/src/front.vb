@@ -7,17 +7,18 @@ Partial Public Class front
         ' it runs its statements, writes the next version into VERSION last, and sets
         ' VersionNumber so that the next block runs in the same call. A database at 14.75 passes
         ' through every block. A version that changes nothing still has a block, which only moves
-        ' VersionNumber on and keeps the chain unbroken. No statement is in a transaction or an
-        ' error handler. An SQL error therefore ends the upgrade at that statement, with the
-        ' earlier statements of the block applied and VERSION still holding the block's starting
-        ' value. New steps go at the end, before Connection.Close, and the target version in the
-        ' check after it must change with them.
+        ' VersionNumber on and keeps the chain unbroken. No statement is in a transaction. An SQL
+        ' error therefore ends the upgrade at that statement, with the earlier statements of the
+        ' block applied and VERSION still holding the block's starting value; the connection is
+        ' closed and the error passed on. New steps go at the end, before End Try, and the target
+        ' version in the check after it must change with them.
         Dim Connection As New SqlClient.SqlConnection
         ' Connects to the SQLEXPRESS named instance on ServerName and to the database DBName. The
         ' same connection serves every step.
         Connection.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='DB_PASSWORD'"
         Connection.Open()
-
+        Dim VersionNumber As String = ""
+        Try
         Dim Command As SqlClient.SqlCommand = Connection.CreateCommand
         ' Only the first row of VERSION is read, and the version is compared as text, so '15.1'
         ' would not match '15.10'. An empty table makes Reader.Item throw, because Read found no
@@ -26,7 +27,7 @@ Partial Public Class front
         Dim Reader As SqlClient.SqlDataReader = Command.ExecuteReader
         Command.Dispose()
         Reader.Read()
-        Dim VersionNumber As String = Reader.Item("VersionCount").ToString
+        VersionNumber = Reader.Item("VersionCount").ToString
         Reader.Close()
 
         If VersionNumber = "14.75" Then
@@ -3803,6 +3804,12 @@ Partial Public Class front
 
             VersionNumber = "18.31"
         End If
+        Catch
+            ' An error in any statement closes the connection, and with it any open reader,
+            ' before it is passed on.
+            Connection.Close()
+            Throw
+        End Try
 
         ' Closed before the prompt, so the connection is not held while the user decides or while
         ' the updater runs.
