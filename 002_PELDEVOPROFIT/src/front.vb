@@ -7,10 +7,10 @@ Partial Public Class front
         ' it runs its statements, writes the next version into VERSION last, and sets
         ' VersionNumber so that the next block runs in the same call. A database at 14.75 passes
         ' through every block. A version that changes nothing still has a block, which only moves
-        ' VersionNumber on and keeps the chain unbroken. No statement is in a transaction. An SQL
-        ' error therefore ends the upgrade at that statement, with the earlier statements of the
-        ' block applied and VERSION still holding the block's starting value; the connection is
-        ' closed and the error passed on. New steps go at the end, before End Try, and the target
+        ' VersionNumber on and keeps the chain unbroken. All steps run in one transaction, which
+        ' is committed after the last step. An SQL error rolls back every step of the call,
+        ' closes the connection and passes the error on, so the schema and VERSION stay as they
+        ' were before the call. New steps go at the end, before the commit, and the target
         ' version in the check after it must change with them.
         Dim Connection As New SqlClient.SqlConnection
         ' Connects to the SQLEXPRESS named instance on ServerName and to the database DBName. The
@@ -20,6 +20,8 @@ Partial Public Class front
         Dim VersionNumber As String = ""
         Try
         Dim Command As SqlClient.SqlCommand = Connection.CreateCommand
+        ' Every statement below runs on this one command, so all of them join the transaction.
+        Command.Transaction = Connection.BeginTransaction
         ' Only the first row of VERSION is read, and the version is compared as text, so '15.1'
         ' would not match '15.10'. An empty table makes Reader.Item throw, because Read found no
         ' row.
@@ -3804,9 +3806,10 @@ Partial Public Class front
 
             VersionNumber = "18.31"
         End If
+        Command.Transaction.Commit()
         Catch
             ' An error in any statement closes the connection, and with it any open reader,
-            ' before it is passed on.
+            ' before it is passed on; closing rolls back the uncommitted steps.
             Connection.Close()
             Throw
         End Try
