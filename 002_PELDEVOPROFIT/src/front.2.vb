@@ -122,6 +122,8 @@ Partial Public Class front
                 UserType = i("Type").ToString
                 ' A program that may create companies (DisplayComp) may export each one it signs in to.
                 CompAllow = DisplayComp
+                ' The sign-in's reader and connection are let go first, so an error in the upgrade leaves neither open.
+                i.Close() : Cn.Close()
                 ' A company other than Default gets the login and the version upgrade that splash gives PROFITSTORAGE.
                 If DBName <> "PROFITSTORAGE" Then DBAttacher() : Updater()
                 MDIMain.Show()
