@@ -631,10 +631,23 @@ Namespace Global.System.Data.SqlClient
             End Using
             Dim cols = String.Join(", ", common)
             SqlServerEngine.Exec(c, "PRAGMA foreign_keys=OFF")
+            ' Inside an open transaction foreign keys stay on, so the DROP first deletes the rows and with them the
+            ' child rows of ON DELETE CASCADE keys: those are kept aside and put back once the table has its name again.
+            Dim keep As New List(Of String), back As New List(Of String)
+            Using cmd As New SqliteCommand("SELECT m.name, f.[from], f.[to] FROM sqlite_master m, pragma_foreign_key_list(m.name) f WHERE (SELECT foreign_keys FROM pragma_foreign_keys) AND m.type='table' AND f.[table]=@p0 COLLATE NOCASE AND f.on_delete='CASCADE'", c)
+                cmd.Parameters.Add(New SqliteParameter("@p0", row(0)))
+                Using r = cmd.ExecuteReader()
+                    While r.Read()
+                        keep.Add("CREATE TEMP TABLE [__standin_keep" & keep.Count & "] AS SELECT * FROM [" & r.GetString(0) & "] WHERE EXISTS (SELECT 1 FROM [" & CStr(row(0)) & "] p WHERE p.[" & r.GetString(2) & "]=[" & r.GetString(0) & "].[" & r.GetString(1) & "]); ")
+                        back.Add("INSERT INTO [" & r.GetString(0) & "] SELECT * FROM [__standin_keep" & back.Count & "]; DROP TABLE [__standin_keep" & back.Count & "]; ")
+                    End While
+                End Using
+            End Using
+            ' A savepoint, not BEGIN, so that the rebuild also runs inside the caller's transaction, as SQL Server's does.
             Try
-                SqlServerEngine.Exec(c, "BEGIN; " & Render(toks) & "; INSERT INTO [__standin_new](" & cols & ") SELECT " & cols & " FROM [" & CStr(row(0)) & "]; DROP TABLE [" & CStr(row(0)) & "]; ALTER TABLE [__standin_new] RENAME TO [" & CStr(row(0)) & "]; " & String.Join("; ", indexes) & If(indexes.Count > 0, "; ", "") & "COMMIT")
+                SqlServerEngine.Exec(c, "SAVEPOINT standin_rebuild; " & Render(toks) & "; INSERT INTO [__standin_new](" & cols & ") SELECT " & cols & " FROM [" & CStr(row(0)) & "]; " & String.Concat(keep) & "DROP TABLE [" & CStr(row(0)) & "]; ALTER TABLE [__standin_new] RENAME TO [" & CStr(row(0)) & "]; " & String.Join("; ", indexes) & If(indexes.Count > 0, "; ", "") & String.Concat(back) & "RELEASE standin_rebuild")
             Catch
-                SqlServerEngine.Exec(c, "ROLLBACK")
+                SqlServerEngine.Exec(c, "ROLLBACK TO standin_rebuild; RELEASE standin_rebuild")
                 Throw
             Finally
                 SqlServerEngine.Exec(c, "PRAGMA foreign_keys=ON")
