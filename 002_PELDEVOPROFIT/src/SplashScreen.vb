@@ -75,9 +75,11 @@ Partial Public Class splash
             CmdRd.Close()
         End If
         ' Every block follows the same pattern: its statements in order, then the VERSION write,
-        ' then the StrVersion assignment. No transaction wraps a block. If a statement throws, the
-        ' statements before it stay applied, VERSION still holds the block's starting number, and
-        ' the exception leaves this method.
+        ' then the StrVersion assignment. All blocks run in one transaction, committed after the
+        ' last block. If a statement throws, the exception leaves this method and the Finally
+        ' closes the connection, which rolls back every block, so the schema and VERSION stay as
+        ' they were. Every statement runs on CmdUpd, so all of them join the transaction.
+        CmdUpd.Transaction = Sqlcon.BeginTransaction
         If StrVersion = "14.0" Then
             ' Steps that only change the version alter no tables. They keep the chain of version
             ' strings unbroken, so the next block's guard matches.
@@ -3970,10 +3972,11 @@ Partial Public Class splash
             CmdUpd.Dispose()
             StrVersion = "18.31"
         End If
+        CmdUpd.Transaction.Commit()
 
         Finally
             ' The connection is closed whether every step ran or one threw, before the label and
-            ' the prompt below.
+            ' the prompt below; closing rolls back steps that were not committed.
             Sqlcon.Close()
         End Try
 
