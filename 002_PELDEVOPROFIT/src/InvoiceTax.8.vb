@@ -93,7 +93,7 @@ Partial Public Class InvoiceTax
         ' Adds each item's summed UnitValue for this bill back to Stock, grouped by ItemCode and
         ' Batch. For example, stock 10 and two bill lines of 2 and 3 for the same item and batch
         ' gives 15. Matching uses LIKE, so a % or _ in billnum is treated as a pattern.
-        cmd.CommandText = "UPDATE ITEMS SET Stock=NewSum FROM ITEMS JOIN(SELECT ITEMS.ItemCode, ITEMS.Batch, TAXINVOICEITEMS.BillNumber, ITEMS.Stock, SUM(TAXINVOICEITEMS.UnitValue) InvoiceQty, ITEMS.Stock+ SUM(TAXINVOICEITEMS.UnitValue) NewSum FROM ITEMS JOIN TAXINVOICEITEMS ON TAXINVOICEITEMS.ItemCode+TAXINVOICEITEMS.Batch=ITEMS.ItemCode+ITEMS.Batch GROUP BY ITEMS.ItemCode, ITEMS.Batch, ITEMS.Stock, TAXINVOICEITEMS.BillNumber) T ON T.ItemCode+T.Batch=ITEMS.ItemCode+ITEMS.Batch WHERE T.BillNumber LIKE @BillNumber"
+        cmd.CommandText = "UPDATE ITEMS SET Stock=NewSum FROM ITEMS JOIN(SELECT ITEMS.ItemCode, ITEMS.Batch, TAXINVOICEITEMS.BillNumber, ITEMS.Stock, SUM(TAXINVOICEITEMS.UnitValue) InvoiceQty, ITEMS.Stock+ SUM(TAXINVOICEITEMS.UnitValue) NewSum FROM ITEMS JOIN TAXINVOICEITEMS ON TAXINVOICEITEMS.ItemCode=ITEMS.ItemCode AND TAXINVOICEITEMS.Batch=ITEMS.Batch GROUP BY ITEMS.ItemCode, ITEMS.Batch, ITEMS.Stock, TAXINVOICEITEMS.BillNumber) T ON T.ItemCode=ITEMS.ItemCode AND T.Batch=ITEMS.Batch WHERE T.BillNumber LIKE @BillNumber"
         cmd.Parameters.AddWithValue("@BillNumber", billnum)
         cmd.ExecuteNonQuery()
         cmd.Dispose()
