@@ -79,7 +79,7 @@ Partial Public Class PurchaseEntry
         ' only for the purchase number given. Item and batch are matched by joining the two
         ' columns into one string. Example: Stock 50 with lines of 10 and 5 on this purchase gives
         ' 35. Each run subtracts again, so it must run only once per cancel.
-        cmd.CommandText = "UPDATE ITEMS SET Stock=NewSum FROM ITEMS JOIN(SELECT ITEMS.ItemCode, ITEMS.Batch, PURCHASEITEMS.PurchaseNumber, ITEMS.Stock, SUM(PURCHASEITEMS.UnitValue) InvoiceQty, ITEMS.Stock- SUM(PURCHASEITEMS.UnitValue) NewSum FROM ITEMS JOIN PURCHASEITEMS ON PURCHASEITEMS.ItemCode+PURCHASEITEMS.Batch=ITEMS.ItemCode+ITEMS.Batch GROUP BY ITEMS.ItemCode, ITEMS.Batch, ITEMS.Stock, PURCHASEITEMS.PurchaseNumber) T ON T.ItemCode+T.Batch=ITEMS.ItemCode+ITEMS.Batch WHERE T.PurchaseNumber LIKE @PurchaseNumber"
+        cmd.CommandText = "UPDATE ITEMS SET Stock=NewSum FROM ITEMS JOIN(SELECT ITEMS.ItemCode, ITEMS.Batch, PURCHASEITEMS.PurchaseNumber, ITEMS.Stock, SUM(PURCHASEITEMS.UnitValue) InvoiceQty, ITEMS.Stock- SUM(PURCHASEITEMS.UnitValue) NewSum FROM ITEMS JOIN PURCHASEITEMS ON PURCHASEITEMS.ItemCode=ITEMS.ItemCode AND PURCHASEITEMS.Batch=ITEMS.Batch GROUP BY ITEMS.ItemCode, ITEMS.Batch, ITEMS.Stock, PURCHASEITEMS.PurchaseNumber) T ON T.ItemCode=ITEMS.ItemCode AND T.Batch=ITEMS.Batch WHERE T.PurchaseNumber LIKE @PurchaseNumber"
         cmd.Parameters.AddWithValue("@PurchaseNumber", If(purchasenum, ""))
         cmd.ExecuteNonQuery()
         cmd.Dispose()
