@@ -152,7 +152,7 @@ Partial Public Class ReturnPurchase
         ' For each ItemCode+Batch on the note, stock becomes current stock plus the summed
         ' UnitValue of the returned lines. For example, stock 10 with returned lines of 2 and 3
         ' becomes 15.
-        cmdSQL.CommandText = "UPDATE ITEMS SET Stock=NewSum FROM ITEMS JOIN(SELECT ITEMS.ItemCode, ITEMS.Batch, RETURNPURCHASEITEMS.ReturnPurchaseNumber, ITEMS.Stock, SUM(RETURNPURCHASEITEMS.UnitValue) InvoiceQty, ITEMS.Stock+ SUM(RETURNPURCHASEITEMS.UnitValue) NewSum FROM ITEMS JOIN RETURNPURCHASEITEMS ON RETURNPURCHASEITEMS.ItemCode+RETURNPURCHASEITEMS.Batch=ITEMS.ItemCode+ITEMS.Batch GROUP BY ITEMS.ItemCode, ITEMS.Batch, ITEMS.Stock, RETURNPURCHASEITEMS.ReturnPurchaseNumber) T ON T.ItemCode+T.Batch=ITEMS.ItemCode+ITEMS.Batch WHERE T.ReturnPurchaseNumber LIKE @PRNum"
+        cmdSQL.CommandText = "UPDATE ITEMS SET Stock=NewSum FROM ITEMS JOIN(SELECT ITEMS.ItemCode, ITEMS.Batch, RETURNPURCHASEITEMS.ReturnPurchaseNumber, ITEMS.Stock, SUM(RETURNPURCHASEITEMS.UnitValue) InvoiceQty, ITEMS.Stock+ SUM(RETURNPURCHASEITEMS.UnitValue) NewSum FROM ITEMS JOIN RETURNPURCHASEITEMS ON RETURNPURCHASEITEMS.ItemCode=ITEMS.ItemCode AND RETURNPURCHASEITEMS.Batch=ITEMS.Batch GROUP BY ITEMS.ItemCode, ITEMS.Batch, ITEMS.Stock, RETURNPURCHASEITEMS.ReturnPurchaseNumber) T ON T.ItemCode=ITEMS.ItemCode AND T.Batch=ITEMS.Batch WHERE T.ReturnPurchaseNumber LIKE @PRNum"
         ' PRNum may be Nothing. A Nothing parameter value counts as not supplied, so an empty
         ' string is passed instead.
         cmdSQL.Parameters.AddWithValue("@PRNum", If(PRNum, ""))
