@@ -84,9 +84,9 @@ Partial Public Class ReturnSales
         ' Several lines for the same item and batch become one subtraction.
         CMD.CommandText = "UPDATE ITEMS SET Stock=NewSum FROM ITEMS JOIN(" _
                         & "SELECT ITEMS.ItemCode, ITEMS.Batch, RETURNSALESITEMS.ReturnSalesNumber, ITEMS.Stock, SUM(RETURNSALESITEMS.UnitValue) InvoiceQty, ITEMS.Stock- SUM(RETURNSALESITEMS.UnitValue) NewSum " _
-                        & "FROM ITEMS JOIN RETURNSALESITEMS ON RETURNSALESITEMS.ItemCode+RETURNSALESITEMS.Batch=ITEMS.ItemCode+ITEMS.Batch " _
+                        & "FROM ITEMS JOIN RETURNSALESITEMS ON RETURNSALESITEMS.ItemCode=ITEMS.ItemCode AND RETURNSALESITEMS.Batch=ITEMS.Batch " _
                         & "GROUP BY ITEMS.ItemCode, ITEMS.Batch, ITEMS.Stock, RETURNSALESITEMS.ReturnSalesNumber" _
-                        & ") T ON T.ItemCode+T.Batch=ITEMS.ItemCode+ITEMS.Batch WHERE T.ReturnSalesNumber LIKE @SRNum"
+                        & ") T ON T.ItemCode=ITEMS.ItemCode AND T.Batch=ITEMS.Batch WHERE T.ReturnSalesNumber LIKE @SRNum"
         CMD.Parameters.AddWithValue("@SRNum", If(SRNum, ""))
         CMD.ExecuteNonQuery()
 
