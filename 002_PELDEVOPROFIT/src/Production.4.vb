@@ -230,11 +230,11 @@ Partial Public Class Production
         cmd = conn.CreateCommand
         ' For every item and batch on this entry, the sum of its UnitValue is added back to
         ' ITEMS.Stock. For example, lines of 5 and 3 on one item/batch with Stock 10 leave Stock
-        ' at 18. Rows are matched on ItemCode and Batch joined into one string.
+        ' at 18. Rows are matched on ItemCode and Batch, column by column.
         cmd.CommandText = "UPDATE ITEMS SET Stock=NewSum FROM ITEMS JOIN(SELECT ITEMS.ItemCode, ITEMS.Batch, PRODUCTIONITEMS.ProNumber, ITEMS.Stock," &
             " SUM(PRODUCTIONITEMS.UnitValue) InvoiceQty, ITEMS.Stock+ SUM(PRODUCTIONITEMS.UnitValue) NewSum FROM ITEMS JOIN PRODUCTIONITEMS" &
-            " ON PRODUCTIONITEMS.ItemCode+PRODUCTIONITEMS.Batch=ITEMS.ItemCode+ITEMS.Batch GROUP BY ITEMS.ItemCode, ITEMS.Batch, ITEMS.Stock, PRODUCTIONITEMS.ProNumber) T" &
-            " ON T.ItemCode+T.Batch=ITEMS.ItemCode+ITEMS.Batch WHERE T.ProNumber LIKE @ProNum"
+            " ON PRODUCTIONITEMS.ItemCode=ITEMS.ItemCode AND PRODUCTIONITEMS.Batch=ITEMS.Batch GROUP BY ITEMS.ItemCode, ITEMS.Batch, ITEMS.Stock, PRODUCTIONITEMS.ProNumber) T" &
+            " ON T.ItemCode=ITEMS.ItemCode AND T.Batch=ITEMS.Batch WHERE T.ProNumber LIKE @ProNum"
         cmd.Parameters.AddWithValue("@ProNum", ProNum)
         cmd.ExecuteNonQuery()
         cmd.Dispose()
