@@ -211,9 +211,9 @@ Partial Public Class TransferIn
         Dim SQL As SqlCommand
         SQL = cnn.CreateCommand
         ' For each item and batch on this entry, stock drops by the sum of its lines' UnitValue.
-        ' For example, stock 20 with lines of 3 and 5 becomes 12. Rows are matched on ItemCode +
-        ' Batch joined as one string.
-        SQL.CommandText = "UPDATE ITEMS SET Stock=NewSum FROM ITEMS JOIN(SELECT ITEMS.ItemCode, ITEMS.Batch, TRANSFERINITEMS.TfrNumber, ITEMS.Stock, SUM(TRANSFERINITEMS.UnitValue) InvoiceQty, ITEMS.Stock- SUM(TRANSFERINITEMS.UnitValue) NewSum FROM ITEMS JOIN TRANSFERINITEMS ON TRANSFERINITEMS.ItemCode+TRANSFERINITEMS.Batch=ITEMS.ItemCode+ITEMS.Batch GROUP BY ITEMS.ItemCode, ITEMS.Batch, ITEMS.Stock, TRANSFERINITEMS.TfrNumber) T ON T.ItemCode+T.Batch=ITEMS.ItemCode+ITEMS.Batch WHERE T.TfrNumber LIKE @TfrNum"
+        ' For example, stock 20 with lines of 3 and 5 becomes 12. Rows are matched on ItemCode and
+        ' Batch, column by column.
+        SQL.CommandText = "UPDATE ITEMS SET Stock=NewSum FROM ITEMS JOIN(SELECT ITEMS.ItemCode, ITEMS.Batch, TRANSFERINITEMS.TfrNumber, ITEMS.Stock, SUM(TRANSFERINITEMS.UnitValue) InvoiceQty, ITEMS.Stock- SUM(TRANSFERINITEMS.UnitValue) NewSum FROM ITEMS JOIN TRANSFERINITEMS ON TRANSFERINITEMS.ItemCode=ITEMS.ItemCode AND TRANSFERINITEMS.Batch=ITEMS.Batch GROUP BY ITEMS.ItemCode, ITEMS.Batch, ITEMS.Stock, TRANSFERINITEMS.TfrNumber) T ON T.ItemCode=ITEMS.ItemCode AND T.Batch=ITEMS.Batch WHERE T.TfrNumber LIKE @TfrNum"
         SQL.Parameters.AddWithValue("@TfrNum", If(TfrNum, ""))
         SQL.ExecuteNonQuery()
         SQL.Dispose()
