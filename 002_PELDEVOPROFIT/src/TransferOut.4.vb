@@ -68,7 +68,7 @@ Partial Public Class TransferOut
         ' Adds back to each item and batch the sum of UnitValue over this transfer's lines. For
         ' example, stock 10 with lines of 3 and 2 becomes 15. Running it twice for one transfer
         ' adds the quantity back twice.
-        cmd.CommandText = "UPDATE ITEMS SET Stock=NewSum FROM ITEMS JOIN(SELECT ITEMS.ItemCode, ITEMS.Batch, TRANSFEROUTITEMS.TfrNumber, ITEMS.Stock, SUM(TRANSFEROUTITEMS.UnitValue) InvoiceQty, ITEMS.Stock+ SUM(TRANSFEROUTITEMS.UnitValue) NewSum FROM ITEMS JOIN TRANSFEROUTITEMS ON TRANSFEROUTITEMS.ItemCode+TRANSFEROUTITEMS.Batch=ITEMS.ItemCode+ITEMS.Batch GROUP BY ITEMS.ItemCode, ITEMS.Batch, ITEMS.Stock, TRANSFEROUTITEMS.TfrNumber) T ON T.ItemCode+T.Batch=ITEMS.ItemCode+ITEMS.Batch WHERE T.TfrNumber LIKE @TfrNum"
+        cmd.CommandText = "UPDATE ITEMS SET Stock=NewSum FROM ITEMS JOIN(SELECT ITEMS.ItemCode, ITEMS.Batch, TRANSFEROUTITEMS.TfrNumber, ITEMS.Stock, SUM(TRANSFEROUTITEMS.UnitValue) InvoiceQty, ITEMS.Stock+ SUM(TRANSFEROUTITEMS.UnitValue) NewSum FROM ITEMS JOIN TRANSFEROUTITEMS ON TRANSFEROUTITEMS.ItemCode=ITEMS.ItemCode AND TRANSFEROUTITEMS.Batch=ITEMS.Batch GROUP BY ITEMS.ItemCode, ITEMS.Batch, ITEMS.Stock, TRANSFEROUTITEMS.TfrNumber) T ON T.ItemCode=ITEMS.ItemCode AND T.Batch=ITEMS.Batch WHERE T.TfrNumber LIKE @TfrNum"
         ' A Nothing TfrNum is sent as an empty string.
         cmd.Parameters.AddWithValue("@TfrNum", If(TfrNum, ""))
         cmd.ExecuteNonQuery()
