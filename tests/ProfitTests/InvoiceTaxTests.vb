@@ -75,12 +75,16 @@ Public Class InvoiceTaxTests
         Assert.Equal(100.0, CDbl(TestDb.Scalar(Db, "SELECT Stock FROM ITEMS WHERE ItemCode='1'")))
         Assert.Equal(39.0, CDbl(TestDb.Scalar(Db, "SELECT Stock FROM ITEMS WHERE ItemCode='2'")))
         Assert.Equal(56.0, CDbl(TestDb.Scalar(Db, "SELECT Total FROM TAXINVOICE")))
+        ' Item 3 batch 3 is on the bill; item 33 with no batch joins to the same text "33" but is not.
+        TestDb.Execute(Db, "INSERT INTO ITEMS(ItemCode,Name,ItemSpec,Stock,OStock,MOQ,Present,Batch) VALUES('3','Ruler','',10,0,0,1,'3'),('33','Ink','',30,0,0,1,'')")
+        TestDb.Execute(Db, "INSERT INTO TAXINVOICEITEMS(BillNumber,ItemCode,Batch,Qty,UnitValue) VALUES('" & number & "','3','3',1,1)")
 
         shown = Dialogs.Answer(DialogResult.Yes, Sub() screen.menuDelete.PerformClick())
         Assert.Equal({"Cancel Confirmation|Are you sure want to cancel this invoice?", "Cancelled|Tax Invoice cancelled successfully."}, shown)
         Assert.Equal(0L, CLng(TestDb.Scalar(Db, "SELECT Present FROM TAXINVOICE")))
         Assert.Equal(100.0, CDbl(TestDb.Scalar(Db, "SELECT Stock FROM ITEMS WHERE ItemCode='1'")))
         Assert.Equal(40.0, CDbl(TestDb.Scalar(Db, "SELECT Stock FROM ITEMS WHERE ItemCode='2'")))
+        Assert.Equal("11,30", TestDb.Scalar(Db, "SELECT CAST(MIN(Stock) AS INT) || ',' || CAST(MAX(Stock) AS INT) FROM ITEMS WHERE ItemCode IN('3','33')"))
         CloseScreen(screen)
     End Sub
 
