@@ -53,6 +53,19 @@ Public Class AccountEntriesTests
     End Sub
 
     <Fact>
+    Public Sub EditAfterAnEditLoadsAReceiptOfAnotherYear()
+        TestDb.Execute(Db, "INSERT INTO RECEIPT VALUES('Ravi','2024-05-01 00:00:00',5,'Cash','','Debit','2024000001','RC','')")
+        Dim screen As New receipts
+        screen.Show()
+        ClickButtonCell(screen.dgNameList, 0, 0)
+        ClickButtonCell(screen.dgPay, 1, 0)
+        ClickButtonCell(screen.dgPay, 0, 0)
+        Assert.Equal({"5.00", "01-May-2024"}, {screen.txtamt.Text, screen.dtDate.Value.ToString("dd-MMM-yyyy")})
+        Assert.Equal({New Date(2024, 4, 1), New Date(2025, 3, 31)}, {screen.dtDate.MinDate, screen.dtDate.MaxDate})
+        Shut(screen)
+    End Sub
+
+    <Fact>
     Public Sub PaymentAgainstADistributorsPurchaseIsSavedAndPrinted()
         Dim screen As New Payments
         screen.Show()
