@@ -254,6 +254,8 @@ Public Class Payments
         PrintBill.crvbill.Zoom(75)
         PrintBill.ShowDialog()
         PrintBill.Dispose()
+        report.Close()
+        report.Dispose()
     End Sub
 
     Private Sub dgNameList_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgNameList.CellClick
