@@ -1,4 +1,0 @@
-Partial Class TemplateEdit
-    Inherits System.Windows.Forms.Form
-
-End Class
