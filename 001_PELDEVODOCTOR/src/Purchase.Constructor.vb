@@ -1,5 +1,4 @@
 Imports PELDEVO_DOCTOR
-Imports C.DRARIREX.CLS
 Imports System.Data.OleDb
 Imports System.Data.SqlClient
 Imports System.Drawing.Printing
