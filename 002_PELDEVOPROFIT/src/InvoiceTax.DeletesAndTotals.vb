@@ -11,8 +11,7 @@ Partial Public Class InvoiceTax
 
                 If .CurrentCell.ColumnIndex = 0 Then
                     Dim rslt = MsgBox("Are you sure want to delete this record?", vbYesNo, "Delete Record")
-                    ' 6 is the value of vbYes.
-                    If rslt = 6 Then
+                    If rslt = vbYes Then
                         Dim prevrow As DataGridViewRow
                         prevrow = .CurrentRow
                         ' Each footer total drops by the deleted row's value. Commas are stripped
