@@ -84,7 +84,7 @@ Partial Public Class OrderSales
                 footer.Rows(0).Cells(16).Value = FormatNumber(Val(footer.Rows(0).Cells(16).Value.ToString.Trim.Replace(",", "")) + CessItem, SRD)
                 footer.Rows(0).Cells(17).Value = FormatNumber(Val(footer.Rows(0).Cells(17).Value.ToString.Trim.Replace(",", "")) + RowTotal, SRD)
                 lblTotal.Text = FormatNumber(Val(lblTotal.Text.Trim.Replace(",", "")) + RowTotal, SRD)
-                footer.Rows(0).Cells(19).Value = FormatNumber(Val(footer.Rows(0).Cells(19).Value.ToString.Trim.Replace(",", "")) + CDbl(rate), SRD)
+                footer.Rows(0).Cells(19).Value = FormatNumber(Val(footer.Rows(0).Cells(19).Value.ToString.Trim.Replace(",", "")) + rate, SRD)
                 txtDesc.Text = ItemDesc
                 If cmbBillMode.Text = "Fast2" Then
                     txtDesc.Focus()
