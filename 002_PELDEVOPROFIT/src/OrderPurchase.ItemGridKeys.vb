@@ -11,9 +11,8 @@ Partial Public Class OrderPurchase
             boolUnit = True
         Else
 
-            Dim ctTempVar As New SqlClient.SqlConnection
-            ctTempVar.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=<db-user>;Password='<db-password>'"
-            Dim con As SqlClient.SqlConnection = ctTempVar
+            Dim con As New SqlClient.SqlConnection
+            con.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=<db-user>;Password='<db-password>'"
             con.Open()
             Dim cmd As SqlClient.SqlCommand = con.CreateCommand
             Dim drow As DataGridViewRow = dgItem.CurrentRow
@@ -183,9 +182,8 @@ Partial Public Class OrderPurchase
                     cmbU.Value = .Cells(7).Value.ToString
                     UnitAdder(.Cells(1).Value.ToString, 0)
 
-                    Dim ctTempVar As New SqlClient.SqlConnection
-                    ctTempVar.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=<db-user>;Password='<db-password>'"
-                    Dim con As SqlClient.SqlConnection = ctTempVar
+                    Dim con As New SqlClient.SqlConnection
+                    con.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=<db-user>;Password='<db-password>'"
                     con.Open()
                     Dim cmd As SqlClient.SqlCommand = con.CreateCommand
                     cmd.CommandText = "SELECT ItemGroup, PurchasePrice, Stock, OStock, Unit FROM ITEMS WHERE ItemCode LIKE @ItemCode AND Batch LIKE @Batch"
@@ -231,9 +229,8 @@ Partial Public Class OrderPurchase
     Private Sub dgItem_SelectionChanged(ByVal sender As Object, ByVal e As EventArgs) Handles dgItem.SelectionChanged
         ' Group and stock are shown only for a row that has an item code.
         If Not IsNothing(dgItem.CurrentRow.Cells(1).Value) Then
-            Dim ctTempVar As New SqlClient.SqlConnection
-            ctTempVar.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=<db-user>;Password='<db-password>'"
-            Dim con As SqlClient.SqlConnection = ctTempVar
+            Dim con As New SqlClient.SqlConnection
+            con.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=<db-user>;Password='<db-password>'"
             con.Open()
             Dim cmd As SqlClient.SqlCommand = con.CreateCommand
 
