@@ -230,8 +230,7 @@ Partial Public Class Production
         If New_Stock < 0 Then
             ' Converts the stock still available back to the chosen unit. In the example above,
             ' (-20 + 120) / 4 = 25 units are available.
-            Dim msg As String = "Not enough stock available. Only " & FormatNumber((((New_Stock + qt * vl)) / vl), QtyDecimal) & " " & cmbunt & " is/are available." & vbNewLine & "Continue Anyway?"
-            If MsgBox(msg, MsgBoxStyle.YesNo, "Not Enough Stock") = MsgBoxResult.No Then
+            If MsgBox("Not enough stock available. Only " & FormatNumber((((New_Stock + qt * vl)) / vl), QtyDecimal) & " " & cmbunt & " is/are available." & vbNewLine & "Continue Anyway?", MsgBoxStyle.YesNo, "Not Enough Stock") = MsgBoxResult.No Then
                 Return 0
             Else
                 Return 1
