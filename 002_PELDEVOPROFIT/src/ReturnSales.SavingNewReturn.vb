@@ -104,7 +104,7 @@ Partial Public Class ReturnSales
         lblbillno.Text = strPrefix & Microsoft.VisualBasic.Right(SRNum, 8)
         cmd.CommandText = "INSERT INTO RETURNSALES VALUES(@ReturnSalesNumber,@ReturnDate," & _
                         "@Name,@ContactNumber,@Address," & _
-                        CDbl(Val(footer.Rows(0).Cells(11).Value.Trim.Replace(",", ""))) & "," & CDbl(Val(footer.Rows(0).Cells(14).Value.Replace(",", ""))) & "," & _
+                        Val(footer.Rows(0).Cells(11).Value.Trim.Replace(",", "")) & "," & Val(footer.Rows(0).Cells(14).Value.Replace(",", "")) & "," & _
                         Val(txtDiscAll.Text.Trim.Replace(",", "")) & "," & Val(lblGrdTotal.Text.Replace(",", "")) & ",1," & Val(txtRoundOff.Text.Trim.Replace(",", "")) & "," & _
                         "@TIN," & Val(txtAmountPaid.Text.Trim.Replace(",", "")) & "," & Val(txtBankPaid.Text.Trim.Replace(",", "")) & "," & _
                         "@Nr,@Topic,@Membership," & Val(lblRedeem.Text.Trim.Replace(",", "")) & ", " & _
@@ -168,7 +168,7 @@ Partial Public Class ReturnSales
         For i = 0 To dgAdd.Rows.Count - 1
             If Not dgAdd.Rows(i).Cells(0).Value.ToString.Trim = "" Then
                 cmd.Parameters.Clear()
-                cmd.CommandText = "UPDATE ITEMS SET Stock=Stock+" & CDbl(Val(dgAdd.Rows(i).Cells(2).Value.ToString.Trim.Replace(",", ""))) & " WHERE ItemCode = @ItemCode AND Batch = @Batch"
+                cmd.CommandText = "UPDATE ITEMS SET Stock=Stock+" & Val(dgAdd.Rows(i).Cells(2).Value.ToString.Trim.Replace(",", "")) & " WHERE ItemCode = @ItemCode AND Batch = @Batch"
                 cmd.Parameters.AddWithValue("@ItemCode", dgAdd.Rows(i).Cells(0).Value.ToString)
                 cmd.Parameters.AddWithValue("@Batch", dgAdd.Rows(i).Cells(1).Value.ToString)
                 cmd.ExecuteNonQuery()
@@ -180,7 +180,7 @@ Partial Public Class ReturnSales
         For i = 0 To dgDeduct.Rows.Count - 1
             If Not dgDeduct.Rows(i).Cells(0).Value.ToString.Trim = "" Then
                 cmd.Parameters.Clear()
-                cmd.CommandText = "UPDATE ITEMS SET Stock=Stock-" & CDbl(Val(dgDeduct.Rows(i).Cells(2).Value.ToString.Trim.Replace(",", ""))) & " WHERE ItemCode = @ItemCode AND Batch = @Batch"
+                cmd.CommandText = "UPDATE ITEMS SET Stock=Stock-" & Val(dgDeduct.Rows(i).Cells(2).Value.ToString.Trim.Replace(",", "")) & " WHERE ItemCode = @ItemCode AND Batch = @Batch"
                 cmd.Parameters.AddWithValue("@ItemCode", dgDeduct.Rows(i).Cells(0).Value.ToString)
                 cmd.Parameters.AddWithValue("@Batch", dgDeduct.Rows(i).Cells(1).Value.ToString)
                 cmd.ExecuteNonQuery()
