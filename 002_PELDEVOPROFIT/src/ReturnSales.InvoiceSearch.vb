@@ -109,12 +109,10 @@ Partial Public Class ReturnSales
             If chkCust.Checked Then PatSaver()
             ' The overall discount is spread over the items only when it is non-zero.
             If Not Val(txtDiscAll.Text.Trim.Replace(",", "")) = 0 Then DiscIndividual()
-            Dim boolDiff As Boolean
             If chkRoundOff.Checked Then
-                boolDiff = Val(lblGrdTotal.Text.Trim.Replace(",", "")) <> Val(txtAmountPaid.Text.Trim.Replace(",", "")) And Val(lblGrdTotal.Text.Trim.Replace(",", "")) <> Val(txtBankPaid.Text.Trim.Replace(",", ""))
                 ' The flag is True only while the round-off box is rewritten, and only when
                 ' neither payment equals the grand total.
-                If boolDiff Then BoolDontAmountPaid = True
+                If Val(lblGrdTotal.Text.Trim.Replace(",", "")) <> Val(txtAmountPaid.Text.Trim.Replace(",", "")) And Val(lblGrdTotal.Text.Trim.Replace(",", "")) <> Val(txtBankPaid.Text.Trim.Replace(",", "")) Then BoolDontAmountPaid = True
                 txtRoundOff.Text = ""
                 ' Round-off is the distance to the nearest whole amount, with halves rounded away
                 ' from zero. For example, 1234.56 gives 0.44 and 1234.50 gives 0.50.
