@@ -10,19 +10,16 @@ Partial Public Class TransferOut
             Dim a = MsgBox("The entry contains no particulars in the list. Are you still want to continue?", MsgBoxStyle.YesNo, "Empty List")
             If a = MsgBoxResult.No Then Exit Sub
         End If
-        Dim s As Boolean = (cmbname.Text.Trim = "")
-        If s = True Then
+        If cmbname.Text.Trim = "" Then
             MsgBox("*Don't leave necessory Customer detail fields blank.", MsgBoxStyle.Exclamation, "Validation")
             cmbname.Focus()
             Exit Sub
         End If
         ' An updt of 0 inserts a new entry and an updt of 1 rewrites the loaded one.
-        s = (updt = 0)
-        If s = True Then
+        If updt = 0 Then
             saver()
         Else
-            s = (updt = 1)
-            If s = True Then
+            If updt = 1 Then
                 updater()
             End If
         End If
@@ -34,8 +31,7 @@ Partial Public Class TransferOut
         dgAdd.Rows.Clear()
         dgDeduct.Rows.Clear()
         MsgBox("Entry saved successfully.", MsgBoxStyle.Information, "Saved")
-        s = (AutoNewInvoice = True)
-        If s = True Then
+        If AutoNewInvoice = True Then
             NewEntry()
         End If
     End Sub
@@ -99,8 +95,7 @@ Partial Public Class TransferOut
         'ENTERING ITEM LOG OF RESPECTIVE INVOICE
         For i = 0 To dgbill.RowCount - 1
             ' Rows whose first cell is Nothing are skipped and not saved.
-            Dim s As Boolean = Not IsNothing(dgbill.Rows(i).Cells(0).Value)
-            If s = True Then
+            If Not IsNothing(dgbill.Rows(i).Cells(0).Value) Then
                 With dgbill.Rows(i)
                     cmd.CommandText = "INSERT INTO TRANSFEROUTITEMS(TfrNumber,ItemCode,Category,ItemSpec,Batch,HSN,Qty,Unit,Rate,SRate,MRP,VATPercent,CessPercent,UnitValue) VALUES(@TfrNum,@ItemCode,@Category,@ItemSpec,@Batch,@HSN,@Qty,@Unit,@Rate,@SRate,@MRP,@VATPercent,@CessPercent,@UnitValue)"
                     cmd.Parameters.Clear()
@@ -138,8 +133,7 @@ Partial Public Class TransferOut
             ' dgAdd quantities are taken out of stock and dgDeduct quantities are put back. In
             ' both grids, cell 0 is the item code, cell 1 the batch and cell 2 the quantity.
             For A = 0 To dgAdd.Rows.Count - 1
-                Dim b As Boolean = (dgAdd.Rows(A).Cells(0).Value.ToString.Trim <> "")
-                If b = True Then
+                If dgAdd.Rows(A).Cells(0).Value.ToString.Trim <> "" Then
                     cmd.CommandText = "UPDATE ITEMS SET Stock=Stock-@Qty WHERE ItemCode = @ItemCode AND Batch = @Batch"
                     cmd.Parameters.Clear()
                     cmd.Parameters.AddWithValue("@Qty", Val(dgAdd.Rows(A).Cells(2).Value.ToString.Trim.Replace(",", "")))
@@ -150,8 +144,7 @@ Partial Public Class TransferOut
                 End If
             Next
             For A = 0 To dgDeduct.Rows.Count - 1
-                Dim b As Boolean = (dgDeduct.Rows(A).Cells(0).Value.ToString.Trim <> "")
-                If b = True Then
+                If dgDeduct.Rows(A).Cells(0).Value.ToString.Trim <> "" Then
                     cmd.CommandText = "UPDATE ITEMS SET Stock=Stock+@Qty WHERE ItemCode = @ItemCode AND Batch = @Batch"
                     cmd.Parameters.Clear()
                     cmd.Parameters.AddWithValue("@Qty", Val(dgDeduct.Rows(A).Cells(2).Value.ToString.Replace(",", "")))
@@ -364,23 +357,19 @@ Partial Public Class TransferOut
 
     Private Sub cmbname_KeyPress(sender As Object, e As KeyPressEventArgs) Handles cmbname.KeyPress
         ' Enter moves on to the contact field only when a name has been typed.
-        Dim s As Boolean = (e.KeyChar = Chr(Keys.Return))
-        If s = True Then
-            s = (cmbname.Text.Trim <> "")
-            If s = True Then
+        If e.KeyChar = Chr(Keys.Return) Then
+            If cmbname.Text.Trim <> "" Then
                 txtcontact.Focus()
                 e.Handled = True
             End If
         Else
             ' The characters [ ] and & are refused with a beep, and an apostrophe is stored as a
             ' backquote.
-            s = (e.KeyChar = "[" Or e.KeyChar = "]" Or e.KeyChar = "&")
-            If s = True Then
+            If e.KeyChar = "[" Or e.KeyChar = "]" Or e.KeyChar = "&" Then
                 e.Handled = True
                 Beep()
             Else
-                s = (e.KeyChar = "'")
-                If s = True Then
+                If e.KeyChar = "'" Then
                     e.KeyChar = "`"
                 End If
             End If
@@ -397,19 +386,15 @@ Partial Public Class TransferOut
 
     Private Sub txtcontact_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtcontact.KeyPress
         ' Enter is checked first so it moves focus rather than being rejected by the digit filter.
-        Dim s As Boolean = (e.KeyChar = Chr(Keys.Return))
-        If s = True Then
+        If e.KeyChar = Chr(Keys.Return) Then
             txtadd.Focus()
             e.Handled = True
         Else
             ' Only the digits 0 to 9 (codes 48 to 57), + (43) and backspace (8) are accepted in
             ' the contact number.
-            s = (Asc(e.KeyChar) < 48 Or Asc(e.KeyChar) > 57)
-            If s = True Then
-                s = (Asc(e.KeyChar) <> 43)
-                If s = True Then
-                    s = (e.KeyChar <> Chr(8))
-                    If s = True Then
+            If Asc(e.KeyChar) < 48 Or Asc(e.KeyChar) > 57 Then
+                If Asc(e.KeyChar) <> 43 Then
+                    If e.KeyChar <> Chr(8) Then
                         e.Handled = True
                         Beep()
                     End If
