@@ -1,6 +1,6 @@
 Imports PELDEVO_DOCTOR
 
-' Reports menu (issue 18): each screen shows today's figures of a checkup saved through the Checkup screen
+' Reports menu: each screen shows today's figures of a checkup saved through the Checkup screen
 ' (fee 300, Crocin 10 for 25), an expense and a medicine purchase, and prints them.
 Public Class ReportsTests
     Inherits ClinicTest
