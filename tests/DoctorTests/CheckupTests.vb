@@ -6,7 +6,7 @@ Public Class CheckupTests
 
     <Fact>
     Public Sub SavesTheCheckupOfAnAppointmentAndShowsItAgain()
-        Dim c = Clinic.SavedCheckup()
+        Clinic.SavedCheckup()
         Dim num = CStr(TestDb.Scalar(Clinic.Db, "SELECT CheckupNumber FROM CHECKUP"))
         Assert.Equal("Crocin|1-0-1 After Food x 5 Days|10.0|25.0", TestDb.Scalar(Clinic.Db, "SELECT Medicine||'|'||Period||'|'||Qty||'|'||Rate FROM PRESCRIPTION"))
         Assert.Equal("Asha Rao|300.0", TestDb.Scalar(Clinic.Db, "SELECT Name||'|'||Total FROM INVOICE WHERE CheckupNumber='" & num & "'"))
