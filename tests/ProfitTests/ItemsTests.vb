@@ -14,32 +14,32 @@ Public Class ItemsTests
         window.Show()
         window.EditItemsMenu.PerformClick()
         ClickCell(Application.OpenForms.OfType(Of Items)().Single().dgitem, 0, 12)
-        Dim sub1 = Application.OpenForms.OfType(Of ItemsSub)().Single()
-        sub1.txtItemCode.Text = "P1"
-        sub1.cmbName.Text = "Pen"
-        sub1.cmbSpec.Text = "Blue"
-        sub1.cmbUnit.Text = "NOS"
-        sub1.txtPurchasePrice.Text = "10"
-        sub1.txtOpStock.Text = "25"
-        Dialogs.Press(sub1.cmdadd)
+        Dim subItems = Application.OpenForms.OfType(Of ItemsSub)().Single()
+        subItems.txtItemCode.Text = "P1"
+        subItems.cmbName.Text = "Pen"
+        subItems.cmbSpec.Text = "Blue"
+        subItems.cmbUnit.Text = "NOS"
+        subItems.txtPurchasePrice.Text = "10"
+        subItems.txtOpStock.Text = "25"
+        Dialogs.Press(subItems.cmdadd)
         ' A finished good (Product, 3) with its opening stock in stock once.
         Assert.Equal("Blue|25.0|10.0|3", TestDb.Scalar("PROFITSTORAGE", "SELECT ItemSpec || '|' || OStock || '|' || PurchasePrice || '|' || GoodsType FROM ITEMS WHERE ItemCode = 'P1'"))
-        Assert.Equal("25.000", sub1.dgitem.Rows(0).Cells(11).Value)
+        Assert.Equal("25.000", subItems.dgitem.Rows(0).Cells(11).Value)
         ' 5 sold (what an invoice leaves in ITEMS), then Edit raises Op. Stock to 27: In Stock is 22 at once.
         TestDb.Execute("PROFITSTORAGE", "UPDATE ITEMS SET Stock = -5 WHERE ItemCode = 'P1'")
-        Dialogs.Press(sub1.cmdRefresh)
-        ClickCell(sub1.dgitem, 0, 0)
-        sub1.txtOpStock.Text = "27"
-        Dialogs.Press(sub1.cmdadd)
+        Dialogs.Press(subItems.cmdRefresh)
+        ClickCell(subItems.dgitem, 0, 0)
+        subItems.txtOpStock.Text = "27"
+        Dialogs.Press(subItems.cmdadd)
         Assert.Equal(22.0, CDbl(TestDb.Scalar("PROFITSTORAGE", "SELECT OStock + Stock FROM ITEMS WHERE ItemCode = 'P1'")))
-        Assert.Equal("22.000", sub1.dgitem.Rows(0).Cells(11).Value)
+        Assert.Equal("22.000", subItems.dgitem.Rows(0).Cells(11).Value)
         ' Closed with Esc: under Mono a first window the screen left behind was painted after the close, which
         ' ended the program. That exception is let out here (screens of earlier tests, whose main window was
         ' not shown, still leave theirs).
         Dim fault As Threading.ThreadExceptionEventHandler = Sub(sender, e) If e.Exception.Message.Contains("ItemsSub") Then Throw e.Exception
         AddHandler Application.ThreadException, fault
         Try
-            KeyDown(sub1, Keys.Escape)
+            KeyDown(subItems, Keys.Escape)
             For i = 1 To 20 : Application.DoEvents() : Threading.Thread.Sleep(20) : Next
         Finally
             RemoveHandler Application.ThreadException, fault
@@ -178,32 +178,32 @@ Public Class ItemsTests
     Public Sub RefusesARemovedNameAndAnExistingCode()
         Stockroom.Item("P1", "Pen", 10, 18, 0)
         TestDb.Execute("PROFITSTORAGE", "INSERT INTO INVDLT VALUES('Ink')")
-        Dim sub1 As New ItemsSub
-        sub1.Show()
-        sub1.txtItemCode.Text = "I1" : sub1.cmbName.Text = "Ink" : sub1.cmbSpec.Text = "Blue" : sub1.cmbUnit.Text = "NOS"
-        Dim shown = Dialogs.Answer(DialogResult.OK, Sub() Dialogs.Press(sub1.cmdadd))
+        Dim subItems As New ItemsSub
+        subItems.Show()
+        subItems.txtItemCode.Text = "I1" : subItems.cmbName.Text = "Ink" : subItems.cmbSpec.Text = "Blue" : subItems.cmbUnit.Text = "NOS"
+        Dim shown = Dialogs.Answer(DialogResult.OK, Sub() Dialogs.Press(subItems.cmdadd))
         Assert.Equal({"Non Exisitng Name|This Item Name is in the removed list. Hence cannot be created."}, shown)
 
-        sub1.txtItemCode.Text = "P1" : sub1.cmbName.Text = "Pen"
-        shown = Dialogs.Answer(DialogResult.OK, Sub() Dialogs.Press(sub1.cmdadd))
+        subItems.txtItemCode.Text = "P1" : subItems.cmbName.Text = "Pen"
+        shown = Dialogs.Answer(DialogResult.OK, Sub() Dialogs.Press(subItems.cmdadd))
         Assert.Equal({"Existing Item|This Item detail is existing."}, shown)
         Assert.Equal(1L, CLng(TestDb.Scalar("PROFITSTORAGE", "SELECT COUNT(*) FROM ITEMS")))
 
         ' The same batch typed with a space after it (the space is not saved) is the existing batch too.
         TestDb.Execute("PROFITSTORAGE", "UPDATE ITEMS SET Batch = 'B1'")
-        sub1.txtBatch.Text = "B1 "
-        shown = Dialogs.Answer(DialogResult.OK, Sub() Dialogs.Press(sub1.cmdadd))
+        subItems.txtBatch.Text = "B1 "
+        shown = Dialogs.Answer(DialogResult.OK, Sub() Dialogs.Press(subItems.cmdadd))
         Assert.Equal({"Existing Item|This Item detail is existing."}, shown)
         Assert.Equal(1L, CLng(TestDb.Scalar("PROFITSTORAGE", "SELECT COUNT(*) FROM ITEMS")))
     End Sub
 
     <Fact>
     Public Sub RefusesASubItemWithNoSpecification()
-        Dim sub1 As New ItemsSub
-        sub1.Show()
-        sub1.txtItemCode.Text = "P1"
-        sub1.cmbName.Text = "Pen"
-        Dim shown = Dialogs.Answer(DialogResult.OK, Sub() Dialogs.Press(sub1.cmdadd))
+        Dim subItems As New ItemsSub
+        subItems.Show()
+        subItems.txtItemCode.Text = "P1"
+        subItems.cmbName.Text = "Pen"
+        Dim shown = Dialogs.Answer(DialogResult.OK, Sub() Dialogs.Press(subItems.cmdadd))
         Assert.Equal({"Validation|*Don't leave the Specification field blank."}, shown)
         Assert.Equal(0L, CLng(TestDb.Scalar("PROFITSTORAGE", "SELECT COUNT(*) FROM ITEMS")))
     End Sub
