@@ -120,13 +120,12 @@ Namespace Global.System.Data.SqlClient
 
         ''' <summary>Text that SQL Server would read as a date: the current culture's formats and ISO.</summary>
         Friend Shared Function ParseDateText(s As String, ByRef d As Date, Optional forDateColumn As Boolean = False) As Boolean
-            Dim timeAlone = forDateColumn
             If forDateColumn AndAlso Not TimeLike.IsMatch(s) AndAlso Date.TryParse(s, CultureInfo.CurrentCulture, DateTimeStyles.AllowWhiteSpaces, d) Then Return True
             If DateLike.IsMatch(s) Then
                 If Date.TryParse(s, CultureInfo.CurrentCulture, DateTimeStyles.AllowWhiteSpaces, d) Then Return True
                 If Date.TryParse(s, CultureInfo.InvariantCulture, DateTimeStyles.AllowWhiteSpaces, d) Then Return True
             End If
-            If timeAlone AndAlso TimeLike.IsMatch(s) AndAlso Date.TryParse(s, CultureInfo.CurrentCulture, DateTimeStyles.AllowWhiteSpaces, d) Then
+            If forDateColumn AndAlso TimeLike.IsMatch(s) AndAlso Date.TryParse(s, CultureInfo.CurrentCulture, DateTimeStyles.AllowWhiteSpaces, d) Then
                 d = New Date(1900, 1, 1).Add(d.TimeOfDay)
                 Return True
             End If
