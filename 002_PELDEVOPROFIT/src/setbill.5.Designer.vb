@@ -1,4 +1,0 @@
-Partial Class setbill
-    Inherits System.Windows.Forms.Form
-
-End Class
