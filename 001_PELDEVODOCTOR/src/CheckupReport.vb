@@ -3,7 +3,7 @@ Imports CrystalDecisions.CrystalReports.Engine
 ''' <summary>
 ''' Checkup Report: the checkups of a date range, either all of them with their case, or one part of
 ''' them (prescription, diagnosis, observation, ...) picked in "Search In". View opens the checkup on the
-''' tab of that part (ChkFrm, Checkup.3.vb).
+''' tab of that part (ChkFrm, Checkup.ShortcutsAndLoad.vb).
 ''' </summary>
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Public Class CheckupReport

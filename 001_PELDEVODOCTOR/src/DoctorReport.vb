@@ -23,7 +23,7 @@ Public Class DoctorReport
     ''' number) and the patient. No KeyCol, no View column.</summary>
     Protected KeyCol As String = ""
     Protected PatCol As String = ""
-    ''' <summary>The tab the checkup opens on (Checkup.3.vb: Income, Sales, prec, dia, ...).</summary>
+    ''' <summary>The tab the checkup opens on (Checkup.ShortcutsAndLoad.vb: Income, Sales, prec, dia, ...).</summary>
     Protected ChkForm As String = ""
     Protected cr As String = ""
     Protected Tot() As Double

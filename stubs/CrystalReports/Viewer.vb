@@ -1,7 +1,7 @@
 ' Stand-in for Crystal Reports' viewer control (CrystalReportViewer).
 ' It shows the report given as ReportSource as plain text: name, paper, parameter values and the table's rows.
 ' Declared under CrystalDecisions.WinForms: a CrystalDecisions.Windows namespace would capture the
-' "Windows.Forms.DialogResult" of files that import CrystalDecisions (Expense.3.vb).
+' "Windows.Forms.DialogResult" of files that import CrystalDecisions (Expense.ReportPrinting.vb).
 Namespace Global.CrystalDecisions.WinForms
 
     Public Class CrystalReportViewer

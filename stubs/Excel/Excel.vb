@@ -1,5 +1,5 @@
 ' Stand-in for Microsoft Excel driven through Microsoft.Office.Interop.Excel, which cannot be had here.
-' Written from PROFIT's calls only (client.vb customer export, GSTR1.4.vb GSTR-1 workbook, ItemsExcel.vb
+' Written from PROFIT's calls only (client.vb customer export, GSTR1.ExcelExport.vb GSTR-1 workbook, ItemsExcel.vb
 ' item import). A plain host: a workbook keeps the cells written in memory, SaveAs writes the active
 ' sheet as comma-separated text, Workbooks.Open reads such text back, and showing the application
 ' (Visible = True) writes each open workbook's sheets as comma-separated text to the temp folder

@@ -123,7 +123,7 @@ Public Class ItemsTests
     <Fact>
     Public Sub RenamesAnItemAndAddsAUnitConversion()
         Stockroom.Item("P1", "Pen", 10, 18, 0)
-        ' As the sub-items list opens them (ItemsSub.3.vb): the code handed over, the item row given.
+        ' As the sub-items list opens them (ItemsSub.FieldKeyHandling.vb): the code handed over, the item row given.
         ItemCodeSub = "P1"
         Dim rename As New ItemRename
         rename.Show()

@@ -1,9 +1,10 @@
 Imports PELDEVO_PROFIT
 
 ' Shared by the report screens' tests: a fresh company database holding one small set of known
-' documents, written as the document screens write them (InvoiceTax.5, PurchaseEntry.6, ReturnSales.5,
-' ReturnPurchase.4, Estimate.5, OrderSales.5, OrderPurchase.4, TransferOut.2, TransferIn.3, Production.3,
-' Expense.5, receipts, Payments, Bank, Cash, StockLoss, StockAdjustment), all in March 2026:
+' documents, written as the document screens write them (InvoiceTax.SavingNewBill, PurchaseEntry.SavingNewBill,
+' ReturnSales.SavingNewReturn, ReturnPurchase.SavingNewBill, Estimate.Saving, OrderSales.Saving, OrderPurchase.Saving,
+' TransferOut.PrintAndSave, TransferIn.SaveAndUpdate, Production.Saving, Expense.Saving, receipts, Payments, Bank, Cash,
+' StockLoss, StockAdjustment), all in March 2026:
 '   Invoice 2026000001 (10 Mar, Ravi, B2B): 2 Pen at 50 + 12% and 1 Book at 200 + 5%: VAT 22, total 322, cash 200, bank 100.
 '   Invoice 2026000002 (10 Mar, Cash Sale): 1 Pen at 50 + 12%: VAT 6, total 56, cash.
 '   Purchase 2026000001 (5 Mar, Supplier A, bill SA-77): 10 Pen at 40 + 12%: VAT 48, total 448, cash 248.

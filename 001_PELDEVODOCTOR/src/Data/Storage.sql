@@ -72,7 +72,7 @@ CREATE TABLE FORMATPRINT(
     MrgBtm VARCHAR(10) COLLATE NOCASE,
     MrgLeft VARCHAR(10) COLLATE NOCASE,
     MrgRight VARCHAR(10) COLLATE NOCASE,
-    -- read by C/DRARIREX/Purchase.2.vb (purchase print)
+    -- read by Purchase.SavingAndPrinting.vb (purchase print)
     PurchaseSize VARCHAR(10) COLLATE NOCASE,
     -- read by PROFIT's Expense screen (linked into DOCTOR)
     Attributes VARCHAR(20) COLLATE NOCASE,
@@ -242,7 +242,7 @@ CREATE TABLE INVOICEITEMS(
     Particulars VARCHAR(30) COLLATE NOCASE,
     Amount FLOAT);
 
--- Check boxes of the checkup screen, in the order of Checkup.6.vb/Checkup.7.vb's INSERT INTO APQ.
+-- Check boxes of the checkup screen, in the order of Checkup.SavingNewCheckup.vb/Checkup.UpdatingSavedCheckup.vb's INSERT INTO APQ.
 CREATE TABLE APQ(
     CheckupNumber VARCHAR(10) COLLATE NOCASE REFERENCES CHECKUP(CheckupNumber) ON DELETE CASCADE,
     Review SMALLINT,

@@ -41,7 +41,7 @@ CREATE TABLE BILLUSER(
     Purchase BIT,
     ServiceIntake BIT,
     CONSTRAINT PK_BILLUSER PRIMARY KEY(UserName));
--- Local add-on keys (regAddon.vb, MDIMain.3.vb PCDLoader).
+-- Local add-on keys (regAddon.vb, MDIMain.PackageKeys.vb PCDLoader).
 CREATE TABLE SMSMASTER(
     RegTime DATETIME,
     PDKey VARCHAR(15) COLLATE NOCASE,
@@ -137,7 +137,7 @@ CREATE TABLE FORMATSMS(
     Signature VARCHAR(40) COLLATE NOCASE);
 
 -- ---------------------------------------------------------------- parties, items, lists
--- The first three columns keep the order of ZZZZ.6.vb's older INSERT INTO CLIENTS VALUES(@Name,@Contact,@Address,@TIN).
+-- The first three columns keep the order of ZZZZ.PrinterAndSaver.vb's older INSERT INTO CLIENTS VALUES(@Name,@Contact,@Address,@TIN).
 CREATE TABLE CLIENTS(
     Name VARCHAR(50) COLLATE NOCASE NOT NULL,
     ContactNumber VARCHAR(13) COLLATE NOCASE,
