@@ -254,8 +254,8 @@ Partial Public Class ZZZZ
         Dim r As SqlDataReader = cmd.ExecuteReader
         cmd.Dispose()
         ' A client row is written only when no existing name matches. Contact, address and TIN of
-        ' an existing client are left unchanged. The INSERT lists no columns, so CLIENTS must have
-        ' exactly these four columns in this order.
+        ' an existing client are left unchanged. The columns this screen has no field for are
+        ' stored empty.
         If r.Read = False Then
             r.Close()
             cmd = con.CreateCommand
@@ -312,9 +312,30 @@ Partial Public Class ZZZZ
 
 
         ' Only the last eight characters are shown, so 2023000042 appears as 23000042. The full
-        ' ten-character number is the one written to the item tables.
+        ' ten-character number is the one written to the bill and item tables.
         lblbillno.Text = Strings.Right(billnum, 8)
 
+        ' Columns this screen has no field for get the empty values the database updates give
+        ' older bills; OpenFlag 0, as this screen never marks a bill open.
+        cmd.CommandText = "INSERT INTO TAXINVOICE(BillNumber,BillTime,Name,ContactNumber,Address,Reference,DiscountTotal,VAT,Discount,Total,Present,RoundOff,TIN,AmountPaid,BankPaid,Note,RefNumber,BankNote,Topic,CardNumber,Redeem,OpenFlag,Area,InterState,Prefix,POS,OrderNumber) " & _
+                          "VALUES(@BillNumber,@BillTime,@Name,@ContactNumber,@Address,@Reference,@DiscountTotal,@VAT,@Discount,@Total,1,@RoundOff,@TIN,@AmountPaid,@BankPaid,@Note,@RefNumber,@BankNote,'','',0,0,'',0,'','','')"
+        cmd.Parameters.AddWithValue("@BillNumber", billnum)
+        cmd.Parameters.AddWithValue("@BillTime", dtDate.Value)
+        cmd.Parameters.AddWithValue("@Name", cmbname.Text.Trim)
+        cmd.Parameters.AddWithValue("@ContactNumber", txtcontact.Text.Trim)
+        cmd.Parameters.AddWithValue("@Address", txtadd.Text.Trim)
+        cmd.Parameters.AddWithValue("@Reference", cmbdc.Text.Trim)
+        cmd.Parameters.AddWithValue("@DiscountTotal", Val(footer.Rows(0).Cells(7).Value.Replace(",", "")))
+        cmd.Parameters.AddWithValue("@VAT", Val(footer.Rows(0).Cells(9).Value.Replace(",", "")))
+        cmd.Parameters.AddWithValue("@Discount", Val(txtDiscAll.Text.Trim.Replace(",", "")))
+        cmd.Parameters.AddWithValue("@Total", Val(lblGrdTotal.Text.Replace(",", "")))
+        cmd.Parameters.AddWithValue("@RoundOff", Val(txtRoundOff.Text.Trim.Replace(",", "")))
+        cmd.Parameters.AddWithValue("@TIN", txtTIN.Text.Trim)
+        cmd.Parameters.AddWithValue("@AmountPaid", Val(txtAmountPaid.Text.Trim.Replace(",", "")))
+        cmd.Parameters.AddWithValue("@BankPaid", Val(txtBankPaid.Text.Trim.Replace(",", "")))
+        cmd.Parameters.AddWithValue("@Note", txtNote.Text.Trim)
+        cmd.Parameters.AddWithValue("@RefNumber", txtRefNumber.Text.Trim)
+        cmd.Parameters.AddWithValue("@BankNote", txtNr.Text.Trim)
         cmd.ExecuteNonQuery()
         cmd.Dispose()
 
