@@ -259,7 +259,7 @@ Partial Public Class ZZZZ
         If r.Read = False Then
             r.Close()
             cmd = con.CreateCommand
-            cmd.CommandText = "INSERT INTO CLIENTS VALUES(@Name,@Contact,@Address,@TIN)"
+            cmd.CommandText = "INSERT INTO CLIENTS(Name,ContactNumber,Address,TIN,Area,PriceMode,CustomerGroup,Note) VALUES(@Name,@Contact,@Address,@TIN,'','','','')"
             cmd.Parameters.AddWithValue("@Name", cmbname.Text.Trim)
             cmd.Parameters.AddWithValue("@Contact", txtcontact.Text.Trim)
             cmd.Parameters.AddWithValue("@Address", txtadd.Text.Trim)
