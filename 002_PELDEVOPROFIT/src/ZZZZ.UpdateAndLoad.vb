@@ -74,9 +74,9 @@ Partial Public Class ZZZZ
 #End Region
 #Region "updater"
     ''' <summary>
-    ''' Rewrites a stored invoice's item lines from the grids and applies pending stock changes. The
-    ''' item tables are replaced in full, so a grid row that was removed is no longer stored once
-    ''' this runs.
+    ''' Rewrites a stored invoice's header and item lines from the form and applies pending stock
+    ''' changes. The item tables are replaced in full, so a grid row that was removed is no longer
+    ''' stored once this runs.
     ''' </summary>
     Private Sub updater()
         Dim cn As New SqlClient.SqlConnection
@@ -90,6 +90,25 @@ Partial Public Class ZZZZ
         Dim command As SqlClient.SqlCommand
         command = cn.CreateCommand
         command.Transaction = tran
+        command.CommandText = "UPDATE TAXINVOICE SET BillTime=@BillTime, Name=@Name, ContactNumber=@ContactNumber, TIN=@TIN, Address=@Address, Reference=@Reference, DiscountTotal=@DiscountTotal, VAT=@VAT, Discount=@Discount, " & _
+                              "Total=@Total, RoundOff=@RoundOff, AmountPaid=@AmountPaid, BankPaid=@BankPaid, BankNote=@BankNote, Note=@Note, RefNumber=@RefNumber WHERE BillNumber LIKE @BillNumber"
+        command.Parameters.AddWithValue("@BillTime", dtDate.Value)
+        command.Parameters.AddWithValue("@Name", cmbname.Text.Trim)
+        command.Parameters.AddWithValue("@ContactNumber", txtcontact.Text.Trim)
+        command.Parameters.AddWithValue("@TIN", txtTIN.Text.Trim)
+        command.Parameters.AddWithValue("@Address", txtadd.Text.Trim)
+        command.Parameters.AddWithValue("@Reference", cmbdc.Text.Trim)
+        command.Parameters.AddWithValue("@DiscountTotal", Val(footer.Rows(0).Cells(7).Value.Replace(",", "")))
+        command.Parameters.AddWithValue("@VAT", Val(footer.Rows(0).Cells(9).Value.Replace(",", "")))
+        command.Parameters.AddWithValue("@Discount", Val(txtDiscAll.Text.Trim.Replace(",", "")))
+        command.Parameters.AddWithValue("@Total", Val(lblGrdTotal.Text.Replace(",", "")))
+        command.Parameters.AddWithValue("@RoundOff", Val(txtRoundOff.Text.Trim.Replace(",", "")))
+        command.Parameters.AddWithValue("@AmountPaid", Val(txtAmountPaid.Text.Trim.Replace(",", "")))
+        command.Parameters.AddWithValue("@BankPaid", Val(txtBankPaid.Text.Trim.Replace(",", "")))
+        command.Parameters.AddWithValue("@BankNote", txtNr.Text.Trim)
+        command.Parameters.AddWithValue("@Note", txtNote.Text.Trim)
+        command.Parameters.AddWithValue("@RefNumber", txtRefNumber.Text.Trim)
+        command.Parameters.AddWithValue("@BillNumber", billnum & "")
         command.ExecuteNonQuery()
         command.Dispose()
         Dim i As Integer
