@@ -376,6 +376,13 @@ Partial Public Class ZZZZ
                 rawamount = rawamount + reader("ProductAmount")
 
             Loop
+            ' The footer shows the loaded lines' sums in the cells that cmdadd_Click adds to.
+            footer.Rows(0).Cells(4).Value = FormatNumber(qty, QtyDecimal)
+            footer.Rows(0).Cells(6).Value = FormatNumber(val, 2)
+            footer.Rows(0).Cells(7).Value = FormatNumber(dsc, 2)
+            footer.Rows(0).Cells(9).Value = FormatNumber(vat, 2)
+            footer.Rows(0).Cells(10).Value = FormatNumber(amt, 2)
+            footer.Rows(0).Cells(12).Value = FormatNumber(rawamount, 2)
             ' The paid amounts are shown only after the item lines have been loaded.
             txtAmountPaid.Text = FormatNumber(CashPaid, 2)
             txtBankPaid.Text = FormatNumber(BankPaid, 2)
