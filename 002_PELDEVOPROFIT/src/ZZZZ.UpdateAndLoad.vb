@@ -264,6 +264,9 @@ Partial Public Class ZZZZ
         ' The next save inserts a new invoice instead of updating one.
         updt = 0
         dgbill.Rows.Clear()
+        ' The footer sums start again with the emptied list.
+        footer.Rows(0).Cells(4).Value = "0.00" : footer.Rows(0).Cells(6).Value = "0.00" : footer.Rows(0).Cells(7).Value = "0.00"
+        footer.Rows(0).Cells(9).Value = "0.00" : footer.Rows(0).Cells(10).Value = "0.00" : footer.Rows(0).Cells(12).Value = "0.00"
         dgAdd.Rows.Clear()
         dgDeduct.Rows.Clear()
         dgOtherItem.Rows.Clear()
