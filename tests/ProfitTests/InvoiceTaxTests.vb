@@ -264,4 +264,35 @@ Public Class InvoiceTaxTests
         Assert.Equal(0, screen.dgbill.Rows.Count)
         Assert.EndsWith("| Recent Price : 11", screen.lblStock.Text)
     End Sub
+
+    <Fact>
+    Public Sub TheOtherVersionsTaxInvoiceScreenSavesEachBillWithItsOwnNumberAndTotals()
+        ' ZZZZ, the tax invoice screen of an earlier version that no menu opens: its settings still had this one.
+        TestDb.Execute(Db, "ALTER TABLE FORMAT ADD DisplayPStatus VARCHAR(5) DEFAULT 'No'")
+        Dim screen As New ZZZZ
+        screen.Show()
+        screen.chkCust.Checked = True
+        For Each customer In {"Asha Stores", "Ravi Traders"}
+            screen.cmbname.Text = customer
+            screen.cmbcat.Text = "Delivery"
+            screen.txtrate.Text = "100"
+            screen.txtqty.Text = "1"
+            screen.txtvat.Text = "18"
+            Press(screen.cmdadd)
+            Dialogs.Answer(DialogResult.OK, Sub() Press(screen.cmdsave))
+            Dialogs.Answer(DialogResult.Yes, Sub() Press(screen.cmdre))
+        Next
+        ' Each bill: a delivery of 100 with 18% tax.
+        Assert.Equal("2|2|2|36.0", TestDb.Scalar(Db, "SELECT COUNT(*) || '|' || COUNT(DISTINCT BillNumber) || '|' || (SELECT COUNT(DISTINCT BillNumber) FROM TAXINVOICEITEMS) || '|' || SUM(VAT) FROM TAXINVOICE"))
+        Assert.Equal("Asha Stores", TestDb.Scalar(Db, "SELECT Name FROM CLIENTS WHERE Name='Asha Stores'"))
+        CloseScreen(screen)
+
+        FrAcNum = CStr(TestDb.Scalar(Db, "SELECT MIN(BillNumber) FROM TAXINVOICE"))
+        screen = New ZZZZ
+        screen.Show()
+        screen.cmbname.Text = "Asha Traders"
+        Dialogs.Answer(DialogResult.OK, Sub() Press(screen.cmdsave))
+        Assert.Equal("Asha Traders|18.0", TestDb.Scalar(Db, "SELECT Name || '|' || VAT FROM TAXINVOICE WHERE BillNumber='" & FrAcNum & "'"))
+        CloseScreen(screen)
+    End Sub
 End Class
