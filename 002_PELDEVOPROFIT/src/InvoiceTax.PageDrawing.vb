@@ -7,12 +7,12 @@ Partial Public Class InvoiceTax
 
 #Region "printing"
 
-    ' Next sheet-layout item row to print when a bill runs over onto another page.
+    ' Next item row to print when a bill runs over onto another page.
     Private intSheetRow As Integer = 0
 
     ''' <summary>
-    ''' Draws the invoice for one of four layouts picked by strBillSize. Only the 800-wide layout
-    ''' goes on to another page; the roll layouts must fit within the printer's page length. Every x
+    ''' Draws the invoice for one of four layouts picked by strBillSize. A bill longer than the
+    ''' page goes on to another page, with the totals on the last one. Every x
     ''' position is a hard-coded offset in page units, so changing a column edge means changing both
     ''' the header and the row code of that layout.
     ''' </summary>
@@ -68,7 +68,13 @@ Partial Public Class InvoiceTax
             ' The y position and the printed serial number both come from the grid index cnt, not
             ' from a count of printed rows. A row skipped by the check below still uses up its
             ' 15-unit slot and its number.
-            For cnt = 0 To dgbill.Rows.Count - 1
+            Dim intFirst As Integer = intSheetRow
+            Dim gsRows = e.Graphics.Save()
+            e.Graphics.TranslateTransform(0, -(intFirst * 15))
+            For cnt = intFirst To dgbill.Rows.Count - 1
+                If cnt > intFirst AndAlso 195 + ((cnt - intFirst + 1) * 15) > e.MarginBounds.Bottom Then
+                    intSheetRow = cnt : e.HasMorePages = True : Exit Sub
+                End If
                 ' Only cell 0 is tested for Nothing. Cells 2, 3, 6, 7, 11, 17 and AddBy are then
                 ' read with ToString, so they must also be filled on any row whose cell 0 is set,
                 ' or a NullReferenceException stops the print.
@@ -104,14 +110,18 @@ Partial Public Class InvoiceTax
             ' A VB For loop leaves its counter one past the last index, so cnt equals
             ' dgbill.Rows.Count here. With 3 grid rows the last possible line sits at 195 + 2*15 =
             ' 225, and this rule is drawn at 210 + 3*15 = 255.
-            e.Graphics.DrawString("_________________________________________________", (New Font("Calibri", 8, FontStyle.Regular)), Brushes.Black, 5, 210 + (cnt * 15))
+            e.Graphics.Restore(gsRows)
+            e.Graphics.DrawString("_________________________________________________", (New Font("Calibri", 8, FontStyle.Regular)), Brushes.Black, 5, 210 + ((cnt - intFirst) * 15))
             ' From here on every summary line sits at StartBill + cntbill, and cntbill grows by
             ' AddSpace only when a line is actually drawn. Optional lines therefore close up
             ' without leaving gaps.
-            Dim StartBill As Integer = 210 + (cnt * 15)
+            Dim StartBill As Integer = 210 + ((cnt - intFirst) * 15)
             Dim cntbill As Integer = 0
             ' The summary step is 15 units, the same as the item row step on this layout.
             Dim AddSpace As Integer = 15
+            If cnt > intFirst AndAlso StartBill + (13 * AddSpace) + e.Graphics.MeasureString(strBillFooter, (New Font("Calibri", 8, FontStyle.Regular))).Height > e.MarginBounds.Bottom Then
+                intSheetRow = cnt : e.HasMorePages = True : Exit Sub
+            End If
 
             ' Val stops at the first character it cannot parse, so thousands separators are
             ' stripped first. "1,250.50" becomes 1250.5; without the Replace it would read as 1. A
@@ -199,6 +209,7 @@ Partial Public Class InvoiceTax
             ' strBillFooter is drawn as one string at x = 20 with no wrapping width, so long text
             ' runs past the paper edge.
             e.Graphics.DrawString(strBillFooter, (New Font("Calibri", 8, FontStyle.Regular)), Brushes.Black, 20, StartBill + cntbill)
+            intSheetRow = 0
 
             'STANDARDBILL58mm(Small) ENDS HERE/////////////////////////////////////////////////////////////////////////////////////////////////////
             'STANDARDBILL80mm(Medium) STARTES HERE/////////////////////////////////////////////////////////////////////////////////////////////////////
@@ -227,7 +238,13 @@ Partial Public Class InvoiceTax
 
             ' As in the small layout, y = 225 + cnt * 15 uses the grid index, so skipped rows
             ' leave blank slots.
-            For cnt = 0 To dgbill.Rows.Count - 1
+            Dim intFirst As Integer = intSheetRow
+            Dim gsRows = e.Graphics.Save()
+            e.Graphics.TranslateTransform(0, -(intFirst * 15))
+            For cnt = intFirst To dgbill.Rows.Count - 1
+                If cnt > intFirst AndAlso 225 + ((cnt - intFirst + 1) * 15) > e.MarginBounds.Bottom Then
+                    intSheetRow = cnt : e.HasMorePages = True : Exit Sub
+                End If
                 If Not IsNothing(dgbill.Rows(cnt).Cells(0).Value) Then
 
                     e.Graphics.DrawString(cnt + 1, (New Font("Calibri", 10, FontStyle.Regular)), Brushes.Black, 20 - e.Graphics.MeasureString((cnt + 1).ToString, (New Font("Calibri", 10, FontStyle.Regular))).Width, 225 + (cnt * 15))
@@ -250,10 +267,14 @@ Partial Public Class InvoiceTax
             Next
 
             ' cnt equals Rows.Count here. With 3 rows the rule lands at 240 + 45 = 285.
-            e.Graphics.DrawString("______________________________________________________", (New Font("Calibri", 10, FontStyle.Regular)), Brushes.Black, 5, 240 + (cnt * 15))
-            Dim StartBill As Integer = 240 + (cnt * 15)
+            e.Graphics.Restore(gsRows)
+            e.Graphics.DrawString("______________________________________________________", (New Font("Calibri", 10, FontStyle.Regular)), Brushes.Black, 5, 240 + ((cnt - intFirst) * 15))
+            Dim StartBill As Integer = 240 + ((cnt - intFirst) * 15)
             Dim cntbill As Integer = 0
             Dim AddSpace As Integer = 15
+            If cnt > intFirst AndAlso StartBill + (13 * AddSpace) + e.Graphics.MeasureString(strBillFooter, (New Font("Calibri", 10, FontStyle.Regular))).Height > e.MarginBounds.Bottom Then
+                intSheetRow = cnt : e.HasMorePages = True : Exit Sub
+            End If
 
 
             ' footer.Rows(0) must exist here as in the small layout. Commas are removed before Val
@@ -323,6 +344,7 @@ Partial Public Class InvoiceTax
             e.Graphics.DrawString("Signature", (New Font("Calibri", 10, FontStyle.Regular)), Brushes.Black, 330 - e.Graphics.MeasureString("Signature", (New Font("Calibri", 10, FontStyle.Regular))).Width, (StartBill + cntbill))
             cntbill = cntbill + AddSpace
             e.Graphics.DrawString(strBillFooter, (New Font("Calibri", 10, FontStyle.Regular)), Brushes.Black, 20, StartBill + cntbill)
+            intSheetRow = 0
 
             'STANDARDBILL80mm(Medium) ENDS HERE/////////////////////////////////////////////////////////////////////////////////////////////////////
             'STANDARDBILL110mm(Large) STARTE HERE/////////////////////////////////////////////////////////////////////////////////////////////////////
@@ -349,7 +371,13 @@ Partial Public Class InvoiceTax
             e.Graphics.DrawString(AddByColumn, (New Font("Calibri", 12, FontStyle.Bold)), Brushes.Black, 475 - e.Graphics.MeasureString(AddByColumn, (New Font("Calibri", 12, FontStyle.Regular))).Width, 250)
             e.Graphics.DrawString("Amount", (New Font("Calibri", 12, FontStyle.Bold)), Brushes.Black, 550 - e.Graphics.MeasureString("Amount", (New Font("Calibri", 12, FontStyle.Regular))).Width, 250)
 
-            For cnt = 0 To dgbill.Rows.Count - 1
+            Dim intFirst As Integer = intSheetRow
+            Dim gsRows = e.Graphics.Save()
+            e.Graphics.TranslateTransform(0, -(intFirst * 20))
+            For cnt = intFirst To dgbill.Rows.Count - 1
+                If cnt > intFirst AndAlso 265 + ((cnt - intFirst + 1) * 20) > e.MarginBounds.Bottom Then
+                    intSheetRow = cnt : e.HasMorePages = True : Exit Sub
+                End If
                 If Not IsNothing(dgbill.Rows(cnt).Cells(0).Value) Then
                     e.Graphics.DrawString(cnt + 1, (New Font("Calibri", 12, FontStyle.Regular)), Brushes.Black, 20 - e.Graphics.MeasureString((cnt + 1).ToString, (New Font("Calibri", 12, FontStyle.Regular))).Width, 265 + (cnt * 20))
 
@@ -369,15 +397,20 @@ Partial Public Class InvoiceTax
                 End If
             Next
 
-            ' The closing rule uses the same base as the item rows (265 + cnt * 20) and cnt equals
-            ' Rows.Count here. It therefore falls on the slot one past the last grid row.
-            e.Graphics.DrawString("_________________________________________________________________", (New Font("Calibri", 12, FontStyle.Regular)), Brushes.Black, 5, 265 + (cnt * 20))
-            ' Totals start 15 units below that rule, at 280 + cnt * 20.
-            Dim StartBill As Integer = 280 + (cnt * 20)
+            ' The closing rule uses the same base as the item rows (265 + 20 per row printed on
+            ' this page) and cnt equals Rows.Count here. It therefore falls on the slot one past
+            ' the last grid row.
+            e.Graphics.Restore(gsRows)
+            e.Graphics.DrawString("_________________________________________________________________", (New Font("Calibri", 12, FontStyle.Regular)), Brushes.Black, 5, 265 + ((cnt - intFirst) * 20))
+            ' Totals start 15 units below that rule.
+            Dim StartBill As Integer = 280 + ((cnt - intFirst) * 20)
             Dim cntbill As Integer = 0
             ' Summary lines step by 15 even though the text is 12 pt, so the spacing is tighter
             ' than the item rows.
             Dim AddSpace As Integer = 15
+            If cnt > intFirst AndAlso StartBill + (13 * AddSpace) + e.Graphics.MeasureString(strBillFooter, (New Font("Calibri", 10, FontStyle.Regular))).Height > e.MarginBounds.Bottom Then
+                intSheetRow = cnt : e.HasMorePages = True : Exit Sub
+            End If
 
 
             If Val(footer.Rows(0).Cells(11).Value.ToString.Replace(",", "")) > 0 Then
@@ -443,6 +476,7 @@ Partial Public Class InvoiceTax
             ' The footer text on this layout uses 10 pt, smaller than the 12 pt used for the rest
             ' of the bill.
             e.Graphics.DrawString(strBillFooter, (New Font("Calibri", 10, FontStyle.Regular)), Brushes.Black, 20, StartBill + cntbill)
+            intSheetRow = 0
             'STANDARDBILL110mm(Large) ENDS HERE/////////////////////////////////////////////////////////////////////////////////////////////////////
             'STANDARDBILL210mm(A4) STARTE HERE/////////////////////////////////////////////////////////////////////////////////////////////////////
         Else
