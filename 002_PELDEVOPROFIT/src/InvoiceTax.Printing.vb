@@ -478,6 +478,7 @@ Partial Public Class InvoiceTax
                 strBillH6 = lblhead.Text.Trim
                 strBillFooter = _PrintBill
                 strBillSize = _BillSize
+                intSheetRow = 0
                 PrintDocumentBill.Print()
 
             Else
