@@ -197,6 +197,7 @@ Public Class InvoiceTaxTests
         Key(screen.cmbSearch, ChrW(13))
         Assert.Equal("Notebook", screen.dgbill.Rows(0).Cells(2).Value)
         Assert.Equal("56.00", screen.lblTotal.Text)
+        Assert.Equal("55.00", Footer(screen, "dgbill")(9))
         Dialogs.Answer(DialogResult.OK, Sub() screen.menuSave.PerformClick())
         Assert.Equal(39.0, CDbl(TestDb.Scalar(Db, "SELECT Stock FROM ITEMS WHERE ItemCode='2'")))
     End Sub
