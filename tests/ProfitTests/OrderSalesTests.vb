@@ -53,4 +53,16 @@ Public Class OrderSalesTests
         Dialogs.Answer(DialogResult.OK, Sub() screen.menuSave.PerformClick())
         Assert.Equal(102.0, CDbl(TestDb.Scalar(Db, "SELECT Total FROM SALESORDER")))
     End Sub
+
+    <Fact>
+    Public Sub MakeInvoiceWithNoCustomerStopsAtTheWarning()
+        Dim screen As New OrderSales
+        screen.Show()
+        SalesDocs.AddItem(screen, screen.cmbSearch, screen.dgItem, "Pen", 3)
+        screen.cmbname.Text = ""
+        Dim shown = Dialogs.Answer(DialogResult.OK, Sub() screen.menuInvoice.PerformClick())
+        Assert.Equal({"Validation|*Don't leave necessory Customer detail fields blank."}, shown)
+        Assert.Empty(Application.OpenForms.OfType(Of InvoiceTax)())
+    End Sub
+
 End Class
