@@ -65,4 +65,21 @@ Public Class OrderSalesTests
         Assert.Empty(Application.OpenForms.OfType(Of InvoiceTax)())
     End Sub
 
+    <Fact>
+    Public Sub AnOrderTooLongForOneSheetGoesOnToASecondPage()
+        ' 35 lines on the sheet layout (Roll Max, size A4): rows step 25 down from 240, past the page's bottom margin.
+        TestDb.Execute(Db, "INSERT INTO ITEMS(ItemCode,Name,ItemSpec,ItemGroup,HSN,Unit,VAT,Cess,PurchasePrice,SalesPrice,MRP,DiscountPercent,Stock,OStock,ORate,MOQ,Present,Batch,BarCode,WSPrice,GoodsType,Note) VALUES" & String.Join(",", Enumerable.Range(1, 35).Select(Function(k) "('B" & k & "','Bolt " & k.ToString("00") & "','','','7318','Nos',18,0,8,10,12,0,100,0,8,0,1,'','B" & k & "',9,0,'')")))
+        TestDb.Execute(Db, "UPDATE FORMATPRINT SET Attributes='Roll Max', BillSize='A4'")
+        Dim screen As New OrderSales
+        screen.Show()
+        screen.cmbname.Text = "Ravi Traders"
+        For k = 1 To 35
+            SalesDocs.AddItem(screen, screen.cmbSearch, screen.dgItem, "Bolt " & k.ToString("00"), 1)
+        Next
+        Dim pages As New Drawing.Printing.PreviewPrintController
+        screen.PrintDocumentBill.PrintController = pages
+        Dialogs.Answer(DialogResult.OK, Sub() screen.menuPSave.PerformClick())
+        Assert.Equal(2, pages.GetPreviewPageInfo().Length)
+        CloseScreen(screen)
+    End Sub
 End Class
