@@ -1,13 +1,13 @@
 Partial Public Class OrderSales
     Inherits Form
 
-    ' Next sheet-layout item row to print when a bill runs over onto another page.
+    ' Next item row to print when a bill runs over onto another page.
     Private intSheetRow As Integer = 0
 
     ''' <summary>
     ''' Draws the bill, with the layout chosen by strBillSize. "S" centres on 280,
     ''' "M" on 400 and "L" on 580. Any other value, empty included, uses the 800-wide page layout.
-    ''' Only that page layout goes on to another page; the others always print as one page.
+    ''' A bill longer than the page goes on to another page, with the totals on the last one.
     ''' </summary>
     Private Sub PrintDocumentBill_PrintPage(sender As Object, e As Printing.PrintPageEventArgs) Handles PrintDocumentBill.PrintPage
         Dim aa As String
@@ -54,7 +54,13 @@ Partial Public Class OrderSales
             ' The serial number and the y position both come from the grid index i, not from a
             ' count of printed rows. A skipped row therefore leaves a blank slot and a gap in the
             ' numbering.
-            For i = 0 To dgbill.Rows.Count - 1
+            Dim intFirst As Integer = intSheetRow
+            Dim gsRows = e.Graphics.Save()
+            e.Graphics.TranslateTransform(0, -(intFirst * 15))
+            For i = intFirst To dgbill.Rows.Count - 1
+                If i > intFirst AndAlso 165 + ((i - intFirst + 1) * 15) > e.MarginBounds.Bottom Then
+                    intSheetRow = i : e.HasMorePages = True : Exit Sub
+                End If
                 ' Only cell 0 is tested for Nothing. On every row that passes this test, cells 2,
                 ' 3, 6, 7, 11, 17 and the col cell are read with .Value.ToString and must hold a
                 ' value.
@@ -86,15 +92,19 @@ Partial Public Class OrderSales
             Next
 
             'line
-            e.Graphics.DrawString("_________________________________________________", New Font("Calibri", 8, FontStyle.Regular), Brushes.Black, 5, 175 + (i * 15))
+            e.Graphics.Restore(gsRows)
+            e.Graphics.DrawString("_________________________________________________", New Font("Calibri", 8, FontStyle.Regular), Brushes.Black, 5, 175 + ((i - intFirst) * 15))
             ' End of line
-            Gpos = 190 + (i * 15)
+            Gpos = 190 + ((i - intFirst) * 15)
             ' After the For loop i equals dgbill.Rows.Count, one past the last index. The closing
             ' rule falls one row step below the last slot and Gpos one step below the rule. Example:
-            ' with 3 rows the last item is at y 195, the rule at 220 and Gpos at 235. p is the
+            ' with 3 rows on the page the last item is at y 195, the rule at 220 and Gpos at 235. p is the
             ' running offset below Gpos and h is the step per footer line.
             Dim p As Integer = 0
             Dim h As Integer = 15
+            If i > intFirst AndAlso Gpos + (10 * h) + e.Graphics.MeasureString(strBillFooter, New Font("Calibri", 8, FontStyle.Regular)).Height > e.MarginBounds.Bottom Then
+                intSheetRow = i : e.HasMorePages = True : Exit Sub
+            End If
 
             'FOOTER
             If Val(footer.Rows(0).Cells(11).Value.ToString.Replace(",", "")) > 0 Then
@@ -148,6 +158,7 @@ Partial Public Class OrderSales
             p += h
             ' The footer text is left-aligned at x 20 and is neither measured nor wrapped.
             e.Graphics.DrawString(strBillFooter, New Font("Calibri", 8, FontStyle.Regular), Brushes.Black, 20, Gpos + p)
+            intSheetRow = 0
             'End of BillSize S
             ''''''''''''''''''''''''''''''''''''_____M______'''''''''''''''''''''''''''''''''''''''''
         ElseIf strBillSize = "M" Then
@@ -172,7 +183,13 @@ Partial Public Class OrderSales
             e.Graphics.DrawString(aa, New Font("Calibri", 10, FontStyle.Bold), Brushes.Black, 310 - e.Graphics.MeasureString(aa, New Font("Calibri", 10, FontStyle.Regular)).Width, 175)
             e.Graphics.DrawString("Amount", New Font("Calibri", 10, FontStyle.Bold), Brushes.Black, 380 - e.Graphics.MeasureString("Amount", New Font("Calibri", 10, FontStyle.Regular)).Width, 175)
 
-            For i = 0 To dgbill.Rows.Count - 1
+            Dim intFirst As Integer = intSheetRow
+            Dim gsRows = e.Graphics.Save()
+            e.Graphics.TranslateTransform(0, -(intFirst * 15))
+            For i = intFirst To dgbill.Rows.Count - 1
+                If i > intFirst AndAlso 190 + ((i - intFirst + 1) * 15) > e.MarginBounds.Bottom Then
+                    intSheetRow = i : e.HasMorePages = True : Exit Sub
+                End If
                 If Not IsNothing(dgbill.Rows(i).Cells(0).Value) Then
                     e.Graphics.DrawString(i + 1, New Font("Calibri", 10, FontStyle.Regular), Brushes.Black, 20 - e.Graphics.MeasureString((i + 1).ToString, New Font("Calibri", 10, FontStyle.Regular)).Width, 190 + (i * 15))
                     Dim c1 As String = dgbill.Rows(i).Cells(2).Value.ToString + " " + dgbill.Rows(i).Cells(3).Value.ToString
@@ -187,14 +204,18 @@ Partial Public Class OrderSales
                 End If
             Next
             'line
-            e.Graphics.DrawString("______________________________________________________", New Font("Calibri", 10, FontStyle.Regular), Brushes.Black, 5, 190 + (i * 15))
+            e.Graphics.Restore(gsRows)
+            e.Graphics.DrawString("______________________________________________________", New Font("Calibri", 10, FontStyle.Regular), Brushes.Black, 5, 190 + ((i - intFirst) * 15))
             ' End of line
 
-            Gpos = 205 + (i * 15)
-            ' Here the closing rule is at 190 + i*15 and Gpos is 15 lower, at 205 + i*15. Example:
-            ' with 3 rows the last item is at 220, the rule at 235 and Gpos at 250.
+            Gpos = 205 + ((i - intFirst) * 15)
+            ' Here the closing rule is at 190 + 15 per row on the page and Gpos is 15 lower. Example:
+            ' with 3 rows on the page the last item is at 220, the rule at 235 and Gpos at 250.
             Dim p As Integer = 0
             Dim h As Integer = 15
+            If i > intFirst AndAlso Gpos + (10 * h) + e.Graphics.MeasureString(strBillFooter, New Font("Calibri", 10, FontStyle.Regular)).Height > e.MarginBounds.Bottom Then
+                intSheetRow = i : e.HasMorePages = True : Exit Sub
+            End If
 
             'FOOTER
             If Val(footer.Rows(0).Cells(11).Value.ToString.Replace(",", "")) > 0 Then
@@ -236,6 +257,7 @@ Partial Public Class OrderSales
             e.Graphics.DrawString("Signature", New Font("Calibri", 10, FontStyle.Regular), Brushes.Black, 380 - e.Graphics.MeasureString("Signature", New Font("Calibri", 10, FontStyle.Regular)).Width, Gpos + p)
             p += h
             e.Graphics.DrawString(strBillFooter, New Font("Calibri", 10, FontStyle.Regular), Brushes.Black, 20, Gpos + p)
+            intSheetRow = 0
 
             'End of BillSize M
             ''''''''''''''''''''''''''''''_____Size L______
@@ -260,7 +282,13 @@ Partial Public Class OrderSales
             e.Graphics.DrawString(aa, New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 475 - e.Graphics.MeasureString(aa, New Font("Calibri", 12, FontStyle.Regular)).Width, 210)
             e.Graphics.DrawString("Amount", New Font("Calibri", 12, FontStyle.Bold), Brushes.Black, 550 - e.Graphics.MeasureString("Amount", New Font("Calibri", 12, FontStyle.Regular)).Width, 210)
 
-            For i = 0 To dgbill.Rows.Count - 1
+            Dim intFirst As Integer = intSheetRow
+            Dim gsRows = e.Graphics.Save()
+            e.Graphics.TranslateTransform(0, -(intFirst * 20))
+            For i = intFirst To dgbill.Rows.Count - 1
+                If i > intFirst AndAlso 225 + ((i - intFirst + 1) * 20) > e.MarginBounds.Bottom Then
+                    intSheetRow = i : e.HasMorePages = True : Exit Sub
+                End If
                 If Not IsNothing(dgbill.Rows(i).Cells(0).Value) Then
                     e.Graphics.DrawString(i + 1, New Font("Calibri", 12, FontStyle.Regular), Brushes.Black, 20 - e.Graphics.MeasureString((i + 1).ToString, New Font("Calibri", 12, FontStyle.Regular)).Width, 225 + (i * 20))
                     Dim c1 As String = dgbill.Rows(i).Cells(2).Value.ToString + " " + dgbill.Rows(i).Cells(3).Value.ToString
@@ -274,14 +302,18 @@ Partial Public Class OrderSales
                 End If
             Next
             'line
-            e.Graphics.DrawString("_________________________________________________________________", New Font("Calibri", 12, FontStyle.Regular), Brushes.Black, 5, 225 + (i * 20))
+            e.Graphics.Restore(gsRows)
+            e.Graphics.DrawString("_________________________________________________________________", New Font("Calibri", 12, FontStyle.Regular), Brushes.Black, 5, 225 + ((i - intFirst) * 20))
             ' End of line
 
-            Gpos = 240 + (i * 20)
-            ' Item rows and footer lines step 20 here. Example: with 3 rows the last item is at
+            Gpos = 240 + ((i - intFirst) * 20)
+            ' Item rows and footer lines step 20 here. Example: with 3 rows on the page the last item is at
             ' 265, the rule at 285 and Gpos at 300.
             Dim p As Integer = 0
             Dim h As Integer = 20
+            If i > intFirst AndAlso Gpos + (10 * h) + e.Graphics.MeasureString(strBillFooter, New Font("Calibri", 10, FontStyle.Regular)).Height > e.MarginBounds.Bottom Then
+                intSheetRow = i : e.HasMorePages = True : Exit Sub
+            End If
 
             'FOOTER
             If Val(footer.Rows(0).Cells(11).Value.ToString.Replace(",", "")) > 0 Then
@@ -323,6 +355,7 @@ Partial Public Class OrderSales
             e.Graphics.DrawString("Signature", New Font("Calibri", 12, FontStyle.Regular), Brushes.Black, 550 - e.Graphics.MeasureString("Signature", New Font("Calibri", 12, FontStyle.Regular)).Width, Gpos + p)
             p += h
             e.Graphics.DrawString(strBillFooter, New Font("Calibri", 10, FontStyle.Regular), Brushes.Black, 20, Gpos + p)
+            intSheetRow = 0
             'End of BILL SIZE L
 
         Else

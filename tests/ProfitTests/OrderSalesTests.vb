@@ -80,6 +80,10 @@ Public Class OrderSalesTests
         screen.PrintDocumentBill.PrintController = pages
         Dialogs.Answer(DialogResult.OK, Sub() screen.menuPSave.PerformClick())
         Assert.Equal(2, pages.GetPreviewPageInfo().Length)
+        ' Roll size L (rows step 20 down from 225) goes on too.
+        TestDb.Execute(Db, "UPDATE FORMATPRINT SET BillSize='L'")
+        Dialogs.Answer(DialogResult.OK, Sub() screen.menuPSave.PerformClick())
+        Assert.Equal(2, pages.GetPreviewPageInfo().Length)
         CloseScreen(screen)
     End Sub
 End Class
