@@ -320,6 +320,7 @@ Partial Public Class OrderSales
                 strBillH6 = lblhead.Text.Trim
                 strBillFooter = FooterText
                 strBillSize = BillPaperSize
+                intSheetRow = 0
                 PrintDocumentBill.Print()
             Else
                 ' Rows.Add fills these by position as well. Layouts pass different numbers of

@@ -80,7 +80,12 @@ Public Class OrderSalesTests
         screen.PrintDocumentBill.PrintController = pages
         Dialogs.Answer(DialogResult.OK, Sub() screen.menuPSave.PerformClick())
         Assert.Equal(2, pages.GetPreviewPageInfo().Length)
-        ' Roll size L (rows step 20 down from 225) goes on too.
+        ' A print stopped after its first page (Cancel in the printing dialog), then one on roll size L
+        ' (rows step 20 down from 225): that one starts at the first line and goes on too.
+        Dim cancel As Drawing.Printing.PrintPageEventHandler = Sub(s, e) e.Cancel = True
+        AddHandler screen.PrintDocumentBill.PrintPage, cancel
+        Dialogs.Answer(DialogResult.OK, Sub() screen.menuPSave.PerformClick())
+        RemoveHandler screen.PrintDocumentBill.PrintPage, cancel
         TestDb.Execute(Db, "UPDATE FORMATPRINT SET BillSize='L'")
         Dialogs.Answer(DialogResult.OK, Sub() screen.menuPSave.PerformClick())
         Assert.Equal(2, pages.GetPreviewPageInfo().Length)
