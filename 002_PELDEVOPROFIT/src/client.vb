@@ -43,7 +43,7 @@ Public Class client
         Dim cmd1 As SqlCommand
         con.Open()
         cmd1 = con.CreateCommand
-        cmd1.CommandText = "UPDATE CLIENTS SET ContactNumber=@ContactNumber, TIN=@TIN, Address=@Address, Area=@Area, PriceMode=@PriceMode, CustomerGroup=@CustomerGroup, Note=@Note WHERE Name LIKE @Name"
+        cmd1.CommandText = "UPDATE CLIENTS SET ContactNumber=@ContactNumber, TIN=@TIN, Address=@Address, Area=@Area, PriceMode=@PriceMode, CustomerGroup=@CustomerGroup, Note=@Note WHERE Name=@Name"
         cmd1.Parameters.AddWithValue("@ContactNumber", txtcontact.Text.Trim)
         cmd1.Parameters.AddWithValue("@TIN", txtTIN.Text.Trim)
         cmd1.Parameters.AddWithValue("@Address", txtadd.Text.Trim)
@@ -72,19 +72,19 @@ Public Class client
         cmd1.Parameters.AddWithValue("@Address", txtadd.Text.Trim)
         cmd1.Parameters.AddWithValue("@Area", cmbArea.Text.Trim)
         cmd1.Parameters.AddWithValue("@Name", txtname.Text.Trim)
-        cmd1.CommandText = "UPDATE TAXINVOICE SET ContactNumber=@ContactNumber, Address=@Address, Area=@Area WHERE Name LIKE @Name"
+        cmd1.CommandText = "UPDATE TAXINVOICE SET ContactNumber=@ContactNumber, Address=@Address, Area=@Area WHERE Name=@Name"
         cmd1.ExecuteNonQuery()
         cmd1.Dispose()
 
-        cmd1.CommandText = "UPDATE ESTIMATE SET ContactNumber=@ContactNumber, Address=@Address, Area=@Area WHERE Name LIKE @Name"
+        cmd1.CommandText = "UPDATE ESTIMATE SET ContactNumber=@ContactNumber, Address=@Address, Area=@Area WHERE Name=@Name"
         cmd1.ExecuteNonQuery()
         cmd1.Dispose()
 
-        cmd1.CommandText = "UPDATE RETURNSALES SET ContactNumber=@ContactNumber, Address=@Address, Area=@Area WHERE Name LIKE @Name"
+        cmd1.CommandText = "UPDATE RETURNSALES SET ContactNumber=@ContactNumber, Address=@Address, Area=@Area WHERE Name=@Name"
         cmd1.ExecuteNonQuery()
         cmd1.Dispose()
 
-        cmd1.CommandText = "UPDATE SALESORDER SET ContactNumber=@ContactNumber, Address=@Address, Area=@Area WHERE Name LIKE @Name"
+        cmd1.CommandText = "UPDATE SALESORDER SET ContactNumber=@ContactNumber, Address=@Address, Area=@Area WHERE Name=@Name"
         cmd1.ExecuteNonQuery()
         cmd1.Dispose()
         con.Close()
