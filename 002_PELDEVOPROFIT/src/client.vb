@@ -96,7 +96,7 @@ Public Class client
         Dim cmd As SqlClient.SqlCommand
         con.Open()
         cmd = con.CreateCommand
-        cmd.CommandText = "DELETE FROM CLIENTS WHERE Name LIKE @Name"
+        cmd.CommandText = "DELETE FROM CLIENTS WHERE Name=@Name"
         cmd.Parameters.AddWithValue("@Name", att)
         cmd.ExecuteNonQuery()
         cmd.Dispose()
