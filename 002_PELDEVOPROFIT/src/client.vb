@@ -175,7 +175,7 @@ Public Class client
         con.ConnectionString = "Server=(" + ServerName + ");Data Source=" + ServerName + "\SQLEXPRESS;Database=" + DBName + ";User Id=UserPeldevoProfit;Password='<password>'"
         con.Open()
         cmd = con.CreateCommand
-        cmd.CommandText = "SELECT Name FROM CLIENTS WHERE Name LIKE @Name"
+        cmd.CommandText = "SELECT Name FROM CLIENTS WHERE Name=@Name"
         ' This @Name parameter stays on the command after the reader closes, and the INSERT below
         ' reuses it for the Name column, so it must not be removed or renamed.
         cmd.Parameters.AddWithValue("@Name", Me.txtname.Text.Trim)

@@ -54,6 +54,26 @@ Public Class CustomersTests
         Shut(screen)
     End Sub
 
+    <Fact>
+    Public Sub ANameWithAnUnderscoreTouchesOnlyThatCustomer()
+        ' Ravi (and his invoice) are already there; "Rav_" is another customer.
+        Dim screen As New client
+        screen.Show()
+        screen.txtname.Text = "Rav_"
+        screen.txtcontact.Text = "9845077777"
+        Assert.Empty(Dialogs.Answer(DialogResult.OK, Sub() Dialogs.Press(screen.cmdadd)))
+        ClickButtonCell(screen.dgpat, Array.IndexOf(Names(screen), "Rav_"), 0)
+        screen.txtcontact.Text = "9845088888"
+        screen.ChkUpdateTrans.Checked = True
+        Dialogs.Press(screen.cmdadd)
+        Assert.Equal("9845000001", TestDb.Scalar(Db, "SELECT ContactNumber FROM CLIENTS WHERE Name = 'Ravi'"))
+        Assert.Equal("9845000001", TestDb.Scalar(Db, "SELECT ContactNumber FROM TAXINVOICE WHERE Name = 'Ravi'"))
+
+        Dialogs.Answer(DialogResult.Yes, Sub() ClickButtonCell(screen.dgpat, Array.IndexOf(Names(screen), "Rav_"), 1))
+        Assert.Equal("Ravi", TestDb.Scalar(Db, "SELECT GROUP_CONCAT(Name) FROM CLIENTS"))
+        Shut(screen)
+    End Sub
+
     ''' <summary>Runs a step that asks for a folder, accepting the folder the dialog opens on, and answers the
     ''' message boxes that follow.</summary>
     Private Function ChooseFolder(stepToRun As Action) As List(Of String)
