@@ -44,13 +44,12 @@ Public Class HelpMe
     End Sub
 
     Private Sub cmdHelpMe_Click(sender As System.Object, e As System.EventArgs) Handles cmdHelpMe.Click
-        Control.CheckForIllegalCrossThreadCalls = False
+        cmdHelpMe.Enabled = False
         BackGroundSender.RunWorkerAsync()
     End Sub
     Private Sub BackGroundSender_DoWork(sender As System.Object, e As System.ComponentModel.DoWorkEventArgs) Handles BackGroundSender.DoWork
-        cmdHelpMe.Enabled = False
         If CDKey = "" Then
-            MsgBox("Only registered users can send HelpMe alert.", MsgBoxStyle.Exclamation, "Alert")
+            Invoke(New MethodInvoker(Sub() MsgBox("Only registered users can send HelpMe alert.", MsgBoxStyle.Exclamation, "Alert")))
         Else
             Dim conn As New MySqlConnection
             Dim CName As String
@@ -84,14 +83,14 @@ Public Class HelpMe
                     sLine = objStreamReader.ReadToEnd
                     objStream.Close()
                     objStreamReader.Close()
-                    MsgBox("HelpMe alert sent successfully. One of the PeldeVo Executives will contact you shortly.", MsgBoxStyle.Information, "HelpMe Alert Sent")
+                    Invoke(New MethodInvoker(Sub() MsgBox("HelpMe alert sent successfully. One of the PeldeVo Executives will contact you shortly.", MsgBoxStyle.Information, "HelpMe Alert Sent")))
                 Catch ex As Exception
-                    MsgBox("Check for a proper internet connection.", MsgBoxStyle.Exclamation, "Internet Connection Failed")
+                    Invoke(New MethodInvoker(Sub() MsgBox("Check for a proper internet connection.", MsgBoxStyle.Exclamation, "Internet Connection Failed")))
                 End Try
             Catch ex As Exception
-                MsgBox("Internet connection is needed to send HelpMe alert. Please connect your computer to the internet.", MsgBoxStyle.Exclamation, "Internet Connection Needed")
+                Invoke(New MethodInvoker(Sub() MsgBox("Internet connection is needed to send HelpMe alert. Please connect your computer to the internet.", MsgBoxStyle.Exclamation, "Internet Connection Needed")))
             End Try
         End If
-        cmdHelpMe.Enabled = True
+        Invoke(New MethodInvoker(Sub() cmdHelpMe.Enabled = True))
     End Sub
 End Class

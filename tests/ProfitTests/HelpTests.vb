@@ -36,6 +36,8 @@ Public Class HelpTests
     Public Sub HelpMeIsForRegisteredUsersOnly()
         Window.HelpMeToolStripMenuItem.PerformClick()
         Dim screen = Application.OpenForms.OfType(Of HelpMe)().Single()
+        ' The cross-thread check on, as .NET has it: the worker leaves the screen to the screen's own thread.
+        Control.CheckForIllegalCrossThreadCalls = True
         Dim shown = Dialogs.Answer(DialogResult.OK,
             Sub()
                 Dialogs.Press(screen.cmdHelpMe)
@@ -43,6 +45,8 @@ Public Class HelpTests
                     Application.DoEvents()
                 End While
             End Sub)
+        Assert.True(Control.CheckForIllegalCrossThreadCalls)
+        Control.CheckForIllegalCrossThreadCalls = False
         Assert.Equal({"Alert|Only registered users can send HelpMe alert."}, shown)
         CloseWindow()
     End Sub
