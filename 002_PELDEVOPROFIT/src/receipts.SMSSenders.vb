@@ -32,16 +32,16 @@ Partial Public Class receipts
             If WA.PrmSendSMS Then
                 If SMSCOunt >= 1 Then
                     If WA.PrmSendDue Then
-                        myURL = "http://bhashsms.com/api/sendmsg.php?user=YOUR_SMS_USER&pass=YOUR_SMS_PASSWORD&sender=" + SenderID + "&phone=" + WA.PrmPH.Trim.Replace("+91", "") + "&text=Dear " + Uri.EscapeDataString(WA.PrmName.Trim) + ",
-Your payment of " + WA.PrmCr + " " + FormatNumber(WA.PrmGrdTotal, 2) + " is received by " + Uri.EscapeDataString(If(WA.PrmCompany, "")) + ".
+                        myURL = "http://bhashsms.com/api/sendmsg.php?user=YOUR_SMS_USER&pass=YOUR_SMS_PASSWORD&sender=" + SenderID + "&phone=" + WA.PrmPH.Trim.Replace("+91", "") + "&text=" + Uri.EscapeDataString("Dear " + WA.PrmName.Trim + ",
+Your payment of " + WA.PrmCr + " " + FormatNumber(WA.PrmGrdTotal, 2) + " is received by " + If(WA.PrmCompany, "") + ".
 Date : " + WA.PrmDate + "
 Balance due as on " + Now.ToString("dd-MMM-yyyy") + " : " + WA.PrmCr + " " + FormatNumber(WA.PrmDuePending, 2) + "
-" + Uri.EscapeDataString(If(WA.PrmFooter, "")) + " &priority=ndnd&stype=normal"
+" + If(WA.PrmFooter, "")) + " &priority=ndnd&stype=normal"
                     Else
-                        myURL = "http://bhashsms.com/api/sendmsg.php?user=YOUR_SMS_USER&pass=YOUR_SMS_PASSWORD&sender=" + SenderID + "&phone=" + WA.PrmPH.Trim.Replace("+91", "") + "&text=Dear " + WA.PrmName.Trim + ",
+                        myURL = "http://bhashsms.com/api/sendmsg.php?user=YOUR_SMS_USER&pass=YOUR_SMS_PASSWORD&sender=" + SenderID + "&phone=" + WA.PrmPH.Trim.Replace("+91", "") + "&text=" + Uri.EscapeDataString("Dear " + WA.PrmName.Trim + ",
 Your payment of " + WA.PrmCr + " " + FormatNumber(WA.PrmGrdTotal, 2) + " is received by " + WA.PrmCompany + ".
 Date : " + WA.PrmDate + "
-" + WA.PrmFooter + " &priority=ndnd&stype=normal"
+" + WA.PrmFooter) + " &priority=ndnd&stype=normal"
                     End If
 
                     GetMsg = Clsnt.OpenRead(myURL)
@@ -58,9 +58,9 @@ Date : " + WA.PrmDate + "
 
             If WA.PrmSendToOwner Then
                 If SMSCOunt >= 1 Then
-                    myURL = "http://bhashsms.com/api/sendmsg.php?user=YOUR_SMS_USER&pass=YOUR_SMS_PASSWORD&sender=" + SenderID + "&phone=" + OwnerNumber.Replace("+91", "") + "&text=" + WA.PrmName.Trim + " made payment of " + WA.PrmCr + " " + FormatNumber(WA.PrmGrdTotal, 2) + "
+                    myURL = "http://bhashsms.com/api/sendmsg.php?user=YOUR_SMS_USER&pass=YOUR_SMS_PASSWORD&sender=" + SenderID + "&phone=" + OwnerNumber.Replace("+91", "") + "&text=" + Uri.EscapeDataString(WA.PrmName.Trim + " made payment of " + WA.PrmCr + " " + FormatNumber(WA.PrmGrdTotal, 2) + "
 Date : " + WA.PrmDate + "
-Balance due as on " + Now.ToString("dd-MMM-yyyy") + " : " + WA.PrmCr + " " + FormatNumber(WA.PrmDuePending, 2) + " &priority=ndnd&stype=normal"
+Balance due as on " + Now.ToString("dd-MMM-yyyy") + " : " + WA.PrmCr + " " + FormatNumber(WA.PrmDuePending, 2)) + " &priority=ndnd&stype=normal"
                     GetMsgO = Clsnt.OpenRead(myURL)
                     GetMsgReaderO = New System.IO.StreamReader(GetMsgO)
                     MsgO = GetMsgReaderO.ReadToEnd
@@ -162,16 +162,16 @@ Balance due as on " + Now.ToString("dd-MMM-yyyy") + " : " + WA.PrmCr + " " + For
 
                 If SMSCOunt >= 1 Then
                     If WA.PrmSendDue Then
-                        myURL = "http://bhashsms.com/api/sendmsg.php?user=YOUR_SMS_USER&pass=YOUR_SMS_PASSWORD&sender=" + SenderID + "&phone=" + WA.PrmPH.Trim.Replace("+91", "") + "&text=Dear " + WA.PrmName.Trim + ",
+                        myURL = "http://bhashsms.com/api/sendmsg.php?user=YOUR_SMS_USER&pass=YOUR_SMS_PASSWORD&sender=" + SenderID + "&phone=" + WA.PrmPH.Trim.Replace("+91", "") + "&text=" + Uri.EscapeDataString("Dear " + WA.PrmName.Trim + ",
 Your payment of " + WA.PrmCr + " " + FormatNumber(WA.PrmGrdTotal, 2) + " is received by " + WA.PrmCompany + ".
 Date : " + WA.PrmDate + "
 Balance due as on " + Now.ToString("dd-MMM-yyyy") + " : " + WA.PrmCr + " " + FormatNumber(WA.PrmDuePending, 2) + "
-" + WA.PrmFooter + " &priority=ndnd&stype=normal"
+" + WA.PrmFooter) + " &priority=ndnd&stype=normal"
                     Else
-                        myURL = "http://bhashsms.com/api/sendmsg.php?user=YOUR_SMS_USER&pass=YOUR_SMS_PASSWORD&sender=" + SenderID + "&phone=" + WA.PrmPH.Trim.Replace("+91", "") + "&text=Dear " + WA.PrmName.Trim + ",
+                        myURL = "http://bhashsms.com/api/sendmsg.php?user=YOUR_SMS_USER&pass=YOUR_SMS_PASSWORD&sender=" + SenderID + "&phone=" + WA.PrmPH.Trim.Replace("+91", "") + "&text=" + Uri.EscapeDataString("Dear " + WA.PrmName.Trim + ",
 Your payment of " + WA.PrmCr + " " + FormatNumber(WA.PrmGrdTotal, 2) + " is received by " + WA.PrmCompany + ".
 Date : " + WA.PrmDate + "
-" + WA.PrmFooter + " &priority=ndnd&stype=normal"
+" + WA.PrmFooter) + " &priority=ndnd&stype=normal"
                     End If
 
                     GetMsg = Clsnt.OpenRead(myURL)
@@ -188,9 +188,9 @@ Date : " + WA.PrmDate + "
 
             If WA.PrmSendToOwner Then
                 If SMSCOunt >= 1 Then
-                    myURL = "http://bhashsms.com/api/sendmsg.php?user=YOUR_SMS_USER&pass=YOUR_SMS_PASSWORD&sender=" + SenderID + "&phone=" + OwnerNumber.Replace("+91", "") + "&text=" + WA.PrmName.Trim + " made payment of " + WA.PrmCr + " " + FormatNumber(WA.PrmGrdTotal, 2) + "
+                    myURL = "http://bhashsms.com/api/sendmsg.php?user=YOUR_SMS_USER&pass=YOUR_SMS_PASSWORD&sender=" + SenderID + "&phone=" + OwnerNumber.Replace("+91", "") + "&text=" + Uri.EscapeDataString(WA.PrmName.Trim + " made payment of " + WA.PrmCr + " " + FormatNumber(WA.PrmGrdTotal, 2) + "
 Date : " + WA.PrmDate + "
-Balance due as on " + Now.ToString("dd-MMM-yyyy") + " : " + WA.PrmCr + " " + FormatNumber(WA.PrmDuePending, 2) + " &priority=ndnd&stype=normal"
+Balance due as on " + Now.ToString("dd-MMM-yyyy") + " : " + WA.PrmCr + " " + FormatNumber(WA.PrmDuePending, 2)) + " &priority=ndnd&stype=normal"
                     GetMsgO = Clsnt.OpenRead(myURL)
                     GetMsgReaderO = New System.IO.StreamReader(GetMsgO)
                     MsgO = GetMsgReaderO.ReadToEnd
@@ -251,16 +251,16 @@ Balance due as on " + Now.ToString("dd-MMM-yyyy") + " : " + WA.PrmCr + " " + For
 
                 If SMSCOunt >= 1 Then
                     If WA.PrmSendDue Then
-                        myURL = "http://bhashsms.com/api/sendmsg.php?user=YOUR_SMS_USER&pass=YOUR_SMS_PASSWORD&sender=" + SenderID + "&phone=" + WA.PrmPH.Trim.Replace("+91", "") + "&text=Dear " + WA.PrmName.Trim + ",
+                        myURL = "http://bhashsms.com/api/sendmsg.php?user=YOUR_SMS_USER&pass=YOUR_SMS_PASSWORD&sender=" + SenderID + "&phone=" + WA.PrmPH.Trim.Replace("+91", "") + "&text=" + Uri.EscapeDataString("Dear " + WA.PrmName.Trim + ",
 Your payment of " + WA.PrmCr + " " + FormatNumber(WA.PrmGrdTotal, 2) + " is received by " + WA.PrmCompany + ".
 Date : " + WA.PrmDate + "
 Balance due as on " + Now.ToString("dd-MMM-yyyy") + " : " + WA.PrmCr + " " + FormatNumber(WA.PrmDuePending, 2) + "
-" + WA.PrmFooter + " &priority=ndnd&stype=normal"
+" + WA.PrmFooter) + " &priority=ndnd&stype=normal"
                     Else
-                        myURL = "http://bhashsms.com/api/sendmsg.php?user=YOUR_SMS_USER&pass=YOUR_SMS_PASSWORD&sender=" + SenderID + "&phone=" + WA.PrmPH.Trim.Replace("+91", "") + "&text=Dear " + WA.PrmName.Trim + ",
+                        myURL = "http://bhashsms.com/api/sendmsg.php?user=YOUR_SMS_USER&pass=YOUR_SMS_PASSWORD&sender=" + SenderID + "&phone=" + WA.PrmPH.Trim.Replace("+91", "") + "&text=" + Uri.EscapeDataString("Dear " + WA.PrmName.Trim + ",
 Your payment of " + WA.PrmCr + " " + FormatNumber(WA.PrmGrdTotal, 2) + " is received by " + WA.PrmCompany + ".
 Date : " + WA.PrmDate + "
-" + WA.PrmFooter + " &priority=ndnd&stype=normal"
+" + WA.PrmFooter) + " &priority=ndnd&stype=normal"
                     End If
 
                     GetMsg = Clsnt.OpenRead(myURL)
@@ -277,9 +277,9 @@ Date : " + WA.PrmDate + "
 
             If WA.PrmSendToOwner Then
                 If SMSCOunt >= 1 Then
-                    myURL = "http://bhashsms.com/api/sendmsg.php?user=YOUR_SMS_USER&pass=YOUR_SMS_PASSWORD&sender=" + SenderID + "&phone=" + OwnerNumber.Replace("+91", "") + "&text=" + WA.PrmName.Trim + " made payment of " + WA.PrmCr + " " + FormatNumber(WA.PrmGrdTotal, 2) + "
+                    myURL = "http://bhashsms.com/api/sendmsg.php?user=YOUR_SMS_USER&pass=YOUR_SMS_PASSWORD&sender=" + SenderID + "&phone=" + OwnerNumber.Replace("+91", "") + "&text=" + Uri.EscapeDataString(WA.PrmName.Trim + " made payment of " + WA.PrmCr + " " + FormatNumber(WA.PrmGrdTotal, 2) + "
 Date : " + WA.PrmDate + "
-Balance due as on " + Now.ToString("dd-MMM-yyyy") + " : " + WA.PrmCr + " " + FormatNumber(WA.PrmDuePending, 2) + " &priority=ndnd&stype=normal"
+Balance due as on " + Now.ToString("dd-MMM-yyyy") + " : " + WA.PrmCr + " " + FormatNumber(WA.PrmDuePending, 2)) + " &priority=ndnd&stype=normal"
                     GetMsgO = Clsnt.OpenRead(myURL)
                     GetMsgReaderO = New System.IO.StreamReader(GetMsgO)
                     MsgO = GetMsgReaderO.ReadToEnd
