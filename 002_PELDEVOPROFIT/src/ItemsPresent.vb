@@ -520,7 +520,7 @@ Public Class ItemsPresent
             Try
                 If dgSO.CurrentCell.ColumnIndex = 0 Then
                     FrAcNum = dgSO.CurrentRow.Cells(4).Value.ToString
-                    Dim ie As New ReturnSales
+                    Dim ie As New OrderSales
                     ie.Show()
                 End If
             Catch ex As Exception
