@@ -442,7 +442,7 @@ Public Class ItemsPresent
             Try
                 If dgEst.CurrentCell.ColumnIndex = 0 Then
                     FrAcNum = dgEst.CurrentRow.Cells(4).Value.ToString
-                    Dim ie As New Expense
+                    Dim ie As New Estimate
                     ie.Show()
                 End If
             Catch ex As Exception
