@@ -29,6 +29,8 @@ Partial Public Class ItemsSub
                         cmbSpec.Text = .Cells(3).Value.ToString
                         cmbSpec.Enabled = False
                         txtBatch.Text = .Cells(4).Value.ToString
+                        ' The batch as loaded: Save Edit finds the item's row by it.
+                        txtBatch.Tag = txtBatch.Text
                         ' Batch is locked only if the item already has one, so an empty batch can
                         ' still be filled in.
                         If txtBatch.Text.Trim <> "" Then

@@ -181,8 +181,9 @@ Partial Public Class ItemsSub
         com.Parameters.AddWithValue("@Note", txtNote.Text.Trim)
         com.Parameters.AddWithValue("@Name", cmbName.Text.Trim)
         com.Parameters.AddWithValue("@ItemCode", txtItemCode.Text.Trim)
-        ' The WHERE uses the same @Batch as the SET, so only the row whose batch already equals
-        ' the entered text is updated.
+        com.Parameters.AddWithValue("@OldBatch", txtBatch.Tag)
+        ' The WHERE finds the row by the batch it had when Edit loaded it, so a batch typed into
+        ' an empty one is saved with the rest of the edit.
         com.CommandText = "UPDATE ITEMS SET ItemGroup=@ItemGroup" _
                         & ", Batch=@Batch" _
                         & ", HSN=@HSN" _
@@ -202,7 +203,7 @@ Partial Public Class ItemsSub
                         & ", Note=@Note" _
                         & " WHERE Name LIKE @Name" _
                         & " AND ItemCode LIKE @ItemCode" _
-                        & " AND Batch LIKE @Batch"
+                        & " AND Batch LIKE @OldBatch"
         com.ExecuteNonQuery() : com.Dispose()
         ' When the batch box is enabled, the entered batch is copied into every transaction row
         ' for this code that has an empty batch. Rows that already have a batch are left alone.
