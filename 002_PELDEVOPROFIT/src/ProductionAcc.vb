@@ -90,7 +90,7 @@ Public Class ProductionAcc
             command.CommandText = "SELECT ProNumber AS BillNumber, BillTime, Prefix, ItemCode, Name, ItemSpec, Batch, Qty, Unit, ProductionStatus, Completion FROM PRODUCTION WHERE BillTime >= @fromDate AND BillTime < @toDate" + query1 + " AND Present=1 ORDER BY BillTime ASC"
         Else
             If query1 <> "" Then
-                command.CommandText = "SELECT ItemCode, Name, ItemSpec, Batch, ISNULL(SUM(Qty),0) AS Qty FROM PRODUCTION WHERE BillTime >= @fromDate AND BillTime < @toDate AND " + query1 & " AND Present=1 GROUP BY ItemCode, Name, ItemSpec, Batch ORDER BY Name ASC"
+                command.CommandText = "SELECT ItemCode, Name, ItemSpec, Batch, ISNULL(SUM(Qty),0) AS Qty FROM PRODUCTION WHERE BillTime >= @fromDate AND BillTime < @toDate" + query1 & " AND Present=1 GROUP BY ItemCode, Name, ItemSpec, Batch ORDER BY Name ASC"
             Else
                 command.CommandText = "SELECT ItemCode, Name, ItemSpec, Batch, ISNULL(SUM(Qty),0) AS Qty FROM PRODUCTION WHERE BillTime >= @fromDate AND BillTime < @toDate AND Present=1 GROUP BY ItemCode, Name, ItemSpec, Batch ORDER BY Name ASC"
             End If
