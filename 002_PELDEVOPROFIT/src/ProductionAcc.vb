@@ -126,7 +126,7 @@ Public Class ProductionAcc
                     Next
                 End If
             Else
-                dgacc.Rows.Add("View", count, "-", reader.Item("ItemCode"), reader.Item("Category"), FormatNumber(reader.Item("VAT"), 2), FormatNumber(reader.Item("Discount") + reader.Item("DiscountTotal"), 2), FormatNumber(reader.Item("Total"), 2), FormatNumber(reader.Item("Returns"), 2), FormatNumber(reader.Item("AmountPaid"), 2), FormatNumber(reader.Item("BankPaid"), 2), FormatNumber(reader.Item("Total") - (reader.Item("AmountPaid") + reader.Item("BankPaid")), 2), "-")
+                dgacc.Rows.Add("View", count, "-", "-", reader.Item("ItemCode"), reader.Item("Name"), reader.Item("ItemSpec"), reader.Item("Batch"), FormatNumber(reader.Item("Qty"), QtyDecimal), "-", "-", "-")
             End If
 
             count = count + 1
