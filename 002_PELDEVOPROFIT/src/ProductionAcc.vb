@@ -69,10 +69,10 @@ Public Class ProductionAcc
         query1 = ""
         ' "Search..." is placeholder text and is treated the same as an empty search.
         If txtSearchCustomer.Text.Trim <> "" And txtSearchCustomer.Text.Trim <> "Search..." Then
-            ' One value must match all three columns. Name matches anywhere, while ItemCode and
-            ' ItemSpec have no wildcards added, so they must match in full unless the user types %
-            ' or _.
-            query1 = " AND (ItemCode LIKE @search AND Name LIKE '%' + @search + '%' AND ItemSpec LIKE @search)"
+            ' A row matches when any of the three columns does. Name matches anywhere, while
+            ' ItemCode and ItemSpec have no wildcards added, so they must match in full unless the
+            ' user types % or _.
+            query1 = " AND (ItemCode LIKE @search OR Name LIKE '%' + @search + '%' OR ItemSpec LIKE @search)"
         End If
 
         connection.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='<db-password>'"
