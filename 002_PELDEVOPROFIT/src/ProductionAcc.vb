@@ -128,6 +128,7 @@ Public Class ProductionAcc
             Else
                 dgacc.Rows.Add("View", count, "-", "-", reader.Item("ItemCode"), reader.Item("Name"), reader.Item("ItemSpec"), reader.Item("Batch"), FormatNumber(reader.Item("Qty"), QtyDecimal), "-", "-", "-")
             End If
+            qty = qty + reader.Item("Qty")
 
             count = count + 1
 
