@@ -175,6 +175,35 @@ Public Class ItemsTests
     End Sub
 
     <Fact>
+    Public Sub ViewOnASalesOrderOrAnEstimateOpensIt()
+        Stockroom.Item("P1", "Pen", 10, 18, 0)
+        TestDb.Execute("PROFITSTORAGE", "INSERT INTO SALESORDER VALUES('2026000001','2026-03-10 00:00:00','Ravi','','9845000001','MG Road',0,18,0,168,1,0,'',0,'City',0,'SO','29-Karnataka')")
+        TestDb.Execute("PROFITSTORAGE", "INSERT INTO SALESORDERITEMS(SONumber,ItemCode,Category,ItemSpec,Batch,HSN,Qty,Unit,Rate,MRP,DiscountPercent,Discount,VATPercent,VAT,CessPercent,Cess,Amount,UnitValue,ProductAmount,PStatus) VALUES('2026000001','P1','Pen','Blue','','9608',3,'Nos',50,60,0,0,12,18,0,0,168,3,120,'Priced')")
+        TestDb.Execute("PROFITSTORAGE", "INSERT INTO ESTIMATE VALUES('2026000001','2026-03-10 00:00:00','Asha','','9845000002','MG Road',0,24,0,224,1,0,'',0,'City',0,'EST','29-Karnataka')")
+        TestDb.Execute("PROFITSTORAGE", "INSERT INTO ESTIMATEITEMS(EstNumber,ItemCode,Category,ItemSpec,Batch,HSN,Qty,Unit,Rate,MRP,DiscountPercent,Discount,VATPercent,VAT,CessPercent,Cess,Amount,UnitValue,ProductAmount,PStatus) VALUES('2026000001','P1','Pen','Blue','','9608',4,'Nos',50,60,0,0,12,24,0,0,224,4,160,'Priced')")
+        ItemCodeSub = "P1" : ItemNameSub = "Pen" : ItemSpecSub = "Blue"
+        Dim present As New ItemsPresent
+        present.Show()
+        ClickCell(present.dgSO, 0, 0)
+        Assert.Equal("Ravi", Opened(Of OrderSales)().cmbname.Text)
+        ClickCell(present.dgEst, 0, 0)
+        Assert.Equal("Asha", Opened(Of Estimate)().cmbname.Text)
+    End Sub
+
+    <Fact>
+    Public Sub EditingAnItemSavesTheBatchTypedIntoIt()
+        Stockroom.Item("P1", "Pen", 10, 18, 0)
+        ItemNameSub = "Pen"
+        Dim subItems As New ItemsSub
+        subItems.Show()
+        ClickCell(subItems.dgitem, 0, 0)
+        subItems.txtBatch.Text = "B1"
+        subItems.txtSalesPrice.Text = "20"
+        Dialogs.Press(subItems.cmdadd)
+        Assert.Equal("B1|20.0", TestDb.Scalar("PROFITSTORAGE", "SELECT Batch || '|' || SalesPrice FROM ITEMS WHERE ItemCode = 'P1'"))
+    End Sub
+
+    <Fact>
     Public Sub RefusesARemovedNameAndAnExistingCode()
         Stockroom.Item("P1", "Pen", 10, 18, 0)
         TestDb.Execute("PROFITSTORAGE", "INSERT INTO INVDLT VALUES('Ink')")
