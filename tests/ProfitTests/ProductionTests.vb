@@ -62,6 +62,20 @@ Public Class ProductionTests
     End Sub
 
     <Fact>
+    Public Sub ReportGroupsTheEntriesOfAnItemFoundByName()
+        TestDb.Execute("PROFITSTORAGE", "INSERT INTO PRODUCTION VALUES('2026000001','2026-03-14 00:00:00','K1','Kit','Blue','',2,'NOS',1,'PR',1,0,'Started',0),('2026000002','2026-03-15 00:00:00','K1','Kit','Blue','',3,'NOS',1,'PR',1,0,'Started',0)")
+        Dim report As New ProductionAcc
+        report.Show()
+        report.dtFrom.Value = New Date(2026, 3, 1) : report.dtTo.Value = New Date(2026, 3, 31)
+        report.chkGroup.Checked = True
+        report.txtSearchCustomer.Text = "Kit"
+        Dialogs.Press(report.cmdGen)
+        Assert.Equal(1, report.dgacc.Rows.Count)
+        Assert.Equal({"K1", "Kit", "Blue", "", "5.000"}, report.dgacc.Rows(0).Cells.Cast(Of DataGridViewCell)().Skip(4).Take(5).Select(Function(c) CStr(c.Value)).ToArray())
+        Assert.Equal("5.00", report.lblTotQty.Text)
+    End Sub
+
+    <Fact>
     Public Sub RefusesAProductionWithNoProduct()
         Dim screen As New Production
         screen.Show()
