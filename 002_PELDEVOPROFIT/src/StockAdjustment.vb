@@ -204,8 +204,10 @@ Public Class StockAdjustment
     Private Sub cmbSearch_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles cmbSearch.KeyPress
         If e.KeyChar = ChrW(Keys.Enter) Then
             If TypeAndSearch = True Then
-                dgItem.Focus()
-                dgItem.CurrentCell = dgItem.Rows(0).Cells(6)
+                If dgItem.Rows.Count > 0 Then
+                    dgItem.Focus()
+                    dgItem.CurrentCell = dgItem.Rows(0).Cells(6)
+                End If
             Else
                 If cmbSearch.Text.Trim <> "Search..." And cmbSearch.Text.Trim <> "" Then
                     loader(cmbSearch.Text.Trim, False)
