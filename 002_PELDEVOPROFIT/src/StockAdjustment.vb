@@ -356,12 +356,13 @@ Public Class StockAdjustment
         End If
     End Sub
     Private Sub dgItem_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dgItem.KeyDown
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter And Not IsNothing(dgItem.CurrentCell) Then
             JItemRow = dgItem.CurrentCell.RowIndex
         End If
     End Sub
     Private Sub dgItem_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles dgItem.KeyPress
-        If e.KeyChar = ChrW(Keys.Enter) Then
+        ' Enter on the emptied item grid (no current cell) saves nothing.
+        If e.KeyChar = ChrW(Keys.Enter) And Not IsNothing(dgItem.CurrentCell) Then
             dgItemKeyPress()
             e.Handled = True
         End If
