@@ -302,6 +302,9 @@ Public Class StockAdjustment
 
     Private Sub dgItem_EditingControlShowing(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles dgItem.EditingControlShowing
         If dgItem.CurrentCell.ColumnIndex <> 5 And dgItem.CurrentCell.ColumnIndex <> 7 Then
+            ' The grid may hand back the same editing box: its handlers are taken off first, so one Enter saves once.
+            RemoveHandler CType(e.Control, TextBox).KeyDown, AddressOf TextBox_KeyDown
+            RemoveHandler CType(e.Control, TextBox).KeyPress, AddressOf TextBox_KeyPress
             AddHandler CType(e.Control, TextBox).KeyDown, AddressOf TextBox_KeyDown
             AddHandler CType(e.Control, TextBox).KeyPress, AddressOf TextBox_KeyPress
         End If
