@@ -372,7 +372,7 @@ Public Class StockAdjustment
     End Sub
 
     Private Sub dgItem_SelectionChanged(sender As Object, e As EventArgs) Handles dgItem.SelectionChanged
-        If Not IsNothing(dgItem.CurrentRow.Cells(1).Value) Then
+        If Not IsNothing(dgItem.CurrentRow) AndAlso Not IsNothing(dgItem.CurrentRow.Cells(1).Value) Then
             Dim CN As New SqlConnection
             CN.ConnectionString = "Server=(" & ServerName & ");Data Source=" & ServerName & "\SQLEXPRESS;Database=" & DBName & ";User Id=UserPeldevoProfit;Password='YOUR_PASSWORD'"
             CN.Open()
