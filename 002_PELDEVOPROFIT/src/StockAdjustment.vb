@@ -266,7 +266,8 @@ Public Class StockAdjustment
                 End If
             End With
         Catch ex As Exception
-
+            ' A click on a header (row -1) of an empty grid also ends here; it shows nothing.
+            If e.RowIndex >= 0 Then MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Alert")
         End Try
     End Sub
     Private Sub dtDate_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles dtDate.KeyPress
