@@ -68,4 +68,23 @@ Public Class StockTests
         Assert.Equal(11.0, Stockroom.Stock("P2"))
         Assert.Equal(10.0, Stockroom.Stock("P1"))
     End Sub
+
+    <Fact>
+    Public Sub EnterWithNoItemListedSavesNothing()
+        ' Type-and-search: Enter in the search box when nothing matched.
+        TestDb.Execute("PROFITSTORAGE", "UPDATE FORMAT SET TypeAndSearch = 1")
+        Dim screen As New StockAdjustment
+        screen.Show()
+        screen.cmbSearch.Text = "Zebra"
+        Key(screen.cmbSearch, ChrW(13))
+        ' Normal mode empties the item grid after an Add; Enter in it then saves nothing.
+        screen.cmbBillMode.Text = "Normal"
+        screen.cmbSearch.Text = "Pen"
+        Key(screen.dgItem, ChrW(13))
+        Assert.Equal(0, screen.dgItem.Rows.Count)
+        KeyDown(screen.dgItem, Keys.Enter)
+        Key(screen.dgItem, ChrW(13))
+        Assert.Equal(11.0, Stockroom.Stock("P1"))
+        Assert.Equal(1L, CLng(TestDb.Scalar("PROFITSTORAGE", "SELECT COUNT(*) FROM STOCKADJUST")))
+    End Sub
 End Class
