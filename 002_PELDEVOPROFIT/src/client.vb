@@ -167,10 +167,12 @@ Public Class client
         Dim reader As SqlClient.SqlDataReader
         Dim cmd As SqlClient.SqlCommand
         Dim mrp As String
-        ' Here only MRP is told apart; every other choice is stored as "S. Rate".
+        ' As in updater: "MRP", "WS. Rate" for the wholesale button, otherwise "S. Rate".
         mrp = "S. Rate"
         If btnMRP.Checked Then
             mrp = "MRP"
+        ElseIf RadioButton1.Checked Then
+            mrp = "WS. Rate"
         End If
         con.ConnectionString = "Server=(" + ServerName + ");Data Source=" + ServerName + "\SQLEXPRESS;Database=" + DBName + ";User Id=UserPeldevoProfit;Password='<password>'"
         con.Open()
@@ -234,6 +236,8 @@ Public Class client
         mrp = "S. Rate"
         If btnMRP.Checked Then
             mrp = "MRP"
+        ElseIf RadioButton1.Checked Then
+            mrp = "WS. Rate"
         End If
 
         dgpat.Rows.Add("Edit", "Delete", Me.txtname.Text.Trim, Me.cmbCustomerGroup.Text.Trim, Me.txtcontact.Text.Trim, Me.txtTIN.Text.Trim, Me.txtadd.Text.Trim, Me.cmbArea.Text.Trim, mrp, Me.txtNote.Text.Trim)
