@@ -305,6 +305,8 @@ Public Class client
                         ' under Mono). Focus then moves on to the contact box.
                         If .Cells(8).Value.ToString = "MRP" Then
                             btnMRP.Checked = True
+                        ElseIf .Cells(8).Value.ToString = "WS. Rate" Then
+                            RadioButton1.Checked = True
                         Else
                             btnSalesRate.Checked = True
                         End If
