@@ -2,7 +2,7 @@ Imports System.Data.SqlClient
 Imports Excel = Microsoft.Office.Interop.Excel
 Public Class client
     ''' <summary>
-    ''' Index of the grid row last clicked, used when Save Edit replaces that row.
+    ''' Index of the grid row last clicked, read by the Edit and Delete cells of that click.
     ''' </summary>
     Dim j As Integer
     Private Sub client_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
@@ -215,9 +215,12 @@ Public Class client
         ' The button caption is the only flag for edit mode, and ReArrange sets it back to "Add
         ' Customer".
         If cmdadd.Text = "Save Edit" Then
-            ' Row j was set by the last Edit click. The old row is removed here, and the edited
-            ' values are added back below and re-sorted by name.
-            dgpat.Rows.RemoveAt(j)
+            ' The row of the name being edited is found again (a search since the Edit click may
+            ' have moved or dropped it) and removed here, and the edited values are added back below
+            ' and re-sorted by name.
+            For Each r As DataGridViewRow In dgpat.Rows
+                If r.Cells(2).Value.ToString = txtname.Text Then dgpat.Rows.Remove(r) : Exit For
+            Next
             updater(txtname.Text.Trim)
 
             If ChkUpdateTrans.Checked = True Then
