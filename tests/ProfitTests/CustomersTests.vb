@@ -74,6 +74,51 @@ Public Class CustomersTests
         Shut(screen)
     End Sub
 
+    <Fact>
+    Public Sub AWholesaleCustomerKeepsTheWholesaleRate()
+        Dim screen As New client
+        screen.Show()
+        screen.txtname.Text = "Asha"
+        screen.RadioButton1.PerformClick()
+        Dialogs.Press(screen.cmdadd)
+        Assert.Equal("WS. Rate", TestDb.Scalar(Db, "SELECT PriceMode FROM CLIENTS WHERE Name = 'Asha'"))
+        Assert.Equal("WS. Rate", screen.dgpat.Rows(0).Cells(8).Value)
+
+        ' Editing her after S. Rate was last used takes her own rate.
+        screen.btnSalesRate.PerformClick()
+        ClickButtonCell(screen.dgpat, 0, 0)
+        Dialogs.Press(screen.cmdadd)
+        Assert.Equal("WS. Rate", TestDb.Scalar(Db, "SELECT PriceMode FROM CLIENTS WHERE Name = 'Asha'"))
+        Shut(screen)
+    End Sub
+
+    <Fact>
+    Public Sub SaveEditAfterASearchReplacesOnlyTheEditedRow()
+        Dim screen As New client
+        screen.Show()
+        screen.txtname.Text = "Asha"
+        Dialogs.Press(screen.cmdadd)
+
+        ' Asha (row 0) is edited, then a search lists only Ravi, who is now row 0.
+        ClickButtonCell(screen.dgpat, 0, 0)
+        screen.txtSearch.Text = "Ravi"
+        screen.txtSearch.Focus()
+        Dialogs.Key(screen.txtSearch, ChrW(13))
+        screen.txtcontact.Text = "9845033333"
+        Dialogs.Press(screen.cmdadd)
+        Assert.Equal({"Asha", "Ravi"}, Names(screen))
+        Assert.Equal("9845033333", TestDb.Scalar(Db, "SELECT ContactNumber FROM CLIENTS WHERE Name = 'Asha'"))
+
+        ' Ravi (row 1) is edited, then the same search leaves a single row.
+        ClickButtonCell(screen.dgpat, 1, 0)
+        Dialogs.Key(screen.txtSearch, ChrW(13))
+        screen.txtcontact.Text = "9845044444"
+        Dialogs.Press(screen.cmdadd)
+        Assert.Equal({"Ravi"}, Names(screen))
+        Assert.Equal("9845044444", TestDb.Scalar(Db, "SELECT ContactNumber FROM CLIENTS WHERE Name = 'Ravi'"))
+        Shut(screen)
+    End Sub
+
     ''' <summary>Runs a step that asks for a folder, accepting the folder the dialog opens on, and answers the
     ''' message boxes that follow.</summary>
     Private Function ChooseFolder(stepToRun As Action) As List(Of String)
