@@ -326,16 +326,15 @@ Partial Public Class TransferOut
             dgbill.Rows.Clear()
             While rdr.Read
                 Dim tax, itotGST As Double
-                ' By default both totals are line totals, for example Rate 100 at Qty 3 gives 300.
-                ' With the Exclusive method they are replaced by a per-unit price including VAT,
-                ' so Rate 100 at VAT 12 gives 112 whatever the Qty is.
+                ' Both totals are line totals, for example Rate 100 at Qty 3 gives 300. With the
+                ' Exclusive method VAT is added on top, so Rate 100 at Qty 3 and VAT 12 gives 336.
                 tax = rdr.Item("Rate") * rdr.Item("Qty")
                 itotGST = rdr.Item("SRate") * rdr.Item("Qty")
                 If InputTaxMethod = "Exclusive" Then
-                    tax = (rdr.Item("Rate") * (100 + rdr.Item("VATPercent"))) / 100
+                    tax = (tax * (100 + rdr.Item("VATPercent"))) / 100
                 End If
                 If OutputTaxMethod = "Exclusive" Then
-                    itotGST = (rdr.Item("SRate") * (100 + rdr.Item("VATPercent"))) / 100
+                    itotGST = (itotGST * (100 + rdr.Item("VATPercent"))) / 100
                 End If
                 ' The serial number continues from rwCnt, which is not reset here.
                 dgbill.Rows.Add(rwCnt + 1, rdr.Item("ItemCode").ToString, rdr.Item("Category").ToString, rdr.Item("ItemSpec").ToString, rdr.Item("Batch").ToString, rdr.Item("HSN").ToString, FormatNumber(rdr.Item("Qty"), QtyDecimal), rdr.Item("Unit").ToString, FormatNumber(rdr.Item("Rate"), 2), FormatNumber(rdr.Item("SRate"), 2), FormatNumber(rdr.Item("MRP"), 2), FormatNumber(rdr.Item("VATPercent"), 2), FormatNumber(rdr.Item("CessPercent"), 2), rdr.Item("UnitValue"), FormatNumber(tax, 2), FormatNumber(itotGST, 2))
