@@ -196,6 +196,7 @@ Partial Public Class TransferOut
         footer.Rows(0).Cells(15).Value = FormatNumber(0, 2)
         updt = 0
         dgbill.Rows.Clear()
+        rwCnt = 0
         dgAdd.Rows.Clear()
         dgDeduct.Rows.Clear()
         ' The starting field depends on the bill mode: the search box for Fast, the description
