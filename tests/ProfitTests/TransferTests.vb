@@ -27,6 +27,30 @@ Public Class TransferTests
     End Sub
 
     <Fact>
+    Public Sub ALineEditedOnANewEntryGoesBackToTheList()
+        Dim screen As New TransferOut
+        screen.Show()
+        screen.cmbSearch.Text = "Pen"
+        Key(screen.cmbSearch, ChrW(13))
+        Key(screen.dgItem, ChrW(13))
+        ' A line is put on the list, then dropped for a new entry, whose lines are numbered from 1 again.
+        Dialogs.Answer(DialogResult.Yes, Sub() screen.menuRe.PerformClick())
+        screen.cmbname.Text = "Branch Two"
+        screen.cmbSearch.Text = "Pen"
+        Key(screen.cmbSearch, ChrW(13))
+        Key(screen.dgItem, ChrW(13))
+        Assert.Equal("1", screen.dgbill.Rows(0).Cells(0).Value.ToString)
+        ' The line taken back for editing: 1 becomes 3.
+        screen.dgbill.CurrentCell = screen.dgbill.Rows(0).Cells(2)
+        Raise(screen.dgbill, "OnCellDoubleClick", New DataGridViewCellEventArgs(2, 0))
+        Stockroom.Cell(screen.dgItem, 6, 3)
+        Key(screen.dgItem, ChrW(13))
+        Assert.Equal(1, screen.dgbill.Rows.Count)
+        Dialogs.Answer(DialogResult.OK, Sub() screen.menuSave.PerformClick())
+        Assert.Equal(7.0, Stockroom.Stock("P1"))
+    End Sub
+
+    <Fact>
     Public Sub StockSentOutArrivesInTheOtherCompany()
         Dim out As New TransferOut
         out.Show()
