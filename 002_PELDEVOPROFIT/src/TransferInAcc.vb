@@ -59,11 +59,13 @@ Public Class TransferInAcc
             ' Dates are compared as BillTime >= fromDate and < the day after toDate, so the whole
             ' last day is included. For example, a toDate of 14 Sep 00:00 covers bills up to 14
             ' Sep 23:59:59.
-            CmdAcc.CommandText = "SELECT * FROM TRANSFERIN WHERE " + searchString + " AND BillTime >='" + CStr(fromDate) + "' AND BillTime <'" + CStr(toDate.AddDays(1)) + "' AND Present=1 ORDER BY BillTime ASC"
+            CmdAcc.CommandText = "SELECT * FROM TRANSFERIN WHERE " + searchString + " AND BillTime >=@fromDate AND BillTime <@toDate AND Present=1 ORDER BY BillTime ASC"
             CmdAcc.Parameters.AddWithValue("@search", "%" + searchKey + "%")
         Else
-            CmdAcc.CommandText = "SELECT * FROM TRANSFERIN WHERE BillTime >='" + CStr(fromDate) + "' AND BillTime <'" + CStr(toDate.AddDays(1)) + "' AND Present=1 ORDER BY BillTime ASC"
+            CmdAcc.CommandText = "SELECT * FROM TRANSFERIN WHERE BillTime >=@fromDate AND BillTime <@toDate AND Present=1 ORDER BY BillTime ASC"
         End If
+        CmdAcc.Parameters.AddWithValue("@fromDate", fromDate)
+        CmdAcc.Parameters.AddWithValue("@toDate", toDate.AddDays(1))
         RdAcc = CmdAcc.ExecuteReader
         CmdAcc.Dispose()
         ' Rows are cleared only after the query has run, so a failed query leaves the previous
