@@ -321,9 +321,13 @@ Partial Public Class Checkup
                 AdderDeleter()
             End If
 
-            ' Printing runs after the visit is saved. If it throws, the patient, stock and history
-            ' updates below do not run.
-            Printer()
+            ' Printing runs after the visit is saved. A print failure is reported here, so the
+            ' patient, stock and history updates below still run.
+            Try
+                Printer()
+            Catch ex As Exception
+                MsgBox("The checkup could not be printed." & vbCrLf & ex.Message, MsgBoxStyle.Critical, "Print")
+            End Try
             PatUpdater()
             stockCalculator()
 
