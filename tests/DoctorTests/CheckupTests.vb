@@ -49,6 +49,28 @@ Public Class CheckupTests
     End Sub
 
     <Fact>
+    Public Sub WhenThePrinterFailsSaveAndPrintSaysSoAndStillSavesTheWholeVisit()
+        Clinic.PatientWithAppointment()
+        Dim c = Clinic.CheckupFromAppointment()
+        c.tbCheckup.SelectTab(c.TabComplaint) : c.cmbComplaint.Text = "Fever" : c.cmdComplaintAdd.PerformClick()
+        c.tbCheckup.SelectTab(c.TabPresc) : c.cmbMed.Text = "Crocin" : c.cmdMedAdd.PerformClick()
+        c.chkPPreview.Checked = False
+        ' The printer is unavailable: its spool cannot take the job.
+        Dim spool = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Printed")
+        If IO.Directory.Exists(spool) Then IO.Directory.Delete(spool, True)
+        IO.File.WriteAllText(spool, "")
+        Dim shown As List(Of String)
+        Try
+            shown = Dialogs.Answer(DialogResult.OK, Sub() c.cmdSavePrint.PerformClick())
+        Finally
+            IO.File.Delete(spool)
+        End Try
+        Assert.StartsWith("Print|The checkup could not be printed.", shown.Single())
+        Assert.Equal(90.0, TestDb.Scalar(Clinic.Db, "SELECT Stock FROM MEDICINE"))
+        Assert.Equal("Fever", TestDb.Scalar(Clinic.Db, "SELECT Complaint FROM CHIEFCOMPLAINT"))
+    End Sub
+
+    <Fact>
     Public Sub SaveAndAppointSavesAndHandsThePatientToTheAppointmentBook()
         Clinic.PatientWithAppointment()
         Dim c = Clinic.CheckupFromAppointment()
