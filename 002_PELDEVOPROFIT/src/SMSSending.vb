@@ -33,7 +33,6 @@ Public Class SMSSending
             Next
             SendTogether = SMSBulk.dgSendList.Rows.Count
         End If
-        CheckForIllegalCrossThreadCalls = False
         Timer.Start()
         BackGroundDownloader.RunWorkerAsync()
     End Sub
@@ -60,7 +59,7 @@ Public Class SMSSending
                 For i As Integer = 0 To totSms - 1
                     If BackGroundDownloader.CancellationPending Then Exit For
                     If SMSCount <= 0 Then
-                        MsgBox("Your message pack is over. Please purchase a new message pack.", MsgBoxStyle.Exclamation, "Message Pack")
+                        Invoke(New MethodInvoker(Sub() MsgBox("Your message pack is over. Please purchase a new message pack.", MsgBoxStyle.Exclamation, "Message Pack")))
                         Exit For
                     End If
                     Try
@@ -80,7 +79,8 @@ Public Class SMSSending
                         CountSMS = CountSMS + 1
 
                     Catch ex As Exception
-                        MsgBox(ex.Message, MsgBoxStyle.Exclamation, "SMS Sending Failed")
+                        ' The worker's boxes are shown on the screen's thread; a screen closed meanwhile has none to show them.
+                        If Not BackGroundDownloader.CancellationPending Then Invoke(New MethodInvoker(Sub() MsgBox(ex.Message, MsgBoxStyle.Exclamation, "SMS Sending Failed")))
                         Exit For
                     End Try
                 Next
@@ -88,10 +88,10 @@ Public Class SMSSending
                 If CountSMS > 0 Then
                     SMSReportCreator()
                 End If
-                If Not e.Cancel Then MsgBox("Messages are sent to " & CountSMS & " numbers.", MsgBoxStyle.Information, "Messages Sent")
+                If Not e.Cancel Then Invoke(New MethodInvoker(Sub() MsgBox("Messages are sent to " & CountSMS & " numbers.", MsgBoxStyle.Information, "Messages Sent")))
             Else
                 If SMSCount < SendTogether Then
-                    MsgBox("Messages are not enough to send SMS to " & SendTogether & "Numbers.", MsgBoxStyle.Exclamation, "Message Pack")
+                    Invoke(New MethodInvoker(Sub() MsgBox("Messages are not enough to send SMS to " & SendTogether & "Numbers.", MsgBoxStyle.Exclamation, "Message Pack")))
                 Else
                     Try
                         My.Computer.Network.Ping("www.smsportal.example")
@@ -106,14 +106,14 @@ Public Class SMSSending
                         CountSMS = CountSMS + SendTogether
 
                     Catch ex As Exception
-                        MsgBox(ex.Message, MsgBoxStyle.Exclamation, "SMS Sending Failed")
+                        If Not BackGroundDownloader.CancellationPending Then Invoke(New MethodInvoker(Sub() MsgBox(ex.Message, MsgBoxStyle.Exclamation, "SMS Sending Failed")))
                         Exit Sub
                     End Try
                     If Not BackGroundDownloader.CancellationPending Then Invoke(New MethodInvoker(Sub() lblStatus.Text = "Just few seconds left... Please wait..."))
                     If CountSMS > 0 Then
                         SMSReportCreator()
                     End If
-                    MsgBox("Messages are sent to " & CountSMS & " numbers.", MsgBoxStyle.Information, "Messages Sent")
+                    If Not BackGroundDownloader.CancellationPending Then Invoke(New MethodInvoker(Sub() MsgBox("Messages are sent to " & CountSMS & " numbers.", MsgBoxStyle.Information, "Messages Sent")))
                 End If
             End If
         End If
@@ -147,7 +147,7 @@ Public Class SMSSending
             FromServer = 1
         Catch ex As Exception
             cnn.Close()
-            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "SMS Sending Failed")
+            If Not BackGroundDownloader.CancellationPending Then Invoke(New MethodInvoker(Sub() MsgBox(ex.Message, MsgBoxStyle.Exclamation, "SMS Sending Failed")))
             FromServer = 0
         End Try
     End Function
