@@ -87,8 +87,12 @@ Public Class SMSTests
         Dialogs.Press(screen.cmdAddGroup)
         Assert.Equal({"Mohan", "Asha", "Ravi"}, screen.dgSendList.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(1).Value)).ToArray())
         screen.txtText.Text = "Dear @name, our sale starts today."
+        ' The cross-thread check on, as .NET has it: the worker leaves the screen to the screen's own thread.
+        Control.CheckForIllegalCrossThreadCalls = True
         Dim waited = Stopwatch.StartNew()
         Dim shown = Dialogs.Answer(DialogResult.OK, Sub() Dialogs.Press(screen.cmdSend))
+        Assert.True(Control.CheckForIllegalCrossThreadCalls)
+        Control.CheckForIllegalCrossThreadCalls = False
         Assert.True(waited.ElapsedMilliseconds < 10000)
         Assert.Single(shown)
         Assert.StartsWith("SMS Sending Failed|", shown(0))
