@@ -137,26 +137,12 @@ Public Class InvoiceTaxTests
     <Fact>
     Public Sub ABillTooLongForOneSheetGoesOnToASecondPage()
         ' 35 lines on the sheet layout (Roll Max, size A4): rows step 25 down from 285, past the page's bottom margin.
-        TestDb.Execute(Db, "INSERT INTO ITEMS(ItemCode,Name,ItemSpec,ItemGroup,HSN,Unit,VAT,Cess,PurchasePrice,SalesPrice,MRP,DiscountPercent,Stock,OStock,ORate,MOQ,Present,Batch,BarCode,WSPrice,GoodsType,Note) VALUES" & String.Join(",", Enumerable.Range(1, 35).Select(Function(k) "('B" & k & "','Bolt " & k.ToString("00") & "','','','7318','Nos',18,0,8,10,12,0,100,0,8,0,1,'','B" & k & "',9,0,'')")))
-        TestDb.Execute(Db, "UPDATE FORMATPRINT SET Attributes='Roll Max', BillSize='A4'")
+        ' Then a print stopped after its first page, and one on roll size L (rows step 20 down from 265): that one
+        ' starts at the first line and goes on too.
+        SalesDocs.SeedLongBill()
         Dim screen As New InvoiceTax
         screen.Show()
-        For k = 1 To 35
-            SalesDocs.AddItem(screen, screen.cmbSearch, screen.dgItem, "Bolt " & k.ToString("00"), 1)
-        Next
-        Dim pages As New Drawing.Printing.PreviewPrintController
-        screen.PrintDocumentBill.PrintController = pages
-        Dialogs.Answer(DialogResult.OK, Sub() screen.menuPSave.PerformClick())
-        Assert.Equal(2, pages.GetPreviewPageInfo().Length)
-        ' A print stopped after its first page (Cancel in the printing dialog), then one on roll size L
-        ' (rows step 20 down from 265): that one starts at the first line and goes on too.
-        Dim cancel As Drawing.Printing.PrintPageEventHandler = Sub(s, e) e.Cancel = True
-        AddHandler screen.PrintDocumentBill.PrintPage, cancel
-        Dialogs.Answer(DialogResult.OK, Sub() screen.menuPSave.PerformClick())
-        RemoveHandler screen.PrintDocumentBill.PrintPage, cancel
-        TestDb.Execute(Db, "UPDATE FORMATPRINT SET BillSize='L'")
-        Dialogs.Answer(DialogResult.OK, Sub() screen.menuPSave.PerformClick())
-        Assert.Equal(2, pages.GetPreviewPageInfo().Length)
+        Assert.Equal({2, 2}, SalesDocs.PagesOfALongBill(screen, screen.cmbSearch, screen.dgItem, screen.PrintDocumentBill, screen.menuPSave))
         CloseScreen(screen)
     End Sub
 

@@ -31,4 +31,29 @@ Friend Module SalesDocs
         found.CurrentCell = found.Rows(0).Cells(0)
         GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(found, {New DataGridViewCellEventArgs(0, 0)})
     End Sub
+    ''' <summary>Bolt 01 to Bolt 35 and the sheet layout (Roll Max, size A4): a bill too long for one page.</summary>
+    Friend Sub SeedLongBill()
+        TestDb.Execute(Db, "INSERT INTO ITEMS(ItemCode,Name,ItemSpec,ItemGroup,HSN,Unit,VAT,Cess,PurchasePrice,SalesPrice,MRP,DiscountPercent,Stock,OStock,ORate,MOQ,Present,Batch,BarCode,WSPrice,GoodsType,Note) VALUES" & String.Join(",", Enumerable.Range(1, 35).Select(Function(k) "('B" & k & "','Bolt " & k.ToString("00") & "','','','7318','Nos',18,0,8,10,12,0,100,0,8,0,1,'','B" & k & "',9,0,'')")))
+        TestDb.Execute(Db, "UPDATE FORMATPRINT SET Attributes='Roll Max', BillSize='A4'")
+    End Sub
+
+    ''' <summary>Adds Bolt 01 to Bolt 35 to the screen and saves and prints it three times: as it is, stopped after its
+    ''' first page (Cancel in the printing dialog), and on roll size L. Returns the page counts of the first and the
+    ''' last print.</summary>
+    Friend Function PagesOfALongBill(screen As Form, search As ComboBox, found As DataGridView, bill As Drawing.Printing.PrintDocument, saveAndPrint As ToolStripMenuItem) As Integer()
+        For k = 1 To 35
+            AddItem(screen, search, found, "Bolt " & k.ToString("00"), 1)
+        Next
+        Dim pages As New Drawing.Printing.PreviewPrintController
+        bill.PrintController = pages
+        Dialogs.Answer(DialogResult.OK, Sub() saveAndPrint.PerformClick())
+        Dim first = pages.GetPreviewPageInfo().Length
+        Dim cancel As Drawing.Printing.PrintPageEventHandler = Sub(s, e) e.Cancel = True
+        AddHandler bill.PrintPage, cancel
+        Dialogs.Answer(DialogResult.OK, Sub() saveAndPrint.PerformClick())
+        RemoveHandler bill.PrintPage, cancel
+        TestDb.Execute(Db, "UPDATE FORMATPRINT SET BillSize='L'")
+        Dialogs.Answer(DialogResult.OK, Sub() saveAndPrint.PerformClick())
+        Return {first, pages.GetPreviewPageInfo().Length}
+    End Function
 End Module
